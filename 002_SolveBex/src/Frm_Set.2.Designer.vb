@@ -1,0 +1,67 @@
+Partial Class Frm_set
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDesign As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents ImageList As System.Windows.Forms.ImageList
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents LbSetcuttype As System.Windows.Forms.Label
+    Friend WithEvents ComboSetcuttype As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtSetSN As System.Windows.Forms.TextBox
+    Friend WithEvents LbSetlocationcode As System.Windows.Forms.Label
+    Friend WithEvents TxtSetusecount As System.Windows.Forms.TextBox
+    Friend WithEvents TxtSetitem As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbProjectdes As System.Windows.Forms.Label
+    Friend WithEvents TxtProjectdes As System.Windows.Forms.TextBox
+    Friend WithEvents LbSetcode As System.Windows.Forms.Label
+    Friend WithEvents LbSetdes As System.Windows.Forms.Label
+    Friend WithEvents LbSetitem As System.Windows.Forms.Label
+    Friend WithEvents TxtSetgroupcode As System.Windows.Forms.TextBox
+    Friend WithEvents LbSetgroupcode As System.Windows.Forms.Label
+    Friend WithEvents TxtProjectcode As System.Windows.Forms.TextBox
+    Friend WithEvents LbProjectcode As System.Windows.Forms.Label
+    Friend WithEvents BtnSeekProjectcode As System.Windows.Forms.Button
+    Friend WithEvents TxtTimes As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LbTimes As System.Windows.Forms.Label
+    Friend WithEvents TxtSetcode As System.Windows.Forms.TextBox
+    Friend WithEvents BtnSeekSetcode As System.Windows.Forms.Button
+    Friend WithEvents TxtDocno As System.Windows.Forms.TextBox
+    Friend WithEvents BtnRemoveItem As System.Windows.Forms.Button
+    Friend WithEvents LbDocno As System.Windows.Forms.Label
+    Friend WithEvents BtnAddItem As System.Windows.Forms.Button
+    Friend WithEvents BtnSeek As System.Windows.Forms.Button
+    Friend WithEvents BtnRundoc As System.Windows.Forms.Button
+    Friend WithEvents LbDays As System.Windows.Forms.Label
+    Friend WithEvents TxtDays As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents TxtSetdes As System.Windows.Forms.TextBox
+    Friend WithEvents GridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Item As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Stcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RpStcode As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents Stdes As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Stgroupcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Stitem As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Usecount As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RpUscount As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents Stcut As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Locationcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RpLocationcode As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents Cuttype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Costtype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Stminus As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents SNtype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents SNshow As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RpSN As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents Quan As DevExpress.XtraGrid.Columns.GridColumn
+
+End Class

@@ -1,0 +1,510 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_apgroupcode
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_apgroupcode))
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.LbApgroupdes = New System.Windows.Forms.Label()
+        Me.TxtApgroupdes = New System.Windows.Forms.TextBox()
+        Me.BtnSeek = New System.Windows.Forms.Button()
+        Me.LbApgroupcode = New System.Windows.Forms.Label()
+        Me.TxtApgroupcode = New System.Windows.Forms.TextBox()
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSave = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripDel = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripPrint = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripDesign = New System.Windows.Forms.ToolStripButton()
+        Me.TabControl = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.TabControlFHD = New System.Windows.Forms.TabControl()
+        Me.TabPage4 = New System.Windows.Forms.TabPage()
+        Me.LbSeektopic = New System.Windows.Forms.Label()
+        Me.BtnSeekapgroupcode = New System.Windows.Forms.Button()
+        Me.TxtSeekapgroupcode = New System.Windows.Forms.TextBox()
+        Me.GridControlSeekapgroupcode = New DevExpress.XtraGrid.GridControl()
+        Me.GridViewSeekapgroupcode = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.Apgroupcode = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Apgroupdes = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.BtnCleartext = New System.Windows.Forms.Button()
+        Me.ToolStrip.SuspendLayout()
+        Me.TabControl.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.TabControlFHD.SuspendLayout()
+        Me.TabPage4.SuspendLayout()
+        CType(Me.GridControlSeekapgroupcode, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridViewSeekapgroupcode, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'LbApgroupdes
+        '
+        Me.LbApgroupdes.AutoSize = True
+        Me.LbApgroupdes.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbApgroupdes.Location = New System.Drawing.Point(8, 44)
+        Me.LbApgroupdes.Name = "LbApgroupdes"
+        Me.LbApgroupdes.Size = New System.Drawing.Size(61, 13)
+        Me.LbApgroupdes.TabIndex = 4
+        Me.LbApgroupdes.Text = "รายละเอียด"
+        '
+        'TxtApgroupdes
+        '
+        Me.TxtApgroupdes.Location = New System.Drawing.Point(113, 41)
+        Me.TxtApgroupdes.MaxLength = 200
+        Me.TxtApgroupdes.Name = "TxtApgroupdes"
+        Me.TxtApgroupdes.Size = New System.Drawing.Size(559, 20)
+        Me.TxtApgroupdes.TabIndex = 1
+        '
+        'BtnSeek
+        '
+        Me.BtnSeek.Image = CType(resources.GetObject("BtnSeek.Image"), System.Drawing.Image)
+        Me.BtnSeek.Location = New System.Drawing.Point(276, 12)
+        Me.BtnSeek.Name = "BtnSeek"
+        Me.BtnSeek.Size = New System.Drawing.Size(27, 23)
+        Me.BtnSeek.TabIndex = 1
+        Me.BtnSeek.TabStop = False
+        Me.BtnSeek.UseVisualStyleBackColor = True
+        '
+        'LbApgroupcode
+        '
+        Me.LbApgroupcode.AutoSize = True
+        Me.LbApgroupcode.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbApgroupcode.Location = New System.Drawing.Point(8, 18)
+        Me.LbApgroupcode.Name = "LbApgroupcode"
+        Me.LbApgroupcode.Size = New System.Drawing.Size(91, 13)
+        Me.LbApgroupcode.TabIndex = 3
+        Me.LbApgroupcode.Text = "รหัสกลุ่มผู้จำหน่าย"
+        '
+        'TxtApgroupcode
+        '
+        Me.TxtApgroupcode.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.TxtApgroupcode.Location = New System.Drawing.Point(113, 15)
+        Me.TxtApgroupcode.MaxLength = 30
+        Me.TxtApgroupcode.Name = "TxtApgroupcode"
+        Me.TxtApgroupcode.Size = New System.Drawing.Size(157, 20)
+        Me.TxtApgroupcode.TabIndex = 0
+        '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Image = CType(resources.GetObject("ToolStripExit.Image"), System.Drawing.Image)
+        Me.ToolStripExit.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(80, 28)
+        Me.ToolStripExit.Text = "ออก (F9) "
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
+        'ToolStripSave
+        '
+        Me.ToolStripSave.Image = CType(resources.GetObject("ToolStripSave.Image"), System.Drawing.Image)
+        Me.ToolStripSave.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripSave.Name = "ToolStripSave"
+        Me.ToolStripSave.Size = New System.Drawing.Size(86, 28)
+        Me.ToolStripSave.Text = "บันทึก (F2)"
+        Me.ToolStripSave.ToolTipText = "บันทึกข้อมูล"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 31)
+        '
+        'ToolStripDel
+        '
+        Me.ToolStripDel.Image = CType(resources.GetObject("ToolStripDel.Image"), System.Drawing.Image)
+        Me.ToolStripDel.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripDel.Name = "ToolStripDel"
+        Me.ToolStripDel.Size = New System.Drawing.Size(77, 28)
+        Me.ToolStripDel.Text = "ลบ (F3)  "
+        Me.ToolStripDel.ToolTipText = "ลบข้อมูล"
+        '
+        'ToolStrip
+        '
+        Me.ToolStrip.BackgroundImage = CType(resources.GetObject("ToolStrip.BackgroundImage"), System.Drawing.Image)
+        Me.ToolStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSave, Me.ToolStripDel, Me.ToolStripSeparator1, Me.ToolStripClear, Me.ToolStripPrint, Me.ToolStripDesign, Me.ToolStripSeparator2, Me.ToolStripExit})
+        Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.Size = New System.Drawing.Size(1739, 31)
+        Me.ToolStrip.TabIndex = 0
+        Me.ToolStrip.Text = "เพิ่ม"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 31)
+        '
+        'ToolStripClear
+        '
+        Me.ToolStripClear.Image = CType(resources.GetObject("ToolStripClear.Image"), System.Drawing.Image)
+        Me.ToolStripClear.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripClear.Name = "ToolStripClear"
+        Me.ToolStripClear.Size = New System.Drawing.Size(80, 28)
+        Me.ToolStripClear.Text = "ล้าง (F4)  "
+        Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
+        '
+        'ToolStripPrint
+        '
+        Me.ToolStripPrint.Image = CType(resources.GetObject("ToolStripPrint.Image"), System.Drawing.Image)
+        Me.ToolStripPrint.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripPrint.Name = "ToolStripPrint"
+        Me.ToolStripPrint.Size = New System.Drawing.Size(84, 28)
+        Me.ToolStripPrint.Text = "พิมพ์ (F5) "
+        Me.ToolStripPrint.ToolTipText = "พิมพ์ข้อมูล"
+        '
+        'ToolStripDesign
+        '
+        Me.ToolStripDesign.Image = CType(resources.GetObject("ToolStripDesign.Image"), System.Drawing.Image)
+        Me.ToolStripDesign.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripDesign.Name = "ToolStripDesign"
+        Me.ToolStripDesign.Size = New System.Drawing.Size(97, 28)
+        Me.ToolStripDesign.Text = "ออกแบบ (F6)"
+        Me.ToolStripDesign.ToolTipText = "ออกแบบรายงาน"
+        '
+        'TabControl
+        '
+        Me.TabControl.Controls.Add(Me.TabPage1)
+        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Left
+        Me.TabControl.ImageList = Me.ImageList
+        Me.TabControl.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.TabControl.Location = New System.Drawing.Point(0, 31)
+        Me.TabControl.Name = "TabControl"
+        Me.TabControl.SelectedIndex = 0
+        Me.TabControl.Size = New System.Drawing.Size(1004, 810)
+        Me.TabControl.TabIndex = 1
+        Me.TabControl.TabStop = False
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage1.Controls.Add(Me.TxtApgroupcode)
+        Me.TabPage1.Controls.Add(Me.BtnSeek)
+        Me.TabPage1.Controls.Add(Me.TxtApgroupdes)
+        Me.TabPage1.Controls.Add(Me.LbApgroupdes)
+        Me.TabPage1.Controls.Add(Me.LbApgroupcode)
+        Me.TabPage1.ImageIndex = 0
+        Me.TabPage1.Location = New System.Drawing.Point(4, 23)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(996, 783)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "ข้อมูลรหัสกลุ่มผู้จำหน่าย"
+        '
+        'ImageList
+        '
+        Me.ImageList.ImageStream = CType(resources.GetObject("ImageList.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList.Images.SetKeyName(0, "pin_blue.png")
+        Me.ImageList.Images.SetKeyName(1, "view.png")
+        '
+        'TabControlFHD
+        '
+        Me.TabControlFHD.Controls.Add(Me.TabPage4)
+        Me.TabControlFHD.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlFHD.ImageList = Me.ImageList
+        Me.TabControlFHD.Location = New System.Drawing.Point(1004, 31)
+        Me.TabControlFHD.Name = "TabControlFHD"
+        Me.TabControlFHD.SelectedIndex = 0
+        Me.TabControlFHD.Size = New System.Drawing.Size(735, 810)
+        Me.TabControlFHD.TabIndex = 9
+        Me.TabControlFHD.TabStop = False
+        '
+        'TabPage4
+        '
+        Me.TabPage4.BackColor = System.Drawing.Color.Transparent
+        Me.TabPage4.Controls.Add(Me.BtnCleartext)
+        Me.TabPage4.Controls.Add(Me.LbSeektopic)
+        Me.TabPage4.Controls.Add(Me.BtnSeekapgroupcode)
+        Me.TabPage4.Controls.Add(Me.TxtSeekapgroupcode)
+        Me.TabPage4.Controls.Add(Me.GridControlSeekapgroupcode)
+        Me.TabPage4.ImageIndex = 1
+        Me.TabPage4.Location = New System.Drawing.Point(4, 23)
+        Me.TabPage4.Name = "TabPage4"
+        Me.TabPage4.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage4.Size = New System.Drawing.Size(727, 783)
+        Me.TabPage4.TabIndex = 2
+        Me.TabPage4.Text = "ค้นหาข้อมูล"
+        '
+        'LbSeektopic
+        '
+        Me.LbSeektopic.AutoSize = True
+        Me.LbSeektopic.Location = New System.Drawing.Point(7, 17)
+        Me.LbSeektopic.Name = "LbSeektopic"
+        Me.LbSeektopic.Size = New System.Drawing.Size(131, 13)
+        Me.LbSeektopic.TabIndex = 117
+        Me.LbSeektopic.Text = "รายละเอียดที่ต้องการค้นหา"
+        '
+        'BtnSeekapgroupcode
+        '
+        Me.BtnSeekapgroupcode.Image = CType(resources.GetObject("BtnSeekapgroupcode.Image"), System.Drawing.Image)
+        Me.BtnSeekapgroupcode.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnSeekapgroupcode.Location = New System.Drawing.Point(646, 5)
+        Me.BtnSeekapgroupcode.Name = "BtnSeekapgroupcode"
+        Me.BtnSeekapgroupcode.Size = New System.Drawing.Size(75, 35)
+        Me.BtnSeekapgroupcode.TabIndex = 116
+        Me.BtnSeekapgroupcode.Text = "ค้น (F7)"
+        Me.BtnSeekapgroupcode.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnSeekapgroupcode.UseVisualStyleBackColor = True
+        '
+        'TxtSeekapgroupcode
+        '
+        Me.TxtSeekapgroupcode.Location = New System.Drawing.Point(144, 13)
+        Me.TxtSeekapgroupcode.MaxLength = 200
+        Me.TxtSeekapgroupcode.Name = "TxtSeekapgroupcode"
+        Me.TxtSeekapgroupcode.Size = New System.Drawing.Size(461, 20)
+        Me.TxtSeekapgroupcode.TabIndex = 115
+        '
+        'GridControlSeekapgroupcode
+        '
+        Me.GridControlSeekapgroupcode.Location = New System.Drawing.Point(6, 44)
+        Me.GridControlSeekapgroupcode.LookAndFeel.Style = DevExpress.LookAndFeel.LookAndFeelStyle.Office2003
+        Me.GridControlSeekapgroupcode.MainView = Me.GridViewSeekapgroupcode
+        Me.GridControlSeekapgroupcode.Name = "GridControlSeekapgroupcode"
+        Me.GridControlSeekapgroupcode.Size = New System.Drawing.Size(715, 735)
+        Me.GridControlSeekapgroupcode.TabIndex = 114
+        Me.GridControlSeekapgroupcode.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridViewSeekapgroupcode})
+        '
+        'GridViewSeekapgroupcode
+        '
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButton.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButton.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButton.Options.UseBorderColor = True
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButton.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButtonActive.BackColor = System.Drawing.Color.FromArgb(CType(CType(247, Byte), Integer), CType(CType(251, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButtonActive.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(154, Byte), Integer), CType(CType(190, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButtonActive.BorderColor = System.Drawing.Color.FromArgb(CType(CType(247, Byte), Integer), CType(CType(251, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButtonActive.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButtonActive.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButtonActive.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButtonActive.Options.UseBorderColor = True
+        Me.GridViewSeekapgroupcode.Appearance.ColumnFilterButtonActive.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.Empty.BackColor = System.Drawing.Color.Azure
+        Me.GridViewSeekapgroupcode.Appearance.Empty.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.EvenRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(215, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.EvenRow.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.EvenRow.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.EvenRow.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FilterCloseButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.FilterCloseButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.FilterCloseButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.FilterCloseButton.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.FilterCloseButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewSeekapgroupcode.Appearance.FilterCloseButton.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FilterCloseButton.Options.UseBorderColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FilterCloseButton.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FilterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.FilterPanel.ForeColor = System.Drawing.Color.White
+        Me.GridViewSeekapgroupcode.Appearance.FilterPanel.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FilterPanel.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FixedLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(156, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.FixedLine.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FocusedCell.BackColor = System.Drawing.Color.White
+        Me.GridViewSeekapgroupcode.Appearance.FocusedCell.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.FocusedCell.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FocusedCell.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FocusedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(197, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.FocusedRow.ForeColor = System.Drawing.Color.White
+        Me.GridViewSeekapgroupcode.Appearance.FocusedRow.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FocusedRow.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FooterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.FooterPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.FooterPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.FooterPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.FooterPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewSeekapgroupcode.Appearance.FooterPanel.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FooterPanel.Options.UseBorderColor = True
+        Me.GridViewSeekapgroupcode.Appearance.FooterPanel.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.GroupButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.GroupButton.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.GroupButton.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupButton.Options.UseBorderColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupButton.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupFooter.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.GroupFooter.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.GroupFooter.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.GroupFooter.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupFooter.Options.UseBorderColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupFooter.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.GroupPanel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.GroupPanel.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupPanel.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.GroupRow.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.GroupRow.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
+        Me.GridViewSeekapgroupcode.Appearance.GroupRow.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.GroupRow.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupRow.Options.UseBorderColor = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupRow.Options.UseFont = True
+        Me.GridViewSeekapgroupcode.Appearance.GroupRow.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.HeaderPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.HeaderPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.HeaderPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.HeaderPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.HeaderPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridViewSeekapgroupcode.Appearance.HeaderPanel.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.HeaderPanel.Options.UseBorderColor = True
+        Me.GridViewSeekapgroupcode.Appearance.HeaderPanel.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.HideSelectionRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(106, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.HideSelectionRow.ForeColor = System.Drawing.Color.White
+        Me.GridViewSeekapgroupcode.Appearance.HideSelectionRow.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.HideSelectionRow.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(196, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.HorzLine.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.OddRow.BackColor = System.Drawing.Color.White
+        Me.GridViewSeekapgroupcode.Appearance.OddRow.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.OddRow.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.OddRow.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.Preview.BackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(252, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.Preview.ForeColor = System.Drawing.Color.FromArgb(CType(CType(88, Byte), Integer), CType(CType(129, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.Preview.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.Preview.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.Row.BackColor = System.Drawing.Color.White
+        Me.GridViewSeekapgroupcode.Appearance.Row.ForeColor = System.Drawing.Color.Black
+        Me.GridViewSeekapgroupcode.Appearance.Row.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.Row.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.RowSeparator.BackColor = System.Drawing.Color.White
+        Me.GridViewSeekapgroupcode.Appearance.RowSeparator.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.SelectedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(69, Byte), Integer), CType(CType(126, Byte), Integer), CType(CType(217, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.SelectedRow.ForeColor = System.Drawing.Color.White
+        Me.GridViewSeekapgroupcode.Appearance.SelectedRow.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Appearance.SelectedRow.Options.UseForeColor = True
+        Me.GridViewSeekapgroupcode.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(196, Byte), Integer))
+        Me.GridViewSeekapgroupcode.Appearance.VertLine.Options.UseBackColor = True
+        Me.GridViewSeekapgroupcode.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Apgroupcode, Me.Apgroupdes})
+        Me.GridViewSeekapgroupcode.GridControl = Me.GridControlSeekapgroupcode
+        Me.GridViewSeekapgroupcode.Name = "GridViewSeekapgroupcode"
+        Me.GridViewSeekapgroupcode.OptionsBehavior.AutoPopulateColumns = False
+        Me.GridViewSeekapgroupcode.OptionsCustomization.AllowColumnMoving = False
+        Me.GridViewSeekapgroupcode.OptionsCustomization.AllowGroup = False
+        Me.GridViewSeekapgroupcode.OptionsNavigation.AutoFocusNewRow = True
+        Me.GridViewSeekapgroupcode.OptionsView.EnableAppearanceEvenRow = True
+        Me.GridViewSeekapgroupcode.OptionsView.EnableAppearanceOddRow = True
+        Me.GridViewSeekapgroupcode.OptionsView.ShowGroupPanel = False
+        Me.GridViewSeekapgroupcode.OptionsView.ShowIndicator = False
+        Me.GridViewSeekapgroupcode.PaintStyleName = "Office2003"
+        '
+        'Apgroupcode
+        '
+        Me.Apgroupcode.Caption = "รหัสกลุ่มผู้จำหน่าย"
+        Me.Apgroupcode.FieldName = "Apgroupcode"
+        Me.Apgroupcode.Name = "Apgroupcode"
+        Me.Apgroupcode.OptionsColumn.AllowEdit = False
+        Me.Apgroupcode.OptionsColumn.AllowFocus = False
+        Me.Apgroupcode.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.True
+        Me.Apgroupcode.OptionsFilter.AllowAutoFilter = False
+        Me.Apgroupcode.OptionsFilter.AllowFilter = False
+        Me.Apgroupcode.Visible = True
+        Me.Apgroupcode.VisibleIndex = 0
+        Me.Apgroupcode.Width = 140
+        '
+        'Apgroupdes
+        '
+        Me.Apgroupdes.Caption = "รายละเอียด"
+        Me.Apgroupdes.FieldName = "Apgroupdes"
+        Me.Apgroupdes.Name = "Apgroupdes"
+        Me.Apgroupdes.OptionsColumn.AllowEdit = False
+        Me.Apgroupdes.OptionsColumn.AllowFocus = False
+        Me.Apgroupdes.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.True
+        Me.Apgroupdes.OptionsFilter.AllowAutoFilter = False
+        Me.Apgroupdes.OptionsFilter.AllowFilter = False
+        Me.Apgroupdes.Visible = True
+        Me.Apgroupdes.VisibleIndex = 1
+        Me.Apgroupdes.Width = 564
+        '
+        'BtnCleartext
+        '
+        Me.BtnCleartext.Image = CType(resources.GetObject("BtnCleartext.Image"), System.Drawing.Image)
+        Me.BtnCleartext.Location = New System.Drawing.Point(611, 13)
+        Me.BtnCleartext.Name = "BtnCleartext"
+        Me.BtnCleartext.Size = New System.Drawing.Size(27, 23)
+        Me.BtnCleartext.TabIndex = 123
+        Me.BtnCleartext.TabStop = False
+        Me.BtnCleartext.UseVisualStyleBackColor = True
+        '
+        'Frm_apgroupcode
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1739, 841)
+        Me.Controls.Add(Me.TabControlFHD)
+        Me.Controls.Add(Me.TabControl)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.Name = "Frm_apgroupcode"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "บันทึกรหัสกลุ่มผู้จำหน่าย"
+        Me.ToolStrip.ResumeLayout(False)
+        Me.ToolStrip.PerformLayout()
+        Me.TabControl.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
+        Me.TabControlFHD.ResumeLayout(False)
+        Me.TabPage4.ResumeLayout(False)
+        Me.TabPage4.PerformLayout()
+        CType(Me.GridControlSeekapgroupcode, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridViewSeekapgroupcode, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents LbApgroupdes As System.Windows.Forms.Label
+    Friend WithEvents TxtApgroupdes As System.Windows.Forms.TextBox
+    Friend WithEvents BtnSeek As System.Windows.Forms.Button
+    Friend WithEvents LbApgroupcode As System.Windows.Forms.Label
+    Friend WithEvents TxtApgroupcode As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripDel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDesign As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents ImageList As System.Windows.Forms.ImageList
+    Friend WithEvents TabControlFHD As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents LbSeektopic As System.Windows.Forms.Label
+    Friend WithEvents BtnSeekapgroupcode As System.Windows.Forms.Button
+    Friend WithEvents TxtSeekapgroupcode As System.Windows.Forms.TextBox
+    Friend WithEvents GridControlSeekapgroupcode As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewSeekapgroupcode As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Apgroupcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Apgroupdes As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents BtnCleartext As System.Windows.Forms.Button
+
+End Class

@@ -1,0 +1,264 @@
+Imports MySql.Data.MySqlClient
+Partial Public Class Frm_appay
+    Inherits System.Windows.Forms.Form
+
+    Private Sub AddData()
+        Dim mySql As String = ""
+        Dim mydrOledb As OleDb.OleDbDataReader
+        Dim myTrOledb As OleDb.OleDbTransaction
+        Dim mydrSQL As SqlClient.SqlDataReader
+        Dim myTrSQL As SqlClient.SqlTransaction
+        Dim mydrmysql As MySqlDataReader
+        Dim myTrmysql As MySqlTransaction
+        Dim I, K, CNT, ITEM, L, mNextrun As Integer
+        Dim mTopaymoney, mTotalmoney As Decimal
+
+        If mCanadd = "N" Then
+            Exit Sub
+        End If
+        If Trim(TxtDocno.Text).Length = 0 Then
+            MessageBox.Show(mWarningMsg1, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If TxtTotalnetpay.Value = 0 Then
+            MessageBox.Show(mWarningMsg5, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If MessageBox.Show(mAddMsg, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+            Exit Sub
+        End If
+        Select Case myDatabasetype
+            Case 0
+                myConn = New OleDb.OleDbConnection
+                myCmd = New OleDb.OleDbCommand
+            Case 1
+                myConn = New SqlClient.SqlConnection
+                myCmd = New SqlClient.SqlCommand
+            Case 2
+                myConn = New MySqlConnection
+                myCmd = New MySqlCommand
+        End Select
+        Try
+            With myConn
+                If .State = ConnectionState.Open Then
+                    .Close()
+                End If
+                .ConnectionString = myStrConn
+                .Open()
+                myTr = .BeginTransaction(IsolationLevel.ReadCommitted)
+            End With
+            If myRunDoc = "Y" Then
+                If mChkrundoc = "Y" Then
+                    mySql = "Select * From Docno Where BranchNo = '" & myBranchNo & "'"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        mySqldr = .ExecuteReader
+                    End With
+                    mySqldr.Read()
+                    If mySqldr.HasRows = True Then
+                        If myWorkBranch = "Y" Then
+                            TxtDocno.Text = Trim(mySqldr.Item("Appaydocref")) & Trim(myBranchNo) & "-" & RunDigit(mySqldr.Item("Appaydocrun") + 1)
+                        Else
+                            TxtDocno.Text = Trim(mySqldr.Item("Appaydocref")) & RunDigit(mySqldr.Item("Appaydocrun") + 1)
+                        End If
+                        mNextrun = mySqldr.Item("Appaydocrun")
+                        mNextrun = mNextrun + 1
+                        mySqldr.Close()
+                        mySql = "Update Docno Set " & _
+                                  "Appaydocrun=" & mNextrun & _
+                                  " Where BranchNo = '" & myBranchNo & "'"
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = mySql
+                            .Connection = myConn
+                            .Transaction = myTr
+                            .ExecuteNonQuery()
+                        End With
+                    End If
+                    mySqldr.Close()
+                End If
+            End If
+            mySql = "Select * From  Appayhead Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mySql
+                .Connection = myConn
+                .Transaction = myTr
+                mySqldr = .ExecuteReader
+            End With
+            mySqldr.Read()
+            If mySqldr.HasRows = True Then
+                MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                mySqldr.Close()
+                myConn.Close()
+                Exit Sub
+            End If
+            mySqldr.Close()
+
+            AddCash()
+
+            mySql = "Insert Into Appayhead (Docno,Days,Times,Apcode,Aptitle,Apname,Apaddr1,Apaddr2,Apemail,Aptel,Apfax,"
+            mySql = mySql & " Totalpaymoney,Totalreduceitem,Totaltaxcost,Totalplusmoney,Totalnetpay,Comments,Usercode,BranchNo) "
+            mySql = mySql & " Values ('" & TxtDocno.Text & "',"
+            mySql = mySql & "'" & CheckDate(TxtDays.DateTime) & "',"
+            mySql = mySql & "'" & TxtTimes.Text & "',"
+            mySql = mySql & "'" & TxtApcode.Text & "',"
+            mySql = mySql & "'" & TxtAptitle.Text & "',"
+            mySql = mySql & "'" & TxtApname.Text & "',"
+            mySql = mySql & "'" & TxtApaddr1.Text & "',"
+            mySql = mySql & "'" & TxtApaddr2.Text & "',"
+            mySql = mySql & "'" & TxtApemail.Text & "',"
+            mySql = mySql & "'" & TxtAptel.Text & "',"
+            mySql = mySql & "'" & TxtApfax.Text & "',"
+            mySql = mySql & "" & TxtTotalpaymoney.Value & ","
+            mySql = mySql & "" & TxtTotalreduceitem.Value & ","
+            mySql = mySql & "" & TxtTotaltaxcost.Value & ","
+            mySql = mySql & "" & TxtTotalplusmoney.Value & ","
+            mySql = mySql & "" & TxtTotalnetpay.Value & ","
+            mySql = mySql & "'" & TxtComments.Text & "',"
+            mySql = mySql & "'" & myUserCode & "',"
+            mySql = mySql & "'" & myBranchNo & "')"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mySql
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+            GridView.MoveFirst()
+            For I = 0 To GridView.RowCount - 1
+                If Trim(GridView.GetFocusedRowCellValue("Refdoc")).Length > 0 And GridView.GetFocusedRowCellValue("Paymoney") <> 0 Then
+                    mySql = "Insert Into Appaydetail(Docno,Item,Refdoc,Podoc,Dateline,Totalmoney,Totalpayment,Totalcredit,Paymoney,"
+                    mySql = mySql & " Reduceitempercent,Reduceitemmoney,Taxcostpercent,Taxcostmoney,Plusmoney,Netpay,Remainmoney)"
+                    mySql = mySql & " Values ('" & TxtDocno.Text & "',"
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Item") & ","
+                    mySql = mySql & "'" & GridView.GetFocusedRowCellValue("Refdoc") & "',"
+                    mySql = mySql & "'" & GridView.GetFocusedRowCellValue("Podoc") & "',"
+                    mySql = mySql & "'" & CheckDate(GridView.GetFocusedRowCellValue("Dateline")) & "',"
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Totalmoney") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Totalpayment") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Totalcredit") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Paymoney") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Taxcostpercent") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Taxcostmoney") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Plusmoney") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Netpay") & ","
+                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Remainmoney") & ")"
+
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    mySql = "Select * From  Apcard  Where Refdoc='" & GridView.GetFocusedRowCellValue("Refdoc") & "'"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        mySqldr = .ExecuteReader
+                    End With
+                    mySqldr.Read()
+                    If mySqldr.HasRows = True Then
+                        mTopaymoney = 0
+                        mTopaymoney = mySqldr.Item("Totalpayment")
+                        mySqldr.Close()
+                        mySql = "Update Apcard Set "
+                        mySql = mySql & "Totalcredit=" & GridView.GetFocusedRowCellValue("Remainmoney") & ","
+                        mySql = mySql & "Totalpayment=" & mTopaymoney + GridView.GetFocusedRowCellValue("Paymoney") & " "
+                        mySql = mySql & " Where Refdoc ='" & GridView.GetFocusedRowCellValue("Refdoc") & "' "
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = mySql
+                            .Connection = myConn
+                            .Transaction = myTr
+                            .ExecuteNonQuery()
+                        End With
+
+                    End If
+                    mySqldr.Close()
+
+
+                End If
+                GridView.MoveNext()
+            Next
+            For I = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
+                If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(I).Item("Refdoc") Then
+                    If I = 0 Then
+                        mySql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
+                        mySql = mySql & " Comments,Personcode,Personname,Usercode,BranchNo) "
+                        mySql = mySql & "Values ('" & Name & "',"
+                        mySql = mySql & "'" & ShowFormText(Text) & "',"
+                        mySql = mySql & "'" & TxtDocno.Text & "',"
+                        mySql = mySql & "'2',"
+                        mySql = mySql & "'" & CheckDate(TxtDays.DateTime) & "',"
+                        mySql = mySql & "'" & myRoundcode & "',"
+                        mySql = mySql & "'" & myMachineNo & "',"
+                        mySql = mySql & "" & myDsCash.Tables("View_cash").Rows(I).Item("Totalcashmoney") & ","
+                        mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Comments") & "',"
+                        mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Personcode") & "',"
+                        mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Personname") & "',"
+                        mySql = mySql & "'" & myUserCode & "',"
+                        mySql = mySql & "'" & myBranchNo & "')"
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = mySql
+                            .Connection = myConn
+                            .Transaction = myTr
+                            .ExecuteNonQuery()
+                        End With
+                    End If
+                    mySql = "Insert Into Cashdetail (Srcdoc,Refdoc,Item,Paytype,Part,Accnumber,Accdays,Cashmoney,Acccode)"
+                    mySql = mySql & "Values ('" & Name & "',"
+                    mySql = mySql & "'" & TxtDocno.Text & "',"
+                    mySql = mySql & "" & myDsCash.Tables("View_cash").Rows(I).Item("Item") & ","
+                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Paytype") & "',"
+                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Part") & "',"
+                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Accnumber") & "',"
+                    mySql = mySql & "'" & CheckDate(myDsCash.Tables("View_cash").Rows(I).Item("Accdays")) & "',"
+                    mySql = mySql & "" & myDsCash.Tables("View_cash").Rows(I).Item("Cashmoney") & ","
+                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Acccode") & "')"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                End If
+
+            Next
+            Select Case myDatabasetype
+                Case 0
+                    SaveLogAccess(Text, Me.Name, TxtDocno.Text, "A", "", myConn, myCmd, myTr)
+                Case 1
+                    SaveLogSQLServer(Text, Me.Name, TxtDocno.Text, "A", "", myConn, myCmd, myTr)
+                Case 2
+                    SaveLogMySQL(Text, Me.Name, TxtDocno.Text, "A", "", myConn, myCmd, myTr)
+            End Select
+            AdditemFHD()
+            myTr.Commit()
+            myConn.Close()
+            GridView.MoveFirst()
+            LinkToAccount()
+            If myClearText = "Y" Then ClearText()
+            mChkrundoc = "N"
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Try
+                myTr.Rollback()
+            Catch
+            End Try
+        Finally
+            Me.Text = SetMode(mFormtext, "Add")
+            myConn.Close()
+        End Try
+    End Sub
+End Class

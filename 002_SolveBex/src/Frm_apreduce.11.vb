@@ -1,0 +1,46 @@
+Imports VB = Microsoft.VisualBasic
+Imports DevExpress.XtraGrid.Views.Grid
+Imports DevExpress.XtraEditors
+Partial Public Class Frm_apreduce
+    Inherits System.Windows.Forms.Form
+
+    Dim mCanadd As String
+    Dim mCanedit As String
+
+    Private Sub ToolStripSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripSave.Click
+        SaveData()
+    End Sub
+
+    Private Sub SaveData()
+        ' Saving stops only when both rights are "N"; either one allows it.
+        If mCanadd = "N" And mCanedit = "N" Then Exit Sub
+        CalcValue()
+        ' Any mode other than "A" is saved as an edit.
+        Select Case ChkMode(Me.Text)
+            Case "A"
+                AddData()
+            Case Else
+                EditData()
+        End Select
+    End Sub
+    Private Sub CalcValue()
+        Dim i As Integer
+        mChkLoop = False '// เป็นการปิดการทำงานของ Event ของ Grid (ถ้าต้องการให้ทำงานเปิดเป็น True)
+        ' Cell reads below use the focused row, so the loop walks by moving focus from the first
+        ' row.
+        GridView.MoveFirst()
+        For i = 0 To GridView.RowCount - 1
+            If GridView.GetFocusedRowCellValue("Oldsumcost") = GridView.GetFocusedRowCellValue("Amount") Then
+                If GridView.GetFocusedRowCellValue("Quan") = 0 Then
+                    GridView.DeleteRow(GridView.FocusedRowHandle)
+                    ' Totals and tax are recomputed after each deletion.
+                    CalcAmount()
+                    CalcTax()
+                End If
+            End If
+            GridView.MoveNext()
+        Next
+        GridView.MoveFirst()
+        mChkLoop = True '// เป็นการเปิดการทำงานของ Event ของ Grid
+    End Sub
+End Class

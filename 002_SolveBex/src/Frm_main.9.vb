@@ -1,0 +1,456 @@
+Imports System.IO
+Partial Public Class Frm_main
+    Inherits System.Windows.Forms.Form
+
+    ' Connection status line
+
+    ''' <summary>
+    ''' Reads the option file by line position: 0 database type, 1 Access file, 2 data source, 3
+    ''' catalog, 4 user, 5 password, 6 server type, 7 login mode, 8 server version. Lines the file
+    ''' lacks keep the defaults below.
+    ''' </summary>
+    Public Sub ConnectAccountDB()
+        Dim account_file_option As String = Application.StartupPath & "\AccountDatabaseOption.txt"
+        Dim d_accessfile As String = ""
+        Dim d_datasource As String = ""
+        Dim d_initialcatalog As String = ""
+        Dim d_userid As String = ""
+        Dim d_password As String = ""
+        ' Defaults to "S", so a file with fewer than eight lines builds a SQL login string rather
+        ' than a Windows login.
+        Dim d_combinewinlogin As String = "S"
+        Dim d_srvtype As String = ""
+        Dim myFileOpen As Boolean = File.Exists(account_file_option)
+        ' With no option file, nothing changes: the connection string, the connection and the
+        ' status label keep their earlier values.
+        If myFileOpen = False Then
+            Exit Sub
+        End If
+        Cursor.Current = Cursors.WaitCursor
+        Dim objReader As StreamReader = File.OpenText(account_file_option)
+        Try
+            Dim count As Integer = 0
+            Dim line As String = objReader.ReadLine()
+            While (Not line Is Nothing)
+                If count = 0 Then
+                    ' A first line other than "0", "1" or "2" leaves myDatabasetype at its earlier
+                    ' value.
+                    If line = "0" Then
+                        myDatabasetype = 0
+                    End If
+                    If line = "1" Then
+                        myDatabasetype = 1
+                    End If
+                    If line = "2" Then
+                        myDatabasetype = 2
+                    End If
+                End If
+                If count = 1 Then
+                    d_accessfile = line
+                End If
+                If count = 2 Then
+                    d_datasource = line
+                End If
+                If count = 3 Then
+                    d_initialcatalog = line
+                End If
+                If count = 4 Then
+                    d_userid = line
+                End If
+                If count = 5 Then
+                    d_password = line
+                End If
+                If count = 6 Then
+                    ' Any value other than "0" counts as 1.
+                    If line = "0" Then
+                        d_srvtype = 0
+                    Else
+                        d_srvtype = 1
+                    End If
+                End If
+                If count = 7 Then
+                    d_combinewinlogin = line
+                End If
+                If count = 8 Then
+                    ' Set only when the file has a ninth line; otherwise mySQLServerVersion keeps
+                    ' its earlier value.
+                    mySQLServerVersion = line
+                End If
+                line = objReader.ReadLine()
+                count += 1
+            End While
+            objReader.Close()
+        Finally
+            ' Covers an exception while reading, which skips the Close above.
+            If Not (objReader Is Nothing) Then
+                DirectCast(objReader, IDisposable).Dispose()
+            End If
+        End Try
+        If myDatabasetype = 0 Then
+            myAccStrConn = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & d_accessfile
+        End If
+        If myDatabasetype = 1 Then
+            If d_combinewinlogin = "S" Then
+                ' A data source that starts with a digit, or has ":" as its fifth character, gets
+                ' the fixed port 1433 over TCP; any other name gets no port.
+                Dim Lsign As Integer = 0
+                For i As Integer = 0 To 9 Step 1
+                    If Mid(d_datasource, 1, 1) = CStr(i) Then
+                        Lsign = 1
+                    End If
+                Next i
+                If Mid(d_datasource, 5, 1) = ":" Then
+                    Lsign = 1
+                End If
+                If Lsign = 0 Then
+                    myAccStrConn = "Data Source=" & d_datasource & ";" & _
+                                   "Initial Catalog=" & d_initialcatalog & ";"
+                    myAccStrConn = myAccStrConn & "Persist Security Info=True;" & _
+                                                  "User ID=" & d_userid & ";" & _
+                                                  "Password=" & d_password
+                Else
+                    ' LAN server add port
+                    myAccStrConn = "Data Source=" & d_datasource & ",1433;" & _
+                                    "Network Library=DBMSSOCN;"
+                    myAccStrConn = myAccStrConn & "Initial Catalog=" & d_initialcatalog & ";" & _
+                                                  "User ID=" & d_userid & ";" & _
+                                                  "Password=" & d_password & ";"
+                End If
+            Else
+                ' Any login mode other than "S" uses Windows authentication, and the user id and
+                ' password lines are ignored.
+                myAccStrConn = "Data Source=" & d_datasource & ";"
+                myAccStrConn = myAccStrConn & "Initial Catalog=" & d_initialcatalog & ";"
+                myAccStrConn = myAccStrConn & "integrated Security=SSPI;"
+                myAccStrConn = myAccStrConn & "Persist Security info=False;"
+                myAccStrConn = myAccStrConn & "Trusted_Connection=Yes;"
+            End If
+        End If
+        If myDatabasetype = 2 Then
+            ' MySQL always uses port 3306; the Access file line is used only for type 0.
+            myAccStrConn = "Server=" & d_datasource & ";Port=3306;Database=" & d_initialcatalog & ";"
+            myAccStrConn = myAccStrConn & "Uid=" & d_userid & ";Pwd=" & d_password & ";"
+        End If
+        Try
+            Select Case myDatabasetype
+                Case 0
+                    myAccConn = New OleDb.OleDbConnection
+                Case 1
+                    myAccConn = New SqlClient.SqlConnection
+                Case 2
+                    myAccConn = New MySql.Data.MySqlClient.MySqlConnection
+            End Select
+            ' If myDatabasetype is outside 0 to 2, no new object is made and the previous
+            ' connection is reused. It is closed first because the connection string cannot be
+            ' changed while it is open.
+            With myAccConn
+                If .State = ConnectionState.Open Then .Close()
+                .ConnectionString = myAccStrConn
+                ' Opened only to test the link. It is closed straight away and left in myAccConn.
+                .Open()
+            End With
+            myAccConn.Close()
+            AccountLinkStatus.ForeColor = Color.Green
+            AccountLinkStatus.Text = "Accounting Connect : OK ! ( " & myLinkaccount & " )"
+            Cursor.Current = Cursors.Default
+        Catch ex As Exception
+            AccountLinkStatus.ForeColor = Color.Red
+            AccountLinkStatus.Text = "Accounting Connect : No !"
+            myAccStrConn = "N"
+        End Try
+        ' Repeated here because the catch path skips the reset inside the Try.
+        Cursor.Current = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Every screen handler below follows this order. It refuses while DataStatus starts with "N",
+    ''' then opens the screen only when OpenPermission returns exactly "Y". Any other permission
+    ''' value, or a True from CheckForm, opens nothing and shows no message.
+    ''' </summary>
+    Private Sub mnuSetaccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSetaccount.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_setaccount") = "Y" Then
+            If CheckForm("Frm_setaccount") = False Then
+                Dim FForm As New Frm_setaccount
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A maximize is turned back into Normal and used as a toggle between SetFormMax and
+    ''' SetFormMin. The first maximize calls SetFormMax because mFormSizeStatus starts False.
+    ''' Setting Normal raises Resize again, but that pass takes the Else branch, so it does not
+    ''' loop.
+    ''' </summary>
+    Private Sub Frm_main_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+        If Me.WindowState = FormWindowState.Maximized Then
+            Me.WindowState = FormWindowState.Normal
+            If mFormSizeStatus Then
+                SetFormMin()
+                mFormSizeStatus = False
+            Else
+                SetFormMax()
+                mFormSizeStatus = True
+            End If
+        Else
+            Exit Sub
+        End If
+    End Sub
+
+    Private Sub ToolsBtnArinvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolsBtnArinvoice.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_arinvoice") = "Y" Then
+            If CheckForm("Frm_arinvoice") = False Then
+                Dim FForm As New Frm_arinvoice
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub mnuRepArinvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRepArinvoice.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_reparinvoice") = "Y" Then
+            If CheckForm("Frm_reparinvoice") = False Then
+                Dim fformt As New Frm_reparinvoice
+                fformt.MdiParent = Me
+                fformt.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub mnuBranchcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBranchcode.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_branchcode") = "Y" Then
+            If CheckForm("Frm_branchcode") = False Then
+                Dim fformt As New Frm_branchcode
+                ' "ORG" shows the screen as an MDI child and "FHD" as a centred modal dialog. Any
+                ' other myFormSize value creates the form but never shows it.
+                If myFormSize = "ORG" Then
+                    fformt.MdiParent = Me
+                    fformt.Show()
+                End If
+                If myFormSize = "FHD" Then
+                    fformt.StartPosition = FormStartPosition.CenterScreen
+                    fformt.ShowDialog(Me)
+                End If
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub mnuUpdatestock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUpdatestock.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_updatestock") = "Y" Then
+            If CheckForm("Frm_updatestock") = False Then
+                Dim FForm As New Frm_updatestock
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub ToolsBtnHoldtax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolsBtnHoldtax.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_holdtax") = "Y" Then
+            If CheckForm("Frm_holdtax") = False Then
+                Dim FForm As New Frm_holdtax
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub mnuImportData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuImportData.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_importdata") = "Y" Then
+            If CheckForm("Frm_importdata") = False Then
+                Dim FForm As New Frm_importdata
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub mnuExportdata_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExportdata.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_exportdata") = "Y" Then
+            If CheckForm("Frm_exportdata") = False Then
+                Dim FForm As New Frm_exportdata
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub mnuAdjuststdcost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdjuststdcost.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_adjuststdcost") = "Y" Then
+            If CheckForm("Frm_adjuststdcost") = False Then
+                Dim FForm As New Frm_adjuststdcost
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub ToolsBtnCalcinvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolsBtnCalcinvoice.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_calcinvoice") = "Y" Then
+            If CheckForm("Frm_calcinvoice") = False Then
+                Dim FCalcInvoice As New Frm_calcinvoice
+                FCalcInvoice.MdiParent = Me
+                FCalcInvoice.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub mnuStockprocess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStockprocess.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_stockprocess") = "Y" Then
+            If CheckForm("Frm_stockprocess") = False Then
+                Dim Fformt As New Frm_stockprocess
+                Fformt.MdiParent = Me
+                Fformt.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub mnuCheckstocktotal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCheckstocktotal.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_checkstocktotal") = "Y" Then
+            If CheckForm("Frm_checkstocktotal") = False Then
+                Dim Fformt As New Frm_checkstocktotal
+                Fformt.MdiParent = Me
+                Fformt.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub BtnQ6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQ6.Click
+
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_recv") = "Y" Then
+            If CheckForm("Frm_recv") = False Then
+                Dim FForm As New Frm_recv
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub BtnQ7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQ7.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_recvother") = "Y" Then
+            If CheckForm("Frm_recvother") = False Then
+                Dim FForm As New Frm_recvother
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub BtnQ8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQ8.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_open") = "Y" Then
+            If CheckForm("Frm_open") = False Then
+                Dim FForm As New Frm_open
+                FForm.MdiParent = Me
+                FForm.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    Private Sub BtnQ9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQ9.Click
+        If Mid(DataStatus.Text, 1, 1) = "N" Then
+            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If OpenPermission("Frm_presale") = "Y" Then
+            If CheckForm("Frm_presale") = False Then
+                Dim Fformt As New Frm_presale
+                Fformt.MdiParent = Me
+                Fformt.Show()
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,1175 @@
+Partial Class Frm_reppo
+    Inherits System.Windows.Forms.Form
+
+    'หมายเหตุ: กระบวนงานต่อไปนี้จำเป็นต้องใช้โดย Windows Form Designer
+    'สามารถแก้ไขด้วยวิธี Windows Form Designer  ได้
+    'ห้ามแก้ไขด้วยโปรแกรมตัดแต่งโค้ด
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim ChartTitle1 As DevExpress.XtraCharts.ChartTitle = New DevExpress.XtraCharts.ChartTitle()
+        Dim ChartTitle2 As DevExpress.XtraCharts.ChartTitle = New DevExpress.XtraCharts.ChartTitle()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_reppo))
+        Dim XyDia1 As DevExpress.XtraCharts.XYDiagram = New DevExpress.XtraCharts.XYDiagram()
+        Dim Series2 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel2 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions2 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint16 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ม.ค", New Object() {CType(-5.0R, Object)})
+        Dim Series3 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel3 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions3 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint17 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ก.พ", New Object() {CType(21.0R, Object)})
+        Dim Series4 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel4 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions4 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint18 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("มี.ค", New Object() {CType(15.0R, Object)})
+        Dim Series5 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel5 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions5 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint19 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("เม.ย", New Object() {CType(19.0R, Object)})
+        Dim Series6 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel6 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions6 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint20 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("พ.ค", New Object() {CType(5.0R, Object)})
+        Dim Series7 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel7 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions7 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint21 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("มิ.ย", New Object() {CType(27.0R, Object)})
+        Dim Series8 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel8 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions8 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint22 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ก.ค", New Object() {CType(21.0R, Object)})
+        Dim Series9 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel9 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions9 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint23 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ส.ค", New Object() {CType(8.0R, Object)})
+        Dim Series10 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel10 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions10 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint24 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ก.ย", New Object() {CType(16.0R, Object)})
+        Dim Series11 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel11 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions11 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint25 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ต.ค", New Object() {CType(29.0R, Object)})
+        Dim Series12 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel12 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions12 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint26 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("พ.ย", New Object() {CType(31.0R, Object)})
+        Dim Series13 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel13 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions13 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint27 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ธ.ค", New Object() {CType(17.0R, Object)})
+        Dim SideBySideBarSeriesLabel14 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions14 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim XyDia2 As DevExpress.XtraCharts.XYDiagram = New DevExpress.XtraCharts.XYDiagram()
+        Dim Series14 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel15 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions15 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint28 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ม.ค", New Object() {CType(-5.0R, Object)})
+        Dim Series15 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel16 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions16 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint29 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ก.พ", New Object() {CType(21.0R, Object)})
+        Dim Series16 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel17 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions17 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint30 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("มี.ค", New Object() {CType(15.0R, Object)})
+        Dim Series17 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel18 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions18 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint31 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("เม.ย", New Object() {CType(19.0R, Object)})
+        Dim Series18 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel19 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions19 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint32 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("พ.ค", New Object() {CType(5.0R, Object)})
+        Dim SideBySideBarSeriesLabel20 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions20 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripPrint = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripDesign = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.Apphoneext = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryItemButtonEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
+        Me.RepositoryItemCalcEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit()
+        Me.RepositoryItemCalcEdit2 = New DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit()
+        Me.RepositoryItemCalcEdit3 = New DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit()
+        Me.LbEndday = New System.Windows.Forms.Label()
+        Me.TxtEndday = New DevExpress.XtraEditors.DateEdit()
+        Me.TxtBeginday = New DevExpress.XtraEditors.DateEdit()
+        Me.BtnSeekEnd = New System.Windows.Forms.Button()
+        Me.BtnSeekBegin = New System.Windows.Forms.Button()
+        Me.TxtMultiend = New System.Windows.Forms.TextBox()
+        Me.LbMultiend = New System.Windows.Forms.Label()
+        Me.TxtMultibegin = New System.Windows.Forms.TextBox()
+        Me.LbMultibegin = New System.Windows.Forms.Label()
+        Me.GroupBoxConditionhead = New System.Windows.Forms.GroupBox()
+        Me.RadioButton10 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton9 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton8 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton7 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton6 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton5 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton4 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton3 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.ProgressBar = New System.Windows.Forms.ProgressBar()
+        Me.TabControl = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.BtnRefreshStgroup = New System.Windows.Forms.Button()
+        Me.LbStgroupcode = New System.Windows.Forms.Label()
+        Me.ComboStgroupcode = New System.Windows.Forms.ComboBox()
+        Me.LbUserend = New System.Windows.Forms.Label()
+        Me.LbUserbegin = New System.Windows.Forms.Label()
+        Me.LbStend = New System.Windows.Forms.Label()
+        Me.LbStbegin = New System.Windows.Forms.Label()
+        Me.LbBuytype = New System.Windows.Forms.Label()
+        Me.ComboBuytype = New System.Windows.Forms.ComboBox()
+        Me.ComboTaxtype = New System.Windows.Forms.ComboBox()
+        Me.LbTaxtype = New System.Windows.Forms.Label()
+        Me.LbBeginday = New System.Windows.Forms.Label()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.TabControlFHD = New System.Windows.Forms.TabControl()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.ChartTotalpo = New DevExpress.XtraCharts.ChartControl()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.TxtCashbuy = New System.Windows.Forms.Label()
+        Me.LbCashbuy = New System.Windows.Forms.Label()
+        Me.ChartTopsupplier = New DevExpress.XtraCharts.ChartControl()
+        Me.Panel7 = New System.Windows.Forms.Panel()
+        Me.TxtOtherbuy = New System.Windows.Forms.Label()
+        Me.LbOtherbuy = New System.Windows.Forms.Label()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.BtnPrintPoyear = New System.Windows.Forms.Button()
+        Me.BtnGenPoyear = New System.Windows.Forms.Button()
+        Me.TxtPoyear = New System.Windows.Forms.TextBox()
+        Me.LbPoyear = New System.Windows.Forms.Label()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.TxtCreditbuy = New System.Windows.Forms.Label()
+        Me.LbCreditbuy = New System.Windows.Forms.Label()
+        Me.Panel8 = New System.Windows.Forms.Panel()
+        Me.TxtGrandtotal = New System.Windows.Forms.Label()
+        Me.LbGrandtotal = New System.Windows.Forms.Label()
+        Me.ToolStrip.SuspendLayout()
+        CType(Me.RepositoryItemButtonEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCalcEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCalcEdit2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCalcEdit3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtEndday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtEndday.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtBeginday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtBeginday.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBoxConditionhead.SuspendLayout()
+        Me.TabControl.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.TabControlFHD.SuspendLayout()
+        Me.TabPage2.SuspendLayout()
+        CType(Me.ChartTotalpo, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(XyDia1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series12, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel12, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series13, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel13, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel14, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel3.SuspendLayout()
+        CType(Me.ChartTopsupplier, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(XyDia2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series14, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel15, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series15, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel16, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series16, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel17, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series17, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel18, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series18, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel19, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel20, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel7.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        Me.Panel5.SuspendLayout()
+        Me.Panel8.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Image = CType(resources.GetObject("ToolStripExit.Image"), System.Drawing.Image)
+        Me.ToolStripExit.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(77, 28)
+        Me.ToolStripExit.Text = "ออก (F9)"
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
+        'ToolStripClear
+        '
+        Me.ToolStripClear.Image = CType(resources.GetObject("ToolStripClear.Image"), System.Drawing.Image)
+        Me.ToolStripClear.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripClear.Name = "ToolStripClear"
+        Me.ToolStripClear.Size = New System.Drawing.Size(74, 28)
+        Me.ToolStripClear.Text = "ล้าง (F4)"
+        Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
+        '
+        'ToolStripPrint
+        '
+        Me.ToolStripPrint.Image = CType(resources.GetObject("ToolStripPrint.Image"), System.Drawing.Image)
+        Me.ToolStripPrint.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripPrint.Name = "ToolStripPrint"
+        Me.ToolStripPrint.Size = New System.Drawing.Size(81, 28)
+        Me.ToolStripPrint.Text = "พิมพ์ (F5)"
+        Me.ToolStripPrint.ToolTipText = "พิมพ์ข้อมูล"
+        '
+        'ToolStrip
+        '
+        Me.ToolStrip.BackgroundImage = CType(resources.GetObject("ToolStrip.BackgroundImage"), System.Drawing.Image)
+        Me.ToolStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripPrint, Me.ToolStripDesign, Me.ToolStripClear, Me.ToolStripSeparator2, Me.ToolStripExit})
+        Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.Size = New System.Drawing.Size(1739, 31)
+        Me.ToolStrip.TabIndex = 0
+        Me.ToolStrip.Text = "เพิ่ม"
+        '
+        'ToolStripDesign
+        '
+        Me.ToolStripDesign.Image = CType(resources.GetObject("ToolStripDesign.Image"), System.Drawing.Image)
+        Me.ToolStripDesign.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripDesign.Name = "ToolStripDesign"
+        Me.ToolStripDesign.Size = New System.Drawing.Size(97, 28)
+        Me.ToolStripDesign.Text = "ออกแบบ (F6)"
+        Me.ToolStripDesign.ToolTipText = "ออกแบบรายงาน"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 31)
+        '
+        'Apphoneext
+        '
+        Me.Apphoneext.Caption = "เบอร์ต่อ"
+        Me.Apphoneext.FieldName = "Apphoneext"
+        Me.Apphoneext.Name = "Apphoneext"
+        Me.Apphoneext.Visible = True
+        Me.Apphoneext.VisibleIndex = 2
+        Me.Apphoneext.Width = 200
+        '
+        'RepositoryItemButtonEdit1
+        '
+        Me.RepositoryItemButtonEdit1.AutoHeight = False
+        Me.RepositoryItemButtonEdit1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.RepositoryItemButtonEdit1.Name = "RepositoryItemButtonEdit1"
+        '
+        'RepositoryItemCalcEdit1
+        '
+        Me.RepositoryItemCalcEdit1.AutoHeight = False
+        Me.RepositoryItemCalcEdit1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemCalcEdit1.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.RepositoryItemCalcEdit1.Name = "RepositoryItemCalcEdit1"
+        '
+        'RepositoryItemCalcEdit2
+        '
+        Me.RepositoryItemCalcEdit2.AutoHeight = False
+        Me.RepositoryItemCalcEdit2.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemCalcEdit2.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.RepositoryItemCalcEdit2.Name = "RepositoryItemCalcEdit2"
+        '
+        'RepositoryItemCalcEdit3
+        '
+        Me.RepositoryItemCalcEdit3.AutoHeight = False
+        Me.RepositoryItemCalcEdit3.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemCalcEdit3.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.RepositoryItemCalcEdit3.Name = "RepositoryItemCalcEdit3"
+        '
+        'LbEndday
+        '
+        Me.LbEndday.AutoSize = True
+        Me.LbEndday.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbEndday.Location = New System.Drawing.Point(590, 59)
+        Me.LbEndday.Name = "LbEndday"
+        Me.LbEndday.Size = New System.Drawing.Size(40, 13)
+        Me.LbEndday.TabIndex = 172
+        Me.LbEndday.Text = "ถึงวันที่"
+        Me.LbEndday.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TxtEndday
+        '
+        Me.TxtEndday.EditValue = New Date(2007, 3, 26, 0, 0, 0, 0)
+        Me.TxtEndday.Location = New System.Drawing.Point(697, 56)
+        Me.TxtEndday.Name = "TxtEndday"
+        Me.TxtEndday.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TxtEndday.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtEndday.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.TxtEndday.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtEndday.Size = New System.Drawing.Size(154, 20)
+        Me.TxtEndday.TabIndex = 1
+        '
+        'TxtBeginday
+        '
+        Me.TxtBeginday.EditValue = New Date(2007, 3, 26, 0, 0, 0, 0)
+        Me.TxtBeginday.Location = New System.Drawing.Point(697, 30)
+        Me.TxtBeginday.Name = "TxtBeginday"
+        Me.TxtBeginday.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TxtBeginday.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtBeginday.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F1 Or System.Windows.Forms.Keys.Shift)
+        Me.TxtBeginday.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtBeginday.Size = New System.Drawing.Size(154, 20)
+        Me.TxtBeginday.TabIndex = 0
+        '
+        'BtnSeekEnd
+        '
+        Me.BtnSeekEnd.Image = CType(resources.GetObject("BtnSeekEnd.Image"), System.Drawing.Image)
+        Me.BtnSeekEnd.Location = New System.Drawing.Point(857, 107)
+        Me.BtnSeekEnd.Name = "BtnSeekEnd"
+        Me.BtnSeekEnd.Size = New System.Drawing.Size(27, 23)
+        Me.BtnSeekEnd.TabIndex = 184
+        Me.BtnSeekEnd.TabStop = False
+        Me.BtnSeekEnd.UseVisualStyleBackColor = True
+        '
+        'BtnSeekBegin
+        '
+        Me.BtnSeekBegin.Image = CType(resources.GetObject("BtnSeekBegin.Image"), System.Drawing.Image)
+        Me.BtnSeekBegin.Location = New System.Drawing.Point(857, 80)
+        Me.BtnSeekBegin.Name = "BtnSeekBegin"
+        Me.BtnSeekBegin.Size = New System.Drawing.Size(27, 23)
+        Me.BtnSeekBegin.TabIndex = 183
+        Me.BtnSeekBegin.TabStop = False
+        Me.BtnSeekBegin.UseVisualStyleBackColor = True
+        '
+        'TxtMultiend
+        '
+        Me.TxtMultiend.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.TxtMultiend.Location = New System.Drawing.Point(697, 108)
+        Me.TxtMultiend.Name = "TxtMultiend"
+        Me.TxtMultiend.Size = New System.Drawing.Size(154, 20)
+        Me.TxtMultiend.TabIndex = 3
+        '
+        'LbMultiend
+        '
+        Me.LbMultiend.AutoSize = True
+        Me.LbMultiend.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbMultiend.Location = New System.Drawing.Point(590, 112)
+        Me.LbMultiend.Name = "LbMultiend"
+        Me.LbMultiend.Size = New System.Drawing.Size(38, 13)
+        Me.LbMultiend.TabIndex = 181
+        Me.LbMultiend.Text = "ถึงรหัส"
+        Me.LbMultiend.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TxtMultibegin
+        '
+        Me.TxtMultibegin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.TxtMultibegin.Location = New System.Drawing.Point(697, 82)
+        Me.TxtMultibegin.Name = "TxtMultibegin"
+        Me.TxtMultibegin.Size = New System.Drawing.Size(154, 20)
+        Me.TxtMultibegin.TabIndex = 2
+        '
+        'LbMultibegin
+        '
+        Me.LbMultibegin.AutoSize = True
+        Me.LbMultibegin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbMultibegin.Location = New System.Drawing.Point(590, 85)
+        Me.LbMultibegin.Name = "LbMultibegin"
+        Me.LbMultibegin.Size = New System.Drawing.Size(71, 13)
+        Me.LbMultibegin.TabIndex = 179
+        Me.LbMultibegin.Text = "รหัสผู้จำหน่าย"
+        Me.LbMultibegin.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'GroupBoxConditionhead
+        '
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton10)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton9)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton8)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton7)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton6)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton5)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton4)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton3)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton2)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton1)
+        Me.GroupBoxConditionhead.Location = New System.Drawing.Point(6, 6)
+        Me.GroupBoxConditionhead.Name = "GroupBoxConditionhead"
+        Me.GroupBoxConditionhead.Size = New System.Drawing.Size(510, 756)
+        Me.GroupBoxConditionhead.TabIndex = 176
+        Me.GroupBoxConditionhead.TabStop = False
+        Me.GroupBoxConditionhead.Text = "เลือกชนิดรายงาน"
+        '
+        'RadioButton10
+        '
+        Me.RadioButton10.AutoSize = True
+        Me.RadioButton10.Location = New System.Drawing.Point(11, 234)
+        Me.RadioButton10.Name = "RadioButton10"
+        Me.RadioButton10.Size = New System.Drawing.Size(171, 17)
+        Me.RadioButton10.TabIndex = 10
+        Me.RadioButton10.Text = "รายงานสรุปครบกำหนดใบสั่งซื้อ"
+        Me.RadioButton10.UseVisualStyleBackColor = True
+        '
+        'RadioButton9
+        '
+        Me.RadioButton9.AutoSize = True
+        Me.RadioButton9.Location = New System.Drawing.Point(11, 211)
+        Me.RadioButton9.Name = "RadioButton9"
+        Me.RadioButton9.Size = New System.Drawing.Size(242, 17)
+        Me.RadioButton9.TabIndex = 9
+        Me.RadioButton9.Text = "รายงานรายละเอียดใบสั่งซื้อสินค้าตามรหัสสินค้า"
+        Me.RadioButton9.UseVisualStyleBackColor = True
+        '
+        'RadioButton8
+        '
+        Me.RadioButton8.AutoSize = True
+        Me.RadioButton8.Location = New System.Drawing.Point(11, 188)
+        Me.RadioButton8.Name = "RadioButton8"
+        Me.RadioButton8.Size = New System.Drawing.Size(262, 17)
+        Me.RadioButton8.TabIndex = 8
+        Me.RadioButton8.Text = "รายงานรายละเอียดใบสั่งซื้อสินค้าตามรหัสกลุ่มสินค้า"
+        Me.RadioButton8.UseVisualStyleBackColor = True
+        '
+        'RadioButton7
+        '
+        Me.RadioButton7.AutoSize = True
+        Me.RadioButton7.Location = New System.Drawing.Point(11, 165)
+        Me.RadioButton7.Name = "RadioButton7"
+        Me.RadioButton7.Size = New System.Drawing.Size(261, 17)
+        Me.RadioButton7.TabIndex = 7
+        Me.RadioButton7.Text = "รายงานรายละเอียดใบสั่งซื้อสินค้าตามรหัสผู้จำหน่าย"
+        Me.RadioButton7.UseVisualStyleBackColor = True
+        '
+        'RadioButton6
+        '
+        Me.RadioButton6.AutoSize = True
+        Me.RadioButton6.Location = New System.Drawing.Point(11, 142)
+        Me.RadioButton6.Name = "RadioButton6"
+        Me.RadioButton6.Size = New System.Drawing.Size(221, 17)
+        Me.RadioButton6.TabIndex = 6
+        Me.RadioButton6.Text = "รายงานรายละเอียดใบสั่งซื้อสินค้าประจำวัน"
+        Me.RadioButton6.UseVisualStyleBackColor = True
+        '
+        'RadioButton5
+        '
+        Me.RadioButton5.AutoSize = True
+        Me.RadioButton5.Location = New System.Drawing.Point(11, 119)
+        Me.RadioButton5.Name = "RadioButton5"
+        Me.RadioButton5.Size = New System.Drawing.Size(217, 17)
+        Me.RadioButton5.TabIndex = 5
+        Me.RadioButton5.Text = "รายงานสรุปใบสั่งซื้อสินค้าตามรหัสผู้บันทึก"
+        Me.RadioButton5.UseVisualStyleBackColor = True
+        '
+        'RadioButton4
+        '
+        Me.RadioButton4.AutoSize = True
+        Me.RadioButton4.Location = New System.Drawing.Point(11, 96)
+        Me.RadioButton4.Name = "RadioButton4"
+        Me.RadioButton4.Size = New System.Drawing.Size(215, 17)
+        Me.RadioButton4.TabIndex = 3
+        Me.RadioButton4.Text = "รายงานสรุปใบสั่งซื้อสินค้าตามชนิดการซื้อ"
+        Me.RadioButton4.UseVisualStyleBackColor = True
+        '
+        'RadioButton3
+        '
+        Me.RadioButton3.AutoSize = True
+        Me.RadioButton3.Location = New System.Drawing.Point(11, 73)
+        Me.RadioButton3.Name = "RadioButton3"
+        Me.RadioButton3.Size = New System.Drawing.Size(204, 17)
+        Me.RadioButton3.TabIndex = 2
+        Me.RadioButton3.Text = "รายงานสรุปใบสั่งซื้อสินค้าตามชนิดภาษี"
+        Me.RadioButton3.UseVisualStyleBackColor = True
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = True
+        Me.RadioButton2.Location = New System.Drawing.Point(11, 50)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Size = New System.Drawing.Size(226, 17)
+        Me.RadioButton2.TabIndex = 1
+        Me.RadioButton2.Text = "รายงานสรุปใบสั่งซื้อสินค้าตามรหัสผู้จำหน่าย"
+        Me.RadioButton2.UseVisualStyleBackColor = True
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = True
+        Me.RadioButton1.Checked = True
+        Me.RadioButton1.Location = New System.Drawing.Point(11, 27)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Size = New System.Drawing.Size(186, 17)
+        Me.RadioButton1.TabIndex = 0
+        Me.RadioButton1.TabStop = True
+        Me.RadioButton1.Text = "รายงานสรุปใบสั่งซื้อสินค้าประจำวัน"
+        Me.RadioButton1.UseVisualStyleBackColor = True
+        '
+        'ProgressBar
+        '
+        Me.ProgressBar.Location = New System.Drawing.Point(6, 768)
+        Me.ProgressBar.Name = "ProgressBar"
+        Me.ProgressBar.Size = New System.Drawing.Size(982, 12)
+        Me.ProgressBar.TabIndex = 178
+        '
+        'TabControl
+        '
+        Me.TabControl.Controls.Add(Me.TabPage1)
+        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Left
+        Me.TabControl.ImageList = Me.ImageList
+        Me.TabControl.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.TabControl.Location = New System.Drawing.Point(0, 31)
+        Me.TabControl.Name = "TabControl"
+        Me.TabControl.SelectedIndex = 0
+        Me.TabControl.Size = New System.Drawing.Size(1004, 810)
+        Me.TabControl.TabIndex = 179
+        Me.TabControl.TabStop = False
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage1.Controls.Add(Me.BtnRefreshStgroup)
+        Me.TabPage1.Controls.Add(Me.LbStgroupcode)
+        Me.TabPage1.Controls.Add(Me.ComboStgroupcode)
+        Me.TabPage1.Controls.Add(Me.LbUserend)
+        Me.TabPage1.Controls.Add(Me.LbUserbegin)
+        Me.TabPage1.Controls.Add(Me.LbStend)
+        Me.TabPage1.Controls.Add(Me.LbStbegin)
+        Me.TabPage1.Controls.Add(Me.LbBuytype)
+        Me.TabPage1.Controls.Add(Me.ComboBuytype)
+        Me.TabPage1.Controls.Add(Me.ComboTaxtype)
+        Me.TabPage1.Controls.Add(Me.LbTaxtype)
+        Me.TabPage1.Controls.Add(Me.LbBeginday)
+        Me.TabPage1.Controls.Add(Me.GroupBoxConditionhead)
+        Me.TabPage1.Controls.Add(Me.ProgressBar)
+        Me.TabPage1.Controls.Add(Me.BtnSeekEnd)
+        Me.TabPage1.Controls.Add(Me.TxtBeginday)
+        Me.TabPage1.Controls.Add(Me.BtnSeekBegin)
+        Me.TabPage1.Controls.Add(Me.LbEndday)
+        Me.TabPage1.Controls.Add(Me.TxtMultiend)
+        Me.TabPage1.Controls.Add(Me.LbMultiend)
+        Me.TabPage1.Controls.Add(Me.TxtEndday)
+        Me.TabPage1.Controls.Add(Me.TxtMultibegin)
+        Me.TabPage1.Controls.Add(Me.LbMultibegin)
+        Me.TabPage1.ImageIndex = 0
+        Me.TabPage1.Location = New System.Drawing.Point(4, 23)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(996, 783)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "รายงาน"
+        '
+        'BtnRefreshStgroup
+        '
+        Me.BtnRefreshStgroup.Image = CType(resources.GetObject("BtnRefreshStgroup.Image"), System.Drawing.Image)
+        Me.BtnRefreshStgroup.Location = New System.Drawing.Point(857, 186)
+        Me.BtnRefreshStgroup.Name = "BtnRefreshStgroup"
+        Me.BtnRefreshStgroup.Size = New System.Drawing.Size(27, 23)
+        Me.BtnRefreshStgroup.TabIndex = 217
+        Me.BtnRefreshStgroup.TabStop = False
+        Me.BtnRefreshStgroup.UseVisualStyleBackColor = True
+        '
+        'LbStgroupcode
+        '
+        Me.LbStgroupcode.AutoSize = True
+        Me.LbStgroupcode.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbStgroupcode.Location = New System.Drawing.Point(590, 191)
+        Me.LbStgroupcode.Name = "LbStgroupcode"
+        Me.LbStgroupcode.Size = New System.Drawing.Size(53, 13)
+        Me.LbStgroupcode.TabIndex = 216
+        Me.LbStgroupcode.Text = "กลุ่มสินค้า"
+        '
+        'ComboStgroupcode
+        '
+        Me.ComboStgroupcode.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboStgroupcode.FormattingEnabled = True
+        Me.ComboStgroupcode.Items.AddRange(New Object() {"All", "1 = รับจอง", "2 = เปิดการขาย", "3 = ยกเลิก"})
+        Me.ComboStgroupcode.Location = New System.Drawing.Point(697, 188)
+        Me.ComboStgroupcode.Name = "ComboStgroupcode"
+        Me.ComboStgroupcode.Size = New System.Drawing.Size(154, 21)
+        Me.ComboStgroupcode.TabIndex = 215
+        '
+        'LbUserend
+        '
+        Me.LbUserend.AutoSize = True
+        Me.LbUserend.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbUserend.Location = New System.Drawing.Point(590, 292)
+        Me.LbUserend.Name = "LbUserend"
+        Me.LbUserend.Size = New System.Drawing.Size(38, 13)
+        Me.LbUserend.TabIndex = 211
+        Me.LbUserend.Text = "ถึงรหัส"
+        Me.LbUserend.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'LbUserbegin
+        '
+        Me.LbUserbegin.AutoSize = True
+        Me.LbUserbegin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbUserbegin.Location = New System.Drawing.Point(590, 270)
+        Me.LbUserbegin.Name = "LbUserbegin"
+        Me.LbUserbegin.Size = New System.Drawing.Size(62, 13)
+        Me.LbUserbegin.TabIndex = 210
+        Me.LbUserbegin.Text = "รหัสผู้บันทึก"
+        Me.LbUserbegin.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'LbStend
+        '
+        Me.LbStend.AutoSize = True
+        Me.LbStend.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbStend.Location = New System.Drawing.Point(590, 247)
+        Me.LbStend.Name = "LbStend"
+        Me.LbStend.Size = New System.Drawing.Size(38, 13)
+        Me.LbStend.TabIndex = 204
+        Me.LbStend.Text = "ถึงรหัส"
+        Me.LbStend.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'LbStbegin
+        '
+        Me.LbStbegin.AutoSize = True
+        Me.LbStbegin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbStbegin.Location = New System.Drawing.Point(590, 220)
+        Me.LbStbegin.Name = "LbStbegin"
+        Me.LbStbegin.Size = New System.Drawing.Size(52, 13)
+        Me.LbStbegin.TabIndex = 203
+        Me.LbStbegin.Text = "รหัสสินค้า"
+        Me.LbStbegin.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'LbBuytype
+        '
+        Me.LbBuytype.AutoSize = True
+        Me.LbBuytype.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbBuytype.Location = New System.Drawing.Point(590, 164)
+        Me.LbBuytype.Name = "LbBuytype"
+        Me.LbBuytype.Size = New System.Drawing.Size(75, 13)
+        Me.LbBuytype.TabIndex = 202
+        Me.LbBuytype.Text = "ประเภทการซื้อ"
+        '
+        'ComboBuytype
+        '
+        Me.ComboBuytype.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBuytype.FormattingEnabled = True
+        Me.ComboBuytype.Items.AddRange(New Object() {"1 = สด", "2 = เชื่อ", "3 = ฟรี", "4 = อื่นๆ"})
+        Me.ComboBuytype.Location = New System.Drawing.Point(697, 161)
+        Me.ComboBuytype.Name = "ComboBuytype"
+        Me.ComboBuytype.Size = New System.Drawing.Size(154, 21)
+        Me.ComboBuytype.TabIndex = 201
+        '
+        'ComboTaxtype
+        '
+        Me.ComboTaxtype.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboTaxtype.FormattingEnabled = True
+        Me.ComboTaxtype.Items.AddRange(New Object() {"1 = สินค้ารวมภาษี", "2 = สินค้าแยกภาษี", "3 = ไม่คิดภาษี"})
+        Me.ComboTaxtype.Location = New System.Drawing.Point(697, 134)
+        Me.ComboTaxtype.Name = "ComboTaxtype"
+        Me.ComboTaxtype.Size = New System.Drawing.Size(154, 21)
+        Me.ComboTaxtype.TabIndex = 199
+        '
+        'LbTaxtype
+        '
+        Me.LbTaxtype.AutoSize = True
+        Me.LbTaxtype.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbTaxtype.Location = New System.Drawing.Point(590, 137)
+        Me.LbTaxtype.Name = "LbTaxtype"
+        Me.LbTaxtype.Size = New System.Drawing.Size(49, 13)
+        Me.LbTaxtype.TabIndex = 200
+        Me.LbTaxtype.Text = "ชนิดภาษี"
+        '
+        'LbBeginday
+        '
+        Me.LbBeginday.AutoSize = True
+        Me.LbBeginday.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbBeginday.Location = New System.Drawing.Point(590, 33)
+        Me.LbBeginday.Name = "LbBeginday"
+        Me.LbBeginday.Size = New System.Drawing.Size(55, 13)
+        Me.LbBeginday.TabIndex = 198
+        Me.LbBeginday.Text = "ตั้งแต่วันที่"
+        Me.LbBeginday.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'ImageList
+        '
+        Me.ImageList.ImageStream = CType(resources.GetObject("ImageList.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList.Images.SetKeyName(0, "pin_blue.png")
+        Me.ImageList.Images.SetKeyName(1, "bar-chart.png")
+        '
+        'TabControlFHD
+        '
+        Me.TabControlFHD.Controls.Add(Me.TabPage2)
+        Me.TabControlFHD.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlFHD.ImageList = Me.ImageList
+        Me.TabControlFHD.Location = New System.Drawing.Point(1004, 31)
+        Me.TabControlFHD.Name = "TabControlFHD"
+        Me.TabControlFHD.SelectedIndex = 0
+        Me.TabControlFHD.Size = New System.Drawing.Size(735, 810)
+        Me.TabControlFHD.TabIndex = 185
+        Me.TabControlFHD.TabStop = False
+        '
+        'TabPage2
+        '
+        Me.TabPage2.BackColor = System.Drawing.Color.Transparent
+        Me.TabPage2.Controls.Add(Me.ChartTotalpo)
+        Me.TabPage2.Controls.Add(Me.Panel3)
+        Me.TabPage2.Controls.Add(Me.ChartTopsupplier)
+        Me.TabPage2.Controls.Add(Me.Panel7)
+        Me.TabPage2.Controls.Add(Me.Panel4)
+        Me.TabPage2.Controls.Add(Me.Panel5)
+        Me.TabPage2.Controls.Add(Me.Panel8)
+        Me.TabPage2.ImageIndex = 1
+        Me.TabPage2.Location = New System.Drawing.Point(4, 23)
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage2.Size = New System.Drawing.Size(727, 783)
+        Me.TabPage2.TabIndex = 2
+        Me.TabPage2.Text = "ข้อมูลเชิงสถิติ"
+        '
+        'ChartTotalpo
+        '
+        Me.ChartTotalpo.CrosshairOptions.ArgumentLineColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.ChartTotalpo.CrosshairOptions.ValueLineColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(205, Byte), Integer))
+        XyDia1.AxisX.NumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        XyDia1.AxisX.Range.ScrollingRange.SideMarginsEnabled = True
+        XyDia1.AxisX.Range.SideMarginsEnabled = True
+        XyDia1.AxisX.VisibleInPanesSerializable = "-1"
+        XyDia1.AxisY.NumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        XyDia1.AxisY.Range.ScrollingRange.SideMarginsEnabled = True
+        XyDia1.AxisY.Range.SideMarginsEnabled = True
+        XyDia1.AxisY.VisibleInPanesSerializable = "-1"
+        Me.ChartTotalpo.Diagram = XyDia1
+        Me.ChartTotalpo.EmptyChartText.Antialiasing = False
+        Me.ChartTotalpo.Legend.AlignmentHorizontal = DevExpress.XtraCharts.LegendAlignmentHorizontal.Center
+        Me.ChartTotalpo.Legend.AlignmentVertical = DevExpress.XtraCharts.LegendAlignmentVertical.BottomOutside
+        Me.ChartTotalpo.Legend.Direction = DevExpress.XtraCharts.LegendDirection.LeftToRight
+        Me.ChartTotalpo.Legend.EquallySpacedItems = False
+        Me.ChartTotalpo.Legend.Visible = False
+        Me.ChartTotalpo.Location = New System.Drawing.Point(7, 157)
+        Me.ChartTotalpo.Name = "ChartTotalpo"
+        Me.ChartTotalpo.PaletteName = "Metro"
+        Me.ChartTotalpo.PaletteRepository.Add("New Color", New DevExpress.XtraCharts.Palette("New Color", DevExpress.XtraCharts.PaletteScaleMode.Repeat, New DevExpress.XtraCharts.PaletteEntry() {New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(107, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(107, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(243, Byte), Integer), CType(CType(104, Byte), Integer), CType(CType(224, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(243, Byte), Integer), CType(CType(104, Byte), Integer), CType(CType(224, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(132, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(132, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(67, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(67, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(87, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(87, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(95, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(205, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(95, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(205, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(29, Byte), Integer), CType(CType(209, Byte), Integer), CType(CType(161, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(29, Byte), Integer), CType(CType(209, Byte), Integer), CType(CType(161, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(83, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(83, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(243, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(243, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(0, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.Silver, System.Drawing.Color.Silver)}))
+        SideBySideBarSeriesLabel2.LineVisible = True
+        PointOptions2.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions2.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel2.PointOptions = PointOptions2
+        Series2.Label = SideBySideBarSeriesLabel2
+        Series2.Name = "Jan"
+        Series2.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint16})
+        SideBySideBarSeriesLabel3.LineVisible = True
+        PointOptions3.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions3.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel3.PointOptions = PointOptions3
+        Series3.Label = SideBySideBarSeriesLabel3
+        Series3.Name = "Fab"
+        Series3.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint17})
+        SideBySideBarSeriesLabel4.LineVisible = True
+        PointOptions4.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions4.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel4.PointOptions = PointOptions4
+        Series4.Label = SideBySideBarSeriesLabel4
+        Series4.Name = "Mar"
+        Series4.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint18})
+        SideBySideBarSeriesLabel5.LineVisible = True
+        PointOptions5.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions5.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel5.PointOptions = PointOptions5
+        Series5.Label = SideBySideBarSeriesLabel5
+        Series5.Name = "Apr"
+        Series5.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint19})
+        SideBySideBarSeriesLabel6.LineVisible = True
+        PointOptions6.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions6.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel6.PointOptions = PointOptions6
+        Series6.Label = SideBySideBarSeriesLabel6
+        Series6.Name = "May"
+        Series6.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint20})
+        SideBySideBarSeriesLabel7.LineVisible = True
+        PointOptions7.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions7.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel7.PointOptions = PointOptions7
+        Series7.Label = SideBySideBarSeriesLabel7
+        Series7.Name = "Jun"
+        Series7.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint21})
+        SideBySideBarSeriesLabel8.LineVisible = True
+        PointOptions8.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions8.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel8.PointOptions = PointOptions8
+        Series8.Label = SideBySideBarSeriesLabel8
+        Series8.Name = "Jul"
+        Series8.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint22})
+        SideBySideBarSeriesLabel9.LineVisible = True
+        PointOptions9.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions9.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel9.PointOptions = PointOptions9
+        Series9.Label = SideBySideBarSeriesLabel9
+        Series9.Name = "Aug"
+        Series9.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint23})
+        SideBySideBarSeriesLabel10.LineVisible = True
+        PointOptions10.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions10.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel10.PointOptions = PointOptions10
+        Series10.Label = SideBySideBarSeriesLabel10
+        Series10.Name = "Sep"
+        Series10.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint24})
+        SideBySideBarSeriesLabel11.LineVisible = True
+        PointOptions11.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions11.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel11.PointOptions = PointOptions11
+        Series11.Label = SideBySideBarSeriesLabel11
+        Series11.Name = "Oct"
+        Series11.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint25})
+        SideBySideBarSeriesLabel12.LineVisible = True
+        PointOptions12.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions12.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel12.PointOptions = PointOptions12
+        Series12.Label = SideBySideBarSeriesLabel12
+        Series12.Name = "Nov"
+        Series12.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint26})
+        SideBySideBarSeriesLabel13.LineVisible = True
+        PointOptions13.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions13.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel13.PointOptions = PointOptions13
+        Series13.Label = SideBySideBarSeriesLabel13
+        Series13.Name = "Dec"
+        Series13.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint27})
+        Me.ChartTotalpo.SeriesSerializable = New DevExpress.XtraCharts.Series() {Series2, Series3, Series4, Series5, Series6, Series7, Series8, Series9, Series10, Series11, Series12, Series13}
+        SideBySideBarSeriesLabel14.LineVisible = True
+        PointOptions14.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions14.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel14.PointOptions = PointOptions14
+        Me.ChartTotalpo.SeriesTemplate.Label = SideBySideBarSeriesLabel14
+        Me.ChartTotalpo.Size = New System.Drawing.Size(715, 308)
+        Me.ChartTotalpo.TabIndex = 128
+        ChartTitle1.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ChartTitle1.Text = "สรุปยอดใบสั่งซื้อประจำปี"
+        Me.ChartTotalpo.Titles.AddRange(New DevExpress.XtraCharts.ChartTitle() {ChartTitle1})
+        '
+        'Panel3
+        '
+        Me.Panel3.BackColor = System.Drawing.Color.FromArgb(CType(CType(29, Byte), Integer), CType(CType(209, Byte), Integer), CType(CType(161, Byte), Integer))
+        Me.Panel3.Controls.Add(Me.TxtCashbuy)
+        Me.Panel3.Controls.Add(Me.LbCashbuy)
+        Me.Panel3.Location = New System.Drawing.Point(188, 6)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(175, 100)
+        Me.Panel3.TabIndex = 5
+        '
+        'TxtCashbuy
+        '
+        Me.TxtCashbuy.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.TxtCashbuy.Location = New System.Drawing.Point(9, 49)
+        Me.TxtCashbuy.Name = "TxtCashbuy"
+        Me.TxtCashbuy.Size = New System.Drawing.Size(163, 24)
+        Me.TxtCashbuy.TabIndex = 2
+        Me.TxtCashbuy.Text = "0"
+        Me.TxtCashbuy.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'LbCashbuy
+        '
+        Me.LbCashbuy.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbCashbuy.Location = New System.Drawing.Point(6, 8)
+        Me.LbCashbuy.Name = "LbCashbuy"
+        Me.LbCashbuy.Size = New System.Drawing.Size(166, 16)
+        Me.LbCashbuy.TabIndex = 0
+        Me.LbCashbuy.Text = "ยอดใบสั่งซื้อเงินสด"
+        Me.LbCashbuy.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'ChartTopsupplier
+        '
+        Me.ChartTopsupplier.CrosshairOptions.ArgumentLineColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.ChartTopsupplier.CrosshairOptions.ValueLineColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(205, Byte), Integer))
+        XyDia2.AxisX.NumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        XyDia2.AxisX.Range.ScrollingRange.SideMarginsEnabled = True
+        XyDia2.AxisX.Range.SideMarginsEnabled = True
+        XyDia2.AxisX.VisibleInPanesSerializable = "-1"
+        XyDia2.AxisY.NumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        XyDia2.AxisY.Range.ScrollingRange.SideMarginsEnabled = True
+        XyDia2.AxisY.Range.SideMarginsEnabled = True
+        XyDia2.AxisY.VisibleInPanesSerializable = "-1"
+        Me.ChartTopsupplier.Diagram = XyDia2
+        Me.ChartTopsupplier.EmptyChartText.Antialiasing = False
+        Me.ChartTopsupplier.Legend.AlignmentHorizontal = DevExpress.XtraCharts.LegendAlignmentHorizontal.Center
+        Me.ChartTopsupplier.Legend.AlignmentVertical = DevExpress.XtraCharts.LegendAlignmentVertical.BottomOutside
+        Me.ChartTopsupplier.Legend.Direction = DevExpress.XtraCharts.LegendDirection.LeftToRight
+        Me.ChartTopsupplier.Legend.EquallySpacedItems = False
+        Me.ChartTopsupplier.Legend.Visible = False
+        Me.ChartTopsupplier.Location = New System.Drawing.Point(7, 471)
+        Me.ChartTopsupplier.Name = "ChartTopsupplier"
+        Me.ChartTopsupplier.PaletteRepository.Add("New Color", New DevExpress.XtraCharts.Palette("New Color", DevExpress.XtraCharts.PaletteScaleMode.Repeat, New DevExpress.XtraCharts.PaletteEntry() {New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(107, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(107, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(243, Byte), Integer), CType(CType(104, Byte), Integer), CType(CType(224, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(243, Byte), Integer), CType(CType(104, Byte), Integer), CType(CType(224, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(132, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(132, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(67, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(67, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(87, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(87, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(95, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(205, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(95, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(205, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(29, Byte), Integer), CType(CType(209, Byte), Integer), CType(CType(161, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(29, Byte), Integer), CType(CType(209, Byte), Integer), CType(CType(161, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(83, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(83, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(243, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(243, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(0, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.Silver, System.Drawing.Color.Silver)}))
+        SideBySideBarSeriesLabel15.LineVisible = True
+        PointOptions15.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions15.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel15.PointOptions = PointOptions15
+        Series14.Label = SideBySideBarSeriesLabel15
+        Series14.Name = "C01"
+        Series14.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint28})
+        SideBySideBarSeriesLabel16.LineVisible = True
+        PointOptions16.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions16.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel16.PointOptions = PointOptions16
+        Series15.Label = SideBySideBarSeriesLabel16
+        Series15.Name = "C02"
+        Series15.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint29})
+        SideBySideBarSeriesLabel17.LineVisible = True
+        PointOptions17.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions17.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel17.PointOptions = PointOptions17
+        Series16.Label = SideBySideBarSeriesLabel17
+        Series16.Name = "C03"
+        Series16.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint30})
+        SideBySideBarSeriesLabel18.LineVisible = True
+        PointOptions18.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions18.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel18.PointOptions = PointOptions18
+        Series17.Label = SideBySideBarSeriesLabel18
+        Series17.Name = "C04"
+        Series17.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint31})
+        SideBySideBarSeriesLabel19.LineVisible = True
+        PointOptions19.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions19.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel19.PointOptions = PointOptions19
+        Series18.Label = SideBySideBarSeriesLabel19
+        Series18.Name = "C05"
+        Series18.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint32})
+        Me.ChartTopsupplier.SeriesSerializable = New DevExpress.XtraCharts.Series() {Series14, Series15, Series16, Series17, Series18}
+        SideBySideBarSeriesLabel20.LineVisible = True
+        PointOptions20.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions20.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel20.PointOptions = PointOptions20
+        Me.ChartTopsupplier.SeriesTemplate.Label = SideBySideBarSeriesLabel20
+        Me.ChartTopsupplier.Size = New System.Drawing.Size(715, 309)
+        Me.ChartTopsupplier.TabIndex = 127
+        ChartTitle2.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ChartTitle2.Text = "สรุป 5 อันดับผู้จำหน่ายที่มียอดสั่งซื้อสูงสุด"
+        Me.ChartTopsupplier.Titles.AddRange(New DevExpress.XtraCharts.ChartTitle() {ChartTitle2})
+        '
+        'Panel7
+        '
+        Me.Panel7.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(83, Byte), Integer))
+        Me.Panel7.Controls.Add(Me.TxtOtherbuy)
+        Me.Panel7.Controls.Add(Me.LbOtherbuy)
+        Me.Panel7.Location = New System.Drawing.Point(550, 6)
+        Me.Panel7.Name = "Panel7"
+        Me.Panel7.Size = New System.Drawing.Size(170, 100)
+        Me.Panel7.TabIndex = 126
+        '
+        'TxtOtherbuy
+        '
+        Me.TxtOtherbuy.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.TxtOtherbuy.Location = New System.Drawing.Point(15, 49)
+        Me.TxtOtherbuy.Name = "TxtOtherbuy"
+        Me.TxtOtherbuy.Size = New System.Drawing.Size(152, 24)
+        Me.TxtOtherbuy.TabIndex = 1
+        Me.TxtOtherbuy.Text = "0"
+        Me.TxtOtherbuy.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'LbOtherbuy
+        '
+        Me.LbOtherbuy.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbOtherbuy.Location = New System.Drawing.Point(3, 8)
+        Me.LbOtherbuy.Name = "LbOtherbuy"
+        Me.LbOtherbuy.Size = New System.Drawing.Size(164, 16)
+        Me.LbOtherbuy.TabIndex = 0
+        Me.LbOtherbuy.Text = "ยอดใบสั่งซื้ออื่นๆ"
+        Me.LbOtherbuy.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Panel4
+        '
+        Me.Panel4.BackColor = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer))
+        Me.Panel4.Controls.Add(Me.BtnPrintPoyear)
+        Me.Panel4.Controls.Add(Me.BtnGenPoyear)
+        Me.Panel4.Controls.Add(Me.TxtPoyear)
+        Me.Panel4.Controls.Add(Me.LbPoyear)
+        Me.Panel4.Location = New System.Drawing.Point(8, 111)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(713, 40)
+        Me.Panel4.TabIndex = 4
+        '
+        'BtnPrintPoyear
+        '
+        Me.BtnPrintPoyear.Image = CType(resources.GetObject("BtnPrintPoyear.Image"), System.Drawing.Image)
+        Me.BtnPrintPoyear.Location = New System.Drawing.Point(297, 6)
+        Me.BtnPrintPoyear.Name = "BtnPrintPoyear"
+        Me.BtnPrintPoyear.Size = New System.Drawing.Size(38, 28)
+        Me.BtnPrintPoyear.TabIndex = 296
+        Me.BtnPrintPoyear.Tag = ""
+        Me.BtnPrintPoyear.UseVisualStyleBackColor = True
+        '
+        'BtnGenPoyear
+        '
+        Me.BtnGenPoyear.Image = CType(resources.GetObject("BtnGenPoyear.Image"), System.Drawing.Image)
+        Me.BtnGenPoyear.Location = New System.Drawing.Point(253, 6)
+        Me.BtnGenPoyear.Name = "BtnGenPoyear"
+        Me.BtnGenPoyear.Size = New System.Drawing.Size(38, 28)
+        Me.BtnGenPoyear.TabIndex = 295
+        Me.BtnGenPoyear.Tag = ""
+        Me.BtnGenPoyear.UseVisualStyleBackColor = True
+        '
+        'TxtPoyear
+        '
+        Me.TxtPoyear.Location = New System.Drawing.Point(80, 10)
+        Me.TxtPoyear.Name = "TxtPoyear"
+        Me.TxtPoyear.Size = New System.Drawing.Size(167, 20)
+        Me.TxtPoyear.TabIndex = 293
+        '
+        'LbPoyear
+        '
+        Me.LbPoyear.AutoSize = True
+        Me.LbPoyear.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbPoyear.Location = New System.Drawing.Point(3, 11)
+        Me.LbPoyear.Name = "LbPoyear"
+        Me.LbPoyear.Size = New System.Drawing.Size(71, 16)
+        Me.LbPoyear.TabIndex = 294
+        Me.LbPoyear.Text = "ข้อมูลประจำปี"
+        '
+        'Panel5
+        '
+        Me.Panel5.BackColor = System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(87, Byte), Integer))
+        Me.Panel5.Controls.Add(Me.TxtCreditbuy)
+        Me.Panel5.Controls.Add(Me.LbCreditbuy)
+        Me.Panel5.Location = New System.Drawing.Point(369, 6)
+        Me.Panel5.Name = "Panel5"
+        Me.Panel5.Size = New System.Drawing.Size(175, 100)
+        Me.Panel5.TabIndex = 2
+        '
+        'TxtCreditbuy
+        '
+        Me.TxtCreditbuy.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.TxtCreditbuy.Location = New System.Drawing.Point(9, 49)
+        Me.TxtCreditbuy.Name = "TxtCreditbuy"
+        Me.TxtCreditbuy.Size = New System.Drawing.Size(163, 24)
+        Me.TxtCreditbuy.TabIndex = 2
+        Me.TxtCreditbuy.Text = "0"
+        Me.TxtCreditbuy.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'LbCreditbuy
+        '
+        Me.LbCreditbuy.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbCreditbuy.Location = New System.Drawing.Point(6, 8)
+        Me.LbCreditbuy.Name = "LbCreditbuy"
+        Me.LbCreditbuy.Size = New System.Drawing.Size(166, 16)
+        Me.LbCreditbuy.TabIndex = 0
+        Me.LbCreditbuy.Text = "ยอดใบสั่งซื้อเงินเชื่อ"
+        Me.LbCreditbuy.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Panel8
+        '
+        Me.Panel8.BackColor = System.Drawing.Color.FromArgb(CType(CType(84, Byte), Integer), CType(CType(160, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.Panel8.Controls.Add(Me.TxtGrandtotal)
+        Me.Panel8.Controls.Add(Me.LbGrandtotal)
+        Me.Panel8.Location = New System.Drawing.Point(7, 6)
+        Me.Panel8.Name = "Panel8"
+        Me.Panel8.Size = New System.Drawing.Size(175, 100)
+        Me.Panel8.TabIndex = 1
+        '
+        'TxtGrandtotal
+        '
+        Me.TxtGrandtotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.TxtGrandtotal.Location = New System.Drawing.Point(7, 49)
+        Me.TxtGrandtotal.Name = "TxtGrandtotal"
+        Me.TxtGrandtotal.Size = New System.Drawing.Size(165, 24)
+        Me.TxtGrandtotal.TabIndex = 1
+        Me.TxtGrandtotal.Text = "0"
+        Me.TxtGrandtotal.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'LbGrandtotal
+        '
+        Me.LbGrandtotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbGrandtotal.Location = New System.Drawing.Point(3, 8)
+        Me.LbGrandtotal.Name = "LbGrandtotal"
+        Me.LbGrandtotal.Size = New System.Drawing.Size(169, 16)
+        Me.LbGrandtotal.TabIndex = 0
+        Me.LbGrandtotal.Text = "ยอดใบสั่งซื้อประจำปี"
+        Me.LbGrandtotal.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Frm_reppo
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1739, 841)
+        Me.Controls.Add(Me.TabControlFHD)
+        Me.Controls.Add(Me.TabControl)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.Name = "Frm_reppo"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "รายงานข้อมูลใบสั่งซื้อสินค้า"
+        Me.ToolStrip.ResumeLayout(False)
+        Me.ToolStrip.PerformLayout()
+        CType(Me.RepositoryItemButtonEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCalcEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCalcEdit2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCalcEdit3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtEndday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtEndday.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtBeginday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtBeginday.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBoxConditionhead.ResumeLayout(False)
+        Me.GroupBoxConditionhead.PerformLayout()
+        Me.TabControl.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
+        Me.TabControlFHD.ResumeLayout(False)
+        Me.TabPage2.ResumeLayout(False)
+        CType(XyDia1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel12, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series12, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel13, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series13, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel14, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ChartTotalpo, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel3.ResumeLayout(False)
+        CType(XyDia2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel15, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series14, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel16, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series15, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel17, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series16, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel18, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series17, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel19, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series18, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel20, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ChartTopsupplier, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel7.ResumeLayout(False)
+        Me.Panel4.ResumeLayout(False)
+        Me.Panel4.PerformLayout()
+        Me.Panel5.ResumeLayout(False)
+        Me.Panel8.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class

@@ -1,0 +1,336 @@
+Imports DevExpress.XtraCharts
+Imports System.Data.OleDb
+Imports System.Data.SqlClient
+Imports MySql.Data.MySqlClient
+Imports DevExpress.XtraGrid
+Imports System.Globalization
+
+Partial Public Class Frm_repsalecash
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Charts how many cash payments per payment type the current branch took from sales in the
+    ''' typed year, one series per type. A blank year box leaves the chart untouched.
+    ''' </summary>
+    Private Sub GenChartQuanpayment()
+        Dim DS As DataSet
+        Dim xSql As String
+        Dim UpYear, LoYear, Icount, xMonth As Integer
+        Dim LoStartdate, HiStartdate As Date
+        Dim DaysInMonth As Integer
+        Dim XID() As String
+
+        Dim LoRd As OleDb.OleDbDataReader
+        Dim RdSt As SqlClient.SqlDataReader
+        Dim MyRd As MySqlDataReader
+
+        Dim series As DevExpress.XtraCharts.Series
+        Dim seriesPoint As DevExpress.XtraCharts.SeriesPoint
+        Dim i As Integer
+
+        If Trim(TxtSaleyear.Text).Length = 0 Then
+            Return
+        End If
+
+        Select Case myDatabasetype
+            Case 0
+                myConn = New OleDbConnection
+                myCmd = New OleDbCommand
+            Case 1
+                myConn = New SqlConnection
+                myCmd = New SqlCommand
+            Case 2
+                myConn = New MySqlConnection
+                myCmd = New MySqlCommand
+        End Select
+        xSql = ""
+        Icount = 0
+
+        Cursor.Current = Cursors.WaitCursor
+
+        Try
+
+            With myConn
+                If .State = ConnectionState.Open Then .Close()
+                .ConnectionString = myStrConn
+                .Open()
+            End With
+
+
+            ' CInt throws on text that is not a whole number; the Catch below shows that as a
+            ' warning.
+            UpYear = CInt(TxtSaleyear.Text)
+            LoYear = CInt(TxtSaleyear.Text)
+
+            ' Years above 2500 are taken as Thai calendar years: 2567 becomes 2567 - 543 = 2024.
+            If UpYear > 2500 Then
+                UpYear = UpYear - 543
+            End If
+
+            If LoYear > 2500 Then
+                LoYear = LoYear - 543
+            End If
+
+            LoStartdate = Date.ParseExact("01/" & 1.ToString("00") & "/" & UpYear.ToString, "dd/MM/yyyy", CultureInfo.InvariantCulture)
+            ' December always has 31 days, so the range runs from 1 January to 31 December of that
+            ' year.
+            DaysInMonth = Date.DaysInMonth(LoYear, 12)
+            HiStartdate = Date.ParseExact(DaysInMonth.ToString & "/" & 12.ToString("00") & "/" & LoYear.ToString, "dd/MM/yyyy", CultureInfo.InvariantCulture)
+
+            xSql = "Select Count(Cashmoney) As Countpaytype From View_cash "
+            xSql = xSql & " Where Transday Between " & SeekDate(LoStartdate.Date) & " And " & SeekDate(HiStartdate.Date) & " "
+            ' OleDb binds parameters by position through "?", so the name passed to AddWithValue
+            ' only matters for the SqlClient and MySQL providers.
+            xSql = xSql & " And Srcdoc ='Frm_sale' And BranchNo=" & If(myDatabasetype = 0, "?", "@BranchNo") & " "
+            ' Rows come back in Paytype order with no Paytype column; row i is later drawn on
+            ' series i with label XID(i), so the label order must follow that sort.
+            xSql = xSql & " Group by Paytype "
+            xSql = xSql & " Order by Paytype "
+
+            Select Case myDatabasetype
+                Case 0
+                    myAdapter = New OleDbDataAdapter
+                    myAdapter.SelectCommand = New OleDbCommand(xSql, myConn)
+                    myAdapter.SelectCommand.Parameters.AddWithValue("@BranchNo", myBranchNo & "")
+                Case 1
+                    myAdapter = New SqlDataAdapter
+                    myAdapter.SelectCommand = New SqlCommand(xSql, myConn)
+                    myAdapter.SelectCommand.Parameters.AddWithValue("@BranchNo", myBranchNo & "")
+                Case 2
+                    myAdapter = New MySqlDataAdapter
+                    myAdapter.SelectCommand = New MySqlCommand(xSql, myConn)
+                    myAdapter.SelectCommand.Parameters.AddWithValue("@BranchNo", myBranchNo & "")
+            End Select
+            DS = New DataSet
+            myAdapter.Fill(DS, "Cashdetail")
+
+
+            If myLanguage = "TH" Then
+                XID = {"เงินสด", "บัตรเคดิต", "เงินโอน", "อื่นๆ"}
+            Else
+                XID = {"Cash", "Credit card", "Money transfer", "Other"}
+            End If
+
+            ' Every series is first reset to a single point with no value, so a payment type the
+            ' query does not return shows no leftover value from an earlier year.
+            For i = 0 To ChartQuanpayment.Series.Count - 1
+                series = ChartQuanpayment.Series(i)
+                If i < XID.Length Then
+                    series.Name = XID(i)
+                Else
+                    series.Name = "Unnamed"
+                End If
+                series.Points.Clear()
+                seriesPoint = New SeriesPoint(XID(i))
+                series.Points.Add(seriesPoint)
+            Next
+
+            ' Only the first Rows.Count series get a value; any remaining series keep the empty
+            ' point set above.
+            For Icount = 0 To DS.Tables("Cashdetail").Rows.Count - 1
+                ChartQuanpayment.Series(Icount).Points.Clear()
+                ChartQuanpayment.Series(Icount).ArgumentScaleType = ScaleType.Qualitative
+                ChartQuanpayment.Series(Icount).ValueScaleType = ScaleType.Numerical
+                ChartQuanpayment.Series(Icount).Points.Add(New SeriesPoint(XID(Icount), {CDbl(DS.Tables("Cashdetail").Rows(Icount)("Countpaytype"))}))
+            Next
+            myConn.Close()
+
+            Exit Try
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            ' Runs on success and on error, so the wait cursor never stays on after a failed
+            ' query.
+            Cursor.Current = Cursors.Default
+            myConn.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Same as GenChartQuanpayment, but each series shows the summed Cashmoney per payment type
+    ''' instead of the count.
+    ''' </summary>
+    Private Sub GenChartTotalpayment()
+        Dim DS As DataSet
+        Dim xSql As String
+        Dim UpYear, LoYear, Icount, xMonth As Integer
+        Dim LoStartdate, HiStartdate As Date
+        Dim DaysInMonth As Integer
+        Dim XID() As String
+
+        Dim LoRd As OleDb.OleDbDataReader
+        Dim RdSt As SqlClient.SqlDataReader
+        Dim MyRd As MySqlDataReader
+
+        Dim series As DevExpress.XtraCharts.Series
+        Dim seriesPoint As DevExpress.XtraCharts.SeriesPoint
+        Dim i As Integer
+
+        If Trim(TxtSaleyear.Text).Length = 0 Then
+            Return
+        End If
+
+        Select Case myDatabasetype
+            Case 0
+                myConn = New OleDbConnection
+                myCmd = New OleDbCommand
+            Case 1
+                myConn = New SqlConnection
+                myCmd = New SqlCommand
+            Case 2
+                myConn = New MySqlConnection
+                myCmd = New MySqlCommand
+        End Select
+        xSql = ""
+        Icount = 0
+
+        Cursor.Current = Cursors.WaitCursor
+
+        Try
+
+            With myConn
+                If .State = ConnectionState.Open Then .Close()
+                .ConnectionString = myStrConn
+                .Open()
+            End With
+
+
+            UpYear = CInt(TxtSaleyear.Text)
+            LoYear = CInt(TxtSaleyear.Text)
+
+            ' Thai calendar year to Gregorian: 2567 - 543 = 2024.
+            If UpYear > 2500 Then
+                UpYear = UpYear - 543
+            End If
+
+            If LoYear > 2500 Then
+                LoYear = LoYear - 543
+            End If
+
+            LoStartdate = Date.ParseExact("01/" & 1.ToString("00") & "/" & UpYear.ToString, "dd/MM/yyyy", CultureInfo.InvariantCulture)
+            DaysInMonth = Date.DaysInMonth(LoYear, 12)
+            HiStartdate = Date.ParseExact(DaysInMonth.ToString & "/" & 12.ToString("00") & "/" & LoYear.ToString, "dd/MM/yyyy", CultureInfo.InvariantCulture)
+
+            xSql = "Select SUM(Cashmoney) As Totalpaytype From View_cash "
+            xSql = xSql & " Where Transday Between " & SeekDate(LoStartdate.Date) & " And " & SeekDate(HiStartdate.Date) & " "
+            ' OleDb binds "?" by position; the other providers match the "@BranchNo" name.
+            xSql = xSql & " And Srcdoc ='Frm_sale' And BranchNo=" & If(myDatabasetype = 0, "?", "@BranchNo") & " "
+            ' Row order follows Paytype and is mapped by index onto the series and XID labels
+            ' below.
+            xSql = xSql & " Group by Paytype "
+            xSql = xSql & " Order by Paytype "
+
+            Select Case myDatabasetype
+                Case 0
+                    myAdapter = New OleDbDataAdapter
+                    myAdapter.SelectCommand = New OleDbCommand(xSql, myConn)
+                    myAdapter.SelectCommand.Parameters.AddWithValue("@BranchNo", myBranchNo & "")
+                Case 1
+                    myAdapter = New SqlDataAdapter
+                    myAdapter.SelectCommand = New SqlCommand(xSql, myConn)
+                    myAdapter.SelectCommand.Parameters.AddWithValue("@BranchNo", myBranchNo & "")
+                Case 2
+                    myAdapter = New MySqlDataAdapter
+                    myAdapter.SelectCommand = New MySqlCommand(xSql, myConn)
+                    myAdapter.SelectCommand.Parameters.AddWithValue("@BranchNo", myBranchNo & "")
+            End Select
+            DS = New DataSet
+            myAdapter.Fill(DS, "Cashdetail")
+
+
+            If myLanguage = "TH" Then
+                XID = {"เงินสด", "บัตรเคดิต", "เงินโอน", "อื่นๆ"}
+            Else
+                XID = {"Cash", "Credit card", "Money transfer", "Other"}
+            End If
+
+            ' Clears every series first so types missing from this year's result show no stale
+            ' total.
+            For i = 0 To ChartTotalpayment.Series.Count - 1
+                series = ChartTotalpayment.Series(i)
+                If i < XID.Length Then
+                    series.Name = XID(i)
+                Else
+                    series.Name = "Unnamed"
+                End If
+                series.Points.Clear()
+                seriesPoint = New SeriesPoint(XID(i))
+                series.Points.Add(seriesPoint)
+            Next
+
+            For Icount = 0 To DS.Tables("Cashdetail").Rows.Count - 1
+                ChartTotalpayment.Series(Icount).Points.Clear()
+                ChartTotalpayment.Series(Icount).ArgumentScaleType = ScaleType.Qualitative
+                ChartTotalpayment.Series(Icount).ValueScaleType = ScaleType.Numerical
+                ' CDbl throws on a NULL sum; any such error goes to the warning box in the Catch.
+                ChartTotalpayment.Series(Icount).Points.Add(New SeriesPoint(XID(Icount), {CDbl(DS.Tables("Cashdetail").Rows(Icount)("Totalpaytype"))}))
+            Next
+            myConn.Close()
+
+            Exit Try
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            Cursor.Current = Cursors.Default
+            myConn.Close()
+        End Try
+    End Sub
+
+
+    Private Sub BtnPrintSaleyear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintSaleyear.Click
+        SaveCapturedFormImage()
+    End Sub
+
+    Private Shared Function CaptureScreen(ByVal SomeForm As Form) As Bitmap
+        Dim bm As New Bitmap(SomeForm.Width, SomeForm.Height)
+        Using myGraphic As Graphics = Graphics.FromImage(bm)
+            myGraphic.CopyFromScreen(New Point(129, 110), New Point(0, 0), SomeForm.Size)
+        End Using
+        Return bm
+    End Function
+
+    ''' <summary>
+    ''' Saves the whole form, charts included, to a PNG, JPEG or BMP file the user picks.
+    ''' </summary>
+    Private Sub SaveCapturedFormImage()
+
+        ' 1. Capture the entire form (window)
+        Dim formBitmap As New Bitmap(Me.Width, Me.Height)
+        ' DrawToBitmap renders the form itself rather than copying the screen, so windows lying
+        ' over the form do not appear in the image.
+        Me.DrawToBitmap(formBitmap, New Rectangle(0, 0, Me.Width, Me.Height))
+
+        ' 2. Save the captured image
+        Dim saveFileDialog As New SaveFileDialog()
+        Try
+            saveFileDialog.Filter = "PNG Image|*.png|JPEG Image|*.jpg|" & _
+                                    "Bitmap Image|*.bmp"
+            saveFileDialog.Title = "Save the Captured Form Image"
+            saveFileDialog.DefaultExt = "png"
+            saveFileDialog.AddExtension = True
+
+            If saveFileDialog.ShowDialog() = DialogResult.OK Then
+                Dim filePath As String = saveFileDialog.FileName
+
+                ' Determine the image format based on the file extension
+                Dim imageFormat As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
+                ' The extension test is case-sensitive; any name not ending exactly in ".jpg" or
+                ' ".bmp", such as ".JPG", is saved as PNG.
+                If filePath.EndsWith(".jpg") Then
+                    imageFormat = System.Drawing.Imaging.ImageFormat.Jpeg
+                ElseIf filePath.EndsWith(".bmp") Then
+                    imageFormat = System.Drawing.Imaging.ImageFormat.Bmp
+                End If
+
+                formBitmap.Save(filePath, imageFormat)
+                MessageBox.Show("Form image saved successfully!", "Success",
+                                MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+        Finally
+            ' The dialog is disposed even when Save throws; the exception itself still reaches the
+            ' caller.
+            If saveFileDialog IsNot Nothing Then saveFileDialog.Dispose()
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,1050 @@
+Partial Class Frm_reptransfer
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_reptransfer))
+        Dim XYDiagram1 As DevExpress.XtraCharts.XYDiagram = New DevExpress.XtraCharts.XYDiagram()
+        Dim Series1 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel1 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions1 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint1 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ST1", New Object() {CType(15000.0R, Double)})
+        Dim Series2 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel2 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions2 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint2 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ST2", New Object() {CType(30000.0R, Double)})
+        Dim Series3 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel3 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions3 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint3 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ST3", New Object() {CType(10000.0R, Double)})
+        Dim Series4 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel4 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions4 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint4 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ST4", New Object() {CType(22000.0R, Double)})
+        Dim Series5 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel5 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions5 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint5 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ST5", New Object() {CType(48000.0R, Double)})
+        Dim SideBySideBarSeriesLabel6 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions6 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim ChartTitle1 As DevExpress.XtraCharts.ChartTitle = New DevExpress.XtraCharts.ChartTitle()
+        Dim XYDiagram2 As DevExpress.XtraCharts.XYDiagram = New DevExpress.XtraCharts.XYDiagram()
+        Dim Series6 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel7 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions7 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint6 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ม.ค", New Object() {CType(15000.0R, Double)})
+        Dim Series7 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel8 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions8 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint7 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ก.พ", New Object() {CType(10000.0R, Double)})
+        Dim Series8 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel9 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions9 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint8 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("มี.ค", New Object() {CType(20000.0R, Double)})
+        Dim Series9 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel10 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions10 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint9 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("เม.ษ", New Object() {CType(42000.0R, Double)})
+        Dim Series10 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel11 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions11 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint10 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("พ.ค", New Object() {CType(56000.0R, Double)})
+        Dim Series11 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel12 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions12 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint11 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("มิ.ย", New Object() {CType(8000.0R, Double)})
+        Dim Series12 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel13 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions13 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint12 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ก.ค", New Object() {CType(7120.0R, Double)})
+        Dim Series13 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel14 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions14 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint13 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ส.ค", New Object() {CType(43000.0R, Double)})
+        Dim Series14 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel15 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions15 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint14 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ก.ย", New Object() {CType(27000.0R, Double)})
+        Dim Series15 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel16 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions16 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint15 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ต.ค", New Object() {CType(10000.0R, Double)})
+        Dim Series16 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel17 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions17 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint16 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("พ.ย", New Object() {CType(42000.0R, Double)})
+        Dim Series17 As DevExpress.XtraCharts.Series = New DevExpress.XtraCharts.Series()
+        Dim SideBySideBarSeriesLabel18 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions18 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim SeriesPoint17 As DevExpress.XtraCharts.SeriesPoint = New DevExpress.XtraCharts.SeriesPoint("ธ.ค", New Object() {CType(34000.0R, Double)})
+        Dim SideBySideBarSeriesLabel19 As DevExpress.XtraCharts.SideBySideBarSeriesLabel = New DevExpress.XtraCharts.SideBySideBarSeriesLabel()
+        Dim PointOptions19 As DevExpress.XtraCharts.PointOptions = New DevExpress.XtraCharts.PointOptions()
+        Dim ChartTitle2 As DevExpress.XtraCharts.ChartTitle = New DevExpress.XtraCharts.ChartTitle()
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripPrint = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripDesign = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.Apphoneext = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryItemButtonEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
+        Me.RepositoryItemCalcEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit()
+        Me.RepositoryItemCalcEdit2 = New DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit()
+        Me.RepositoryItemCalcEdit3 = New DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit()
+        Me.LbEndday = New System.Windows.Forms.Label()
+        Me.TxtEndday = New DevExpress.XtraEditors.DateEdit()
+        Me.TxtBeginday = New DevExpress.XtraEditors.DateEdit()
+        Me.BtnSeekEnd = New System.Windows.Forms.Button()
+        Me.BtnSeekBegin = New System.Windows.Forms.Button()
+        Me.TxtMultiend = New System.Windows.Forms.TextBox()
+        Me.LbMultiend = New System.Windows.Forms.Label()
+        Me.TxtMultibegin = New System.Windows.Forms.TextBox()
+        Me.LbMultibegin = New System.Windows.Forms.Label()
+        Me.GroupBoxConditionhead = New System.Windows.Forms.GroupBox()
+        Me.RadioButton7 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton6 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton5 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton4 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton3 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.ProgressBar = New System.Windows.Forms.ProgressBar()
+        Me.TabControl = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.BtnRefreshgroup = New System.Windows.Forms.Button()
+        Me.LbStgroupcode = New System.Windows.Forms.Label()
+        Me.ComboStgroupcode = New System.Windows.Forms.ComboBox()
+        Me.LbYear = New System.Windows.Forms.Label()
+        Me.TxtYear = New System.Windows.Forms.MaskedTextBox()
+        Me.BtnRefreshLocation = New System.Windows.Forms.Button()
+        Me.LbLocationmain = New System.Windows.Forms.Label()
+        Me.ComboLocationmain = New System.Windows.Forms.ComboBox()
+        Me.LbStend = New System.Windows.Forms.Label()
+        Me.LbStbegin = New System.Windows.Forms.Label()
+        Me.LbBeginday = New System.Windows.Forms.Label()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.TabControlFHD = New System.Windows.Forms.TabControl()
+        Me.TabPage4 = New System.Windows.Forms.TabPage()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.BtnPrintSaleyear = New System.Windows.Forms.Button()
+        Me.BtnGenSaleyear = New System.Windows.Forms.Button()
+        Me.TxtSaleyear = New System.Windows.Forms.TextBox()
+        Me.LbSaleyear = New System.Windows.Forms.Label()
+        Me.ChartTop5ProductTr = New DevExpress.XtraCharts.ChartControl()
+        Me.ChartYearTransferdoc = New DevExpress.XtraCharts.ChartControl()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.LbTotalcode = New System.Windows.Forms.Label()
+        Me.TxtTotalcode = New System.Windows.Forms.Label()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.TxtTotaldoc = New System.Windows.Forms.Label()
+        Me.LbTotaldoc = New System.Windows.Forms.Label()
+        Me.ToolStrip.SuspendLayout()
+        CType(Me.RepositoryItemButtonEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCalcEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCalcEdit2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemCalcEdit3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtEndday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtEndday.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtBeginday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtBeginday.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBoxConditionhead.SuspendLayout()
+        Me.TabControl.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.TabControlFHD.SuspendLayout()
+        Me.TabPage4.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        CType(Me.ChartTop5ProductTr, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(XYDiagram1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ChartYearTransferdoc, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(XYDiagram2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series9, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel12, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series12, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel13, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series13, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel14, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series14, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel15, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series15, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel16, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series16, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel17, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Series17, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel18, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(SideBySideBarSeriesLabel19, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel2.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Image = CType(resources.GetObject("ToolStripExit.Image"), System.Drawing.Image)
+        Me.ToolStripExit.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(77, 28)
+        Me.ToolStripExit.Text = "ออก (F9)"
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
+        'ToolStripClear
+        '
+        Me.ToolStripClear.Image = CType(resources.GetObject("ToolStripClear.Image"), System.Drawing.Image)
+        Me.ToolStripClear.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripClear.Name = "ToolStripClear"
+        Me.ToolStripClear.Size = New System.Drawing.Size(74, 28)
+        Me.ToolStripClear.Text = "ล้าง (F4)"
+        Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
+        '
+        'ToolStripPrint
+        '
+        Me.ToolStripPrint.Image = CType(resources.GetObject("ToolStripPrint.Image"), System.Drawing.Image)
+        Me.ToolStripPrint.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripPrint.Name = "ToolStripPrint"
+        Me.ToolStripPrint.Size = New System.Drawing.Size(81, 28)
+        Me.ToolStripPrint.Text = "พิมพ์ (F5)"
+        Me.ToolStripPrint.ToolTipText = "พิมพ์ข้อมูล"
+        '
+        'ToolStrip
+        '
+        Me.ToolStrip.BackgroundImage = CType(resources.GetObject("ToolStrip.BackgroundImage"), System.Drawing.Image)
+        Me.ToolStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripPrint, Me.ToolStripDesign, Me.ToolStripClear, Me.ToolStripSeparator2, Me.ToolStripExit})
+        Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.Size = New System.Drawing.Size(1739, 31)
+        Me.ToolStrip.TabIndex = 0
+        Me.ToolStrip.Text = "เพิ่ม"
+        '
+        'ToolStripDesign
+        '
+        Me.ToolStripDesign.Image = CType(resources.GetObject("ToolStripDesign.Image"), System.Drawing.Image)
+        Me.ToolStripDesign.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripDesign.Name = "ToolStripDesign"
+        Me.ToolStripDesign.Size = New System.Drawing.Size(97, 28)
+        Me.ToolStripDesign.Text = "ออกแบบ (F6)"
+        Me.ToolStripDesign.ToolTipText = "ออกแบบรายงาน"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 31)
+        '
+        'Apphoneext
+        '
+        Me.Apphoneext.Caption = "เบอร์ต่อ"
+        Me.Apphoneext.FieldName = "Apphoneext"
+        Me.Apphoneext.Name = "Apphoneext"
+        Me.Apphoneext.Visible = True
+        Me.Apphoneext.VisibleIndex = 2
+        Me.Apphoneext.Width = 200
+        '
+        'RepositoryItemButtonEdit1
+        '
+        Me.RepositoryItemButtonEdit1.AutoHeight = False
+        Me.RepositoryItemButtonEdit1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.RepositoryItemButtonEdit1.Name = "RepositoryItemButtonEdit1"
+        '
+        'RepositoryItemCalcEdit1
+        '
+        Me.RepositoryItemCalcEdit1.AutoHeight = False
+        Me.RepositoryItemCalcEdit1.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemCalcEdit1.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.RepositoryItemCalcEdit1.Name = "RepositoryItemCalcEdit1"
+        '
+        'RepositoryItemCalcEdit2
+        '
+        Me.RepositoryItemCalcEdit2.AutoHeight = False
+        Me.RepositoryItemCalcEdit2.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemCalcEdit2.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.RepositoryItemCalcEdit2.Name = "RepositoryItemCalcEdit2"
+        '
+        'RepositoryItemCalcEdit3
+        '
+        Me.RepositoryItemCalcEdit3.AutoHeight = False
+        Me.RepositoryItemCalcEdit3.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemCalcEdit3.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.RepositoryItemCalcEdit3.Name = "RepositoryItemCalcEdit3"
+        '
+        'LbEndday
+        '
+        Me.LbEndday.AutoSize = True
+        Me.LbEndday.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbEndday.Location = New System.Drawing.Point(590, 59)
+        Me.LbEndday.Name = "LbEndday"
+        Me.LbEndday.Size = New System.Drawing.Size(40, 13)
+        Me.LbEndday.TabIndex = 172
+        Me.LbEndday.Text = "ถึงวันที่"
+        Me.LbEndday.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TxtEndday
+        '
+        Me.TxtEndday.EditValue = New Date(2007, 3, 26, 0, 0, 0, 0)
+        Me.TxtEndday.Location = New System.Drawing.Point(693, 56)
+        Me.TxtEndday.Name = "TxtEndday"
+        Me.TxtEndday.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TxtEndday.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtEndday.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.TxtEndday.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtEndday.Size = New System.Drawing.Size(154, 20)
+        Me.TxtEndday.TabIndex = 1
+        '
+        'TxtBeginday
+        '
+        Me.TxtBeginday.EditValue = New Date(2007, 3, 26, 0, 0, 0, 0)
+        Me.TxtBeginday.Location = New System.Drawing.Point(693, 30)
+        Me.TxtBeginday.Name = "TxtBeginday"
+        Me.TxtBeginday.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TxtBeginday.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtBeginday.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut((System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.F1))
+        Me.TxtBeginday.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtBeginday.Size = New System.Drawing.Size(154, 20)
+        Me.TxtBeginday.TabIndex = 0
+        '
+        'BtnSeekEnd
+        '
+        Me.BtnSeekEnd.Image = CType(resources.GetObject("BtnSeekEnd.Image"), System.Drawing.Image)
+        Me.BtnSeekEnd.Location = New System.Drawing.Point(853, 107)
+        Me.BtnSeekEnd.Name = "BtnSeekEnd"
+        Me.BtnSeekEnd.Size = New System.Drawing.Size(27, 23)
+        Me.BtnSeekEnd.TabIndex = 184
+        Me.BtnSeekEnd.TabStop = False
+        Me.BtnSeekEnd.UseVisualStyleBackColor = True
+        '
+        'BtnSeekBegin
+        '
+        Me.BtnSeekBegin.Image = CType(resources.GetObject("BtnSeekBegin.Image"), System.Drawing.Image)
+        Me.BtnSeekBegin.Location = New System.Drawing.Point(853, 80)
+        Me.BtnSeekBegin.Name = "BtnSeekBegin"
+        Me.BtnSeekBegin.Size = New System.Drawing.Size(27, 23)
+        Me.BtnSeekBegin.TabIndex = 183
+        Me.BtnSeekBegin.TabStop = False
+        Me.BtnSeekBegin.UseVisualStyleBackColor = True
+        '
+        'TxtMultiend
+        '
+        Me.TxtMultiend.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.TxtMultiend.Location = New System.Drawing.Point(693, 108)
+        Me.TxtMultiend.Name = "TxtMultiend"
+        Me.TxtMultiend.Size = New System.Drawing.Size(154, 20)
+        Me.TxtMultiend.TabIndex = 3
+        '
+        'LbMultiend
+        '
+        Me.LbMultiend.AutoSize = True
+        Me.LbMultiend.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbMultiend.Location = New System.Drawing.Point(590, 112)
+        Me.LbMultiend.Name = "LbMultiend"
+        Me.LbMultiend.Size = New System.Drawing.Size(38, 13)
+        Me.LbMultiend.TabIndex = 181
+        Me.LbMultiend.Text = "ถึงรหัส"
+        Me.LbMultiend.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'TxtMultibegin
+        '
+        Me.TxtMultibegin.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.TxtMultibegin.Location = New System.Drawing.Point(693, 82)
+        Me.TxtMultibegin.Name = "TxtMultibegin"
+        Me.TxtMultibegin.Size = New System.Drawing.Size(154, 20)
+        Me.TxtMultibegin.TabIndex = 2
+        '
+        'LbMultibegin
+        '
+        Me.LbMultibegin.AutoSize = True
+        Me.LbMultibegin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbMultibegin.Location = New System.Drawing.Point(590, 85)
+        Me.LbMultibegin.Name = "LbMultibegin"
+        Me.LbMultibegin.Size = New System.Drawing.Size(67, 13)
+        Me.LbMultibegin.TabIndex = 179
+        Me.LbMultibegin.Text = "รหัสพนักงาน"
+        Me.LbMultibegin.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'GroupBoxConditionhead
+        '
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton7)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton6)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton5)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton4)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton3)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton2)
+        Me.GroupBoxConditionhead.Controls.Add(Me.RadioButton1)
+        Me.GroupBoxConditionhead.Location = New System.Drawing.Point(6, 6)
+        Me.GroupBoxConditionhead.Name = "GroupBoxConditionhead"
+        Me.GroupBoxConditionhead.Size = New System.Drawing.Size(510, 753)
+        Me.GroupBoxConditionhead.TabIndex = 176
+        Me.GroupBoxConditionhead.TabStop = False
+        Me.GroupBoxConditionhead.Text = "เลือกชนิดรายงาน"
+        '
+        'RadioButton7
+        '
+        Me.RadioButton7.AutoSize = True
+        Me.RadioButton7.Location = New System.Drawing.Point(11, 165)
+        Me.RadioButton7.Name = "RadioButton7"
+        Me.RadioButton7.Size = New System.Drawing.Size(183, 17)
+        Me.RadioButton7.TabIndex = 6
+        Me.RadioButton7.Text = "รายงานสรุปยอดโอนตามรหัสสินค้า"
+        Me.RadioButton7.UseVisualStyleBackColor = True
+        '
+        'RadioButton6
+        '
+        Me.RadioButton6.AutoSize = True
+        Me.RadioButton6.Location = New System.Drawing.Point(11, 142)
+        Me.RadioButton6.Name = "RadioButton6"
+        Me.RadioButton6.Size = New System.Drawing.Size(227, 17)
+        Me.RadioButton6.TabIndex = 5
+        Me.RadioButton6.Text = "รายงานสรุปการโอนสินค้าตามรหัสกลุ่มสินค้า"
+        Me.RadioButton6.UseVisualStyleBackColor = True
+        '
+        'RadioButton5
+        '
+        Me.RadioButton5.AutoSize = True
+        Me.RadioButton5.Location = New System.Drawing.Point(11, 119)
+        Me.RadioButton5.Name = "RadioButton5"
+        Me.RadioButton5.Size = New System.Drawing.Size(241, 17)
+        Me.RadioButton5.TabIndex = 4
+        Me.RadioButton5.Text = "รายงานสรุปการโอนสินค้าตามรหัสคลังปลายทาง"
+        Me.RadioButton5.UseVisualStyleBackColor = True
+        '
+        'RadioButton4
+        '
+        Me.RadioButton4.AutoSize = True
+        Me.RadioButton4.Location = New System.Drawing.Point(11, 96)
+        Me.RadioButton4.Name = "RadioButton4"
+        Me.RadioButton4.Size = New System.Drawing.Size(234, 17)
+        Me.RadioButton4.TabIndex = 3
+        Me.RadioButton4.Text = "รายงานสรุปการโอนสินค้าตามรหัสคลังต้นทาง "
+        Me.RadioButton4.UseVisualStyleBackColor = True
+        '
+        'RadioButton3
+        '
+        Me.RadioButton3.AutoSize = True
+        Me.RadioButton3.Location = New System.Drawing.Point(11, 73)
+        Me.RadioButton3.Name = "RadioButton3"
+        Me.RadioButton3.Size = New System.Drawing.Size(222, 17)
+        Me.RadioButton3.TabIndex = 2
+        Me.RadioButton3.Text = "รายงานสรุปการโอนสินค้าตามรหัสพนักงาน"
+        Me.RadioButton3.UseVisualStyleBackColor = True
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = True
+        Me.RadioButton2.Location = New System.Drawing.Point(11, 50)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Size = New System.Drawing.Size(207, 17)
+        Me.RadioButton2.TabIndex = 1
+        Me.RadioButton2.Text = "รายงานสรุปการโอนสินค้าตามรหัสสินค้า"
+        Me.RadioButton2.UseVisualStyleBackColor = True
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = True
+        Me.RadioButton1.Checked = True
+        Me.RadioButton1.Location = New System.Drawing.Point(11, 27)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Size = New System.Drawing.Size(221, 17)
+        Me.RadioButton1.TabIndex = 0
+        Me.RadioButton1.TabStop = True
+        Me.RadioButton1.Text = "รายงานรายละเอียดการโอนสินค้าประจำวัน"
+        Me.RadioButton1.UseVisualStyleBackColor = True
+        '
+        'ProgressBar
+        '
+        Me.ProgressBar.Location = New System.Drawing.Point(6, 765)
+        Me.ProgressBar.Name = "ProgressBar"
+        Me.ProgressBar.Size = New System.Drawing.Size(984, 12)
+        Me.ProgressBar.TabIndex = 178
+        '
+        'TabControl
+        '
+        Me.TabControl.Controls.Add(Me.TabPage1)
+        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Left
+        Me.TabControl.ImageList = Me.ImageList
+        Me.TabControl.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.TabControl.Location = New System.Drawing.Point(0, 31)
+        Me.TabControl.Name = "TabControl"
+        Me.TabControl.SelectedIndex = 0
+        Me.TabControl.Size = New System.Drawing.Size(1004, 810)
+        Me.TabControl.TabIndex = 179
+        Me.TabControl.TabStop = False
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage1.Controls.Add(Me.BtnRefreshgroup)
+        Me.TabPage1.Controls.Add(Me.LbStgroupcode)
+        Me.TabPage1.Controls.Add(Me.ComboStgroupcode)
+        Me.TabPage1.Controls.Add(Me.LbYear)
+        Me.TabPage1.Controls.Add(Me.TxtYear)
+        Me.TabPage1.Controls.Add(Me.BtnRefreshLocation)
+        Me.TabPage1.Controls.Add(Me.LbLocationmain)
+        Me.TabPage1.Controls.Add(Me.ComboLocationmain)
+        Me.TabPage1.Controls.Add(Me.LbStend)
+        Me.TabPage1.Controls.Add(Me.LbStbegin)
+        Me.TabPage1.Controls.Add(Me.LbBeginday)
+        Me.TabPage1.Controls.Add(Me.GroupBoxConditionhead)
+        Me.TabPage1.Controls.Add(Me.ProgressBar)
+        Me.TabPage1.Controls.Add(Me.BtnSeekEnd)
+        Me.TabPage1.Controls.Add(Me.TxtBeginday)
+        Me.TabPage1.Controls.Add(Me.BtnSeekBegin)
+        Me.TabPage1.Controls.Add(Me.LbEndday)
+        Me.TabPage1.Controls.Add(Me.TxtMultiend)
+        Me.TabPage1.Controls.Add(Me.LbMultiend)
+        Me.TabPage1.Controls.Add(Me.TxtEndday)
+        Me.TabPage1.Controls.Add(Me.TxtMultibegin)
+        Me.TabPage1.Controls.Add(Me.LbMultibegin)
+        Me.TabPage1.ImageIndex = 0
+        Me.TabPage1.Location = New System.Drawing.Point(4, 23)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(996, 783)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "รายงาน"
+        '
+        'BtnRefreshgroup
+        '
+        Me.BtnRefreshgroup.Image = CType(resources.GetObject("BtnRefreshgroup.Image"), System.Drawing.Image)
+        Me.BtnRefreshgroup.Location = New System.Drawing.Point(853, 186)
+        Me.BtnRefreshgroup.Name = "BtnRefreshgroup"
+        Me.BtnRefreshgroup.Size = New System.Drawing.Size(27, 23)
+        Me.BtnRefreshgroup.TabIndex = 212
+        Me.BtnRefreshgroup.TabStop = False
+        Me.BtnRefreshgroup.UseVisualStyleBackColor = True
+        '
+        'LbStgroupcode
+        '
+        Me.LbStgroupcode.AutoSize = True
+        Me.LbStgroupcode.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbStgroupcode.Location = New System.Drawing.Point(590, 190)
+        Me.LbStgroupcode.Name = "LbStgroupcode"
+        Me.LbStgroupcode.Size = New System.Drawing.Size(53, 13)
+        Me.LbStgroupcode.TabIndex = 211
+        Me.LbStgroupcode.Text = "กลุ่มสินค้า"
+        '
+        'ComboStgroupcode
+        '
+        Me.ComboStgroupcode.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboStgroupcode.FormattingEnabled = True
+        Me.ComboStgroupcode.Items.AddRange(New Object() {"All", "1 = รับจอง", "2 = เปิดการขาย", "3 = ยกเลิก"})
+        Me.ComboStgroupcode.Location = New System.Drawing.Point(693, 187)
+        Me.ComboStgroupcode.Name = "ComboStgroupcode"
+        Me.ComboStgroupcode.Size = New System.Drawing.Size(154, 21)
+        Me.ComboStgroupcode.TabIndex = 210
+        '
+        'LbYear
+        '
+        Me.LbYear.AutoSize = True
+        Me.LbYear.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbYear.Location = New System.Drawing.Point(590, 137)
+        Me.LbYear.Name = "LbYear"
+        Me.LbYear.Size = New System.Drawing.Size(14, 13)
+        Me.LbYear.TabIndex = 209
+        Me.LbYear.Text = "ปี"
+        '
+        'TxtYear
+        '
+        Me.TxtYear.Location = New System.Drawing.Point(693, 134)
+        Me.TxtYear.Mask = "0000"
+        Me.TxtYear.Name = "TxtYear"
+        Me.TxtYear.Size = New System.Drawing.Size(41, 20)
+        Me.TxtYear.TabIndex = 208
+        '
+        'BtnRefreshLocation
+        '
+        Me.BtnRefreshLocation.Image = CType(resources.GetObject("BtnRefreshLocation.Image"), System.Drawing.Image)
+        Me.BtnRefreshLocation.Location = New System.Drawing.Point(853, 28)
+        Me.BtnRefreshLocation.Name = "BtnRefreshLocation"
+        Me.BtnRefreshLocation.Size = New System.Drawing.Size(27, 23)
+        Me.BtnRefreshLocation.TabIndex = 207
+        Me.BtnRefreshLocation.TabStop = False
+        Me.BtnRefreshLocation.UseVisualStyleBackColor = True
+        '
+        'LbLocationmain
+        '
+        Me.LbLocationmain.AutoSize = True
+        Me.LbLocationmain.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbLocationmain.Location = New System.Drawing.Point(590, 163)
+        Me.LbLocationmain.Name = "LbLocationmain"
+        Me.LbLocationmain.Size = New System.Drawing.Size(44, 13)
+        Me.LbLocationmain.TabIndex = 206
+        Me.LbLocationmain.Text = "รหัสคลัง"
+        '
+        'ComboLocationmain
+        '
+        Me.ComboLocationmain.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboLocationmain.FormattingEnabled = True
+        Me.ComboLocationmain.Location = New System.Drawing.Point(693, 160)
+        Me.ComboLocationmain.Name = "ComboLocationmain"
+        Me.ComboLocationmain.Size = New System.Drawing.Size(154, 21)
+        Me.ComboLocationmain.TabIndex = 205
+        '
+        'LbStend
+        '
+        Me.LbStend.AutoSize = True
+        Me.LbStend.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbStend.Location = New System.Drawing.Point(590, 243)
+        Me.LbStend.Name = "LbStend"
+        Me.LbStend.Size = New System.Drawing.Size(38, 13)
+        Me.LbStend.TabIndex = 204
+        Me.LbStend.Text = "ถึงรหัส"
+        Me.LbStend.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'LbStbegin
+        '
+        Me.LbStbegin.AutoSize = True
+        Me.LbStbegin.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbStbegin.Location = New System.Drawing.Point(590, 216)
+        Me.LbStbegin.Name = "LbStbegin"
+        Me.LbStbegin.Size = New System.Drawing.Size(52, 13)
+        Me.LbStbegin.TabIndex = 203
+        Me.LbStbegin.Text = "รหัสสินค้า"
+        Me.LbStbegin.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'LbBeginday
+        '
+        Me.LbBeginday.AutoSize = True
+        Me.LbBeginday.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbBeginday.Location = New System.Drawing.Point(590, 33)
+        Me.LbBeginday.Name = "LbBeginday"
+        Me.LbBeginday.Size = New System.Drawing.Size(55, 13)
+        Me.LbBeginday.TabIndex = 198
+        Me.LbBeginday.Text = "ตั้งแต่วันที่"
+        Me.LbBeginday.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'ImageList
+        '
+        Me.ImageList.ImageStream = CType(resources.GetObject("ImageList.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList.Images.SetKeyName(0, "pin_blue.png")
+        Me.ImageList.Images.SetKeyName(1, "bar-chart.png")
+        '
+        'TabControlFHD
+        '
+        Me.TabControlFHD.Controls.Add(Me.TabPage4)
+        Me.TabControlFHD.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControlFHD.ImageList = Me.ImageList
+        Me.TabControlFHD.Location = New System.Drawing.Point(1004, 31)
+        Me.TabControlFHD.Name = "TabControlFHD"
+        Me.TabControlFHD.SelectedIndex = 0
+        Me.TabControlFHD.Size = New System.Drawing.Size(735, 810)
+        Me.TabControlFHD.TabIndex = 187
+        Me.TabControlFHD.TabStop = False
+        '
+        'TabPage4
+        '
+        Me.TabPage4.BackColor = System.Drawing.Color.Transparent
+        Me.TabPage4.Controls.Add(Me.Panel4)
+        Me.TabPage4.Controls.Add(Me.ChartTop5ProductTr)
+        Me.TabPage4.Controls.Add(Me.ChartYearTransferdoc)
+        Me.TabPage4.Controls.Add(Me.Panel2)
+        Me.TabPage4.Controls.Add(Me.Panel1)
+        Me.TabPage4.ImageIndex = 1
+        Me.TabPage4.Location = New System.Drawing.Point(4, 23)
+        Me.TabPage4.Name = "TabPage4"
+        Me.TabPage4.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage4.Size = New System.Drawing.Size(727, 783)
+        Me.TabPage4.TabIndex = 2
+        Me.TabPage4.Text = "ข้อมูลเชิงสถิติ"
+        '
+        'Panel4
+        '
+        Me.Panel4.BackColor = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer))
+        Me.Panel4.Controls.Add(Me.BtnPrintSaleyear)
+        Me.Panel4.Controls.Add(Me.BtnGenSaleyear)
+        Me.Panel4.Controls.Add(Me.TxtSaleyear)
+        Me.Panel4.Controls.Add(Me.LbSaleyear)
+        Me.Panel4.Location = New System.Drawing.Point(6, 112)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(715, 40)
+        Me.Panel4.TabIndex = 125
+        '
+        'BtnPrintSaleyear
+        '
+        Me.BtnPrintSaleyear.Image = CType(resources.GetObject("BtnPrintSaleyear.Image"), System.Drawing.Image)
+        Me.BtnPrintSaleyear.Location = New System.Drawing.Point(297, 7)
+        Me.BtnPrintSaleyear.Name = "BtnPrintSaleyear"
+        Me.BtnPrintSaleyear.Size = New System.Drawing.Size(38, 28)
+        Me.BtnPrintSaleyear.TabIndex = 300
+        Me.BtnPrintSaleyear.Tag = ""
+        Me.BtnPrintSaleyear.UseVisualStyleBackColor = True
+        '
+        'BtnGenSaleyear
+        '
+        Me.BtnGenSaleyear.Image = CType(resources.GetObject("BtnGenSaleyear.Image"), System.Drawing.Image)
+        Me.BtnGenSaleyear.Location = New System.Drawing.Point(253, 7)
+        Me.BtnGenSaleyear.Name = "BtnGenSaleyear"
+        Me.BtnGenSaleyear.Size = New System.Drawing.Size(38, 28)
+        Me.BtnGenSaleyear.TabIndex = 299
+        Me.BtnGenSaleyear.Tag = ""
+        Me.BtnGenSaleyear.UseVisualStyleBackColor = True
+        '
+        'TxtSaleyear
+        '
+        Me.TxtSaleyear.Location = New System.Drawing.Point(80, 11)
+        Me.TxtSaleyear.Name = "TxtSaleyear"
+        Me.TxtSaleyear.Size = New System.Drawing.Size(167, 20)
+        Me.TxtSaleyear.TabIndex = 297
+        '
+        'LbSaleyear
+        '
+        Me.LbSaleyear.AutoSize = True
+        Me.LbSaleyear.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbSaleyear.Location = New System.Drawing.Point(3, 12)
+        Me.LbSaleyear.Name = "LbSaleyear"
+        Me.LbSaleyear.Size = New System.Drawing.Size(71, 16)
+        Me.LbSaleyear.TabIndex = 298
+        Me.LbSaleyear.Text = "ข้อมูลประจำปี"
+        '
+        'ChartTop5ProductTr
+        '
+        Me.ChartTop5ProductTr.CrosshairOptions.ArgumentLineColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.ChartTop5ProductTr.CrosshairOptions.ValueLineColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(205, Byte), Integer))
+        XYDiagram1.AxisX.NumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        XYDiagram1.AxisX.Range.ScrollingRange.SideMarginsEnabled = True
+        XYDiagram1.AxisX.Range.SideMarginsEnabled = True
+        XYDiagram1.AxisX.VisibleInPanesSerializable = "-1"
+        XYDiagram1.AxisY.NumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        XYDiagram1.AxisY.Range.ScrollingRange.SideMarginsEnabled = True
+        XYDiagram1.AxisY.Range.SideMarginsEnabled = True
+        XYDiagram1.AxisY.VisibleInPanesSerializable = "-1"
+        Me.ChartTop5ProductTr.Diagram = XYDiagram1
+        Me.ChartTop5ProductTr.EmptyChartText.Antialiasing = False
+        Me.ChartTop5ProductTr.Legend.AlignmentHorizontal = DevExpress.XtraCharts.LegendAlignmentHorizontal.Center
+        Me.ChartTop5ProductTr.Legend.AlignmentVertical = DevExpress.XtraCharts.LegendAlignmentVertical.BottomOutside
+        Me.ChartTop5ProductTr.Legend.Direction = DevExpress.XtraCharts.LegendDirection.LeftToRight
+        Me.ChartTop5ProductTr.Legend.EquallySpacedItems = False
+        Me.ChartTop5ProductTr.Legend.Visible = False
+        Me.ChartTop5ProductTr.Location = New System.Drawing.Point(6, 469)
+        Me.ChartTop5ProductTr.Name = "ChartTop5ProductTr"
+        Me.ChartTop5ProductTr.PaletteName = "Module"
+        Me.ChartTop5ProductTr.PaletteRepository.Add("New Color", New DevExpress.XtraCharts.Palette("New Color", DevExpress.XtraCharts.PaletteScaleMode.Repeat, New DevExpress.XtraCharts.PaletteEntry() {New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(107, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(107, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(243, Byte), Integer), CType(CType(104, Byte), Integer), CType(CType(224, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(243, Byte), Integer), CType(CType(104, Byte), Integer), CType(CType(224, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(132, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(132, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(67, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(67, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(87, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(87, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(95, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(205, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(95, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(205, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(29, Byte), Integer), CType(CType(209, Byte), Integer), CType(CType(161, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(29, Byte), Integer), CType(CType(209, Byte), Integer), CType(CType(161, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(83, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(83, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(243, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(243, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(0, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.Silver, System.Drawing.Color.Silver)}))
+        SideBySideBarSeriesLabel1.LineVisible = True
+        PointOptions1.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions1.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel1.PointOptions = PointOptions1
+        Series1.Label = SideBySideBarSeriesLabel1
+        Series1.Name = "ST1"
+        Series1.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint1})
+        SideBySideBarSeriesLabel2.LineVisible = True
+        PointOptions2.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions2.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel2.PointOptions = PointOptions2
+        Series2.Label = SideBySideBarSeriesLabel2
+        Series2.Name = "ST2"
+        Series2.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint2})
+        SideBySideBarSeriesLabel3.LineVisible = True
+        PointOptions3.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions3.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel3.PointOptions = PointOptions3
+        Series3.Label = SideBySideBarSeriesLabel3
+        Series3.Name = "ST3"
+        Series3.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint3})
+        SideBySideBarSeriesLabel4.LineVisible = True
+        PointOptions4.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions4.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel4.PointOptions = PointOptions4
+        Series4.Label = SideBySideBarSeriesLabel4
+        Series4.Name = "ST4"
+        Series4.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint4})
+        SideBySideBarSeriesLabel5.LineVisible = True
+        PointOptions5.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions5.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel5.PointOptions = PointOptions5
+        Series5.Label = SideBySideBarSeriesLabel5
+        Series5.Name = "ST5"
+        Series5.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint5})
+        Me.ChartTop5ProductTr.SeriesSerializable = New DevExpress.XtraCharts.Series() {Series1, Series2, Series3, Series4, Series5}
+        SideBySideBarSeriesLabel6.LineVisible = True
+        PointOptions6.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions6.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel6.PointOptions = PointOptions6
+        Me.ChartTop5ProductTr.SeriesTemplate.Label = SideBySideBarSeriesLabel6
+        Me.ChartTop5ProductTr.Size = New System.Drawing.Size(715, 308)
+        Me.ChartTop5ProductTr.TabIndex = 124
+        ChartTitle1.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ChartTitle1.Text = "สรุป 5 อันดับสินค้าที่มีการโอนคลัง"
+        Me.ChartTop5ProductTr.Titles.AddRange(New DevExpress.XtraCharts.ChartTitle() {ChartTitle1})
+        '
+        'ChartYearTransferdoc
+        '
+        Me.ChartYearTransferdoc.CrosshairOptions.ArgumentLineColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(205, Byte), Integer))
+        Me.ChartYearTransferdoc.CrosshairOptions.ValueLineColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(57, Byte), Integer), CType(CType(205, Byte), Integer))
+        XYDiagram2.AxisX.NumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        XYDiagram2.AxisX.Range.ScrollingRange.SideMarginsEnabled = True
+        XYDiagram2.AxisX.Range.SideMarginsEnabled = True
+        XYDiagram2.AxisX.VisibleInPanesSerializable = "-1"
+        XYDiagram2.AxisY.NumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        XYDiagram2.AxisY.Range.ScrollingRange.SideMarginsEnabled = True
+        XYDiagram2.AxisY.Range.SideMarginsEnabled = True
+        XYDiagram2.AxisY.VisibleInPanesSerializable = "-1"
+        Me.ChartYearTransferdoc.Diagram = XYDiagram2
+        Me.ChartYearTransferdoc.EmptyChartText.Antialiasing = False
+        Me.ChartYearTransferdoc.Legend.AlignmentHorizontal = DevExpress.XtraCharts.LegendAlignmentHorizontal.Center
+        Me.ChartYearTransferdoc.Legend.AlignmentVertical = DevExpress.XtraCharts.LegendAlignmentVertical.BottomOutside
+        Me.ChartYearTransferdoc.Legend.Direction = DevExpress.XtraCharts.LegendDirection.LeftToRight
+        Me.ChartYearTransferdoc.Legend.EquallySpacedItems = False
+        Me.ChartYearTransferdoc.Legend.Visible = False
+        Me.ChartYearTransferdoc.Location = New System.Drawing.Point(6, 155)
+        Me.ChartYearTransferdoc.Name = "ChartYearTransferdoc"
+        Me.ChartYearTransferdoc.PaletteName = "Office"
+        Me.ChartYearTransferdoc.PaletteRepository.Add("New Color", New DevExpress.XtraCharts.Palette("New Color", DevExpress.XtraCharts.PaletteScaleMode.Repeat, New DevExpress.XtraCharts.PaletteEntry() {New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(107, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(107, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(243, Byte), Integer), CType(CType(104, Byte), Integer), CType(CType(224, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(243, Byte), Integer), CType(CType(104, Byte), Integer), CType(CType(224, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(132, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(132, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(67, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(67, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(87, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(202, Byte), Integer), CType(CType(87, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(251, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(95, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(205, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(95, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(205, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(29, Byte), Integer), CType(CType(209, Byte), Integer), CType(CType(161, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(29, Byte), Integer), CType(CType(209, Byte), Integer), CType(CType(161, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(83, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(82, Byte), Integer), CType(CType(83, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(243, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(159, Byte), Integer), CType(CType(243, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(223, Byte), Integer), CType(CType(0, Byte), Integer))), New DevExpress.XtraCharts.PaletteEntry(System.Drawing.Color.Silver, System.Drawing.Color.Silver)}))
+        SideBySideBarSeriesLabel7.LineVisible = True
+        PointOptions7.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions7.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel7.PointOptions = PointOptions7
+        Series6.Label = SideBySideBarSeriesLabel7
+        Series6.Name = "Jan"
+        Series6.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint6})
+        SideBySideBarSeriesLabel8.LineVisible = True
+        PointOptions8.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions8.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel8.PointOptions = PointOptions8
+        Series7.Label = SideBySideBarSeriesLabel8
+        Series7.Name = "Feb"
+        Series7.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint7})
+        SideBySideBarSeriesLabel9.LineVisible = True
+        PointOptions9.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions9.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel9.PointOptions = PointOptions9
+        Series8.Label = SideBySideBarSeriesLabel9
+        Series8.Name = "Mar"
+        Series8.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint8})
+        SideBySideBarSeriesLabel10.LineVisible = True
+        PointOptions10.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions10.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel10.PointOptions = PointOptions10
+        Series9.Label = SideBySideBarSeriesLabel10
+        Series9.Name = "Apr"
+        Series9.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint9})
+        SideBySideBarSeriesLabel11.LineVisible = True
+        PointOptions11.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions11.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel11.PointOptions = PointOptions11
+        Series10.Label = SideBySideBarSeriesLabel11
+        Series10.Name = "May"
+        Series10.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint10})
+        SideBySideBarSeriesLabel12.LineVisible = True
+        PointOptions12.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions12.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel12.PointOptions = PointOptions12
+        Series11.Label = SideBySideBarSeriesLabel12
+        Series11.Name = "Jun"
+        Series11.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint11})
+        SideBySideBarSeriesLabel13.LineVisible = True
+        PointOptions13.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions13.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel13.PointOptions = PointOptions13
+        Series12.Label = SideBySideBarSeriesLabel13
+        Series12.Name = "Jul"
+        Series12.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint12})
+        SideBySideBarSeriesLabel14.LineVisible = True
+        PointOptions14.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions14.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel14.PointOptions = PointOptions14
+        Series13.Label = SideBySideBarSeriesLabel14
+        Series13.Name = "Aug"
+        Series13.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint13})
+        SideBySideBarSeriesLabel15.LineVisible = True
+        PointOptions15.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions15.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel15.PointOptions = PointOptions15
+        Series14.Label = SideBySideBarSeriesLabel15
+        Series14.Name = "Sep"
+        Series14.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint14})
+        SideBySideBarSeriesLabel16.LineVisible = True
+        PointOptions16.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions16.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel16.PointOptions = PointOptions16
+        Series15.Label = SideBySideBarSeriesLabel16
+        Series15.Name = "Oct"
+        Series15.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint15})
+        SideBySideBarSeriesLabel17.LineVisible = True
+        PointOptions17.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions17.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel17.PointOptions = PointOptions17
+        Series16.Label = SideBySideBarSeriesLabel17
+        Series16.Name = "Nov"
+        Series16.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint16})
+        SideBySideBarSeriesLabel18.LineVisible = True
+        PointOptions18.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions18.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel18.PointOptions = PointOptions18
+        Series17.Label = SideBySideBarSeriesLabel18
+        Series17.Name = "Dec"
+        Series17.Points.AddRange(New DevExpress.XtraCharts.SeriesPoint() {SeriesPoint17})
+        Me.ChartYearTransferdoc.SeriesSerializable = New DevExpress.XtraCharts.Series() {Series6, Series7, Series8, Series9, Series10, Series11, Series12, Series13, Series14, Series15, Series16, Series17}
+        SideBySideBarSeriesLabel19.LineVisible = True
+        PointOptions19.ArgumentNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        PointOptions19.ValueNumericOptions.Format = DevExpress.XtraCharts.NumericFormat.General
+        SideBySideBarSeriesLabel19.PointOptions = PointOptions19
+        Me.ChartYearTransferdoc.SeriesTemplate.Label = SideBySideBarSeriesLabel19
+        Me.ChartYearTransferdoc.Size = New System.Drawing.Size(715, 308)
+        Me.ChartYearTransferdoc.TabIndex = 123
+        ChartTitle2.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ChartTitle2.Text = "จำนวนเอกสารการโอนคลังประจำปี"
+        Me.ChartYearTransferdoc.Titles.AddRange(New DevExpress.XtraCharts.ChartTitle() {ChartTitle2})
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.Panel2.Controls.Add(Me.LbTotalcode)
+        Me.Panel2.Controls.Add(Me.TxtTotalcode)
+        Me.Panel2.Location = New System.Drawing.Point(366, 6)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(353, 100)
+        Me.Panel2.TabIndex = 1
+        '
+        'LbTotalcode
+        '
+        Me.LbTotalcode.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbTotalcode.Location = New System.Drawing.Point(0, 9)
+        Me.LbTotalcode.Name = "LbTotalcode"
+        Me.LbTotalcode.Size = New System.Drawing.Size(353, 16)
+        Me.LbTotalcode.TabIndex = 2
+        Me.LbTotalcode.Text = "จำนวนคลังสินค้าทั้งหมด"
+        Me.LbTotalcode.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'TxtTotalcode
+        '
+        Me.TxtTotalcode.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.TxtTotalcode.Location = New System.Drawing.Point(0, 47)
+        Me.TxtTotalcode.Name = "TxtTotalcode"
+        Me.TxtTotalcode.Size = New System.Drawing.Size(353, 24)
+        Me.TxtTotalcode.TabIndex = 1
+        Me.TxtTotalcode.Text = "0"
+        Me.TxtTotalcode.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.PaleGreen
+        Me.Panel1.Controls.Add(Me.TxtTotaldoc)
+        Me.Panel1.Controls.Add(Me.LbTotaldoc)
+        Me.Panel1.Location = New System.Drawing.Point(6, 6)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(354, 100)
+        Me.Panel1.TabIndex = 0
+        '
+        'TxtTotaldoc
+        '
+        Me.TxtTotaldoc.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.TxtTotaldoc.Location = New System.Drawing.Point(6, 47)
+        Me.TxtTotaldoc.Name = "TxtTotaldoc"
+        Me.TxtTotaldoc.Size = New System.Drawing.Size(348, 24)
+        Me.TxtTotaldoc.TabIndex = 1
+        Me.TxtTotaldoc.Text = "0"
+        Me.TxtTotaldoc.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'LbTotaldoc
+        '
+        Me.LbTotaldoc.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LbTotaldoc.Location = New System.Drawing.Point(3, 9)
+        Me.LbTotaldoc.Name = "LbTotaldoc"
+        Me.LbTotaldoc.Size = New System.Drawing.Size(351, 16)
+        Me.LbTotaldoc.TabIndex = 0
+        Me.LbTotaldoc.Text = "จำนวนเอกสารการโอนคลัง"
+        Me.LbTotaldoc.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Frm_reptransfer
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1739, 841)
+        Me.Controls.Add(Me.TabControlFHD)
+        Me.Controls.Add(Me.TabControl)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.Name = "Frm_reptransfer"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "รายงานการโอนคลังสินค้า"
+        Me.ToolStrip.ResumeLayout(False)
+        Me.ToolStrip.PerformLayout()
+        CType(Me.RepositoryItemButtonEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCalcEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCalcEdit2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemCalcEdit3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtEndday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtEndday.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtBeginday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtBeginday.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBoxConditionhead.ResumeLayout(False)
+        Me.GroupBoxConditionhead.PerformLayout()
+        Me.TabControl.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
+        Me.TabControlFHD.ResumeLayout(False)
+        Me.TabPage4.ResumeLayout(False)
+        Me.Panel4.ResumeLayout(False)
+        Me.Panel4.PerformLayout()
+        CType(XYDiagram1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ChartTop5ProductTr, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(XYDiagram2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series9, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel12, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel13, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series12, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel14, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series13, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel15, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series14, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel16, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series15, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel17, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series16, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel18, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Series17, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(SideBySideBarSeriesLabel19, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ChartYearTransferdoc, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class
