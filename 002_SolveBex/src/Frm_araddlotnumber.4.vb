@@ -350,4 +350,12 @@ L1:
     Private Sub GridView_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles GridView.LostFocus
         Me.KeyPreview = True
     End Sub
+    ''' <summary>
+    ''' Asks (mWarningMsg3) and then lists the item's lots in stock again, dropping the lots chosen so far.
+    ''' </summary>
+    Private Sub BtnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefresh.Click
+        If MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+            ShowLotno("Y")
+        End If
+    End Sub
 End Class

@@ -46,7 +46,7 @@ Partial Public Class Frm_calcinvoice
         mRefdoc = ""
         ' Clearing this stops ShowDetail from adding its Dateline range to the credit-item query
         ' after a new search.
-        mFormParameterStrA = ""
+        myFormParameterStrA = ""
 
         LbCondition.Text = mCondition
         LbCondition.ForeColor = Drawing.Color.Red
@@ -155,10 +155,10 @@ Partial Public Class Frm_calcinvoice
             ' invoice lines.
             If GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Docno")) = "" Then
                 mSql = "Select * From View_arcard Where Arcode=" & ParamMarker("Arcode") & " "
-                ' The date range applies only when mFormParameterStrA is "1"; ShowArinvoice resets
+                ' The date range applies only when myFormParameterStrA is "1"; ShowArinvoice resets
                 ' it, so after a search no range is applied.
-                If mFormParameterStrA = "1" Then
-                    mSql = mSql & " And Dateline Between " & SeekDate(mFormParameterStrB) & " And " & SeekDate(mFormParameterStrC) & " "
+                If myFormParameterStrA = "1" Then
+                    mSql = mSql & " And Dateline Between " & SeekDate(myFormParameterStrB) & " And " & SeekDate(myFormParameterStrC) & " "
                 End If
 
                 ' Only rows with Status 'X', an empty Refarinvoice and a positive Totalcredit are

@@ -283,7 +283,7 @@ Partial Public Class Frm_sale
             If TxtTotalreducemoney.Value > 0 Then
                 '============ Add account Reduce if have========================
                 myCmd.Parameters.Clear()
-                mStrCmd = "Select * From  Acccode Where Acccode = " & AccParam(mSalediscountacc) & " "
+                mStrCmd = "Select * From  Acccode Where Acccode = " & AccParam(mySalediscountacc) & " "
 
 
                 With myCmd
@@ -359,7 +359,7 @@ Partial Public Class Frm_sale
                 dCnt = 1
                 '============ Add account Trade=======================
                 myCmd.Parameters.Clear()
-                mStrCmd = "Select * From  Acccode Where Acccode = " & AccParam(mSaleacc) & " "
+                mStrCmd = "Select * From  Acccode Where Acccode = " & AccParam(mySaleacc) & " "
 
 
                 With myCmd
@@ -532,7 +532,7 @@ Partial Public Class Frm_sale
                 ' the tax line becomes 2002 after dCnt moves from 1 to 2.
                 dCnt = dCnt + 1
                 myCmd.Parameters.Clear()
-                mStrCmd = "Select * From  Acccode Where Acccode = " & AccParam(mSaletaxacc) & " "
+                mStrCmd = "Select * From  Acccode Where Acccode = " & AccParam(mySaletaxacc) & " "
 
 
                 With myCmd
