@@ -325,13 +325,6 @@ Partial Public Class Frm_main
 
     End Sub
 
-    Private Sub ButtonItemCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItemCal.Click
-        If CheckForm("Frm_calculator") = False Then
-            Dim frm As New Frm_calculator()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
 
     Private Sub ButtonItemHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItemHelp.Click
         Try
@@ -341,14 +334,6 @@ Partial Public Class Frm_main
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
-    End Sub
-    Private Sub ButtonItemAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItemAbout.Click
-        If CheckForm("Frm_about") = False Then
-            Dim frm As New Frm_about()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-
     End Sub
 
     Private Sub ButtonItemColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItemColor.Click
@@ -375,13 +360,6 @@ Partial Public Class Frm_main
         Me.Close()
     End Sub
 
-    Private Sub ControlBtnAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControlBtnAbout.Click
-        If CheckForm("Frm_about") = False Then
-            Dim frm As New Frm_about()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
 
     Private Sub ControlBtnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControlBtnHelp.Click
         Try
@@ -393,13 +371,6 @@ Partial Public Class Frm_main
         End Try
     End Sub
 
-    Private Sub ControlBtnCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControlBtnCal.Click
-        If CheckForm("Frm_calculator") = False Then
-            Dim frm As New Frm_calculator()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
 
    
 
@@ -428,56 +399,10 @@ Partial Public Class Frm_main
         Me.Close()
     End Sub
 
-    Private Sub BtnQ1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQ1.Click
-
-        If Mid(DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        If OpenPermission("Frm_stcode") <> "Y" Then
-            Exit Sub
-        End If
-        If CheckForm("Frm_stcode") = False Then
-            Dim frm As New Frm_stcode()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-
-    End Sub
 
  
 
-    Private Sub BtnQ2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQ2.Click
 
-        If Mid(DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        If OpenPermission("Frm_arcode") <> "Y" Then
-            Exit Sub
-        End If
-        If CheckForm("Frm_arcode") = False Then
-            Dim frm As New Frm_arcode()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
-
-    Private Sub BtnQ3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQ3.Click
-
-        If Mid(DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        If OpenPermission("Frm_sale") <> "Y" Then
-            Exit Sub
-        End If
-        If CheckForm("Frm_sale") = False Then
-            Dim frm As New Frm_sale()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
 
     Private Sub BtnQ4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQ4.Click
         If Mid(DataStatus.Text, 1, 1) = "N" Then
@@ -497,34 +422,6 @@ Partial Public Class Frm_main
 
     End Sub
 
-    Private Sub BtnQ5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQ5.Click
-        If Mid(DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        ' Both analysis screens are checked against the "Frm_showanalysis" permission, so one
-        ' grant opens whichever screen myCalcStockTotal selects.
-        If myCalcStockTotal = "N" Then
-            If OpenPermission("Frm_showanalysis") <> "Y" Then
-                Exit Sub
-            End If
-            If CheckForm("Frm_showanalysis") = False Then
-                Dim frm As New Frm_showanalysis()
-                frm.MdiParent = Me
-                frm.Show()
-            End If
-        Else
-            If OpenPermission("Frm_showanalysis") <> "Y" Then
-                Exit Sub
-            End If
-            If CheckForm("Frm_showanalysis_stocktotal ") = False Then
-                Dim frm As New Frm_showanalysis_stocktotal()
-                frm.MdiParent = Me
-                frm.Show()
-            End If
-        End If
-
-    End Sub
 
     Private Sub BtnQConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQConnect.Click
         If CheckForm("Frm_datalogin") = False Then
@@ -583,87 +480,9 @@ Partial Public Class Frm_main
 
     End Sub
 
-    Private Sub mnuArgroupcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuArgroupcode.Click
 
-        If Mid(DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        If OpenPermission("Frm_argroupcode") <> "Y" Then
-            Exit Sub
-        End If
-        If CheckForm("Frm_argroupcode") = False Then
-            Dim frm As New Frm_argroupcode()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
 
-    Private Sub ControlBtnLang_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControlBtnLang.Click
-        ' The language dialog is modal without an owner and is created on each click, whether or
-        ' not it is already open.
-        Dim frm As New Frm_setlanguage
-        frm.Location = New Point(myScreenX, myScreenY)
-        frm.ShowDialog()
-    End Sub
 
-    Private Sub mnuArcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuArcode.Click
-        If Mid(DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        If OpenPermission("Frm_arcode") <> "Y" Then
-            Exit Sub
-        End If
-        If CheckForm("Frm_arcode") = False Then
-            Dim frm As New Frm_arcode()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
 
-    Private Sub mnuApgroupcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuApgroupcode.Click
-        If Mid(DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        If OpenPermission("Frm_apgroupcode") <> "Y" Then
-            Exit Sub
-        End If
-        If CheckForm("Frm_apgroupcode") = False Then
-            Dim frm As New Frm_apgroupcode()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
 
-    Private Sub mnuApcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuApcode.Click
-        If Mid(DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        If OpenPermission("Frm_apcode") <> "Y" Then
-            Exit Sub
-        End If
-        If CheckForm("Frm_apcode") = False Then
-            Dim frm As New Frm_apcode()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
-
-    Private Sub mnuLocationcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLocationcode.Click
-        If Mid(DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        If OpenPermission("Frm_locationcode") <> "Y" Then
-            Exit Sub
-        End If
-        If CheckForm("Frm_locationcode") = False Then
-            Dim frm As New Frm_locationcode()
-            frm.MdiParent = Me
-            frm.Show()
-        End If
-    End Sub
 End Class
