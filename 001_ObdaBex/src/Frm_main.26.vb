@@ -552,40 +552,6 @@ Partial Public Class Frm_main
 
 #Region "Smartcard"
 
-    Private Sub BtnSmartcard_Click(sender As System.Object, e As System.EventArgs) Handles BtnSmartcard.Click
-
-        '--------------- ตรวจสอบการเชื่อมต่อ
-        If Mid$(Me.DataStatus.Text, 1, 1) = "N" Then
-            MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Me.TxtInputdata.Focus()
-            Exit Sub
-        End If
-
-        Dim F As New Frm_smartcard
-        F.ShowDialog(Me)
-
-        ' The card dialog returns the customer through myFormParameterStrA. It is cleared so a
-        ' later dialog cannot reuse the old value.
-        If Trim(myFormParameterStrA).Length > 0 Then
-            Me.TxtInputdata.Text = Trim(myFormParameterStrA)
-            myFormParameterStrA = ""
-            SeekArcode("")
-            '---------------- ยอดตัวลด
-            SetPromotion(Me.TxtDays.DateTime)
-            CalcAmount()
-            '------------ คำนวณโปรโมชั่น
-            CalcPromotion(Me.LabelPromotioncode.Text)
-            CalcTax()
-            ' The flag is true only for this one UpdateData call.
-            mChkArCodeUpdate = True
-            UpdateData("Edit")
-            mChkArCodeUpdate = False
-        End If
-
-        Me.TxtInputdata.Focus()
-
-    End Sub
-
 #End Region
 
 #Region "Winsock Connection"

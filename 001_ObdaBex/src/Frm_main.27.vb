@@ -108,40 +108,4 @@ Partial Public Class Frm_main
         End Try
     End Sub
 
-    Private Sub BtnLotno_Click(sender As System.Object, e As System.EventArgs) Handles BtnLotno.Click
-        Dim Frm As New Frm_salelotnumber
-
-        Frm.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
-        Frm.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
-        Frm.LbArcode.Text = LabelArcode.Text
-        Frm.LbPricetype.Text = LabelArpricetype.Text
-        Frm.TxtItem.Value = GridView.GetFocusedRowCellValue("Item")
-        Frm.LbChkMode.Text = "Edit"
-
-        Frm.ShowDialog(Me)
-        ' The dialog answers through shared parameters. "CANCEL-EDIT" leaves the row as it was.
-        ' Otherwise A is the quantity, B the total price, C the total cost, D the item reduction
-        ' and E the amount.
-        If myFormParameterStrA = "CANCEL-EDIT" Then
-            TxtInputdata.Focus()
-        Else
-            GridView.SetFocusedRowCellValue(GridView.Columns("Locationcode"), "")
-            GridView.SetFocusedRowCellValue(GridView.Columns("Quan"), CDec(myFormParameterStrA))
-            GridView.SetFocusedRowCellValue(GridView.Columns("Stquan"), CDec(myFormParameterStrA))
-            ' Unit price and cost are derived per unit, e.g. amount 90 over quantity 3 gives a
-            ' price of 30.
-            GridView.SetFocusedRowCellValue(GridView.Columns("Price"), CDec(myFormParameterStrE / myFormParameterStrA))
-            GridView.SetFocusedRowCellValue(GridView.Columns("Sumprice"), CDec(myFormParameterStrB))
-            GridView.SetFocusedRowCellValue(GridView.Columns("Sumcost"), CDec(myFormParameterStrC))
-            GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), CDec(myFormParameterStrC) / CDec(myFormParameterStrA))
-            GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitemmoney"), CDec(myFormParameterStrD))
-            GridView.SetFocusedRowCellValue(GridView.Columns("Amount"), CDec(myFormParameterStrE))
-            ' Promotion and tax run on the new row values before UpdateData stores the sale.
-            CalcPromotion(LabelPromotioncode.Text)
-            CalcTax()
-            UpdateData("Add")
-        End If
-
-    End Sub
-
 End Class

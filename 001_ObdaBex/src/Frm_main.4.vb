@@ -356,9 +356,7 @@ Partial Public Class Frm_main
                 If Mid(DataStatus.Text, 1, 1) = "N" Then Return
 
                 myFormParameterStrA = "Frm_pos"
-                Dim Frm As New Frm_language
-                Frm.Location = New Point(129, 101)
-                Frm.ShowDialog()
+                ShowLanguageForm()
             End If
         End If
         If e.KeyCode = Keys.F9 Then

@@ -188,16 +188,6 @@ Partial Public Class Frm_main
         ShowLang()
     End Sub
 
-    ' ทำการกำหนดโปรแกรมใน Frm_main
-    Private Sub ButtonItemConn_Click(sender As Object, e As EventArgs) Handles ButtonItemConn.Click
-        Dim mForm As Frm_datalogin
-
-        If CheckForm("Frm_datalogin") = False Then
-            mForm = New Frm_datalogin
-            mForm.ShowDialog(Me)
-        End If
-    End Sub
-
     Private Sub ButtonItemLogin_Click(sender As Object, e As EventArgs) Handles ButtonItemLogin.Click
         Dim Frm As Frm_login
 
@@ -219,16 +209,6 @@ Partial Public Class Frm_main
         End If
     End Sub
 
-    ' เปิดจอ Calculator
-    Private Sub ButtonItemCal_Click(sender As Object, e As EventArgs) Handles ButtonItemCal.Click
-        Dim mForm As Frm_calculator
-
-        If CheckForm("Frm_calculator") = False Then
-            mForm = New Frm_calculator
-            mForm.ShowDialog()
-        End If
-    End Sub
-
     '  โหลดโปรแกรม Help File
     Private Sub ButtonItemHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonItemHelp.Click
         Try
@@ -239,16 +219,6 @@ Partial Public Class Frm_main
         Catch erro As Exception
             MessageBox.Show(mErrorMsg & erro.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
-    End Sub
-
-    ' แสดงข้อความเกี่ยกับโปรแกรม
-    Private Sub ButtonItemAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItemAbout.Click
-        Dim mForm As Frm_about
-
-        If CheckForm("Frm_about") = False Then
-            mForm = New Frm_about
-            mForm.ShowDialog()
-        End If
     End Sub
 
     ' เปลี่ยนสีของโปรแกรม
@@ -280,16 +250,6 @@ Partial Public Class Frm_main
         Me.Close()
     End Sub
 
-    ' ปุ่มแสดง About
-    Private Sub ControlBtnAbout_Click(sender As Object, e As EventArgs) Handles ControlBtnAbout.Click
-        Dim mForm As Frm_about
-
-        If CheckForm("Frm_about") = False Then
-            mForm = New Frm_about
-            mForm.ShowDialog()
-        End If
-    End Sub
-
     ' ปุ่มเรียก Help
     Private Sub ControlBtnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControlBtnHelp.Click
         Try
@@ -298,16 +258,6 @@ Partial Public Class Frm_main
         Catch erro As Exception
             MessageBox.Show(mErrorMsg & erro.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
-    End Sub
-
-    ' ปุ่มเรียกใช้ Calculator
-    Private Sub ControlBtnCal_Click(sender As Object, e As EventArgs) Handles ControlBtnCal.Click
-        Dim mForm As Frm_calculator
-
-        If CheckForm("Frm_calculator") = False Then
-            mForm = New Frm_calculator
-            mForm.ShowDialog()
-        End If
     End Sub
 
 
@@ -337,15 +287,6 @@ Partial Public Class Frm_main
         If Trim(LabelDocno.Text).Length > 0 Then MessageBox.Show(mClosesaleMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub
         If CDec(LabelDrop.Text) > 0 Then MessageBox.Show(mClosesaleMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub
         Me.Close()
-    End Sub
-
-    ' เลือกภาษา
-    Private Sub ControlBtnLang_Click(sender As Object, e As EventArgs) Handles ControlBtnLang.Click
-        Dim mForm As Frm_setlanguage
-
-        ' Unlike the other dialogs, this one skips CheckForm and opens on every click.
-        mForm = New Frm_setlanguage
-        mForm.ShowDialog()
     End Sub
 
     ' ค้นหาข้อมูลสินค้า กดปุ่ม Enter

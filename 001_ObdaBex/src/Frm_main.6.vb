@@ -602,11 +602,7 @@ Partial Public Class Frm_main
                     ' The results are read from myFormParameterStrA, B and C after the dialog
                     ' closes. A blank A or B removes the row and leaves without UpdateData. A
                     ' non-numeric C makes CDec throw into the outer Catch.
-                    Dim mSnShowfrm As New Frm_snshow
-                    mSnShowfrm.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
-                    mSnShowfrm.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
-
-                    mSnShowfrm.ShowDialog(Me)
+                    ShowSnForm()
 
                     If Trim(myFormParameterStrA).Length > 0 And Trim(myFormParameterStrB).Length > 0 Then
                         GridView.SetFocusedRowCellValue(GridView.Columns("SN"), myFormParameterStrA)
@@ -637,15 +633,7 @@ Partial Public Class Frm_main
                         BtnLotno.Visible = False
                         Exit Sub
                     End If
-                    Dim mShowSn As New Frm_salelotnumber
-
-                    mShowSn.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
-                    mShowSn.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
-                    mShowSn.LbArcode.Text = LabelArcode.Text
-                    mShowSn.LbPricetype.Text = LabelArpricetype.Text
-                    mShowSn.TxtItem.Value = GridView.GetFocusedRowCellValue("Item")
-                    mShowSn.LbChkMode.Text = "Add"
-                    mShowSn.ShowDialog(Me)
+                    ShowLotnumberForm()
 
                     ' This code takes myFormParameterStrA as the quantity or "CANCEL-ADD", B as
                     ' Sumprice, C as Sumcost, D as Reduceitemmoney and E as Amount.
