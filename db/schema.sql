@@ -514,9 +514,7 @@ CREATE TABLE IF NOT EXISTS Cashhead (
   Srcdes VARCHAR(255) NULL,
   Totalcashmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
   Transday DATETIME NULL,
-  Usercode VARCHAR(255) NULL,
-  Days DATETIME NULL,
-  Times VARCHAR(255) NULL
+  Usercode VARCHAR(255) NULL
 ) DEFAULT CHARSET=utf8mb4;
 CREATE TABLE IF NOT EXISTS Cashdetail (
   Srcdoc VARCHAR(50) NOT NULL DEFAULT '',
@@ -529,6 +527,17 @@ CREATE TABLE IF NOT EXISTS Cashdetail (
   Paytype VARCHAR(255) NULL,
   Refdoc VARCHAR(50) NOT NULL DEFAULT ''
 ) DEFAULT CHARSET=utf8mb4;
+-- Running numbers (Docno, one row a branch; the settings part edits it): the columns the sales forms read.
+CREATE TABLE IF NOT EXISTS Docno (BranchNo VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Presaledocref VARCHAR(20) NOT NULL DEFAULT 'QT', ADD COLUMN IF NOT EXISTS Presaledocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Saledocref VARCHAR(20) NOT NULL DEFAULT 'IV', ADD COLUMN IF NOT EXISTS Saledocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Ardepositdocref VARCHAR(20) NOT NULL DEFAULT 'DR', ADD COLUMN IF NOT EXISTS Ardepositdocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Aradddocref VARCHAR(20) NOT NULL DEFAULT 'DA', ADD COLUMN IF NOT EXISTS Aradddocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Arreducedocref VARCHAR(20) NOT NULL DEFAULT 'CR', ADD COLUMN IF NOT EXISTS Arreducedocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Arpaydocref VARCHAR(20) NOT NULL DEFAULT 'RE', ADD COLUMN IF NOT EXISTS Arpaydocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Arinvoicedocref VARCHAR(20) NOT NULL DEFAULT 'BL', ADD COLUMN IF NOT EXISTS Arinvoicedocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Taxdocref VARCHAR(20) NOT NULL DEFAULT 'TX', ADD COLUMN IF NOT EXISTS Taxdocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Tempdocref VARCHAR(20) NOT NULL DEFAULT 'TS', ADD COLUMN IF NOT EXISTS Tempdocrun INT NOT NULL DEFAULT 0;
 -- The till (section obda-start) writes the same sale and cash tables: columns either side may add.
 ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Arcode VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Docno VARCHAR(50) NOT NULL DEFAULT '';
@@ -638,8 +647,6 @@ ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Srcdes VARCHAR(255) NULL;
 ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Totalcashmoney DECIMAL(18,4) NOT NULL DEFAULT 0;
 ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Transday DATETIME NULL;
 ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Usercode VARCHAR(255) NULL;
-ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Days DATETIME NULL;
-ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Times VARCHAR(255) NULL;
 ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Srcdoc VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Acccode VARCHAR(255) NULL;
 ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Accdays DATETIME NULL;
@@ -663,7 +670,7 @@ CREATE OR REPLACE VIEW View_aradd AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d
 CREATE OR REPLACE VIEW View_arreduce AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Oldquan, d.Oldsumprice, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Arreducehead h LEFT JOIN Arreducedetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_arpay AS SELECT h.*, d.Dateline, d.Item, d.Paymoney, d.Plusmoney, d.Receivemoney, d.Reduceitemmoney, d.Reduceitempercent, d.Refdoc, d.Remainmoney, d.Taxcostmoney, d.Taxcostpercent, d.Taxdoc, d.Totalcredit, d.Totalmoney, d.Totalpayment FROM Arpayhead h LEFT JOIN Arpaydetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_arinvoice AS SELECT h.*, d.Dateline, d.Days, d.Item, d.Part, d.Refdoc, d.Taxdoc, d.Times, d.Totaladd, d.Totalcredit, d.Totalmoney, d.Totalpayment, d.Totalreduce FROM Arinvoicehead h LEFT JOIN Arinvoicedetail d ON h.Docno = d.Docno;
-CREATE OR REPLACE VIEW View_cash AS SELECT h.*, d.Item, d.Paytype, d.Part, d.Accnumber, d.Accdays, d.Cashmoney, d.Acccode FROM Cashhead h LEFT JOIN Cashdetail d ON h.Srcdoc = d.Srcdoc AND h.Refdoc = d.Refdoc;
+CREATE OR REPLACE VIEW View_cash AS SELECT h.*, d.Item, d.Paytype, d.Part, d.Accnumber, d.Accdays, d.Cashmoney, d.Acccode FROM Cashhead h JOIN Cashdetail d ON h.Srcdoc=d.Srcdoc AND h.Refdoc=d.Refdoc;
 CREATE OR REPLACE VIEW View_saleSN AS SELECT s.*, d.Stcode, d.Stitem, d.SNtype FROM SaleSN s JOIN Saledetail d ON s.Docno = d.Docno AND s.Item = d.Item;
 CREATE OR REPLACE VIEW View_araddSN AS SELECT s.*, d.Stcode, d.Stitem, d.SNtype FROM AraddSN s JOIN Aradddetail d ON s.Docno = d.Docno AND s.Item = d.Item;
 CREATE OR REPLACE VIEW View_arreduceSN AS SELECT s.*, d.Stcode, d.Stitem, d.SNtype FROM ArreduceSN s JOIN Arreducedetail d ON s.Docno = d.Docno AND s.Item = d.Item;
