@@ -20,13 +20,6 @@ Partial Public Class Frm_main
         Return "@" & name
     End Function
 
-    Private Sub AddSqlParameter(ByVal name As String, ByVal value As Object)
-        Dim myParam As Object = myModule.myCmd.CreateParameter()
-        myParam.ParameterName = name
-        myParam.Value = value
-        myModule.myCmd.Parameters.Add(myParam)
-    End Sub
-
     ''' <summary>
     ''' Returns True only when an unposted journal head was found and it and its details were
     ''' deleted. Returns False when accounting is not linked, nothing was deleted, or an error was
