@@ -337,8 +337,8 @@ ALTER TABLE Permission
 CREATE OR REPLACE VIEW View_stcode AS SELECT m.*, c.Stitem, c.Usecount, c.Stcut, c.PriceA, c.PriceB, c.PriceC, c.PriceD, c.PriceE, c.Barcodeitem FROM Stcodemain m JOIN Stcodecount c ON m.Stcode = c.Stcode;
 CREATE VIEW IF NOT EXISTS View_sale AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Quan, d.Stquan, d.Price, d.Sumprice, d.Cost, d.Sumcost, d.Reduceitempercent, d.Reduceitemmoney, d.Amount, d.Freestatus, d.Freelink, d.Saleacc, d.Vatcalc FROM Salehead h LEFT JOIN Saledetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_proreduce AS SELECT h.Promotioncode, h.Promotiondes, h.Promotionexp, h.Proformember, h.Probeginday, h.Proendday, h.Protype, d.Procode, d.Prodes, d.Procalc, d.Provalue, d.Proreduceby, d.Proreduce FROM Promotionhead h JOIN Proreduce d ON h.Promotioncode = d.Promotioncode;
--- Seed for a try at the till: the branch's running numbers, the shop's POS settings, four items
--- (one with two units) and their barcodes.
+-- Seed for a try at the till: the branch's running numbers, the shop's POS settings, five items
+-- (one with two units) and their barcodes, and one item without stock that may not go below zero.
 INSERT INTO Docno (BranchNo, Arcoderef, Saledocref, Taxslipdocref, Tempdocref)
   SELECT '00', 'AR', 'PS', 'TS', 'TP' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Docno WHERE BranchNo = '00');
 INSERT INTO Company (Companyname, Transday) SELECT 'Sample Shop', CURDATE() FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Company);
@@ -358,14 +358,16 @@ INSERT INTO Stcodemain (Stcode, Stbarcode, Stdes, Stgroupcode, Locationmain, Cut
   SELECT * FROM (SELECT 'A001' a, '8850001000017' b, 'Drinking water 600 ml' c, '01' d, '01' e, 'Y' f, '1' g, 'N' h, 'Y' i, 'Y' j, 5 k UNION ALL
                  SELECT 'A002', '8850001000024', 'Instant noodles', '01', '01', 'Y', '1', 'N', 'Y', 'Y', 4 UNION ALL
                  SELECT 'A003', '8850001000031', 'Coffee 3in1', '01', '01', 'Y', '1', 'N', 'Y', 'Y', 2 UNION ALL
-                 SELECT 'B001', '8850001000048', 'Notebook A5', '02', '01', 'Y', '1', 'N', 'Y', 'Y', 15) s
+                 SELECT 'B001', '8850001000048', 'Notebook A5', '02', '01', 'Y', '1', 'N', 'Y', 'Y', 15 UNION ALL
+                 SELECT 'C001', '8850001000055', 'Battery AA (no stock, may not go below zero)', '02', '01', 'Y', '1', 'N', 'N', 'Y', 10) s
   WHERE NOT EXISTS (SELECT 1 FROM Stcodemain WHERE Stcode = s.a);
 INSERT INTO Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, PriceC, PriceD, PriceE, Barcodeitem)
   SELECT * FROM (SELECT 'A001' a, 1 b, 'Bottle' c, 1 d, 7 e, 7 f, 6.5 g, 6.5 h, 6 i, '8850001000017' j UNION ALL
                  SELECT 'A001', 2, 'Pack 12', 12, 80, 78, 76, 75, 72, '8850001000116' UNION ALL
                  SELECT 'A002', 1, 'Pack', 1, 6, 6, 5.5, 5.5, 5, '8850001000024' UNION ALL
                  SELECT 'A003', 1, 'Sachet', 1, 3, 3, 3, 3, 3, '8850001000031' UNION ALL
-                 SELECT 'B001', 1, 'Book', 1, 25, 24, 23, 22, 20, '8850001000048') s
+                 SELECT 'B001', 1, 'Book', 1, 25, 24, 23, 22, 20, '8850001000048' UNION ALL
+                 SELECT 'C001', 1, 'Pack', 1, 20, 20, 20, 20, 20, '8850001000055') s
   WHERE NOT EXISTS (SELECT 1 FROM Stcodecount WHERE Stcode = s.a AND Stitem = s.b);
 -- end: obda-start
 

@@ -602,7 +602,7 @@ Partial Public Class Frm_main
                     ' The results are read from myFormParameterStrA, B and C after the dialog
                     ' closes. A blank A or B removes the row and leaves without UpdateData. A
                     ' non-numeric C makes CDec throw into the outer Catch.
-                    ShowSnForm()
+                    If mSNScan = False Then ShowSnForm()
 
                     If Trim(myFormParameterStrA).Length > 0 And Trim(myFormParameterStrB).Length > 0 Then
                         GridView.SetFocusedRowCellValue(GridView.Columns("SN"), myFormParameterStrA)

@@ -39,7 +39,7 @@ Partial Public Module myModule
     Public mySID As String = ""
     Public mySN As String = ""
     Public myActivate As String = "Y"
-    Public myKey As String = "ObdaBex"
+    Public myKey As String = "SolveBex"
     Public myXFile As String = "ObdaBex.sys"
     Public myFilepath As String = ""
     Public myWorkBranch As String = "N"
@@ -243,25 +243,24 @@ Partial Public Module myModule
 
     '----- Program log (on the caller's connection and transaction; the caller commits) -----
     Private Sub SaveLogRow(ByVal mSrc As String, ByVal mForm As String, ByVal mRef As String, ByVal mMode As String, ByVal mRemark As String, ByVal mConn As Object, ByVal mCmd As Object, ByVal mTran As Object, ByVal mMark As String)
+        ' The same Programlog row as SolveBex writes.
+        Dim mNames() As String = {"Days", "Times", "Usercode", "Username", "Formname", "Formtext", "Docno", "Logtype", "Remark", "MachineNo", "BranchNo"}
+        Dim mValues() As Object = {Now.Date, Timenow(), myUserCode & "", myUserName & "", mForm & "", mSrc & "", mRef & "", mMode & "", mRemark & "", myMachineNo & "", myBranchNo & ""}
+        Dim mSql As String = "Insert Into Programlog (" & Join(mNames, ",") & ") Values ("
+        For i As Integer = 0 To mNames.Length - 1
+            If i > 0 Then mSql = mSql & ","
+            If mMark = "?" Then mSql = mSql & "?" Else mSql = mSql & "@" & mNames(i)
+        Next
+        mSql = mSql & ")"
         With mCmd
-            .Parameters.Clear()
             .CommandType = CommandType.Text
+            .CommandText = mSql
             .Connection = mConn
             .Transaction = mTran
-            If mMark = "?" Then
-                .CommandText = "Insert Into Programlog (Days,Times,Usercode,Username,Programname,Formname,Docno,Logmode,Remark) Values (?,?,?,?,?,?,?,?,?)"
-            Else
-                .CommandText = "Insert Into Programlog (Days,Times,Usercode,Username,Programname,Formname,Docno,Logmode,Remark) Values (@Days,@Times,@Usercode,@Username,@Programname,@Formname,@Docno,@Logmode,@Remark)"
-            End If
-            .Parameters.AddWithValue("@Days", Now.Date)
-            .Parameters.AddWithValue("@Times", Timenow())
-            .Parameters.AddWithValue("@Usercode", myUserCode)
-            .Parameters.AddWithValue("@Username", myUserName)
-            .Parameters.AddWithValue("@Programname", mSrc)
-            .Parameters.AddWithValue("@Formname", mForm)
-            .Parameters.AddWithValue("@Docno", mRef)
-            .Parameters.AddWithValue("@Logmode", mMode)
-            .Parameters.AddWithValue("@Remark", mRemark)
+            .Parameters.Clear()
+            For i As Integer = 0 To mNames.Length - 1
+                .Parameters.AddWithValue("@" & mNames(i), mValues(i))
+            Next
             .ExecuteNonQuery()
             .Parameters.Clear()
         End With
@@ -280,16 +279,18 @@ Partial Public Module myModule
     End Sub
 
     '----- Password cipher (DatabaseOption.txt line 6, Usercode.Passwords) -----
-    ' The reverse of SolveBex's ShowEncode(plain, myKey).
+    ' The reverse of SolveBex's ShowEncode(plain, myKey): four hex digits per character, each the
+    ' character plus the key's character; both programs share the key, so they read the same
+    ' option file and Usercode rows.
     Public Function ShowDecode(ByVal mText As String, ByVal mKey As String) As String
-        Dim mResult As New StringBuilder
-        Dim mHex As String = Trim(mText)
-        Dim mKeyLen As Integer = mKey.Length
-        For i As Integer = 0 To mHex.Length \ 4 - 1
-            Dim mCode As Integer = Convert.ToInt32(mHex.Substring(i * 4, 4), 16)
-            mResult.Append(ChrW(mCode Xor AscW(mKey.Chars(i Mod mKeyLen))))
+        Dim mResult As String = ""
+        If mKey.Length = 0 Then mKey = " "
+        mText = Trim(mText & "")
+        For i As Integer = 0 To mText.Length \ 4 - 1
+            Dim mCode As Integer = (Convert.ToInt32(mText.Substring(i * 4, 4), 16) - AscW(mKey(i Mod mKey.Length))) And &HFFFF
+            mResult = mResult & ChrW(mCode)
         Next
-        Return mResult.ToString
+        Return mResult
     End Function
 
     '----- Language files (Language\<form>.ns: KIND,Name,Field2,TH,EN,OT) -----
