@@ -15,13 +15,6 @@ Partial Public Class Frm_set
         Return "@" & mName
     End Function
 
-    Private Sub AddSqlParameter(ByVal mName As String, ByVal mValue As Object)
-        Dim mParam As Object = myCmd.CreateParameter()
-        mParam.ParameterName = "@" & mName
-        mParam.Value = mValue
-        myCmd.Parameters.Add(mParam)
-    End Sub
-
     Private Sub CheckQuanInStockTotal(ByVal mStquan As Decimal)
         If myCalcStockTotal = "N" Then
             Exit Sub
