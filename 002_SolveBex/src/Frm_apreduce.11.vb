@@ -4,8 +4,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class Frm_apreduce
     Inherits System.Windows.Forms.Form
 
-    Dim mCanadd As String
-    Dim mCanedit As String
 
     Private Sub ToolStripSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripSave.Click
         SaveData()

@@ -3,7 +3,6 @@ Imports Microsoft.Office.Interop
 Partial Public Class Frm_apreduce
     Inherits System.Windows.Forms.Form
 
-    Dim mCandelete As String
 
     Private Sub SetDocParameter(ByVal mValue As String)
         Dim mParam As Object

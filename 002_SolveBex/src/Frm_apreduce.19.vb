@@ -15,8 +15,6 @@ Imports System.Drawing
 Partial Public Class Frm_apreduce
     Inherits System.Windows.Forms.Form
 
-    Dim mCanprint As String
-    Dim mCandesign As String
     'Message
 
     ''' <summary>

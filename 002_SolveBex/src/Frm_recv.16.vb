@@ -9,7 +9,6 @@ Imports System.Data.SqlClient
 Partial Public Class Frm_recv
     Inherits System.Windows.Forms.Form
 
-    Dim mCandelete As String
 
     Private Sub SetDocnoParameter(ByVal myCommand As Object, ByVal myValue As String)
         Dim myParam As Object

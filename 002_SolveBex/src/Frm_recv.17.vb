@@ -4,7 +4,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Frm_recv
     Inherits System.Windows.Forms.Form
 
-    Dim mCanprint, mCandesign As String
 
     ''' <summary>
     ''' Prints ("P") or opens the designer (any other value) for the receipt report. Exits with
