@@ -120,10 +120,19 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Event GotFocus As EventHandler
         Public Event LostFocus As EventHandler
 
-        Public ReadOnly Property GridControl As GridControl
+        ' The designer sets it after the GridControl's MainView; a view set on a grid without a MainView becomes it.
+        Public Property GridControl As GridControl
             Get
                 Return mGrid
             End Get
+            Set(ByVal value As GridControl)
+                If value Is mGrid Then Return
+                If value IsNot Nothing AndAlso value.MainView Is Nothing Then
+                    value.MainView = Me
+                Else
+                    mGrid = value
+                End If
+            End Set
         End Property
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
