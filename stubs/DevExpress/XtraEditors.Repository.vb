@@ -161,6 +161,11 @@ Namespace DevExpress.XtraEditors.Repository
     ' Settings shared by an editor control or by the cells of a grid column.
     Partial Public Class RepositoryItem
         Inherits Component
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public Property Name As String = ""
         Public Property AutoHeight As Boolean = True
         Public Property [ReadOnly] As Boolean

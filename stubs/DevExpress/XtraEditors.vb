@@ -23,6 +23,11 @@ Namespace DevExpress.XtraEditors
 
     Partial Public Class TextEdit
         Inherits TextBox
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Protected mProperties As RepositoryItemTextEdit
         Protected mSettingText As Boolean
@@ -378,6 +383,11 @@ Namespace DevExpress.XtraEditors
 
     Partial Public Class CheckEdit
         Inherits CheckBox
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public ReadOnly Property Properties As New RepositoryItemCheckEdit
         Public Event EditValueChanged As EventHandler
         Public Property EditValue As Object

@@ -693,9 +693,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             If dv IsNot Nothing AndAlso mColumns.Count = 0 AndAlso OptionsBehavior.AutoPopulateColumns Then PopulateColumns()
             BuildGridColumns()
             mSyncing = True
-            mBound = False
             Try
-                If Not Object.ReferenceEquals(mGrid.Grid.DataSource, dv) Then mGrid.Grid.DataSource = dv
+                If Not Object.ReferenceEquals(mGrid.Grid.DataSource, dv) Then
+                    mBound = False
+                    mGrid.Grid.DataSource = dv
+                End If
             Finally
                 mSyncing = False
             End Try

@@ -100,7 +100,11 @@ Namespace DevExpress.XtraGrid
             Controls.Add(Grid)
             AddHandler Grid.Click, Sub(s, e) OnClick(e)
             AddHandler Grid.DoubleClick, Sub(s, e) OnDoubleClick(e)
-            AddHandler Grid.KeyDown, Sub(s, e) OnKeyDown(e)
+            AddHandler Grid.KeyDown, Sub(s, e)
+                                         OnKeyDown(e)
+                                         ' Enter stays on the row (the code's KeyDown handlers act on the focused row)
+                                         If e.KeyCode = Keys.Enter AndAlso Not Grid.IsCurrentCellInEditMode Then e.Handled = True
+                                     End Sub
             AddHandler Grid.KeyPress, Sub(s, e) OnKeyPress(e)
             AddHandler Grid.KeyUp, Sub(s, e) OnKeyUp(e)
             AddHandler Grid.GotFocus, Sub(s, e) OnGotFocus(e)

@@ -48,6 +48,11 @@ Namespace DevExpress.XtraEditors
 
     Partial Public Class BarCodeControl
         Inherits Control
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Private mBinaryData As Byte()
         Private mMatrix As List(Of BitArray)
