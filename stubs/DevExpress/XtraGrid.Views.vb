@@ -731,6 +731,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                         Dim cc As New DataGridViewCheckBoxColumn()
                         cc.TrueValue = ce.ValueChecked
                         cc.FalseValue = ce.ValueUnchecked
+                        cc.ReadOnly = True ' toggled by ToggleCheck, so both runtimes behave alike
                         gc = cc
                     Else
                         gc = New DataGridViewTextBoxColumn()
@@ -741,7 +742,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                     gc.Tag = c
                     gc.Width = Math.Max(c.Width, 5)
                     gc.FillWeight = Math.Max(c.Width, 1)
-                    gc.ReadOnly = Not c.OptionsColumn.AllowEdit OrElse c.OptionsColumn.ReadOnly OrElse Not OptionsBehavior.Editable
+                    gc.ReadOnly = ce IsNot Nothing OrElse Not c.OptionsColumn.AllowEdit OrElse c.OptionsColumn.ReadOnly OrElse Not OptionsBehavior.Editable
                     Dim be = TryCast(c.ColumnEdit, RepositoryItemButtonEdit)
                     If be IsNot Nothing AndAlso (be.ReadOnly OrElse be.TextEditStyle <> TextEditStyles.Standard) Then gc.ReadOnly = True
                     gc.SortMode = If(c.OptionsColumn.AllowSort = DefaultBoolean.False, DataGridViewColumnSortMode.NotSortable, DataGridViewColumnSortMode.Automatic)
@@ -814,9 +815,24 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim v As Object = GetRowCellValue(e.RowIndex, gc)
             RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(e.RowIndex, gc, v))
             RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(e.RowIndex, gc, v))
-            Dim ce = TryCast(gc.ColumnEdit, RepositoryItemCheckEdit)
-            If ce IsNot Nothing Then ce.RaiseCheckedChanged(ce, EventArgs.Empty)
         End Sub
+
+        ' A click (or Space) on an editable check cell flips it between ValueChecked and ValueUnchecked.
+        Private Function ToggleCheck(ByVal rowIndex As Integer, ByVal columnIndex As Integer) As Boolean
+            If rowIndex < 0 OrElse columnIndex < 0 Then Return False
+            Dim gc As GridColumn = TryCast(mGrid.Grid.Columns(columnIndex).Tag, GridColumn)
+            If gc Is Nothing Then Return False
+            Dim ce = TryCast(gc.ColumnEdit, RepositoryItemCheckEdit)
+            If ce Is Nothing Then Return False
+            If ce.ReadOnly OrElse Not gc.OptionsColumn.AllowEdit OrElse gc.OptionsColumn.ReadOnly OrElse Not OptionsBehavior.Editable Then Return False
+            If FocusedRowHandle <> rowIndex Then FocusedRowHandle = rowIndex
+            mFocusedColumn = gc
+            Dim v As Object = GetRowCellValue(rowIndex, gc)
+            Dim isOn As Boolean = Object.Equals(v, ce.ValueChecked) OrElse (v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso Convert.ToString(v) = Convert.ToString(ce.ValueChecked))
+            SetRowCellValue(rowIndex, gc, If(isOn, ce.ValueUnchecked, ce.ValueChecked))
+            ce.RaiseCheckedChanged(ce, EventArgs.Empty)
+            Return True
+        End Function
 
         Private Sub GridDirtyStateChanged(ByVal sender As Object, ByVal e As EventArgs)
             Dim g As DataGridView = mGrid.Grid
@@ -854,6 +870,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private Sub GridCellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            If e.Button = MouseButtons.Left AndAlso ToggleCheck(e.RowIndex, e.ColumnIndex) Then Return
             Dim be = ButtonItemOf(e.ColumnIndex)
             If be Is Nothing Then Return
             Dim w As Integer = mGrid.Grid.Columns(e.ColumnIndex).Width
@@ -861,9 +878,14 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         Private Sub GridKeyDownButton(ByVal sender As Object, ByVal e As KeyEventArgs)
-            If e.Handled OrElse e.KeyCode <> Keys.F4 Then Return
+            If e.Handled Then Return
             Dim g As DataGridView = mGrid.Grid
             If g.CurrentCell Is Nothing Then Return
+            If e.KeyCode = Keys.Space AndAlso ToggleCheck(g.CurrentCell.RowIndex, g.CurrentCell.ColumnIndex) Then
+                e.Handled = True
+                Return
+            End If
+            If e.KeyCode <> Keys.F4 Then Return
             Dim be = ButtonItemOf(g.CurrentCell.ColumnIndex)
             If be Is Nothing Then Return
             PressCellButton(g.CurrentCell.RowIndex, g.CurrentCell.ColumnIndex, be)
