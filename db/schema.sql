@@ -127,18 +127,1584 @@ INSERT IGNORE INTO Usercode (Usercode, Username, Prguser, Passwords, BranchNo)
 -- end: start
 
 -- part: codes
+-- Basic codes of SolveBex (Frm_argroupcode ... Frm_personcode, Frm_branchcode); columns from the
+-- forms' INSERT/UPDATE/SELECT statements and grid field names.
+CREATE TABLE IF NOT EXISTS Argroupcode (
+  Argroupcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Argroupdes VARCHAR(200) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Apgroupcode (
+  Apgroupcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Apgroupdes VARCHAR(200) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Locationcode (
+  Locationcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Locationdes VARCHAR(200) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Stgroupcode (
+  Stgroupcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Stgroupdes VARCHAR(200) NOT NULL DEFAULT '',
+  Saleacc VARCHAR(30) NOT NULL DEFAULT '',
+  Buyacc VARCHAR(30) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Brandcode (
+  Brandcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Branddes VARCHAR(200) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Colorcode (
+  Colorcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Colordes VARCHAR(200) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Classcode (
+  Classcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Classdes VARCHAR(200) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Roundcode (
+  Roundcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Roundbegin VARCHAR(20) NOT NULL DEFAULT '',
+  Roundend VARCHAR(20) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Projectcode (
+  Projectcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Projectdes VARCHAR(200) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Opencode (
+  Opencode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Opendes VARCHAR(200) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS Branchcode (
+  BranchNo VARCHAR(2) NOT NULL PRIMARY KEY,
+  Branchname VARCHAR(200) NOT NULL DEFAULT '',
+  Locationcode VARCHAR(30) NOT NULL DEFAULT '',
+  Runsametaxdoc VARCHAR(1) NOT NULL DEFAULT 'Y'
+);
+CREATE TABLE IF NOT EXISTS Personcode (
+  Personcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Persontitle VARCHAR(50) NOT NULL DEFAULT '',
+  Personname VARCHAR(200) NOT NULL DEFAULT '',
+  Personnickname VARCHAR(100) NOT NULL DEFAULT '',
+  Depart VARCHAR(100) NOT NULL DEFAULT '',
+  Positions VARCHAR(100) NOT NULL DEFAULT '',
+  Personaddr1 VARCHAR(200) NOT NULL DEFAULT '',
+  Personaddr2 VARCHAR(200) NOT NULL DEFAULT '',
+  Personlawaddr1 VARCHAR(200) NOT NULL DEFAULT '',
+  Personlawaddr2 VARCHAR(200) NOT NULL DEFAULT '',
+  Personmail VARCHAR(100) NOT NULL DEFAULT '',
+  Personwebsite VARCHAR(100) NOT NULL DEFAULT '',
+  Personpicture LONGBLOB NULL,
+  BranchNo VARCHAR(2) NOT NULL DEFAULT '00'
+);
+CREATE TABLE IF NOT EXISTS Personphone (
+  Personcode VARCHAR(30) NOT NULL,
+  Personphonetype VARCHAR(1) NOT NULL DEFAULT '',
+  Personphoneno VARCHAR(50) NOT NULL DEFAULT '',
+  Personphoneext VARCHAR(20) NOT NULL DEFAULT '',
+  KEY (Personcode)
+);
 -- end: codes
 
 -- part: people
 -- end: people
 
 -- part: items
+-- Items (Stcodemain), their units with prices and barcodes (Stcodecount), documents linked to an
+-- item (Stdoclink), stock card and balances (Stcard, Stcoderemain, Stocklocation, Stocktotal),
+-- promotions (Promotionhead, Profreehead, Profreedetail, Proreduce) and set/kit building
+-- (Sethead, Setdetail, Setlotno, SetSN). Columns from the code's SQL.
+CREATE TABLE IF NOT EXISTS Stcodemain (
+  Stcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Stbarcode VARCHAR(50) DEFAULT '',
+  Stdes VARCHAR(200) DEFAULT '',
+  Stgroupcode VARCHAR(30) DEFAULT '',
+  Minquan DECIMAL(18,4) DEFAULT 0,
+  Maxquan DECIMAL(18,4) DEFAULT 0,
+  Cuttype VARCHAR(5) DEFAULT '',
+  Costtype VARCHAR(5) DEFAULT '',
+  Stdcost DECIMAL(18,4) DEFAULT 0,
+  Stcount VARCHAR(50) DEFAULT '',
+  Locationmain VARCHAR(30) DEFAULT '',
+  Expdate INT DEFAULT 0,
+  Brandcode VARCHAR(30) DEFAULT '',
+  Colorcode VARCHAR(30) DEFAULT '',
+  Classcode VARCHAR(30) DEFAULT '',
+  Stmodel VARCHAR(100) DEFAULT '',
+  Stsize VARCHAR(100) DEFAULT '',
+  SNtype VARCHAR(5) DEFAULT 'N',
+  Stminus VARCHAR(5) DEFAULT 'Y',
+  Stcomments VARCHAR(255) DEFAULT '',
+  Stdayprocess DATE NULL,
+  Saleacc VARCHAR(30) DEFAULT '',
+  Buyacc VARCHAR(30) DEFAULT '',
+  Vatcalc VARCHAR(5) DEFAULT 'Y',
+  Stpicture LONGBLOB NULL
+);
+
+CREATE TABLE IF NOT EXISTS Stcodecount (
+  Stcode VARCHAR(30) NOT NULL,
+  Stitem INT NOT NULL,
+  Usecount VARCHAR(50) DEFAULT '',
+  Stcut DECIMAL(18,4) DEFAULT 1,
+  PriceA DECIMAL(18,4) DEFAULT 0,
+  PriceB DECIMAL(18,4) DEFAULT 0,
+  PriceC DECIMAL(18,4) DEFAULT 0,
+  PriceD DECIMAL(18,4) DEFAULT 0,
+  PriceE DECIMAL(18,4) DEFAULT 0,
+  Barcodeitem VARCHAR(50) DEFAULT '',
+  PRIMARY KEY (Stcode, Stitem),
+  KEY Barcodeitem (Barcodeitem)
+);
+
+-- One row per item unit: the item's columns with the unit, stock-cut ratio, prices and barcode.
+CREATE OR REPLACE VIEW View_stcode AS
+SELECT Stcodemain.Stcode, Stcodemain.Stbarcode, Stcodemain.Stdes, Stcodemain.Stgroupcode,
+  Stcodemain.Minquan, Stcodemain.Maxquan, Stcodemain.Cuttype, Stcodemain.Costtype, Stcodemain.Stdcost,
+  Stcodemain.Stcount, Stcodemain.Locationmain, Stcodemain.Expdate, Stcodemain.Brandcode,
+  Stcodemain.Colorcode, Stcodemain.Classcode, Stcodemain.Stmodel, Stcodemain.Stsize, Stcodemain.SNtype,
+  Stcodemain.Stminus, Stcodemain.Stcomments, Stcodemain.Stdayprocess, Stcodemain.Saleacc,
+  Stcodemain.Buyacc, Stcodemain.Vatcalc,
+  Stcodecount.Stitem, Stcodecount.Usecount, Stcodecount.Stcut, Stcodecount.PriceA, Stcodecount.PriceB,
+  Stcodecount.PriceC, Stcodecount.PriceD, Stcodecount.PriceE, Stcodecount.Barcodeitem
+FROM Stcodemain INNER JOIN Stcodecount ON Stcodemain.Stcode = Stcodecount.Stcode;
+
+CREATE TABLE IF NOT EXISTS Stdoclink (
+  Stcode VARCHAR(30) NOT NULL,
+  Stdoclinkitem INT NOT NULL,
+  Stdoclinkdes VARCHAR(200) DEFAULT '',
+  Stdoclinkpath VARCHAR(255) DEFAULT '',
+  Stdoclinkday DATE NULL,
+  PRIMARY KEY (Stcode, Stdoclinkitem)
+);
+
+CREATE TABLE IF NOT EXISTS Stcard (
+  Days DATE NULL,
+  Times VARCHAR(20) DEFAULT '',
+  Srcdoc VARCHAR(50) DEFAULT '',
+  Refdoc VARCHAR(50) DEFAULT '',
+  Part VARCHAR(50) DEFAULT '',
+  Stcode VARCHAR(30) NOT NULL,
+  Locationcode VARCHAR(30) DEFAULT '',
+  Instock DECIMAL(18,4) DEFAULT 0,
+  Outstock DECIMAL(18,4) DEFAULT 0,
+  Incost DECIMAL(18,4) DEFAULT 0,
+  Outcost DECIMAL(18,4) DEFAULT 0,
+  Insumcost DECIMAL(18,4) DEFAULT 0,
+  Outsumcost DECIMAL(18,4) DEFAULT 0,
+  Inseries VARCHAR(100) DEFAULT '',
+  Outseries VARCHAR(100) DEFAULT '',
+  Lotremain DECIMAL(18,4) DEFAULT 0,
+  SNstatus VARCHAR(5) DEFAULT '',
+  Stcarditem INT DEFAULT 0,
+  Refstcarditem INT DEFAULT 0,
+  Usercode VARCHAR(30) DEFAULT '',
+  KEY Stcode (Stcode, Locationcode),
+  KEY Refdoc (Refdoc)
+);
+
+CREATE TABLE IF NOT EXISTS Stcoderemain (
+  Stcode VARCHAR(30) NOT NULL,
+  Locationcode VARCHAR(30) NOT NULL DEFAULT '',
+  Stremain DECIMAL(18,4) DEFAULT 0,
+  Stremaincost DECIMAL(18,4) DEFAULT 0,
+  Stremainsumcost DECIMAL(18,4) DEFAULT 0,
+  KEY Stcode (Stcode, Locationcode)
+);
+
+CREATE TABLE IF NOT EXISTS Stocklocation (
+  Stcode VARCHAR(30) NOT NULL,
+  Locationcode VARCHAR(30) NOT NULL DEFAULT '',
+  Quan DECIMAL(18,4) DEFAULT 0,
+  KEY Stcode (Stcode, Locationcode)
+);
+
+CREATE TABLE IF NOT EXISTS Stocktotal (
+  Stcode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Totalquan DECIMAL(18,4) DEFAULT 0,
+  Cost DECIMAL(18,4) DEFAULT 0,
+  Sumcost DECIMAL(18,4) DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS Promotionhead (
+  Promotioncode VARCHAR(30) NOT NULL PRIMARY KEY,
+  Promotiondes VARCHAR(200) DEFAULT '',
+  Promotionexp VARCHAR(5) DEFAULT 'Y',
+  Proformember VARCHAR(5) DEFAULT 'N',
+  Probeginday DATE NULL,
+  Proendday DATE NULL,
+  Procondition1 VARCHAR(255) DEFAULT '',
+  Procondition2 VARCHAR(255) DEFAULT '',
+  Procondition3 VARCHAR(255) DEFAULT '',
+  Protype VARCHAR(5) DEFAULT '',
+  Comments VARCHAR(255) DEFAULT '',
+  BranchNo VARCHAR(10) DEFAULT '00'
+);
+
+CREATE TABLE IF NOT EXISTS Profreehead (
+  Promotioncode VARCHAR(30) NOT NULL,
+  Procode VARCHAR(30) DEFAULT '',
+  Prodes VARCHAR(200) DEFAULT '',
+  Procalc VARCHAR(5) DEFAULT '',
+  Provalue DECIMAL(18,4) DEFAULT 0,
+  Profreeby VARCHAR(5) DEFAULT '',
+  KEY Promotioncode (Promotioncode)
+);
+
+CREATE TABLE IF NOT EXISTS Profreedetail (
+  Promotioncode VARCHAR(30) NOT NULL,
+  Item INT DEFAULT 0,
+  Stcode VARCHAR(30) DEFAULT '',
+  Stdes VARCHAR(200) DEFAULT '',
+  Stgroupcode VARCHAR(30) DEFAULT '',
+  Stitem INT DEFAULT 1,
+  Usecount VARCHAR(50) DEFAULT '',
+  Stcut DECIMAL(18,4) DEFAULT 1,
+  Locationcode VARCHAR(30) DEFAULT '',
+  Cuttype VARCHAR(5) DEFAULT '',
+  Costtype VARCHAR(5) DEFAULT '',
+  Stminus VARCHAR(5) DEFAULT '',
+  SNtype VARCHAR(5) DEFAULT '',
+  Quan DECIMAL(18,4) DEFAULT 0,
+  Stquan DECIMAL(18,4) DEFAULT 0,
+  Cost DECIMAL(18,4) DEFAULT 0,
+  Sumcost DECIMAL(18,4) DEFAULT 0,
+  KEY Promotioncode (Promotioncode)
+);
+
+CREATE TABLE IF NOT EXISTS Proreduce (
+  Promotioncode VARCHAR(30) NOT NULL,
+  Procode VARCHAR(30) DEFAULT '',
+  Prodes VARCHAR(200) DEFAULT '',
+  Procalc VARCHAR(5) DEFAULT '',
+  Provalue DECIMAL(18,4) DEFAULT 0,
+  Proreduceby VARCHAR(5) DEFAULT '',
+  Proreduce DECIMAL(18,4) DEFAULT 0,
+  KEY Promotioncode (Promotioncode)
+);
+
+CREATE TABLE IF NOT EXISTS Sethead (
+  Docno VARCHAR(30) NOT NULL PRIMARY KEY,
+  Days DATE NULL,
+  Times VARCHAR(20) DEFAULT '',
+  Setcode VARCHAR(30) DEFAULT '',
+  Setdes VARCHAR(200) DEFAULT '',
+  Setgroupcode VARCHAR(30) DEFAULT '',
+  Setitem INT DEFAULT 1,
+  Setusecount VARCHAR(50) DEFAULT '',
+  Setcut DECIMAL(18,4) DEFAULT 1,
+  Setcuttype VARCHAR(5) DEFAULT '',
+  Setcosttype VARCHAR(5) DEFAULT '',
+  Setminus VARCHAR(5) DEFAULT '',
+  SetSNtype VARCHAR(5) DEFAULT '',
+  SetSN VARCHAR(100) DEFAULT '',
+  Setlocationcode VARCHAR(30) DEFAULT '',
+  Setquan DECIMAL(18,4) DEFAULT 0,
+  Setinputquan DECIMAL(18,4) DEFAULT 0,
+  Setcost DECIMAL(18,4) DEFAULT 0,
+  Totalsetcost DECIMAL(18,4) DEFAULT 0,
+  Projectcode VARCHAR(30) DEFAULT '',
+  Projectdes VARCHAR(200) DEFAULT '',
+  Usercode VARCHAR(30) DEFAULT '',
+  Comments VARCHAR(255) DEFAULT '',
+  BranchNo VARCHAR(10) DEFAULT '00'
+);
+
+CREATE TABLE IF NOT EXISTS Setdetail (
+  Docno VARCHAR(30) NOT NULL,
+  Item INT NOT NULL,
+  Stcode VARCHAR(30) DEFAULT '',
+  Stdes VARCHAR(200) DEFAULT '',
+  Stgroupcode VARCHAR(30) DEFAULT '',
+  Stitem INT DEFAULT 1,
+  Usecount VARCHAR(50) DEFAULT '',
+  Stcut DECIMAL(18,4) DEFAULT 1,
+  Locationcode VARCHAR(30) DEFAULT '',
+  Cuttype VARCHAR(5) DEFAULT '',
+  Costtype VARCHAR(5) DEFAULT '',
+  Stminus VARCHAR(5) DEFAULT '',
+  SNtype VARCHAR(5) DEFAULT '',
+  SNshow VARCHAR(5) DEFAULT '',
+  Quan DECIMAL(18,4) DEFAULT 0,
+  Stquan DECIMAL(18,4) DEFAULT 0,
+  Cost DECIMAL(18,4) DEFAULT 0,
+  Sumcost DECIMAL(18,4) DEFAULT 0,
+  PRIMARY KEY (Docno, Item)
+);
+
+CREATE TABLE IF NOT EXISTS Setlotno (
+  Docno VARCHAR(30) NOT NULL,
+  Item INT DEFAULT 0,
+  Stcode VARCHAR(30) DEFAULT '',
+  Lotno VARCHAR(50) DEFAULT '',
+  Lotlocation VARCHAR(30) DEFAULT '',
+  Lotquan DECIMAL(18,4) DEFAULT 0,
+  Lotcost DECIMAL(18,4) DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) DEFAULT 0,
+  KEY Docno (Docno, Item)
+);
+
+CREATE TABLE IF NOT EXISTS SetSN (
+  Docno VARCHAR(30) NOT NULL,
+  Item INT DEFAULT 0,
+  SN VARCHAR(100) DEFAULT '',
+  SNLocation VARCHAR(30) DEFAULT '',
+  Stcarditem INT DEFAULT 0,
+  KEY Docno (Docno, Item)
+);
+
+-- The serials of a set document with the part's item code and S/N type.
+CREATE OR REPLACE VIEW View_setSN AS
+SELECT SetSN.Docno, SetSN.Item, SetSN.SN, SetSN.SNLocation, SetSN.Stcarditem,
+  Setdetail.Stcode, Setdetail.Stdes, Setdetail.SNtype
+FROM SetSN INNER JOIN Setdetail ON SetSN.Docno = Setdetail.Docno AND SetSN.Item = Setdetail.Item;
 -- end: items
 
 -- part: purchasing
+-- Purchasing and payables (issue 7): orders, receipts, other receipts, deposits,
+-- debit/credit notes, payments, supplier card, withholding tax, payment lines of a document.
+CREATE TABLE IF NOT EXISTS Pohead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptitle VARCHAR(50) NOT NULL DEFAULT '',
+  Apname VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Apemail VARCHAR(255) NOT NULL DEFAULT '',
+  Aptel VARCHAR(255) NOT NULL DEFAULT '',
+  Apfax VARCHAR(255) NOT NULL DEFAULT '',
+  Buytype VARCHAR(50) NOT NULL DEFAULT '',
+  Sendday DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Taxtype VARCHAR(50) NOT NULL DEFAULT '',
+  Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreducepercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Refdeposit VARCHAR(50) NOT NULL DEFAULT '',
+  Totaldeposit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalremain DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptaxid VARCHAR(50) NOT NULL DEFAULT '',
+  Apbranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Pohead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Podetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stitem INT NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  Cuttype VARCHAR(50) NOT NULL DEFAULT '',
+  Costtype VARCHAR(50) NOT NULL DEFAULT '',
+  Stminus VARCHAR(50) NOT NULL DEFAULT '',
+  SNtype VARCHAR(50) NOT NULL DEFAULT '',
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Buyacc VARCHAR(50) NOT NULL DEFAULT '',
+  Vatcalc VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Podetail (Docno)
+);
+CREATE TABLE IF NOT EXISTS Recvhead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Podoc VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptitle VARCHAR(50) NOT NULL DEFAULT '',
+  Apname VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Apemail VARCHAR(255) NOT NULL DEFAULT '',
+  Aptel VARCHAR(255) NOT NULL DEFAULT '',
+  Apfax VARCHAR(255) NOT NULL DEFAULT '',
+  Buytype VARCHAR(50) NOT NULL DEFAULT '',
+  Dateline DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Taxtype VARCHAR(50) NOT NULL DEFAULT '',
+  Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreducepercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Refdeposit VARCHAR(50) NOT NULL DEFAULT '',
+  Totaldeposit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalremain DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Buystatus VARCHAR(50) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptaxid VARCHAR(50) NOT NULL DEFAULT '',
+  Apbranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Recvhead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Recvdetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stitem INT NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  Cuttype VARCHAR(50) NOT NULL DEFAULT '',
+  Costtype VARCHAR(50) NOT NULL DEFAULT '',
+  Stminus VARCHAR(50) NOT NULL DEFAULT '',
+  SNtype VARCHAR(50) NOT NULL DEFAULT '',
+  SNshow VARCHAR(50) NOT NULL DEFAULT '',
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Buyacc VARCHAR(50) NOT NULL DEFAULT '',
+  Vatcalc VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Recvdetail (Docno)
+);
+CREATE TABLE IF NOT EXISTS Recvlotno (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  Lotlocation VARCHAR(50) NOT NULL DEFAULT '',
+  Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotamountcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Expdate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  KEY ix_Recvlotno (Docno)
+);
+CREATE TABLE IF NOT EXISTS RecvSN (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  SN VARCHAR(50) NOT NULL DEFAULT '',
+  SNLocation VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_RecvSN (Docno)
+);
+CREATE TABLE IF NOT EXISTS Recvotherhead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Personcode VARCHAR(50) NOT NULL DEFAULT '',
+  Personname VARCHAR(255) NOT NULL DEFAULT '',
+  Projectcode VARCHAR(50) NOT NULL DEFAULT '',
+  Opencode VARCHAR(50) NOT NULL DEFAULT '',
+  Opendes VARCHAR(255) NOT NULL DEFAULT '',
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Recvotherhead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Recvotherdetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stitem INT NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  Cuttype VARCHAR(50) NOT NULL DEFAULT '',
+  Costtype VARCHAR(50) NOT NULL DEFAULT '',
+  Stminus VARCHAR(50) NOT NULL DEFAULT '',
+  SNtype VARCHAR(50) NOT NULL DEFAULT '',
+  SNshow VARCHAR(50) NOT NULL DEFAULT '',
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Recvotherdetail (Docno)
+);
+CREATE TABLE IF NOT EXISTS Recvotherlotno (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  Lotlocation VARCHAR(50) NOT NULL DEFAULT '',
+  Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotamountcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Expdate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  KEY ix_Recvotherlotno (Docno)
+);
+CREATE TABLE IF NOT EXISTS RecvotherSN (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  SN VARCHAR(50) NOT NULL DEFAULT '',
+  SNLocation VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_RecvotherSN (Docno)
+);
+CREATE TABLE IF NOT EXISTS Apdeposithead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptitle VARCHAR(50) NOT NULL DEFAULT '',
+  Apname VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Apemail VARCHAR(255) NOT NULL DEFAULT '',
+  Aptel VARCHAR(255) NOT NULL DEFAULT '',
+  Apfax VARCHAR(255) NOT NULL DEFAULT '',
+  Totaldeposit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Apdeposithead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Apdepositdetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Part VARCHAR(50) NOT NULL DEFAULT '',
+  Deposit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Apdepositdetail (Docno)
+);
+CREATE TABLE IF NOT EXISTS Apaddhead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Recvdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Recvday DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptitle VARCHAR(50) NOT NULL DEFAULT '',
+  Apname VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Apemail VARCHAR(255) NOT NULL DEFAULT '',
+  Aptel VARCHAR(255) NOT NULL DEFAULT '',
+  Apfax VARCHAR(255) NOT NULL DEFAULT '',
+  Buytype VARCHAR(50) NOT NULL DEFAULT '',
+  Taxtype VARCHAR(50) NOT NULL DEFAULT '',
+  Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reason VARCHAR(255) NOT NULL DEFAULT '',
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Oldmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newdiff DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newtax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptaxid VARCHAR(50) NOT NULL DEFAULT '',
+  Apbranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0,
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Apaddhead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Apadddetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stitem INT NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  Cuttype VARCHAR(50) NOT NULL DEFAULT '',
+  Costtype VARCHAR(50) NOT NULL DEFAULT '',
+  Stminus VARCHAR(50) NOT NULL DEFAULT '',
+  SNtype VARCHAR(50) NOT NULL DEFAULT '',
+  SNshow VARCHAR(50) NOT NULL DEFAULT '',
+  Oldquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Oldsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Vatcalc VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Apadddetail (Docno)
+);
+CREATE TABLE IF NOT EXISTS Apaddlotno (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  Lotlocation VARCHAR(50) NOT NULL DEFAULT '',
+  Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotamountcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Apaddlotno (Docno)
+);
+CREATE TABLE IF NOT EXISTS ApaddSN (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  SN VARCHAR(50) NOT NULL DEFAULT '',
+  SNLocation VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_ApaddSN (Docno)
+);
+CREATE TABLE IF NOT EXISTS Apreducehead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Recvdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Recvday DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptitle VARCHAR(50) NOT NULL DEFAULT '',
+  Apname VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Apemail VARCHAR(255) NOT NULL DEFAULT '',
+  Aptel VARCHAR(255) NOT NULL DEFAULT '',
+  Apfax VARCHAR(255) NOT NULL DEFAULT '',
+  Buytype VARCHAR(50) NOT NULL DEFAULT '',
+  Taxtype VARCHAR(50) NOT NULL DEFAULT '',
+  Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reason VARCHAR(255) NOT NULL DEFAULT '',
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Oldmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newdiff DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newtax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptaxid VARCHAR(50) NOT NULL DEFAULT '',
+  Apbranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0,
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Apreducehead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Apreducedetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stitem INT NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  Cuttype VARCHAR(50) NOT NULL DEFAULT '',
+  Costtype VARCHAR(50) NOT NULL DEFAULT '',
+  Stminus VARCHAR(50) NOT NULL DEFAULT '',
+  SNtype VARCHAR(50) NOT NULL DEFAULT '',
+  SNshow VARCHAR(50) NOT NULL DEFAULT '',
+  Oldquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Oldsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Vatcalc VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Apreducedetail (Docno)
+);
+CREATE TABLE IF NOT EXISTS Apreducelotno (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  Lotlocation VARCHAR(50) NOT NULL DEFAULT '',
+  Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotamountcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Apreducelotno (Docno)
+);
+CREATE TABLE IF NOT EXISTS ApreduceSN (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  SN VARCHAR(50) NOT NULL DEFAULT '',
+  SNLocation VARCHAR(50) NOT NULL DEFAULT '',
+  Stcarditem INT NOT NULL DEFAULT 0,
+  KEY ix_ApreduceSN (Docno)
+);
+CREATE TABLE IF NOT EXISTS Appayhead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Aptitle VARCHAR(50) NOT NULL DEFAULT '',
+  Apname VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Apemail VARCHAR(255) NOT NULL DEFAULT '',
+  Aptel VARCHAR(255) NOT NULL DEFAULT '',
+  Apfax VARCHAR(255) NOT NULL DEFAULT '',
+  Totalpaymoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreduceitem DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltaxcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalplusmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Appayhead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Appaydetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Podoc VARCHAR(50) NOT NULL DEFAULT '',
+  Dateline DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Totalmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalpayment DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalcredit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Paymoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Taxcostpercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Taxcostmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Plusmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Netpay DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Remainmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Appaydetail (Docno)
+);
+CREATE TABLE IF NOT EXISTS Apcard (
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Podoc VARCHAR(50) NOT NULL DEFAULT '',
+  Dateline DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Part VARCHAR(50) NOT NULL DEFAULT '',
+  Totalmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalpayment DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreduce DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaladd DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalcredit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Status VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Apcard (Apcode,Refdoc)
+);
+CREATE TABLE IF NOT EXISTS Holdtax (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Apname VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Aptaxid VARCHAR(50) NOT NULL DEFAULT '',
+  Apbranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  ApID VARCHAR(50) NOT NULL DEFAULT '',
+  Day1 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day2 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day3 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day4 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day5 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day6 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day7 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day8 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day9 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day10 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day11 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day12 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Day13 DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Money1 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money2 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money3 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money4 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money5 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money6 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money7 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money8 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money9 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money10 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money11 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money12 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Money13 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate1 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate2 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate3 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate4 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate5 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate6 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate7 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate8 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate9 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate10 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate11 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate12 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Rate13 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total1 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total2 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total3 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total4 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total5 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total6 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total7 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total8 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total9 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total10 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total11 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total12 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Total13 DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Check1 VARCHAR(50) NOT NULL DEFAULT '',
+  Check2 VARCHAR(50) NOT NULL DEFAULT '',
+  Check3 VARCHAR(50) NOT NULL DEFAULT '',
+  Check4 VARCHAR(50) NOT NULL DEFAULT '',
+  Check5 VARCHAR(50) NOT NULL DEFAULT '',
+  Check6 VARCHAR(50) NOT NULL DEFAULT '',
+  Check7 VARCHAR(50) NOT NULL DEFAULT '',
+  Check8 VARCHAR(50) NOT NULL DEFAULT '',
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Des VARCHAR(255) NOT NULL DEFAULT '',
+  KEY ix_Holdtax (Docno)
+);
+CREATE TABLE IF NOT EXISTS Cashhead (
+  Srcdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Srcdes VARCHAR(255) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Cashstatus VARCHAR(50) NOT NULL DEFAULT '',
+  Transday DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Roundcode VARCHAR(50) NOT NULL DEFAULT '',
+  Machineno VARCHAR(50) NOT NULL DEFAULT '',
+  Totalcashmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Personcode VARCHAR(50) NOT NULL DEFAULT '',
+  Personname VARCHAR(255) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Cashhead (Srcdoc,Refdoc)
+);
+CREATE TABLE IF NOT EXISTS Cashdetail (
+  Srcdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Paytype VARCHAR(50) NOT NULL DEFAULT '',
+  Part VARCHAR(50) NOT NULL DEFAULT '',
+  Accnumber VARCHAR(50) NOT NULL DEFAULT '',
+  Accdays DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Cashmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Acccode VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Cashdetail (Srcdoc,Refdoc)
+);
+-- Running numbers (the settings part edits this table; the columns the purchasing forms read):
+CREATE TABLE IF NOT EXISTS Docno (BranchNo VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Podocref VARCHAR(20) NOT NULL DEFAULT 'PO', ADD COLUMN IF NOT EXISTS Podocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Recvdocref VARCHAR(20) NOT NULL DEFAULT 'RR', ADD COLUMN IF NOT EXISTS Recvdocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Recvotherdocref VARCHAR(20) NOT NULL DEFAULT 'RO', ADD COLUMN IF NOT EXISTS Recvotherdocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Apdepositdocref VARCHAR(20) NOT NULL DEFAULT 'AD', ADD COLUMN IF NOT EXISTS Apdepositdocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Apadddocref VARCHAR(20) NOT NULL DEFAULT 'DN', ADD COLUMN IF NOT EXISTS Apadddocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Apreducedocref VARCHAR(20) NOT NULL DEFAULT 'CN', ADD COLUMN IF NOT EXISTS Apreducedocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Appaydocref VARCHAR(20) NOT NULL DEFAULT 'PV', ADD COLUMN IF NOT EXISTS Appaydocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Holdtaxdocref VARCHAR(20) NOT NULL DEFAULT 'WT', ADD COLUMN IF NOT EXISTS Holdtaxdocrun INT NOT NULL DEFAULT 0;
+INSERT INTO Docno (BranchNo) SELECT '00' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Docno WHERE BranchNo='00');
+-- Suppliers belong to the people part; View_apcard reads these columns of it.
+CREATE TABLE IF NOT EXISTS Apcode (Apcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Aptitle VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Apname VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Apaddr1 VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Apaddr2 VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Apemail VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Aptaxid VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Apbranchcode VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Acccode VARCHAR(50) NOT NULL DEFAULT '';
+CREATE OR REPLACE VIEW View_po AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.Quan, d.Stquan, d.Cost, d.Sumcost, d.Reduceitempercent, d.Reduceitemmoney, d.Amount, d.Buyacc, d.Vatcalc FROM Pohead h JOIN Podetail d ON h.Docno=d.Docno;
+CREATE OR REPLACE VIEW View_recv AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Quan, d.Stquan, d.Cost, d.Sumcost, d.Reduceitempercent, d.Reduceitemmoney, d.Amount, d.Buyacc, d.Vatcalc FROM Recvhead h JOIN Recvdetail d ON h.Docno=d.Docno;
+CREATE OR REPLACE VIEW View_recvother AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Quan, d.Stquan, d.Cost, d.Sumcost, d.Amount FROM Recvotherhead h JOIN Recvotherdetail d ON h.Docno=d.Docno;
+CREATE OR REPLACE VIEW View_apadd AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Oldquan, d.Quan, d.Stquan, d.Cost, d.Oldsumcost, d.Sumcost, d.Reduceitempercent, d.Reduceitemmoney, d.Amount, d.Vatcalc FROM Apaddhead h JOIN Apadddetail d ON h.Docno=d.Docno;
+CREATE OR REPLACE VIEW View_apreduce AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Oldquan, d.Quan, d.Stquan, d.Cost, d.Oldsumcost, d.Sumcost, d.Reduceitempercent, d.Reduceitemmoney, d.Amount, d.Vatcalc FROM Apreducehead h JOIN Apreducedetail d ON h.Docno=d.Docno;
+CREATE OR REPLACE VIEW View_appay AS SELECT h.*, d.Item, d.Refdoc, d.Podoc, d.Dateline, d.Totalmoney, d.Totalpayment, d.Totalcredit, d.Paymoney, d.Reduceitempercent, d.Reduceitemmoney, d.Taxcostpercent, d.Taxcostmoney, d.Plusmoney, d.Netpay, d.Remainmoney FROM Appayhead h JOIN Appaydetail d ON h.Docno=d.Docno;
+CREATE OR REPLACE VIEW View_cash AS SELECT h.*, d.Item, d.Paytype, d.Part, d.Accnumber, d.Accdays, d.Cashmoney, d.Acccode FROM Cashhead h JOIN Cashdetail d ON h.Srcdoc=d.Srcdoc AND h.Refdoc=d.Refdoc;
+CREATE OR REPLACE VIEW View_apreduceSN AS SELECT s.Docno, s.Item, s.SN, s.SNLocation, s.Stcarditem, d.Stcode, d.Stdes, d.SNtype, d.Locationcode FROM ApreduceSN s JOIN Apreducedetail d ON s.Docno=d.Docno AND s.Item=d.Item;
+CREATE OR REPLACE VIEW View_apcard AS SELECT a.*, c.Aptitle, c.Apname, c.Apaddr1, c.Apaddr2, c.Apemail, c.Aptaxid, c.Apbranchcode, c.Acccode FROM Apcard a LEFT JOIN Apcode c ON a.Apcode=c.Apcode;
 -- end: purchasing
 
 -- part: sales
+-- Sales and receivables (issue 8). Columns from the forms' own SQL (INSERT/UPDATE/WHERE).
+CREATE TABLE IF NOT EXISTS Presalehead (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Araddr1 VARCHAR(255) NULL,
+  Araddr2 VARCHAR(255) NULL,
+  Arbranchcode VARCHAR(255) NULL,
+  Aremail VARCHAR(255) NULL,
+  Arfax VARCHAR(255) NULL,
+  Armember VARCHAR(255) NULL,
+  Arname VARCHAR(255) NULL,
+  Arpricetype VARCHAR(255) NULL,
+  Artaxid VARCHAR(255) NULL,
+  Artel VARCHAR(255) NULL,
+  Artitle VARCHAR(255) NULL,
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Comments TEXT NULL,
+  Condition1 VARCHAR(255) NULL,
+  Condition2 VARCHAR(255) NULL,
+  Dateline DATETIME NULL,
+  Days DATETIME NULL,
+  Personcode VARCHAR(255) NULL,
+  Presalestatus VARCHAR(255) NULL,
+  Promotioncode VARCHAR(255) NULL,
+  Refdeposit VARCHAR(255) NULL,
+  Saletype VARCHAR(255) NULL,
+  Sendday DATETIME NULL,
+  Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Taxtype VARCHAR(255) NULL,
+  Times VARCHAR(255) NULL,
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaldeposit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalpromotion DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreducepercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalremain DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usercode VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Presaledetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cuttype VARCHAR(255) NULL,
+  Freelink VARCHAR(255) NULL,
+  Freestatus VARCHAR(255) NULL,
+  Item INT NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(255) NULL,
+  Price DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Saleacc VARCHAR(255) NULL,
+  SNshow VARCHAR(255) NULL,
+  SNtype VARCHAR(255) NULL,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stdes VARCHAR(255) NULL,
+  Stgroupcode VARCHAR(255) NULL,
+  Stitem INT NOT NULL DEFAULT 0,
+  Stminus VARCHAR(255) NULL,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Vatcalc VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Salehead (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Araddr1 VARCHAR(255) NULL,
+  Araddr2 VARCHAR(255) NULL,
+  Arbranchcode VARCHAR(255) NULL,
+  Aremail VARCHAR(255) NULL,
+  Arfax VARCHAR(255) NULL,
+  Armember VARCHAR(255) NULL,
+  Arname VARCHAR(255) NULL,
+  Arpricetype VARCHAR(255) NULL,
+  Artaxid VARCHAR(255) NULL,
+  Artel VARCHAR(255) NULL,
+  Artitle VARCHAR(255) NULL,
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Changemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Comments TEXT NULL,
+  Dateline DATETIME NULL,
+  Days DATETIME NULL,
+  Personcode VARCHAR(255) NULL,
+  Promotioncode VARCHAR(255) NULL,
+  Recvmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Refdeposit VARCHAR(255) NULL,
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Salesrc VARCHAR(255) NULL,
+  Salestatus VARCHAR(255) NULL,
+  Saletype VARCHAR(255) NULL,
+  Sendday DATETIME NULL,
+  Taxdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Taxtype VARCHAR(255) NULL,
+  Times VARCHAR(255) NULL,
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaldeposit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalpromotion DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreducepercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalremain DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usercode VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Saledetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Costtype DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cuttype VARCHAR(255) NULL,
+  Freelink VARCHAR(255) NULL,
+  Freestatus VARCHAR(255) NULL,
+  Item INT NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(255) NULL,
+  Price DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Saleacc VARCHAR(255) NULL,
+  SNshow VARCHAR(255) NULL,
+  SNtype VARCHAR(255) NULL,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stdes VARCHAR(255) NULL,
+  Stgroupcode VARCHAR(255) NULL,
+  Stitem INT NOT NULL DEFAULT 0,
+  Stminus VARCHAR(255) NULL,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Vatcalc VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS SaleSN (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  SN VARCHAR(50) NOT NULL DEFAULT '',
+  SNLocation VARCHAR(255) NULL,
+  Stcarditem INT NOT NULL DEFAULT 0,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Salelotno (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Lotamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotlocation VARCHAR(255) NULL,
+  Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  Lotprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Salereduce (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Amountmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Item INT NOT NULL DEFAULT 0,
+  Reducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reducerate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reducetype VARCHAR(255) NULL,
+  Refreduce VARCHAR(255) NULL,
+  Remainmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Ardeposithead (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Araddr1 VARCHAR(255) NULL,
+  Araddr2 VARCHAR(255) NULL,
+  Aremail VARCHAR(255) NULL,
+  Arfax VARCHAR(255) NULL,
+  Arname VARCHAR(255) NULL,
+  Artel VARCHAR(255) NULL,
+  Artitle VARCHAR(255) NULL,
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Comments TEXT NULL,
+  Days DATETIME NULL,
+  Times VARCHAR(255) NULL,
+  Totaldeposit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usercode VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Ardepositdetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Deposit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Item INT NOT NULL DEFAULT 0,
+  Part VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Araddhead (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Araddr1 VARCHAR(255) NULL,
+  Araddr2 VARCHAR(255) NULL,
+  Arbranchcode VARCHAR(255) NULL,
+  Aremail VARCHAR(255) NULL,
+  Arfax VARCHAR(255) NULL,
+  Arname VARCHAR(255) NULL,
+  Arpricetype VARCHAR(255) NULL,
+  Artaxid VARCHAR(255) NULL,
+  Artel VARCHAR(255) NULL,
+  Artitle VARCHAR(255) NULL,
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Comments TEXT NULL,
+  Days DATETIME NULL,
+  Newall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newdiff DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newtax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Oldmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reason VARCHAR(255) NULL,
+  Saleday DATETIME NULL,
+  Saledoc VARCHAR(50) NOT NULL DEFAULT '',
+  Saletype VARCHAR(255) NULL,
+  Taxdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Taxtype VARCHAR(255) NULL,
+  Times VARCHAR(255) NULL,
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usercode VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Aradddetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Costtype DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cuttype VARCHAR(255) NULL,
+  Freelink VARCHAR(255) NULL,
+  Freestatus VARCHAR(255) NULL,
+  Item INT NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(255) NULL,
+  Oldquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Oldsumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Price DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  SNshow VARCHAR(255) NULL,
+  SNtype VARCHAR(255) NULL,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stdes VARCHAR(255) NULL,
+  Stgroupcode VARCHAR(255) NULL,
+  Stitem INT NOT NULL DEFAULT 0,
+  Stminus VARCHAR(255) NULL,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Vatcalc VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Araddlotno (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Lotamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotlocation VARCHAR(255) NULL,
+  Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  Lotprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS AraddSN (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  SN VARCHAR(50) NOT NULL DEFAULT '',
+  SNLocation VARCHAR(255) NULL,
+  Stcarditem INT NOT NULL DEFAULT 0,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arreducehead (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Araddr1 VARCHAR(255) NULL,
+  Araddr2 VARCHAR(255) NULL,
+  Arbranchcode VARCHAR(255) NULL,
+  Aremail VARCHAR(255) NULL,
+  Arfax VARCHAR(255) NULL,
+  Arname VARCHAR(255) NULL,
+  Arpricetype VARCHAR(255) NULL,
+  Artaxid VARCHAR(255) NULL,
+  Artel VARCHAR(255) NULL,
+  Artitle VARCHAR(255) NULL,
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Comments TEXT NULL,
+  Days DATETIME NULL,
+  Newall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newdiff DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Newtax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Oldmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reason VARCHAR(255) NULL,
+  Saleday DATETIME NULL,
+  Saledoc VARCHAR(50) NOT NULL DEFAULT '',
+  Saletype VARCHAR(255) NULL,
+  Taxdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Taxtype VARCHAR(255) NULL,
+  Times VARCHAR(255) NULL,
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usercode VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arreducedetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Costtype DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cuttype VARCHAR(255) NULL,
+  Freelink VARCHAR(255) NULL,
+  Freestatus VARCHAR(255) NULL,
+  Item INT NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(255) NULL,
+  Oldquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Oldsumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Price DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  SNshow VARCHAR(255) NULL,
+  SNtype VARCHAR(255) NULL,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stdes VARCHAR(255) NULL,
+  Stgroupcode VARCHAR(255) NULL,
+  Stitem INT NOT NULL DEFAULT 0,
+  Stminus VARCHAR(255) NULL,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Vatcalc VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arreducelotno (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Lotamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotlocation VARCHAR(255) NULL,
+  Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  Lotprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS ArreduceSN (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  SN VARCHAR(50) NOT NULL DEFAULT '',
+  SNLocation VARCHAR(255) NULL,
+  Stcarditem INT NOT NULL DEFAULT 0,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arpayhead (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Araddr1 VARCHAR(255) NULL,
+  Araddr2 VARCHAR(255) NULL,
+  Aremail VARCHAR(255) NULL,
+  Arfax VARCHAR(255) NULL,
+  Arname VARCHAR(255) NULL,
+  Artel VARCHAR(255) NULL,
+  Artitle VARCHAR(255) NULL,
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Comments TEXT NULL,
+  Days DATETIME NULL,
+  Refarinvoice VARCHAR(50) NOT NULL DEFAULT '',
+  Times VARCHAR(255) NULL,
+  Totalpaymoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalplusmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreceivemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreduceitem DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totaltaxcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usercode VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arpaydetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Dateline DATETIME NULL,
+  Item INT NOT NULL DEFAULT 0,
+  Paymoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Plusmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Receivemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Remainmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Taxcostmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Taxcostpercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Taxdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Totalcredit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalpayment DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arinvoicehead (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Araddr1 VARCHAR(255) NULL,
+  Araddr2 VARCHAR(255) NULL,
+  Arbranchcode VARCHAR(255) NULL,
+  Aremail VARCHAR(255) NULL,
+  Arfax VARCHAR(255) NULL,
+  Arname VARCHAR(255) NULL,
+  Artaxid VARCHAR(255) NULL,
+  Artel VARCHAR(255) NULL,
+  Artitle VARCHAR(255) NULL,
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Comments TEXT NULL,
+  Docdateline DATETIME NULL,
+  Docday DATETIME NULL,
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usercode VARCHAR(255) NULL,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arinvoicedetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Dateline DATETIME NULL,
+  Days DATETIME NULL,
+  Item INT NOT NULL DEFAULT 0,
+  Part VARCHAR(255) NULL,
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Taxdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Times VARCHAR(255) NULL,
+  Totaladd DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalcredit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalpayment DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreduce DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY (Docno)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arcard (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Dateline DATETIME NULL,
+  Days DATETIME NULL,
+  Item INT NOT NULL DEFAULT 0,
+  Part VARCHAR(255) NULL,
+  Refarinvoice VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Status VARCHAR(255) NULL,
+  Taxdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Times VARCHAR(255) NULL,
+  Totaladd DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalcredit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalpayment DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalreduce DECIMAL(18,4) NOT NULL DEFAULT 0
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Cashhead (
+  Srcdoc VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  Cashstatus VARCHAR(255) NULL,
+  Comments TEXT NULL,
+  Machineno VARCHAR(255) NULL,
+  Personcode VARCHAR(255) NULL,
+  Personname VARCHAR(255) NULL,
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Roundcode VARCHAR(255) NULL,
+  Srcdes VARCHAR(255) NULL,
+  Totalcashmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Transday DATETIME NULL,
+  Usercode VARCHAR(255) NULL
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Cashdetail (
+  Srcdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Acccode VARCHAR(255) NULL,
+  Accdays DATETIME NULL,
+  Accnumber VARCHAR(255) NULL,
+  Cashmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Item INT NOT NULL DEFAULT 0,
+  Part VARCHAR(255) NULL,
+  Paytype VARCHAR(255) NULL,
+  Refdoc VARCHAR(50) NOT NULL DEFAULT ''
+) DEFAULT CHARSET=utf8mb4;
+-- Running numbers (Docno, one row a branch; the settings part edits it): the columns the sales forms read.
+CREATE TABLE IF NOT EXISTS Docno (BranchNo VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Presaledocref VARCHAR(20) NOT NULL DEFAULT 'QT', ADD COLUMN IF NOT EXISTS Presaledocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Saledocref VARCHAR(20) NOT NULL DEFAULT 'IV', ADD COLUMN IF NOT EXISTS Saledocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Ardepositdocref VARCHAR(20) NOT NULL DEFAULT 'DR', ADD COLUMN IF NOT EXISTS Ardepositdocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Aradddocref VARCHAR(20) NOT NULL DEFAULT 'DA', ADD COLUMN IF NOT EXISTS Aradddocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Arreducedocref VARCHAR(20) NOT NULL DEFAULT 'CR', ADD COLUMN IF NOT EXISTS Arreducedocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Arpaydocref VARCHAR(20) NOT NULL DEFAULT 'RE', ADD COLUMN IF NOT EXISTS Arpaydocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Arinvoicedocref VARCHAR(20) NOT NULL DEFAULT 'BL', ADD COLUMN IF NOT EXISTS Arinvoicedocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Taxdocref VARCHAR(20) NOT NULL DEFAULT 'TX', ADD COLUMN IF NOT EXISTS Taxdocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Tempdocref VARCHAR(20) NOT NULL DEFAULT 'TS', ADD COLUMN IF NOT EXISTS Tempdocrun INT NOT NULL DEFAULT 0;
+-- The till (section obda-start) writes the same sale and cash tables: columns either side may add.
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Arcode VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Docno VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Araddr1 VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Araddr2 VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Arbranchcode VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Aremail VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Arfax VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Armember VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Arname VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Arpricetype VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Artaxid VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Artel VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Artitle VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS BranchNo VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Changemoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Comments TEXT NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Dateline DATETIME NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Days DATETIME NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Personcode VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Promotioncode VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Recvmoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Refdeposit VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Refdoc VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Salesrc VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Salestatus VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Saletype VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Sendday DATETIME NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Taxdoc VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Taxtype VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Times VARCHAR(255) NULL;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totalall DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totalcost DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totaldeposit DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totalpromotion DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totalreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totalreducepercent DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totalremain DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salehead ADD COLUMN IF NOT EXISTS Usercode VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Docno VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Amount DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Cost DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Costtype DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Cuttype VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Freelink VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Freestatus VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Locationcode VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Price DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Quan DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Saleacc VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS SNshow VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS SNtype VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stcode VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stcut DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stdes VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stgroupcode VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stitem INT NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stminus VARCHAR(255) NULL;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stquan DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Usecount DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Vatcalc VARCHAR(255) NULL;
+ALTER TABLE SaleSN ADD COLUMN IF NOT EXISTS Docno VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE SaleSN ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0;
+ALTER TABLE SaleSN ADD COLUMN IF NOT EXISTS SN VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE SaleSN ADD COLUMN IF NOT EXISTS SNLocation VARCHAR(255) NULL;
+ALTER TABLE SaleSN ADD COLUMN IF NOT EXISTS Stcarditem INT NOT NULL DEFAULT 0;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Docno VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Lotamount DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Lotlocation VARCHAR(255) NULL;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Lotno VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Lotprice DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Lotsumprice DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salelotno ADD COLUMN IF NOT EXISTS Stcode VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Salereduce ADD COLUMN IF NOT EXISTS Docno VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Salereduce ADD COLUMN IF NOT EXISTS Amountmoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salereduce ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0;
+ALTER TABLE Salereduce ADD COLUMN IF NOT EXISTS Reducemoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salereduce ADD COLUMN IF NOT EXISTS Reducerate DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Salereduce ADD COLUMN IF NOT EXISTS Reducetype VARCHAR(255) NULL;
+ALTER TABLE Salereduce ADD COLUMN IF NOT EXISTS Refreduce VARCHAR(255) NULL;
+ALTER TABLE Salereduce ADD COLUMN IF NOT EXISTS Remainmoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Srcdoc VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS BranchNo VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Cashstatus VARCHAR(255) NULL;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Comments TEXT NULL;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Machineno VARCHAR(255) NULL;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Personcode VARCHAR(255) NULL;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Personname VARCHAR(255) NULL;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Refdoc VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Roundcode VARCHAR(255) NULL;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Srcdes VARCHAR(255) NULL;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Totalcashmoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Transday DATETIME NULL;
+ALTER TABLE Cashhead ADD COLUMN IF NOT EXISTS Usercode VARCHAR(255) NULL;
+ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Srcdoc VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Acccode VARCHAR(255) NULL;
+ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Accdays DATETIME NULL;
+ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Accnumber VARCHAR(255) NULL;
+ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Cashmoney DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0;
+ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Part VARCHAR(255) NULL;
+ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Paytype VARCHAR(255) NULL;
+ALTER TABLE Cashdetail ADD COLUMN IF NOT EXISTS Refdoc VARCHAR(50) NOT NULL DEFAULT '';
+-- Arcode belongs to the people part (its section comes first); this is only a floor for View_arcard.
+CREATE TABLE IF NOT EXISTS Arcode (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Arname VARCHAR(255) NULL,
+  KEY (Arcode)
+) DEFAULT CHARSET=utf8mb4;
+CREATE OR REPLACE VIEW View_arcard AS SELECT a.*, c.Arname FROM Arcard a LEFT JOIN Arcode c ON a.Arcode = c.Arcode;
+CREATE OR REPLACE VIEW View_presale AS SELECT h.*, d.Amount, d.Cost, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitemmoney, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Presalehead h LEFT JOIN Presaledetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_sale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Salehead h LEFT JOIN Saledetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_ardeposit AS SELECT h.*, d.Deposit, d.Item, d.Part FROM Ardeposithead h LEFT JOIN Ardepositdetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_aradd AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Oldquan, d.Oldsumprice, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Araddhead h LEFT JOIN Aradddetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_arreduce AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Oldquan, d.Oldsumprice, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Arreducehead h LEFT JOIN Arreducedetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_arpay AS SELECT h.*, d.Dateline, d.Item, d.Paymoney, d.Plusmoney, d.Receivemoney, d.Reduceitemmoney, d.Reduceitempercent, d.Refdoc, d.Remainmoney, d.Taxcostmoney, d.Taxcostpercent, d.Taxdoc, d.Totalcredit, d.Totalmoney, d.Totalpayment FROM Arpayhead h LEFT JOIN Arpaydetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_arinvoice AS SELECT h.*, d.Dateline, d.Days, d.Item, d.Part, d.Refdoc, d.Taxdoc, d.Times, d.Totaladd, d.Totalcredit, d.Totalmoney, d.Totalpayment, d.Totalreduce FROM Arinvoicehead h LEFT JOIN Arinvoicedetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_cash AS SELECT h.*, d.Item, d.Paytype, d.Part, d.Accnumber, d.Accdays, d.Cashmoney, d.Acccode FROM Cashhead h JOIN Cashdetail d ON h.Srcdoc=d.Srcdoc AND h.Refdoc=d.Refdoc;
+CREATE OR REPLACE VIEW View_saleSN AS SELECT s.*, d.Stcode, d.Stitem, d.SNtype FROM SaleSN s JOIN Saledetail d ON s.Docno = d.Docno AND s.Item = d.Item;
+CREATE OR REPLACE VIEW View_araddSN AS SELECT s.*, d.Stcode, d.Stitem, d.SNtype FROM AraddSN s JOIN Aradddetail d ON s.Docno = d.Docno AND s.Item = d.Item;
+CREATE OR REPLACE VIEW View_arreduceSN AS SELECT s.*, d.Stcode, d.Stitem, d.SNtype FROM ArreduceSN s JOIN Arreducedetail d ON s.Docno = d.Docno AND s.Item = d.Item;
 -- end: sales
 
 -- part: stock
@@ -154,6 +1720,343 @@ INSERT IGNORE INTO Usercode (Usercode, Username, Prguser, Passwords, BranchNo)
 -- end: settings
 
 -- part: obda-start
+-- The till (001_ObdaBex): the tables a sale reads and writes, columns from Frm_main/Frm_login SQL.
+-- Each table is created if absent, then every column the till uses is added if missing, so
+-- definitions in the SolveBex sections above stay as they are.
+CREATE TABLE IF NOT EXISTS Company (Companyname VARCHAR(255) NOT NULL DEFAULT '');
+ALTER TABLE Company
+  ADD COLUMN IF NOT EXISTS Companyshortname VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Companyaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Companyaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Companytel VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Companyfax VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Companymail VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Companyweb VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS POSBilltaxfile VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS POSBilltmpfile VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS POSBilladv VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Billtaxfile1 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Billtaxfile2 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Billtaxfile3 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Billtaxfile4 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Billtaxfile5 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Billtmpfile1 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Billtmpfile2 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Companybranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Companytax VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Companyreg VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Roundcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Setbarcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Digitalscale VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Linkaccount VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Settax CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Runningdoc CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Cleartext CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Seekauto CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Formcolor CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Pricetype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Printbilltype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Printbillpreview CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS POSPrintbilltype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS POSPrintbillpreview CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS POSPrintnow CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Calcstocktotal CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Workround CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Pointchg DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Pointmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Runningdigit INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Logclear INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Digitalstcode INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Digitalprice INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Transday DATE NOT NULL DEFAULT '2000-01-01',
+  ADD COLUMN IF NOT EXISTS Stdayprocess DATE NOT NULL DEFAULT '2000-01-01';
+CREATE TABLE IF NOT EXISTS Docno (BranchNo VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Docno
+  ADD COLUMN IF NOT EXISTS Arcoderef VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Saledocref VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Taxslipdocref VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Tempdocref VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arcoderun INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Saledocrun INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Taxslipdocrun INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Tempdocrun INT NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Stcodemain (Stcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Stcodemain
+  ADD COLUMN IF NOT EXISTS Stbarcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Locationmain VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Saleacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Buyacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Cuttype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Costtype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS SNtype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stminus CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Vatcalc CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stdcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Stdayprocess DATE NOT NULL DEFAULT '2000-01-01';
+CREATE TABLE IF NOT EXISTS Stcodecount (Stcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Stcodecount
+  ADD COLUMN IF NOT EXISTS Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Barcodeitem VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stitem INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PriceA DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PriceB DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PriceC DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PriceD DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS PriceE DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Stcoderemain (Stcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Stcoderemain
+  ADD COLUMN IF NOT EXISTS Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stremain DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Stremaincost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Stremainsumcost DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Stcard (Stcarditem INT NOT NULL DEFAULT 0);
+ALTER TABLE Stcard
+  ADD COLUMN IF NOT EXISTS Refstcarditem INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Srcdoc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Part VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Inseries VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Outseries VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Lotlocation VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS SNstatus CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Days DATE NULL,
+  ADD COLUMN IF NOT EXISTS Times VARCHAR(20) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Instock DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Incost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Insumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Outstock DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Outcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Outsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotremain DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Stocklocation (Stcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Stocklocation
+  ADD COLUMN IF NOT EXISTS Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Stocktotal (Stcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Stocktotal
+  ADD COLUMN IF NOT EXISTS Totalquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Salehead (Docno VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Salehead
+  ADD COLUMN IF NOT EXISTS Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Artitle VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Artel VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arfax VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Promotioncode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Taxdoc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Personcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Refdeposit VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Artaxid VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arbranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arname VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Araddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Araddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Aremail VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Comments VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arpricetype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Armember CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Saletype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Taxtype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Salestatus CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Salesrc CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Days DATE NULL,
+  ADD COLUMN IF NOT EXISTS Dateline DATE NULL,
+  ADD COLUMN IF NOT EXISTS Sendday DATE NULL,
+  ADD COLUMN IF NOT EXISTS Times VARCHAR(20) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Taxrate DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totalamount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totalreducepercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totalreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totalpromotion DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totaltrade DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totaltax DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totaldeposit DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totalremain DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totalcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Recvmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Changemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totalnovat DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Saledetail (Docno VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Saledetail
+  ADD COLUMN IF NOT EXISTS Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Saleacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS SNshow VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Stitem INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Freelink INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Cuttype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Costtype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stminus CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS SNtype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Freestatus CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Vatcalc CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Price DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Amount DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS SaleSN (Docno VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE SaleSN
+  ADD COLUMN IF NOT EXISTS SN VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS SNLocation VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Stcarditem INT NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Salelotno (Docno VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Salelotno
+  ADD COLUMN IF NOT EXISTS Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Lotlocation VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotsumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Lotamount DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Salereduce (Docno VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Salereduce
+  ADD COLUMN IF NOT EXISTS Reducetype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Reducerate DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Arcode (Arcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Arcode
+  ADD COLUMN IF NOT EXISTS Artitle VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Artaxid VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arbranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Acccode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arname VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Araddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Araddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Aremail VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Armember CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arpricetype CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arcreditmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Arcreditday INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Arpicture LONGBLOB NULL;
+CREATE TABLE IF NOT EXISTS Arphone (Arcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Arphone
+  ADD COLUMN IF NOT EXISTS Arphoneno VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arphoneext VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Arphonetype CHAR(1) NOT NULL DEFAULT '';
+CREATE TABLE IF NOT EXISTS Armember (Arcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Armember
+  ADD COLUMN IF NOT EXISTS Promotioncode VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Keepscore CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Memberscore DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Memberbeginday DATE NULL,
+  ADD COLUMN IF NOT EXISTS Memberendday DATE NULL;
+CREATE TABLE IF NOT EXISTS Arcard (Arcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Arcard
+  ADD COLUMN IF NOT EXISTS Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Status CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Totalmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Totalcredit DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Personcode (Personcode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Personcode
+  ADD COLUMN IF NOT EXISTS BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Personname VARCHAR(255) NOT NULL DEFAULT '';
+CREATE TABLE IF NOT EXISTS Promotionhead (Promotioncode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Promotionhead
+  ADD COLUMN IF NOT EXISTS Promotiondes VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Protype VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Promotionexp CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Proformember CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Probeginday DATE NULL,
+  ADD COLUMN IF NOT EXISTS Proendday DATE NULL;
+CREATE TABLE IF NOT EXISTS Proreduce (Promotioncode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Proreduce
+  ADD COLUMN IF NOT EXISTS Procode INT NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Prodes VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Procalc CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Proreduceby CHAR(1) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Provalue DECIMAL(18,4) NOT NULL DEFAULT 0,
+  ADD COLUMN IF NOT EXISTS Proreduce DECIMAL(18,4) NOT NULL DEFAULT 0;
+CREATE TABLE IF NOT EXISTS Setaccount (Saletaxacc VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Setaccount
+  ADD COLUMN IF NOT EXISTS Buytaxacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Saleacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Buyacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Cashacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Purchasediscountacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Salediscountacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Salereturnacc VARCHAR(50) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Purchasereturnacc VARCHAR(50) NOT NULL DEFAULT '';
+CREATE TABLE IF NOT EXISTS Usercode (Usercode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Usercode
+  ADD COLUMN IF NOT EXISTS Username VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Passwords VARCHAR(255) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Prguser CHAR(1) NOT NULL DEFAULT 'Y',
+  ADD COLUMN IF NOT EXISTS BranchNo VARCHAR(50) NOT NULL DEFAULT '00';
+CREATE TABLE IF NOT EXISTS Roundcode (Roundcode VARCHAR(50) NOT NULL DEFAULT '');
+CREATE TABLE IF NOT EXISTS Permission (Usercode VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Permission
+  ADD COLUMN IF NOT EXISTS Formname VARCHAR(100) NOT NULL DEFAULT '',
+  ADD COLUMN IF NOT EXISTS Canopen CHAR(1) NOT NULL DEFAULT 'Y';
+-- Views the sale screen reads: an item with its units and barcodes, a sale with its lines, a
+-- promotion with its reductions.
+CREATE OR REPLACE VIEW View_stcode AS SELECT m.*, c.Stitem, c.Usecount, c.Stcut, c.PriceA, c.PriceB, c.PriceC, c.PriceD, c.PriceE, c.Barcodeitem FROM Stcodemain m JOIN Stcodecount c ON m.Stcode = c.Stcode;
+CREATE VIEW IF NOT EXISTS View_sale AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Quan, d.Stquan, d.Price, d.Sumprice, d.Cost, d.Sumcost, d.Reduceitempercent, d.Reduceitemmoney, d.Amount, d.Freestatus, d.Freelink, d.Saleacc, d.Vatcalc FROM Salehead h LEFT JOIN Saledetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_proreduce AS SELECT h.Promotioncode, h.Promotiondes, h.Promotionexp, h.Proformember, h.Probeginday, h.Proendday, h.Protype, d.Procode, d.Prodes, d.Procalc, d.Provalue, d.Proreduceby, d.Proreduce FROM Promotionhead h JOIN Proreduce d ON h.Promotioncode = d.Promotioncode;
+-- Seed for a try at the till: the branch's running numbers, the shop's POS settings, five items
+-- (one with two units) and their barcodes, and one item without stock that may not go below zero.
+INSERT INTO Docno (BranchNo, Arcoderef, Saledocref, Taxslipdocref, Tempdocref)
+  SELECT '00', 'AR', 'PS', 'TS', 'TP' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Docno WHERE BranchNo = '00');
+INSERT INTO Company (Companyname, Transday) SELECT 'Sample Shop', CURDATE() FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Company);
+UPDATE Company SET Linkaccount = '0' WHERE Linkaccount = '';
+UPDATE Company SET Settax = '1' WHERE Settax = '';
+UPDATE Company SET Taxrate = 7 WHERE Taxrate = 0;
+UPDATE Company SET Runningdoc = 'Y' WHERE Runningdoc = '';
+UPDATE Company SET Runningdigit = 5 WHERE Runningdigit = 0;
+UPDATE Company SET Pricetype = 'A' WHERE Pricetype = '';
+UPDATE Company SET Formcolor = '1' WHERE Formcolor = '';
+UPDATE Company SET Workround = 'N' WHERE Workround = '';
+UPDATE Company SET Calcstocktotal = 'N' WHERE Calcstocktotal = '';
+UPDATE Company SET POSPrintbilltype = '1' WHERE POSPrintbilltype = '';
+UPDATE Company SET POSPrintnow = 'N' WHERE POSPrintnow = '';
+UPDATE Company SET POSPrintbillpreview = 'N' WHERE POSPrintbillpreview = '';
+INSERT INTO Stcodemain (Stcode, Stbarcode, Stdes, Stgroupcode, Locationmain, Cuttype, Costtype, SNtype, Stminus, Vatcalc, Stdcost)
+  SELECT * FROM (SELECT 'A001' a, '8850001000017' b, 'Drinking water 600 ml' c, '01' d, '01' e, 'Y' f, '1' g, 'N' h, 'Y' i, 'Y' j, 5 k UNION ALL
+                 SELECT 'A002', '8850001000024', 'Instant noodles', '01', '01', 'Y', '1', 'N', 'Y', 'Y', 4 UNION ALL
+                 SELECT 'A003', '8850001000031', 'Coffee 3in1', '01', '01', 'Y', '1', 'N', 'Y', 'Y', 2 UNION ALL
+                 SELECT 'B001', '8850001000048', 'Notebook A5', '02', '01', 'Y', '1', 'N', 'Y', 'Y', 15 UNION ALL
+                 SELECT 'C001', '8850001000055', 'Battery AA (no stock, may not go below zero)', '02', '01', 'Y', '1', 'N', 'N', 'Y', 10) s
+  WHERE NOT EXISTS (SELECT 1 FROM Stcodemain WHERE Stcode = s.a);
+INSERT INTO Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, PriceC, PriceD, PriceE, Barcodeitem)
+  SELECT * FROM (SELECT 'A001' a, 1 b, 'Bottle' c, 1 d, 7 e, 7 f, 6.5 g, 6.5 h, 6 i, '8850001000017' j UNION ALL
+                 SELECT 'A001', 2, 'Pack 12', 12, 80, 78, 76, 75, 72, '8850001000116' UNION ALL
+                 SELECT 'A002', 1, 'Pack', 1, 6, 6, 5.5, 5.5, 5, '8850001000024' UNION ALL
+                 SELECT 'A003', 1, 'Sachet', 1, 3, 3, 3, 3, 3, '8850001000031' UNION ALL
+                 SELECT 'B001', 1, 'Book', 1, 25, 24, 23, 22, 20, '8850001000048' UNION ALL
+                 SELECT 'C001', 1, 'Pack', 1, 20, 20, 20, 20, 20, '8850001000055') s
+  WHERE NOT EXISTS (SELECT 1 FROM Stcodecount WHERE Stcode = s.a AND Stitem = s.b);
 -- end: obda-start
 
 -- part: payment
