@@ -274,19 +274,20 @@ Partial Public Class Frm_main
 
     Private Sub SetLanguage()
         ' A language other than TH, EN or OT leaves the report path and flag image unchanged, but
-        ' the language file is still read.
+        ' the language file is still read. The flag's path is joined with Path.Combine, since
+        ' Image.FromFile takes no backslashes under Mono.
         If myLanguage = "TH" Then
             myReportPath = Application.StartupPath & "\ReportsTH"
-            ControlBtnLang.Image = Image.FromFile(Application.StartupPath & "\Language\th.png")
+            ControlBtnLang.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Language", "th.png"))
         End If
 
         If myLanguage = "EN" Then
             myReportPath = Application.StartupPath & "\ReportsEN"
-            ControlBtnLang.Image = Image.FromFile(Application.StartupPath & "\Language\us.png")
+            ControlBtnLang.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Language", "us.png"))
         End If
         If myLanguage = "OT" Then
             myReportPath = Application.StartupPath & "\ReportsOT"
-            ControlBtnLang.Image = Image.FromFile(Application.StartupPath & "\Language\ot.png")
+            ControlBtnLang.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Language", "ot.png"))
         End If
         ReadLanguageFile()
     End Sub
