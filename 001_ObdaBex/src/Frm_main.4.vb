@@ -1,7 +1,6 @@
 Imports System
 Imports System.Drawing.Printing.PrintDocument
 Imports System.Drawing.Printing.PrinterSettings
-Imports System.String
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
