@@ -91,15 +91,15 @@ Partial Public Class Frm_main
     Private Sub SetLanguage()
         If myLanguage = "TH" Then
             myReportPath = Application.StartupPath + "\ReportsTH"
-            ControlBtnLang.Image = Bitmap.FromFile(Application.StartupPath + "\Language\th24.png")
+            ControlBtnLang.Image = Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "Language", "th24.png"))
         End If
         If myLanguage = "EN" Then
             myReportPath = Application.StartupPath + "\ReportsEN"
-            ControlBtnLang.Image = Bitmap.FromFile(Application.StartupPath + "\Language\us24.png")
+            ControlBtnLang.Image = Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "Language", "us24.png"))
         End If
         If myLanguage = "OT" Then
             myReportPath = Application.StartupPath + "\ReportsOT"
-            ControlBtnLang.Image = Bitmap.FromFile(Application.StartupPath + "\Language\ot24.png")
+            ControlBtnLang.Image = Bitmap.FromFile(IO.Path.Combine(Application.StartupPath, "Language", "ot24.png"))
         End If
 
         ReadLanguageFile()
