@@ -82,6 +82,129 @@ CREATE TABLE IF NOT EXISTS Personphone (
 -- end: codes
 
 -- part: people
+-- Customers (Frm_arcode), suppliers (Frm_apcode), users (Frm_usercode), their phones, contacts and
+-- document links; permissions and the program log (Frm_permission, Frm_programlog). Columns from the
+-- forms' INSERT/UPDATE/SELECT statements and grid field names. Birthdays are typed text boxes.
+CREATE TABLE IF NOT EXISTS Arcode (
+  Arcode VARCHAR(50) NOT NULL PRIMARY KEY,
+  Artitle VARCHAR(50) NOT NULL DEFAULT '',
+  Arname VARCHAR(255) NOT NULL DEFAULT '',
+  Arcallname VARCHAR(100) NOT NULL DEFAULT '',
+  Argroupcode VARCHAR(30) NOT NULL DEFAULT '',
+  Araddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Araddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Ardocaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Ardocaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Aremail VARCHAR(255) NOT NULL DEFAULT '',
+  Arwebsite VARCHAR(255) NOT NULL DEFAULT '',
+  Arbirthday VARCHAR(30) NOT NULL DEFAULT '',
+  Arsex CHAR(1) NOT NULL DEFAULT 'N',
+  Arlevel CHAR(1) NOT NULL DEFAULT 'A',
+  Arpricetype CHAR(1) NOT NULL DEFAULT 'A',
+  Arcreditmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Arcreditday INT NOT NULL DEFAULT 0,
+  Armember CHAR(1) NOT NULL DEFAULT 'N',
+  Arcomments VARCHAR(255) NOT NULL DEFAULT '',
+  Latitude VARCHAR(50) NOT NULL DEFAULT '',
+  Longitude VARCHAR(50) NOT NULL DEFAULT '',
+  Artaxid VARCHAR(50) NOT NULL DEFAULT '',
+  Arbranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  Acccode VARCHAR(50) NOT NULL DEFAULT '',
+  Arpicture LONGBLOB NULL
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arphone (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Arphonetype CHAR(1) NOT NULL DEFAULT '',
+  Arphoneno VARCHAR(50) NOT NULL DEFAULT '',
+  Arphoneext VARCHAR(50) NOT NULL DEFAULT '',
+  KEY (Arcode)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Arcontact (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Arcontacttitle VARCHAR(50) NOT NULL DEFAULT '',
+  Arcontactname VARCHAR(255) NOT NULL DEFAULT '',
+  Arcontactposition VARCHAR(100) NOT NULL DEFAULT '',
+  Arcontactbirthday VARCHAR(30) NOT NULL DEFAULT '',
+  Arcontacttel VARCHAR(50) NOT NULL DEFAULT '',
+  Arcontactmail VARCHAR(100) NOT NULL DEFAULT '',
+  KEY (Arcode)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Ardoclink (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Ardoclinkitem INT NOT NULL DEFAULT 0,
+  Ardoclinkday DATE NULL,
+  Ardoclinkdes VARCHAR(255) NOT NULL DEFAULT '',
+  Ardoclinkpath VARCHAR(500) NOT NULL DEFAULT '',
+  KEY (Arcode)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Armember (
+  Arcode VARCHAR(50) NOT NULL DEFAULT '',
+  Memberbeginday DATE NULL,
+  Memberendday DATE NULL,
+  Keepscore CHAR(1) NOT NULL DEFAULT 'Y',
+  Memberscore DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Scorecondition DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Promotioncode VARCHAR(50) NOT NULL DEFAULT '',
+  Promotiondes VARCHAR(255) NOT NULL DEFAULT '',
+  Membercondition1 VARCHAR(255) NOT NULL DEFAULT '',
+  Membercondition2 VARCHAR(255) NOT NULL DEFAULT '',
+  KEY (Arcode)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Apcode (
+  Apcode VARCHAR(50) NOT NULL PRIMARY KEY,
+  Aptitle VARCHAR(50) NOT NULL DEFAULT '',
+  Apname VARCHAR(255) NOT NULL DEFAULT '',
+  Apcallname VARCHAR(100) NOT NULL DEFAULT '',
+  Apgroupcode VARCHAR(30) NOT NULL DEFAULT '',
+  Apaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Apaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Apdocaddr1 VARCHAR(255) NOT NULL DEFAULT '',
+  Apdocaddr2 VARCHAR(255) NOT NULL DEFAULT '',
+  Apemail VARCHAR(255) NOT NULL DEFAULT '',
+  Apwebsite VARCHAR(255) NOT NULL DEFAULT '',
+  Apbirthday VARCHAR(30) NOT NULL DEFAULT '',
+  Apsex CHAR(1) NOT NULL DEFAULT 'N',
+  Aplevel CHAR(1) NOT NULL DEFAULT 'A',
+  Apcreditmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Apcreditday INT NOT NULL DEFAULT 0,
+  Apcomments VARCHAR(255) NOT NULL DEFAULT '',
+  Latitude VARCHAR(50) NOT NULL DEFAULT '',
+  Longitude VARCHAR(50) NOT NULL DEFAULT '',
+  Aptaxid VARCHAR(50) NOT NULL DEFAULT '',
+  Apbranchcode VARCHAR(50) NOT NULL DEFAULT '',
+  Acccode VARCHAR(50) NOT NULL DEFAULT '',
+  Appicture LONGBLOB NULL
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Apphone (
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Apphonetype CHAR(1) NOT NULL DEFAULT '',
+  Apphoneno VARCHAR(50) NOT NULL DEFAULT '',
+  Apphoneext VARCHAR(50) NOT NULL DEFAULT '',
+  KEY (Apcode)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Apcontact (
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Apcontacttitle VARCHAR(50) NOT NULL DEFAULT '',
+  Apcontactname VARCHAR(255) NOT NULL DEFAULT '',
+  Apcontactposition VARCHAR(100) NOT NULL DEFAULT '',
+  Apcontactbirthday VARCHAR(30) NOT NULL DEFAULT '',
+  Apcontacttel VARCHAR(50) NOT NULL DEFAULT '',
+  Apcontactmail VARCHAR(100) NOT NULL DEFAULT '',
+  KEY (Apcode)
+) DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS Apdoclink (
+  Apcode VARCHAR(50) NOT NULL DEFAULT '',
+  Apdoclinkitem INT NOT NULL DEFAULT 0,
+  Apdoclinkday DATE NULL,
+  Apdoclinkdes VARCHAR(255) NOT NULL DEFAULT '',
+  Apdoclinkpath VARCHAR(500) NOT NULL DEFAULT '',
+  KEY (Apcode)
+) DEFAULT CHARSET=utf8mb4;
+-- Usercode, Permission and Programlog are the start's; the running numbers of the three codes:
+CREATE TABLE IF NOT EXISTS Docno (BranchNo VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Arcoderef VARCHAR(20) NOT NULL DEFAULT 'AR', ADD COLUMN IF NOT EXISTS Arcoderun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Apcoderef VARCHAR(20) NOT NULL DEFAULT 'AP', ADD COLUMN IF NOT EXISTS Apcoderun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Usercoderef VARCHAR(20) NOT NULL DEFAULT 'U', ADD COLUMN IF NOT EXISTS Usercoderun INT NOT NULL DEFAULT 0;
 -- end: people
 
 -- part: items
