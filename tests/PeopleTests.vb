@@ -1,0 +1,301 @@
+Imports M = SolveBex.myModule
+
+' Customers (Frm_arcode), suppliers (Frm_apcode), users (Frm_usercode), permissions and the program
+' log, driven through the forms' own code against the database named by BEX_DB.
+Public Class PeopleTests
+    Implements IDisposable
+
+    Public Sub New()
+        Db.UseTestDatabase()
+        ' The state a login leaves (Frm_main's start and Frm_login's SetCompany).
+        M.myDatabasetype = 2
+        M.myStrConn = "Server=127.0.0.1;Port=3306;Database=" & Db.Name & ";Uid=bex;Pwd=bexpass;"
+        M.myUserCode = "001"
+        M.myUserName = "Admin"
+        M.myActivate = "N"
+        M.myFormSize = "ORG"
+        M.mySeekauto = "Y"
+        M.myClearText = "Y"
+        M.myRunDoc = "Y"
+        M.myLinkaccount = "0"
+        M.myFormParameterStrA = ""
+        M.myFormParameterStrB = ""
+        For Each t In {"Arcode", "Arphone", "Arcontact", "Ardoclink", "Armember", "Apcode", "Apphone", "Apcontact", "Apdoclink"}
+            Db.Exec("Delete From " & t & " Where " & If(t.StartsWith("Ar"), "Arcode", "Apcode") & " Like 'T-%'")
+        Next
+        Db.Exec("Delete From Usercode Where Usercode Like 'T-%'")
+        Db.Exec("Delete From Permission Where Usercode Like 'T-%'")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+        Next
+        M.myUserCode = "001"
+    End Sub
+
+    Private Function Open(Of T As {Form, New})() As T
+        Dim f As New T
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Ctl(f As Object, name As String) As Object
+        Return Ui.Member(f, name)
+    End Function
+
+    ' A contact and a document link, typed into the rows that the form's own buttons add.
+    Private Sub AddContactAndLink(f As Form, p As String)
+        Ui.Invoke(f, "BtnAddcontact_Click", Nothing, EventArgs.Empty)
+        Dim contact = Ctl(f, "GridViewContact")
+        contact.SetRowCellValue(0, p & "contactname", "Somchai")
+        contact.SetRowCellValue(0, p & "contacttel", "0812345678")
+        Ui.Invoke(f, "BtnAdddoclink_Click", Nothing, EventArgs.Empty)
+        Dim link = Ctl(f, "GridView" & p & "doclink")
+        link.SetRowCellValue(0, p & "doclinkdes", "contract")
+        link.SetRowCellValue(0, p & "doclinkpath", "/tmp/contract.pdf")
+    End Sub
+
+    <Fact>
+    Public Sub Customer_is_added_with_contact_and_document_link()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_arcode)()
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ctl(f, "TxtArname").Text = "Customer One"
+        AddContactAndLink(f, "Ar")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("Customer One", Db.Scalar("Select Arname From Arcode Where Arcode='T-AR1'"))
+        Assert.Equal("Somchai", Db.Scalar("Select Arcontactname From Arcontact Where Arcode='T-AR1'"))
+        Assert.Equal("/tmp/contract.pdf", Db.Scalar("Select Ardoclinkpath From Ardoclink Where Arcode='T-AR1'"))
+    End Sub
+
+    <Fact>
+    Public Sub Customer_is_found_typed_and_through_the_seek_form()
+        Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR2', 'Customer Two')")
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekarcode" Then Return False
+                      Ctl(w, "RadioButton2").Checked = True
+                      Ctl(w, "TxtSeek").Text = "T-AR2"
+                      Ui.Invoke(w, "SeekData")
+                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_arcode)()
+        Ctl(f, "TxtArcode").Text = "T-AR2"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal("Customer Two", Ctl(f, "TxtArname").Text)
+        Ui.Invoke(f, "ClearText")
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("T-AR2", Ctl(f, "TxtArcode").Text)
+        Assert.Equal("Customer Two", Ctl(f, "TxtArname").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Customer_is_edited()
+        Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR3', 'Old name')")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_arcode)()
+        Ui.Invoke(f, "ShowArcode", "T-AR3")
+        Ctl(f, "TxtArname").Text = "New name"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("New name", Db.Scalar("Select Arname From Arcode Where Arcode='T-AR3'"))
+    End Sub
+
+    <Fact>
+    Public Sub Customer_is_deleted()
+        Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR4', 'Gone')")
+        Db.Exec("Insert Into Arcontact (Arcode, Arcontactname) Values ('T-AR4', 'Somchai')")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_arcode)()
+        Ui.Invoke(f, "ShowArcode", "T-AR4")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Arcode Where Arcode='T-AR4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Arcontact Where Arcode='T-AR4'"))
+    End Sub
+
+    <Fact>
+    Public Sub Customer_is_printed()
+        Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR5', 'Printed customer')")
+        Dim shown As Form = Nothing
+        Ui.Answer(Function(w)
+                      If w.Name = "Frm_arcode" OrElse w.GetType().Name = "MessageBoxForm" Then Return False
+                      shown = w
+                      w.Close()
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_arcode)()
+        Ui.Invoke(f, "ShowArcode", "T-AR5")
+        Ui.Invoke(f, "PrintData", "P")
+        Assert.Empty(Ui.Messages)
+        Assert.NotNull(shown)
+        Assert.Contains("Printed customer", Texts(shown))
+    End Sub
+
+    ' All the text a window shows (its controls and the cells of its grids).
+    Private Shared Function Texts(w As Control) As String
+        Dim s = w.Text & vbLf
+        For Each c As Control In w.Controls
+            s &= Texts(c)
+        Next
+        Dim g = TryCast(w, DataGridView)
+        If g IsNot Nothing Then
+            For Each r As DataGridViewRow In g.Rows
+                For Each cell As DataGridViewCell In r.Cells
+                    s &= Convert.ToString(cell.Value) & vbLf
+                Next
+            Next
+        End If
+        Return s
+    End Function
+
+    <Fact>
+    Public Sub Supplier_is_added_with_contact_and_document_link()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_apcode)()
+        Ctl(f, "TxtApcode").Text = "T-AP1"
+        Ctl(f, "TxtApname").Text = "Supplier One"
+        AddContactAndLink(f, "Ap")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("Supplier One", Db.Scalar("Select Apname From Apcode Where Apcode='T-AP1'"))
+        Assert.Equal("Somchai", Db.Scalar("Select Apcontactname From Apcontact Where Apcode='T-AP1'"))
+        Assert.Equal("/tmp/contract.pdf", Db.Scalar("Select Apdoclinkpath From Apdoclink Where Apcode='T-AP1'"))
+    End Sub
+
+    <Fact>
+    Public Sub Supplier_is_found_typed_and_through_the_seek_form()
+        Db.Exec("Insert Into Apcode (Apcode, Apname) Values ('T-AP2', 'Supplier Two')")
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekapcode" Then Return False
+                      Ctl(w, "RadioButton2").Checked = True
+                      Ctl(w, "TxtSeek").Text = "T-AP2"
+                      Ui.Invoke(w, "SeekData")
+                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_apcode)()
+        Ctl(f, "TxtApcode").Text = "T-AP2"
+        Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal("Supplier Two", Ctl(f, "TxtApname").Text)
+        Ui.Invoke(f, "ClearText")
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("T-AP2", Ctl(f, "TxtApcode").Text)
+        Assert.Equal("Supplier Two", Ctl(f, "TxtApname").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Supplier_is_edited()
+        Db.Exec("Insert Into Apcode (Apcode, Apname) Values ('T-AP3', 'Old name')")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_apcode)()
+        Ui.Invoke(f, "ShowApcode", "T-AP3")
+        Ctl(f, "TxtApname").Text = "New name"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("New name", Db.Scalar("Select Apname From Apcode Where Apcode='T-AP3'"))
+    End Sub
+
+    <Fact>
+    Public Sub Supplier_is_deleted()
+        Db.Exec("Insert Into Apcode (Apcode, Apname) Values ('T-AP4', 'Gone')")
+        Db.Exec("Insert Into Apcontact (Apcode, Apcontactname) Values ('T-AP4', 'Somchai')")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_apcode)()
+        Ui.Invoke(f, "ShowApcode", "T-AP4")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Apcode Where Apcode='T-AP4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Apcontact Where Apcode='T-AP4'"))
+    End Sub
+
+    <Fact>
+    Public Sub Supplier_is_printed()
+        Db.Exec("Insert Into Apcode (Apcode, Apname) Values ('T-AP5', 'Printed supplier')")
+        Dim shown As Form = Nothing
+        Ui.Answer(Function(w)
+                      If w.Name = "Frm_apcode" OrElse w.GetType().Name = "MessageBoxForm" Then Return False
+                      shown = w
+                      w.Close()
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_apcode)()
+        Ui.Invoke(f, "ShowApcode", "T-AP5")
+        Ui.Invoke(f, "PrintData", "P")
+        Assert.Empty(Ui.Messages)
+        Assert.NotNull(shown)
+        Assert.Contains("Printed supplier", Texts(shown))
+    End Sub
+
+    <Fact>
+    Public Sub User_is_added_with_a_password_and_logs_in()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_usercode)()
+        Ctl(f, "TxtUsercode").Text = "T-U1"
+        Ctl(f, "TxtUsername").Text = "Tester"
+        Ctl(f, "TxtPasswords").Text = "pw42"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(M.ShowEncode("pw42", M.myKey), Db.Scalar("Select Passwords From Usercode Where Usercode='T-U1'"))
+        f.Close()
+
+        Dim login = Open(Of SolveBex.Frm_login)()
+        Dim users = Ctl(login, "ComboUserName")
+        users.SelectedIndex = users.FindString("T-U1 :")
+        Ctl(login, "TxtPassword").Text = "pw42"
+        Ui.Invoke(login, "Chkpass")
+        Assert.Equal("T-U1", M.myUserCode)
+        Assert.Equal("T-U1 - Tester", M.myFormParameterStrA)
+    End Sub
+
+    <Fact>
+    Public Sub Permission_set_for_a_user_refuses_the_form()
+        Db.Exec("Insert Into Usercode (Usercode, Username, Prguser, BranchNo) Values ('T-U2', 'Clerk', 'Y', '00')")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_permission)()
+        Ctl(f, "TxtUsercode").Text = "T-U2"
+        Ui.Invoke(f, "TxtUsercode_Leave", Nothing, EventArgs.Empty)
+        Dim grid = Ctl(f, "GridView")
+        Dim row As Integer = -1
+        For i = 0 To grid.RowCount - 1
+            If grid.GetRowCellValue(i, "Formname") = "Frm_arcode" Then row = i
+        Next
+        grid.SetRowCellValue(row, "Canopen", "N")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("N", Db.Scalar("Select Canopen From Permission Where Usercode='T-U2' And Formname='Frm_arcode'"))
+        Assert.Equal("Y", Db.Scalar("Select Canopen From Permission Where Usercode='T-U2' And Formname='Frm_apcode'"))
+        f.Close()
+
+        M.myUserCode = "T-U2"
+        Dim main As New SolveBex.Frm_main
+        Ctl(main, "DataStatus").Text = "C-Database Status"
+        Ui.Invoke(main, "mnuArcode_Click", Nothing, EventArgs.Empty)
+        Assert.False(M.CheckForm("Frm_arcode"))
+        Ui.Invoke(main, "mnuApcode_Click", Nothing, EventArgs.Empty)
+        Assert.True(M.CheckForm("Frm_apcode"))
+    End Sub
+
+    <Fact>
+    Public Sub Program_log_lists_the_rows_SaveLog_wrote()
+        Using conn As New MySql.Data.MySqlClient.MySqlConnection(M.myStrConn), cmd As New MySql.Data.MySqlClient.MySqlCommand()
+            conn.Open()
+            M.SaveLogMySQL("Test form", "Frm_test", "T-DOC1", "A", "people test", conn, cmd, Nothing)
+        End Using
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_programlog)()
+        Ctl(f, "TxtUsercode").Text = "001"
+        Ui.Invoke(f, "SeekData")
+        Dim grid = Ctl(f, "GridView")
+        Dim docs As New List(Of String)
+        For i = 0 To grid.RowCount - 1
+            docs.Add(grid.GetRowCellValue(i, "Docno") & "")
+        Next
+        Assert.Contains("T-DOC1", docs)
+    End Sub
+
+    <Fact>
+    Public Sub Blank_customer_code_is_refused_with_the_programs_message()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_arcode)()
+        Ctl(f, "TxtArname").Text = "No code"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal({"ไม่มีการป้อนรหัสโปรดตรวจสอบ !"}, Ui.Messages.ToArray())
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Arcode Where Arname='No code'"))
+    End Sub
+End Class
