@@ -71,18 +71,13 @@ Namespace DevComponents.DotNetBar
         Public Property QatRemoveItemText As String
     End Class
 
-    ' The items of a ribbon, bar, button or group; Changed lets the owner show them anew.
+    ' The items of a ribbon, bar, button or group.
     Public Class SubItemsCollection
         Inherits System.Collections.ObjectModel.Collection(Of BaseItem)
-        Public Event Changed As EventHandler
         Public Sub AddRange(items() As BaseItem)
             For Each i In items
                 Add(i)
             Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As BaseItem)
-            MyBase.InsertItem(index, item)
-            RaiseEvent Changed(Me, EventArgs.Empty)
         End Sub
         Default Public Overloads ReadOnly Property Item(name As String) As BaseItem
             Get
@@ -94,7 +89,7 @@ Namespace DevComponents.DotNetBar
     Partial Public Class BaseItem
         Inherits Component
         Public Event Click As EventHandler
-        Public Event VisibleChanged As EventHandler
+        Public Event VisibleChanged As EventHandler ' also when Text or Enabled change
         Private mVisible As Boolean = True
         Private mEnabled As Boolean = True
         Private mText As String = ""
@@ -138,8 +133,13 @@ Namespace DevComponents.DotNetBar
         End Sub
         ' A menu entry for this item and its sub-items.
         Friend Function MenuItem() As ToolStripMenuItem
-            Dim m As New ToolStripMenuItem(Text.Replace("&&", "&")) With {.Name = Name, .Visible = Visible, .Enabled = Enabled}
+            Dim m As New ToolStripMenuItem(Text) With {.Name = Name, .Visible = Visible, .Enabled = Enabled}
             AddHandler m.Click, Sub() If SubItems.Count = 0 Then RaiseClick()
+            AddHandler VisibleChanged, Sub()
+                                           m.Text = Text
+                                           m.Visible = Visible
+                                           m.Enabled = Enabled
+                                       End Sub
             For Each s In SubItems
                 m.DropDownItems.AddRange(s.MenuItems())
             Next
@@ -240,6 +240,11 @@ Namespace DevComponents.DotNetBar
 
     Partial Public Class PanelEx
         Inherits Panel
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public Property CanvasColor As Color
         Public Property ColorSchemeStyle As eDotNetBarStyle
         Public Property Style As New ItemStyle
@@ -269,8 +274,10 @@ Namespace DevComponents.DotNetBar
         Public Property UseCustomizeDialog As Boolean
         Public Sub New()
             Controls.Add(mStrip)
-            AddHandler Items.Changed, Sub() ShowItems()
-            AddHandler QuickToolbarItems.Changed, Sub() ShowItems()
+        End Sub
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            ShowItems()
         End Sub
         Public ReadOnly Property SelectedRibbonTabItem As RibbonTabItem
             Get
@@ -287,7 +294,10 @@ Namespace DevComponents.DotNetBar
                 If tab.Panel IsNot Nothing Then tab.Panel.Dock = DockStyle.Fill
                 Dim m As New ToolStripMenuItem(tab.Text) With {.Name = tab.Name, .Visible = tab.Visible}
                 AddHandler m.Click, Sub() SelectTab(tab)
-                AddHandler tab.VisibleChanged, Sub() m.Visible = tab.Visible
+                AddHandler tab.VisibleChanged, Sub()
+                                                   m.Text = tab.Text
+                                                   m.Visible = tab.Visible
+                                               End Sub
                 mStrip.Items.Add(m)
                 If tab.Checked Then SelectTab(tab)
             Next
@@ -316,6 +326,11 @@ Namespace DevComponents.DotNetBar
     ' The quick menu at the side: each group's items as buttons under its title.
     Partial Public Class ExplorerBar
         Inherits FlowLayoutPanel
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public ReadOnly Property Groups As New SubItemsCollection
         Public Property BackStyle As New ElementStyle
         Public Property GroupImages As ImageList
@@ -326,7 +341,10 @@ Namespace DevComponents.DotNetBar
             FlowDirection = FlowDirection.TopDown
             WrapContents = False
             AutoScroll = True
-            AddHandler Groups.Changed, Sub() ShowItems()
+        End Sub
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            ShowItems()
         End Sub
         Private Sub ShowItems()
             Controls.Clear()
