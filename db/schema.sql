@@ -2143,6 +2143,8 @@ CREATE TABLE IF NOT EXISTS Permission (Usercode VARCHAR(50) NOT NULL DEFAULT '')
 ALTER TABLE Permission
   ADD COLUMN IF NOT EXISTS Formname VARCHAR(100) NOT NULL DEFAULT '',
   ADD COLUMN IF NOT EXISTS Canopen CHAR(1) NOT NULL DEFAULT 'Y';
+-- Saledetail.Usecount holds the unit's name (Stcodecount.Usecount), which the grid stores as text.
+ALTER TABLE Saledetail MODIFY COLUMN Usecount VARCHAR(50) NOT NULL DEFAULT '';
 -- Views the sale screen reads: an item with its units and barcodes, a sale with its lines, a
 -- promotion with its reductions.
 CREATE OR REPLACE VIEW View_stcode AS SELECT m.*, c.Stitem, c.Usecount, c.Stcut, c.PriceA, c.PriceB, c.PriceC, c.PriceD, c.PriceE, c.Barcodeitem FROM Stcodemain m JOIN Stcodecount c ON m.Stcode = c.Stcode;
