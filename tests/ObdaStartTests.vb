@@ -11,27 +11,34 @@ Public Class ObdaStartTests
     Public Sub New()
         Db.UseTestDatabase()
         Start()
-        Ui.Answer()
+        Answer()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ' The till closes (its FormClosing refuses while a document number is shown).
         Ui.Invoke(Till, "ClearText")
-        ' The login dialogs it owns are disposed here (Mono fails finalizing an owned form later).
-        For Each f As Form In Till.OwnedForms
-            f.Dispose()
-        Next
         ' Frm_main's designer has no Dispose of its components (tool tip, timers).
         CType(Ui.Member(Till, "components"), IDisposable).Dispose()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Seen.Add(f)
             f.Close()
         Next
-        ' Mono keeps the tool tip windows and drop-down menus of the closed strips and grids alive;
-        ' they are disposed now, while the display is there (finalized at unload they crash).
-        Dim windows = CType(GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd").GetField("windows", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Collections.Hashtable)
-        For Each c In windows.Keys.Cast(Of IntPtr)().ToList().Select(Function(h) Control.FromHandle(h)).Where(Function(x) x IsNot Nothing AndAlso x.Parent Is Nothing)
-            c.Dispose()
+        ' Every window the test saw (the till, its login dialogs, the message boxes) is disposed
+        ' now: Mono disposes no closed dialog and fails to finalize one at unload.
+        For Each f In Seen
+            f.Dispose()
         Next
+        Seen.Clear()
+    End Sub
+
+    Private Shared ReadOnly Seen As New HashSet(Of Form)
+
+    ' Answers the windows the program opens (handler as Ui.Answer's) and keeps each one it saw.
+    Private Shared Sub Answer(Optional handler As Func(Of Form, Boolean) = Nothing)
+        Ui.Answer(Function(w)
+                      Seen.Add(w)
+                      Return handler IsNot Nothing AndAlso handler(w)
+                  End Function)
     End Sub
 
     ' The program's default instance of Frm_main (My.Forms.Frm_main), as its other forms reach it.
@@ -53,7 +60,7 @@ Public Class ObdaStartTests
     Private Shared Sub Start()
         Dim f = Till
         Dim busy = False
-        Ui.Answer(Function(w)
+        Answer(Function(w)
                       If w.Name <> "Frm_login" Then Return False
                       If busy OrElse MessageBoxOpen() Then Return True
                       busy = True
@@ -114,7 +121,7 @@ Public Class ObdaStartTests
         Dim before = CLng(Db.Scalar("Select Count(*) From Programlog Where Formname='Frm_login' And Usercode='001'"))
         Dim tries = 0, busy = False
         Dim login As New ObdaBex.Frm_login
-        Ui.Answer(Function(w)
+        Answer(Function(w)
                       If w IsNot login Then Return False
                       If busy OrElse MessageBoxOpen() Then Return True
                       busy = True
