@@ -6,16 +6,19 @@ Public Module Ui
     Public ReadOnly Messages As New List(Of String)
     Private mHandler As Func(Of Form, Boolean)
     Private mTimer As Timer
+    Private ReadOnly mBusy As New HashSet(Of Form)
 
-    ' Starts answering: each modal window is first handed to handler (which returns True when it
-    ' dealt with it); a message box left over is answered Yes where it asks, else OK.
+    ' Starts answering: each other modal window is handed to handler, once when it returns True
+    ' (it dealt with the window), again on the next tick when it returns False; a message box is
+    ' first handed to handler too, and when left over answered Yes where it asks, else OK.
     Public Sub Answer(Optional handler As Func(Of Form, Boolean) = Nothing)
         Messages.Clear()
+        mBusy.Clear()
         mHandler = handler
-        If mTimer Is Nothing Then
-            mTimer = New Timer With {.Interval = 50}
-            AddHandler mTimer.Tick, AddressOf Tick
-        End If
+        ' A new timer each time: it ticks on the thread of the test that asks (xunit moves between threads).
+        If mTimer IsNot Nothing Then mTimer.Dispose()
+        mTimer = New Timer With {.Interval = 50}
+        AddHandler mTimer.Tick, AddressOf Tick
         mTimer.Start()
     End Sub
 
@@ -34,8 +37,13 @@ Public Module Ui
                 If mHandler IsNot Nothing AndAlso mHandler(f) Then Continue For
                 Dim buttons = CType(Field(f, "msgbox_buttons"), MessageBoxButtons)
                 f.DialogResult = If(buttons = MessageBoxButtons.YesNo OrElse buttons = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK)
-            ElseIf mHandler IsNot Nothing Then
-                mHandler(f)
+            ElseIf mHandler IsNot Nothing AndAlso Not mBusy.Contains(f) Then
+                ' Run outside the timer's tick, so that the windows the handler opens get answered too.
+                mBusy.Add(f)
+                Dim handler = mHandler
+                f.BeginInvoke(New Action(Sub()
+                                             If Not handler(f) Then mBusy.Remove(f)
+                                         End Sub))
             End If
         Next
     End Sub
@@ -48,6 +56,24 @@ Public Module Ui
             t = t.BaseType
         Loop
         Return Nothing
+    End Function
+
+    ' The program's own instance of a form (My.Forms), which its other forms reach by name.
+    Public Function DefaultInstance(formType As Type) As Form
+        Dim project = formType.Assembly.GetType(formType.Namespace & ".My.MyProject")
+        Dim forms = project.GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty(formType.Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(forms), Form)
+    End Function
+
+    ' Lets the program's timers and windows run until condition holds (or the time is up).
+    Public Function WaitFor(condition As Func(Of Boolean), Optional milliseconds As Integer = 20000) As Boolean
+        Dim until = DateTime.Now.AddMilliseconds(milliseconds)
+        Do Until condition()
+            If DateTime.Now > until Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return True
     End Function
 
     ' Calls a (private) method of a form, as its own button or key would.
