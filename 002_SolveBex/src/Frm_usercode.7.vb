@@ -23,7 +23,7 @@ Partial Public Class Frm_usercode
     Private Sub EdititemFHD()
         If myFormSize = "ORG" Then Exit Sub
         ' veirfication d'existence F = veirfy fa vaovao d tsisy
-        For X = 0 To GridViewSeekUsercode.RowCount - 1
+        For X As Integer = 0 To GridViewSeekUsercode.RowCount - 1
             ' There is no Exit For, so every row with this code is updated when duplicates exist.
             If GridViewSeekUsercode.GetRowCellValue(X, GridViewSeekUsercode.Columns("Usercode")) = TxtUsercode.Text Then
                 GridViewSeekUsercode.SetRowCellValue(X, GridViewSeekUsercode.Columns("Usertitle"), TxtUsertitle.Text)
@@ -44,7 +44,7 @@ Partial Public Class Frm_usercode
     Private Sub DeleteitemFHD()
         If myFormSize = "ORG" Then Exit Sub
         ' veirfication d'existence F = veirfy fa vaovao d tsisy
-        For X = 0 To GridViewSeekUsercode.RowCount - 1
+        For X As Integer = 0 To GridViewSeekUsercode.RowCount - 1
             If GridViewSeekUsercode.GetRowCellValue(X, GridViewSeekUsercode.Columns("Usercode")) = TxtUsercode.Text Then
                 GridViewSeekUsercode.DeleteRow(X)
                 ' The upper bound of the For was fixed before the loop started, so deleting shifts
