@@ -30,6 +30,11 @@ HEAD = """<?xml version="1.0" encoding="utf-8"?>
 """
 BLOB = '  <data name="{0}" type="System.Drawing.{1}, System.Drawing" mimetype="application/x-microsoft.net.object.bytearray.base64"><value>{2}</value></data>\n'
 ART = {"Image": base64.b64encode(png()).decode(), "Icon": base64.b64encode(ico()).decode()}
+# An ImageListStreamer of 8 blank 16x16 images (no designer names an index above 5), serialized by
+# Mono's BinaryFormatter: ImageList.Images.SetKeyName(i, ...) needs the images to be there.
+STREAM = ("AAEAAAD/////AQAAAAAAAAAMAgAAAFdTeXN0ZW0uV2luZG93cy5Gb3JtcywgVmVyc2lvbj00LjAuMC4wLCBDdWx0dXJlPW5ldXRyYWwsIFB1YmxpY0tleVRva2VuPWI3N2E1YzU2MTkzNGUwODkFAQAAACZTeXN0ZW0uV2luZG93cy5Gb3Jtcy5JbWFnZUxpc3RTdHJlYW1lcgEAAAAERGF0YQcCAgAAAAkDAAAADwMAAADGAAAAAk1TRnQBSQFMAgEBCAEAAQgBAAEEAQABEAEAARABAAT/ASEBAAj/AUIBTQE2ASAGAAE2AwABKAMAAUADAAEgAwABAQEAASAJAAHEAQ4CAAHEAQ7/AP8A/wD/AP8A/wD/AP8A/wD/AP8A/wD/AP8A/wD/AP8A/wD/AP8A/wD/AP8A/wD/AP8A/wD/AP8A/wD/AP8AKgABQgFNAT4BAQYAAT4DAAEoAwABQAMAASADAAEBAQABAQkAAcQBDgIAAcQBDg0A//8G/ws=")
+STREAMBLOB = '  <data name="{0}" mimetype="application/x-microsoft.net.object.binary.base64"><value>{1}</value></data>\n'
+
 
 CLASS = re.compile(r"^\s*(?:Partial\s+|Public\s+|Friend\s+)*Class\s+(\w+)", re.M | re.I)
 
@@ -47,6 +52,10 @@ for designer in sys.argv[1:]:
         if key not in seen:
             seen.add(key)
             out += BLOB.format(key, "Bitmap" if kind == "Image" else "Icon", ART[kind])
+    for key in re.findall(r'resources\.GetObject\("([^"]+)"\)\s*,\s*System\.Windows\.Forms\.ImageListStreamer\)', text):
+        if key not in seen:
+            seen.add(key)
+            out += STREAMBLOB.format(key, STREAM)
     for key in re.findall(r'resources\.GetString\("([^"]+)"\)', text):
         if key not in seen:
             seen.add(key)
