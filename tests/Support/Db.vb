@@ -24,7 +24,7 @@ Public Module Db
 
     Public ReadOnly Property ConnectionString As String
         Get
-            Return "Server=127.0.0.1;Port=3306;Database=" & Name & ";Uid=root;Pwd=;SslMode=None;AllowPublicKeyRetrieval=true;CharSet=utf8"
+            Return "Server=127.0.0.1;Port=3306;Database=" & Name & ";Uid=bex;Pwd=bexpass;SslMode=None;AllowPublicKeyRetrieval=true;CharSet=utf8"
         End Get
     End Property
 
