@@ -90,7 +90,7 @@ Public Class Frm_webcam
             SecondV = Now.Second
             If Len(Trim(SecondV)) = 1 Then SecondV = "0" & SecondV
 
-            ImgFilenm = Application.StartupPath & "\Picture\" & "IMG" & YearV & MonthV & DayV & HourV & MinuteV & SecondV & ".jpg"
+            ImgFilenm = IO.Path.Combine(Application.StartupPath, "Picture", "IMG" & YearV & MonthV & DayV & HourV & MinuteV & SecondV & ".jpg")
             VideoGrabber.CaptureFrameTo(VidGrab.TFrameCaptureDest.fc_JpegFile, ImgFilenm)
             ' If no file was written, FromFile throws and the catch clears the path.
             Picture.Image = Image.FromFile(ImgFilenm)
