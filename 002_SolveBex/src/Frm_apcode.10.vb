@@ -159,7 +159,7 @@ Partial Public Class Frm_apcode
     Private Sub OpenImageNationIDFile()
         ' The photo file name is built from the tax ID, so the reader is expected to save it as
         ' Img<taxid>.jpg next to the program.
-        mPathfile = Application.StartupPath & "\Img" & Trim(TxtAptaxid.Text) & ".jpg"
+        mPathfile = IO.Path.Combine(Application.StartupPath, "Img" & Trim(TxtAptaxid.Text) & ".jpg")
         If mPathfile.Length > 0 Then
             Dim ImgData As Byte()
             ImgData = File.ReadAllBytes(mPathfile)
@@ -285,7 +285,7 @@ Partial Public Class Frm_apcode
 
             Picture.Image = Nothing
             '-----
-            Dim mPathfileFrom As String = Application.StartupPath & "\Prisarix Smart Card Reader.exe"
+            Dim mPathfileFrom As String = IO.Path.Combine(Application.StartupPath, "Prisarix Smart Card Reader.exe")
             '-----
             Call Process.Start(mPathfileFrom)
             TimerSmartcard.Interval = mySmartcardTime

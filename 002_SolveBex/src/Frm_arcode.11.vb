@@ -88,7 +88,7 @@ Partial Public Class Frm_arcode
                 End If
             End If
             Picture.Image = Nothing
-            Dim myFileExecute As String = Application.StartupPath + "\Prisarix Smart Card Reader.exe"
+            Dim myFileExecute As String = IO.Path.Combine(Application.StartupPath, "Prisarix Smart Card Reader.exe")
             Dim MyProcess As Process
             MyProcess = Process.Start(myFileExecute)
             ' The timer gives the external reader mySmartcardTime milliseconds to write id.txt
@@ -149,7 +149,7 @@ Partial Public Class Frm_arcode
     End Sub
     Private Sub OpenImageNationIDFile()
         ' The card photo is expected as Img plus the tax ID plus .jpg in the startup folder.
-        mPathfile = Application.StartupPath + "\Img" + Trim(TxtArtaxid.Text) + ".jpg"
+        mPathfile = IO.Path.Combine(Application.StartupPath, "Img" + Trim(TxtArtaxid.Text) + ".jpg")
         Dim mfilesize As Byte()
         Dim mMessageFileMb As String
         If mPathfile.Length > 0 Then
