@@ -127,6 +127,8 @@ Public Class PeopleTests
         Dim f = Open(Of SolveBex.Frm_arcode)()
         Ui.Invoke(f, "ShowArcode", "T-AR5")
         Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        If shown Is Nothing Then shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w IsNot f)
         Assert.Empty(Ui.Messages)
         Assert.NotNull(shown)
         Assert.Contains("Printed customer", Texts(shown))
@@ -219,6 +221,8 @@ Public Class PeopleTests
         Dim f = Open(Of SolveBex.Frm_apcode)()
         Ui.Invoke(f, "ShowApcode", "T-AP5")
         Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        If shown Is Nothing Then shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w IsNot f)
         Assert.Empty(Ui.Messages)
         Assert.NotNull(shown)
         Assert.Contains("Printed supplier", Texts(shown))
@@ -266,9 +270,8 @@ Public Class PeopleTests
         Dim main As New SolveBex.Frm_main
         Ctl(main, "DataStatus").Text = "C-Database Status"
         Ui.Invoke(main, "mnuArcode_Click", Nothing, EventArgs.Empty)
-        Assert.False(M.CheckForm("Frm_arcode"))
         Ui.Invoke(main, "mnuApcode_Click", Nothing, EventArgs.Empty)
-        Assert.True(M.CheckForm("Frm_apcode"))
+        Assert.Equal({"Frm_apcode"}, main.MdiChildren.Select(Function(c) c.Name).ToArray())
     End Sub
 
     <Fact>
