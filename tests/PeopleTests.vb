@@ -293,6 +293,17 @@ Public Class PeopleTests
     End Sub
 
     <Fact>
+    Public Sub Menu_entries_open_the_people_forms()
+        Ui.Answer()
+        Dim main As New SolveBex.Frm_main
+        Ctl(main, "DataStatus").Text = "C-Database Status"
+        For Each handler In {"BtnQ2_Click", "mnuApcode_Click", "ToolsBtnUsercode_Click", "ToolsBtnPermit_Click", "ToolsBtnProgramlog_Click"}
+            Ui.Invoke(main, handler, Nothing, EventArgs.Empty)
+        Next
+        Assert.Equal({"Frm_arcode", "Frm_apcode", "Frm_usercode", "Frm_permission", "Frm_programlog"}, main.MdiChildren.Select(Function(c) c.Name).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub Blank_customer_code_is_refused_with_the_programs_message()
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_arcode)()
