@@ -25,6 +25,7 @@ Public Class PeopleTests
         Next
         Db.Exec("Delete From Usercode Where Usercode Like 'T-%'")
         Db.Exec("Delete From Permission Where Usercode Like 'T-%'")
+        Db.Exec("Delete From Personcode Where Personcode Like 'T-%'")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
