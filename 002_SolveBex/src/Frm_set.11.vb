@@ -85,7 +85,7 @@ Partial Public Class Frm_set
                 End If
             ElseIf GridView.GetRowCellValue(srowitem, GridView.Columns("SNtype")) = "F" Then
                 If myDsStLot.Tables("Setlotno").Rows.Count > 0 Then
-                    For X = 0 To myDsStLot.Tables("Setlotno").Rows.Count - 1
+                    For X As Integer = 0 To myDsStLot.Tables("Setlotno").Rows.Count - 1
                         If myDsStLot.Tables("Setlotno").Rows(X).Item("Item") = mCurrenitem Then
                             myDsStLot.Tables("Setlotno").Rows(X).Item("Item") = srowitem + 1
                         End If

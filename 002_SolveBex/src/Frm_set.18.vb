@@ -185,7 +185,8 @@ Partial Public Class Frm_set
     End Sub
 
     Private Sub ShowSNWindows()
-        Dim Frm As Frm_sntempopen
+        ' The set's serials live in myDataset "mySN" (saved to SetSN): its picker is Frm_sntempset, not the opening-stock one.
+        Dim Frm As Frm_sntempset
         If GridView.GetFocusedRowCellValue("SNtype") = "N" Then
             Exit Sub
         End If
@@ -195,7 +196,7 @@ Partial Public Class Frm_set
             Exit Sub
         End If
         If GridView.GetFocusedRowCellValue("SNtype") = "Y" Then
-            Frm = New Frm_sntempopen
+            Frm = New Frm_sntempset
             If myFormSize = "ORG" Then
                 Frm.Location = New System.Drawing.Point(myScreenX, myScreenY)
             End If

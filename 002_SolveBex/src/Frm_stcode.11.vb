@@ -257,7 +257,7 @@ Partial Public Class Frm_stcode
 
             'First, we start ++++++++++++++++++++
 
-            mStartForCount = DateAdd(DateInterval.Day, 1, Me.LbStdayprocessdata.Text)
+            mStartForCount = DateAdd(DateInterval.Day, 1, CDate(Me.LbStdayprocessdata.Text))
 
             ' The opening balance sums every movement before the first shown day, so it ends the
             ' day before TxtBeginday. With the processed day D and a begin day of D+10, the sum
