@@ -379,12 +379,7 @@ CREATE TABLE IF NOT EXISTS Stcodecount (
 
 -- One row per item unit: the item's columns with the unit, stock-cut ratio, prices and barcode.
 CREATE OR REPLACE VIEW View_stcode AS
-SELECT Stcodemain.Stcode, Stcodemain.Stbarcode, Stcodemain.Stdes, Stcodemain.Stgroupcode,
-  Stcodemain.Minquan, Stcodemain.Maxquan, Stcodemain.Cuttype, Stcodemain.Costtype, Stcodemain.Stdcost,
-  Stcodemain.Stcount, Stcodemain.Locationmain, Stcodemain.Expdate, Stcodemain.Brandcode,
-  Stcodemain.Colorcode, Stcodemain.Classcode, Stcodemain.Stmodel, Stcodemain.Stsize, Stcodemain.SNtype,
-  Stcodemain.Stminus, Stcodemain.Stcomments, Stcodemain.Stdayprocess, Stcodemain.Saleacc,
-  Stcodemain.Buyacc, Stcodemain.Vatcalc,
+SELECT Stcodemain.*,
   Stcodecount.Stitem, Stcodecount.Usecount, Stcodecount.Stcut, Stcodecount.PriceA, Stcodecount.PriceB,
   Stcodecount.PriceC, Stcodecount.PriceD, Stcodecount.PriceE, Stcodecount.Barcodeitem
 FROM Stcodemain INNER JOIN Stcodecount ON Stcodemain.Stcode = Stcodecount.Stcode;

@@ -57,7 +57,7 @@ Public Class ItemsTests
 
     ' An item with two units (piece and box of 12), each with its prices and barcode.
     Private Sub AddItem(code As String, des As String)
-        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Stcount, Stdcost, Locationmain, Costtype, Cuttype, SNtype, Stminus) Values (@p0, @p1, 'T-G1', 'PCS', 5, 'T-L1', '1', '1', 'N', 'Y')", code, des)
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Stcount, Stdcost, Locationmain, Costtype, Cuttype, SNtype, Stminus, Stdayprocess) Values (@p0, @p1, 'T-G1', 'PCS', 5, 'T-L1', '1', '1', 'N', 'Y', '2026-01-01')", code, des)
         Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, Barcodeitem) Values (@p0, 1, 'PCS', 1, 10, 9, @p1)", code, code & "-1")
         Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, Barcodeitem) Values (@p0, 2, 'BOX', 12, 110, 100, @p1)", code & "", code & "-12")
     End Sub
@@ -86,5 +86,72 @@ Public Class ItemsTests
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Stcodecount Where Stcode='T-ST1'"))
         Assert.Equal(110D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-ST1' And Usecount='BOX'")))
         Assert.Equal("8850000000012", Db.Scalar("Select Barcodeitem From Stcodecount Where Stcode='T-ST1' And Stitem=2"))
+    End Sub
+
+    <Fact>
+    Public Sub Item_is_found_typed_by_barcode_and_through_the_seek_form()
+        AddItem("T-ST2", "Test item two")
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekstcode" Then Return False
+                      Ctl(w, "RadioButton2").Checked = True
+                      Ctl(w, "TxtSeek").Text = "T-ST2"
+                      Ui.Invoke(w, "SeekData")
+                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_stcode)()
+        Ctl(f, "TxtStcode").Text = "T-ST2"
+        Ui.Invoke(f, "TxtStcode_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal("Test item two", Ctl(f, "TxtStdes").Text)
+        Ui.Invoke(f, "ClearText")
+        Ctl(f, "TxtStcode").Text = "T-ST2-12"
+        Ui.Invoke(f, "TxtStcode_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal("T-ST2", Ctl(f, "TxtStcode").Text)
+        Assert.Equal("Test item two", Ctl(f, "TxtStdes").Text)
+        Ui.Invoke(f, "ClearText")
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("T-ST2", Ctl(f, "TxtStcode").Text)
+        Assert.Equal("Test item two", Ctl(f, "TxtStdes").Text)
+        Assert.Equal("BOX", Ctl(f, "GridView").GetRowCellValue(1, "Usecount"))
+    End Sub
+
+    <Fact>
+    Public Sub Item_is_edited()
+        AddItem("T-ST3", "Old name")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_stcode)()
+        Ctl(f, "TxtStcode").Text = "T-ST3"
+        ' The code box loses the focus as the user moves on, which loads the item.
+        Ctl(f, "TxtStdes").Focus()
+        Application.DoEvents()
+        Ctl(f, "TxtStdes").Text = "New name"
+        Ctl(f, "GridView").SetRowCellValue(1, "PriceA", 120)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("New name", Db.Scalar("Select Stdes From Stcodemain Where Stcode='T-ST3'"))
+        Assert.Equal(120D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-ST3' And Stitem=2")))
+    End Sub
+
+    <Fact>
+    Public Sub Item_is_deleted()
+        AddItem("T-ST4", "Gone")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_stcode)()
+        Ctl(f, "TxtStcode").Text = "T-ST4"
+        Ui.Invoke(f, "TxtStcode_Leave", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcodemain Where Stcode='T-ST4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcodecount Where Stcode='T-ST4'"))
+    End Sub
+
+    <Fact>
+    Public Sub Blank_item_code_is_refused_with_the_programs_message()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_stcode)()
+        Ctl(f, "TxtStdes").Text = "No code"
+        Ctl(f, "TxtStcount").Text = "PCS"
+        Ctl(f, "GridView").SetRowCellValue(0, "Usecount", "PCS")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("ไม่มีการป้อนข้อมูลสินค้าโปรดตรวจสอบ !", Ui.LastMessage)
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcodemain Where Stdes='No code'"))
     End Sub
 End Class
