@@ -154,4 +154,43 @@ Public Class ItemsTests
         Assert.Equal("ไม่มีการป้อนข้อมูลสินค้าโปรดตรวจสอบ !", Ui.LastMessage)
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcodemain Where Stdes='No code'"))
     End Sub
+
+    <Fact>
+    Public Sub Sale_prices_are_raised_for_a_range_of_items()
+        AddItem("T-SP1", "Priced one")
+        AddItem("T-SP2", "Priced two")
+        AddItem("T-SP3", "Outside the range")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_adjustprice)()
+        Ctl(f, "TxtStcodebegin").Text = "T-SP1"
+        Ctl(f, "TxtStcodeend").Text = "T-SP2"
+        Ctl(f, "ComboPricetype").SelectedIndex = 0
+        Ctl(f, "ComboAdjprice").SelectedIndex = 0
+        Ctl(f, "TxtAdjpercent").Value = 10D
+        Ui.Invoke(f, "BtnCalc_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "EditData")
+        Assert.Equal(11D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-SP1' And Stitem=1")))
+        Assert.Equal(121D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-SP2' And Stitem=2")))
+        Assert.Equal(10D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-SP3' And Stitem=1")))
+    End Sub
+
+    <Fact>
+    Public Sub Standard_cost_is_raised_for_a_range_of_items()
+        AddItem("T-SC1", "Costed one")
+        AddItem("T-SC2", "Costed two")
+        AddItem("T-SC3", "Outside the range")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_adjuststdcost)()
+        Ctl(f, "TxtStcodebegin").Text = "T-SC1"
+        Ctl(f, "TxtStcodeend").Text = "T-SC2"
+        Ui.Invoke(f, "TxtStcodeend_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal(2, Ctl(f, "GridView").RowCount)
+        Ctl(f, "ComboAdjprice").SelectedIndex = 0
+        Ctl(f, "TxtAdjmoney").Value = 2D
+        Ui.Invoke(f, "BtnCalc_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "EditData")
+        Assert.Equal(7D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='T-SC1'")))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='T-SC2'")))
+        Assert.Equal(5D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='T-SC3'")))
+    End Sub
 End Class
