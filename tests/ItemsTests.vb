@@ -62,6 +62,17 @@ Public Class ItemsTests
         Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, Barcodeitem) Values (@p0, 2, 'BOX', 12, 110, 100, @p1)", code & "", code & "-12")
     End Sub
 
+    ' A promotion of the given type (F3 free goods on one item, R3 discount on one item) with its line.
+    Private Sub AddPromotion(code As String, des As String, type As String)
+        Db.Exec("Insert Into Promotionhead (Promotioncode, Promotiondes, Promotionexp, Proformember, Probeginday, Proendday, Protype, BranchNo) Values (@p0, @p1, 'Y', 'N', '2026-01-01', '2026-12-31', @p2, '00')", code, des, type)
+        If type.StartsWith("F") Then
+            Db.Exec("Insert Into Profreehead (Promotioncode, Procode, Prodes, Procalc, Provalue, Profreeby) Values (@p0, 'T-X1', 'Bought', '1', 10, '1')", code)
+            Db.Exec("Insert Into Profreedetail (Promotioncode, Item, Stcode, Stdes, Stitem, Usecount, Stcut, Quan, Stquan) Values (@p0, 1, 'T-X2', 'Free', 1, 'PCS', 1, 1, 1)", code)
+        Else
+            Db.Exec("Insert Into Proreduce (Promotioncode, Procode, Prodes, Procalc, Provalue, Proreduceby, Proreduce) Values (@p0, 'T-X1', 'Bought', '1', 100, '1', 5)", code)
+        End If
+    End Sub
+
     <Fact>
     Public Sub Item_is_added_with_units_prices_and_barcodes()
         Ui.Answer()
@@ -192,5 +203,137 @@ Public Class ItemsTests
         Assert.Equal(7D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='T-SC1'")))
         Assert.Equal(7D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='T-SC2'")))
         Assert.Equal(5D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='T-SC3'")))
+    End Sub
+
+    <Fact>
+    Public Sub Free_goods_promotion_is_added()
+        AddItem("T-FR1", "Bought item")
+        AddItem("T-FR2", "Free item")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_promotionfree)()
+        Ctl(f, "TxtPromotioncode").Text = "T-PF1"
+        Ctl(f, "TxtPromotiondes").Text = "Buy ten get one"
+        Ctl(f, "ComboProtype").SelectedIndex = 2
+        Dim cond = Ctl(f, "GridView")
+        cond.SetRowCellValue(0, "Procode", "T-FR1")
+        cond.SetRowCellValue(0, "Provalue", 10)
+        ' The form starts both grids with blank lines; the first ones are filled in.
+        Dim free = Ctl(f, "GridViewStcode")
+        free.FocusedRowHandle = 0
+        free.SetRowCellValue(0, "Stcode", "T-FR2")
+        free.SetRowCellValue(0, "Quan", 1)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("Buy ten get one", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='T-PF1'"))
+        Assert.Equal("F3", Db.Scalar("Select Protype From Promotionhead Where Promotioncode='T-PF1'"))
+        Assert.Equal("T-FR1", Db.Scalar("Select Procode From Profreehead Where Promotioncode='T-PF1'"))
+        Assert.Equal("Free item", Db.Scalar("Select Stdes From Profreedetail Where Promotioncode='T-PF1' And Stcode='T-FR2'"))
+    End Sub
+
+    <Fact>
+    Public Sub Free_goods_promotion_is_found_typed_and_through_the_seek_form()
+        AddPromotion("T-PF2", "Free goods two", "F3")
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekpromotionfree" Then Return False
+                      Ctl(w, "TxtSeek").Text = "T-PF2"
+                      Ui.Invoke(w, "SeekData")
+                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_promotionfree)()
+        Ctl(f, "TxtPromotioncode").Text = "T-PF2"
+        Ui.Invoke(f, "TxtPromotioncode_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal("Free goods two", Ctl(f, "TxtPromotiondes").Text)
+        Ui.Invoke(f, "ClearText")
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("T-PF2", Ctl(f, "TxtPromotioncode").Text)
+        Assert.Equal("Free goods two", Ctl(f, "TxtPromotiondes").Text)
+        Assert.Equal("T-X2", Ctl(f, "GridViewStcode").GetRowCellValue(0, "Stcode"))
+    End Sub
+
+    <Fact>
+    Public Sub Free_goods_promotion_is_edited()
+        AddPromotion("T-PF3", "Old promotion", "F3")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_promotionfree)()
+        Ui.Invoke(f, "ShowPromotioncode", "T-PF3")
+        Ctl(f, "TxtPromotiondes").Text = "New promotion"
+        Ctl(f, "GridViewStcode").SetRowCellValue(0, "Quan", 2)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("New promotion", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='T-PF3'"))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Quan From Profreedetail Where Promotioncode='T-PF3'")))
+    End Sub
+
+    <Fact>
+    Public Sub Free_goods_promotion_is_deleted()
+        AddPromotion("T-PF4", "Gone", "F3")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_promotionfree)()
+        Ui.Invoke(f, "ShowPromotioncode", "T-PF4")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Promotionhead Where Promotioncode='T-PF4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Profreedetail Where Promotioncode='T-PF4'"))
+    End Sub
+
+    <Fact>
+    Public Sub Discount_promotion_is_added()
+        AddItem("T-RD1", "Discounted item")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_promotionreduce)()
+        Ctl(f, "TxtPromotioncode").Text = "T-PR1"
+        Ctl(f, "TxtPromotiondes").Text = "Five off"
+        Ctl(f, "ComboProtype").SelectedIndex = 2
+        Dim grid = Ctl(f, "GridView")
+        grid.FocusedRowHandle = 0
+        grid.SetRowCellValue(0, "Procode", "T-RD1")
+        grid.SetRowCellValue(0, "Provalue", 100)
+        grid.SetRowCellValue(0, "Proreduce", 5)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("Five off", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='T-PR1'"))
+        Assert.Equal("R3", Db.Scalar("Select Protype From Promotionhead Where Promotioncode='T-PR1'"))
+        Assert.Equal(5D, CDec(Db.Scalar("Select Proreduce From Proreduce Where Promotioncode='T-PR1' And Procode='T-RD1'")))
+    End Sub
+
+    <Fact>
+    Public Sub Discount_promotion_is_found_typed_and_through_the_seek_form()
+        AddPromotion("T-PR2", "Discount two", "R3")
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekpromotionreduce" Then Return False
+                      Ctl(w, "TxtSeek").Text = "Discount two"
+                      Ui.Invoke(w, "SeekData")
+                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_promotionreduce)()
+        Ctl(f, "TxtPromotioncode").Text = "T-PR2"
+        Ui.Invoke(f, "TxtPromotioncode_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal("Discount two", Ctl(f, "TxtPromotiondes").Text)
+        Ui.Invoke(f, "ClearText")
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("T-PR2", Ctl(f, "TxtPromotioncode").Text)
+        Assert.Equal("T-X1", Ctl(f, "GridView").GetRowCellValue(0, "Procode"))
+    End Sub
+
+    <Fact>
+    Public Sub Discount_promotion_is_edited()
+        AddPromotion("T-PR3", "Old discount", "R3")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_promotionreduce)()
+        Ui.Invoke(f, "ShowPromotioncode", "T-PR3")
+        Ctl(f, "TxtPromotiondes").Text = "New discount"
+        Ctl(f, "GridView").SetRowCellValue(0, "Proreduce", 7)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("New discount", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='T-PR3'"))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Proreduce From Proreduce Where Promotioncode='T-PR3'")))
+    End Sub
+
+    <Fact>
+    Public Sub Discount_promotion_is_deleted()
+        AddPromotion("T-PR4", "Gone", "R3")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_promotionreduce)()
+        Ui.Invoke(f, "ShowPromotioncode", "T-PR4")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Promotionhead Where Promotioncode='T-PR4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Proreduce Where Promotioncode='T-PR4'"))
     End Sub
 End Class

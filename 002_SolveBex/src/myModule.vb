@@ -434,18 +434,19 @@ Partial Public Module myModule
 
     ' Grid checks ---------------------------------------------------------------------------------
 
-    ' True when mValue is already in column mCol of the grid.
+    ' True when mValue is already in column mCol of another row of the grid (the callers check the
+    ' focused row after filling it).
     Public Function CheckDup(ByVal mValue As Object, ByVal mCol As String, ByVal mView As Object) As Boolean
         For mI As Integer = 0 To mView.RowCount - 1
-            If (mView.GetRowCellValue(mI, mCol) & "") = (mValue & "") Then Return True
+            If mI <> mView.FocusedRowHandle AndAlso (mView.GetRowCellValue(mI, mCol) & "") = (mValue & "") Then Return True
         Next
         Return False
     End Function
 
-    ' True when a row holds both values (mValue1 in mCol1 and mValue2 in mCol2).
+    ' True when another row than the focused one holds both values (mValue1 in mCol1 and mValue2 in mCol2).
     Public Function CheckDup2Value(ByVal mValue1 As Object, ByVal mValue2 As Object, ByVal mCol1 As String, ByVal mCol2 As String, ByVal mView As Object) As Boolean
         For mI As Integer = 0 To mView.RowCount - 1
-            If (mView.GetRowCellValue(mI, mCol1) & "") = (mValue1 & "") And (mView.GetRowCellValue(mI, mCol2) & "") = (mValue2 & "") Then Return True
+            If mI <> mView.FocusedRowHandle AndAlso (mView.GetRowCellValue(mI, mCol1) & "") = (mValue1 & "") And (mView.GetRowCellValue(mI, mCol2) & "") = (mValue2 & "") Then Return True
         Next
         Return False
     End Function
