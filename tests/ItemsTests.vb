@@ -26,6 +26,7 @@ Public Class ItemsTests
         For Each t In {"Stcodemain", "Stcodecount", "Stcard", "Stcoderemain", "Stocklocation", "Stocktotal", "Stdoclink"}
             Db.Exec("Delete From " & t & " Where Stcode Like 'T-%'")
         Next
+        Db.Exec("Delete From Stcard Where Refdoc Like 'T-%'")
         For Each t In {"Promotionhead", "Profreehead", "Profreedetail", "Proreduce"}
             Db.Exec("Delete From " & t & " Where Promotioncode Like 'T-%'")
         Next
@@ -57,7 +58,7 @@ Public Class ItemsTests
 
     ' An item with two units (piece and box of 12), each with its prices and barcode.
     Private Sub AddItem(code As String, des As String)
-        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Stcount, Stdcost, Locationmain, Costtype, Cuttype, SNtype, Stminus, Stdayprocess) Values (@p0, @p1, 'T-G1', 'PCS', 5, 'T-L1', '1', '1', 'N', 'Y', '2026-01-01')", code, des)
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Stcount, Stdcost, Locationmain, Costtype, Cuttype, SNtype, Stminus, Stdayprocess) Values (@p0, @p1, 'T-G1', 'PCS', 5, 'T-L1', '1', 'Y', 'N', 'Y', '2026-01-01')", code, des)
         Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, Barcodeitem) Values (@p0, 1, 'PCS', 1, 10, 9, @p1)", code, code & "-1")
         Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, Barcodeitem) Values (@p0, 2, 'BOX', 12, 110, 100, @p1)", code & "", code & "-12")
     End Sub
@@ -335,5 +336,55 @@ Public Class ItemsTests
         Ui.Invoke(f, "DeleteData")
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Promotionhead Where Promotioncode='T-PR4'"))
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Proreduce Where Promotioncode='T-PR4'"))
+    End Sub
+
+    <Fact>
+    Public Sub Set_item_is_built_from_parts_with_lots_and_serials()
+        AddItem("T-KIT", "Gift set")
+        AddItem("T-KITA", "Lot part")
+        AddItem("T-KITB", "Serial part")
+        Db.Exec("Update Stcodemain Set SNtype='F' Where Stcode='T-KITA'")
+        Db.Exec("Update Stcodemain Set SNtype='Y' Where Stcode='T-KITB'")
+        ' Stock on hand: a lot of ten and two serial numbers, received earlier.
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RC1', 'T-KITA', 'T-L1', 10, 5, 50, 'LOT-1', 10, 'Y', 1)")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RC1', 'T-KITB', 'T-L1', 1, 20, 20, 'SN-1', 0, 'Y', 2)")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RC1', 'T-KITB', 'T-L1', 1, 20, 20, 'SN-2', 0, 'Y', 3)")
+        Dim seen As New List(Of String)
+        Ui.Answer(Function(w)
+                      If w.GetType().Name = "MessageBoxForm" Then Return False
+                      seen.Add(w.Name)
+                      If w.Name = "Frm_setlotnumber" Then
+                          Ctl(w, "GridView").SetRowCellValue(0, "Lotquan", 2)
+                          Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                          Return True
+                      End If
+                      If w.Name = "Frm_sntempset" Then
+                          Ui.Invoke(w, "BtnSeek_Click", Nothing, EventArgs.Empty)
+                          Ctl(w, "GridView").SetRowCellValue(0, "Chktype", "Y")
+                          Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                          Return True
+                      End If
+                      Return False
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_set)()
+        Ctl(f, "TxtDocno").Text = "T-SET1"
+        Ctl(f, "TxtSetcode").Text = "T-KIT"
+        Ui.Invoke(f, "TxtSetcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "TxtSetinputquan").Value = 1D
+        Dim grid = Ctl(f, "GridView")
+        grid.FocusedRowHandle = 0
+        grid.SetRowCellValue(0, "Stcode", "T-KITA")
+        grid.FocusedRowHandle = 1
+        grid.SetRowCellValue(1, "Stcode", "T-KITB")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("T-KIT", Db.Scalar("Select Setcode From Sethead Where Docno='T-SET1'"))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Setdetail Where Docno='T-SET1'"))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Lotquan From Setlotno Where Docno='T-SET1' And Lotno='LOT-1'")))
+        Assert.Equal("SN-1", Db.Scalar("Select SN From SetSN Where Docno='T-SET1'"))
+        ' The parts leave the stock card (lot and serial), the set comes in.
+        Assert.Equal(8D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-KITA' And Inseries='LOT-1'")))
+        Assert.Equal("N", Db.Scalar("Select SNstatus From Stcard Where Stcode='T-KITB' And Inseries='SN-1'"))
+        Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Stcode='T-KIT' And Refdoc='T-SET1'")))
+        Assert.Equal({"Frm_setlotnumber", "Frm_sntempset"}, seen.ToArray())
     End Sub
 End Class
