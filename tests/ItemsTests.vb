@@ -387,4 +387,45 @@ Public Class ItemsTests
         Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Stcode='T-KIT' And Refdoc='T-SET1'")))
         Assert.Equal({"Frm_setlotnumber", "Frm_sntempset"}, seen.ToArray())
     End Sub
+
+    <Fact>
+    Public Sub Barcode_labels_are_printed_for_items()
+        AddItem("T-BC1", "Labelled item")
+        Dim shown As Form = Nothing
+        Ui.Answer(Function(w)
+                      If w.Name = "Frm_barcode" OrElse w.GetType().Name = "MessageBoxForm" Then Return False
+                      shown = w
+                      w.Close()
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_barcode)()
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Dim grid = Ctl(f, "GridView")
+        grid.FocusedRowHandle = 0
+        ' A scanned or typed barcode fills the line from the item's unit.
+        grid.SetRowCellValue(0, "Barcodeitem", "T-BC1-12")
+        Assert.Equal("Labelled item", grid.GetRowCellValue(0, "Stdes"))
+        Assert.Equal("BOX", grid.GetRowCellValue(0, "Usecount"))
+        grid.SetRowCellValue(0, "Quan", 3)
+        Ui.Invoke(f, "PrintData", "P")
+        Assert.Empty(Ui.Messages)
+        Assert.NotNull(shown)
+        Assert.Contains("T-BC1-12", Texts(shown))
+    End Sub
+
+    Private Shared Function Texts(w As Control) As String
+        Dim s = w.Text & vbLf
+        For Each c As Control In w.Controls
+            s &= Texts(c)
+        Next
+        Dim g = TryCast(w, DataGridView)
+        If g IsNot Nothing Then
+            For Each r As DataGridViewRow In g.Rows
+                For Each cell As DataGridViewCell In r.Cells
+                    s &= Convert.ToString(cell.Value) & vbLf
+                Next
+            Next
+        End If
+        Return s
+    End Function
 End Class
