@@ -428,4 +428,23 @@ Public Class ItemsTests
         End If
         Return s
     End Function
+
+    <Fact>
+    Public Sub Items_screens_open_from_their_menu_entries()
+        Ui.Answer()
+        Dim main As New SolveBex.Frm_main
+        ' The state a successful login leaves on the main window.
+        Ctl(main, "DataStatus").Text = "C-Database Status : MySQL"
+        For Each entry In {"mnuStcode", "mnuPromotionreduce", "mnuPromotionfree", "mnuAdjustprice", "mnuAdjuststdcost"}
+            Ctl(main, entry).RaiseClick()
+        Next
+        ' The tool buttons of the (hidden) main window, as their Click does.
+        Ui.Invoke(main, "ToolsBtnSet_Click", main, EventArgs.Empty)
+        Ui.Invoke(main, "ToolsBtnBarcode_Click", main, EventArgs.Empty)
+        Application.DoEvents()
+        Dim opened = main.MdiChildren.Select(Function(c) c.Name).OrderBy(Function(n) n).ToArray()
+        Assert.Equal({"Frm_adjustprice", "Frm_adjuststdcost", "Frm_barcode", "Frm_promotionfree", "Frm_promotionreduce", "Frm_set", "Frm_stcode"}, opened)
+        Assert.Empty(Ui.Messages)
+        main.Dispose()
+    End Sub
 End Class
