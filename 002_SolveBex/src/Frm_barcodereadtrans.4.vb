@@ -277,8 +277,8 @@ Partial Public Class Frm_barcodereadtrans
                         ' StrC as Item. An empty StrA adds nothing.
                         If mDsStcode.Tables("Stcodemain").Rows.Count > 1 Then
                             Dim myForm As New Frm_snshowtrans
-                            If myFormSize = "ORG" Then Frm_recvlotnumber.Location = New Point(myScreenX, myScreenY)
-                            If myFormSize = "FHD" Then Frm_recvlotnumber.StartPosition = FormStartPosition.CenterScreen
+                            If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
+                            If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
                             myForm.TxtStcode.Text = mDsStcode.Tables("Stcodemain").Rows(0)("Stcode")
                             myForm.TxtStdes.Text = mDsStcode.Tables("Stcodemain").Rows(0)("Stdes")
                             myForm.ShowDialog(Me)
@@ -367,8 +367,8 @@ Partial Public Class Frm_barcodereadtrans
                         ' no lot number preset.
                         If mDsStcode.Tables("Stcodemain").Rows.Count > 1 Then
                             Dim myForm As New Frm_translotnumber
-                            If myFormSize = "ORG" Then Frm_recvlotnumber.Location = New Point(myScreenX, myScreenY)
-                            If myFormSize = "FHD" Then Frm_recvlotnumber.StartPosition = FormStartPosition.CenterScreen
+                            If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
+                            If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
                             myForm.TxtStcode.Text = mDsStcode.Tables("Stcodemain").Rows(0)("Stcode")
                             myForm.TxtStdes.Text = mDsStcode.Tables("Stcodemain").Rows(0)("Stdes")
                             myForm.LbYears.Text = myYears.Split("/"c)(2)
@@ -431,8 +431,8 @@ Partial Public Class Frm_barcodereadtrans
                             End If
                         Else
                             Dim myForm As New Frm_translotnumber
-                            If myFormSize = "ORG" Then Frm_recvlotnumber.Location = New Point(myScreenX, myScreenY)
-                            If myFormSize = "FHD" Then Frm_recvlotnumber.StartPosition = FormStartPosition.CenterScreen
+                            If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
+                            If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
                             myForm.TxtStcode.Text = mDsStcode.Tables("Stcodemain").Rows(0)("Stcode")
                             myForm.TxtStdes.Text = mDsStcode.Tables("Stcodemain").Rows(0)("Stdes")
                             myForm.LbYears.Text = myYears.Split("/"c)(2)
