@@ -159,11 +159,6 @@ CREATE TABLE IF NOT EXISTS Classcode (
   Classcode VARCHAR(30) NOT NULL PRIMARY KEY,
   Classdes VARCHAR(200) NOT NULL DEFAULT ''
 );
-CREATE TABLE IF NOT EXISTS Roundcode (
-  Roundcode VARCHAR(30) NOT NULL PRIMARY KEY,
-  Roundbegin VARCHAR(20) NOT NULL DEFAULT '',
-  Roundend VARCHAR(20) NOT NULL DEFAULT ''
-);
 CREATE TABLE IF NOT EXISTS Projectcode (
   Projectcode VARCHAR(30) NOT NULL PRIMARY KEY,
   Projectdes VARCHAR(200) NOT NULL DEFAULT ''
@@ -201,6 +196,9 @@ CREATE TABLE IF NOT EXISTS Personphone (
   Personphoneext VARCHAR(20) NOT NULL DEFAULT '',
   KEY (Personcode)
 );
+-- Person codes are numbered from Docno (Frm_personcode AddData and Rundoc).
+CREATE TABLE IF NOT EXISTS Docno (BranchNo VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Personcoderef VARCHAR(20) NOT NULL DEFAULT 'EMP', ADD COLUMN IF NOT EXISTS Personcoderun INT NOT NULL DEFAULT 0;
 -- end: codes
 
 -- part: people

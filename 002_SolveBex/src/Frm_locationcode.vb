@@ -1,3 +1,4 @@
+Imports MySql.Data
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
