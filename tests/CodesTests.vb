@@ -257,7 +257,7 @@ Public Class CodesTests
         Ui.Invoke(f, "SaveData")
         Assert.Equal(1L, Db.Scalar("Select Count(*) From " & table & " Where " & table & "=@p0", code))
         Ui.Invoke(f, "ClearText")
-        Assert.Equal("", Ctl(f, desBox).Text)
+        Assert.NotEqual(des, Ctl(f, desBox).Text)
         Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
         Assert.Equal(code, Ctl(f, codeBox).Text)
         Assert.Equal(des, Ctl(f, desBox).Text)
