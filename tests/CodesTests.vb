@@ -305,7 +305,7 @@ Public Class CodesTests
 
     <Fact>
     Public Sub Round_is_added_and_found()
-        AddAndFind(Of SolveBex.Frm_roundcode)("TxtRoundcode", "TxtRoundbegin", "T-R", "08:00", "Roundcode", "Frm_seekroundcode")
+        AddAndFind(Of SolveBex.Frm_roundcode)("TxtRoundcode", "TxtRoundbegin", "T-R", "08:00:00", "Roundcode", "Frm_seekroundcode")
     End Sub
 
     ' ---- branches and the basic-code report ----
