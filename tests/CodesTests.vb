@@ -341,4 +341,17 @@ Public Class CodesTests
         Assert.Contains("Second", shown)
         Assert.DoesNotContain("Third", shown)
     End Sub
+    <Fact>
+    Public Sub Menu_entries_open_the_code_forms()
+        Ui.Answer()
+        Dim main As New SolveBex.Frm_main
+        Ctl(main, "DataStatus").Text = "C-Database Status"
+        For Each entry In {"mnuArgroupcode", "mnuApgroupcode", "mnuLocationcode", "mnuStgroupcode", "mnuBrandcode", "mnuColorcode", "mnuClasscode", "mnuRoundcode", "mnuPersoncode", "mnuProjectcode", "mnuOpencode", "ToolsBtnRepBasiccode", "mnuBranchcode"}
+            Ui.Invoke(main, entry & "_Click", Nothing, EventArgs.Empty)
+        Next
+        Assert.Empty(Ui.Messages)
+        Assert.Equal({"Frm_argroupcode", "Frm_apgroupcode", "Frm_locationcode", "Frm_stgroupcode", "Frm_brandcode", "Frm_colorcode", "Frm_classcode", "Frm_roundcode", "Frm_personcode", "Frm_projectcode", "Frm_opencode", "Frm_repbasiccode", "Frm_branchcode"},
+                     main.MdiChildren.Select(Function(c) c.Name).ToArray())
+        main.Close()
+    End Sub
 End Class
