@@ -17,7 +17,7 @@ Public Class SolveStartTests
         For Each activated In {"N", "Y"}
             myModule.myActivate = activated
             Dim login As New Frm_login
-            Dim tried As Boolean
+            Dim tried = False
             Ui.Answer(Function(f)
                           If f Is login AndAlso Not tried Then
                               tried = True

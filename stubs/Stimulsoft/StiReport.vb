@@ -1,6 +1,6 @@
 ' Stand-in for the Stimulsoft report engine (a renderer, not rebuilt here). StiReport keeps what
 ' the code puts in: the template's file name, the variables and the registered data. Show and
-' Design open a plain window that lists them; Print prints that listing through
+' Design open a plain dialog that lists them; Print prints that listing through
 ' System.Drawing.Printing to the default printer. A template that is missing is no error: no
 ' template is rendered.
 Imports System.Drawing.Printing
@@ -55,14 +55,12 @@ Namespace Stimulsoft.Report
 
         Public Sub Show()
             GoOut("Show")
-            Dim view = Viewer()
-            view.Show()
+            Viewer().ShowDialog()
         End Sub
 
         Public Sub Design()
             GoOut("Design")
-            Dim view = Viewer()
-            view.Show()
+            Viewer().ShowDialog()
         End Sub
 
         Public Sub Print(showPrintDialog As Boolean)
@@ -110,17 +108,8 @@ Namespace Stimulsoft.Report
 
         Private Function Viewer() As Form
             Dim view As New Form With {.Text = Output & " : " & IO.Path.GetFileName(ReportFile), .Width = 900, .Height = 600, .StartPosition = FormStartPosition.CenterScreen}
-            Dim tabs As New TabControl With {.Dock = DockStyle.Fill}
-            Dim vars As New TabPage("Report")
-            vars.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill,
-                                                .Text = String.Join(vbCrLf, {"Report: " & ReportFile}.Concat(Variables.Select(Function(v) v.Key & " = " & Convert.ToString(v.Value))))})
-            tabs.TabPages.Add(vars)
-            For Each t As DataTable In DataSources.Tables
-                Dim page As New TabPage(t.TableName & " (" & t.Rows.Count & ")")
-                page.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .DataSource = t, .ReadOnly = True})
-                tabs.TabPages.Add(page)
-            Next
-            view.Controls.Add(tabs)
+            view.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False,
+                                                .Dock = DockStyle.Fill, .Font = New Font(FontFamily.GenericMonospace, 9), .Text = Listing()})
             Return view
         End Function
     End Class
