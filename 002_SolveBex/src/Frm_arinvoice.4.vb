@@ -58,7 +58,7 @@ Partial Public Class Frm_arinvoice
             Case 1
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-                myDbType = New SqlClient.SqlDbType
+                myDbType = New SqlDbType
             Case 2
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand

@@ -69,8 +69,8 @@ Partial Public Class Frm_arreduce
                 TxtTotaltrade.Value = Math.Round(TxtTotalamount.Value, 2, MidpointRounding.AwayFromZero)
             End If
 
-            TxtTotaltax.Value = Math.Round(TxtTotaltax.Text, 2, MidpointRounding.AwayFromZero)
-            TxtTotaltrade.Value = Math.Round(TxtTotaltrade.Text, 2, MidpointRounding.AwayFromZero)
+            TxtTotaltax.Value = Math.Round(CDec(TxtTotaltax.Text), 2, MidpointRounding.AwayFromZero)
+            TxtTotaltrade.Value = Math.Round(CDec(TxtTotaltrade.Text), 2, MidpointRounding.AwayFromZero)
             ' The reduction is the pre-tax trade amount. For example, old money of 500.00 with a
             ' difference of 100.00 leaves 400.00.
             TxtNewdiff.Value = Math.Round(TxtTotaltrade.Value, 2, MidpointRounding.AwayFromZero)
