@@ -96,7 +96,7 @@ Partial Public Class Frm_recv
             TotalDabit = 0 : Credit = 0 : TotalCredit = 0 : Dabit = 0 : Totaltax = 0
             isFindaccount = True
             ' The first character of the combo text selects the buy type.
-            If Mid(ComboBuytype.Text, 1, 1) = "1" Then
+            If Strings.Mid(ComboBuytype.Text, 1, 1) = "1" Then
                 For X = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     If Trim(myDsCash.Tables("View_cash").Rows(X).Item("Acccode")).Length > 0 Then
                         Acccode = myDsCash.Tables("View_cash").Rows(X).Item("Acccode")
@@ -172,7 +172,7 @@ Partial Public Class Frm_recv
                     ' credit item numbers can skip.
                     myItem += 1
                 Next
-            ElseIf Mid(ComboBuytype.Text, 1, 1) = "2" Then
+            ElseIf Strings.Mid(ComboBuytype.Text, 1, 1) = "2" Then
                 ' The account passed in myFormParameterStrD is used once. Clearing it keeps a
                 ' later call from picking it up again.
                 Acccode = myFormParameterStrD : myFormParameterStrD = ""
@@ -293,13 +293,13 @@ Partial Public Class Frm_recv
             ' posts one debit per purchase account in the grid.
             If myLinkaccount = "1" Then
                 Dim mTotal As Decimal = 0
-                If Mid(ComboTaxtype.Text, 1, 1) = "1" Then
+                If Strings.Mid(ComboTaxtype.Text, 1, 1) = "1" Then
                     ' For tax types 1 and 2 the purchase debit starts from the trade total,
                     ' otherwise from the grand total. The discount is added back so the debit is
                     ' gross of the discount that is credited separately; a trade total of 1000
                     ' with a discount of 50 debits 1050.
                     mTotal = TxtTotaltrade.Value + TxtTotalreducemoney.Value
-                ElseIf Mid(ComboTaxtype.Text, 1, 1) = "2" Then
+                ElseIf Strings.Mid(ComboTaxtype.Text, 1, 1) = "2" Then
                     mTotal = TxtTotaltrade.Value + TxtTotalreducemoney.Value
                 Else
                     mTotal = TxtTotalall.Value + TxtTotalreducemoney.Value
@@ -394,7 +394,7 @@ Partial Public Class Frm_recv
                             Dabit = GridView.GetFocusedRowCellValue("Amount")
                             Credit = 0
                             Taxamount = 0
-                            If Mid(ComboTaxtype.Text, 1, 1) = "1" Then
+                            If Strings.Mid(ComboTaxtype.Text, 1, 1) = "1" Then
                                 ' Tax type 1 treats the grid amount as VAT-inclusive and splits
                                 ' out the tax. At a rate of 7, an amount of 107 gives 107 * 7 /
                                 ' 107 = 7 tax and 100 net.
@@ -457,7 +457,7 @@ Partial Public Class Frm_recv
                 Next
             End If
             'Check add VAT accound
-            If Mid(ComboTaxtype.Text, 1, 1) <> "3" Then
+            If Strings.Mid(ComboTaxtype.Text, 1, 1) <> "3" Then
                 ' The VAT line uses the form's tax total, and whatever the grid loop added up in
                 ' Totaltax is replaced here.
                 Totaltax = TxtTotaltax.Value
@@ -520,10 +520,10 @@ Partial Public Class Frm_recv
             Dim GJmsg As String = ""
             ' Only buy types 1 and 2 get this far, so Description1 always carries one of the two
             ' messages and the supplier name.
-            If Mid(ComboBuytype.Text, 1, 1) = "1" Then
+            If Strings.Mid(ComboBuytype.Text, 1, 1) = "1" Then
                 GJmsg = mBuyMsg1 & " " & TxtAptitle.Text & " " & TxtApname.Text
             End If
-            If Mid(ComboBuytype.Text, 1, 1) = "2" Then
+            If Strings.Mid(ComboBuytype.Text, 1, 1) = "2" Then
                 GJmsg = mBuyMsg2 & " " & TxtAptitle.Text & " " & TxtApname.Text
             End If
             myCmd.Parameters.Clear()

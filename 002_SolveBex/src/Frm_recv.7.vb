@@ -184,8 +184,8 @@ Partial Public Class Frm_recv
                     TxtTotalremain.Value = Math.Round((TxtTotalall.Value - TxtTotaldeposit.Value), 2, MidpointRounding.AwayFromZero)
                 End If
             End If
-            TxtTotaltax.Value = Math.Round(TxtTotaltax.Text, 2, MidpointRounding.AwayFromZero)
-            TxtTotaltrade.Value = Math.Round(TxtTotaltrade.Text, 2, MidpointRounding.AwayFromZero)
+            TxtTotaltax.Value = Math.Round(CDec(TxtTotaltax.Text), 2, MidpointRounding.AwayFromZero)
+            TxtTotaltrade.Value = Math.Round(CDec(TxtTotaltrade.Text), 2, MidpointRounding.AwayFromZero)
 
 
         Catch ex As Exception

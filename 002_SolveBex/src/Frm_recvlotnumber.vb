@@ -6,6 +6,7 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
+Imports MySql.Data
 Public Class Frm_recvlotnumber
     Dim mCanopen As String = "Y"
     Dim mCanadd As String = "Y"
