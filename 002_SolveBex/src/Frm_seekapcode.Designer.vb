@@ -24,8 +24,6 @@ Partial Class Frm_seekapcode
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_seekapcode))
-        Me.TabControl = New System.Windows.Forms.TabControl()
-        Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.GroupBox = New System.Windows.Forms.GroupBox()
         Me.RadioButton2 = New System.Windows.Forms.RadioButton()
         Me.RadioButton1 = New System.Windows.Forms.RadioButton()
@@ -33,52 +31,27 @@ Partial Class Frm_seekapcode
         Me.GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.Apcode = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.Apname = New DevExpress.XtraGrid.Columns.GridColumn()
-        Me.Apaddr1 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Aptel = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.RepositoryItemTextEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
         Me.LbSeektopic = New System.Windows.Forms.Label()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.TabControl = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.ComboShow = New System.Windows.Forms.ComboBox()
         Me.BtnSeek = New System.Windows.Forms.Button()
         Me.TxtSeek = New System.Windows.Forms.TextBox()
         Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
-        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
         Me.ToolStrip = New System.Windows.Forms.ToolStrip()
-        Me.TabControl.SuspendLayout()
-        Me.TabPage1.SuspendLayout()
         Me.GroupBox.SuspendLayout()
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RepositoryItemTextEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabControl.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
         Me.ToolStrip.SuspendLayout()
         Me.SuspendLayout()
-        '
-        'TabControl
-        '
-        Me.TabControl.Controls.Add(Me.TabPage1)
-        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.TabControl.ImageList = Me.ImageList
-        Me.TabControl.Location = New System.Drawing.Point(0, 31)
-        Me.TabControl.Name = "TabControl"
-        Me.TabControl.SelectedIndex = 0
-        Me.TabControl.Size = New System.Drawing.Size(1004, 545)
-        Me.TabControl.TabIndex = 3
-        Me.TabControl.TabStop = False
-        '
-        'TabPage1
-        '
-        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
-        Me.TabPage1.Controls.Add(Me.GroupBox)
-        Me.TabPage1.Controls.Add(Me.GridControl)
-        Me.TabPage1.Controls.Add(Me.LbSeektopic)
-        Me.TabPage1.Controls.Add(Me.BtnSeek)
-        Me.TabPage1.Controls.Add(Me.TxtSeek)
-        Me.TabPage1.ImageIndex = 0
-        Me.TabPage1.Location = New System.Drawing.Point(4, 23)
-        Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(996, 518)
-        Me.TabPage1.TabIndex = 0
-        Me.TabPage1.Text = "เงื่อนไขการค้นหา"
         '
         'GroupBox
         '
@@ -86,7 +59,7 @@ Partial Class Frm_seekapcode
         Me.GroupBox.Controls.Add(Me.RadioButton1)
         Me.GroupBox.Location = New System.Drawing.Point(9, 6)
         Me.GroupBox.Name = "GroupBox"
-        Me.GroupBox.Size = New System.Drawing.Size(180, 70)
+        Me.GroupBox.Size = New System.Drawing.Size(164, 70)
         Me.GroupBox.TabIndex = 0
         Me.GroupBox.TabStop = False
         '
@@ -114,12 +87,12 @@ Partial Class Frm_seekapcode
         '
         'GridControl
         '
-        Me.GridControl.Location = New System.Drawing.Point(9, 82)
+        Me.GridControl.Location = New System.Drawing.Point(9, 83)
         Me.GridControl.LookAndFeel.Style = DevExpress.LookAndFeel.LookAndFeelStyle.Office2003
         Me.GridControl.MainView = Me.GridView
         Me.GridControl.Name = "GridControl"
         Me.GridControl.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemTextEdit1})
-        Me.GridControl.Size = New System.Drawing.Size(981, 428)
+        Me.GridControl.Size = New System.Drawing.Size(979, 427)
         Me.GridControl.TabIndex = 4
         Me.GridControl.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView})
         '
@@ -235,7 +208,7 @@ Partial Class Frm_seekapcode
         Me.GridView.Appearance.SelectedRow.Options.UseForeColor = True
         Me.GridView.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(196, Byte), Integer))
         Me.GridView.Appearance.VertLine.Options.UseBackColor = True
-        Me.GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Apcode, Me.Apname, Me.Apaddr1})
+        Me.GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Apcode, Me.Apname, Me.Aptel})
         Me.GridView.GridControl = Me.GridControl
         Me.GridView.Name = "GridView"
         Me.GridView.OptionsBehavior.AutoPopulateColumns = False
@@ -268,16 +241,16 @@ Partial Class Frm_seekapcode
         Me.Apname.VisibleIndex = 1
         Me.Apname.Width = 470
         '
-        'Apaddr1
+        'Aptel
         '
-        Me.Apaddr1.Caption = "ที่อยู่"
-        Me.Apaddr1.FieldName = "Apaddr1"
-        Me.Apaddr1.Name = "Apaddr1"
-        Me.Apaddr1.OptionsColumn.AllowEdit = False
-        Me.Apaddr1.OptionsColumn.AllowFocus = False
-        Me.Apaddr1.Visible = True
-        Me.Apaddr1.VisibleIndex = 2
-        Me.Apaddr1.Width = 198
+        Me.Aptel.Caption = "โทรศัพท์"
+        Me.Aptel.FieldName = "Aptel"
+        Me.Aptel.Name = "Aptel"
+        Me.Aptel.OptionsColumn.AllowEdit = False
+        Me.Aptel.OptionsColumn.AllowFocus = False
+        Me.Aptel.Visible = True
+        Me.Aptel.VisibleIndex = 2
+        Me.Aptel.Width = 198
         '
         'RepositoryItemTextEdit1
         '
@@ -286,20 +259,68 @@ Partial Class Frm_seekapcode
         Me.RepositoryItemTextEdit1.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.RepositoryItemTextEdit1.Name = "RepositoryItemTextEdit1"
         '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Image = CType(resources.GetObject("ToolStripExit.Image"), System.Drawing.Image)
+        Me.ToolStripExit.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(77, 28)
+        Me.ToolStripExit.Text = "ออก (F9)"
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
         'LbSeektopic
         '
         Me.LbSeektopic.AutoSize = True
-        Me.LbSeektopic.Location = New System.Drawing.Point(201, 27)
+        Me.LbSeektopic.Location = New System.Drawing.Point(179, 27)
         Me.LbSeektopic.Name = "LbSeektopic"
         Me.LbSeektopic.Size = New System.Drawing.Size(131, 13)
         Me.LbSeektopic.TabIndex = 33
         Me.LbSeektopic.Text = "รายละเอียดที่ต้องการค้นหา"
         '
+        'TabControl
+        '
+        Me.TabControl.Controls.Add(Me.TabPage1)
+        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl.ImageList = Me.ImageList
+        Me.TabControl.Location = New System.Drawing.Point(0, 31)
+        Me.TabControl.Name = "TabControl"
+        Me.TabControl.SelectedIndex = 0
+        Me.TabControl.Size = New System.Drawing.Size(1004, 545)
+        Me.TabControl.TabIndex = 1
+        Me.TabControl.TabStop = False
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage1.Controls.Add(Me.ComboShow)
+        Me.TabPage1.Controls.Add(Me.GroupBox)
+        Me.TabPage1.Controls.Add(Me.GridControl)
+        Me.TabPage1.Controls.Add(Me.LbSeektopic)
+        Me.TabPage1.Controls.Add(Me.BtnSeek)
+        Me.TabPage1.Controls.Add(Me.TxtSeek)
+        Me.TabPage1.ImageIndex = 0
+        Me.TabPage1.Location = New System.Drawing.Point(4, 23)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(996, 518)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "เงื่อนไขการค้นหา"
+        '
+        'ComboShow
+        '
+        Me.ComboShow.FormattingEnabled = True
+        Me.ComboShow.Items.AddRange(New Object() {"1 = แสดงข้อมูลทั้งหมด", "2 = แสดงเฉพาะข้อมูลที่มียอดคงค้าง", "3 = แสดงเฉพาะข้อมูลที่ยกเลิก"})
+        Me.ComboShow.Location = New System.Drawing.Point(666, 56)
+        Me.ComboShow.Visible = False
+        Me.ComboShow.Name = "ComboShow"
+        Me.ComboShow.Size = New System.Drawing.Size(241, 21)
+        Me.ComboShow.TabIndex = 2
+        '
         'BtnSeek
         '
         Me.BtnSeek.Image = CType(resources.GetObject("BtnSeek.Image"), System.Drawing.Image)
         Me.BtnSeek.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.BtnSeek.Location = New System.Drawing.Point(913, 41)
+        Me.BtnSeek.Location = New System.Drawing.Point(913, 42)
         Me.BtnSeek.Name = "BtnSeek"
         Me.BtnSeek.Size = New System.Drawing.Size(75, 35)
         Me.BtnSeek.TabIndex = 3
@@ -309,9 +330,9 @@ Partial Class Frm_seekapcode
         '
         'TxtSeek
         '
-        Me.TxtSeek.Location = New System.Drawing.Point(204, 56)
+        Me.TxtSeek.Location = New System.Drawing.Point(179, 56)
         Me.TxtSeek.Name = "TxtSeek"
-        Me.TxtSeek.Size = New System.Drawing.Size(444, 20)
+        Me.TxtSeek.Size = New System.Drawing.Size(481, 20)
         Me.TxtSeek.TabIndex = 1
         '
         'ImageList
@@ -329,15 +350,6 @@ Partial Class Frm_seekapcode
         Me.ToolStripClear.Text = "ล้าง (F4)"
         Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
         '
-        'ToolStripExit
-        '
-        Me.ToolStripExit.Image = CType(resources.GetObject("ToolStripExit.Image"), System.Drawing.Image)
-        Me.ToolStripExit.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripExit.Name = "ToolStripExit"
-        Me.ToolStripExit.Size = New System.Drawing.Size(77, 28)
-        Me.ToolStripExit.Text = "ออก (F9)"
-        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
-        '
         'ToolStrip
         '
         Me.ToolStrip.BackgroundImage = CType(resources.GetObject("ToolStrip.BackgroundImage"), System.Drawing.Image)
@@ -346,7 +358,7 @@ Partial Class Frm_seekapcode
         Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip.Name = "ToolStrip"
         Me.ToolStrip.Size = New System.Drawing.Size(1004, 31)
-        Me.ToolStrip.TabIndex = 2
+        Me.ToolStrip.TabIndex = 0
         Me.ToolStrip.Text = "เพิ่ม"
         '
         'Frm_seekapcode
@@ -360,24 +372,23 @@ Partial Class Frm_seekapcode
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "Frm_seekapcode"
+        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
-        Me.Text = "ค้นหารหัสเจ้าหนี้"
-        Me.TabControl.ResumeLayout(False)
-        Me.TabPage1.ResumeLayout(False)
-        Me.TabPage1.PerformLayout()
+        Me.Text = "ค้นหาผู้จำหน่าย"
         Me.GroupBox.ResumeLayout(False)
         Me.GroupBox.PerformLayout()
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GridView, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RepositoryItemTextEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabControl.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
         Me.ToolStrip.ResumeLayout(False)
         Me.ToolStrip.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents TabControl As System.Windows.Forms.TabControl
-    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
@@ -385,14 +396,17 @@ Partial Class Frm_seekapcode
     Friend WithEvents GridView As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents Apcode As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents Apname As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents Apaddr1 As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Aptel As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
     Friend WithEvents LbSeektopic As System.Windows.Forms.Label
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents BtnSeek As System.Windows.Forms.Button
     Friend WithEvents TxtSeek As System.Windows.Forms.TextBox
     Friend WithEvents ImageList As System.Windows.Forms.ImageList
-    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents ComboShow As System.Windows.Forms.ComboBox
 End Class
