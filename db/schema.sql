@@ -1168,6 +1168,9 @@ CREATE OR REPLACE VIEW View_appay AS SELECT h.*, d.Item, d.Refdoc, d.Podoc, d.Da
 CREATE OR REPLACE VIEW View_cash AS SELECT h.*, d.Item, d.Paytype, d.Part, d.Accnumber, d.Accdays, d.Cashmoney, d.Acccode FROM Cashhead h JOIN Cashdetail d ON h.Srcdoc=d.Srcdoc AND h.Refdoc=d.Refdoc;
 CREATE OR REPLACE VIEW View_apreduceSN AS SELECT s.Docno, s.Item, s.SN, s.SNLocation, s.Stcarditem, d.Stcode, d.Stdes, d.SNtype, d.Locationcode FROM ApreduceSN s JOIN Apreducedetail d ON s.Docno=d.Docno AND s.Item=d.Item;
 CREATE OR REPLACE VIEW View_apcard AS SELECT a.*, c.Aptitle, c.Apname, c.Apaddr1, c.Apaddr2, c.Apemail, c.Aptaxid, c.Apbranchcode, c.Acccode FROM Apcard a LEFT JOIN Apcode c ON a.Apcode=c.Apcode;
+-- Frm_holdtax spells the table HoldTax, Frm_seekholdtax Holdtax: with case-sensitive table names
+-- this view lets both reach the one table (with lower_case_table_names=1 it is only a note).
+CREATE VIEW IF NOT EXISTS HoldTax AS SELECT * FROM Holdtax;
 -- end: purchasing
 
 -- part: sales
