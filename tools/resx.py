@@ -31,7 +31,31 @@ HEAD = """<?xml version="1.0" encoding="utf-8"?>
 BLOB = '  <data name="{0}" type="System.Drawing.{1}, System.Drawing" mimetype="application/x-microsoft.net.object.bytearray.base64"><value>{2}</value></data>\n'
 ART = {"Image": base64.b64encode(png()).decode(), "Icon": base64.b64encode(ico()).decode()}
 
-CLASS = re.compile(r"^\s*(?:Partial\s+|Public\s+|Friend\s+)*Class\s+(\w+)", re.M | re.I)
+# An ImageList's ImageStream: a serialized ImageListStreamer ("MSFt" + run-length coded list
+# header and a blank 32-bit strip of 16x16 images), as many images as the designer names
+# through Images.SetKeyName, so that SetKeyName finds them.
+def imagestream(n, cx=16, cy=16):
+    prefix = (bytes.fromhex("0001000000FFFFFFFF01000000000000000C0200000057")
+              + b"System.Windows.Forms, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089"
+              + bytes.fromhex("050100000026") + b"System.Windows.Forms.ImageListStreamer"
+              + bytes.fromhex("01000000044461746107020200000009030000000F03000000"))
+    cols = 4
+    w, h = cols * cx, max(1, (n + cols - 1) // cols) * cy
+    pixels = b"\x00" * (w * h * 4)
+    bmp = (b"BM" + struct.pack("<IHHI", 54, 0, 0, 54)
+           + struct.pack("<IiiHHIIiiII", 40, w, h, 1, 32, 0, len(pixels), 0, 0, 0, 0) + pixels)
+    raw = struct.pack("<HHHHHHHIH4h", 0x4C49, 0x101, n, n, cols, cx, cy, 0, 0x21, -1, -1, -1, -1) + bmp
+    enc, i = bytearray(), 0
+    while i < len(raw):
+        j = i
+        while j < len(raw) and j - i < 255 and raw[j] == raw[i]:
+            j += 1
+        enc += bytes([j - i, raw[i]])
+        i = j
+    data = b"MSFt" + bytes(enc)
+    return base64.b64encode(prefix + struct.pack("<i", len(data)) + b"\x02" + data + b"\x0b").decode()
+
+CLASS = re.compile(r"^\s*(?:<[^>]*>\s*)?(?:Partial\s+|Public\s+|Friend\s+)*Class\s+(\w+)", re.M | re.I)
 
 def read(path):
     return open(path, encoding="utf-8-sig", errors="replace").read()
@@ -47,6 +71,12 @@ for designer in sys.argv[1:]:
         if key not in seen:
             seen.add(key)
             out += BLOB.format(key, "Bitmap" if kind == "Image" else "Icon", ART[kind])
+    for key in re.findall(r'resources\.GetObject\("([^"]+\.ImageStream)"\)', text):
+        if key not in seen:
+            seen.add(key)
+            owner = key[:-len(".ImageStream")]
+            n = len(set(re.findall(r'Me\.' + re.escape(owner) + r'\.Images\.SetKeyName\((\d+)', text))) or 1
+            out += '  <data name="{0}" mimetype="application/x-microsoft.net.object.binary.base64"><value>{1}</value></data>\n'.format(key, imagestream(n))
     for key in re.findall(r'resources\.GetString\("([^"]+)"\)', text):
         if key not in seen:
             seen.add(key)
