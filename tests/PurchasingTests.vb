@@ -37,8 +37,8 @@ Public Class PurchasingTests
         Next
         Db.Exec("Delete From Apcode Where Apcode Like 'T-%'")
         Db.Exec("Insert Into Apcode (Apcode, Aptitle, Apname, Apaddr1, Apaddr2, Apemail, Aptaxid, Apbranchcode) Values ('T-AP1', 'Co.', 'Supplier One', 'Road 1', 'City', 'a@b.c', '1234567890123', '00000')")
-        For Each s In {"T-ST1", "T-ST2"}
-            Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values (@p0, @p1, '', 'Y', '1', 10, 'pc', 'T-L1', 'N', 'Y', 'Y')", s, "Item " & s)
+        For Each s In {"T-ST1", "T-ST2", "T-SN1", "T-LT1"}
+            Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values (@p0, @p1, '', 'Y', '1', 10, 'pc', 'T-L1', @p2, 'Y', 'Y')", s, "Item " & s, If(s = "T-SN1", "Y", If(s = "T-LT1", "F", "N")))
             Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, Barcodeitem) Values (@p0, 1, 'pc', 1, 20, @p0)", s)
         Next
     End Sub
