@@ -159,11 +159,6 @@ CREATE TABLE IF NOT EXISTS Classcode (
   Classcode VARCHAR(30) NOT NULL PRIMARY KEY,
   Classdes VARCHAR(200) NOT NULL DEFAULT ''
 );
-CREATE TABLE IF NOT EXISTS Roundcode (
-  Roundcode VARCHAR(30) NOT NULL PRIMARY KEY,
-  Roundbegin VARCHAR(20) NOT NULL DEFAULT '',
-  Roundend VARCHAR(20) NOT NULL DEFAULT ''
-);
 CREATE TABLE IF NOT EXISTS Projectcode (
   Projectcode VARCHAR(30) NOT NULL PRIMARY KEY,
   Projectdes VARCHAR(200) NOT NULL DEFAULT ''
@@ -201,6 +196,9 @@ CREATE TABLE IF NOT EXISTS Personphone (
   Personphoneext VARCHAR(20) NOT NULL DEFAULT '',
   KEY (Personcode)
 );
+-- Person codes are numbered from Docno (Frm_personcode AddData and Rundoc).
+CREATE TABLE IF NOT EXISTS Docno (BranchNo VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Personcoderef VARCHAR(20) NOT NULL DEFAULT 'EMP', ADD COLUMN IF NOT EXISTS Personcoderun INT NOT NULL DEFAULT 0;
 -- end: codes
 
 -- part: people
@@ -379,12 +377,7 @@ CREATE TABLE IF NOT EXISTS Stcodecount (
 
 -- One row per item unit: the item's columns with the unit, stock-cut ratio, prices and barcode.
 CREATE OR REPLACE VIEW View_stcode AS
-SELECT Stcodemain.Stcode, Stcodemain.Stbarcode, Stcodemain.Stdes, Stcodemain.Stgroupcode,
-  Stcodemain.Minquan, Stcodemain.Maxquan, Stcodemain.Cuttype, Stcodemain.Costtype, Stcodemain.Stdcost,
-  Stcodemain.Stcount, Stcodemain.Locationmain, Stcodemain.Expdate, Stcodemain.Brandcode,
-  Stcodemain.Colorcode, Stcodemain.Classcode, Stcodemain.Stmodel, Stcodemain.Stsize, Stcodemain.SNtype,
-  Stcodemain.Stminus, Stcodemain.Stcomments, Stcodemain.Stdayprocess, Stcodemain.Saleacc,
-  Stcodemain.Buyacc, Stcodemain.Vatcalc,
+SELECT Stcodemain.*,
   Stcodecount.Stitem, Stcodecount.Usecount, Stcodecount.Stcut, Stcodecount.PriceA, Stcodecount.PriceB,
   Stcodecount.PriceC, Stcodecount.PriceD, Stcodecount.PriceE, Stcodecount.Barcodeitem
 FROM Stcodemain INNER JOIN Stcodecount ON Stcodemain.Stcode = Stcodecount.Stcode;
