@@ -159,11 +159,6 @@ CREATE TABLE IF NOT EXISTS Classcode (
   Classcode VARCHAR(30) NOT NULL PRIMARY KEY,
   Classdes VARCHAR(200) NOT NULL DEFAULT ''
 );
-CREATE TABLE IF NOT EXISTS Roundcode (
-  Roundcode VARCHAR(30) NOT NULL PRIMARY KEY,
-  Roundbegin VARCHAR(20) NOT NULL DEFAULT '',
-  Roundend VARCHAR(20) NOT NULL DEFAULT ''
-);
 CREATE TABLE IF NOT EXISTS Projectcode (
   Projectcode VARCHAR(30) NOT NULL PRIMARY KEY,
   Projectdes VARCHAR(200) NOT NULL DEFAULT ''
@@ -201,6 +196,9 @@ CREATE TABLE IF NOT EXISTS Personphone (
   Personphoneext VARCHAR(20) NOT NULL DEFAULT '',
   KEY (Personcode)
 );
+-- Person codes are numbered from Docno (Frm_personcode AddData and Rundoc).
+CREATE TABLE IF NOT EXISTS Docno (BranchNo VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Personcoderef VARCHAR(20) NOT NULL DEFAULT 'EMP', ADD COLUMN IF NOT EXISTS Personcoderun INT NOT NULL DEFAULT 0;
 -- end: codes
 
 -- part: people
@@ -379,12 +377,7 @@ CREATE TABLE IF NOT EXISTS Stcodecount (
 
 -- One row per item unit: the item's columns with the unit, stock-cut ratio, prices and barcode.
 CREATE OR REPLACE VIEW View_stcode AS
-SELECT Stcodemain.Stcode, Stcodemain.Stbarcode, Stcodemain.Stdes, Stcodemain.Stgroupcode,
-  Stcodemain.Minquan, Stcodemain.Maxquan, Stcodemain.Cuttype, Stcodemain.Costtype, Stcodemain.Stdcost,
-  Stcodemain.Stcount, Stcodemain.Locationmain, Stcodemain.Expdate, Stcodemain.Brandcode,
-  Stcodemain.Colorcode, Stcodemain.Classcode, Stcodemain.Stmodel, Stcodemain.Stsize, Stcodemain.SNtype,
-  Stcodemain.Stminus, Stcodemain.Stcomments, Stcodemain.Stdayprocess, Stcodemain.Saleacc,
-  Stcodemain.Buyacc, Stcodemain.Vatcalc,
+SELECT Stcodemain.*,
   Stcodecount.Stitem, Stcodecount.Usecount, Stcodecount.Stcut, Stcodecount.PriceA, Stcodecount.PriceB,
   Stcodecount.PriceC, Stcodecount.PriceD, Stcodecount.PriceE, Stcodecount.Barcodeitem
 FROM Stcodemain INNER JOIN Stcodecount ON Stcodemain.Stcode = Stcodecount.Stcode;
@@ -992,6 +985,7 @@ CREATE TABLE IF NOT EXISTS Appayhead (
   Totalreduceitem DECIMAL(18,4) NOT NULL DEFAULT 0,
   Totaltaxcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Totalplusmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalnetpay DECIMAL(18,4) NOT NULL DEFAULT 0,
   Comments VARCHAR(255) NOT NULL DEFAULT '',
   Usercode VARCHAR(50) NOT NULL DEFAULT '',
   BranchNo VARCHAR(50) NOT NULL DEFAULT '',
@@ -1168,6 +1162,9 @@ CREATE OR REPLACE VIEW View_appay AS SELECT h.*, d.Item, d.Refdoc, d.Podoc, d.Da
 CREATE OR REPLACE VIEW View_cash AS SELECT h.*, d.Item, d.Paytype, d.Part, d.Accnumber, d.Accdays, d.Cashmoney, d.Acccode FROM Cashhead h JOIN Cashdetail d ON h.Srcdoc=d.Srcdoc AND h.Refdoc=d.Refdoc;
 CREATE OR REPLACE VIEW View_apreduceSN AS SELECT s.Docno, s.Item, s.SN, s.SNLocation, s.Stcarditem, d.Stcode, d.Stdes, d.SNtype, d.Locationcode FROM ApreduceSN s JOIN Apreducedetail d ON s.Docno=d.Docno AND s.Item=d.Item;
 CREATE OR REPLACE VIEW View_apcard AS SELECT a.*, c.Aptitle, c.Apname, c.Apaddr1, c.Apaddr2, c.Apemail, c.Aptaxid, c.Apbranchcode, c.Acccode FROM Apcard a LEFT JOIN Apcode c ON a.Apcode=c.Apcode;
+-- Frm_holdtax spells the table HoldTax, Frm_seekholdtax Holdtax: with case-sensitive table names
+-- this view lets both reach the one table (with lower_case_table_names=1 it is only a note).
+CREATE VIEW IF NOT EXISTS HoldTax AS SELECT * FROM Holdtax;
 -- end: purchasing
 
 -- part: sales
@@ -1239,7 +1236,7 @@ CREATE TABLE IF NOT EXISTS Presaledetail (
   Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
   Vatcalc VARCHAR(255) NULL,
   KEY (Docno)
 ) DEFAULT CHARSET=utf8mb4;
@@ -1315,7 +1312,7 @@ CREATE TABLE IF NOT EXISTS Saledetail (
   Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
   Vatcalc VARCHAR(255) NULL,
   KEY (Docno)
 ) DEFAULT CHARSET=utf8mb4;
@@ -1442,7 +1439,7 @@ CREATE TABLE IF NOT EXISTS Aradddetail (
   Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
   Vatcalc VARCHAR(255) NULL,
   KEY (Docno)
 ) DEFAULT CHARSET=utf8mb4;
@@ -1533,7 +1530,7 @@ CREATE TABLE IF NOT EXISTS Arreducedetail (
   Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
   Vatcalc VARCHAR(255) NULL,
   KEY (Docno)
 ) DEFAULT CHARSET=utf8mb4;
@@ -1761,7 +1758,7 @@ ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stminus VARCHAR(255) NULL;
 ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stquan DECIMAL(18,4) NOT NULL DEFAULT 0;
 ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0;
 ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0;
-ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Usecount DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Usecount VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Vatcalc VARCHAR(255) NULL;
 ALTER TABLE SaleSN ADD COLUMN IF NOT EXISTS Docno VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE SaleSN ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0;
