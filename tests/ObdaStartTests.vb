@@ -1,110 +1,49 @@
-Imports System.Reflection
 Imports M = ObdaBex.myModule
 
-' The till (001_ObdaBex): its start and login, and a sale on its main screen, driven through
-' Frm_main's own code (the input box's Enter, F3/F4/F5, its buttons) against the database named by
-' BEX_DB. Frm_main is the program's default instance, started and logged in for each test as the
-' program does it (TimerLogin opens Frm_login).
+' Issue 3: the till (001_ObdaBex) starts and lets the shipped user in, and a sale is made on its
+' main screen through Frm_main's own code (the input box's Enter, F3/F4/F5, its buttons) against
+' the database named by BEX_DB. Each sale line is written at once, as the code does.
 Public Class ObdaStartTests
     Implements IDisposable
 
+    Private ReadOnly Till As Form
+
     Public Sub New()
-        Db.UseTestDatabase()
-        Start()
-        Answer()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ' The till closes (its FormClosing refuses while a document number is shown).
+        Till = Start.ObdaBex()
+        ' Each test starts a new sale on an empty screen.
         Ui.Invoke(Till, "ClearText")
-        ' Frm_main's designer has no Dispose of its components (tool tip, timers).
-        CType(Ui.Member(Till, "components"), IDisposable).Dispose()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            Seen.Add(f)
-            f.Close()
-        Next
-        ' Every window the test saw (the till, its login dialogs, the message boxes) is disposed
-        ' now: Mono disposes no closed dialog and fails to finalize one at unload.
-        For Each f In Seen
-            f.Dispose()
-        Next
-        Seen.Clear()
+        Ui.Invoke(Till, "SetTemp")
+        Ctl("TxtInputdata").Text = ""
+        Ui.Answer()
     End Sub
 
-    Private Shared ReadOnly Seen As New HashSet(Of Form)
-
-    ' Answers the windows the program opens (handler as Ui.Answer's) and keeps each one it saw.
-    Private Shared Sub Answer(Optional handler As Func(Of Form, Boolean) = Nothing)
-        Ui.Answer(Function(w)
-                      Seen.Add(w)
-                      Return handler IsNot Nothing AndAlso handler(w)
-                  End Function)
+    ' A sale left open would make the till refuse to close (FormClosing), so its screen is cleared.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Till.IsDisposed Then Ui.Invoke(Till, "ClearText")
     End Sub
 
-    ' The program's default instance of Frm_main (My.Forms.Frm_main), as its other forms reach it.
-    Private Shared ReadOnly Property Till As Form
-        Get
-            Dim asm = GetType(ObdaBex.Frm_main).Assembly
-            Dim forms = asm.GetType("ObdaBex.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-            Return forms.GetType().GetProperty("Frm_main", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(forms)
-        End Get
-    End Property
-
-    Private Shared Function Ctl(name As String) As Object
+    Private Function Ctl(name As String) As Object
         Return Ui.Member(Till, name)
     End Function
 
-    ' Shows Frm_main (its Load reads the option files and starts TimerLogin) and answers the login
-    ' that TimerLogin opens with the shipped user 001 / 1234. The key check is left as the code has
-    ' it; the test sets the state it leaves once passed (myActivate = "N").
-    Private Shared Sub Start()
-        Dim f = Till
-        Dim busy = False
-        Answer(Function(w)
-                      If w.Name <> "Frm_login" Then Return False
-                      If busy OrElse MessageBoxOpen() Then Return True
-                      busy = True
-                      Ui.Member(w, "TxtPassword").Text = "1234"
-                      Click(w, "Btnlogin", Sub() busy = False)
-                      Return True
-                  End Function)
-        f.Show()
-        Application.DoEvents()
-        M.myActivate = "N"
-        Dim until = Now.AddSeconds(30)
-        Do Until CStr(Ctl("UserStatus").Text).Contains("001") OrElse Now > until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    ' Frm_login's Load may still be showing a message (Mono's WMI answers "not implemented");
-    ' the password is typed once that is answered.
+    ' Frm_login's Load may still show a message (Mono's WMI answers "not implemented"); the
+    ' password is typed once that is answered.
     Private Shared Function MessageBoxOpen() As Boolean
         Return Application.OpenForms.Cast(Of Form)().Any(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible)
     End Function
 
-    ' Clicks a button of a dialog after the answering tick has returned: Mono's timer does not
-    ' tick again while a tick runs, so a message box the click opens could not be answered.
-    Private Shared Sub Click(w As Form, button As String, done As Action)
-        w.BeginInvoke(New MethodInvoker(Sub()
-                                            Ui.Member(w, button).PerformClick()
-                                            done()
-                                        End Sub))
-    End Sub
-
     ' Types into the input box and presses Enter, as a cashier or a scanner does.
-    Private Shared Sub Scan(code As String)
+    Private Sub Scan(code As String)
         Ctl("TxtInputdata").Text = code
         Ui.Invoke(Till, "TxtInput_KeyDown", Ctl("TxtInputdata"), New KeyEventArgs(Keys.Enter))
     End Sub
 
-    Private Shared Sub Press(key As Keys, Optional input As String = Nothing)
+    Private Sub Press(key As Keys, Optional input As String = Nothing)
         If input IsNot Nothing Then Ctl("TxtInputdata").Text = input
         Ui.Invoke(Till, "Frm_main_KeyDown", Till, New KeyEventArgs(key))
     End Sub
 
-    Private Shared ReadOnly Property Docno As String
+    Private ReadOnly Property Docno As String
         Get
             Return CStr(Ctl("LabelDocno").Text)
         End Get
@@ -119,18 +58,16 @@ Public Class ObdaStartTests
         Assert.StartsWith("C-", CStr(Ctl("DataStatus").Text))
         Assert.Contains("001 - Admin", CStr(Ctl("UserStatus").Text))
         Dim before = CLng(Db.Scalar("Select Count(*) From Programlog Where Formname='Frm_login' And Usercode='001'"))
-        Dim tries = 0, busy = False
         Dim login As New ObdaBex.Frm_login
-        Answer(Function(w)
-                      If w IsNot login Then Return False
-                      If busy OrElse MessageBoxOpen() Then Return True
-                      busy = True
-                      Ui.Member(w, "TxtPassword").Text = If(tries = 0, "9999", "1234")
+        Dim tries = 0
+        Ui.Answer(Function(f)
+                      If f IsNot login OrElse MessageBoxOpen() Then Return False
                       tries += 1
-                      Click(w, "Btnlogin", Sub() busy = False)
-                      Return True
+                      Start.Login(login, If(tries = 1, "9999", Start.ShippedPassword))
+                      Return tries > 1
                   End Function)
         login.ShowDialog(Till)
+        login.Dispose()
         Assert.Contains(CStr(Ui.Member(login, "mNopassMSG")), Ui.Messages)
         Assert.Equal("001 - Admin", M.myFormParameterStrA)
         Assert.Equal(before + 1, CLng(Db.Scalar("Select Count(*) From Programlog Where Formname='Frm_login' And Usercode='001'")))
