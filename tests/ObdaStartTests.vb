@@ -132,6 +132,21 @@ Public Class ObdaStartTests
     End Sub
 
     <Fact>
+    Public Sub A_sale_is_held_with_F6_and_recalled_with_F7()
+        Scan("A003")
+        Dim doc = Docno
+        Press(Keys.F6)
+        Assert.Equal("", Docno)
+        Assert.Equal(0, CInt(Ctl("GridView").RowCount))
+        Assert.Equal("1.00", CStr(Ctl("LabelDrop").Text))
+        Press(Keys.F7)
+        Assert.Equal(doc, Docno)
+        Assert.Equal(1, CInt(Ctl("GridView").RowCount))
+        Assert.Equal("A003", CStr(Ctl("GridView").GetRowCellValue(0, "Stcode")))
+        Assert.Equal(3D, CDec(Ctl("LabelTotalamount").Text))
+    End Sub
+
+    <Fact>
     Public Sub A_wrong_code_adds_nothing_and_an_item_without_stock_is_refused()
         Dim heads = CLng(Db.Scalar("Select Count(*) From Salehead"))
         Scan("NO-SUCH-CODE")
