@@ -107,7 +107,7 @@ Namespace Stimulsoft.Report
         End Function
 
         Private Function Viewer() As Form
-            Dim view As New Form With {.Text = Output & " : " & IO.Path.GetFileName(ReportFile), .Width = 900, .Height = 600, .StartPosition = FormStartPosition.CenterScreen}
+            Dim view As New Form With {.Name = "StiReportViewer", .Text = Output & " : " & IO.Path.GetFileName(ReportFile), .Width = 900, .Height = 600, .StartPosition = FormStartPosition.CenterScreen}
             view.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False,
                                                 .Dock = DockStyle.Fill, .Font = New Font(FontFamily.GenericMonospace, 9), .Text = Listing()})
             Return view

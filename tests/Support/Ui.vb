@@ -10,7 +10,8 @@ Public Module Ui
 
     ' Starts answering: each other modal window is handed to handler, once when it returns True
     ' (it dealt with the window), again on the next tick when it returns False; a message box is
-    ' first handed to handler too, and when left over answered Yes where it asks, else OK.
+    ' first handed to handler too, and when left over answered Yes where it asks, else OK; a
+    ' report's preview left over is closed.
     Public Sub Answer(Optional handler As Func(Of Form, Boolean) = Nothing)
         Messages.Clear()
         mBusy.Clear()
@@ -42,8 +43,12 @@ Public Module Ui
                 mBusy.Add(f)
                 Dim handler = mHandler
                 f.BeginInvoke(New Action(Sub()
-                                             If Not handler(f) Then mBusy.Remove(f)
+                                             If handler(f) Then Return
+                                             mBusy.Remove(f)
+                                             If f.Name = "StiReportViewer" Then f.Close()
                                          End Sub))
+            ElseIf mHandler Is Nothing AndAlso f.Name = "StiReportViewer" Then
+                f.Close() ' a report that went out (StiReport.LastReport) and nobody reads on screen
             End If
         Next
     End Sub
