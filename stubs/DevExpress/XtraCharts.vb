@@ -22,6 +22,25 @@ Namespace DevExpress.XtraCharts
         Auto
     End Enum
 
+    Public Enum ViewType
+        Bar
+        Line
+        Point
+        Pie
+        Area
+    End Enum
+
+    Public Enum MarkerKind
+        Square
+        Diamond
+        Triangle
+        InvertedTriangle
+        Circle
+        Plus
+        Cross
+        Star
+    End Enum
+
     Public Enum SortingMode
         None
         Ascending
@@ -101,8 +120,14 @@ Namespace DevExpress.XtraCharts
         Inherits SeriesViewBase
     End Class
 
+    Partial Public Class MarkerOptions
+        Public Property Kind As MarkerKind = MarkerKind.Circle
+        Public Property Size As Integer = 6
+    End Class
+
     Partial Public Class LineSeriesView
         Inherits SeriesViewBase
+        Public ReadOnly Property LineMarkerOptions As New MarkerOptions
     End Class
 
     ' One point: an argument and its value(s).
@@ -187,9 +212,9 @@ Namespace DevExpress.XtraCharts
         Public Sub New()
         End Sub
 
-        Public Sub New(name As String, view As Object)
+        Public Sub New(name As String, view As ViewType)
             Me.Name = name
-            Me.View = TryCast(view, SeriesViewBase)
+            Me.View = If(view = ViewType.Line, DirectCast(New LineSeriesView, SeriesViewBase), New SideBySideBarSeriesView)
         End Sub
     End Class
 
@@ -257,7 +282,7 @@ Namespace DevExpress.XtraCharts
         Public Property ScaleMode As PaletteScaleMode
         Public ReadOnly Property Entries As New List(Of PaletteEntry)
 
-        Public Sub New(name As String, scaleMode As PaletteScaleMode, entries As PaletteEntry())
+        Public Sub New(name As String, scaleMode As PaletteScaleMode, ParamArray entries As PaletteEntry())
             Me.Name = name
             Me.ScaleMode = scaleMode
             Me.Entries.AddRange(entries)
@@ -403,7 +428,7 @@ Namespace DevExpress.XtraCharts
             g.DrawString(maxV.ToString("#,##0.##"), Font, Brushes.Black, area.Left, plot.Top)
             g.DrawString(minV.ToString("#,##0.##"), Font, Brushes.Black, area.Left, plot.Bottom - labelH)
             Dim slot = plot.Width / CSng(args.Count)
-            Dim asLines = TypeOf SeriesTemplate.View Is LineSeriesView OrElse shown.All(Function(s) TypeOf s.View Is LineSeriesView)
+            Dim templateLines = TypeOf SeriesTemplate.View Is LineSeriesView
             For a = 0 To args.Count - 1
                 Dim sz = g.MeasureString(args(a), Font)
                 g.DrawString(args(a), Font, Brushes.Black, plot.Left + slot * a + (slot - sz.Width) / 2, plot.Bottom + 2)
@@ -412,12 +437,14 @@ Namespace DevExpress.XtraCharts
                 Dim s = shown(si)
                 Using br As New SolidBrush(SeriesColor(Series.IndexOf(s))), pen As New Pen(SeriesColor(Series.IndexOf(s)), 2)
                     Dim last As PointF? = Nothing
+                    Dim asLines = templateLines OrElse TypeOf s.View Is LineSeriesView
+                    Dim marker = If(TypeOf s.View Is LineSeriesView, DirectCast(s.View, LineSeriesView).LineMarkerOptions.Size, 6)
                     For Each p In s.Points
                         Dim a = args.IndexOf(p.Argument)
                         If asLines Then
                             Dim pt As New PointF(plot.Left + slot * a + slot / 2, yOf(p.Value))
                             If last.HasValue Then g.DrawLine(pen, last.Value, pt)
-                            g.FillEllipse(br, pt.X - 3, pt.Y - 3, 6, 6)
+                            g.FillEllipse(br, pt.X - marker / 2.0F, pt.Y - marker / 2.0F, marker, marker)
                             last = pt
                         Else
                             Dim w = slot * 0.8F / shown.Count

@@ -17,7 +17,7 @@ Namespace DevComponents.DotNetBar
     Public Enum eExplorerBarStockStyle : Blue : BlueSpecial : Silver : SilverSpecial : OliveGreen : OliveGreenSpecial : Custom : End Enum
 
     ' Look settings that the designers set; they only hold their values.
-    Public Class ElementStyle
+    Partial Public Class ElementStyle
         Public Property [Class] As String
         Public Property CornerType As eCornerType
         Public Property CornerTypeTopLeft As eCornerType
@@ -38,12 +38,12 @@ Namespace DevComponents.DotNetBar
         Public Property TextColor As Color
     End Class
 
-    Public Class ColorEx
+    Partial Public Class ColorEx
         Public Property Color As Color
         Public Property ColorSchemePart As eColorSchemePart
     End Class
 
-    Public Class ItemStyle
+    Partial Public Class ItemStyle
         Public Property Alignment As StringAlignment
         Public Property BackColor1 As New ColorEx
         Public Property BackColor2 As New ColorEx
@@ -53,7 +53,7 @@ Namespace DevComponents.DotNetBar
         Public Property GradientAngle As Integer
     End Class
 
-    Public Class RibbonSystemText
+    Partial Public Class RibbonSystemText
         Public Property MaximizeRibbonText As String
         Public Property MinimizeRibbonText As String
         Public Property QatAddItemText As String
@@ -72,7 +72,7 @@ Namespace DevComponents.DotNetBar
     End Class
 
     ' The items of a ribbon, bar, button or group.
-    Public Class SubItemsCollection
+    Partial Public Class SubItemsCollection
         Inherits System.Collections.ObjectModel.Collection(Of BaseItem)
         Public Sub AddRange(items() As BaseItem)
             For Each i In items

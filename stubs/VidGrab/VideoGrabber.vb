@@ -519,6 +519,15 @@ Namespace VidGrab
             BackColor = Color.DarkGray
         End Sub
 
+        Public Shadows Property DoubleBuffered As Boolean
+            Get
+                Return MyBase.DoubleBuffered
+            End Get
+            Set(value As Boolean)
+                MyBase.DoubleBuffered = value
+            End Set
+        End Property
+
         ' The names of the video devices, one a line: this plain device is the only one.
         Public ReadOnly Property VideoDevices As String
             Get
