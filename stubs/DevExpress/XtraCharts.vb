@@ -88,7 +88,6 @@ Namespace DevExpress.XtraCharts
 
     Partial Public Class NumericOptions
         Public Property Format As NumericFormat
-        Public Property Precision As Integer = 2
     End Class
 
     Partial Public Class PointOptions
@@ -101,7 +100,6 @@ Namespace DevExpress.XtraCharts
         Inherits ChartElement
         Public Property LineVisible As Boolean
         Public Property PointOptions As New PointOptions
-        Public Property Visible As Boolean = True
     End Class
 
     Partial Public Class SideBySideBarSeriesLabel
@@ -135,10 +133,6 @@ Namespace DevExpress.XtraCharts
         Inherits ChartElement
         Public Property Argument As String
         Public Property Values As Double()
-
-        Public Sub New()
-            Me.New("", New Object() {0.0R})
-        End Sub
 
         Public Sub New(argument As Object, ParamArray values As Object())
             Me.Argument = Convert.ToString(argument)
@@ -194,7 +188,6 @@ Namespace DevExpress.XtraCharts
         Public Property ArgumentScaleType As ScaleType
         Public Property ValueScaleType As ScaleType
         Public Property SeriesPointsSorting As SortingMode
-        Public Property Visible As Boolean = True
 
         Public Sub New()
             Points.Owner = Me
@@ -228,12 +221,6 @@ Namespace DevExpress.XtraCharts
             Next
         End Sub
 
-        Default Public Overloads ReadOnly Property Item(name As String) As Series
-            Get
-                Return Me.FirstOrDefault(Function(s) s.Name = name)
-            End Get
-        End Property
-
         Protected Overrides Sub InsertItem(index As Integer, item As Series)
             MyBase.InsertItem(index, item)
             item.Chart = Owner
@@ -250,8 +237,6 @@ Namespace DevExpress.XtraCharts
         Inherits ChartElement
         Public Property Text As String = ""
         Public Property Font As Font
-        Public Property TextColor As Color = Color.Black
-        Public Property Visible As Boolean = True
     End Class
 
     Partial Public Class ChartTitle
@@ -306,7 +291,6 @@ Namespace DevExpress.XtraCharts
         Public Property NumericOptions As New NumericOptions
         Public Property Range As New AxisRange
         Public Property VisibleInPanesSerializable As String
-        Public Property Visible As Boolean = True
     End Class
 
     Partial Public Class AxisX
@@ -343,7 +327,6 @@ Namespace DevExpress.XtraCharts
 
     Partial Public Class EmptyChartText
         Public Property Antialiasing As Boolean
-        Public Property Text As String = ""
     End Class
 
     Partial Public Class SeriesTemplate
@@ -402,12 +385,12 @@ Namespace DevExpress.XtraCharts
             Dim area = ClientRectangle
             area.Inflate(-8, -8)
             Dim titleFont = If(Titles.Count > 0 AndAlso Titles(0).Font IsNot Nothing, Titles(0).Font, Font)
-            If Titles.Count > 0 AndAlso Titles(0).Visible Then
+            If Titles.Count > 0 Then
                 Dim sz = g.MeasureString(Titles(0).Text, titleFont)
                 g.DrawString(Titles(0).Text, titleFont, Brushes.Black, area.Left + (area.Width - sz.Width) / 2, area.Top)
                 area = Rectangle.FromLTRB(area.Left, area.Top + CInt(sz.Height) + 4, area.Right, area.Bottom)
             End If
-            Dim shown = Series.Where(Function(s) s.Visible AndAlso s.Points.Count > 0).ToList()
+            Dim shown = Series.Where(Function(s) s.Points.Count > 0).ToList()
             If shown.Count = 0 Then Return
             ' arguments in the order they first come
             Dim args As New List(Of String)

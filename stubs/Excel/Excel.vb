@@ -29,7 +29,6 @@ Namespace Microsoft.Office.Interop.Excel
     Partial Public Class Application
         Public Property SheetsInNewWorkbook As Integer = 1
         Public Property DisplayAlerts As Boolean = True
-        Public Property Visible As Boolean
         Public ReadOnly Property Workbooks As Workbooks
 
         Public Sub New()
@@ -77,29 +76,20 @@ Namespace Microsoft.Office.Interop.Excel
         Private ReadOnly mBooks As Workbooks
         Friend ReadOnly Book As XLWorkbook
         Public ReadOnly Property Worksheets As Sheets
-        Public ReadOnly Property Sheets As Sheets
 
         Friend Sub New(books As Workbooks, xl As XLWorkbook)
             mBooks = books
             Book = xl
             Worksheets = New Sheets(xl)
-            Sheets = Worksheets
         End Sub
 
-        Public Sub SaveAs(Filename As Object, Optional FileFormat As Object = Nothing, Optional Password As Object = Nothing,
-                          Optional WriteResPassword As Object = Nothing, Optional ReadOnlyRecommended As Object = Nothing,
-                          Optional CreateBackup As Object = Nothing, Optional AccessMode As XlSaveAsAccessMode = XlSaveAsAccessMode.xlNoChange)
+        ' Writes the book as .xlsx (no one else opens it here, so every access mode is exclusive).
+        Public Sub SaveAs(Filename As Object, Optional AccessMode As XlSaveAsAccessMode = XlSaveAsAccessMode.xlNoChange)
             Book.SaveAs(Native(Filename))
         End Sub
 
-        Public Sub Save()
-            Book.Save()
-        End Sub
-
-        Public Sub Close(Optional SaveChanges As Object = Nothing, Optional Filename As Object = Nothing)
-            If SaveChanges IsNot Nothing AndAlso CBool(SaveChanges) Then
-                If Filename IsNot Nothing Then Book.SaveAs(Native(Filename)) Else Book.Save()
-            End If
+        ' Closes without saving (the code saves with SaveAs first).
+        Public Sub Close()
             mBooks.Remove(Me)
         End Sub
     End Class
@@ -118,16 +108,6 @@ Namespace Microsoft.Office.Interop.Excel
                 Return New Worksheet(mBook.Worksheet(Convert.ToInt32(index)))
             End Get
         End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return mBook.Worksheets.Count
-            End Get
-        End Property
-
-        Public Function Add() As Worksheet
-            Return New Worksheet(mBook.AddWorksheet())
-        End Function
     End Class
 
     Partial Public Class Tab
@@ -189,10 +169,6 @@ Namespace Microsoft.Office.Interop.Excel
                 Return New Range(Sheet, RangeKind.Rows, Nothing)
             End Get
         End Property
-
-        Public Function Range(address As Object) As Range
-            Return New Range(Sheet, RangeKind.Area, Sheet.Range(CStr(address)))
-        End Function
     End Class
 
     Friend Enum RangeKind
@@ -274,8 +250,7 @@ Namespace Microsoft.Office.Interop.Excel
                 End Select
             End Get
             Set(value As Object)
-                Dim target = If(mKind = RangeKind.Area, mRange, mRange)
-                For Each c In target.Cells()
+                For Each c In mRange.Cells()
                     If value Is Nothing OrElse IsDBNull(value) Then
                         c.Value = Blank.Value
                     ElseIf TypeOf value Is String Then
@@ -293,21 +268,6 @@ Namespace Microsoft.Office.Interop.Excel
                     End If
                 Next
             End Set
-        End Property
-
-        Public Property Value2 As Object
-            Get
-                Return Value
-            End Get
-            Set(v As Object)
-                Value = v
-            End Set
-        End Property
-
-        Public ReadOnly Property Text As String
-            Get
-                Return mRange.FirstCell().GetFormattedString()
-            End Get
         End Property
 
         Public ReadOnly Property Interior As Interior

@@ -15,16 +15,6 @@ Namespace Stimulsoft.Report
         JS
     End Enum
 
-    Public Enum StiExportFormat
-        None
-        Pdf
-        Text
-        Excel2007
-        Word2007
-        Csv
-        Html
-    End Enum
-
     Partial Public Class StiVariable
         Public Property Name As String
         Public Property Value As Object
@@ -50,13 +40,6 @@ Namespace Stimulsoft.Report
             End Get
         End Property
 
-        Public Overloads Sub Add(name As String, value As Object)
-            Item(name).Value = value
-        End Sub
-
-        Public Function Contains(name As String) As Boolean
-            Return Exists(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase))
-        End Function
     End Class
 
     Partial Public Class StiDictionary
@@ -64,17 +47,9 @@ Namespace Stimulsoft.Report
         ' The registered tables by the name they were registered under.
         Public ReadOnly Property DataStore As New List(Of KeyValuePair(Of String, DataTable))
 
-        Public Sub Synchronize()
-        End Sub
-
-        Public Sub Clear()
-            Variables.Clear()
-            DataStore.Clear()
-        End Sub
     End Class
 
     Partial Public Class StiReport
-        Implements IDisposable
 
         ' The report last shown in a window, and the one last printed.
         Public Shared Property LastShown As StiReport
@@ -113,27 +88,13 @@ Namespace Stimulsoft.Report
 
         Public Sub RegData(data As DataSet)
             For Each t As DataTable In data.Tables
-                RegData(t.TableName, t)
+                RegData(t)
             Next
         End Sub
 
         Public Sub RegData(data As DataTable)
-            RegData(data.TableName, data)
-        End Sub
-
-        Public Sub RegData(name As String, data As DataSet)
-            For Each t As DataTable In data.Tables
-                RegData(If(data.Tables.Count = 1, name, t.TableName), t)
-            Next
-        End Sub
-
-        Public Sub RegData(name As String, data As DataTable)
-            Dictionary.DataStore.RemoveAll(Function(p) p.Key = name)
-            Dictionary.DataStore.Add(New KeyValuePair(Of String, DataTable)(name, data))
-        End Sub
-
-        Public Sub RegData(name As String, [alias] As String, data As DataTable)
-            RegData(name, data)
+            Dictionary.DataStore.RemoveAll(Function(p) p.Key = data.TableName)
+            Dictionary.DataStore.Add(New KeyValuePair(Of String, DataTable)(data.TableName, data))
         End Sub
 
         ' What the report holds, as text: template, variables, then each table's rows.
@@ -158,11 +119,8 @@ Namespace Stimulsoft.Report
             Return sb.ToString()
         End Function
 
-        Public Sub Render()
-            Render(False)
-        End Sub
 
-        Public Sub Render(showProgress As Boolean)
+        Private Sub Render()
             LastText = Listing()
             IsRendered = True
         End Sub
@@ -171,14 +129,6 @@ Namespace Stimulsoft.Report
         Public Sub Show()
             OpenWindow("Report")
             LastShown = Me
-        End Sub
-
-        Public Sub Show(modal As Boolean)
-            Show()
-        End Sub
-
-        Public Sub ShowWithRibbonGUI()
-            Show()
         End Sub
 
         ' No designer here: the same listing, titled as the design of the template.
@@ -194,10 +144,6 @@ Namespace Stimulsoft.Report
             Window = New Form With {.Text = kind & ": " & ReportName, .Width = 800, .Height = 600, .StartPosition = FormStartPosition.CenterScreen}
             Window.Controls.Add(box)
             Window.Show()
-        End Sub
-
-        Public Sub Print()
-            Print(True)
         End Sub
 
         ' Prints the listing on the default printer (with the print dialog first when asked).
@@ -229,14 +175,6 @@ Namespace Stimulsoft.Report
             LastPrinted = Me
         End Sub
 
-        ' Writes the listing to the file (the format only names what the caller wanted).
-        Public Sub ExportDocument(format As StiExportFormat, fileName As String)
-            Render()
-            IO.File.WriteAllText(fileName, LastText, Encoding.UTF8)
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
 End Namespace
