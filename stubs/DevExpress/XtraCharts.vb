@@ -1,7 +1,7 @@
 ' Stands in for DevExpress.XtraCharts (ChartControl and its series, points, labels, titles, palettes,
 ' diagram, legend and enums). The chart holds the series and points the code adds and draws them
 ' plainly with GDI+: bars side by side per argument (or lines for a LineSeriesView template), the
-' first title above, the argument names below.
+' first title above, the argument names below. Its Text lists the titles and each series' points.
 Imports System.ComponentModel
 
 Namespace DevExpress.XtraCharts
@@ -368,6 +368,22 @@ Namespace DevExpress.XtraCharts
             Set(value As Series())
                 Series.Clear()
                 Series.AddRange(value)
+            End Set
+        End Property
+
+        ' What the chart shows, as text: its titles, then each series with its points.
+        Public Overrides Property Text As String
+            Get
+                Dim sb As New System.Text.StringBuilder
+                For Each t In Titles
+                    sb.AppendLine(t.Text)
+                Next
+                For Each r In Series
+                    sb.AppendLine(r.Name & ": " & String.Join(", ", r.Points.Select(Function(p) p.Argument & " " & String.Join("/", p.Values))))
+                Next
+                Return sb.ToString()
+            End Get
+            Set(value As String)
             End Set
         End Property
 

@@ -37,6 +37,7 @@ Namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
         Private mAccum As Decimal
         Private mOp As String = ""
         Private mNewEntry As Boolean = True
+        Private mKeying As Boolean
         Private mAppearance As Appearance
         Private mButtonAppearance As Appearance
         Private mEditAppearance As Appearance
@@ -126,6 +127,8 @@ Namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             mDisplay.Text = Text
+            ' a figure the code puts in is a result: the next digit starts a new entry
+            If Not mKeying Then mNewEntry = True
             MyBase.OnTextChanged(e)
         End Sub
 
@@ -139,6 +142,15 @@ Namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
 
         ' One key of the calculator, as the buttons and the keyboard give them.
         Public Sub PressKey(key As String)
+            mKeying = True
+            Try
+                Keyed(key)
+            Finally
+                mKeying = False
+            End Try
+        End Sub
+
+        Private Sub Keyed(key As String)
             Select Case key
                 Case "0" To "9"
                     If mNewEntry OrElse Text = "0" Then

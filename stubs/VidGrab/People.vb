@@ -1,191 +1,156 @@
-' Stands in for VidGrab.VideoGrabber (Datastead Video Grabber, a video capture control) and the
-' T* enums its designer settings use. A plain device: it lists one stand-in video device, its
-' preview is a grey picture, and CaptureFrameTo writes a blank image file where the code asks.
-Imports System.IO
+' Stands in for VidGrab.VideoGrabber (Datastead's video capture control), which the program uses in
+' Frm_webcam only: written by the people part. A device stand-in: it offers one camera, "Camera
+' stand-in", whose preview is a grey frame with the time, and CaptureFrameTo writes that frame as the
+' JPEG file the form asks for. The designer's settings are plain properties that keep their value.
+Imports System.Drawing
+Imports System.Windows.Forms
 
 Namespace VidGrab
-
-    Public Enum TASFDeinterlaceMode
-        adm_NotInterlaced
-    End Enum
-
-    Public Enum TASFProfileVersion
-        apv_ProfileVersion_8
-    End Enum
 
     Public Enum TAero
         ae_Default
     End Enum
-
     Public Enum TApplicationPriority
         ap_default
     End Enum
-
-    Public Enum TAspectRatio
-        ar_Stretch
+    Public Enum TASFDeinterlaceMode
+        adm_NotInterlaced
     End Enum
-
+    Public Enum TASFProfileVersion
+        apv_ProfileVersion_8
+    End Enum
     Public Enum TAudioChannelRenderMode
         avrm_Normal
     End Enum
-
     Public Enum TAudioFormat
         af_default
     End Enum
-
     Public Enum TAudioSource
         as_Default
     End Enum
-
     Public Enum TAutoFileName
         fn_Sequential
     End Enum
-
-    Public Enum TCardinalDirection
-        cd_Center
+    Public Enum TFrameCaptureDest
+        fc_TBitmap
+        fc_JpegFile
     End Enum
-
+    Public Enum TCursors
+        cr_HourGlass
+        cr_Default
+    End Enum
     Public Enum TCompressionMode
         cm_NoCompression
     End Enum
-
     Public Enum TCompressionType
         ct_Video
     End Enum
-
-    Public Enum TCursors
-        cr_Default
-        cr_HourGlass
+    Public Enum TAspectRatio
+        ar_Stretch
     End Enum
-
-    Public Enum TDVSize
-        dv_Full
-    End Enum
-
     Public Enum TDVVideoFormat
         dvf_DVSD
     End Enum
-
+    Public Enum TDVSize
+        dv_Full
+    End Enum
     Public Enum TDVVideoStandard
         dvs_Default
     End Enum
-
-    Public Enum TFileSort
-        fs_TimeAsc
-    End Enum
-
-    Public Enum TFrameCaptureDest
-        fc_JpegFile
-        fc_TBitmap
-    End Enum
-
     Public Enum TFrameGrabber
         fg_BothStreams
     End Enum
-
     Public Enum TFrameGrabberRGBFormat
         fgf_Default
     End Enum
-
     Public Enum TJPEGPerformance
         jpBestQuality
     End Enum
-
     Public Enum TLogoLayout
         lg_Stretched
     End Enum
-
     Public Enum TMpegStreamType
         mpst_Default
     End Enum
-
     Public Enum TMultiplexedRole
         mr_NotMultiplexed
     End Enum
-
     Public Enum TNetworkStreaming
         ns_Disabled
     End Enum
-
     Public Enum TNetworkStreamingType
         nst_AudioVideoStreaming
     End Enum
-
     Public Enum TNotificationMethod
         nm_Thread
     End Enum
-
-    Public Enum TRawSampleCaptureLocation
-        rl_SourceFormat
-    End Enum
-
-    Public Enum TRecordingMethod
-        rm_ASF
-        rm_AVI
-    End Enum
-
-    Public Enum TRecordingSize
-        rs_Default
-    End Enum
-
-    Public Enum TRecordingTimer
-        rt_Disabled
-    End Enum
-
-    Public Enum TSyncPreview
-        sp_Auto
-    End Enum
-
-    Public Enum TSynchronizationRole
-        sr_Master
-    End Enum
-
-    Public Enum TTextOverlayAlign
-        tf_Left
-    End Enum
-
     Public Enum TThreadPriority
         tpNormal
     End Enum
-
-    Public Enum TTunerInputType
-        TunerInputCable
+    Public Enum TRawSampleCaptureLocation
+        rl_SourceFormat
     End Enum
-
+    Public Enum TRecordingMethod
+        rm_AVI
+        rm_ASF
+    End Enum
+    Public Enum TRecordingSize
+        rs_Default
+    End Enum
+    Public Enum TRecordingTimer
+        rt_Disabled
+    End Enum
+    Public Enum TSynchronizationRole
+        sr_Master
+    End Enum
+    Public Enum TSyncPreview
+        sp_Auto
+    End Enum
+    Public Enum TTextOverlayAlign
+        tf_Left
+    End Enum
+    Public Enum TCardinalDirection
+        cd_Center
+    End Enum
     Public Enum TTunerMode
         tm_TVTuner
     End Enum
-
+    Public Enum TTunerInputType
+        TunerInputCable
+    End Enum
+    Public Enum TFileSort
+        fs_TimeAsc
+    End Enum
     Public Enum TVideoDeinterlacing
         di_Disabled
     End Enum
-
-    Public Enum TVideoRenderer
-        vr_AutoSelect
-    End Enum
-
-    Public Enum TVideoRendererExternal
-        vre_None
-    End Enum
-
     Public Enum TVideoRotation
         rt_0_deg
     End Enum
-
+    Public Enum TVideoRenderer
+        vr_AutoSelect
+    End Enum
+    Public Enum TVideoRendererExternal
+        vre_None
+    End Enum
     Public Enum TVideoSource
         vs_VideoCaptureDevice
     End Enum
-
     Public Enum TVuMeter
         vu_Disabled
     End Enum
-
     Public Enum TWebcamStillCaptureButton
         wb_Disabled
     End Enum
 
-    ' Settings the designer gives the grabber; a plain device only keeps them.
     Partial Public Class VideoGrabber
+        Inherits Control
+
+        Public Property AdjustOverlayAspectRatio As Boolean
+        Public Property AdjustPixelAspectRatio As Boolean
+        Public Property Aero As TAero
+        Public Property AnalogVideoStandard As Integer
+        Public Property ApplicationPriority As TApplicationPriority
         Public Property ASFAudioBitRate As Integer
         Public Property ASFAudioChannels As Integer
         Public Property ASFBufferWindow As Integer
@@ -205,14 +170,6 @@ Namespace VidGrab
         Public Property ASFVideoMaxKeyFrameSpacing As Integer
         Public Property ASFVideoQuality As Integer
         Public Property ASFVideoWidth As Integer
-        Public Property AVIDurationUpdated As Boolean
-        Public Property AVIFormatOpenDML As Boolean
-        Public Property AVIFormatOpenDMLCompatibilityIndex As Boolean
-        Public Property AdjustOverlayAspectRatio As Boolean
-        Public Property AdjustPixelAspectRatio As Boolean
-        Public Property Aero As TAero
-        Public Property AnalogVideoStandard As Integer
-        Public Property ApplicationPriority As TApplicationPriority
         Public Property AspectRatioToUse As Double
         Public Property AssociateAudioAndVideoDevices As Boolean
         Public Property AudioBalance As Integer
@@ -240,6 +197,9 @@ Namespace VidGrab
         Public Property AutoFilePrefix As String
         Public Property AutoRefreshPreview As Boolean
         Public Property AutoStartPlayer As Boolean
+        Public Property AVIDurationUpdated As Boolean
+        Public Property AVIFormatOpenDML As Boolean
+        Public Property AVIFormatOpenDMLCompatibilityIndex As Boolean
         Public Property BackgroundColor As Integer
         Public Property BufferCount As Integer
         Public Property BurstCount As Integer
@@ -260,16 +220,6 @@ Namespace VidGrab
         Public Property Cropping_X As Integer
         Public Property Cropping_Y As Integer
         Public Property Cropping_Zoom As Double
-        Public Property DVDTitle As Integer
-        Public Property DVDateTimeEnabled As Boolean
-        Public Property DVDiscontinuityMinimumInterval As Integer
-        Public Property DVEncoder_VideoFormat As TDVVideoFormat
-        Public Property DVEncoder_VideoResolution As TDVSize
-        Public Property DVEncoder_VideoStandard As TDVVideoStandard
-        Public Property DVRecordingInNativeFormatSeparatesStreams As Boolean
-        Public Property DVReduceFrameRate As Boolean
-        Public Property DVRgb219 As Boolean
-        Public Property DVTimeCodeEnabled As Boolean
         Public Property Display_Active As Boolean
         Public Property Display_AlphaBlendEnabled As Boolean
         Public Property Display_AlphaBlendValue As Integer
@@ -289,6 +239,7 @@ Namespace VidGrab
         Public Property Display_VideoPortEnabled As Boolean
         Public Property Display_Visible As Boolean
         Public Property Display_Width As Integer
+        Public Property DoubleBuffered As Boolean
         Public Property DroppedFramesPollingInterval As Integer
         Public Property DualDisplay_Active As Boolean
         Public Property DualDisplay_AlphaBlendEnabled As Boolean
@@ -309,10 +260,18 @@ Namespace VidGrab
         Public Property DualDisplay_VideoPortEnabled As Boolean
         Public Property DualDisplay_Visible As Boolean
         Public Property DualDisplay_Width As Integer
+        Public Property DVDateTimeEnabled As Boolean
+        Public Property DVDiscontinuityMinimumInterval As Integer
+        Public Property DVDTitle As Integer
+        Public Property DVEncoder_VideoFormat As TDVVideoFormat
+        Public Property DVEncoder_VideoResolution As TDVSize
+        Public Property DVEncoder_VideoStandard As TDVVideoStandard
+        Public Property DVRecordingInNativeFormatSeparatesStreams As Boolean
+        Public Property DVReduceFrameRate As Boolean
+        Public Property DVRgb219 As Boolean
+        Public Property DVTimeCodeEnabled As Boolean
         Public Property EventNotificationSynchrone As Boolean
         Public Property FixFlickerOrBlackCapture As Boolean
-        Public Property FrameCaptureHeight As Integer
-        Public Property FrameCaptureWidth As Integer
         Public Property FrameCaptureWithoutOverlay As Boolean
         Public Property FrameCaptureZoomSize As Integer
         Public Property FrameGrabber As TFrameGrabber
@@ -320,9 +279,6 @@ Namespace VidGrab
         Public Property FrameNumberStartsFromZero As Boolean
         Public Property FrameRate As Double
         Public Property HoldRecording As Boolean
-        Public Property IPCameraURL As String
-        Public Property ImageOverlayEnabled As Boolean
-        Public Property ImageOverlaySelector As Integer
         Public Property ImageOverlay_AlphaBlend As Boolean
         Public Property ImageOverlay_AlphaBlendValue As Integer
         Public Property ImageOverlay_ChromaKey As Boolean
@@ -337,6 +293,9 @@ Namespace VidGrab
         Public Property ImageOverlay_TransparentColorValue As Integer
         Public Property ImageOverlay_UseTransparentColor As Boolean
         Public Property ImageOverlay_Width As Integer
+        Public Property ImageOverlayEnabled As Boolean
+        Public Property ImageOverlaySelector As Integer
+        Public Property IPCameraURL As String
         Public Property JPEGPerformance As TJPEGPerformance
         Public Property JPEGProgressiveDisplay As Boolean
         Public Property JPEGQuality As Integer
@@ -373,8 +332,8 @@ Namespace VidGrab
         Public Property NotificationSleepTime As Integer
         Public Property OverlayAfterTransform As Boolean
         Public Property PlayerAudioRendering As Boolean
-        Public Property PlayerDVSize As TDVSize
         Public Property PlayerDuration As Long
+        Public Property PlayerDVSize As TDVSize
         Public Property PlayerFastSeekSpeedRatio As Integer
         Public Property PlayerFileName As String
         Public Property PlayerForcedCodec As String
@@ -434,13 +393,9 @@ Namespace VidGrab
         Public Property StoragePath As String
         Public Property StoreDeviceSettingsInRegistry As Boolean
         Public Property SyncCommands As Boolean
-        Public Property SyncPreview As TSyncPreview
         Public Property SynchronizationRole As TSynchronizationRole
         Public Property Synchronized As Boolean
-        Public Property TVChannel As Integer
-        Public Property TVCountryCode As Integer
-        Public Property TVTunerInputType As TTunerInputType
-        Public Property TVUseFrequencyOverrides As Boolean
+        Public Property SyncPreview As TSyncPreview
         Public Property TextOverlay_Align As TTextOverlayAlign
         Public Property TextOverlay_BkColor As Integer
         Public Property TextOverlay_Enabled As Boolean
@@ -460,6 +415,10 @@ Namespace VidGrab
         Public Property TranslateMouseCoordinates As Boolean
         Public Property TunerFrequency As Integer
         Public Property TunerMode As TTunerMode
+        Public Property TVChannel As Integer
+        Public Property TVCountryCode As Integer
+        Public Property TVTunerInputType As TTunerInputType
+        Public Property TVUseFrequencyOverrides As Boolean
         Public Property UseClock As Boolean
         Public Property VCRHorizontalLocking As Boolean
         Public Property Version As String
@@ -471,7 +430,6 @@ Namespace VidGrab
         Public Property VideoCompressor As Integer
         Public Property VideoControlSettings As Boolean
         Public Property VideoCursor As TCursors
-        Public Property VideoDevice As Integer
         Public Property VideoFormat As Integer
         Public Property VideoFromImages_BitmapsSortedBy As TFileSort
         Public Property VideoFromImages_RepeatIndefinitely As Boolean
@@ -508,53 +466,34 @@ Namespace VidGrab
         Public Property ZoomCoeff As Integer
         Public Property ZoomXCenter As Integer
         Public Property ZoomYCenter As Integer
-    End Class
 
-    ' The device itself.
-    Partial Public Class VideoGrabber
-        Inherits Control
+        Public Property FrameCaptureWidth As Integer = -1
+        Public Property FrameCaptureHeight As Integer = -1
+        Public Property VideoDevice As Integer = 0
         Private mPreview As Boolean
 
-        Public Sub New()
-            BackColor = Color.DarkGray
-        End Sub
-
-        Public Shadows Property DoubleBuffered As Boolean
-            Get
-                Return MyBase.DoubleBuffered
-            End Get
-            Set(value As Boolean)
-                MyBase.DoubleBuffered = value
-            End Set
-        End Property
-
-        ' The names of the video devices, one a line: this plain device is the only one.
+        ' The capture devices, one name a line.
         Public ReadOnly Property VideoDevices As String
             Get
-                Return "VidGrab stand-in device"
+                Return "Camera stand-in"
             End Get
         End Property
 
-        Public ReadOnly Property VideoDevicesCount As Integer
-            Get
-                Return 1
-            End Get
-        End Property
-
-        ' Index of name in the line list, or -1.
-        Public Function FindIndexInListByName(list As String, name As String, isSubString As Boolean, ignoreCase As Boolean) As Integer
-            Dim items = If(list, "").Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
-            Dim cmp = If(ignoreCase, StringComparison.OrdinalIgnoreCase, StringComparison.Ordinal)
-            For i = 0 To items.Length - 1
-                If If(isSubString, items(i).IndexOf(name, cmp) >= 0, String.Equals(items(i), name, cmp)) Then Return i
+        Public Function FindIndexInListByName(ByVal list As String, ByVal name As String, ByVal subString As Boolean, ByVal ignoreCase As Boolean) As Integer
+            Dim items() As String = Split(list & "", vbLf)
+            Dim cmp As StringComparison = If(ignoreCase, StringComparison.OrdinalIgnoreCase, StringComparison.Ordinal)
+            For i As Integer = 0 To items.Length - 1
+                Dim item As String = Trim(Replace(items(i), vbCr, ""))
+                If (subString AndAlso item.IndexOf(name, cmp) >= 0) OrElse String.Equals(item, name, cmp) Then Return i
             Next
             Return -1
         End Function
 
-        Public Sub UseNearestVideoSize(width As Integer, height As Integer, stretch As Boolean)
+        Public Function UseNearestVideoSize(ByVal width As Integer, ByVal height As Integer, ByVal stretch As Boolean) As Boolean
             FrameCaptureWidth = width
             FrameCaptureHeight = height
-        End Sub
+            Return True
+        End Function
 
         Public Function StartPreview() As Boolean
             mPreview = True
@@ -568,25 +507,30 @@ Namespace VidGrab
             Return True
         End Function
 
-        ' Writes a blank frame of the capture size to the file (JPEG or BMP by dest).
-        Public Function CaptureFrameTo(dest As TFrameCaptureDest, fileName As String) As Boolean
-            Dim w = If(FrameCaptureWidth > 0, FrameCaptureWidth, Math.Max(Width, 1))
-            Dim h = If(FrameCaptureHeight > 0, FrameCaptureHeight, Math.Max(Height, 1))
-            Dim target = fileName
-            If Path.DirectorySeparatorChar <> "\"c Then target = target.Replace("\"c, Path.DirectorySeparatorChar)
+        ' Writes the frame on screen to fileName (a JPEG for fc_JpegFile, the format the program asks for).
+        Public Function CaptureFrameTo(ByVal dest As TFrameCaptureDest, ByVal fileName As String) As Boolean
+            If Not mPreview Then Return False
+            Dim w As Integer = If(FrameCaptureWidth > 0, FrameCaptureWidth, Math.Max(Width, 1))
+            Dim h As Integer = If(FrameCaptureHeight > 0, FrameCaptureHeight, Math.Max(Height, 1))
             Using bmp As New Bitmap(w, h)
-                Using g = Graphics.FromImage(bmp)
-                    g.Clear(Color.DarkGray)
+                Using g As Graphics = Graphics.FromImage(bmp)
+                    DrawFrame(g, New Rectangle(0, 0, w, h))
                 End Using
-                bmp.Save(target, If(dest = TFrameCaptureDest.fc_JpegFile, Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Bmp))
+                Dim path As String = Replace(fileName, "\", IO.Path.DirectorySeparatorChar)
+                IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
+                bmp.Save(path, Imaging.ImageFormat.Jpeg)
             End Using
             Return True
         End Function
 
-        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        Private Sub DrawFrame(ByVal g As Graphics, ByVal r As Rectangle)
+            g.Clear(Color.Gray)
+            g.DrawString("Camera stand-in" & vbLf & Now.ToString("yyyy-MM-dd HH:mm:ss"), SystemFonts.DefaultFont, Brushes.White, r.X + 8, r.Y + 8)
+        End Sub
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
-            If mPreview Then TextRenderer.DrawText(e.Graphics, VideoDevices, Font, ClientRectangle, Color.White, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
+            If mPreview Then DrawFrame(e.Graphics, ClientRectangle) Else e.Graphics.Clear(BackColor)
         End Sub
     End Class
-
 End Namespace
