@@ -446,8 +446,10 @@ Namespace DevExpress.XtraCharts
                             g.FillEllipse(br, pt.X - marker / 2.0F, pt.Y - marker / 2.0F, marker, marker)
                             last = pt
                         Else
-                            Dim w = slot * 0.8F / shown.Count
-                            Dim x = plot.Left + slot * a + slot * 0.1F + w * si
+                            ' side by side with the other bar series that have a point at this argument
+                            Dim here = shown.Where(Function(o) Not (templateLines OrElse TypeOf o.View Is LineSeriesView) AndAlso o.Points.Any(Function(q) q.Argument = p.Argument)).ToList()
+                            Dim w = slot * 0.8F / Math.Max(here.Count, 1)
+                            Dim x = plot.Left + slot * a + slot * 0.1F + w * Math.Max(here.IndexOf(s), 0)
                             Dim y0 = yOf(0), y1 = yOf(p.Value)
                             g.FillRectangle(br, x, Math.Min(y0, y1), Math.Max(w - 1, 1), Math.Abs(y1 - y0))
                         End If
