@@ -41,7 +41,7 @@ Public Class ItemsTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Close()
+            If Not TypeOf f Is SolveBex.Frm_main Then f.Close()
         Next
     End Sub
 
@@ -391,14 +391,10 @@ Public Class ItemsTests
     <Fact>
     Public Sub Barcode_labels_are_printed_for_items()
         AddItem("T-BC1", "Labelled item")
-        Dim shown As Form = Nothing
-        Ui.Answer(Function(w)
-                      If w.Name = "Frm_barcode" OrElse w.GetType().Name = "MessageBoxForm" Then Return False
-                      shown = w
-                      w.Close()
-                      Return True
-                  End Function)
+        Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_barcode)()
+        ' The form lists every unit of every item; the list is emptied and one line added.
+        Ui.Invoke(f, "BtnRemoveItemAll_Click", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
         Dim grid = Ctl(f, "GridView")
         grid.FocusedRowHandle = 0
@@ -409,42 +405,27 @@ Public Class ItemsTests
         grid.SetRowCellValue(0, "Quan", 3)
         Ui.Invoke(f, "PrintData", "P")
         Assert.Empty(Ui.Messages)
-        Assert.NotNull(shown)
-        Assert.Contains("T-BC1-12", Texts(shown))
+        ' One label row per label asked for goes to the label report.
+        Dim report = Stimulsoft.Report.StiReport.LastReport
+        Assert.Equal("Show", report.Output)
+        Assert.Contains("Rep_stbarcode", report.ReportFile)
+        Dim labels = report.DataSources.Tables("View_stcode").Rows.Cast(Of DataRow)()
+        Assert.Equal(3, labels.Count(Function(r) CStr(r("Barcodeitem")) = "T-BC1-12"))
     End Sub
-
-    Private Shared Function Texts(w As Control) As String
-        Dim s = w.Text & vbLf
-        For Each c As Control In w.Controls
-            s &= Texts(c)
-        Next
-        Dim g = TryCast(w, DataGridView)
-        If g IsNot Nothing Then
-            For Each r As DataGridViewRow In g.Rows
-                For Each cell As DataGridViewCell In r.Cells
-                    s &= Convert.ToString(cell.Value) & vbLf
-                Next
-            Next
-        End If
-        Return s
-    End Function
 
     <Fact>
     Public Sub Items_screens_open_from_their_menu_entries()
+        Dim main = Start.SolveBex()
         Ui.Answer()
-        Dim main As New SolveBex.Frm_main
-        ' The state a successful login leaves on the main window.
-        Ctl(main, "DataStatus").Text = "C-Database Status : MySQL"
         For Each entry In {"mnuStcode", "mnuPromotionreduce", "mnuPromotionfree", "mnuAdjustprice", "mnuAdjuststdcost"}
             Ctl(main, entry).RaiseClick()
         Next
-        ' The tool buttons of the (hidden) main window, as their Click does.
+        ' The tool buttons of the main window, as their Click does.
         Ui.Invoke(main, "ToolsBtnSet_Click", main, EventArgs.Empty)
         Ui.Invoke(main, "ToolsBtnBarcode_Click", main, EventArgs.Empty)
         Application.DoEvents()
         Dim opened = main.MdiChildren.Select(Function(c) c.Name).OrderBy(Function(n) n).ToArray()
         Assert.Equal({"Frm_adjustprice", "Frm_adjuststdcost", "Frm_barcode", "Frm_promotionfree", "Frm_promotionreduce", "Frm_set", "Frm_stcode"}, opened)
         Assert.Empty(Ui.Messages)
-        main.Dispose()
     End Sub
 End Class
