@@ -1831,6 +1831,107 @@ CREATE OR REPLACE VIEW View_arreduceSN AS SELECT s.*, d.Stcode, d.Stitem, d.SNty
 -- end: sales
 
 -- part: stock
+-- Issue documents (Openhead/Opendetail with their lots Openlotno and serials OpenSN), transfers
+-- between locations (Transferhead/Transferdetail), the views the stock forms read (View_open,
+-- View_openSN, View_transfer, View_stcard) and the running numbers. Columns from the code's SQL.
+CREATE TABLE IF NOT EXISTS Openhead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Personcode VARCHAR(50) NOT NULL DEFAULT '',
+  Personname VARCHAR(255) NOT NULL DEFAULT '',
+  Projectcode VARCHAR(50) NOT NULL DEFAULT '',
+  Opencode VARCHAR(50) NOT NULL DEFAULT '',
+  Opendes VARCHAR(255) NOT NULL DEFAULT '',
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Openhead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Opendetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stitem INT NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  Cuttype VARCHAR(50) NOT NULL DEFAULT '',
+  Costtype VARCHAR(50) NOT NULL DEFAULT '',
+  Stminus VARCHAR(50) NOT NULL DEFAULT '',
+  SNtype VARCHAR(50) NOT NULL DEFAULT '',
+  SNshow VARCHAR(50) NOT NULL DEFAULT '',
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Opendetail (Docno)
+);
+CREATE TABLE IF NOT EXISTS Openlotno (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  Lotlocation VARCHAR(50) NOT NULL DEFAULT '',
+  Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Openlotno (Docno)
+);
+CREATE TABLE IF NOT EXISTS OpenSN (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  SN VARCHAR(50) NOT NULL DEFAULT '',
+  SNLocation VARCHAR(50) NOT NULL DEFAULT '',
+  Stcarditem INT NOT NULL DEFAULT 0,
+  KEY ix_OpenSN (Docno)
+);
+CREATE TABLE IF NOT EXISTS Transferhead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Personcode VARCHAR(50) NOT NULL DEFAULT '',
+  Personname VARCHAR(255) NOT NULL DEFAULT '',
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Transferhead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Transferdetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stitem INT NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stminus VARCHAR(50) NOT NULL DEFAULT '',
+  Cuttype VARCHAR(50) NOT NULL DEFAULT '',
+  Costtype VARCHAR(50) NOT NULL DEFAULT '',
+  Stdcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  SNtype VARCHAR(50) NOT NULL DEFAULT '',
+  SN VARCHAR(100) NOT NULL DEFAULT '',
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Locationsrc VARCHAR(50) NOT NULL DEFAULT '',
+  Locationdes VARCHAR(50) NOT NULL DEFAULT '',
+  Refstcarditem INT NOT NULL DEFAULT 0,
+  KEY ix_Transferdetail (Docno)
+);
+CREATE OR REPLACE VIEW View_open AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Quan, d.Stquan, d.Cost, d.Sumcost, d.Amount FROM Openhead h JOIN Opendetail d ON h.Docno=d.Docno;
+CREATE OR REPLACE VIEW View_openSN AS SELECT s.*, d.Stcode, d.Stdes, d.SNtype, d.Locationcode FROM OpenSN s JOIN Opendetail d ON s.Docno=d.Docno AND s.Item=d.Item;
+CREATE OR REPLACE VIEW View_transfer AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Stminus, d.Cuttype, d.Costtype, d.Stdcost, d.SNtype, d.SN, d.Quan, d.Stquan, d.Locationsrc, d.Locationdes, d.Refstcarditem FROM Transferhead h JOIN Transferdetail d ON h.Docno=d.Docno;
+-- The stock card with the item's master columns.
+CREATE OR REPLACE VIEW View_stcard AS SELECT c.*, m.Stbarcode, m.Stdes, m.Stgroupcode, m.Stcount, m.Cuttype, m.Costtype, m.Stdcost, m.SNtype, m.Stminus, m.Locationmain FROM Stcard c JOIN Stcodemain m ON c.Stcode=m.Stcode;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Opendocref VARCHAR(20) NOT NULL DEFAULT 'OP', ADD COLUMN IF NOT EXISTS Opendocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Transferdocref VARCHAR(20) NOT NULL DEFAULT 'TR', ADD COLUMN IF NOT EXISTS Transferdocrun INT NOT NULL DEFAULT 0;
 -- end: stock
 
 -- part: repstock

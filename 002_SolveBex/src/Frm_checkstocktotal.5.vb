@@ -18,18 +18,6 @@ Partial Public Class Frm_checkstocktotal
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Backslashes are doubled only for MySQL (type 2), which treats a backslash as an escape
-    ''' inside string literals. Single quotes are doubled for every database type.
-    ''' </summary>
-    Private Function SqlText(ByVal value As Object) As String
-        Dim s As String = Convert.ToString(value)
-        If myDatabasetype = 2 Then
-            s = s.Replace("\", "\\")
-        End If
-        Return s.Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Routing the value through Decimal means a non-numeric cell throws here, before any SQL is
     ''' built. The exception rolls back the whole batch.
     ''' </summary>

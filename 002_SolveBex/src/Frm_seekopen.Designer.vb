@@ -1,0 +1,501 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_seekopen
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_seekopen))
+        Me.GridControl = New DevExpress.XtraGrid.GridControl()
+        Me.GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.Docno = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Days = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Personcode = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Personname = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Totalall = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton()
+        Me.BtnSeek = New System.Windows.Forms.Button()
+        Me.TxtSeek = New System.Windows.Forms.TextBox()
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
+        Me.GroupBox = New System.Windows.Forms.GroupBox()
+        Me.RadioButton4 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton3 = New System.Windows.Forms.RadioButton()
+        Me.LbSeektopic = New System.Windows.Forms.Label()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.TabControl = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.LbEnd = New System.Windows.Forms.Label()
+        Me.LbBegin = New System.Windows.Forms.Label()
+        Me.TxtEnd = New DevExpress.XtraEditors.DateEdit()
+        Me.TxtBegin = New DevExpress.XtraEditors.DateEdit()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit
+        CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit
+        Me.ToolStrip.SuspendLayout
+        Me.GroupBox.SuspendLayout
+        Me.TabControl.SuspendLayout
+        Me.TabPage1.SuspendLayout
+        CType(Me.TxtEnd.Properties.VistaTimeProperties,System.ComponentModel.ISupportInitialize).BeginInit
+        CType(Me.TxtEnd.Properties,System.ComponentModel.ISupportInitialize).BeginInit
+        CType(Me.TxtBegin.Properties.VistaTimeProperties,System.ComponentModel.ISupportInitialize).BeginInit
+        CType(Me.TxtBegin.Properties,System.ComponentModel.ISupportInitialize).BeginInit
+        Me.SuspendLayout
+        '
+        'GridControl
+        '
+        Me.GridControl.Location = New System.Drawing.Point(9, 82)
+        Me.GridControl.LookAndFeel.Style = DevExpress.LookAndFeel.LookAndFeelStyle.Office2003
+        Me.GridControl.MainView = Me.GridView
+        Me.GridControl.Name = "GridControl"
+        Me.GridControl.Size = New System.Drawing.Size(979, 428)
+        Me.GridControl.TabIndex = 4
+        Me.GridControl.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView})
+        '
+        'GridView
+        '
+        Me.GridView.Appearance.ColumnFilterButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221,Byte),Integer), CType(CType(236,Byte),Integer), CType(CType(254,Byte),Integer))
+        Me.GridView.Appearance.ColumnFilterButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132,Byte),Integer), CType(CType(171,Byte),Integer), CType(CType(228,Byte),Integer))
+        Me.GridView.Appearance.ColumnFilterButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221,Byte),Integer), CType(CType(236,Byte),Integer), CType(CType(254,Byte),Integer))
+        Me.GridView.Appearance.ColumnFilterButton.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.ColumnFilterButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.ColumnFilterButton.Options.UseBackColor = true
+        Me.GridView.Appearance.ColumnFilterButton.Options.UseBorderColor = true
+        Me.GridView.Appearance.ColumnFilterButton.Options.UseForeColor = true
+        Me.GridView.Appearance.ColumnFilterButtonActive.BackColor = System.Drawing.Color.FromArgb(CType(CType(247,Byte),Integer), CType(CType(251,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.GridView.Appearance.ColumnFilterButtonActive.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(154,Byte),Integer), CType(CType(190,Byte),Integer), CType(CType(243,Byte),Integer))
+        Me.GridView.Appearance.ColumnFilterButtonActive.BorderColor = System.Drawing.Color.FromArgb(CType(CType(247,Byte),Integer), CType(CType(251,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.GridView.Appearance.ColumnFilterButtonActive.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.ColumnFilterButtonActive.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.ColumnFilterButtonActive.Options.UseBackColor = true
+        Me.GridView.Appearance.ColumnFilterButtonActive.Options.UseBorderColor = true
+        Me.GridView.Appearance.ColumnFilterButtonActive.Options.UseForeColor = true
+        Me.GridView.Appearance.[Empty].BackColor = System.Drawing.Color.Azure
+        Me.GridView.Appearance.[Empty].Options.UseBackColor = true
+        Me.GridView.Appearance.EvenRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(255,Byte),Integer), CType(CType(215,Byte),Integer))
+        Me.GridView.Appearance.EvenRow.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.EvenRow.Options.UseBackColor = true
+        Me.GridView.Appearance.EvenRow.Options.UseForeColor = true
+        Me.GridView.Appearance.FilterCloseButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221,Byte),Integer), CType(CType(236,Byte),Integer), CType(CType(254,Byte),Integer))
+        Me.GridView.Appearance.FilterCloseButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132,Byte),Integer), CType(CType(171,Byte),Integer), CType(CType(228,Byte),Integer))
+        Me.GridView.Appearance.FilterCloseButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221,Byte),Integer), CType(CType(236,Byte),Integer), CType(CType(254,Byte),Integer))
+        Me.GridView.Appearance.FilterCloseButton.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.FilterCloseButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.FilterCloseButton.Options.UseBackColor = true
+        Me.GridView.Appearance.FilterCloseButton.Options.UseBorderColor = true
+        Me.GridView.Appearance.FilterCloseButton.Options.UseForeColor = true
+        Me.GridView.Appearance.FilterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62,Byte),Integer), CType(CType(109,Byte),Integer), CType(CType(185,Byte),Integer))
+        Me.GridView.Appearance.FilterPanel.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.FilterPanel.Options.UseBackColor = true
+        Me.GridView.Appearance.FilterPanel.Options.UseForeColor = true
+        Me.GridView.Appearance.FixedLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(59,Byte),Integer), CType(CType(97,Byte),Integer), CType(CType(156,Byte),Integer))
+        Me.GridView.Appearance.FixedLine.Options.UseBackColor = true
+        Me.GridView.Appearance.FocusedCell.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.FocusedCell.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.FocusedCell.Options.UseBackColor = true
+        Me.GridView.Appearance.FocusedCell.Options.UseForeColor = true
+        Me.GridView.Appearance.FocusedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(49,Byte),Integer), CType(CType(106,Byte),Integer), CType(CType(197,Byte),Integer))
+        Me.GridView.Appearance.FocusedRow.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.FocusedRow.Options.UseBackColor = true
+        Me.GridView.Appearance.FocusedRow.Options.UseForeColor = true
+        Me.GridView.Appearance.FooterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221,Byte),Integer), CType(CType(236,Byte),Integer), CType(CType(254,Byte),Integer))
+        Me.GridView.Appearance.FooterPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132,Byte),Integer), CType(CType(171,Byte),Integer), CType(CType(228,Byte),Integer))
+        Me.GridView.Appearance.FooterPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221,Byte),Integer), CType(CType(236,Byte),Integer), CType(CType(254,Byte),Integer))
+        Me.GridView.Appearance.FooterPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.FooterPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.FooterPanel.Options.UseBackColor = true
+        Me.GridView.Appearance.FooterPanel.Options.UseBorderColor = true
+        Me.GridView.Appearance.FooterPanel.Options.UseForeColor = true
+        Me.GridView.Appearance.GroupButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(193,Byte),Integer), CType(CType(216,Byte),Integer), CType(CType(247,Byte),Integer))
+        Me.GridView.Appearance.GroupButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193,Byte),Integer), CType(CType(216,Byte),Integer), CType(CType(247,Byte),Integer))
+        Me.GridView.Appearance.GroupButton.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.GroupButton.Options.UseBackColor = true
+        Me.GridView.Appearance.GroupButton.Options.UseBorderColor = true
+        Me.GridView.Appearance.GroupButton.Options.UseForeColor = true
+        Me.GridView.Appearance.GroupFooter.BackColor = System.Drawing.Color.FromArgb(CType(CType(193,Byte),Integer), CType(CType(216,Byte),Integer), CType(CType(247,Byte),Integer))
+        Me.GridView.Appearance.GroupFooter.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193,Byte),Integer), CType(CType(216,Byte),Integer), CType(CType(247,Byte),Integer))
+        Me.GridView.Appearance.GroupFooter.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.GroupFooter.Options.UseBackColor = true
+        Me.GridView.Appearance.GroupFooter.Options.UseBorderColor = true
+        Me.GridView.Appearance.GroupFooter.Options.UseForeColor = true
+        Me.GridView.Appearance.GroupPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62,Byte),Integer), CType(CType(109,Byte),Integer), CType(CType(185,Byte),Integer))
+        Me.GridView.Appearance.GroupPanel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(221,Byte),Integer), CType(CType(236,Byte),Integer), CType(CType(254,Byte),Integer))
+        Me.GridView.Appearance.GroupPanel.Options.UseBackColor = true
+        Me.GridView.Appearance.GroupPanel.Options.UseForeColor = true
+        Me.GridView.Appearance.GroupRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(193,Byte),Integer), CType(CType(216,Byte),Integer), CType(CType(247,Byte),Integer))
+        Me.GridView.Appearance.GroupRow.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193,Byte),Integer), CType(CType(216,Byte),Integer), CType(CType(247,Byte),Integer))
+        Me.GridView.Appearance.GroupRow.Font = New System.Drawing.Font("Tahoma", 8!, System.Drawing.FontStyle.Bold)
+        Me.GridView.Appearance.GroupRow.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.GroupRow.Options.UseBackColor = true
+        Me.GridView.Appearance.GroupRow.Options.UseBorderColor = true
+        Me.GridView.Appearance.GroupRow.Options.UseFont = true
+        Me.GridView.Appearance.GroupRow.Options.UseForeColor = true
+        Me.GridView.Appearance.HeaderPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221,Byte),Integer), CType(CType(236,Byte),Integer), CType(CType(254,Byte),Integer))
+        Me.GridView.Appearance.HeaderPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132,Byte),Integer), CType(CType(171,Byte),Integer), CType(CType(228,Byte),Integer))
+        Me.GridView.Appearance.HeaderPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221,Byte),Integer), CType(CType(236,Byte),Integer), CType(CType(254,Byte),Integer))
+        Me.GridView.Appearance.HeaderPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.HeaderPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.HeaderPanel.Options.UseBackColor = true
+        Me.GridView.Appearance.HeaderPanel.Options.UseBorderColor = true
+        Me.GridView.Appearance.HeaderPanel.Options.UseForeColor = true
+        Me.GridView.Appearance.HideSelectionRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(106,Byte),Integer), CType(CType(153,Byte),Integer), CType(CType(228,Byte),Integer))
+        Me.GridView.Appearance.HideSelectionRow.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.HideSelectionRow.Options.UseBackColor = true
+        Me.GridView.Appearance.HideSelectionRow.Options.UseForeColor = true
+        Me.GridView.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99,Byte),Integer), CType(CType(127,Byte),Integer), CType(CType(196,Byte),Integer))
+        Me.GridView.Appearance.HorzLine.Options.UseBackColor = true
+        Me.GridView.Appearance.OddRow.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.OddRow.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.OddRow.Options.UseBackColor = true
+        Me.GridView.Appearance.OddRow.Options.UseForeColor = true
+        Me.GridView.Appearance.Preview.BackColor = System.Drawing.Color.FromArgb(CType(CType(249,Byte),Integer), CType(CType(252,Byte),Integer), CType(CType(255,Byte),Integer))
+        Me.GridView.Appearance.Preview.ForeColor = System.Drawing.Color.FromArgb(CType(CType(88,Byte),Integer), CType(CType(129,Byte),Integer), CType(CType(185,Byte),Integer))
+        Me.GridView.Appearance.Preview.Options.UseBackColor = true
+        Me.GridView.Appearance.Preview.Options.UseForeColor = true
+        Me.GridView.Appearance.Row.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.Row.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.Row.Options.UseBackColor = true
+        Me.GridView.Appearance.Row.Options.UseForeColor = true
+        Me.GridView.Appearance.RowSeparator.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.RowSeparator.Options.UseBackColor = true
+        Me.GridView.Appearance.SelectedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(69,Byte),Integer), CType(CType(126,Byte),Integer), CType(CType(217,Byte),Integer))
+        Me.GridView.Appearance.SelectedRow.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.SelectedRow.Options.UseBackColor = true
+        Me.GridView.Appearance.SelectedRow.Options.UseForeColor = true
+        Me.GridView.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99,Byte),Integer), CType(CType(127,Byte),Integer), CType(CType(196,Byte),Integer))
+        Me.GridView.Appearance.VertLine.Options.UseBackColor = true
+        Me.GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Docno, Me.Days, Me.Personcode, Me.Personname, Me.Totalall})
+        Me.GridView.GridControl = Me.GridControl
+        Me.GridView.Name = "GridView"
+        Me.GridView.OptionsBehavior.AutoPopulateColumns = false
+        Me.GridView.OptionsCustomization.AllowColumnMoving = false
+        Me.GridView.OptionsCustomization.AllowGroup = false
+        Me.GridView.OptionsView.EnableAppearanceEvenRow = true
+        Me.GridView.OptionsView.EnableAppearanceOddRow = true
+        Me.GridView.OptionsView.ShowGroupPanel = false
+        Me.GridView.PaintStyleName = "Office2003"
+        '
+        'Docno
+        '
+        Me.Docno.Caption = "เลขที่เอกสาร"
+        Me.Docno.FieldName = "Docno"
+        Me.Docno.Name = "Docno"
+        Me.Docno.OptionsColumn.AllowEdit = false
+        Me.Docno.OptionsColumn.AllowFocus = false
+        Me.Docno.Visible = true
+        Me.Docno.VisibleIndex = 0
+        Me.Docno.Width = 118
+        '
+        'Days
+        '
+        Me.Days.Caption = "วันที่"
+        Me.Days.FieldName = "Days"
+        Me.Days.Name = "Days"
+        Me.Days.OptionsColumn.AllowEdit = false
+        Me.Days.OptionsColumn.AllowFocus = false
+        Me.Days.Visible = true
+        Me.Days.VisibleIndex = 1
+        Me.Days.Width = 114
+        '
+        'Personcode
+        '
+        Me.Personcode.Caption = "รหัสผู้เบิกสินค้า"
+        Me.Personcode.FieldName = "Personcode"
+        Me.Personcode.Name = "Personcode"
+        Me.Personcode.OptionsColumn.AllowEdit = false
+        Me.Personcode.OptionsColumn.AllowFocus = false
+        Me.Personcode.Visible = true
+        Me.Personcode.VisibleIndex = 2
+        Me.Personcode.Width = 123
+        '
+        'Personname
+        '
+        Me.Personname.Caption = "ชื่อผู้เบิกสินค้า"
+        Me.Personname.FieldName = "Personname"
+        Me.Personname.Name = "Personname"
+        Me.Personname.OptionsColumn.AllowEdit = false
+        Me.Personname.OptionsColumn.AllowFocus = false
+        Me.Personname.Visible = true
+        Me.Personname.VisibleIndex = 3
+        Me.Personname.Width = 315
+        '
+        'Totalall
+        '
+        Me.Totalall.Caption = "ยอดรวม"
+        Me.Totalall.DisplayFormat.FormatString = "n2"
+        Me.Totalall.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.Totalall.FieldName = "Totalall"
+        Me.Totalall.Name = "Totalall"
+        Me.Totalall.OptionsColumn.AllowEdit = false
+        Me.Totalall.OptionsColumn.AllowFocus = false
+        Me.Totalall.Visible = true
+        Me.Totalall.VisibleIndex = 4
+        Me.Totalall.Width = 162
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = true
+        Me.RadioButton2.Location = New System.Drawing.Point(15, 42)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Size = New System.Drawing.Size(96, 17)
+        Me.RadioButton2.TabIndex = 2
+        Me.RadioButton2.Text = "ค้นจากชื่อผู้เบิกสินค้า"
+        Me.RadioButton2.UseVisualStyleBackColor = true
+        '
+        'BtnSeek
+        '
+        Me.BtnSeek.Image = CType(resources.GetObject("BtnSeek.Image"),System.Drawing.Image)
+        Me.BtnSeek.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnSeek.Location = New System.Drawing.Point(913, 41)
+        Me.BtnSeek.Name = "BtnSeek"
+        Me.BtnSeek.Size = New System.Drawing.Size(75, 35)
+        Me.BtnSeek.TabIndex = 3
+        Me.BtnSeek.Text = "ค้น (F7)"
+        Me.BtnSeek.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnSeek.UseVisualStyleBackColor = true
+        '
+        'TxtSeek
+        '
+        Me.TxtSeek.Location = New System.Drawing.Point(313, 56)
+        Me.TxtSeek.Name = "TxtSeek"
+        Me.TxtSeek.Size = New System.Drawing.Size(594, 20)
+        Me.TxtSeek.TabIndex = 0
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = true
+        Me.RadioButton1.Checked = true
+        Me.RadioButton1.Location = New System.Drawing.Point(15, 19)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Size = New System.Drawing.Size(108, 17)
+        Me.RadioButton1.TabIndex = 0
+        Me.RadioButton1.TabStop = true
+        Me.RadioButton1.Text = "ค้นจากวันที่บันทึก"
+        Me.RadioButton1.UseVisualStyleBackColor = true
+        '
+        'ToolStrip
+        '
+        Me.ToolStrip.BackgroundImage = CType(resources.GetObject("ToolStrip.BackgroundImage"),System.Drawing.Image)
+        Me.ToolStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripClear, Me.ToolStripExit})
+        Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.Size = New System.Drawing.Size(1004, 31)
+        Me.ToolStrip.TabIndex = 0
+        Me.ToolStrip.Text = "เพิ่ม"
+        '
+        'ToolStripClear
+        '
+        Me.ToolStripClear.Image = CType(resources.GetObject("ToolStripClear.Image"),System.Drawing.Image)
+        Me.ToolStripClear.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripClear.Name = "ToolStripClear"
+        Me.ToolStripClear.Size = New System.Drawing.Size(74, 28)
+        Me.ToolStripClear.Text = "ล้าง (F4)"
+        Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
+        '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Image = CType(resources.GetObject("ToolStripExit.Image"),System.Drawing.Image)
+        Me.ToolStripExit.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(77, 28)
+        Me.ToolStripExit.Text = "ออก (F9)"
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
+        'GroupBox
+        '
+        Me.GroupBox.Controls.Add(Me.RadioButton4)
+        Me.GroupBox.Controls.Add(Me.RadioButton3)
+        Me.GroupBox.Controls.Add(Me.RadioButton2)
+        Me.GroupBox.Controls.Add(Me.RadioButton1)
+        Me.GroupBox.Location = New System.Drawing.Point(9, 6)
+        Me.GroupBox.Name = "GroupBox"
+        Me.GroupBox.Size = New System.Drawing.Size(295, 70)
+        Me.GroupBox.TabIndex = 8
+        Me.GroupBox.TabStop = false
+        '
+        'RadioButton4
+        '
+        Me.RadioButton4.AutoSize = true
+        Me.RadioButton4.Location = New System.Drawing.Point(160, 42)
+        Me.RadioButton4.Name = "RadioButton4"
+        Me.RadioButton4.Size = New System.Drawing.Size(117, 17)
+        Me.RadioButton4.TabIndex = 3
+        Me.RadioButton4.Text = "ค้นจากเลขที่เอกสาร"
+        Me.RadioButton4.UseVisualStyleBackColor = true
+        '
+        'RadioButton3
+        '
+        Me.RadioButton3.AutoSize = true
+        Me.RadioButton3.Location = New System.Drawing.Point(160, 19)
+        Me.RadioButton3.Name = "RadioButton3"
+        Me.RadioButton3.Size = New System.Drawing.Size(109, 17)
+        Me.RadioButton3.TabIndex = 1
+        Me.RadioButton3.Text = "ค้นจากรหัสผู้เบิกสินค้า"
+        Me.RadioButton3.UseVisualStyleBackColor = true
+        '
+        'LbSeektopic
+        '
+        Me.LbSeektopic.AutoSize = true
+        Me.LbSeektopic.Location = New System.Drawing.Point(310, 27)
+        Me.LbSeektopic.Name = "LbSeektopic"
+        Me.LbSeektopic.Size = New System.Drawing.Size(131, 13)
+        Me.LbSeektopic.TabIndex = 33
+        Me.LbSeektopic.Text = "รายละเอียดที่ต้องการค้นหา"
+        '
+        'TabControl
+        '
+        Me.TabControl.Controls.Add(Me.TabPage1)
+        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl.ImageList = Me.ImageList
+        Me.TabControl.Location = New System.Drawing.Point(0, 31)
+        Me.TabControl.Name = "TabControl"
+        Me.TabControl.SelectedIndex = 0
+        Me.TabControl.Size = New System.Drawing.Size(1004, 545)
+        Me.TabControl.TabIndex = 1
+        Me.TabControl.TabStop = false
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage1.Controls.Add(Me.LbEnd)
+        Me.TabPage1.Controls.Add(Me.LbBegin)
+        Me.TabPage1.Controls.Add(Me.TxtEnd)
+        Me.TabPage1.Controls.Add(Me.TxtBegin)
+        Me.TabPage1.Controls.Add(Me.GroupBox)
+        Me.TabPage1.Controls.Add(Me.GridControl)
+        Me.TabPage1.Controls.Add(Me.LbSeektopic)
+        Me.TabPage1.Controls.Add(Me.BtnSeek)
+        Me.TabPage1.Controls.Add(Me.TxtSeek)
+        Me.TabPage1.ImageIndex = 0
+        Me.TabPage1.Location = New System.Drawing.Point(4, 23)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(996, 518)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "เงื่อนไขการค้นหา"
+        '
+        'LbEnd
+        '
+        Me.LbEnd.AutoSize = true
+        Me.LbEnd.Location = New System.Drawing.Point(549, 59)
+        Me.LbEnd.Name = "LbEnd"
+        Me.LbEnd.Size = New System.Drawing.Size(40, 13)
+        Me.LbEnd.TabIndex = 37
+        Me.LbEnd.Text = "ถึงวันที่"
+        '
+        'LbBegin
+        '
+        Me.LbBegin.AutoSize = true
+        Me.LbBegin.Location = New System.Drawing.Point(310, 59)
+        Me.LbBegin.Name = "LbBegin"
+        Me.LbBegin.Size = New System.Drawing.Size(55, 13)
+        Me.LbBegin.TabIndex = 36
+        Me.LbBegin.Text = "ตั้งแต่วันที่"
+        '
+        'TxtEnd
+        '
+        Me.TxtEnd.EditValue = Nothing
+        Me.TxtEnd.Location = New System.Drawing.Point(595, 56)
+        Me.TxtEnd.Name = "TxtEnd"
+        Me.TxtEnd.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TxtEnd.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtEnd.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtEnd.Size = New System.Drawing.Size(130, 20)
+        Me.TxtEnd.TabIndex = 2
+        '
+        'TxtBegin
+        '
+        Me.TxtBegin.EditValue = Nothing
+        Me.TxtBegin.Location = New System.Drawing.Point(371, 56)
+        Me.TxtBegin.Name = "TxtBegin"
+        Me.TxtBegin.Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.[False]
+        Me.TxtBegin.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtBegin.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtBegin.Size = New System.Drawing.Size(130, 20)
+        Me.TxtBegin.TabIndex = 1
+        '
+        'ImageList
+        '
+        Me.ImageList.ImageStream = CType(resources.GetObject("ImageList.ImageStream"),System.Windows.Forms.ImageListStreamer)
+        Me.ImageList.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList.Images.SetKeyName(0, "pin_blue.png")
+        '
+        'Frm_seekopen
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 13!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1004, 576)
+        Me.Controls.Add(Me.TabControl)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.Icon = CType(resources.GetObject("$this.Icon"),System.Drawing.Icon)
+        Me.KeyPreview = true
+        Me.MaximizeBox = false
+        Me.Name = "Frm_seekopen"
+        Me.ShowInTaskbar = false
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "ค้นหาการเบิกสินค้า"
+        CType(Me.GridControl, System.ComponentModel.ISupportInitialize).EndInit
+        CType(Me.GridView, System.ComponentModel.ISupportInitialize).EndInit
+        Me.ToolStrip.ResumeLayout(false)
+        Me.ToolStrip.PerformLayout
+        Me.GroupBox.ResumeLayout(false)
+        Me.GroupBox.PerformLayout
+        Me.TabControl.ResumeLayout(false)
+        Me.TabPage1.ResumeLayout(false)
+        Me.TabPage1.PerformLayout
+        CType(Me.TxtEnd.Properties.VistaTimeProperties,System.ComponentModel.ISupportInitialize).EndInit
+        CType(Me.TxtEnd.Properties,System.ComponentModel.ISupportInitialize).EndInit
+        CType(Me.TxtBegin.Properties.VistaTimeProperties,System.ComponentModel.ISupportInitialize).EndInit
+        CType(Me.TxtBegin.Properties,System.ComponentModel.ISupportInitialize).EndInit
+        Me.ResumeLayout(false)
+        Me.PerformLayout
+
+End Sub
+    Friend WithEvents GridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Personcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Personname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnSeek As System.Windows.Forms.Button
+    Friend WithEvents TxtSeek As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents LbSeektopic As System.Windows.Forms.Label
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents ImageList As System.Windows.Forms.ImageList
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents Docno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Days As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Totalall As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LbEnd As System.Windows.Forms.Label
+    Friend WithEvents LbBegin As System.Windows.Forms.Label
+    Friend WithEvents TxtEnd As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents TxtBegin As DevExpress.XtraEditors.DateEdit
+End Class
