@@ -25,6 +25,7 @@ Public Class PeopleTests
         Next
         Db.Exec("Delete From Usercode Where Usercode Like 'T-%'")
         Db.Exec("Delete From Permission Where Usercode Like 'T-%'")
+        Db.Exec("Delete From Personcode Where Personcode Like 'T-%'")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -127,6 +128,8 @@ Public Class PeopleTests
         Dim f = Open(Of SolveBex.Frm_arcode)()
         Ui.Invoke(f, "ShowArcode", "T-AR5")
         Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        If shown Is Nothing Then shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w IsNot f)
         Assert.Empty(Ui.Messages)
         Assert.NotNull(shown)
         Assert.Contains("Printed customer", Texts(shown))
@@ -219,6 +222,8 @@ Public Class PeopleTests
         Dim f = Open(Of SolveBex.Frm_apcode)()
         Ui.Invoke(f, "ShowApcode", "T-AP5")
         Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        If shown Is Nothing Then shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w IsNot f)
         Assert.Empty(Ui.Messages)
         Assert.NotNull(shown)
         Assert.Contains("Printed supplier", Texts(shown))
@@ -266,9 +271,8 @@ Public Class PeopleTests
         Dim main As New SolveBex.Frm_main
         Ctl(main, "DataStatus").Text = "C-Database Status"
         Ui.Invoke(main, "mnuArcode_Click", Nothing, EventArgs.Empty)
-        Assert.False(M.CheckForm("Frm_arcode"))
         Ui.Invoke(main, "mnuApcode_Click", Nothing, EventArgs.Empty)
-        Assert.True(M.CheckForm("Frm_apcode"))
+        Assert.Equal({"Frm_apcode"}, main.MdiChildren.Select(Function(c) c.Name).ToArray())
     End Sub
 
     <Fact>
@@ -287,6 +291,17 @@ Public Class PeopleTests
             docs.Add(grid.GetRowCellValue(i, "Docno") & "")
         Next
         Assert.Contains("T-DOC1", docs)
+    End Sub
+
+    <Fact>
+    Public Sub Menu_entries_open_the_people_forms()
+        Ui.Answer()
+        Dim main As New SolveBex.Frm_main
+        Ctl(main, "DataStatus").Text = "C-Database Status"
+        For Each handler In {"BtnQ2_Click", "mnuApcode_Click", "ToolsBtnUsercode_Click", "ToolsBtnPermit_Click", "ToolsBtnProgramlog_Click"}
+            Ui.Invoke(main, handler, Nothing, EventArgs.Empty)
+        Next
+        Assert.Equal({"Frm_arcode", "Frm_apcode", "Frm_usercode", "Frm_permission", "Frm_programlog"}, main.MdiChildren.Select(Function(c) c.Name).ToArray())
     End Sub
 
     <Fact>
