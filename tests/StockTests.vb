@@ -125,4 +125,149 @@ Public Class StockTests
         Assert.Equal(3D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='LOT1' And Instock>0")))
         Assert.Equal("N", Db.Scalar("Select SNstatus From Stcard Where Stcode='T-S' And Inseries='SN2' And Instock>0"))
     End Sub
+    <Fact>
+    Public Sub Issue_document_is_found_through_the_seek_form()
+        NewIssue().Close()
+        Dim docno = CStr(Db.Scalar("Select Docno From Openhead Where Opencode='T-OC'"))
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekopen" Then Return False
+                      Ctl(w, "RadioButton4").Checked = True
+                      Ctl(w, "TxtSeek").Text = docno
+                      Ui.Invoke(w, "SeekData")
+                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_open)()
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(docno, Ctl(f, "TxtDocno").Text)
+        Assert.Equal("T-OC", Ctl(f, "TxtOpencode").Text)
+        Assert.Equal("T-N", Ctl(f, "GridView").GetRowCellValue(0, "Stcode"))
+    End Sub
+
+    <Fact>
+    Public Sub Issue_document_is_edited()
+        NewIssue().Close()
+        Dim docno = CStr(Db.Scalar("Select Docno From Openhead Where Opencode='T-OC'"))
+        Ui.Answer(AddressOf IssuePickers)
+        Dim f = Open(Of SolveBex.Frm_open)()
+        Ui.Invoke(f, "ShowOpen", docno)
+        Ctl(f, "TxtComments").Text = "edited"
+        Dim g = Ctl(f, "GridView")
+        g.FocusedRowHandle = 0
+        g.SetFocusedRowCellValue("Quan", 4D)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("edited", Db.Scalar("Select Comments From Openhead Where Docno=@p0", docno))
+        Assert.Equal(4D, CDec(Db.Scalar("Select Quan From Opendetail Where Docno=@p0 And Stcode='T-N'", docno)))
+        Assert.Equal(4D, CDec(Db.Scalar("Select Sum(Outstock) From Stcard Where Refdoc=@p0 And Stcode='T-N'", docno)))
+    End Sub
+
+    <Fact>
+    Public Sub Issue_document_is_cancelled_and_gives_its_stock_back()
+        NewIssue().Close()
+        Dim docno = CStr(Db.Scalar("Select Docno From Openhead Where Opencode='T-OC'"))
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_open)()
+        Ui.Invoke(f, "ShowOpen", docno)
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Openhead Where Docno=@p0", docno))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Opendetail Where Docno=@p0", docno))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc=@p0", docno))
+        Assert.Equal(6D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='LOT1' And Instock>0")))
+        Assert.Equal("Y", Db.Scalar("Select SNstatus From Stcard Where Stcode='T-S' And Inseries='SN2' And Instock>0"))
+    End Sub
+
+    <Fact>
+    Public Sub Issue_document_is_printed()
+        NewIssue().Close()
+        Dim docno = CStr(Db.Scalar("Select Docno From Openhead Where Opencode='T-OC'"))
+        Dim shown As Form = Nothing
+        Ui.Answer(Function(w)
+                      If w.Name = "Frm_open" OrElse w.GetType().Name = "MessageBoxForm" Then Return False
+                      shown = w
+                      w.Close()
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_open)()
+        Ui.Invoke(f, "ShowOpen", docno)
+        Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        If shown Is Nothing Then shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w IsNot f AndAlso w.Name <> "Frm_main")
+        Assert.Empty(Ui.Messages)
+        Assert.NotNull(shown)
+        Assert.Contains("Item T-F", Texts(shown))
+    End Sub
+
+    <Fact>
+    Public Sub Issue_document_without_lines_is_refused()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_open)()
+        Ctl(f, "TxtOpencode").Text = "T-OC"
+        Ctl(f, "TxtDocno").Text = "T-EMPTY"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(CStr(Ui.Member(f, "mWarningMsg2")), Ui.LastMessage)
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Openhead Where Opencode='T-OC'"))
+    End Sub
+
+    <Fact>
+    Public Sub Stock_figures_are_updated_for_a_range_of_items()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_updatestock)()
+        Ctl(f, "TxtStfirst").Text = "T-F"
+        Ctl(f, "TxtStend").Text = "T-N"
+        Ui.Invoke(f, "FindSTData")
+        Dim g = Ctl(f, "GridView")
+        Assert.True(g.RowCount >= 2, String.Join(" | ", Ui.Messages))
+        Dim n = -1
+        For i = 0 To g.RowCount - 1
+            If g.GetRowCellValue(i, "Stcode") = "T-N" Then n = i
+        Next
+        g.FocusedRowHandle = n
+        g.SetFocusedRowCellValue("Updatestock", 7D)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(7D, CDec(Db.Scalar("Select Sum(Instock-Outstock) From Stcard Where Stcode='T-N'")))
+    End Sub
+
+    <Fact>
+    Public Sub Stock_totals_are_checked_against_the_stock_card_and_the_differences_loaded()
+        Db.Exec("Insert Into Stocktotal (Stcode, Totalquan, Cost, Sumcost) Values ('T-N', 4, 10, 40)")
+        Db.Exec("Insert Into Stocklocation (Stcode, Locationcode, Quan) Values ('T-N', 'T-L1', 4)")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_checkstocktotal)()
+        Ctl(f, "TxtMultibegin").Text = "T-N"
+        Ctl(f, "TxtMultiend").Text = "T-N"
+        Ui.Invoke(f, "BtnLoad_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        Assert.True(g.RowCount >= 1, String.Join(" | ", Ui.Messages))
+        Assert.Equal(10D, CDec(g.GetRowCellValue(0, "Totalcard")))
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(10D, CDec(Db.Scalar("Select Totalquan From Stocktotal Where Stcode='T-N'")))
+    End Sub
+
+    <Fact>
+    Public Sub Stock_day_process_runs_up_to_a_date()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_stockprocess)()
+        Ctl(f, "TxtProcesstoday").DateTime = New Date(2026, 2, 1)
+        Ui.Invoke(f, "BtnCalc_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("Process Complete !", Ui.LastMessage)
+        Assert.Equal(10D, CDec(Db.Scalar("Select Sum(Stremain) From Stcoderemain Where Stcode='T-N'")))
+        Assert.Equal(New Date(2026, 2, 1), CDate(Db.Scalar("Select Stdayprocess From Company Where BranchNo='00'")))
+    End Sub
+
+    ' All the text a window shows (its controls and the cells of its grids).
+    Private Shared Function Texts(w As Control) As String
+        Dim s = w.Text & vbLf
+        For Each c As Control In w.Controls
+            s &= Texts(c)
+        Next
+        Dim g = TryCast(w, DataGridView)
+        If g IsNot Nothing Then
+            For Each r As DataGridViewRow In g.Rows
+                For Each cell As DataGridViewCell In r.Cells
+                    s &= Convert.ToString(cell.Value) & vbLf
+                Next
+            Next
+        End If
+        Return s
+    End Function
 End Class
