@@ -36,7 +36,7 @@ Public Class StockTests
         Db.Exec("Insert Into Opencode (Opencode, Opendes) Values ('T-OC', 'Used in the shop')")
         ' Three items: plain (N), by lot (F) and by serial (Y), each with 10 in T-L1 on the stock card.
         For Each it In {New String() {"T-N", "N"}, New String() {"T-F", "F"}, New String() {"T-S", "Y"}}
-            Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stcount, Locationmain, Cuttype, Costtype, Stdcost, SNtype, Stminus) Values (@p0, @p1, 'PCS', 'T-L1', 'Y', '1', 10, @p2, 'Y')", it(0), "Item " & it(0), it(1))
+            Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stcount, Locationmain, Cuttype, Costtype, Stdcost, SNtype, Stminus, Stdayprocess) Values (@p0, @p1, 'PCS', 'T-L1', 'Y', '1', 10, @p2, 'Y', '2025-12-31')", it(0), "Item " & it(0), it(1))
             Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA) Values (@p0, 1, 'PCS', 1, 20)", it(0))
         Next
         Dim n = 1000
@@ -212,19 +212,18 @@ Public Class StockTests
     Public Sub Stock_figures_are_updated_for_a_range_of_items()
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_updatestock)()
-        Ctl(f, "TxtStfirst").Text = "T-F"
-        Ctl(f, "TxtStend").Text = "T-N"
+        Ctl(f, "ComboLocationSeek").Text = "T-L1 = Main store"
+        Ctl(f, "TxtStfirst").Text = "T-A"
+        Ctl(f, "TxtStend").Text = "T-Z"
         Ui.Invoke(f, "FindSTData")
         Dim g = Ctl(f, "GridView")
-        Assert.True(g.RowCount >= 2, String.Join(" | ", Ui.Messages))
-        Dim n = -1
-        For i = 0 To g.RowCount - 1
-            If g.GetRowCellValue(i, "Stcode") = "T-N" Then n = i
-        Next
-        g.FocusedRowHandle = n
+        Assert.Equal(1, CInt(g.RowCount))
+        Assert.Equal("T-N", Convert.ToString(g.GetRowCellValue(0, "Stcode")))
+        Assert.Equal(10D, CDec(g.GetRowCellValue(0, "Remain")))
+        g.FocusedRowHandle = 0
         g.SetFocusedRowCellValue("Updatestock", 7D)
         Ui.Invoke(f, "SaveData")
-        Assert.Equal(7D, CDec(Db.Scalar("Select Sum(Instock-Outstock) From Stcard Where Stcode='T-N'")))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Sum(Instock-Outstock) From Stcard Where Stcode='T-N' And Locationcode='T-L1'")))
     End Sub
 
     <Fact>
