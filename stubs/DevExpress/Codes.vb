@@ -45,6 +45,7 @@ Namespace DevExpress.XtraCharts
     End Enum
     Public Enum PaletteScaleMode
         Repeat
+        Repetitive
         Extrapolate
     End Enum
     Public Enum MarkerKind
@@ -174,8 +175,7 @@ Namespace DevExpress.XtraCharts
     End Class
 
     Partial Public Class ChartTitle
-        Inherits ChartElement
-        Public Property Text As String = ""
+        Inherits Title
         Public Property Font As Font
     End Class
     Partial Public Class ChartTitleCollection
