@@ -1831,6 +1831,27 @@ CREATE OR REPLACE VIEW View_arreduceSN AS SELECT s.*, d.Stcode, d.Stitem, d.SNty
 -- end: stock
 
 -- part: repstock
+-- Views the stock, purchasing and payables reports read that no other part defines: the serials
+-- of a receipt, other receipt, debit note and credit note with their document lines, the deposit
+-- document with its lines, the set document with its parts, and the stock totals with the item.
+CREATE OR REPLACE VIEW View_recvSN AS
+SELECT v.*, s.SN, s.SNLocation FROM View_recv v JOIN RecvSN s ON s.Docno = v.Docno AND s.Item = v.Item;
+CREATE OR REPLACE VIEW View_recvotherSN AS
+SELECT v.*, s.SN, s.SNLocation FROM View_recvother v JOIN RecvotherSN s ON s.Docno = v.Docno AND s.Item = v.Item;
+CREATE OR REPLACE VIEW View_apadddetailSN AS
+SELECT v.*, s.SN, s.SNLocation FROM View_apadd v JOIN ApaddSN s ON s.Docno = v.Docno AND s.Item = v.Item;
+CREATE OR REPLACE VIEW View_apreducedetailSN AS
+SELECT v.*, s.SN, s.SNLocation, s.Stcarditem FROM View_apreduce v JOIN ApreduceSN s ON s.Docno = v.Docno AND s.Item = v.Item;
+CREATE OR REPLACE VIEW View_apdeposit AS
+SELECT h.*, d.Item, d.Part, d.Deposit FROM Apdeposithead h JOIN Apdepositdetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_set AS
+SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype,
+  d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Quan, d.Stquan, d.Cost, d.Sumcost
+FROM Sethead h JOIN Setdetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_stocktotal AS
+SELECT t.Stcode, t.Totalquan, t.Cost, t.Sumcost, m.Stdes, m.Stgroupcode FROM Stocktotal t JOIN Stcodemain m ON m.Stcode = t.Stcode;
+CREATE OR REPLACE VIEW View_stocklocation AS
+SELECT l.Stcode, l.Locationcode, l.Quan, m.Stdes, m.Stgroupcode FROM Stocklocation l JOIN Stcodemain m ON m.Stcode = l.Stcode;
 -- end: repstock
 
 -- part: repsales
