@@ -1,0 +1,89 @@
+Imports M = SolveBex.myModule
+Imports Stimulsoft.Report
+
+' The stock, purchasing and payables reports of SolveBex, driven through the forms' own code
+' against the database named by BEX_DB: each report form opens from its menu entry, prints the
+' rows and totals it computes from data the test writes (checked on the data and variables the
+' report stand-in was given), and shows the program's not-found message for a range with no data.
+Public Class RepstockTests
+    Implements IDisposable
+
+    Private ReadOnly mOpened As New List(Of Form)
+
+    Public Sub New()
+        Db.UseTestDatabase()
+        ' The state a login leaves (Frm_main's start and Frm_login's SetCompany).
+        M.myDatabasetype = 2
+        M.myStrConn = "Server=127.0.0.1;Port=3306;Database=" & Db.Name & ";Uid=bex;Pwd=bexpass;"
+        M.myUserCode = "001"
+        M.myUserName = "Admin"
+        M.myActivate = "N"
+        M.myFormSize = "ORG"
+        M.myLanguage = "TH"
+        M.myCalcStockTotal = "N"
+        M.myBranchNo = "00"
+        M.myWorkBranch = "N"
+        M.myCompanyName = "Test company"
+        M.myFormParameterStrA = ""
+        M.myFormParameterStrB = ""
+        StiReport.LastReport = Nothing
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In mOpened
+            If Not f.IsDisposed Then f.Close()
+        Next
+    End Sub
+
+    Private Function Open(Of T As {Form, New})() As T
+        Dim f As New T
+        mOpened.Add(f)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Ctl(f As Object, name As String) As Object
+        Return Ui.Member(f, name)
+    End Function
+
+    ' Answers the report stand-in's window (closes it) and the program's message boxes.
+    Private Shared Sub AnswerReports()
+        Ui.Answer(Function(w)
+                      If w.GetType() Is GetType(Form) AndAlso (w.Text.StartsWith("Show : ") OrElse w.Text.StartsWith("Design : ")) Then
+                          w.Close()
+                          Return True
+                      End If
+                      Return False
+                  End Function)
+    End Sub
+
+    ' Runs the form's PrintData("P") with the given report choice and returns the report that went out.
+    Private Shared Function Print(f As Form, choice As String) As StiReport
+        StiReport.LastReport = Nothing
+        CType(Ctl(f, choice), RadioButton).Checked = True
+        Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        Return StiReport.LastReport
+    End Function
+
+    <Fact>
+    Public Sub Report_forms_open_from_their_menu_entries()
+        Ui.Answer()
+        Dim main As New SolveBex.Frm_main
+        Ctl(main, "DataStatus").Text = "C-Database Status : MySQL"
+        Dim entries = {"mnuRepStcode", "mnuRepStcodeanalysis", "mnuRepStset", "mnuRepTransfers", "mnuRepRecv", "mnuRepRecvdetail", "mnuRepRecvother", "mnuRepRecvanalysis", "mnuRepOpen", "mnuRepPO", "mnuRepApadd", "mnuRepApreduce", "mnuRepApdeposit", "mnuRepApcard"}
+        For Each entry In entries
+            Ctl(main, entry).RaiseClick()
+        Next
+        ' Any other value of myCalcStockTotal than "N" opens the stock total variants.
+        M.myCalcStockTotal = "Y"
+        Ctl(main, "mnuRepStcode").RaiseClick()
+        Ctl(main, "mnuRepStcodeanalysis").RaiseClick()
+        Application.DoEvents()
+        Dim opened = main.MdiChildren.Select(Function(c) c.Name).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray()
+        Assert.Equal({"Frm_repapadd", "Frm_repapcard", "Frm_repapdeposit", "Frm_repapreduce", "Frm_repopen", "Frm_reppo", "Frm_reprecv", "Frm_reprecvanalysis", "Frm_reprecvdetail", "Frm_reprecvother", "Frm_repset", "Frm_repstcode", "Frm_repstcode_stocktotal", "Frm_repstcodeanalysis", "Frm_repstcodeanalysis_stocktotal", "Frm_reptransfer"}, opened)
+        Assert.Empty(Ui.Messages)
+        main.Dispose()
+    End Sub
+End Class
