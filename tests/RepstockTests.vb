@@ -67,6 +67,78 @@ Public Class RepstockTests
         Return StiReport.LastReport
     End Function
 
+    ' Keys of the rows of a registered table that the test wrote (prefix RS-), in their order.
+    Private Shared Function Keys(r As StiReport, table As String, column As String) As String()
+        Return r.DataSources.Tables(table).Rows.Cast(Of DataRow)().Select(Function(x) Convert.ToString(x(column))).Where(Function(k) k.StartsWith("RS-")).ToArray()
+    End Function
+
+    ' Sets the days and the code range of a report form.
+    Private Shared Sub SetRange(f As Form, begin As Date, [end] As Date, codeBegin As String, codeEnd As String, Optional beginBox As String = "TxtMultibegin", Optional endBox As String = "TxtMultiend")
+        Ctl(f, "TxtBeginday").DateTime = begin
+        Ctl(f, "TxtEndday").DateTime = [end]
+        Ctl(f, beginBox).Text = codeBegin
+        Ctl(f, endBox).Text = codeEnd
+    End Sub
+
+    ' A range with no data: no report goes out and the form's not-found message shows.
+    Private Shared Sub NothingFound(f As Form, Optional beginBox As String = "TxtMultibegin", Optional endBox As String = "TxtMultiend")
+        StiReport.LastReport = Nothing
+        Ui.Messages.Clear()
+        Ctl(f, beginBox).Text = "RS-Z1"
+        Ctl(f, endBox).Text = "RS-Z2"
+        Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        Assert.Null(StiReport.LastReport)
+        Assert.Equal(CStr(Ctl(f, "mNotFoundMsg")), Ui.LastMessage)
+    End Sub
+
+    ' The documents of a head table by supplier code: two suppliers in the range within the days,
+    ' one supplier outside the range and one document outside the days; then a range with none.
+    Private Sub HeadsBySupplier(Of T As {Form, New})(table As String, Optional after As String = "")
+        Db.Exec("Delete From " & table & " Where Docno Like 'RS-%'")
+        Db.Exec("Insert Into " & table & " (Docno, Apcode, Days, BranchNo) Values ('RS-D2', 'RS-A2', '2001-01-20', '00'), ('RS-D1', 'RS-A1', '2001-01-10', '00'), " &
+                "('RS-D3', 'RS-A9', '2001-01-15', '00'), ('RS-D4', 'RS-A1', '2001-02-15', '00')")
+        If after <> "" Then Db.Exec(after)
+        AnswerReports()
+        Dim f = Open(Of T)()
+        CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
+        SetRange(f, #1/1/2001#, #1/31/2001#, "RS-A1", "RS-A2")
+        Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        Dim r = StiReport.LastReport
+        Assert.NotNull(r)
+        Assert.Equal("Show", r.Output)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal({"RS-D1", "RS-D2"}, Keys(r, table, "Docno").OrderBy(Function(k) k).ToArray())
+        Assert.Equal("Test company", r("Companyname"))
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Debit_notes_by_supplier_are_reported()
+        HeadsBySupplier(Of SolveBex.Frm_repapadd)("Apaddhead")
+    End Sub
+
+    <Fact>
+    Public Sub Credit_notes_by_supplier_are_reported()
+        HeadsBySupplier(Of SolveBex.Frm_repapreduce)("Apreducehead")
+    End Sub
+
+    <Fact>
+    Public Sub Deposits_by_supplier_are_reported()
+        HeadsBySupplier(Of SolveBex.Frm_repapdeposit)("Apdeposithead")
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_orders_by_supplier_are_reported()
+        HeadsBySupplier(Of SolveBex.Frm_reppo)("Pohead")
+    End Sub
+
+    <Fact>
+    Public Sub Receipts_by_supplier_are_reported()
+        HeadsBySupplier(Of SolveBex.Frm_reprecv)("Recvhead", "Update Recvhead Set Buystatus = 'X' Where Docno Like 'RS-%'")
+    End Sub
+
     <Fact>
     Public Sub Report_forms_open_from_their_menu_entries()
         Ui.Answer()
