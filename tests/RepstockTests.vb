@@ -139,6 +139,115 @@ Public Class RepstockTests
         HeadsBySupplier(Of SolveBex.Frm_reprecv)("Recvhead", "Update Recvhead Set Buystatus = 'X' Where Docno Like 'RS-%'")
     End Sub
 
+    ' Received lines by item code: a receipt within the days with items in and outside the range,
+    ' and one outside the days; then a range with none.
+    Private Sub DetailsByItem(Of T As {Form, New})(head As String, detail As String, view As String, choice As String, Optional after As String = "")
+        Db.Exec("Delete From " & head & " Where Docno Like 'RS-%'")
+        Db.Exec("Delete From " & detail & " Where Docno Like 'RS-%'")
+        Db.Exec("Insert Into " & head & " (Docno, Days, BranchNo) Values ('RS-R1', '2001-01-10', '00'), ('RS-R2', '2001-03-10', '00')")
+        Db.Exec("Insert Into " & detail & " (Docno, Item, Stcode, Stdes, Quan, Stquan, Amount) Values ('RS-R1', 1, 'RS-I2', 'Item two', 2, 2, 20), " &
+                "('RS-R1', 2, 'RS-I1', 'Item one', 1, 1, 10), ('RS-R1', 3, 'RS-I9', 'Item nine', 9, 9, 90), ('RS-R2', 1, 'RS-I1', 'Item one', 5, 5, 50)")
+        If after <> "" Then Db.Exec(after)
+        AnswerReports()
+        Dim f = Open(Of T)()
+        CType(Ctl(f, choice), RadioButton).Checked = True
+        SetRange(f, #1/1/2001#, #1/31/2001#, "RS-I1", "RS-I2")
+        Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        Dim r = StiReport.LastReport
+        Assert.NotNull(r)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal({"RS-I1", "RS-I2"}, Keys(r, view, "Stcode").OrderBy(Function(k) k).ToArray())
+        Assert.Equal({"RS-R1", "RS-R1"}, Keys(r, view, "Docno"))
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Received_lines_by_item_are_reported()
+        DetailsByItem(Of SolveBex.Frm_reprecvdetail)("Recvhead", "Recvdetail", "View_recv", "RadioButton4", "Update Recvhead Set Buystatus = 'X' Where Docno Like 'RS-%'")
+    End Sub
+
+    <Fact>
+    Public Sub Other_received_lines_by_item_are_reported()
+        DetailsByItem(Of SolveBex.Frm_reprecvother)("Recvotherhead", "Recvotherdetail", "View_recvother", "RadioButton11")
+    End Sub
+
+    <Fact>
+    Public Sub Set_documents_by_set_code_are_reported()
+        Db.Exec("Delete From Sethead Where Docno Like 'RS-%'")
+        Db.Exec("Insert Into Sethead (Docno, Days, Setcode, Setquan, BranchNo) Values ('RS-S1', '2001-01-10', 'RS-K1', 2, '00'), ('RS-S2', '2001-01-12', 'RS-K9', 1, '00'), ('RS-S3', '2001-02-10', 'RS-K1', 1, '00')")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_repset)()
+        CType(Ctl(f, "RadioButton3"), RadioButton).Checked = True
+        SetRange(f, #1/1/2001#, #1/31/2001#, "RS-K1", "RS-K2")
+        Ui.Invoke(f, "PrintData", "P")
+        Dim r = StiReport.LastReport
+        Assert.NotNull(r)
+        Assert.Equal({"RS-S1"}, Keys(r, "Sethead", "Docno"))
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Receipts_of_an_item_are_summed_by_month()
+        Db.Exec("Delete From Stcodemain Where Stcode Like 'RS-%'")
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes) Values ('RS-I1', 'Item one')")
+        Db.Exec("Delete From Recvhead Where Docno Like 'RS-%'")
+        Db.Exec("Delete From Recvdetail Where Docno Like 'RS-%'")
+        Db.Exec("Insert Into Recvhead (Docno, Days, BranchNo, Buystatus) Values ('RS-R1', '2001-01-10', '00', 'X'), ('RS-R2', '2001-01-20', '00', 'X'), ('RS-R3', '2001-03-05', '00', 'X'), ('RS-R4', '2002-03-05', '00', 'X')")
+        Db.Exec("Insert Into Recvdetail (Docno, Item, Stcode, Stquan, Amount) Values ('RS-R1', 1, 'RS-I1', 2, 100), ('RS-R2', 1, 'RS-I1', 3, 150), ('RS-R3', 1, 'RS-I1', 5, 250), ('RS-R4', 1, 'RS-I1', 7, 700)")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_reprecvanalysis)()
+        CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
+        Ctl(f, "TxtStcode").Text = "RS-I1"
+        Ctl(f, "TxtYear").Text = "2544"
+        Ui.Invoke(f, "PrintData", "P")
+        Dim r = StiReport.LastReport
+        Assert.NotNull(r)
+        Assert.Empty(Ui.Messages)
+        Dim months = r.DataSources.Tables("Recvhead").Rows.Cast(Of DataRow)().ToArray()
+        Assert.Equal(12, months.Length)
+        Assert.Equal(5D, CDec(months(0)("Quans")))
+        Assert.Equal(250D, CDec(months(0)("Totalalls")))
+        Assert.Equal(0D, CDec(months(1)("Totalalls")))
+        Assert.Equal(250D, CDec(months(2)("Totalalls")))
+        Assert.Contains("Item one", CStr(r("Showcondition")))
+        ' An item that doesn't exist.
+        StiReport.LastReport = Nothing
+        Ctl(f, "TxtStcode").Text = "RS-Z1"
+        Ui.Invoke(f, "PrintData", "P")
+        Assert.Null(StiReport.LastReport)
+        Assert.Equal(CStr(Ctl(f, "mNotFoundMsg")), Ui.LastMessage)
+    End Sub
+
+    <Fact>
+    Public Sub Payables_are_summed_by_supplier_and_listed_for_a_range()
+        Db.Exec("Delete From Apcard Where Apcode Like 'RS-%'")
+        Db.Exec("Delete From Apcode Where Apcode Like 'RS-%'")
+        Db.Exec("Insert Into Apcode (Apcode, Aptitle, Apname) Values ('RS-A1', 'Co.', 'First supplier')")
+        Db.Exec("Insert Into Apcard (Apcode, Refdoc, Days, Totalmoney, Totalpayment, Totalcredit, Status) Values " &
+                "('RS-A1', 'RS-R1', '2001-01-10', 100, 40, 60, 'X'), ('RS-A1', 'RS-R2', '2001-01-20', 50, 0, 50, 'X'), ('RS-A1', 'RS-R3', '2001-01-25', 70, 70, 0, 'X'), " &
+                "('RS-A1', 'RS-R4', '2001-01-26', 80, 0, 80, 'C'), ('RS-A9', 'RS-R5', '2001-01-26', 30, 0, 30, 'X')")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_repapcard)()
+        ' The outstanding payables of every supplier, summed.
+        Dim r = Print(f, "RadioButton2")
+        Assert.NotNull(r)
+        Dim a1 = r.DataSources.Tables("Apcard").Select("Apcode = 'RS-A1'").Single()
+        Assert.Equal(220D, CDec(a1("Totalmoneys")))
+        Assert.Equal(110D, CDec(a1("Totalpayments")))
+        Assert.Equal(110D, CDec(a1("Totalcredits")))
+        Assert.Equal("Co.  First supplier", CStr(a1("Apname")))
+        ' The outstanding documents of a range of suppliers.
+        CType(Ctl(f, "RadioButton15"), RadioButton).Checked = True
+        Ctl(f, "TxtMultibegin").Text = "RS-A1"
+        Ctl(f, "TxtMultiend").Text = "RS-A2"
+        r = Print(f, "RadioButton15")
+        Assert.NotNull(r)
+        Assert.Equal({"RS-R1", "RS-R2"}, Keys(r, "View_apcard", "Refdoc"))
+        Assert.Empty(Ui.Messages)
+        NothingFound(f)
+    End Sub
+
     <Fact>
     Public Sub Report_forms_open_from_their_menu_entries()
         Ui.Answer()
