@@ -248,6 +248,115 @@ Public Class RepstockTests
         NothingFound(f)
     End Sub
 
+    ' Items RS-I1, RS-I2 (in the range RS-I1..RS-I2) and RS-I9 (outside it), with their units.
+    Private Shared Sub AddItems()
+        For Each t In {"Stcodemain", "Stcodecount", "Stcard", "Stcoderemain", "Stocktotal"}
+            Db.Exec("Delete From " & t & " Where Stcode Like 'RS-%'")
+        Next
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stcount, Costtype, Stdcost, Minquan, Maxquan) Values ('RS-I1', 'Item one', 'pc', '2', 0, 0, 10), " &
+                "('RS-I2', 'Item two', 'pc', '1', 3, 1, 10), ('RS-I9', 'Item nine', 'pc', '1', 1, 0, 10)")
+        Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA) Values ('RS-I1', 1, 'pc', 1, 7), ('RS-I1', 2, 'box', 4, 25), ('RS-I2', 1, 'pc', 1, 5), ('RS-I9', 1, 'pc', 1, 1)")
+    End Sub
+
+    <Fact>
+    Public Sub Stock_on_hand_is_reported_as_at_a_day_and_in_units()
+        AddItems()
+        ' RS-I1: 10 in and 3 out by the day, 50 in after it, 2 opening: 9 on hand worth 90.
+        Db.Exec("Insert Into Stcard (Days, Stcode, Refdoc, Instock, Outstock, Insumcost, Outsumcost) Values ('2001-01-05', 'RS-I1', 'RS-D1', 10, 0, 100, 0), " &
+                "('2001-01-20', 'RS-I1', 'RS-D2', 0, 3, 0, 30), ('2001-02-10', 'RS-I1', 'RS-D3', 50, 0, 500, 0), ('2001-01-05', 'RS-I9', 'RS-D1', 4, 0, 4, 0)")
+        Db.Exec("Insert Into Stcoderemain (Stcode, Locationcode, Stremain, Stremaincost, Stremainsumcost) Values ('RS-I1', '', 2, 10, 20)")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_repstcode)()
+        CType(Ctl(f, "RadioButton1"), RadioButton).Checked = True
+        SetRange(f, #1/31/2001#, #1/31/2001#, "RS-I1", "RS-I2")
+        Dim r = Print(f, "RadioButton1")
+        Assert.NotNull(r)
+        Assert.Empty(Ui.Messages)
+        ' Only the items with stock (as the form starts), then every item of the range.
+        Assert.Equal({"RS-I1"}, Keys(r, "Stcodemain", "Stcode"))
+        Ctl(f, "ChkTransaction").Checked = False
+        r = Print(f, "RadioButton1")
+        Dim rows = r.DataSources.Tables("Stcodemain").Rows.Cast(Of DataRow)().ToArray()
+        Assert.Equal({"RS-I1", "RS-I2"}, Keys(r, "Stcodemain", "Stcode"))
+        Assert.Equal(9D, CDec(rows(0)("Stquan")))
+        Assert.Equal(90D, CDec(rows(0)("Sumcost")))
+        Assert.Equal(10D, CDec(rows(0)("Cost")))
+        Assert.Equal(0D, CDec(rows(1)("Stquan")))
+        ' The stock written out in the item's units.
+        CType(Ctl(f, "RadioButton9"), RadioButton).Checked = True
+        SetRange(f, #1/31/2001#, #1/31/2001#, "RS-I1", "RS-I2")
+        r = Print(f, "RadioButton9")
+        Assert.Equal("2 box 1 pc", CStr(r.DataSources.Tables("Stcodemain").Rows(0)("Stremaintext")))
+        Assert.Empty(Ui.Messages)
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Stock_totals_above_the_order_point_are_reported()
+        AddItems()
+        Db.Exec("Insert Into Stocktotal (Stcode, Totalquan, Cost, Sumcost) Values ('RS-I1', 12, 5, 60), ('RS-I2', 5, 3, 15), ('RS-I9', 20, 1, 20)")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_repstcode_stocktotal)()
+        CType(Ctl(f, "RadioButton7"), RadioButton).Checked = True
+        SetRange(f, Date.Today, Date.Today, "RS-I1", "RS-I2")
+        Dim r = Print(f, "RadioButton7")
+        Assert.NotNull(r)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal({"RS-I1"}, Keys(r, "Stcodemain", "Stcode"))
+        Assert.Equal(12D, CDec(r.DataSources.Tables("Stcodemain").Rows(0)("Stquan")))
+        Assert.Equal(60D, CDec(r.DataSources.Tables("Stcodemain").Rows(0)("Sumcost")))
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Items_received_in_a_month_are_analysed_with_their_cost()
+        AddItems()
+        ' RS-I1 (average cost): 4 for 40 and 6 for 90 in January; RS-I2 (standard cost 3): 3 in January, 8 in February.
+        Db.Exec("Insert Into Stcard (Days, Stcode, Refdoc, Instock, Insumcost) Values ('2001-01-05', 'RS-I1', 'RS-D1', 4, 40), ('2001-01-25', 'RS-I1', 'RS-D2', 6, 90), " &
+                "('2001-01-07', 'RS-I2', 'RS-D1', 3, 12), ('2001-02-07', 'RS-I2', 'RS-D3', 8, 32), ('2001-01-07', 'RS-I9', 'RS-D1', 1, 1)")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_repstcodeanalysis)()
+        CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
+        Ctl(f, "TxtStcodebegin").Text = "RS-I1"
+        Ctl(f, "TxtStcodeend").Text = "RS-I2"
+        Ctl(f, "ComboMonth").SelectedIndex = 0
+        Ctl(f, "TxtYear").Text = "2544"
+        Dim r = Print(f, "RadioButton2")
+        Assert.NotNull(r)
+        Assert.Empty(Ui.Messages)
+        Dim rows = r.DataSources.Tables("Stcodemain").Rows.Cast(Of DataRow)().ToArray()
+        Assert.Equal({"RS-I1", "RS-I2"}, Keys(r, "Stcodemain", "Stcode"))
+        Assert.Equal(10D, CDec(rows(0)("Quan")))
+        Assert.Equal(13D, CDec(rows(0)("Cost")))
+        Assert.Equal(130D, CDec(rows(0)("Sumcost")))
+        Assert.Equal(3D, CDec(rows(1)("Quan")))
+        Assert.Equal(9D, CDec(rows(1)("Sumcost")))
+        NothingFound(f, "TxtStcodebegin", "TxtStcodeend")
+    End Sub
+
+    <Fact>
+    Public Sub Stock_totals_are_priced_for_profit()
+        AddItems()
+        Db.Exec("Insert Into Stocktotal (Stcode, Totalquan, Cost, Sumcost) Values ('RS-I1', 10, 4, 40)")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_repstcodeanalysis_stocktotal)()
+        CType(Ctl(f, "RadioButton1"), RadioButton).Checked = True
+        Ctl(f, "TxtStcodebegin").Text = "RS-I1"
+        Ctl(f, "TxtStcodeend").Text = "RS-I2"
+        Ctl(f, "ComboPricetype").SelectedIndex = 0
+        Dim r = Print(f, "RadioButton1")
+        Assert.NotNull(r)
+        Assert.Empty(Ui.Messages)
+        Dim rows = r.DataSources.Tables("Stcodemain").Rows.Cast(Of DataRow)().ToArray()
+        Assert.Equal({"RS-I1", "RS-I2"}, Keys(r, "Stcodemain", "Stcode"))
+        Assert.Equal(70D, CDec(rows(0)("Total")))
+        Assert.Equal(40D, CDec(rows(0)("Sumcost")))
+        Assert.Equal(30D, CDec(rows(0)("Profit")))
+        Assert.Equal(0D, CDec(rows(1)("Quan")))
+        Assert.Equal(0D, CDec(rows(1)("Profit")))
+        NothingFound(f, "TxtStcodebegin", "TxtStcodeend")
+    End Sub
+
     <Fact>
     Public Sub Report_forms_open_from_their_menu_entries()
         Ui.Answer()
