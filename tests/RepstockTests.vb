@@ -5,7 +5,7 @@ Imports Stimulsoft.Report
 ' against the database named by BEX_DB: each report form opens from its menu entry, prints the
 ' rows and totals it computes from data the test writes (checked on the data and variables the
 ' report stand-in was given), and shows the program's not-found message for a range with no data.
-Public Class RepstockTests
+Partial Public Class RepstockTests
     Implements IDisposable
 
     Private ReadOnly mOpened As New List(Of Form)
@@ -139,14 +139,14 @@ Public Class RepstockTests
         HeadsBySupplier(Of SolveBex.Frm_reprecv)("Recvhead", "Update Recvhead Set Buystatus = 'X' Where Docno Like 'RS-%'")
     End Sub
 
-    ' Received lines by item code: a receipt within the days with items in and outside the range,
+    ' Lines by item code: a document within the days with items in and outside the range,
     ' and one outside the days; then a range with none.
     Private Sub DetailsByItem(Of T As {Form, New})(head As String, detail As String, view As String, choice As String, Optional after As String = "")
         Db.Exec("Delete From " & head & " Where Docno Like 'RS-%'")
         Db.Exec("Delete From " & detail & " Where Docno Like 'RS-%'")
         Db.Exec("Insert Into " & head & " (Docno, Days, BranchNo) Values ('RS-R1', '2001-01-10', '00'), ('RS-R2', '2001-03-10', '00')")
-        Db.Exec("Insert Into " & detail & " (Docno, Item, Stcode, Stdes, Quan, Stquan, Amount) Values ('RS-R1', 1, 'RS-I2', 'Item two', 2, 2, 20), " &
-                "('RS-R1', 2, 'RS-I1', 'Item one', 1, 1, 10), ('RS-R1', 3, 'RS-I9', 'Item nine', 9, 9, 90), ('RS-R2', 1, 'RS-I1', 'Item one', 5, 5, 50)")
+        Db.Exec("Insert Into " & detail & " (Docno, Item, Stcode, Stdes, Quan, Stquan) Values ('RS-R1', 1, 'RS-I2', 'Item two', 2, 2), " &
+                "('RS-R1', 2, 'RS-I1', 'Item one', 1, 1), ('RS-R1', 3, 'RS-I9', 'Item nine', 9, 9), ('RS-R2', 1, 'RS-I1', 'Item one', 5, 5)")
         If after <> "" Then Db.Exec(after)
         AnswerReports()
         Dim f = Open(Of T)()
