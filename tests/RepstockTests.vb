@@ -309,7 +309,7 @@ Partial Public Class RepstockTests
     End Sub
 
     <Fact>
-    Public Sub Items_received_in_a_month_are_analysed_with_their_cost()
+    Public Sub Items_received_in_a_month_are_analysed_and_the_year_charted()
         AddItems()
         ' RS-I1 (average cost): 4 for 40 and 6 for 90 in January; RS-I2 (standard cost 3): 3 in January, 8 in February.
         Db.Exec("Insert Into Stcard (Days, Stcode, Refdoc, Instock, Insumcost) Values ('2001-01-05', 'RS-I1', 'RS-D1', 4, 40), ('2001-01-25', 'RS-I1', 'RS-D2', 6, 90), " &
@@ -317,6 +317,9 @@ Partial Public Class RepstockTests
         AnswerReports()
         Dim f = Open(Of SolveBex.Frm_repstcodeanalysis)()
         CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
+        ' The choice shows the month and year it reads, and no price type.
+        Assert.True(CType(Ctl(f, "ComboMonth"), Control).Visible)
+        Assert.False(CType(Ctl(f, "ComboPricetype"), Control).Visible)
         Ctl(f, "TxtStcodebegin").Text = "RS-I1"
         Ctl(f, "TxtStcodeend").Text = "RS-I2"
         Ctl(f, "ComboMonth").SelectedIndex = 0
@@ -332,6 +335,23 @@ Partial Public Class RepstockTests
         Assert.Equal(3D, CDec(rows(1)("Quan")))
         Assert.Equal(9D, CDec(rows(1)("Sumcost")))
         NothingFound(f, "TxtStcodebegin", "TxtStcodeend")
+        ' The yearly statistics (BtnGenSaleyear): the charts of the items of highest cost and profit sold in the year.
+        Db.Exec("Delete From Salehead Where Docno Like 'RS-%'")
+        Db.Exec("Delete From Saledetail Where Docno Like 'RS-%'")
+        Db.Exec("Insert Into Salehead (Docno, Days, Salestatus, BranchNo) Values ('RS-SL1', '1998-05-01', 'X', '00'), ('RS-SL2', '1998-06-01', 'X', '00')")
+        Db.Exec("Insert Into Saledetail (Docno, Item, Stcode, Stdes, Sumcost, Amount) Values ('RS-SL1', 1, 'RS-I1', 'Item one', 40, 70), ('RS-SL2', 1, 'RS-I1', 'Item one', 20, 45), ('RS-SL2', 2, 'RS-I2', 'Item two', 90, 95)")
+        Ctl(f, "TxtSaleyear").Text = "2541"
+        Ui.Messages.Clear()
+        Ui.Invoke(f, "BtnGenSaleyear_Click", Nothing, EventArgs.Empty)
+        Assert.Empty(Ui.Messages)
+        Dim cost = CType(Ctl(f, "ChartTopCost"), DevExpress.XtraCharts.ChartControl)
+        Dim profit = CType(Ctl(f, "ChartTopProfit"), DevExpress.XtraCharts.ChartControl)
+        Assert.Equal("Item two", cost.Series(0).Points(0).Argument)
+        Assert.Equal(90.0, cost.Series(0).Points(0).Values(0))
+        Assert.Equal("Item one", cost.Series(1).Points(0).Argument)
+        Assert.Equal(60.0, cost.Series(1).Points(0).Values(0))
+        Assert.Equal("Item one", profit.Series(0).Points(0).Argument)
+        Assert.Equal(55.0, profit.Series(0).Points(0).Values(0))
     End Sub
 
     <Fact>
