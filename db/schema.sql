@@ -1226,7 +1226,9 @@ CREATE TABLE IF NOT EXISTS Presaledetail (
   Locationcode VARCHAR(255) NULL,
   Price DECIMAL(18,4) NOT NULL DEFAULT 0,
   Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
   Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Costtype VARCHAR(10) NOT NULL DEFAULT '',
   Saleacc VARCHAR(255) NULL,
   SNshow VARCHAR(255) NULL,
   SNtype VARCHAR(255) NULL,
@@ -1817,7 +1819,7 @@ CREATE TABLE IF NOT EXISTS Arcode (
   KEY (Arcode)
 ) DEFAULT CHARSET=utf8mb4;
 CREATE OR REPLACE VIEW View_arcard AS SELECT a.*, c.Arname FROM Arcard a LEFT JOIN Arcode c ON a.Arcode = c.Arcode;
-CREATE OR REPLACE VIEW View_presale AS SELECT h.*, d.Amount, d.Cost, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitemmoney, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Presalehead h LEFT JOIN Presaledetail d ON h.Docno = d.Docno;
+CREATE OR REPLACE VIEW View_presale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitempercent, d.Reduceitemmoney, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Presalehead h LEFT JOIN Presaledetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_sale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Salehead h LEFT JOIN Saledetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_ardeposit AS SELECT h.*, d.Deposit, d.Item, d.Part FROM Ardeposithead h LEFT JOIN Ardepositdetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_aradd AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Oldquan, d.Oldsumprice, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Araddhead h LEFT JOIN Aradddetail d ON h.Docno = d.Docno;

@@ -1,0 +1,327 @@
+Imports M = SolveBex.myModule
+
+' Sales and receivables (issue 8): quotations, sales, deposits, debit and credit notes, billing
+' invoices, receipts, the customer card and the PromptPay QR, driven through the forms' own code
+' against the database named by BEX_DB.
+Public Class SalesTests
+    Implements IDisposable
+
+    Public Sub New()
+        Db.UseTestDatabase()
+        ' The state a login leaves (Frm_main's start and Frm_login's SetCompany).
+        M.myDatabasetype = 2
+        M.myStrConn = "Server=127.0.0.1;Port=3306;Database=" & Db.Name & ";Uid=bex;Pwd=bexpass;"
+        M.myUserCode = "001"
+        M.myUserName = "Admin"
+        M.myActivate = "N"
+        M.myFormSize = "ORG"
+        M.mySeekauto = "N"
+        M.myClearText = "Y"
+        M.myRunDoc = "N"
+        M.myLinkaccount = "0"
+        M.myBranchNo = "00"
+        M.myLocationcode = "T-L1"
+        M.myTransday = Date.Today
+        M.myFormParameterStrA = ""
+        M.myFormParameterStrB = ""
+        For Each t In {"Presalehead", "Presaledetail", "Salehead", "Saledetail", "Salelotno", "SaleSN", "Ardeposithead", "Ardepositdetail",
+                       "Araddhead", "Aradddetail", "Araddlotno", "AraddSN", "Arreducehead", "Arreducedetail", "Arreducelotno", "ArreduceSN",
+                       "Arinvoicehead", "Arinvoicedetail", "Arpayhead", "Arpaydetail"}
+            Db.Exec("Delete From " & t & " Where Docno Like 'T-%'")
+        Next
+        Db.Exec("Delete From Arcard Where Arcode Like 'T-%'")
+        Db.Exec("Delete From Cashhead Where Refdoc Like 'T-%'")
+        Db.Exec("Delete From Cashdetail Where Refdoc Like 'T-%'")
+        For Each t In {"Stcard", "Stocklocation", "Stocktotal", "Stcodecount", "Stcodemain"}
+            Db.Exec("Delete From " & t & " Where Stcode Like 'T-%'")
+        Next
+        Db.Exec("Delete From Arcode Where Arcode Like 'T-%'")
+        Db.Exec("Insert Into Arcode (Arcode, Artitle, Arname, Araddr1, Araddr2, Artaxid, Arbranchcode, Arcreditmoney, Arcreditday) Values ('T-AR1', 'Co.', 'Customer One', 'Road 1', 'City', '1234567890123', '00000', 100000, 30)")
+        For Each s In {"T-ST1", "T-ST2"}
+            Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values (@p0, @p1, '', 'Y', '1', 10, 'pc', 'T-L1', 'N', 'Y', 'Y')", s, "Item " & s)
+            Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, Barcodeitem) Values (@p0, 1, 'pc', 1, 20, @p0)", s)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        IO.File.AppendAllText("/tmp/x/msgs.txt", String.Join(vbLf, Ui.Messages) & vbLf & "----" & vbLf)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+        Next
+    End Sub
+
+    Private Function Open(Of T As {Form, New})() As T
+        Dim f As New T
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Ctl(f As Object, name As String) As Object
+        Return Ui.Member(f, name)
+    End Function
+
+    ' A line typed into the row that the form's own add button gives: the item code, quantity and price.
+    Private Sub AddLine(f As Form, addButton As String, stcode As String, quan As Decimal, price As Decimal)
+        Ui.Invoke(f, addButton, Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        g.FocusedRowHandle = g.RowCount - 1
+        g.SetFocusedRowCellValue(g.Columns("Stcode"), stcode)
+        g.SetFocusedRowCellValue(g.Columns("Quan"), quan)
+        g.SetFocusedRowCellValue(g.Columns("Price"), price)
+    End Sub
+
+    <Fact>
+    Public Sub Cash_sale_with_several_lines_moves_stock_and_takes_the_cash()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = "T-IV1"
+        Ctl(f, "TxtTaxdoc").Text = "T-IV1"
+        Ctl(f, "ComboSaletype").SelectedIndex = 0
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 2, 20)
+        AddLine(f, "BtnAddItem_Click", "T-ST2", 3, 30)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Saledetail Where Docno='T-IV1'"))
+        Assert.Equal(-2D, CDec(Db.Scalar("Select Sum(Instock - Outstock) From Stcard Where Refdoc='T-IV1' And Stcode='T-ST1'")))
+        Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV1'")), CDec(Db.Scalar("Select Sum(Cashmoney) From Cashdetail Where Refdoc='T-IV1'")))
+    End Sub
+
+    ' A sale T-IVn of two lines for customer T-AR1 (saletype 0 cash, 1 credit), saved through Frm_sale.
+    Private Function MakeSale(docno As String, saletype As Integer) As SolveBex.Frm_sale
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = docno
+        Ctl(f, "TxtTaxdoc").Text = docno
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "ComboSaletype").SelectedIndex = saletype
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 2, 20)
+        AddLine(f, "BtnAddItem_Click", "T-ST2", 3, 30)
+        Ui.Invoke(f, "SaveData")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Credit_sale_puts_the_debt_on_the_customer_card()
+        Ui.Answer()
+        MakeSale("T-IV2", 1)
+        Assert.Equal("Customer One", Db.Scalar("Select Arname From Salehead Where Docno='T-IV2'"))
+        Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV2'")), CDec(Db.Scalar("Select Sum(Totalcredit) From Arcard Where Refdoc='T-IV2' And Arcode='T-AR1'")))
+    End Sub
+
+    <Fact>
+    Public Sub Quotation_is_turned_into_a_sale()
+        Ui.Answer()
+        Dim q = Open(Of SolveBex.Frm_presale)()
+        Ctl(q, "TxtDocno").Text = "T-QT1"
+        Ctl(q, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(q, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        AddLine(q, "BtnAddItem_Click", "T-ST1", 4, 20)
+        AddLine(q, "BtnAddItem_Click", "T-ST2", 1, 30)
+        Ui.Invoke(q, "SaveData")
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Presaledetail Where Docno='T-QT1'"))
+        q.Close()
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = "T-IV3"
+        Ctl(f, "TxtTaxdoc").Text = "T-IV3"
+        Ctl(f, "TxtRefdoc").Text = "T-QT1"
+        Ui.Invoke(f, "TxtRefdoc_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal("T-AR1", Ctl(f, "TxtArcode").Text)
+        Assert.Equal(2, Ctl(f, "GridView").RowCount)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("T-QT1", Db.Scalar("Select Refdoc From Salehead Where Docno='T-IV3'"))
+        Assert.Equal(4D, CDec(Db.Scalar("Select Quan From Saledetail Where Docno='T-IV3' And Stcode='T-ST1'")))
+    End Sub
+
+    <Fact>
+    Public Sub Customer_deposit_is_saved_with_its_cash()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_ardeposit)()
+        Ctl(f, "TxtDocno").Text = "T-DP1"
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "ShowArcode", "T-AR1")
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        g.SetFocusedRowCellValue(g.Columns("Part"), "advance")
+        g.SetFocusedRowCellValue(g.Columns("Deposit"), 500D)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("T-AR1", Db.Scalar("Select Arcode From Ardeposithead Where Docno='T-DP1'"))
+        Assert.Equal(500D, CDec(Db.Scalar("Select Sum(Cashmoney) From Cashdetail Where Refdoc='T-DP1'")))
+    End Sub
+
+    <Fact>
+    Public Sub Debit_note_against_a_sale_raises_the_debt()
+        Ui.Answer()
+        MakeSale("T-IV4", 1).Close()
+        Dim f = Open(Of SolveBex.Frm_aradd)()
+        Ctl(f, "TxtDocno").Text = "T-DN1"
+        Ctl(f, "TxtSaledoc").Text = "T-IV4"
+        Ui.Invoke(f, "TxtRefdoc_Leave", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal(2, g.RowCount)
+        g.FocusedRowHandle = 0
+        g.SetFocusedRowCellValue(g.Columns("Price"), 25D)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("T-IV4", Db.Scalar("Select Saledoc From Araddhead Where Docno='T-DN1'"))
+        Assert.True(CDec(Db.Scalar("Select Sum(Totalcredit) From Arcard Where Refdoc='T-DN1'")) > 0)
+    End Sub
+
+    <Fact>
+    Public Sub Credit_note_against_a_sale_takes_goods_back()
+        Ui.Answer()
+        MakeSale("T-IV5", 1).Close()
+        Dim f = Open(Of SolveBex.Frm_arreduce)()
+        Ctl(f, "TxtDocno").Text = "T-CN1"
+        Ctl(f, "TxtSaledoc").Text = "T-IV5"
+        Ui.Invoke(f, "TxtRefdoc_Leave", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal(2, g.RowCount)
+        g.FocusedRowHandle = 0
+        g.SetFocusedRowCellValue(g.Columns("Quan"), 1D)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("T-IV5", Db.Scalar("Select Saledoc From Arreducehead Where Docno='T-CN1'"))
+        Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-CN1' And Stcode='T-ST1'")))
+    End Sub
+
+    ' A billing invoice T-BLn over the credit sales given, picked through Frm_seekinvoice.
+    Private Function MakeInvoice(docno As String, ParamArray sales() As String) As SolveBex.Frm_arinvoice
+        Ui.Answer()
+        For Each s In sales
+            MakeSale(s, 1).Close()
+        Next
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekinvoice" Then Return False
+                      Ctl(w, "RadioButton3").Checked = True
+                      Ctl(w, "TxtSeek").Text = "T-IV"
+                      Ui.Invoke(w, "SeekData")
+                      Dim sg = Ctl(w, "GridView")
+                      For i = 0 To sg.RowCount - 1
+                          sg.SetRowCellValue(i, "Chkselect", If(sales.Contains(CStr(sg.GetRowCellValue(i, "Refdoc"))), "Y", "N"))
+                      Next
+                      Ui.Invoke(w, "SelectData")
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_arinvoice)()
+        Ctl(f, "TxtDocno").Text = docno
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "BtnAddcard_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "SaveData")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Billing_invoice_is_made_over_several_sales()
+        MakeInvoice("T-BL1", "T-IV6", "T-IV7")
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Arinvoicedetail Where Docno='T-BL1'"))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Arcard Where Refarinvoice='T-BL1'"))
+    End Sub
+
+    <Fact>
+    Public Sub Receipt_pays_the_billing_invoice_with_several_payment_lines()
+        MakeInvoice("T-BL2", "T-IV8", "T-IV9").Close()
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_cashmoney" Then Return False
+                      Dim cg = Ctl(w, "GridView")
+                      If cg.RowCount < 2 Then
+                          cg.SetRowCellValue(0, "Cashmoney", 100D)
+                          Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+                          cg.SetRowCellValue(cg.RowCount - 1, "Paytype", "2")
+                          cg.SetRowCellValue(cg.RowCount - 1, "Accnumber", "CHQ-001")
+                          cg.SetRowCellValue(cg.RowCount - 1, "Cashmoney", CDec(Ctl(w, "TxtTotalremain").Value) - 100D)
+                      End If
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_arpay)()
+        Ctl(f, "TxtDocno").Text = "T-RC1"
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "TxtRefarinvoice").Text = "T-BL2"
+        Ui.Invoke(f, "TxtRefarinvoice_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal(2, Ctl(f, "GridView").RowCount)
+        Ui.Invoke(f, "BtnCalcPay_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "BtnAddMoney_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Arpaydetail Where Docno='T-RC1'"))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-RC1'"))
+        Assert.Equal(0D, CDec(Db.Scalar("Select Sum(Totalcredit) From Arcard Where Refdoc In ('T-IV8','T-IV9')")))
+    End Sub
+
+    <Fact>
+    Public Sub Customer_card_shows_the_open_sales()
+        Ui.Answer()
+        MakeSale("T-IV10", 1).Close()
+        Dim f = Open(Of SolveBex.Frm_arcard)()
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Assert.True(Ctl(f, "GridView").RowCount >= 1)
+    End Sub
+
+    <Fact>
+    Public Sub PromptPay_QR_is_made_for_an_amount()
+        IO.File.WriteAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PromptpayOption.txt"), {"Acctype=01", "ID=0812345678", "Name=Sample Shop"})
+        Ui.Answer()
+        Dim f As New SolveBex.Frm_promptpay
+        Ctl(f, "TxtMoney").Text = "150.50"
+        f.Show()
+        Application.DoEvents()
+        Dim payload = System.Text.Encoding.UTF8.GetString(CType(Ctl(f, "QRCode").BinaryData, Byte()))
+        Assert.StartsWith("00020101021129370016A0000006770101110113006681234567858", payload)
+        Assert.Contains("5406150.50", payload)
+        Assert.Matches("6304[0-9A-F]{4}$", payload)
+        Assert.Empty(Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub Sale_is_found_edited_printed_and_cancelled()
+        Ui.Answer()
+        MakeSale("T-IV11", 1).Close()
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seeksale" Then Return False
+                      Ctl(w, "TxtSeek").Text = "T-IV11"
+                      Ui.Invoke(w, "SeekData")
+                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("T-IV11", Ctl(f, "TxtDocno").Text)
+        Assert.Equal(2, Ctl(f, "GridView").RowCount)
+        Ctl(f, "TxtComments").Text = "edited"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("edited", Db.Scalar("Select Comments From Salehead Where Docno='T-IV11'"))
+        Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(w) w.Name = "StiReportViewer")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Salehead Where Docno='T-IV11'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Arcard Where Refdoc='T-IV11'"))
+    End Sub
+
+    <Fact>
+    Public Sub Sale_without_lines_or_customer_is_refused()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = "T-IV12"
+        Ctl(f, "TxtTaxdoc").Text = "T-IV12"
+        Ctl(f, "ComboSaletype").SelectedIndex = 1
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(Ui.Member(f, "mWarningMsg2"), Ui.LastMessage)
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 1, 20)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(Ui.Member(f, "mWarningMsg7"), Ui.LastMessage)
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Salehead Where Docno='T-IV12'"))
+    End Sub
+
+    <Fact>
+    Public Sub Menu_entries_open_the_sales_forms()
+        Ui.Answer()
+        Dim main As New SolveBex.Frm_main
+        Ctl(main, "DataStatus").Text = "C-Database Status"
+        For Each handler In {"ToolsBtnPresale_Click", "ToolsBtnSale_Click", "ToolsBtnArdeposit_Click", "ToolsBtnArcard_Click", "ToolsBtnArpay_Click",
+                                 "ToolsBtnArreduce_Click", "ToolsBtnAradd_Click", "ToolsBtnArinvoice_Click", "ToolsBtnCalcinvoice_Click"}
+            Ui.Invoke(main, handler, Nothing, EventArgs.Empty)
+        Next
+        Assert.Equal({"Frm_presale", "Frm_sale", "Frm_ardeposit", "Frm_arcard", "Frm_arpay", "Frm_arreduce", "Frm_aradd", "Frm_arinvoice", "Frm_calcinvoice"}, main.MdiChildren.Select(Function(c) c.Name).ToArray())
+    End Sub
+End Class
