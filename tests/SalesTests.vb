@@ -162,7 +162,7 @@ Public Class SalesTests
         g.SetFocusedRowCellValue(g.Columns("Price"), 25D)
         Ui.Invoke(f, "SaveData")
         Assert.Equal("T-IV4", Db.Scalar("Select Saledoc From Araddhead Where Docno='T-DN1'"))
-        Assert.True(CDec(Db.Scalar("Select Sum(Totalcredit) From Arcard Where Refdoc='T-DN1'")) > 0)
+        Assert.True(CDec(Db.Scalar("Select Totaladd From Arcard Where Refdoc='T-IV4'")) > 0)
     End Sub
 
     <Fact>

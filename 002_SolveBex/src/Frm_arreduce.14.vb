@@ -8,7 +8,8 @@ Imports DevExpress.XtraGrid
 Partial Public Class Frm_arreduce
     Inherits System.Windows.Forms.Form
 
-    Private Function SqlParam(ByVal name As String) As String
+    ' Named apart from Frm_arreduce.9's SqlParam(Value As Object), which a String argument would otherwise miss.
+    Private Function SqlParamName(ByVal name As String) As String
         ' Type 0 uses OleDb, where "?" placeholders bind by position, so parameters must be added
         ' in the order the placeholders appear.
         If myDatabasetype = 0 Then
@@ -27,7 +28,7 @@ Partial Public Class Frm_arreduce
 
 
         mySql = "Select * From Arreducelotno "
-        mySql = mySql & "Where Docno=" & SqlParam("Docno") & " "
+        mySql = mySql & "Where Docno=" & SqlParamName("Docno") & " "
 
         Select Case myDatabasetype
             Case 0
@@ -52,8 +53,8 @@ Partial Public Class Frm_arreduce
             ' Reset per lot, so a missing Stcard row or a null Lotremain counts as 0.
             myDoubleram = 0
             mySql = "Select Lotremain From Stcard  "
-            mySql = mySql & "  Where Stcode =" & SqlParam("Stcode") & " "
-            mySql = mySql & " And Inseries =" & SqlParam("Lotno") & " "
+            mySql = mySql & "  Where Stcode =" & SqlParamName("Stcode") & " "
+            mySql = mySql & " And Inseries =" & SqlParamName("Lotno") & " "
             With myCmd
                 .CommandType = CommandType.Text : .CommandText = mySql : .Connection = myConn : .Transaction = myTr
                 .Parameters.Clear()
@@ -75,8 +76,8 @@ Partial Public Class Frm_arreduce
             If myDoubleram - myDs.Tables("Arreducelotno").Rows(i).Item("Lotquan") = 0 Then
                 mySql = "Update Stcard Set Lotremain=" & myDoubleram - myDs.Tables("Arreducelotno").Rows(i).Item("Lotquan") & " ,"
                 mySql = mySql & "SNstatus='N' "
-                mySql = mySql & " Where Stcode =" & SqlParam("Stcode") & " "
-                mySql = mySql & " And Inseries =" & SqlParam("Lotno") & " "
+                mySql = mySql & " Where Stcode =" & SqlParamName("Stcode") & " "
+                mySql = mySql & " And Inseries =" & SqlParamName("Lotno") & " "
                 With myCmd
                     .CommandType = CommandType.Text : .CommandText = mySql : .Connection = myConn : .Transaction = myTr
                     .Parameters.Clear()
@@ -87,8 +88,8 @@ Partial Public Class Frm_arreduce
             Else
                 mySql = "Update Stcard Set Lotremain=" & myDoubleram - myDs.Tables("Arreducelotno").Rows(i).Item("Lotquan") & ", "
                 mySql = mySql & "SNstatus='Y' "
-                mySql = mySql & "  Where Stcode =" & SqlParam("Stcode") & " "
-                mySql = mySql & " And Inseries =" & SqlParam("Lotno") & " "
+                mySql = mySql & "  Where Stcode =" & SqlParamName("Stcode") & " "
+                mySql = mySql & " And Inseries =" & SqlParamName("Lotno") & " "
                 With myCmd
                     .CommandType = CommandType.Text : .CommandText = mySql : .Connection = myConn : .Transaction = myTr
                     .Parameters.Clear()
