@@ -1818,7 +1818,16 @@ CREATE TABLE IF NOT EXISTS Arcode (
   Arname VARCHAR(255) NULL,
   KEY (Arcode)
 ) DEFAULT CHARSET=utf8mb4;
-CREATE OR REPLACE VIEW View_arcard AS SELECT a.*, c.Arname FROM Arcard a LEFT JOIN Arcode c ON a.Arcode = c.Arcode;
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Artitle VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Araddr1 VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Araddr2 VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Aremail VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arbranchcode VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Artaxid VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arcreditmoney DECIMAL(18,2) NOT NULL DEFAULT 0;
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arcreditday INT NOT NULL DEFAULT 0;
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Acccode VARCHAR(50) NOT NULL DEFAULT '';
+CREATE OR REPLACE VIEW View_arcard AS SELECT a.*, c.Artitle, c.Arname, c.Araddr1, c.Araddr2, c.Aremail, c.Arbranchcode, c.Artaxid, c.Arcreditmoney, c.Arcreditday, c.Acccode FROM Arcard a LEFT JOIN Arcode c ON a.Arcode = c.Arcode;
 CREATE OR REPLACE VIEW View_presale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitempercent, d.Reduceitemmoney, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Presalehead h LEFT JOIN Presaledetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_sale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Salehead h LEFT JOIN Saledetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_ardeposit AS SELECT h.*, d.Deposit, d.Item, d.Part FROM Ardeposithead h LEFT JOIN Ardepositdetail d ON h.Docno = d.Docno;
