@@ -290,11 +290,13 @@ Public Class SalesTests
         Ctl(f, "TxtComments").Text = "edited"
         Ui.Invoke(f, "SaveData")
         Assert.Equal("edited", Db.Scalar("Select Comments From Salehead Where Docno='T-IV11'"))
+        Ui.Invoke(f, "ShowSale", "T-IV11")
         Ui.Invoke(f, "PrintData", "P")
         Application.DoEvents()
         Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(w) w.Name = "StiReportViewer")
         Ui.Invoke(f, "DeleteData")
-        Assert.Equal(0L, Db.Scalar("Select Count(*) From Salehead Where Docno='T-IV11'"))
+        Assert.Equal("C", Db.Scalar("Select Salestatus From Salehead Where Docno='T-IV11'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc='T-IV11'"))
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Arcard Where Refdoc='T-IV11'"))
     End Sub
 
