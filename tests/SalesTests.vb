@@ -44,7 +44,6 @@ Public Class SalesTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        IO.File.AppendAllText("/tmp/x/msgs.txt", String.Join(vbLf, Ui.Messages) & vbLf & "----" & vbLf)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
         Next
@@ -276,12 +275,20 @@ Public Class SalesTests
     Public Sub Sale_is_found_edited_printed_and_cancelled()
         Ui.Answer()
         MakeSale("T-IV11", 1).Close()
+        Dim printed = ""
         Ui.Answer(Function(w)
-                      If w.Name <> "Frm_seeksale" Then Return False
-                      Ctl(w, "TxtSeek").Text = "T-IV11"
-                      Ui.Invoke(w, "SeekData")
-                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
-                      Return True
+                      If w.Name = "Frm_seeksale" Then
+                          Ctl(w, "TxtSeek").Text = "T-IV11"
+                          Ui.Invoke(w, "SeekData")
+                          Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                          Return True
+                      End If
+                      If w.Text.Contains(".mrt") Then
+                          printed = String.Join(vbLf, w.Controls.Cast(Of Control)().Select(Function(c) c.Text))
+                          w.Close()
+                          Return True
+                      End If
+                      Return False
                   End Function)
         Dim f = Open(Of SolveBex.Frm_sale)()
         Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
@@ -292,8 +299,8 @@ Public Class SalesTests
         Assert.Equal("edited", Db.Scalar("Select Comments From Salehead Where Docno='T-IV11'"))
         Ui.Invoke(f, "ShowSale", "T-IV11")
         Ui.Invoke(f, "PrintData", "P")
-        Application.DoEvents()
-        Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(w) w.Name = "StiReportViewer")
+        Assert.Contains("T-IV11", printed)
+        Assert.Contains("Customer One", printed)
         Ui.Invoke(f, "DeleteData")
         Assert.Equal("C", Db.Scalar("Select Salestatus From Salehead Where Docno='T-IV11'"))
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc='T-IV11'"))
