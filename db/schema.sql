@@ -1824,6 +1824,9 @@ ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Artaxid VARCHAR(255) NOT NULL DEFAUL
 ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arcreditmoney DECIMAL(18,2) NOT NULL DEFAULT 0;
 ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arcreditday INT NOT NULL DEFAULT 0;
 ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Acccode VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Armember VARCHAR(10) NOT NULL DEFAULT 'N';
+-- A customer with its member row (Frm_salereduce reads Armember and Memberscore; Frm_repbasiccode lists it).
+CREATE OR REPLACE VIEW View_armember AS SELECT c.Arcode, c.Artitle, c.Arname, c.Armember, m.Memberbeginday, m.Memberendday, m.Keepscore, m.Memberscore, m.Scorecondition, m.Promotioncode, m.Promotiondes, m.Membercondition1, m.Membercondition2 FROM Arcode c LEFT JOIN Armember m ON c.Arcode = m.Arcode;
 CREATE OR REPLACE VIEW View_arcard AS SELECT a.*, c.Artitle, c.Arname, c.Araddr1, c.Araddr2, c.Aremail, c.Arbranchcode, c.Artaxid, c.Arcreditmoney, c.Arcreditday, c.Acccode FROM Arcard a LEFT JOIN Arcode c ON a.Arcode = c.Arcode;
 CREATE OR REPLACE VIEW View_presale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitempercent, d.Reduceitemmoney, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Presalehead h LEFT JOIN Presaledetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_sale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Salehead h LEFT JOIN Saledetail d ON h.Docno = d.Docno;

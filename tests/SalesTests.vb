@@ -24,7 +24,7 @@ Public Class SalesTests
         M.myTransday = Date.Today
         M.myFormParameterStrA = ""
         M.myFormParameterStrB = ""
-        For Each t In {"Presalehead", "Presaledetail", "Salehead", "Saledetail", "Salelotno", "SaleSN", "Ardeposithead", "Ardepositdetail",
+        For Each t In {"Presalehead", "Presaledetail", "Salehead", "Saledetail", "Salelotno", "SaleSN", "Salereduce", "Ardeposithead", "Ardepositdetail",
                        "Araddhead", "Aradddetail", "Araddlotno", "AraddSN", "Arreducehead", "Arreducedetail", "Arreducelotno", "ArreduceSN",
                        "Arinvoicehead", "Arinvoicedetail", "Arpayhead", "Arpaydetail"}
             Db.Exec("Delete From " & t & " Where Docno Like 'T-%'")
@@ -70,18 +70,49 @@ Public Class SalesTests
         g.SetFocusedRowCellValue(g.Columns("Price"), price)
     End Sub
 
+    ' The cash receipt window (Frm_cashmoney): 100 in cash, the rest by cheque.
+    Private Function PayInTwoLines(w As Form) As Boolean
+        If w.Name <> "Frm_cashmoney" Then Return False
+        Dim cg = Ctl(w, "GridView")
+        If cg.RowCount < 2 Then
+            cg.SetRowCellValue(0, "Cashmoney", 100D)
+            Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+            cg.SetRowCellValue(cg.RowCount - 1, "Paytype", "2")
+            cg.SetRowCellValue(cg.RowCount - 1, "Accnumber", "CHQ-001")
+            cg.SetRowCellValue(cg.RowCount - 1, "Cashmoney", CDec(Ctl(w, "TxtTotalremain").Value) - 100D)
+        End If
+        Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+        Return True
+    End Function
+
     <Fact>
-    Public Sub Cash_sale_with_several_lines_moves_stock_and_takes_the_cash()
-        Ui.Answer()
+    Public Sub Cash_sale_with_a_discount_is_paid_in_several_payment_lines()
+        Ui.Answer(Function(w)
+                      If w.Name = "Frm_salereduce" Then
+                          Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+                          Dim rg = Ctl(w, "GridView")
+                          rg.FocusedRowHandle = 0
+                          rg.SetFocusedRowCellValue(rg.Columns("Reducerate"), 10D)
+                          Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                          Return True
+                      End If
+                      Return PayInTwoLines(w)
+                  End Function)
         Dim f = Open(Of SolveBex.Frm_sale)()
         Ctl(f, "TxtDocno").Text = "T-IV1"
         Ctl(f, "TxtTaxdoc").Text = "T-IV1"
         Ctl(f, "ComboSaletype").SelectedIndex = 0
         AddLine(f, "BtnAddItem_Click", "T-ST1", 2, 20)
         AddLine(f, "BtnAddItem_Click", "T-ST2", 3, 30)
+        Ui.Invoke(f, "BtnCalcreduce_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(13D, CDec(Ctl(f, "TxtTotalreducemoney").Value))
+        Ui.Invoke(f, "BtnAddMoney_Click", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "SaveData")
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Saledetail Where Docno='T-IV1'"))
+        Assert.Equal(13D, CDec(Db.Scalar("Select Totalreducemoney From Salehead Where Docno='T-IV1'")))
+        Assert.Equal(1L, Db.Scalar("Select Count(*) From Salereduce Where Docno='T-IV1'"))
         Assert.Equal(-2D, CDec(Db.Scalar("Select Sum(Instock - Outstock) From Stcard Where Refdoc='T-IV1' And Stcode='T-ST1'")))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-IV1'"))
         Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV1'")), CDec(Db.Scalar("Select Sum(Cashmoney) From Cashdetail Where Refdoc='T-IV1'")))
     End Sub
 
@@ -218,19 +249,7 @@ Public Class SalesTests
     <Fact>
     Public Sub Receipt_pays_the_billing_invoice_with_several_payment_lines()
         MakeInvoice("T-BL2", "T-IV8", "T-IV9").Close()
-        Ui.Answer(Function(w)
-                      If w.Name <> "Frm_cashmoney" Then Return False
-                      Dim cg = Ctl(w, "GridView")
-                      If cg.RowCount < 2 Then
-                          cg.SetRowCellValue(0, "Cashmoney", 100D)
-                          Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
-                          cg.SetRowCellValue(cg.RowCount - 1, "Paytype", "2")
-                          cg.SetRowCellValue(cg.RowCount - 1, "Accnumber", "CHQ-001")
-                          cg.SetRowCellValue(cg.RowCount - 1, "Cashmoney", CDec(Ctl(w, "TxtTotalremain").Value) - 100D)
-                      End If
-                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
-                      Return True
-                  End Function)
+        Ui.Answer(AddressOf PayInTwoLines)
         Dim f = Open(Of SolveBex.Frm_arpay)()
         Ctl(f, "TxtDocno").Text = "T-RC1"
         Ctl(f, "TxtArcode").Text = "T-AR1"
