@@ -138,18 +138,23 @@ Public Class SalesTests
         Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV2'")), CDec(Db.Scalar("Select Sum(Totalcredit) From Arcard Where Refdoc='T-IV2' And Arcode='T-AR1'")))
     End Sub
 
-    <Fact>
-    Public Sub Quotation_is_turned_into_a_sale()
-        Ui.Answer()
+    ' A quotation of two lines for customer T-AR1, saved through Frm_presale.
+    Private Function MakeQuotation(docno As String) As SolveBex.Frm_presale
         Dim q = Open(Of SolveBex.Frm_presale)()
-        Ctl(q, "TxtDocno").Text = "T-QT1"
+        Ctl(q, "TxtDocno").Text = docno
         Ctl(q, "TxtArcode").Text = "T-AR1"
         Ui.Invoke(q, "TxtApcode_Leave", Nothing, EventArgs.Empty)
         AddLine(q, "BtnAddItem_Click", "T-ST1", 4, 20)
         AddLine(q, "BtnAddItem_Click", "T-ST2", 1, 30)
         Ui.Invoke(q, "SaveData")
+        Return q
+    End Function
+
+    <Fact>
+    Public Sub Quotation_is_turned_into_a_sale()
+        Ui.Answer()
+        MakeQuotation("T-QT1").Close()
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Presaledetail Where Docno='T-QT1'"))
-        q.Close()
         Dim f = Open(Of SolveBex.Frm_sale)()
         Ctl(f, "TxtDocno").Text = "T-IV3"
         Ctl(f, "TxtTaxdoc").Text = "T-IV3"
@@ -162,11 +167,10 @@ Public Class SalesTests
         Assert.Equal(4D, CDec(Db.Scalar("Select Quan From Saledetail Where Docno='T-IV3' And Stcode='T-ST1'")))
     End Sub
 
-    <Fact>
-    Public Sub Customer_deposit_is_saved_with_its_cash()
-        Ui.Answer()
+    ' A deposit of 500 from customer T-AR1, saved through Frm_ardeposit.
+    Private Function MakeDeposit(docno As String) As SolveBex.Frm_ardeposit
         Dim f = Open(Of SolveBex.Frm_ardeposit)()
-        Ctl(f, "TxtDocno").Text = "T-DP1"
+        Ctl(f, "TxtDocno").Text = docno
         Ctl(f, "TxtArcode").Text = "T-AR1"
         Ui.Invoke(f, "ShowArcode", "T-AR1")
         Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
@@ -174,23 +178,37 @@ Public Class SalesTests
         g.SetFocusedRowCellValue(g.Columns("Part"), "advance")
         g.SetFocusedRowCellValue(g.Columns("Deposit"), 500D)
         Ui.Invoke(f, "SaveData")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Customer_deposit_is_saved_with_its_cash()
+        Ui.Answer()
+        MakeDeposit("T-DP1")
         Assert.Equal("T-AR1", Db.Scalar("Select Arcode From Ardeposithead Where Docno='T-DP1'"))
         Assert.Equal(500D, CDec(Db.Scalar("Select Sum(Cashmoney) From Cashdetail Where Refdoc='T-DP1'")))
     End Sub
 
-    <Fact>
-    Public Sub Debit_note_against_a_sale_raises_the_debt()
-        Ui.Answer()
-        MakeSale("T-IV4", 1).Close()
-        Dim f = Open(Of SolveBex.Frm_aradd)()
-        Ctl(f, "TxtDocno").Text = "T-DN1"
-        Ctl(f, "TxtSaledoc").Text = "T-IV4"
+    ' A debit (Frm_aradd) or credit (Frm_arreduce) note against a new credit sale: the first line's
+    ' price or quantity changed.
+    Private Function MakeNote(Of T As {Form, New})(docno As String, sale As String, column As String, value As Decimal) As T
+        MakeSale(sale, 1).Close()
+        Dim f = Open(Of T)()
+        Ctl(f, "TxtDocno").Text = docno
+        Ctl(f, "TxtSaledoc").Text = sale
         Ui.Invoke(f, "TxtRefdoc_Leave", Nothing, EventArgs.Empty)
         Dim g = Ctl(f, "GridView")
         Assert.Equal(2, g.RowCount)
         g.FocusedRowHandle = 0
-        g.SetFocusedRowCellValue(g.Columns("Price"), 25D)
+        g.SetFocusedRowCellValue(g.Columns(column), value)
         Ui.Invoke(f, "SaveData")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Debit_note_against_a_sale_raises_the_debt()
+        Ui.Answer()
+        MakeNote(Of SolveBex.Frm_aradd)("T-DN1", "T-IV4", "Price", 25D)
         Assert.Equal("T-IV4", Db.Scalar("Select Saledoc From Araddhead Where Docno='T-DN1'"))
         Assert.True(CDec(Db.Scalar("Select Totaladd From Arcard Where Refdoc='T-IV4'")) > 0)
     End Sub
@@ -198,16 +216,7 @@ Public Class SalesTests
     <Fact>
     Public Sub Credit_note_against_a_sale_takes_goods_back()
         Ui.Answer()
-        MakeSale("T-IV5", 1).Close()
-        Dim f = Open(Of SolveBex.Frm_arreduce)()
-        Ctl(f, "TxtDocno").Text = "T-CN1"
-        Ctl(f, "TxtSaledoc").Text = "T-IV5"
-        Ui.Invoke(f, "TxtRefdoc_Leave", Nothing, EventArgs.Empty)
-        Dim g = Ctl(f, "GridView")
-        Assert.Equal(2, g.RowCount)
-        g.FocusedRowHandle = 0
-        g.SetFocusedRowCellValue(g.Columns("Quan"), 1D)
-        Ui.Invoke(f, "SaveData")
+        MakeNote(Of SolveBex.Frm_arreduce)("T-CN1", "T-IV5", "Quan", 1D)
         Assert.Equal("T-IV5", Db.Scalar("Select Saledoc From Arreducehead Where Docno='T-CN1'"))
         Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-CN1' And Stcode='T-ST1'")))
     End Sub
@@ -246,20 +255,26 @@ Public Class SalesTests
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Arcard Where Refarinvoice='T-BL1'"))
     End Sub
 
-    <Fact>
-    Public Sub Receipt_pays_the_billing_invoice_with_several_payment_lines()
-        MakeInvoice("T-BL2", "T-IV8", "T-IV9").Close()
+    ' A receipt T-RCn paying the billing invoice given, in two payment lines, through Frm_arpay.
+    Private Function MakeReceipt(docno As String, invoice As String) As SolveBex.Frm_arpay
         Ui.Answer(AddressOf PayInTwoLines)
         Dim f = Open(Of SolveBex.Frm_arpay)()
-        Ctl(f, "TxtDocno").Text = "T-RC1"
+        Ctl(f, "TxtDocno").Text = docno
         Ctl(f, "TxtArcode").Text = "T-AR1"
         Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
-        Ctl(f, "TxtRefarinvoice").Text = "T-BL2"
+        Ctl(f, "TxtRefarinvoice").Text = invoice
         Ui.Invoke(f, "TxtRefarinvoice_Leave", Nothing, EventArgs.Empty)
         Assert.Equal(2, Ctl(f, "GridView").RowCount)
         Ui.Invoke(f, "BtnCalcPay_Click", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "BtnAddMoney_Click", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "SaveData")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Receipt_pays_the_billing_invoice_with_several_payment_lines()
+        MakeInvoice("T-BL2", "T-IV8", "T-IV9").Close()
+        MakeReceipt("T-RC1", "T-BL2")
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Arpaydetail Where Docno='T-RC1'"))
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-RC1'"))
         Assert.Equal(0D, CDec(Db.Scalar("Select Sum(Totalcredit) From Arcard Where Refdoc In ('T-IV8','T-IV9')")))
@@ -351,5 +366,89 @@ Public Class SalesTests
             Ui.Invoke(main, handler, Nothing, EventArgs.Empty)
         Next
         Assert.Equal({"Frm_presale", "Frm_sale", "Frm_ardeposit", "Frm_arcard", "Frm_arpay", "Frm_arreduce", "Frm_aradd", "Frm_arinvoice", "Frm_calcinvoice"}, main.MdiChildren.Select(Function(c) c.Name).ToArray())
+    End Sub
+
+    ' Finds the document through the form's seek button and its picker, then prints it; returns
+    ' the listing that the report window showed.
+    Private Function FindAndPrint(f As Form, picker As String, docno As String) As String
+        Dim printed = ""
+        Ui.Answer(Function(w)
+                      If w.Name = picker Then
+                          Ctl(w, "TxtSeek").Text = docno
+                          Ui.Invoke(w, "SeekData")
+                          Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                          Return True
+                      End If
+                      If w.Text.Contains(".mrt") Then
+                          printed = String.Join(vbLf, w.Controls.Cast(Of Control)().Select(Function(c) c.Text))
+                          w.Close()
+                          Return True
+                      End If
+                      Return False
+                  End Function)
+        Ui.Invoke(f, "ClearText")
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(docno, Ctl(f, "TxtDocno").Text)
+        Ui.Invoke(f, "PrintData", "P")
+        Assert.Contains(docno, printed)
+        Return printed
+    End Function
+
+    <Fact>
+    Public Sub Quotation_is_found_printed_and_cancelled()
+        Ui.Answer()
+        Dim f = MakeQuotation("T-QT2")
+        FindAndPrint(f, "Frm_seekpresale", "T-QT2")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Presalehead Where Docno='T-QT2'"))
+    End Sub
+
+    <Fact>
+    Public Sub Deposit_is_found_printed_and_cancelled()
+        Ui.Answer()
+        Dim f = MakeDeposit("T-DP2")
+        FindAndPrint(f, "Frm_seekardeposit", "T-DP2")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Ardeposithead Where Docno='T-DP2'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-DP2'"))
+    End Sub
+
+    <Fact>
+    Public Sub Debit_note_is_found_printed_and_cancelled()
+        Ui.Answer()
+        Dim f = MakeNote(Of SolveBex.Frm_aradd)("T-DN2", "T-IV13", "Price", 25D)
+        FindAndPrint(f, "Frm_seekaradd", "T-DN2")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Araddhead Where Docno='T-DN2'"))
+        Assert.Equal(0D, CDec(Db.Scalar("Select Totaladd From Arcard Where Refdoc='T-IV13'")))
+    End Sub
+
+    <Fact>
+    Public Sub Credit_note_is_found_printed_and_cancelled()
+        Ui.Answer()
+        Dim f = MakeNote(Of SolveBex.Frm_arreduce)("T-CN2", "T-IV14", "Quan", 1D)
+        FindAndPrint(f, "Frm_seekarreduce", "T-CN2")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Arreducehead Where Docno='T-CN2'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc='T-CN2'"))
+    End Sub
+
+    <Fact>
+    Public Sub Billing_invoice_is_found_printed_and_cancelled()
+        Dim f = MakeInvoice("T-BL3", "T-IV15", "T-IV16")
+        FindAndPrint(f, "Frm_seekarinvoice", "T-BL3")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Arinvoicehead Where Docno='T-BL3'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Arinvoicedetail Where Docno='T-BL3'"))
+    End Sub
+
+    <Fact>
+    Public Sub Receipt_is_found_printed_and_cancelled()
+        MakeInvoice("T-BL4", "T-IV17", "T-IV18").Close()
+        Dim f = MakeReceipt("T-RC2", "T-BL4")
+        FindAndPrint(f, "Frm_seekarpay", "T-RC2")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-RC2'"))
+        Assert.True(CDec(Db.Scalar("Select Sum(Totalcredit) From Arcard Where Refdoc In ('T-IV17','T-IV18')")) > 0)
     End Sub
 End Class
