@@ -30,6 +30,7 @@ Public Class SalesTests
             Db.Exec("Delete From " & t & " Where Docno Like 'T-%'")
         Next
         Db.Exec("Delete From Arcard Where Arcode Like 'T-%'")
+        Db.Exec("Delete From Stcard Where Refdoc Like 'T-%'")
         Db.Exec("Delete From Cashhead Where Refdoc Like 'T-%'")
         Db.Exec("Delete From Cashdetail Where Refdoc Like 'T-%'")
         For Each t In {"Stcard", "Stocklocation", "Stocktotal", "Stcodecount", "Stcodemain"}
@@ -450,5 +451,53 @@ Public Class SalesTests
         Ui.Invoke(f, "DeleteData")
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-RC2'"))
         Assert.True(CDec(Db.Scalar("Select Sum(Totalcredit) From Arcard Where Refdoc In ('T-IV17','T-IV18')")) > 0)
+    End Sub
+
+    <Fact>
+    Public Sub Credit_sale_of_lot_and_serial_items_takes_them_from_the_stock_card()
+        For Each s In {"T-LOT", "T-SN"}
+            Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values (@p0, @p0, '', 'Y', '1', 10, 'pc', 'T-L1', @p1, 'Y', 'Y')", s, If(s = "T-LOT", "F", "Y"))
+            Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, Barcodeitem) Values (@p0, 1, 'pc', 1, 20, @p0)", s)
+        Next
+        ' Stock on hand: a lot of ten and two serial numbers, received earlier.
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RR1', 'T-LOT', 'T-L1', 10, 5, 50, 'LOT-1', 10, 'Y', 9001)")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RR1', 'T-SN', 'T-L1', 1, 20, 20, 'SN-1', 0, 'Y', 9002)")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RR1', 'T-SN', 'T-L1', 1, 20, 20, 'SN-2', 0, 'Y', 9003)")
+        Dim seen As New List(Of String)
+        Ui.Answer(Function(w)
+                      If w.GetType().Name = "MessageBoxForm" Then Return False
+                      seen.Add(w.Name)
+                      If w.Name = "Frm_salelotnumber" Then
+                          Ctl(w, "GridView").SetRowCellValue(0, "Lotquan", 3)
+                          Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                          Return True
+                      End If
+                      If w.Name = "Frm_sntempsale" Then
+                          Ui.Invoke(w, "BtnSeek_Click", Nothing, EventArgs.Empty)
+                          Ctl(w, "GridView").SetRowCellValue(0, "Chktype", "Y")
+                          Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                          Return True
+                      End If
+                      Return False
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = "T-IV19"
+        Ctl(f, "TxtTaxdoc").Text = "T-IV19"
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "ComboSaletype").SelectedIndex = 1
+        For Each s In {"T-LOT", "T-SN"}
+            Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+            Dim g = Ctl(f, "GridView")
+            g.FocusedRowHandle = g.RowCount - 1
+            g.SetFocusedRowCellValue(g.Columns("Stcode"), s)
+        Next
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal({"Frm_salelotnumber", "Frm_sntempsale"}, seen.ToArray())
+        Assert.Equal(3D, CDec(Db.Scalar("Select Lotquan From Salelotno Where Docno='T-IV19' And Lotno='LOT-1'")))
+        Assert.Equal("SN-1", Db.Scalar("Select SN From SaleSN Where Docno='T-IV19'"))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-LOT' And Inseries='LOT-1'")))
+        Assert.Equal("N", Db.Scalar("Select SNstatus From Stcard Where Stcode='T-SN' And Inseries='SN-1'"))
+        Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV19'")), CDec(Db.Scalar("Select Totalcredit From Arcard Where Refdoc='T-IV19'")))
     End Sub
 End Class
