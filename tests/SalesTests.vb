@@ -313,6 +313,7 @@ Public Class SalesTests
         Dim printed = ""
         Ui.Answer(Function(w)
                       If w.Name = "Frm_seeksale" Then
+                          Ctl(w, "RadioButton4").Checked = True
                           Ctl(w, "TxtSeek").Text = "T-IV11"
                           Ui.Invoke(w, "SeekData")
                           Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
@@ -369,12 +370,13 @@ Public Class SalesTests
         Assert.Equal({"Frm_presale", "Frm_sale", "Frm_ardeposit", "Frm_arcard", "Frm_arpay", "Frm_arreduce", "Frm_aradd", "Frm_arinvoice", "Frm_calcinvoice"}, main.MdiChildren.Select(Function(c) c.Name).ToArray())
     End Sub
 
-    ' Finds the document through the form's seek button and its picker, then prints it; returns
-    ' the listing that the report window showed.
+    ' Finds the document through the form's seek button and its picker (by document number), then
+    ' prints it; returns the listing that the report window showed.
     Private Function FindAndPrint(f As Form, picker As String, docno As String) As String
         Dim printed = ""
         Ui.Answer(Function(w)
                       If w.Name = picker Then
+                          Ctl(w, "RadioButton4").Checked = True
                           Ctl(w, "TxtSeek").Text = docno
                           Ui.Invoke(w, "SeekData")
                           Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
