@@ -22,6 +22,7 @@ Public Class StockTests
         M.myLocationcode = ""
         M.myLinkaccount = "0"
         M.myCalcStockTotal = "N"
+        M.myStdayprocess = New Date(2025, 12, 31)
         M.myFormParameterStrA = ""
         M.myFormParameterStrB = ""
         For Each t In {"Openhead", "Opendetail", "Openlotno", "OpenSN", "Transferhead", "Transferdetail"}
