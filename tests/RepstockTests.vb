@@ -9,6 +9,7 @@ Partial Public Class RepstockTests
     Implements IDisposable
 
     Private ReadOnly mOpened As New List(Of Form)
+    Private Shared ReadOnly mViewers As New List(Of Form)
 
     Public Sub New()
         Db.UseTestDatabase()
@@ -30,6 +31,12 @@ Partial Public Class RepstockTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' The report windows were closed, not disposed (ShowDialog): disposed here before the
+        ' forms that own them, so that no finalizer is left to reach a closed owner.
+        For Each w In mViewers
+            w.Dispose()
+        Next
+        mViewers.Clear()
         For Each f In mOpened
             If Not f.IsDisposed Then f.Close()
         Next
@@ -51,6 +58,7 @@ Partial Public Class RepstockTests
     Private Shared Sub AnswerReports()
         Ui.Answer(Function(w)
                       If w.GetType() Is GetType(Form) AndAlso (w.Text.StartsWith("Show : ") OrElse w.Text.StartsWith("Design : ")) Then
+                          mViewers.Add(w)
                           w.Close()
                           Return True
                       End If
