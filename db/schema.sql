@@ -1223,7 +1223,9 @@ CREATE TABLE IF NOT EXISTS Presaledetail (
   Locationcode VARCHAR(255) NULL,
   Price DECIMAL(18,4) NOT NULL DEFAULT 0,
   Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Reduceitempercent DECIMAL(18,4) NOT NULL DEFAULT 0,
   Reduceitemmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Costtype VARCHAR(10) NOT NULL DEFAULT '',
   Saleacc VARCHAR(255) NULL,
   SNshow VARCHAR(255) NULL,
   SNtype VARCHAR(255) NULL,
@@ -1813,8 +1815,20 @@ CREATE TABLE IF NOT EXISTS Arcode (
   Arname VARCHAR(255) NULL,
   KEY (Arcode)
 ) DEFAULT CHARSET=utf8mb4;
-CREATE OR REPLACE VIEW View_arcard AS SELECT a.*, c.Arname FROM Arcard a LEFT JOIN Arcode c ON a.Arcode = c.Arcode;
-CREATE OR REPLACE VIEW View_presale AS SELECT h.*, d.Amount, d.Cost, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitemmoney, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Presalehead h LEFT JOIN Presaledetail d ON h.Docno = d.Docno;
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Artitle VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Araddr1 VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Araddr2 VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Aremail VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arbranchcode VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Artaxid VARCHAR(255) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arcreditmoney DECIMAL(18,2) NOT NULL DEFAULT 0;
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arcreditday INT NOT NULL DEFAULT 0;
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Acccode VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Armember VARCHAR(10) NOT NULL DEFAULT 'N';
+-- A customer with its member row (Frm_salereduce reads Armember and Memberscore; Frm_repbasiccode lists it).
+CREATE OR REPLACE VIEW View_armember AS SELECT c.Arcode, c.Artitle, c.Arname, c.Armember, m.Memberbeginday, m.Memberendday, m.Keepscore, m.Memberscore, m.Scorecondition, m.Promotioncode, m.Promotiondes, m.Membercondition1, m.Membercondition2 FROM Arcode c LEFT JOIN Armember m ON c.Arcode = m.Arcode;
+CREATE OR REPLACE VIEW View_arcard AS SELECT a.*, c.Artitle, c.Arname, c.Araddr1, c.Araddr2, c.Aremail, c.Arbranchcode, c.Artaxid, c.Arcreditmoney, c.Arcreditday, c.Acccode FROM Arcard a LEFT JOIN Arcode c ON a.Arcode = c.Arcode;
+CREATE OR REPLACE VIEW View_presale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitempercent, d.Reduceitemmoney, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Presalehead h LEFT JOIN Presaledetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_sale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Salehead h LEFT JOIN Saledetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_ardeposit AS SELECT h.*, d.Deposit, d.Item, d.Part FROM Ardeposithead h LEFT JOIN Ardepositdetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_aradd AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Oldquan, d.Oldsumprice, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Araddhead h LEFT JOIN Aradddetail d ON h.Docno = d.Docno;
@@ -1828,6 +1842,110 @@ CREATE OR REPLACE VIEW View_arreduceSN AS SELECT s.*, d.Stcode, d.Stitem, d.SNty
 -- end: sales
 
 -- part: stock
+-- Issue documents (Openhead/Opendetail with their lots Openlotno and serials OpenSN), transfers
+-- between locations (Transferhead/Transferdetail), the views the stock forms read (View_open,
+-- View_openSN, View_transfer, View_stcard) and the running numbers. Columns from the code's SQL.
+CREATE TABLE IF NOT EXISTS Openhead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Personcode VARCHAR(50) NOT NULL DEFAULT '',
+  Personname VARCHAR(255) NOT NULL DEFAULT '',
+  Projectcode VARCHAR(50) NOT NULL DEFAULT '',
+  Opencode VARCHAR(50) NOT NULL DEFAULT '',
+  Opendes VARCHAR(255) NOT NULL DEFAULT '',
+  Totalall DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Openhead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Opendetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stitem INT NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Locationcode VARCHAR(50) NOT NULL DEFAULT '',
+  Cuttype VARCHAR(50) NOT NULL DEFAULT '',
+  Costtype VARCHAR(50) NOT NULL DEFAULT '',
+  Stminus VARCHAR(50) NOT NULL DEFAULT '',
+  SNtype VARCHAR(50) NOT NULL DEFAULT '',
+  SNshow VARCHAR(50) NOT NULL DEFAULT '',
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Cost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Amount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Opendetail (Docno)
+);
+CREATE TABLE IF NOT EXISTS Openlotno (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Lotno VARCHAR(50) NOT NULL DEFAULT '',
+  Lotlocation VARCHAR(50) NOT NULL DEFAULT '',
+  Lotquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  KEY ix_Openlotno (Docno)
+);
+CREATE TABLE IF NOT EXISTS OpenSN (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  SN VARCHAR(50) NOT NULL DEFAULT '',
+  SNLocation VARCHAR(50) NOT NULL DEFAULT '',
+  Stcarditem INT NOT NULL DEFAULT 0,
+  KEY ix_OpenSN (Docno)
+);
+CREATE TABLE IF NOT EXISTS Transferhead (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Days DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Times VARCHAR(50) NOT NULL DEFAULT '',
+  Refdoc VARCHAR(50) NOT NULL DEFAULT '',
+  Personcode VARCHAR(50) NOT NULL DEFAULT '',
+  Personname VARCHAR(255) NOT NULL DEFAULT '',
+  Comments VARCHAR(255) NOT NULL DEFAULT '',
+  Usercode VARCHAR(50) NOT NULL DEFAULT '',
+  BranchNo VARCHAR(50) NOT NULL DEFAULT '',
+  KEY ix_Transferhead (Docno)
+);
+CREATE TABLE IF NOT EXISTS Transferdetail (
+  Docno VARCHAR(50) NOT NULL DEFAULT '',
+  Item INT NOT NULL DEFAULT 0,
+  Stcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stdes VARCHAR(255) NOT NULL DEFAULT '',
+  Stgroupcode VARCHAR(50) NOT NULL DEFAULT '',
+  Stitem INT NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
+  Stcut DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stminus VARCHAR(50) NOT NULL DEFAULT '',
+  Cuttype VARCHAR(50) NOT NULL DEFAULT '',
+  Costtype VARCHAR(50) NOT NULL DEFAULT '',
+  Stdcost DECIMAL(18,4) NOT NULL DEFAULT 0,
+  SNtype VARCHAR(50) NOT NULL DEFAULT '',
+  SN VARCHAR(100) NOT NULL DEFAULT '',
+  Quan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Locationsrc VARCHAR(50) NOT NULL DEFAULT '',
+  Locationdes VARCHAR(50) NOT NULL DEFAULT '',
+  Refstcarditem INT NOT NULL DEFAULT 0,
+  KEY ix_Transferdetail (Docno)
+);
+CREATE OR REPLACE VIEW View_open AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Quan, d.Stquan, d.Cost, d.Sumcost, d.Amount FROM Openhead h JOIN Opendetail d ON h.Docno=d.Docno;
+CREATE OR REPLACE VIEW View_openSN AS SELECT s.*, d.Stcode, d.Stdes, d.SNtype, d.Locationcode FROM OpenSN s JOIN Opendetail d ON s.Docno=d.Docno AND s.Item=d.Item;
+CREATE OR REPLACE VIEW View_transfer AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Stminus, d.Cuttype, d.Costtype, d.Stdcost, d.SNtype, d.SN, d.Quan, d.Stquan, d.Locationsrc, d.Locationdes, d.Refstcarditem FROM Transferhead h JOIN Transferdetail d ON h.Docno=d.Docno;
+-- The stock card with the item's master columns.
+CREATE OR REPLACE VIEW View_stcard AS SELECT c.*, m.Stbarcode, m.Stdes, m.Stgroupcode, m.Stcount, m.Cuttype, m.Costtype, m.Stdcost, m.SNtype, m.Stminus, m.Locationmain FROM Stcard c JOIN Stcodemain m ON c.Stcode=m.Stcode;
+-- Frm_open.4 (SetTempSN) spells the table openSN: with case-sensitive table names this view lets
+-- it reach the one table (with lower_case_table_names=1 it is only a note).
+CREATE VIEW IF NOT EXISTS openSN AS SELECT * FROM OpenSN;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Opendocref VARCHAR(20) NOT NULL DEFAULT 'OP', ADD COLUMN IF NOT EXISTS Opendocrun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Transferdocref VARCHAR(20) NOT NULL DEFAULT 'TR', ADD COLUMN IF NOT EXISTS Transferdocrun INT NOT NULL DEFAULT 0;
 -- end: stock
 
 -- part: repstock
