@@ -295,6 +295,19 @@ Partial Public Class RepstockTests
         SetRange(f, #1/31/2001#, #1/31/2001#, "RS-I1", "RS-I2")
         r = Print(f, "RadioButton9")
         Assert.Equal("2 box 1 pc", CStr(r.DataSources.Tables("Stcodemain").Rows(0)("Stremaintext")))
+        ' The stock of one location, picked from the list its refresh button reloads.
+        Db.Exec("Delete From Locationcode Where Locationcode Like 'RS-%'")
+        Db.Exec("Insert Into Locationcode (Locationcode, Locationdes) Values ('RS-L1', 'Store one')")
+        Db.Exec("Update Stcard Set Locationcode = 'RS-L1' Where Stcode = 'RS-I1' And Refdoc = 'RS-D1'")
+        CType(Ctl(f, "RadioButton11"), RadioButton).Checked = True
+        SetRange(f, #1/31/2001#, #1/31/2001#, "RS-I1", "RS-I2")
+        Ctl(f, "BtnRefreshLocation").PerformClick()
+        Ctl(f, "ComboLocationmain").SelectedItem = "RS-L1 = Store one"
+        r = Print(f, "RadioButton11")
+        Dim located = r.DataSources.Tables("Stcard").Rows(0)
+        Assert.Equal({"RS-I1"}, Keys(r, "Stcard", "Stcode"))
+        Assert.Equal("RS-L1", CStr(located("Locationcode")))
+        Assert.Equal(10D, CDec(located("Stquan")))
         Assert.Empty(Ui.Messages)
         NothingFound(f)
     End Sub

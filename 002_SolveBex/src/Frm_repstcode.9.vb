@@ -220,4 +220,19 @@ Partial Public Class Frm_repstcode
         If mValue = "" Then Return ""
         Return " And " & mField & " = " & mParam & " "
     End Function
+
+    ' The refresh buttons beside the brand, class, colour and location lists reload their list
+    ' (as BtnRefresh reloads the group list); their handlers were missing.
+    Private Sub BtnRefreshBrand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefreshBrand.Click
+        Call SetBrandcode()
+    End Sub
+    Private Sub BtnRefreshClass_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefreshClass.Click
+        Call SetClasscode()
+    End Sub
+    Private Sub BtnRefreshColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefreshColor.Click
+        Call SetColorcode()
+    End Sub
+    Private Sub BtnRefreshLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefreshLocation.Click
+        Call SetLocationcode()
+    End Sub
 End Class
