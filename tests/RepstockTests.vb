@@ -9,6 +9,7 @@ Partial Public Class RepstockTests
     Implements IDisposable
 
     Private ReadOnly mOpened As New List(Of Form)
+    Private Shared ReadOnly mViewers As New List(Of Form)
 
     Public Sub New()
         Db.UseTestDatabase()
@@ -30,6 +31,12 @@ Partial Public Class RepstockTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' The report windows were closed, not disposed (ShowDialog): disposed here before the
+        ' forms that own them, so that no finalizer is left to reach a closed owner.
+        For Each w In mViewers
+            w.Dispose()
+        Next
+        mViewers.Clear()
         For Each f In mOpened
             If Not f.IsDisposed Then f.Close()
         Next
@@ -51,6 +58,7 @@ Partial Public Class RepstockTests
     Private Shared Sub AnswerReports()
         Ui.Answer(Function(w)
                       If w.GetType() Is GetType(Form) AndAlso (w.Text.StartsWith("Show : ") OrElse w.Text.StartsWith("Design : ")) Then
+                          mViewers.Add(w)
                           w.Close()
                           Return True
                       End If
@@ -287,6 +295,19 @@ Partial Public Class RepstockTests
         SetRange(f, #1/31/2001#, #1/31/2001#, "RS-I1", "RS-I2")
         r = Print(f, "RadioButton9")
         Assert.Equal("2 box 1 pc", CStr(r.DataSources.Tables("Stcodemain").Rows(0)("Stremaintext")))
+        ' The stock of one location, picked from the list its refresh button reloads.
+        Db.Exec("Delete From Locationcode Where Locationcode Like 'RS-%'")
+        Db.Exec("Insert Into Locationcode (Locationcode, Locationdes) Values ('RS-L1', 'Store one')")
+        Db.Exec("Update Stcard Set Locationcode = 'RS-L1' Where Stcode = 'RS-I1' And Refdoc = 'RS-D1'")
+        CType(Ctl(f, "RadioButton11"), RadioButton).Checked = True
+        SetRange(f, #1/31/2001#, #1/31/2001#, "RS-I1", "RS-I2")
+        Ctl(f, "BtnRefreshLocation").PerformClick()
+        Ctl(f, "ComboLocationmain").SelectedItem = "RS-L1 = Store one"
+        r = Print(f, "RadioButton11")
+        Dim located = r.DataSources.Tables("Stcard").Rows(0)
+        Assert.Equal({"RS-I1"}, Keys(r, "Stcard", "Stcode"))
+        Assert.Equal("RS-L1", CStr(located("Locationcode")))
+        Assert.Equal(10D, CDec(located("Stquan")))
         Assert.Empty(Ui.Messages)
         NothingFound(f)
     End Sub
