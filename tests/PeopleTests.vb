@@ -5,19 +5,12 @@ Imports M = SolveBex.myModule
 Public Class PeopleTests
     Implements IDisposable
 
+    Private ReadOnly mMain As Form
+
     Public Sub New()
-        Db.UseTestDatabase()
-        ' The state a login leaves (Frm_main's start and Frm_login's SetCompany).
-        M.myDatabasetype = 2
-        M.myStrConn = "Server=127.0.0.1;Port=3306;Database=" & Db.Name & ";Uid=bex;Pwd=bexpass;"
+        ' The running program, started and logged in as its user does (Support/Start.vb).
+        mMain = Start.SolveBex()
         M.myUserCode = "001"
-        M.myUserName = "Admin"
-        M.myActivate = "N"
-        M.myFormSize = "ORG"
-        M.mySeekauto = "Y"
-        M.myClearText = "Y"
-        M.myRunDoc = "Y"
-        M.myLinkaccount = "0"
         M.myFormParameterStrA = ""
         M.myFormParameterStrB = ""
         For Each t In {"Arcode", "Arphone", "Arcontact", "Ardoclink", "Armember", "Apcode", "Apphone", "Apcontact", "Apdoclink"}
@@ -30,7 +23,7 @@ Public Class PeopleTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Close()
+            If f IsNot mMain Then f.Close()
         Next
         M.myUserCode = "001"
     End Sub
@@ -118,39 +111,19 @@ Public Class PeopleTests
     <Fact>
     Public Sub Customer_is_printed()
         Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR5', 'Printed customer')")
-        Dim shown As Form = Nothing
-        Ui.Answer(Function(w)
-                      If w.Name = "Frm_arcode" OrElse w.GetType().Name = "MessageBoxForm" Then Return False
-                      shown = w
-                      w.Close()
-                      Return True
-                  End Function)
+        Db.Exec("Insert Into Arcontact (Arcode, Arcontactname) Values ('T-AR5', 'Somchai')")
+        Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_arcode)()
         Ui.Invoke(f, "ShowArcode", "T-AR5")
         Ui.Invoke(f, "PrintData", "P")
-        Application.DoEvents()
-        If shown Is Nothing Then shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w IsNot f)
+        Dim report = Stimulsoft.Report.StiReport.LastReport
         Assert.Empty(Ui.Messages)
-        Assert.NotNull(shown)
-        Assert.Contains("Printed customer", Texts(shown))
+        Assert.Equal("Show", report.Output)
+        Assert.EndsWith("Rep_arcode.mrt", report.ReportFile)
+        Assert.Equal("Printed customer", report.DataSources.Tables("Arcode").Rows(0)("Arname"))
+        Assert.Equal("Somchai", report.DataSources.Tables("Arcontact").Rows(0)("Arcontactname"))
     End Sub
 
-    ' All the text a window shows (its controls and the cells of its grids).
-    Private Shared Function Texts(w As Control) As String
-        Dim s = w.Text & vbLf
-        For Each c As Control In w.Controls
-            s &= Texts(c)
-        Next
-        Dim g = TryCast(w, DataGridView)
-        If g IsNot Nothing Then
-            For Each r As DataGridViewRow In g.Rows
-                For Each cell As DataGridViewCell In r.Cells
-                    s &= Convert.ToString(cell.Value) & vbLf
-                Next
-            Next
-        End If
-        Return s
-    End Function
 
     <Fact>
     Public Sub Supplier_is_added_with_contact_and_document_link()
@@ -212,21 +185,17 @@ Public Class PeopleTests
     <Fact>
     Public Sub Supplier_is_printed()
         Db.Exec("Insert Into Apcode (Apcode, Apname) Values ('T-AP5', 'Printed supplier')")
-        Dim shown As Form = Nothing
-        Ui.Answer(Function(w)
-                      If w.Name = "Frm_apcode" OrElse w.GetType().Name = "MessageBoxForm" Then Return False
-                      shown = w
-                      w.Close()
-                      Return True
-                  End Function)
+        Db.Exec("Insert Into Apcontact (Apcode, Apcontactname) Values ('T-AP5', 'Somchai')")
+        Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_apcode)()
         Ui.Invoke(f, "ShowApcode", "T-AP5")
         Ui.Invoke(f, "PrintData", "P")
-        Application.DoEvents()
-        If shown Is Nothing Then shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w IsNot f)
+        Dim report = Stimulsoft.Report.StiReport.LastReport
         Assert.Empty(Ui.Messages)
-        Assert.NotNull(shown)
-        Assert.Contains("Printed supplier", Texts(shown))
+        Assert.Equal("Show", report.Output)
+        Assert.EndsWith("Rep_apcode.mrt", report.ReportFile)
+        Assert.Equal("Printed supplier", report.DataSources.Tables("Apcode").Rows(0)("Apname"))
+        Assert.Equal("Somchai", report.DataSources.Tables("Apcontact").Rows(0)("Apcontactname"))
     End Sub
 
     <Fact>
@@ -268,11 +237,10 @@ Public Class PeopleTests
         f.Close()
 
         M.myUserCode = "T-U2"
-        Dim main As New SolveBex.Frm_main
-        Ctl(main, "DataStatus").Text = "C-Database Status"
-        Ui.Invoke(main, "mnuArcode_Click", Nothing, EventArgs.Empty)
-        Ui.Invoke(main, "mnuApcode_Click", Nothing, EventArgs.Empty)
-        Assert.Equal({"Frm_apcode"}, main.MdiChildren.Select(Function(c) c.Name).ToArray())
+        Ui.Invoke(mMain, "mnuArcode_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(mMain, "mnuApcode_Click", Nothing, EventArgs.Empty)
+        Assert.False(M.CheckForm("Frm_arcode"))
+        Assert.True(M.CheckForm("Frm_apcode"))
     End Sub
 
     <Fact>
@@ -296,12 +264,10 @@ Public Class PeopleTests
     <Fact>
     Public Sub Menu_entries_open_the_people_forms()
         Ui.Answer()
-        Dim main As New SolveBex.Frm_main
-        Ctl(main, "DataStatus").Text = "C-Database Status"
         For Each handler In {"BtnQ2_Click", "mnuApcode_Click", "ToolsBtnUsercode_Click", "ToolsBtnPermit_Click", "ToolsBtnProgramlog_Click"}
-            Ui.Invoke(main, handler, Nothing, EventArgs.Empty)
+            Ui.Invoke(mMain, handler, Nothing, EventArgs.Empty)
         Next
-        Assert.Equal({"Frm_arcode", "Frm_apcode", "Frm_usercode", "Frm_permission", "Frm_programlog"}, main.MdiChildren.Select(Function(c) c.Name).ToArray())
+        Assert.Equal({"Frm_arcode", "Frm_apcode", "Frm_usercode", "Frm_permission", "Frm_programlog"}, mMain.MdiChildren.Select(Function(c) c.Name).ToArray())
     End Sub
 
     <Fact>
