@@ -985,6 +985,7 @@ CREATE TABLE IF NOT EXISTS Appayhead (
   Totalreduceitem DECIMAL(18,4) NOT NULL DEFAULT 0,
   Totaltaxcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Totalplusmoney DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Totalnetpay DECIMAL(18,4) NOT NULL DEFAULT 0,
   Comments VARCHAR(255) NOT NULL DEFAULT '',
   Usercode VARCHAR(50) NOT NULL DEFAULT '',
   BranchNo VARCHAR(50) NOT NULL DEFAULT '',
@@ -1161,6 +1162,9 @@ CREATE OR REPLACE VIEW View_appay AS SELECT h.*, d.Item, d.Refdoc, d.Podoc, d.Da
 CREATE OR REPLACE VIEW View_cash AS SELECT h.*, d.Item, d.Paytype, d.Part, d.Accnumber, d.Accdays, d.Cashmoney, d.Acccode FROM Cashhead h JOIN Cashdetail d ON h.Srcdoc=d.Srcdoc AND h.Refdoc=d.Refdoc;
 CREATE OR REPLACE VIEW View_apreduceSN AS SELECT s.Docno, s.Item, s.SN, s.SNLocation, s.Stcarditem, d.Stcode, d.Stdes, d.SNtype, d.Locationcode FROM ApreduceSN s JOIN Apreducedetail d ON s.Docno=d.Docno AND s.Item=d.Item;
 CREATE OR REPLACE VIEW View_apcard AS SELECT a.*, c.Aptitle, c.Apname, c.Apaddr1, c.Apaddr2, c.Apemail, c.Aptaxid, c.Apbranchcode, c.Acccode FROM Apcard a LEFT JOIN Apcode c ON a.Apcode=c.Apcode;
+-- Frm_holdtax spells the table HoldTax, Frm_seekholdtax Holdtax: with case-sensitive table names
+-- this view lets both reach the one table (with lower_case_table_names=1 it is only a note).
+CREATE VIEW IF NOT EXISTS HoldTax AS SELECT * FROM Holdtax;
 -- end: purchasing
 
 -- part: sales
@@ -1232,7 +1236,7 @@ CREATE TABLE IF NOT EXISTS Presaledetail (
   Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
   Vatcalc VARCHAR(255) NULL,
   KEY (Docno)
 ) DEFAULT CHARSET=utf8mb4;
@@ -1308,7 +1312,7 @@ CREATE TABLE IF NOT EXISTS Saledetail (
   Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
   Vatcalc VARCHAR(255) NULL,
   KEY (Docno)
 ) DEFAULT CHARSET=utf8mb4;
@@ -1435,7 +1439,7 @@ CREATE TABLE IF NOT EXISTS Aradddetail (
   Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
   Vatcalc VARCHAR(255) NULL,
   KEY (Docno)
 ) DEFAULT CHARSET=utf8mb4;
@@ -1526,7 +1530,7 @@ CREATE TABLE IF NOT EXISTS Arreducedetail (
   Stquan DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Usecount DECIMAL(18,4) NOT NULL DEFAULT 0,
+  Usecount VARCHAR(50) NOT NULL DEFAULT '',
   Vatcalc VARCHAR(255) NULL,
   KEY (Docno)
 ) DEFAULT CHARSET=utf8mb4;
@@ -1754,7 +1758,7 @@ ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stminus VARCHAR(255) NULL;
 ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Stquan DECIMAL(18,4) NOT NULL DEFAULT 0;
 ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Sumcost DECIMAL(18,4) NOT NULL DEFAULT 0;
 ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Sumprice DECIMAL(18,4) NOT NULL DEFAULT 0;
-ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Usecount DECIMAL(18,4) NOT NULL DEFAULT 0;
+ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Usecount VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE Saledetail ADD COLUMN IF NOT EXISTS Vatcalc VARCHAR(255) NULL;
 ALTER TABLE SaleSN ADD COLUMN IF NOT EXISTS Docno VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE SaleSN ADD COLUMN IF NOT EXISTS Item INT NOT NULL DEFAULT 0;
@@ -2136,6 +2140,8 @@ CREATE TABLE IF NOT EXISTS Permission (Usercode VARCHAR(50) NOT NULL DEFAULT '')
 ALTER TABLE Permission
   ADD COLUMN IF NOT EXISTS Formname VARCHAR(100) NOT NULL DEFAULT '',
   ADD COLUMN IF NOT EXISTS Canopen CHAR(1) NOT NULL DEFAULT 'Y';
+-- Saledetail.Usecount holds the unit's name (Stcodecount.Usecount), which the grid stores as text.
+ALTER TABLE Saledetail MODIFY COLUMN Usecount VARCHAR(50) NOT NULL DEFAULT '';
 -- Views the sale screen reads: an item with its units and barcodes, a sale with its lines, a
 -- promotion with its reductions.
 CREATE OR REPLACE VIEW View_stcode AS SELECT m.*, c.Stitem, c.Usecount, c.Stcut, c.PriceA, c.PriceB, c.PriceC, c.PriceD, c.PriceE, c.Barcodeitem FROM Stcodemain m JOIN Stcodecount c ON m.Stcode = c.Stcode;
