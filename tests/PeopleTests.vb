@@ -230,7 +230,7 @@ Public Class PeopleTests
         For i = 0 To grid.RowCount - 1
             If grid.GetRowCellValue(i, "Formname") = "Frm_arcode" Then row = i
         Next
-        grid.SetRowCellValue(row, "Canopen", "N")
+        grid.SetRowCellValue(row, "Canopen", False)
         Ui.Invoke(f, "SaveData")
         Assert.Equal("N", Db.Scalar("Select Canopen From Permission Where Usercode='T-U2' And Formname='Frm_arcode'"))
         Assert.Equal("Y", Db.Scalar("Select Canopen From Permission Where Usercode='T-U2' And Formname='Frm_apcode'"))

@@ -246,8 +246,6 @@ Partial Class Frm_permission
         '
         Me.RpCheck.AutoHeight = False
         Me.RpCheck.Name = "RpCheck"
-        Me.RpCheck.ValueChecked = "Y"
-        Me.RpCheck.ValueUnchecked = "N"
         '
         'Frm_permission
         '

@@ -2,7 +2,8 @@
 ' row per user and form (Usercode, Formname = the form's Name, Canopen, Canadd, Canedit, Candelete,
 ' Canprint, Candesign: "Y"/"N"), which OpenPermission (Canopen, menu gate) and each form's
 ' CleckPermission (the mCan* flags) read. The grid lists every form of the program with the
-' user's rows over the default "Y"; Save writes the user's rows again. Written in the style of the
+' user's rows over the default "Y", each right a check box (True = "Y"); Save writes the user's
+' rows again. Written in the style of the
 ' code screens (Frm_usercode): F2 save, F4 clear, F9 exit, Ctrl+L language.
 Imports System.IO
 Public Class Frm_permission
@@ -146,7 +147,7 @@ Public Class Frm_permission
         Dim mTable As New DataTable("Permission")
         mTable.Columns.Add("Formname", GetType(String))
         For Each mField As String In mFields
-            mTable.Columns.Add(mField, GetType(String))
+            mTable.Columns.Add(mField, GetType(Boolean))
         Next
         Try
             With myConn
@@ -178,7 +179,7 @@ Public Class Frm_permission
                 Dim mRow As DataRow = mTable.NewRow
                 mRow("Formname") = mName
                 For Each mField As String In mFields
-                    mRow(mField) = "Y"
+                    mRow(mField) = True
                 Next
                 mTable.Rows.Add(mRow)
             Next
@@ -198,7 +199,7 @@ Public Class Frm_permission
                     mTable.Rows.Add(mRow)
                 End If
                 For Each mField As String In mFields
-                    If UCase(Trim(mySqldr.Item(mField) & "")) = "N" Then mRow(mField) = "N" Else mRow(mField) = "Y"
+                    mRow(mField) = (UCase(Trim(mySqldr.Item(mField) & "")) <> "N")
                 Next
             Loop
             mySqldr.Close()
@@ -270,7 +271,7 @@ Public Class Frm_permission
                     .Parameters.AddWithValue("@Usercode", TxtUsercode.Text)
                     .Parameters.AddWithValue("@Formname", GridView.GetRowCellValue(w, "Formname") & "")
                     For Each mField As String In mFields
-                        If UCase(GridView.GetRowCellValue(w, mField) & "") = "N" Then
+                        If Object.Equals(GridView.GetRowCellValue(w, mField), False) Then
                             .Parameters.AddWithValue("@" & mField, "N")
                         Else
                             .Parameters.AddWithValue("@" & mField, "Y")
