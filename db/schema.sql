@@ -991,6 +991,8 @@ CREATE TABLE IF NOT EXISTS Appayhead (
   BranchNo VARCHAR(50) NOT NULL DEFAULT '',
   KEY ix_Appayhead (Docno)
 );
+-- Totalnetpay joined this table after databases were first made from it: setup.sh brings them up.
+ALTER TABLE Appayhead ADD COLUMN IF NOT EXISTS Totalnetpay DECIMAL(18,4) NOT NULL DEFAULT 0 AFTER Totalplusmoney;
 CREATE TABLE IF NOT EXISTS Appaydetail (
   Docno VARCHAR(50) NOT NULL DEFAULT '',
   Item INT NOT NULL DEFAULT 0,

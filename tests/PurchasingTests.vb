@@ -6,6 +6,9 @@ Imports M = SolveBex.myModule
 Public Class PurchasingTests
     Implements IDisposable
 
+    ' The forms open before the test (the program's Frm_main that other tests share): left open.
+    Private ReadOnly mOpenBefore As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+
     Public Sub New()
         Db.UseTestDatabase()
         ' The state a login leaves (Frm_main's start and Frm_login's SetCompany).
@@ -45,7 +48,7 @@ Public Class PurchasingTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Close()
+            If Not mOpenBefore.Contains(f) Then f.Close()
         Next
     End Sub
 
