@@ -123,23 +123,26 @@ Public Class PurchasingTests
         f.Close()
     End Sub
 
-    <Fact>
-    Public Sub Other_receipt_puts_items_in_stock()
-        Ui.Answer()
+    Private Sub MakeOtherReceipt(docno As String)
         Dim f = Open(Of SolveBex.Frm_recvother)()
-        Ctl(f, "TxtDocno").Text = "T-RO1"
+        Ctl(f, "TxtDocno").Text = docno
         AddLine(f, "BtnAddItem_Click", "T-ST1", 4, 10)
         AddLine(f, "BtnAddItem_Click", "T-ST2", 2, 5)
         Ui.Invoke(f, "SaveData")
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Other_receipt_puts_items_in_stock()
+        Ui.Answer()
+        MakeOtherReceipt("T-RO1")
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Recvotherdetail Where Docno='T-RO1'"))
         Assert.Equal(4D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-RO1' And Stcode='T-ST1'")))
     End Sub
 
-    <Fact>
-    Public Sub Supplier_deposit_is_saved_with_its_payment_line()
-        Ui.Answer()
+    Private Sub MakeDeposit(docno As String)
         Dim f = Open(Of SolveBex.Frm_apdeposit)()
-        Ctl(f, "TxtDocno").Text = "T-AD1"
+        Ctl(f, "TxtDocno").Text = docno
         Ctl(f, "TxtApcode").Text = "T-AP1"
         Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
@@ -147,23 +150,36 @@ Public Class PurchasingTests
         g.SetFocusedRowCellValue(g.Columns("Part"), "advance")
         g.SetFocusedRowCellValue(g.Columns("Deposit"), 500D)
         Ui.Invoke(f, "SaveData")
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Supplier_deposit_is_saved_with_its_payment_line()
+        Ui.Answer()
+        MakeDeposit("T-AD1")
         Assert.Equal(500D, CDec(Db.Scalar("Select Totaldeposit From Apdeposithead Where Docno='T-AD1'")))
         Assert.Equal(500D, CDec(Db.Scalar("Select Sum(Cashmoney) From Cashdetail Where Refdoc='T-AD1'")))
+    End Sub
+
+    ' A note (Frm_apadd or Frm_apreduce) against receipt T-RRn whose first line gets column = value.
+    Private Sub MakeNote(Of T As {Form, New})(docno As String, n As String, column As String, value As Decimal)
+        MakeReceipt(n)
+        Dim f = Open(Of T)()
+        Ctl(f, "TxtDocno").Text = docno
+        Ctl(f, "TxtRecvdoc").Text = "T-RR" & n
+        Ui.Invoke(f, "TxtRecvcode_Leave", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal(2, g.RowCount)
+        g.FocusedRowHandle = 0
+        g.SetFocusedRowCellValue(g.Columns(column), value)
+        Ui.Invoke(f, "SaveData")
+        f.Close()
     End Sub
 
     <Fact>
     Public Sub Debit_note_against_a_receipt_raises_the_debt()
         Ui.Answer()
-        MakeReceipt("3")
-        Dim f = Open(Of SolveBex.Frm_apadd)()
-        Ctl(f, "TxtDocno").Text = "T-DN1"
-        Ctl(f, "TxtRecvdoc").Text = "T-RR3"
-        Ui.Invoke(f, "TxtRecvcode_Leave", Nothing, EventArgs.Empty)
-        Dim g = Ctl(f, "GridView")
-        Assert.Equal(2, g.RowCount)
-        g.FocusedRowHandle = 0
-        g.SetFocusedRowCellValue(g.Columns("Cost"), 12D)
-        Ui.Invoke(f, "SaveData")
+        MakeNote(Of SolveBex.Frm_apadd)("T-DN1", "3", "Cost", 12D)
         Assert.Equal("T-RR3", Db.Scalar("Select Recvdoc From Apaddhead Where Docno='T-DN1'"))
         Assert.True(CDec(Db.Scalar("Select Newdiff From Apaddhead Where Docno='T-DN1'")) > 0)
     End Sub
@@ -171,39 +187,33 @@ Public Class PurchasingTests
     <Fact>
     Public Sub Credit_note_against_a_receipt_returns_goods()
         Ui.Answer()
-        MakeReceipt("4")
-        Dim f = Open(Of SolveBex.Frm_apreduce)()
-        Ctl(f, "TxtDocno").Text = "T-CN1"
-        Ctl(f, "TxtRecvdoc").Text = "T-RR4"
-        Ui.Invoke(f, "TxtRecvcode_Leave", Nothing, EventArgs.Empty)
-        Dim g = Ctl(f, "GridView")
-        Assert.Equal(2, g.RowCount)
-        g.FocusedRowHandle = 0
-        g.SetFocusedRowCellValue(g.Columns("Quan"), 2D)
-        Ui.Invoke(f, "SaveData")
+        MakeNote(Of SolveBex.Frm_apreduce)("T-CN1", "4", "Quan", 2D)
         Assert.Equal("T-RR4", Db.Scalar("Select Recvdoc From Apreducehead Where Docno='T-CN1'"))
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Apreducedetail Where Docno='T-CN1'"))
     End Sub
 
-    <Fact>
-    Public Sub Payment_of_several_receipts_with_cash_cheque_and_withholding_tax()
-        Ui.Answer(Function(w)
-                      If w.Name <> "Frm_cashmoney" Then Return False
-                      Dim cg = Ctl(w, "GridView")
-                      If cg.RowCount < 2 Then
-                          cg.SetRowCellValue(0, "Cashmoney", 100D)
-                          Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
-                          cg.SetRowCellValue(cg.RowCount - 1, "Paytype", "2")
-                          cg.SetRowCellValue(cg.RowCount - 1, "Accnumber", "CHQ-001")
-                          cg.SetRowCellValue(cg.RowCount - 1, "Cashmoney", CDec(Ctl(w, "TxtTotalremain").Value) - 100D)
-                      End If
-                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
-                      Return True
-                  End Function)
-        MakeReceipt("5")
-        MakeReceipt("6")
+    ' Answers Frm_cashmoney: 100 in cash, the rest by cheque, then OK.
+    Private Shared Function CashAndCheque(w As Form) As Boolean
+        If w.Name <> "Frm_cashmoney" Then Return False
+        Dim cg = Ctl(w, "GridView")
+        cg.SetRowCellValue(0, "Cashmoney", 100D)
+        If cg.RowCount < 2 Then
+            Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+            cg.SetRowCellValue(cg.RowCount - 1, "Paytype", "2")
+            cg.SetRowCellValue(cg.RowCount - 1, "Accnumber", "CHQ-001")
+        End If
+        ' An edited payment brings its lines back: the cheque takes what the new total leaves.
+        cg.SetRowCellValue(cg.RowCount - 1, "Cashmoney", CDec(Ctl(w, "TxtTotalremain").Value) - 100D)
+        Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+        Return True
+    End Function
+
+    ' A payment of the receipts T-RRa and T-RRb in full, 3 withheld on the first, paid in cash and cheque.
+    Private Sub MakePayment(docno As String, a As String, b As String)
+        MakeReceipt(a)
+        MakeReceipt(b)
         Dim f = Open(Of SolveBex.Frm_appay)()
-        Ctl(f, "TxtDocno").Text = "T-PV1"
+        Ctl(f, "TxtDocno").Text = docno
         Ctl(f, "TxtApcode").Text = "T-AP1"
         Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
         Dim g = Ctl(f, "GridView")
@@ -213,6 +223,13 @@ Public Class PurchasingTests
         g.SetFocusedRowCellValue(g.Columns("Taxcostmoney"), 3D)
         Ui.Invoke(f, "BtnAddMoney_Click", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "SaveData")
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Payment_of_several_receipts_with_cash_cheque_and_withholding_tax()
+        Ui.Answer(AddressOf CashAndCheque)
+        MakePayment("T-PV1", "5", "6")
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Appaydetail Where Docno='T-PV1'"))
         Assert.Equal(3D, CDec(Db.Scalar("Select Totaltaxcost From Appayhead Where Docno='T-PV1'")))
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-PV1'"))
@@ -229,18 +246,23 @@ Public Class PurchasingTests
         Assert.True(Ctl(f, "GridView").RowCount >= 1)
     End Sub
 
-    <Fact>
-    Public Sub Withholding_tax_certificate_is_saved_for_a_receipt()
-        Ui.Answer()
-        MakeReceipt("8")
+    Private Sub MakeHoldtax(docno As String, n As String)
+        MakeReceipt(n)
         Dim f = Open(Of SolveBex.Frm_holdtax)()
-        Ctl(f, "TxtDocno").Text = "T-WT1"
-        Ctl(f, "TxtRefdoc").Text = "T-RR8"
-        Ui.Invoke(f, "ShowAp", "T-RR8")
+        Ctl(f, "TxtDocno").Text = docno
+        Ctl(f, "TxtRefdoc").Text = "T-RR" & n
+        Ui.Invoke(f, "ShowAp", "T-RR" & n)
         Ctl(f, "TxtMoney1").Value = 100D
         Ctl(f, "TxtRate1").Value = 3D
         Ui.Invoke(f, "TxtRate1_Leave", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "SaveData")
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Withholding_tax_certificate_is_saved_for_a_receipt()
+        Ui.Answer()
+        MakeHoldtax("T-WT1", "8")
         Assert.Equal("T-AP1", Db.Scalar("Select Apcode From Holdtax Where Docno='T-WT1'"))
         Assert.Equal(3D, CDec(Db.Scalar("Select Total1 From Holdtax Where Docno='T-WT1'")))
     End Sub
@@ -257,5 +279,174 @@ Public Class PurchasingTests
         Ui.Invoke(f, "SaveData")
         Assert.Equal(Ui.Member(f, "mWarningMsg2"), Ui.LastMessage)
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Recvhead Where Docno='T-RR9'"))
+    End Sub
+
+    ' ---- find, edit, print and cancel each document, as its user does ----
+
+    ' Answers the seek form: searches (today's documents), focuses the row of docno and double-clicks it;
+    ' closes the report window that a print opens.
+    Private Shared Function FindOrView(seekForm As String, docno As String) As Func(Of Form, Boolean)
+        Return Function(w)
+                   If w.Name = seekForm Then
+                       Ui.Invoke(w, "BtnSeek_Click", Nothing, EventArgs.Empty)
+                       Dim g = Ctl(w, "GridView")
+                       For i = 0 To g.RowCount - 1
+                           If CStr(g.GetRowCellValue(i, "Docno")) = docno Then g.FocusedRowHandle = i
+                       Next
+                       Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                       Return True
+                   End If
+                   If w.Text.StartsWith("Show : ") Then
+                       w.Close()
+                       Return True
+                   End If
+                   Return False
+               End Function
+    End Function
+
+    ' Opens a new form, finds docno through its seek button, prints it (the report lists the
+    ' document), edits it and saves (checked by editedSql giving edited; the form clears itself),
+    ' finds it again and cancels it (liveSql then counts no live head row); no error message on the way.
+    Private Sub FindEditPrintCancel(Of T As {Form, New})(seekButton As String, seekForm As String, docno As String,
+                                                        edit As Action(Of T), editedSql As String, edited As Decimal, liveSql As String,
+                                                        Optional other As Func(Of Form, Boolean) = Nothing)
+        Dim f = Open(Of T)()
+        Dim findOrView = Me.FindOrView(seekForm, docno)
+        Ui.Answer(Function(w) findOrView(w) OrElse (other IsNot Nothing AndAlso other(w)))
+        Ui.Invoke(f, seekButton, Nothing, EventArgs.Empty)
+        Assert.Equal(docno, Ctl(f, "TxtDocno").Text)
+        Stimulsoft.Report.StiReport.LastReport = Nothing
+        Ui.Invoke(f, "ToolStripPrint_Click", Nothing, EventArgs.Empty)
+        Dim report = Stimulsoft.Report.StiReport.LastReport
+        Assert.True(report IsNot Nothing, "no report; messages: " & String.Join(" | ", Ui.Messages))
+        Assert.Contains(docno, report.Listing())
+        edit(f)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(edited, CDec(Db.Scalar(editedSql, docno)))
+        Ui.Invoke(f, seekButton, Nothing, EventArgs.Empty)
+        Assert.Equal(docno, Ctl(f, "TxtDocno").Text)
+        Ui.Invoke(f, "ToolStripDel_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(0L, Db.Scalar(liveSql, docno))
+        Dim errorMsg = CStr(Ui.Member(f, "mErrorMsg"))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith(errorMsg))
+    End Sub
+
+    ' Sets the quantity of the first line of a form's grid.
+    Private Shared Sub FirstLineQuan(f As Form, quan As Decimal)
+        Dim g = Ctl(f, "GridView")
+        g.FocusedRowHandle = 0
+        g.SetFocusedRowCellValue(g.Columns("Quan"), quan)
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_order_is_found_edited_printed_and_cancelled()
+        Ui.Answer()
+        MakePo("T-PO10").Close()
+        FindEditPrintCancel(Of SolveBex.Frm_po)("BtnSeekcode_Click", "Frm_seekpo", "T-PO10", Sub(f) FirstLineQuan(f, 7),
+                                                "Select Quan From Podetail Where Docno=@p0 And Stcode='T-ST1'", 7, "Select Count(*) From Pohead Where Docno=@p0")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Podetail Where Docno='T-PO10'"))
+    End Sub
+
+    <Fact>
+    Public Sub Receipt_is_found_edited_printed_and_cancelled()
+        Ui.Answer()
+        MakeReceipt("10")
+        FindEditPrintCancel(Of SolveBex.Frm_recv)("BtnSeek_Click", "Frm_seekrecv", "T-RR10", Sub(f) FirstLineQuan(f, 7),
+                                                  "Select Sum(Instock) From Stcard Where Refdoc=@p0 And Stcode='T-ST1'", 7, "Select Count(*) From Recvhead Where Docno=@p0 And Buystatus<>'C'")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc='T-RR10'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Apcard Where Refdoc='T-RR10'"))
+    End Sub
+
+    <Fact>
+    Public Sub Other_receipt_is_found_edited_printed_and_cancelled()
+        Ui.Answer()
+        MakeOtherReceipt("T-RO10")
+        FindEditPrintCancel(Of SolveBex.Frm_recvother)("BtnSeek_Click", "Frm_seekrecvother", "T-RO10", Sub(f) FirstLineQuan(f, 6),
+                                                       "Select Sum(Instock) From Stcard Where Refdoc=@p0 And Stcode='T-ST1'", 6, "Select Count(*) From Recvotherhead Where Docno=@p0")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc='T-RO10'"))
+    End Sub
+
+    <Fact>
+    Public Sub Supplier_deposit_is_found_edited_printed_and_cancelled()
+        Ui.Answer()
+        MakeDeposit("T-AD10")
+        FindEditPrintCancel(Of SolveBex.Frm_apdeposit)("BtnSeek_Click", "Frm_seekapdeposit", "T-AD10",
+                                                       Sub(f)
+                                                           Dim g = Ctl(f, "GridView")
+                                                           g.FocusedRowHandle = 0
+                                                           g.SetFocusedRowCellValue(g.Columns("Deposit"), 600D)
+                                                       End Sub,
+                                                       "Select Totaldeposit From Apdeposithead Where Docno=@p0", 600, "Select Count(*) From Apdeposithead Where Docno=@p0")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-AD10'"))
+    End Sub
+
+    <Fact>
+    Public Sub Debit_note_is_found_edited_printed_and_cancelled()
+        Ui.Answer()
+        MakeNote(Of SolveBex.Frm_apadd)("T-DN10", "11", "Cost", 12D)
+        FindEditPrintCancel(Of SolveBex.Frm_apadd)("BtnSeek_Click", "Frm_seekapadd", "T-DN10",
+                                                   Sub(f)
+                                                       Dim g = Ctl(f, "GridView")
+                                                       g.FocusedRowHandle = 0
+                                                       g.SetFocusedRowCellValue(g.Columns("Cost"), 15D)
+                                                   End Sub,
+                                                   "Select Cost From Apadddetail Where Docno=@p0 And Stcode='T-ST1'", 15, "Select Count(*) From Apaddhead Where Docno=@p0")
+    End Sub
+
+    <Fact>
+    Public Sub Credit_note_is_found_edited_printed_and_cancelled()
+        Ui.Answer()
+        MakeNote(Of SolveBex.Frm_apreduce)("T-CN10", "12", "Quan", 2D)
+        FindEditPrintCancel(Of SolveBex.Frm_apreduce)("BtnSeek_Click", "Frm_seekapreduce", "T-CN10", Sub(f) FirstLineQuan(f, 1),
+                                                      "Select Quan From Apreducedetail Where Docno=@p0 And Stcode='T-ST1'", 1, "Select Count(*) From Apreducehead Where Docno=@p0")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc='T-CN10'"))
+    End Sub
+
+    <Fact>
+    Public Sub Withholding_tax_certificate_is_found_edited_printed_and_cancelled()
+        Ui.Answer()
+        MakeHoldtax("T-WT10", "13")
+        FindEditPrintCancel(Of SolveBex.Frm_holdtax)("BtnSeekcode_Click", "Frm_seekholdtax", "T-WT10",
+                                                     Sub(f)
+                                                         Ctl(f, "TxtMoney1").Value = 200D
+                                                         Ui.Invoke(f, "TxtRate1_Leave", Nothing, EventArgs.Empty)
+                                                     End Sub,
+                                                     "Select Total1 From Holdtax Where Docno=@p0", 6, "Select Count(*) From Holdtax Where Docno=@p0")
+    End Sub
+
+    <Fact>
+    Public Sub Payment_is_found_edited_printed_and_cancelled()
+        Ui.Answer(AddressOf CashAndCheque)
+        MakePayment("T-PV10", "14", "15")
+        FindEditPrintCancel(Of SolveBex.Frm_appay)("BtnSeek_Click", "Frm_seekappay", "T-PV10",
+                                                   Sub(f)
+                                                       Dim g = Ctl(f, "GridView")
+                                                       g.FocusedRowHandle = 0
+                                                       g.SetFocusedRowCellValue(g.Columns("Taxcostmoney"), 5D)
+                                                   End Sub,
+                                                   "Select Totaltaxcost From Appayhead Where Docno=@p0", 5, "Select Count(*) From Appayhead Where Docno=@p0",
+                                                   AddressOf CashAndCheque)
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-PV10'"))
+        Assert.Equal(220D, CDec(Db.Scalar("Select Sum(Totalcredit) From Apcard Where Refdoc In ('T-RR14','T-RR15')")))
+    End Sub
+
+    <Fact>
+    Public Sub Menu_entries_open_the_purchasing_forms()
+        Dim main = Start.SolveBex()
+        Ui.Answer()
+        Dim ribbon = Ctl(main, "MainRibbonControl")
+        Dim opened As New List(Of String)
+        For Each entry In {"ToolsBtnPO", "ToolsBtnRecv", "ToolsBtnApdeposit", "ToolsBtnHoldtax", "ToolsBtnRecvother", "ToolsBtnApcard", "ToolsBtnAppay", "ToolsBtnApadd", "ToolsBtnApreduce"}
+            ' The user picks the ribbon tab that holds the button, then clicks it.
+            Dim button = CType(Ctl(main, entry), Button)
+            ribbon.SelectTab(CType(ribbon.Items, IEnumerable).OfType(Of DevComponents.DotNetBar.RibbonTabItem)().First(Function(t) t.Panel Is button.Parent))
+            button.PerformClick()
+            For Each c In main.MdiChildren
+                opened.Add(c.Name)
+                c.Close()
+            Next
+        Next
+        Assert.Empty(Ui.Messages)
+        Assert.Equal({"Frm_po", "Frm_recv", "Frm_apdeposit", "Frm_holdtax", "Frm_recvother", "Frm_apcard", "Frm_appay", "Frm_apadd", "Frm_apreduce"}, opened.ToArray())
     End Sub
 End Class
