@@ -449,4 +449,51 @@ Public Class PurchasingTests
         Assert.Empty(Ui.Messages)
         Assert.Equal({"Frm_po", "Frm_recv", "Frm_apdeposit", "Frm_holdtax", "Frm_recvother", "Frm_apcard", "Frm_appay", "Frm_apadd", "Frm_apreduce"}, opened.ToArray())
     End Sub
+
+    <Fact>
+    Public Sub Receipt_with_lot_numbers_and_serials()
+        ' Entering a serial or lot item opens its window (modal): serials T-SN-1..2, lot T-LOT1 of 3 at 10.
+        Ui.Answer(Function(w)
+                      Select Case w.Name
+                          Case "Frm_sntemprecv"
+                              Ctl(w, "TxtSeries").Text = "T-SN-"
+                              Ctl(w, "TxtNumbegin").Value = 1D
+                              Ctl(w, "TxtNumend").Value = 2D
+                              Ui.Invoke(w, "BtnAddSN_Click", Nothing, EventArgs.Empty)
+                          Case "Frm_recvlotnumber"
+                              Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+                              Dim lg = Ctl(w, "GridView")
+                              lg.SetFocusedRowCellValue(lg.Columns("Lotno"), "T-LOT1")
+                              lg.SetFocusedRowCellValue(lg.Columns("Lotquan"), 3D)
+                              lg.SetFocusedRowCellValue(lg.Columns("Lotcost"), 10D)
+                          Case Else
+                              Return False
+                      End Select
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      If w.Visible Then w.Close() ' refused: the asserts below tell
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_recv)()
+        Ctl(f, "TxtDocno").Text = "T-RR20"
+        Ctl(f, "TxtApcode").Text = "T-AP1"
+        Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "ComboBuytype").SelectedIndex = 1
+        ' The quantity of a serial or lot line comes from its window (typed, it is refused).
+        Dim g = Ctl(f, "GridView")
+        For Each stcode In {"T-SN1", "T-LT1"}
+            Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+            g.FocusedRowHandle = g.RowCount - 1
+            g.SetFocusedRowCellValue(g.Columns("Stcode"), stcode)
+            g.SetFocusedRowCellValue(g.Columns("Cost"), 10D)
+        Next
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+        Assert.Equal(2D, CDec(g.GetRowCellValue(g.RowCount - 2, "Quan")))
+        Assert.Equal(3D, CDec(g.GetRowCellValue(g.RowCount - 1, "Quan")))
+        Ui.Invoke(f, "SaveData")
+        Assert.True(Ui.Messages.Count = 1, String.Join(" | ", Ui.Messages)) ' the question whether to save
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From RecvSN Where Docno='T-RR20'"))
+        Assert.Equal(3D, CDec(Db.Scalar("Select Lotquan From Recvlotno Where Docno='T-RR20' And Lotno='T-LOT1'")))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-RR20' And Stcode='T-SN1'")))
+        Assert.Equal(3D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-RR20' And Stcode='T-LT1'")))
+    End Sub
 End Class
