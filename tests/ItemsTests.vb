@@ -41,7 +41,7 @@ Public Class ItemsTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not TypeOf f Is SolveBex.Frm_main Then f.Close()
+            If f.Name <> "Frm_main" Then f.Close() ' the programs' main forms stay for the other tests
         Next
     End Sub
 

@@ -23,7 +23,7 @@ Public Class PeopleTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot mMain Then f.Close()
+            If f.Name <> "Frm_main" Then f.Close() ' the programs' main forms stay for the other tests
         Next
         M.myUserCode = "001"
     End Sub

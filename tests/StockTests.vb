@@ -58,7 +58,7 @@ Public Class StockTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Close()
+            If f.Name <> "Frm_main" Then f.Close() ' the programs' main forms stay for the other tests
         Next
     End Sub
 
