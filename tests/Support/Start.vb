@@ -27,7 +27,7 @@ Public Module Start
                       Return False
                   End Function)
         main.Show()
-        Ui.WaitFor(Function() done AndAlso Not Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType() Is loginType), 30000)
+        Ui.WaitFor(Function() done AndAlso Not Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType() Is loginType AndAlso f.Visible), 30000)
         Return main
     End Function
 
