@@ -40,9 +40,7 @@ Public Class ItemsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Name <> "Frm_main" Then f.Close() ' the programs' main forms stay for the other tests
-        Next
+        Ui.CloseForms()
     End Sub
 
     Private Function Open(Of T As {Form, New})() As T

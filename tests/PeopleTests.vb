@@ -22,9 +22,7 @@ Public Class PeopleTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Name <> "Frm_main" Then f.Close() ' the programs' main forms stay for the other tests
-        Next
+        Ui.CloseForms()
         M.myUserCode = "001"
     End Sub
 

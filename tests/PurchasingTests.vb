@@ -47,9 +47,7 @@ Public Class PurchasingTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not mOpenBefore.Contains(f) Then f.Close()
-        Next
+        Ui.CloseForms(mOpenBefore)
     End Sub
 
     Private Function Open(Of T As {Form, New})() As T

@@ -55,12 +55,16 @@ Namespace Stimulsoft.Report
 
         Public Sub Show()
             GoOut("Show")
-            Viewer().ShowDialog()
+            Using view = Viewer()
+                view.ShowDialog()
+            End Using
         End Sub
 
         Public Sub Design()
             GoOut("Design")
-            Viewer().ShowDialog()
+            Using view = Viewer()
+                view.ShowDialog()
+            End Using
         End Sub
 
         Public Sub Print(showPrintDialog As Boolean)

@@ -7,6 +7,7 @@ Public Module Ui
     Private mHandler As Func(Of Form, Boolean)
     Private mTimer As Timer
     Private ReadOnly mBusy As New HashSet(Of Form)
+    Private ReadOnly mGuarded As New HashSet(Of Form)
 
     ' Starts answering: each other modal window is handed to handler, once when it returns True
     ' (it dealt with the window), again on the next tick when it returns False; a message box is
@@ -31,6 +32,7 @@ Public Module Ui
 
     Private Sub Tick(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If mGuarded.Add(f) Then NoFinalizer(f)
             If Not f.Modal OrElse f.IsDisposed OrElse Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 Dim text = CStr(Field(f, "msgbox_text"))
@@ -62,6 +64,26 @@ Public Module Ui
         Loop
         Return Nothing
     End Function
+
+    ' Mono's finalizer thread tears down forms that were closed but never disposed (ShowDialog), and
+    ' its X11 calls then race the test's own windows: a form and its controls seen open are kept
+    ' from the finalizer (the test process ends soon anyway).
+    Private Sub NoFinalizer(c As Control)
+        GC.SuppressFinalize(c)
+        For Each child As Control In c.Controls
+            NoFinalizer(child)
+        Next
+    End Sub
+
+    ' Closes and disposes the forms a test left open, but the programs' main forms (other tests
+    ' go on with them) and those in keep.
+    Public Sub CloseForms(Optional keep As HashSet(Of Form) = Nothing)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Name = "Frm_main" OrElse (keep IsNot Nothing AndAlso keep.Contains(f)) Then Continue For
+            f.Close()
+            f.Dispose()
+        Next
+    End Sub
 
     ' The program's own instance of a form (My.Forms), which its other forms reach by name.
     Public Function DefaultInstance(formType As Type) As Form
