@@ -179,10 +179,10 @@ Public Class StockTests
     Public Sub Issue_document_is_printed()
         NewIssue().Close()
         Dim docno = CStr(Db.Scalar("Select Docno From Openhead Where Opencode='T-OC'"))
-        Dim shown As Form = Nothing
+        Dim shown As String = Nothing
         Ui.Answer(Function(w)
                       If w.Name = "Frm_open" OrElse w.GetType().Name = "MessageBoxForm" Then Return False
-                      shown = w
+                      shown = Texts(w)
                       w.Close()
                       Return True
                   End Function)
@@ -190,10 +190,9 @@ Public Class StockTests
         Ui.Invoke(f, "ShowOpen", docno)
         Ui.Invoke(f, "PrintData", "P")
         Application.DoEvents()
-        If shown Is Nothing Then shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(w) w IsNot f AndAlso w.Name <> "Frm_main")
         Assert.Empty(Ui.Messages)
         Assert.NotNull(shown)
-        Assert.Contains("Item T-F", Texts(shown))
+        Assert.Contains("Item T-F", shown)
     End Sub
 
     <Fact>
