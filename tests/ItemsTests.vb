@@ -24,19 +24,19 @@ Public Class ItemsTests
         M.myFormParameterStrA = ""
         M.myFormParameterStrB = ""
         For Each t In {"Stcodemain", "Stcodecount", "Stcard", "Stcoderemain", "Stocklocation", "Stocktotal", "Stdoclink"}
-            Db.Exec("Delete From " & t & " Where Stcode Like 'T-%'")
+            Db.Exec("Delete From " & t & " Where Stcode Like 'TI-%'")
         Next
-        Db.Exec("Delete From Stcard Where Refdoc Like 'T-%'")
+        Db.Exec("Delete From Stcard Where Refdoc Like 'TI-%'")
         For Each t In {"Promotionhead", "Profreehead", "Profreedetail", "Proreduce"}
-            Db.Exec("Delete From " & t & " Where Promotioncode Like 'T-%'")
+            Db.Exec("Delete From " & t & " Where Promotioncode Like 'TI-%'")
         Next
         For Each t In {"Sethead", "Setdetail", "Setlotno", "SetSN"}
-            Db.Exec("Delete From " & t & " Where Docno Like 'T-%'")
+            Db.Exec("Delete From " & t & " Where Docno Like 'TI-%'")
         Next
-        Db.Exec("Delete From Stgroupcode Where Stgroupcode Like 'T-%'")
-        Db.Exec("Delete From Locationcode Where Locationcode Like 'T-%'")
-        Db.Exec("Insert Into Stgroupcode (Stgroupcode, Stgroupdes) Values ('T-G1', 'Test group')")
-        Db.Exec("Insert Into Locationcode (Locationcode, Locationdes) Values ('T-L1', 'Test store')")
+        Db.Exec("Delete From Stgroupcode Where Stgroupcode Like 'TI-%'")
+        Db.Exec("Delete From Locationcode Where Locationcode Like 'TI-%'")
+        Db.Exec("Insert Into Stgroupcode (Stgroupcode, Stgroupdes) Values ('TI-G1', 'Test group')")
+        Db.Exec("Insert Into Locationcode (Locationcode, Locationdes) Values ('TI-L1', 'Test store')")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -58,7 +58,7 @@ Public Class ItemsTests
 
     ' An item with two units (piece and box of 12), each with its prices and barcode.
     Private Sub AddItem(code As String, des As String)
-        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Stcount, Stdcost, Locationmain, Costtype, Cuttype, SNtype, Stminus, Stdayprocess) Values (@p0, @p1, 'T-G1', 'PCS', 5, 'T-L1', '1', 'Y', 'N', 'Y', '2026-01-01')", code, des)
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Stcount, Stdcost, Locationmain, Costtype, Cuttype, SNtype, Stminus, Stdayprocess) Values (@p0, @p1, 'TI-G1', 'PCS', 5, 'TI-L1', '1', 'Y', 'N', 'Y', '2026-01-01')", code, des)
         Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, Barcodeitem) Values (@p0, 1, 'PCS', 1, 10, 9, @p1)", code, code & "-1")
         Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, Barcodeitem) Values (@p0, 2, 'BOX', 12, 110, 100, @p1)", code & "", code & "-12")
     End Sub
@@ -67,10 +67,10 @@ Public Class ItemsTests
     Private Sub AddPromotion(code As String, des As String, type As String)
         Db.Exec("Insert Into Promotionhead (Promotioncode, Promotiondes, Promotionexp, Proformember, Probeginday, Proendday, Protype, BranchNo) Values (@p0, @p1, 'Y', 'N', '2026-01-01', '2026-12-31', @p2, '00')", code, des, type)
         If type.StartsWith("F") Then
-            Db.Exec("Insert Into Profreehead (Promotioncode, Procode, Prodes, Procalc, Provalue, Profreeby) Values (@p0, 'T-X1', 'Bought', '1', 10, '1')", code)
-            Db.Exec("Insert Into Profreedetail (Promotioncode, Item, Stcode, Stdes, Stitem, Usecount, Stcut, Quan, Stquan) Values (@p0, 1, 'T-X2', 'Free', 1, 'PCS', 1, 1, 1)", code)
+            Db.Exec("Insert Into Profreehead (Promotioncode, Procode, Prodes, Procalc, Provalue, Profreeby) Values (@p0, 'TI-X1', 'Bought', '1', 10, '1')", code)
+            Db.Exec("Insert Into Profreedetail (Promotioncode, Item, Stcode, Stdes, Stitem, Usecount, Stcut, Quan, Stquan) Values (@p0, 1, 'TI-X2', 'Free', 1, 'PCS', 1, 1, 1)", code)
         Else
-            Db.Exec("Insert Into Proreduce (Promotioncode, Procode, Prodes, Procalc, Provalue, Proreduceby, Proreduce) Values (@p0, 'T-X1', 'Bought', '1', 100, '1', 5)", code)
+            Db.Exec("Insert Into Proreduce (Promotioncode, Procode, Prodes, Procalc, Provalue, Proreduceby, Proreduce) Values (@p0, 'TI-X1', 'Bought', '1', 100, '1', 5)", code)
         End If
     End Sub
 
@@ -78,11 +78,11 @@ Public Class ItemsTests
     Public Sub Item_is_added_with_units_prices_and_barcodes()
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_stcode)()
-        Ctl(f, "TxtStcode").Text = "T-ST1"
+        Ctl(f, "TxtStcode").Text = "TI-ST1"
         Ctl(f, "TxtStdes").Text = "Test item one"
         Ctl(f, "TxtStcount").Text = "PCS"
         Dim combo = Ctl(f, "ComboStgroupcode")
-        combo.SelectedIndex = combo.FindStringExact("T-G1 = Test group")
+        combo.SelectedIndex = combo.FindStringExact("TI-G1 = Test group")
         Dim grid = Ctl(f, "GridView")
         grid.SetRowCellValue(0, "Usecount", "PCS")
         grid.SetRowCellValue(0, "Stcut", 1)
@@ -93,66 +93,66 @@ Public Class ItemsTests
         grid.SetRowCellValue(1, "PriceA", 110)
         grid.SetRowCellValue(1, "Barcodeitem", "8850000000012")
         Ui.Invoke(f, "SaveData")
-        Assert.Equal("Test item one", Db.Scalar("Select Stdes From Stcodemain Where Stcode='T-ST1'"))
-        Assert.Equal("T-G1", Db.Scalar("Select Stgroupcode From Stcodemain Where Stcode='T-ST1'"))
-        Assert.Equal(2L, Db.Scalar("Select Count(*) From Stcodecount Where Stcode='T-ST1'"))
-        Assert.Equal(110D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-ST1' And Usecount='BOX'")))
-        Assert.Equal("8850000000012", Db.Scalar("Select Barcodeitem From Stcodecount Where Stcode='T-ST1' And Stitem=2"))
+        Assert.Equal("Test item one", Db.Scalar("Select Stdes From Stcodemain Where Stcode='TI-ST1'"))
+        Assert.Equal("TI-G1", Db.Scalar("Select Stgroupcode From Stcodemain Where Stcode='TI-ST1'"))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Stcodecount Where Stcode='TI-ST1'"))
+        Assert.Equal(110D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-ST1' And Usecount='BOX'")))
+        Assert.Equal("8850000000012", Db.Scalar("Select Barcodeitem From Stcodecount Where Stcode='TI-ST1' And Stitem=2"))
     End Sub
 
     <Fact>
     Public Sub Item_is_found_typed_by_barcode_and_through_the_seek_form()
-        AddItem("T-ST2", "Test item two")
+        AddItem("TI-ST2", "Test item two")
         Ui.Answer(Function(w)
                       If w.Name <> "Frm_seekstcode" Then Return False
                       Ctl(w, "RadioButton2").Checked = True
-                      Ctl(w, "TxtSeek").Text = "T-ST2"
+                      Ctl(w, "TxtSeek").Text = "TI-ST2"
                       Ui.Invoke(w, "SeekData")
                       Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
                       Return True
                   End Function)
         Dim f = Open(Of SolveBex.Frm_stcode)()
-        Ctl(f, "TxtStcode").Text = "T-ST2"
+        Ctl(f, "TxtStcode").Text = "TI-ST2"
         Ui.Invoke(f, "TxtStcode_Leave", Nothing, EventArgs.Empty)
         Assert.Equal("Test item two", Ctl(f, "TxtStdes").Text)
         Ui.Invoke(f, "ClearText")
-        Ctl(f, "TxtStcode").Text = "T-ST2-12"
+        Ctl(f, "TxtStcode").Text = "TI-ST2-12"
         Ui.Invoke(f, "TxtStcode_Leave", Nothing, EventArgs.Empty)
-        Assert.Equal("T-ST2", Ctl(f, "TxtStcode").Text)
+        Assert.Equal("TI-ST2", Ctl(f, "TxtStcode").Text)
         Assert.Equal("Test item two", Ctl(f, "TxtStdes").Text)
         Ui.Invoke(f, "ClearText")
         Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("T-ST2", Ctl(f, "TxtStcode").Text)
+        Assert.Equal("TI-ST2", Ctl(f, "TxtStcode").Text)
         Assert.Equal("Test item two", Ctl(f, "TxtStdes").Text)
         Assert.Equal("BOX", Ctl(f, "GridView").GetRowCellValue(1, "Usecount"))
     End Sub
 
     <Fact>
     Public Sub Item_is_edited()
-        AddItem("T-ST3", "Old name")
+        AddItem("TI-ST3", "Old name")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_stcode)()
-        Ctl(f, "TxtStcode").Text = "T-ST3"
+        Ctl(f, "TxtStcode").Text = "TI-ST3"
         ' The code box loses the focus as the user moves on, which loads the item.
         Ctl(f, "TxtStdes").Focus()
         Application.DoEvents()
         Ctl(f, "TxtStdes").Text = "New name"
         Ctl(f, "GridView").SetRowCellValue(1, "PriceA", 120)
         Ui.Invoke(f, "SaveData")
-        Assert.Equal("New name", Db.Scalar("Select Stdes From Stcodemain Where Stcode='T-ST3'"))
-        Assert.Equal(120D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-ST3' And Stitem=2")))
+        Assert.Equal("New name", Db.Scalar("Select Stdes From Stcodemain Where Stcode='TI-ST3'"))
+        Assert.Equal(120D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-ST3' And Stitem=2")))
     End Sub
 
     <Fact>
     Public Sub Item_is_deleted()
-        AddItem("T-ST4", "Gone")
+        AddItem("TI-ST4", "Gone")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_stcode)()
-        Ctl(f, "TxtStcode").Text = "T-ST4"
+        Ctl(f, "TxtStcode").Text = "TI-ST4"
         Ui.Invoke(f, "TxtStcode_Leave", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "DeleteData")
-        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcodemain Where Stcode='T-ST4'"))
-        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcodecount Where Stcode='T-ST4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcodemain Where Stcode='TI-ST4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcodecount Where Stcode='TI-ST4'"))
     End Sub
 
     <Fact>
@@ -169,186 +169,186 @@ Public Class ItemsTests
 
     <Fact>
     Public Sub Sale_prices_are_raised_for_a_range_of_items()
-        AddItem("T-SP1", "Priced one")
-        AddItem("T-SP2", "Priced two")
-        AddItem("T-SP3", "Outside the range")
+        AddItem("TI-SP1", "Priced one")
+        AddItem("TI-SP2", "Priced two")
+        AddItem("TI-SP3", "Outside the range")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_adjustprice)()
-        Ctl(f, "TxtStcodebegin").Text = "T-SP1"
-        Ctl(f, "TxtStcodeend").Text = "T-SP2"
+        Ctl(f, "TxtStcodebegin").Text = "TI-SP1"
+        Ctl(f, "TxtStcodeend").Text = "TI-SP2"
         Ctl(f, "ComboPricetype").SelectedIndex = 0
         Ctl(f, "ComboAdjprice").SelectedIndex = 0
         Ctl(f, "TxtAdjpercent").Value = 10D
         Ui.Invoke(f, "BtnCalc_Click", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "EditData")
-        Assert.Equal(11D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-SP1' And Stitem=1")))
-        Assert.Equal(121D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-SP2' And Stitem=2")))
-        Assert.Equal(10D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='T-SP3' And Stitem=1")))
+        Assert.Equal(11D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-SP1' And Stitem=1")))
+        Assert.Equal(121D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-SP2' And Stitem=2")))
+        Assert.Equal(10D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-SP3' And Stitem=1")))
     End Sub
 
     <Fact>
     Public Sub Standard_cost_is_raised_for_a_range_of_items()
-        AddItem("T-SC1", "Costed one")
-        AddItem("T-SC2", "Costed two")
-        AddItem("T-SC3", "Outside the range")
+        AddItem("TI-SC1", "Costed one")
+        AddItem("TI-SC2", "Costed two")
+        AddItem("TI-SC3", "Outside the range")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_adjuststdcost)()
-        Ctl(f, "TxtStcodebegin").Text = "T-SC1"
-        Ctl(f, "TxtStcodeend").Text = "T-SC2"
+        Ctl(f, "TxtStcodebegin").Text = "TI-SC1"
+        Ctl(f, "TxtStcodeend").Text = "TI-SC2"
         Ui.Invoke(f, "TxtStcodeend_Leave", Nothing, EventArgs.Empty)
         Assert.Equal(2, Ctl(f, "GridView").RowCount)
         Ctl(f, "ComboAdjprice").SelectedIndex = 0
         Ctl(f, "TxtAdjmoney").Value = 2D
         Ui.Invoke(f, "BtnCalc_Click", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "EditData")
-        Assert.Equal(7D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='T-SC1'")))
-        Assert.Equal(7D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='T-SC2'")))
-        Assert.Equal(5D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='T-SC3'")))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='TI-SC1'")))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='TI-SC2'")))
+        Assert.Equal(5D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='TI-SC3'")))
     End Sub
 
     <Fact>
     Public Sub Free_goods_promotion_is_added()
-        AddItem("T-FR1", "Bought item")
-        AddItem("T-FR2", "Free item")
+        AddItem("TI-FR1", "Bought item")
+        AddItem("TI-FR2", "Free item")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_promotionfree)()
-        Ctl(f, "TxtPromotioncode").Text = "T-PF1"
+        Ctl(f, "TxtPromotioncode").Text = "TI-PF1"
         Ctl(f, "TxtPromotiondes").Text = "Buy ten get one"
         Ctl(f, "ComboProtype").SelectedIndex = 2
         Dim cond = Ctl(f, "GridView")
-        cond.SetRowCellValue(0, "Procode", "T-FR1")
+        cond.SetRowCellValue(0, "Procode", "TI-FR1")
         cond.SetRowCellValue(0, "Provalue", 10)
         ' The form starts both grids with blank lines; the first ones are filled in.
         Dim free = Ctl(f, "GridViewStcode")
         free.FocusedRowHandle = 0
-        free.SetRowCellValue(0, "Stcode", "T-FR2")
+        free.SetRowCellValue(0, "Stcode", "TI-FR2")
         free.SetRowCellValue(0, "Quan", 1)
         Ui.Invoke(f, "SaveData")
-        Assert.Equal("Buy ten get one", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='T-PF1'"))
-        Assert.Equal("F3", Db.Scalar("Select Protype From Promotionhead Where Promotioncode='T-PF1'"))
-        Assert.Equal("T-FR1", Db.Scalar("Select Procode From Profreehead Where Promotioncode='T-PF1'"))
-        Assert.Equal("Free item", Db.Scalar("Select Stdes From Profreedetail Where Promotioncode='T-PF1' And Stcode='T-FR2'"))
+        Assert.Equal("Buy ten get one", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='TI-PF1'"))
+        Assert.Equal("F3", Db.Scalar("Select Protype From Promotionhead Where Promotioncode='TI-PF1'"))
+        Assert.Equal("TI-FR1", Db.Scalar("Select Procode From Profreehead Where Promotioncode='TI-PF1'"))
+        Assert.Equal("Free item", Db.Scalar("Select Stdes From Profreedetail Where Promotioncode='TI-PF1' And Stcode='TI-FR2'"))
     End Sub
 
     <Fact>
     Public Sub Free_goods_promotion_is_found_typed_and_through_the_seek_form()
-        AddPromotion("T-PF2", "Free goods two", "F3")
+        AddPromotion("TI-PF2", "Free goods two", "F3")
         Ui.Answer(Function(w)
                       If w.Name <> "Frm_seekpromotionfree" Then Return False
-                      Ctl(w, "TxtSeek").Text = "T-PF2"
+                      Ctl(w, "TxtSeek").Text = "TI-PF2"
                       Ui.Invoke(w, "SeekData")
                       Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
                       Return True
                   End Function)
         Dim f = Open(Of SolveBex.Frm_promotionfree)()
-        Ctl(f, "TxtPromotioncode").Text = "T-PF2"
+        Ctl(f, "TxtPromotioncode").Text = "TI-PF2"
         Ui.Invoke(f, "TxtPromotioncode_Leave", Nothing, EventArgs.Empty)
         Assert.Equal("Free goods two", Ctl(f, "TxtPromotiondes").Text)
         Ui.Invoke(f, "ClearText")
         Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("T-PF2", Ctl(f, "TxtPromotioncode").Text)
+        Assert.Equal("TI-PF2", Ctl(f, "TxtPromotioncode").Text)
         Assert.Equal("Free goods two", Ctl(f, "TxtPromotiondes").Text)
-        Assert.Equal("T-X2", Ctl(f, "GridViewStcode").GetRowCellValue(0, "Stcode"))
+        Assert.Equal("TI-X2", Ctl(f, "GridViewStcode").GetRowCellValue(0, "Stcode"))
     End Sub
 
     <Fact>
     Public Sub Free_goods_promotion_is_edited()
-        AddPromotion("T-PF3", "Old promotion", "F3")
+        AddPromotion("TI-PF3", "Old promotion", "F3")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_promotionfree)()
-        Ui.Invoke(f, "ShowPromotioncode", "T-PF3")
+        Ui.Invoke(f, "ShowPromotioncode", "TI-PF3")
         Ctl(f, "TxtPromotiondes").Text = "New promotion"
         Ctl(f, "GridViewStcode").SetRowCellValue(0, "Quan", 2)
         Ui.Invoke(f, "SaveData")
-        Assert.Equal("New promotion", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='T-PF3'"))
-        Assert.Equal(2D, CDec(Db.Scalar("Select Quan From Profreedetail Where Promotioncode='T-PF3'")))
+        Assert.Equal("New promotion", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='TI-PF3'"))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Quan From Profreedetail Where Promotioncode='TI-PF3'")))
     End Sub
 
     <Fact>
     Public Sub Free_goods_promotion_is_deleted()
-        AddPromotion("T-PF4", "Gone", "F3")
+        AddPromotion("TI-PF4", "Gone", "F3")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_promotionfree)()
-        Ui.Invoke(f, "ShowPromotioncode", "T-PF4")
+        Ui.Invoke(f, "ShowPromotioncode", "TI-PF4")
         Ui.Invoke(f, "DeleteData")
-        Assert.Equal(0L, Db.Scalar("Select Count(*) From Promotionhead Where Promotioncode='T-PF4'"))
-        Assert.Equal(0L, Db.Scalar("Select Count(*) From Profreedetail Where Promotioncode='T-PF4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Promotionhead Where Promotioncode='TI-PF4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Profreedetail Where Promotioncode='TI-PF4'"))
     End Sub
 
     <Fact>
     Public Sub Discount_promotion_is_added()
-        AddItem("T-RD1", "Discounted item")
+        AddItem("TI-RD1", "Discounted item")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_promotionreduce)()
-        Ctl(f, "TxtPromotioncode").Text = "T-PR1"
+        Ctl(f, "TxtPromotioncode").Text = "TI-PR1"
         Ctl(f, "TxtPromotiondes").Text = "Five off"
         Ctl(f, "ComboProtype").SelectedIndex = 2
         Dim grid = Ctl(f, "GridView")
         grid.FocusedRowHandle = 0
-        grid.SetRowCellValue(0, "Procode", "T-RD1")
+        grid.SetRowCellValue(0, "Procode", "TI-RD1")
         grid.SetRowCellValue(0, "Provalue", 100)
         grid.SetRowCellValue(0, "Proreduce", 5)
         Ui.Invoke(f, "SaveData")
-        Assert.Equal("Five off", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='T-PR1'"))
-        Assert.Equal("R3", Db.Scalar("Select Protype From Promotionhead Where Promotioncode='T-PR1'"))
-        Assert.Equal(5D, CDec(Db.Scalar("Select Proreduce From Proreduce Where Promotioncode='T-PR1' And Procode='T-RD1'")))
+        Assert.Equal("Five off", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='TI-PR1'"))
+        Assert.Equal("R3", Db.Scalar("Select Protype From Promotionhead Where Promotioncode='TI-PR1'"))
+        Assert.Equal(5D, CDec(Db.Scalar("Select Proreduce From Proreduce Where Promotioncode='TI-PR1' And Procode='TI-RD1'")))
     End Sub
 
     <Fact>
     Public Sub Discount_promotion_is_found_typed_and_through_the_seek_form()
-        AddPromotion("T-PR2", "Discount two", "R3")
+        AddPromotion("TI-PR2", "Discount two", "R3")
         Ui.Answer(Function(w)
                       If w.Name <> "Frm_seekpromotionreduce" Then Return False
-                      Ctl(w, "TxtSeek").Text = "Discount two"
+                      Ctl(w, "TxtSeek").Text = "TI-PR2"
                       Ui.Invoke(w, "SeekData")
                       Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
                       Return True
                   End Function)
         Dim f = Open(Of SolveBex.Frm_promotionreduce)()
-        Ctl(f, "TxtPromotioncode").Text = "T-PR2"
+        Ctl(f, "TxtPromotioncode").Text = "TI-PR2"
         Ui.Invoke(f, "TxtPromotioncode_Leave", Nothing, EventArgs.Empty)
         Assert.Equal("Discount two", Ctl(f, "TxtPromotiondes").Text)
         Ui.Invoke(f, "ClearText")
         Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("T-PR2", Ctl(f, "TxtPromotioncode").Text)
-        Assert.Equal("T-X1", Ctl(f, "GridView").GetRowCellValue(0, "Procode"))
+        Assert.Equal("TI-PR2", Ctl(f, "TxtPromotioncode").Text)
+        Assert.Equal("TI-X1", Ctl(f, "GridView").GetRowCellValue(0, "Procode"))
     End Sub
 
     <Fact>
     Public Sub Discount_promotion_is_edited()
-        AddPromotion("T-PR3", "Old discount", "R3")
+        AddPromotion("TI-PR3", "Old discount", "R3")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_promotionreduce)()
-        Ui.Invoke(f, "ShowPromotioncode", "T-PR3")
+        Ui.Invoke(f, "ShowPromotioncode", "TI-PR3")
         Ctl(f, "TxtPromotiondes").Text = "New discount"
         Ctl(f, "GridView").SetRowCellValue(0, "Proreduce", 7)
         Ui.Invoke(f, "SaveData")
-        Assert.Equal("New discount", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='T-PR3'"))
-        Assert.Equal(7D, CDec(Db.Scalar("Select Proreduce From Proreduce Where Promotioncode='T-PR3'")))
+        Assert.Equal("New discount", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='TI-PR3'"))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Proreduce From Proreduce Where Promotioncode='TI-PR3'")))
     End Sub
 
     <Fact>
     Public Sub Discount_promotion_is_deleted()
-        AddPromotion("T-PR4", "Gone", "R3")
+        AddPromotion("TI-PR4", "Gone", "R3")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_promotionreduce)()
-        Ui.Invoke(f, "ShowPromotioncode", "T-PR4")
+        Ui.Invoke(f, "ShowPromotioncode", "TI-PR4")
         Ui.Invoke(f, "DeleteData")
-        Assert.Equal(0L, Db.Scalar("Select Count(*) From Promotionhead Where Promotioncode='T-PR4'"))
-        Assert.Equal(0L, Db.Scalar("Select Count(*) From Proreduce Where Promotioncode='T-PR4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Promotionhead Where Promotioncode='TI-PR4'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Proreduce Where Promotioncode='TI-PR4'"))
     End Sub
 
     <Fact>
     Public Sub Set_item_is_built_from_parts_with_lots_and_serials()
-        AddItem("T-KIT", "Gift set")
-        AddItem("T-KITA", "Lot part")
-        AddItem("T-KITB", "Serial part")
-        Db.Exec("Update Stcodemain Set SNtype='F' Where Stcode='T-KITA'")
-        Db.Exec("Update Stcodemain Set SNtype='Y' Where Stcode='T-KITB'")
+        AddItem("TI-KIT", "Gift set")
+        AddItem("TI-KITA", "Lot part")
+        AddItem("TI-KITB", "Serial part")
+        Db.Exec("Update Stcodemain Set SNtype='F' Where Stcode='TI-KITA'")
+        Db.Exec("Update Stcodemain Set SNtype='Y' Where Stcode='TI-KITB'")
         ' Stock on hand: a lot of ten and two serial numbers, received earlier.
-        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RC1', 'T-KITA', 'T-L1', 10, 5, 50, 'LOT-1', 10, 'Y', 1)")
-        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RC1', 'T-KITB', 'T-L1', 1, 20, 20, 'SN-1', 0, 'Y', 2)")
-        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RC1', 'T-KITB', 'T-L1', 1, 20, 20, 'SN-2', 0, 'Y', 3)")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'TI-RC1', 'TI-KITA', 'TI-L1', 10, 5, 50, 'LOT-1', 10, 'Y', 1)")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'TI-RC1', 'TI-KITB', 'TI-L1', 1, 20, 20, 'SN-1', 0, 'Y', 2)")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'TI-RC1', 'TI-KITB', 'TI-L1', 1, 20, 20, 'SN-2', 0, 'Y', 3)")
         Dim seen As New List(Of String)
         Ui.Answer(Function(w)
                       If w.GetType().Name = "MessageBoxForm" Then Return False
@@ -367,30 +367,30 @@ Public Class ItemsTests
                       Return False
                   End Function)
         Dim f = Open(Of SolveBex.Frm_set)()
-        Ctl(f, "TxtDocno").Text = "T-SET1"
-        Ctl(f, "TxtSetcode").Text = "T-KIT"
+        Ctl(f, "TxtDocno").Text = "TI-SET1"
+        Ctl(f, "TxtSetcode").Text = "TI-KIT"
         Ui.Invoke(f, "TxtSetcode_Leave", Nothing, EventArgs.Empty)
         Ctl(f, "TxtSetinputquan").Value = 1D
         Dim grid = Ctl(f, "GridView")
         grid.FocusedRowHandle = 0
-        grid.SetRowCellValue(0, "Stcode", "T-KITA")
+        grid.SetRowCellValue(0, "Stcode", "TI-KITA")
         grid.FocusedRowHandle = 1
-        grid.SetRowCellValue(1, "Stcode", "T-KITB")
+        grid.SetRowCellValue(1, "Stcode", "TI-KITB")
         Ui.Invoke(f, "SaveData")
-        Assert.Equal("T-KIT", Db.Scalar("Select Setcode From Sethead Where Docno='T-SET1'"))
-        Assert.Equal(2L, Db.Scalar("Select Count(*) From Setdetail Where Docno='T-SET1'"))
-        Assert.Equal(2D, CDec(Db.Scalar("Select Lotquan From Setlotno Where Docno='T-SET1' And Lotno='LOT-1'")))
-        Assert.Equal("SN-1", Db.Scalar("Select SN From SetSN Where Docno='T-SET1'"))
+        Assert.Equal("TI-KIT", Db.Scalar("Select Setcode From Sethead Where Docno='TI-SET1'"))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Setdetail Where Docno='TI-SET1'"))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Lotquan From Setlotno Where Docno='TI-SET1' And Lotno='LOT-1'")))
+        Assert.Equal("SN-1", Db.Scalar("Select SN From SetSN Where Docno='TI-SET1'"))
         ' The parts leave the stock card (lot and serial), the set comes in.
-        Assert.Equal(8D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-KITA' And Inseries='LOT-1'")))
-        Assert.Equal("N", Db.Scalar("Select SNstatus From Stcard Where Stcode='T-KITB' And Inseries='SN-1'"))
-        Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Stcode='T-KIT' And Refdoc='T-SET1'")))
+        Assert.Equal(8D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='TI-KITA' And Inseries='LOT-1'")))
+        Assert.Equal("N", Db.Scalar("Select SNstatus From Stcard Where Stcode='TI-KITB' And Inseries='SN-1'"))
+        Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Stcode='TI-KIT' And Refdoc='TI-SET1'")))
         Assert.Equal({"Frm_setlotnumber", "Frm_sntempset"}, seen.ToArray())
     End Sub
 
     <Fact>
     Public Sub Barcode_labels_are_printed_for_items()
-        AddItem("T-BC1", "Labelled item")
+        AddItem("TI-BC1", "Labelled item")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_barcode)()
         ' The form lists every unit of every item; the list is emptied and one line added.
@@ -399,7 +399,7 @@ Public Class ItemsTests
         Dim grid = Ctl(f, "GridView")
         grid.FocusedRowHandle = 0
         ' A scanned or typed barcode fills the line from the item's unit.
-        grid.SetRowCellValue(0, "Barcodeitem", "T-BC1-12")
+        grid.SetRowCellValue(0, "Barcodeitem", "TI-BC1-12")
         Assert.Equal("Labelled item", grid.GetRowCellValue(0, "Stdes"))
         Assert.Equal("BOX", grid.GetRowCellValue(0, "Usecount"))
         grid.SetRowCellValue(0, "Quan", 3)
@@ -410,7 +410,7 @@ Public Class ItemsTests
         Assert.Equal("Show", report.Output)
         Assert.Contains("Rep_stbarcode", report.ReportFile)
         Dim labels = report.DataSources.Tables("View_stcode").Rows.Cast(Of DataRow)()
-        Assert.Equal(3, labels.Count(Function(r) CStr(r("Barcodeitem")) = "T-BC1-12"))
+        Assert.Equal(3, labels.Count(Function(r) CStr(r("Barcodeitem")) = "TI-BC1-12"))
     End Sub
 
     <Fact>
