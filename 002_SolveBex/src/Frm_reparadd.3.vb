@@ -11,8 +11,6 @@ Imports DevExpress.XtraCharts
 Partial Public Class Frm_reparadd
     Inherits System.Windows.Forms.Form
 
-    Dim mCanprint As String
-    Dim mCandesign As String
 
     Private Sub SetLanguage()
         ' The file is named after the form. If it is missing, the designer captions stay

@@ -15,8 +15,6 @@ Imports DevExpress.XtraCharts.Native
 Partial Public Class Frm_repsale
     Inherits System.Windows.Forms.Form
 
-    Private mCanprint As String
-    Private mCandesign As String
 
     Private Sub SetLanguageFHD()
         Dim mFileName As String = ""
