@@ -1,0 +1,168 @@
+Imports M = SolveBex.myModule
+Imports Stimulsoft.Report
+
+' The sales, receivables and cash reports of SolveBex and its sales analysis screens, driven
+' through the forms' own code against the database named by BEX_DB: each report form opens from
+' its menu entry, prints the rows and totals it computes from data the test writes (checked on
+' the data and variables the report stand-in was given), and shows the program's not-found
+' message for a range with no data.
+Partial Public Class RepsalesTests
+    Implements IDisposable
+
+    Private ReadOnly mOpened As New List(Of Form)
+
+    Public Sub New()
+        Db.UseTestDatabase()
+        ' The state a login leaves (Frm_main's start and Frm_login's SetCompany).
+        M.myDatabasetype = 2
+        M.myStrConn = "Server=127.0.0.1;Port=3306;Database=" & Db.Name & ";Uid=bex;Pwd=bexpass;"
+        M.myUserCode = "001"
+        M.myUserName = "Admin"
+        M.myActivate = "N"
+        M.myFormSize = "ORG"
+        M.myLanguage = "TH"
+        M.myCalcStockTotal = "N"
+        M.myBranchNo = "00"
+        M.myWorkBranch = "N"
+        M.myCompanyName = "Test company"
+        M.myFormParameterStrA = ""
+        M.myFormParameterStrB = ""
+        StiReport.LastReport = Nothing
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In mOpened
+            If Not f.IsDisposed Then f.Close()
+        Next
+    End Sub
+
+    Private Function Open(Of T As {Form, New})() As T
+        Dim f As New T
+        mOpened.Add(f)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Ctl(f As Object, name As String) As Object
+        Return Ui.Member(f, name)
+    End Function
+
+    ' Runs the form's PrintData("P") with the given report choice checked and returns the report
+    ' that went out (Nothing when none did).
+    Private Shared Function Print(f As Form, choice As String) As StiReport
+        StiReport.LastReport = Nothing
+        Ui.Messages.Clear()
+        CType(Ctl(f, choice), RadioButton).Checked = True
+        Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        Return StiReport.LastReport
+    End Function
+
+    ' The rows of the one table a report was given.
+    Private Shared Function Rows(r As StiReport, table As String) As DataRow()
+        Assert.NotNull(r)
+        Return r.DataSources.Tables(table).Rows.Cast(Of DataRow)().ToArray()
+    End Function
+
+    ' Keys of the rows of a registered table that the test wrote (prefix RS-), in their order.
+    Private Shared Function Keys(r As StiReport, table As String, column As String) As String()
+        Return Rows(r, table).Select(Function(x) Convert.ToString(x(column))).Where(Function(k) k.StartsWith("RS-")).ToArray()
+    End Function
+
+    Private Shared Sub SetDays(f As Form, begin As Date, [end] As Date, Optional beginBox As String = "TxtBeginday", Optional endBox As String = "TxtEndday")
+        Ctl(f, beginBox).DateTime = begin
+        Ctl(f, endBox).DateTime = [end]
+    End Sub
+
+    Private Shared Sub SetCodes(f As Form, codeBegin As String, codeEnd As String, Optional beginBox As String = "TxtMultibegin", Optional endBox As String = "TxtMultiend")
+        Ctl(f, beginBox).Text = codeBegin
+        Ctl(f, endBox).Text = codeEnd
+    End Sub
+
+    ' No report goes out and the form's not-found message shows.
+    Private Shared Sub NothingFound(f As Form)
+        StiReport.LastReport = Nothing
+        Ui.Messages.Clear()
+        Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        Assert.Null(StiReport.LastReport)
+        Assert.Equal(CStr(Ctl(f, "mNotFoundMsg")), Ui.LastMessage)
+    End Sub
+
+    ' Two customers' sales in January 2001 (RS-A1: two bills, RS-A2: one), one of RS-A9, one
+    ' cancelled bill and one bill of February; the lines of items RS-I1 and RS-I2.
+    Private Shared Sub WriteSales()
+        Db.Exec("Delete From Salehead Where Docno Like 'RS-%'")
+        Db.Exec("Delete From Saledetail Where Docno Like 'RS-%'")
+        Db.Exec("Insert Into Salehead (Docno, Days, Times, Arcode, Arname, Personcode, Usercode, Saletype, Taxtype, Taxdoc, Salestatus, BranchNo, Totalamount, Totaltax, Totalall, Totalcost, Recvmoney, Changemoney, Sendday) Values " &
+                "('RS-S1', '2001-01-10', '09:10', 'RS-A1', 'First customer', 'RS-P1', 'RS-U1', '1', '1', 'RS-T1', 'X', '00', 100, 7, 107, 60, 200, 93, '2001-01-12'), " &
+                "('RS-S2', '2001-01-10', '14:20', 'RS-A1', 'First customer', 'RS-P1', 'RS-U1', '2', '1', 'RS-T2', 'X', '00', 50, 0, 50, 30, 50, 0, '2001-01-15'), " &
+                "('RS-S3', '2001-01-20', '10:00', 'RS-A2', 'Second customer', 'RS-P2', 'RS-U2', '1', '3', '', 'X', '00', 80, 0, 80, 50, 100, 20, '2001-02-01'), " &
+                "('RS-S4', '2001-01-21', '10:00', 'RS-A9', 'Other customer', 'RS-P9', 'RS-U9', '1', '1', '', 'X', '00', 30, 0, 30, 10, 30, 0, '2001-01-21'), " &
+                "('RS-S5', '2001-01-22', '11:00', 'RS-A1', 'First customer', 'RS-P1', 'RS-U1', '1', '1', 'RS-T5', 'C', '00', 40, 0, 40, 20, 40, 0, '2001-01-22'), " &
+                "('RS-S6', '2001-02-10', '11:00', 'RS-A1', 'First customer', 'RS-P1', 'RS-U1', '1', '1', '', 'X', '00', 70, 0, 70, 40, 70, 0, '2001-02-10')")
+        Db.Exec("Insert Into Saledetail (Docno, Item, Stcode, Stdes, Stitem, Quan, Stquan, Price, Amount, Sumcost, Stgroupcode, Locationcode) Values " &
+                "('RS-S1', 1, 'RS-I1', 'Item one', 1, 2, 2, 30, 60, 40, 'RS-G1', 'RS-L1'), ('RS-S1', 2, 'RS-I2', 'Item two', 1, 1, 1, 40, 40, 20, 'RS-G2', 'RS-L1'), " &
+                "('RS-S2', 1, 'RS-I1', 'Item one', 1, 1, 1, 50, 50, 30, 'RS-G1', 'RS-L1'), ('RS-S3', 1, 'RS-I2', 'Item two', 1, 2, 2, 40, 80, 50, 'RS-G2', 'RS-L1'), " &
+                "('RS-S4', 1, 'RS-I9', 'Item nine', 1, 1, 1, 30, 30, 10, 'RS-G9', 'RS-L1'), ('RS-S5', 1, 'RS-I1', 'Item one', 1, 1, 1, 40, 40, 20, 'RS-G1', 'RS-L1'), " &
+                "('RS-S6', 1, 'RS-I1', 'Item one', 1, 2, 2, 35, 70, 40, 'RS-G1', 'RS-L1')")
+    End Sub
+
+    <Fact>
+    Public Sub Sales_are_summed_by_customer_item_day_and_tax()
+        WriteSales()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_repsale)()
+        ' By customer, for a range of customers.
+        CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
+        SetDays(f, #1/1/2001#, #1/31/2001#)
+        SetCodes(f, "RS-A1", "RS-A2")
+        Dim r = Print(f, "RadioButton2")
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("Test company", r("Companyname"))
+        Dim byCustomer = Rows(r, "Salehead")
+        Assert.Equal({"RS-A1", "RS-A2"}, byCustomer.Select(Function(x) CStr(x("Arcode"))).ToArray())
+        Assert.Equal(2L, CLng(byCustomer(0)("Billcount")))
+        Assert.Equal(157D, CDec(byCustomer(0)("Totalalls")))
+        Assert.Equal(80D, CDec(byCustomer(1)("Totalalls")))
+        ' By item: the lines of the range summed.
+        CType(Ctl(f, "RadioButton3"), RadioButton).Checked = True
+        SetCodes(f, "RS-I1", "RS-I2")
+        r = Print(f, "RadioButton3")
+        Dim byItem = Rows(r, "View_sale")
+        Assert.Equal({"RS-I1", "RS-I2"}, byItem.Select(Function(x) CStr(x("Stcode"))).ToArray())
+        Assert.Equal(3D, CDec(byItem(0)("Quans")))
+        Assert.Equal(110D, CDec(byItem(0)("Amounts")))
+        Assert.Equal(40D, CDec(byItem(0)("Profits")))
+        ' The sales tax of the days, and the cancelled bills.
+        r = Print(f, "RadioButton8")
+        Assert.Equal({"RS-S1", "RS-S2"}, Keys(r, "Salehead", "Docno"))
+        r = Print(f, "RadioButton19")
+        Assert.Equal({"RS-S5"}, Keys(r, "Salehead", "Docno"))
+        ' A range of customers without sales.
+        CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
+        SetCodes(f, "RS-Z1", "RS-Z2")
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Report_forms_open_from_their_menu_entries()
+        Ui.Answer()
+        Dim main As New SolveBex.Frm_main
+        Ctl(main, "DataStatus").Text = "C-Database Status : MySQL"
+        Dim entries = {"mnuRepSale", "mnuRepSaledetail", "mnuRepSaleanalysis", "mnuRepSalecash", "mnuRepPresale", "mnuRepArcard", "mnuRepAradd", "mnuRepArreduce", "mnuRepArdeposit", "mnuRepArinvoice", "mnuRepCashmoney"}
+        For Each entry In entries
+            Ctl(main, entry).RaiseClick()
+        Next
+        Ui.Invoke(main, "BtnQ5_Click", main, EventArgs.Empty)
+        ' Any other value of myCalcStockTotal than "N" opens the stock total variant.
+        M.myCalcStockTotal = "Y"
+        Ui.Invoke(main, "BtnQ5_Click", main, EventArgs.Empty)
+        Application.DoEvents()
+        Dim opened = main.MdiChildren.Select(Function(c) c.Name).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray()
+        Assert.Equal({"Frm_reparadd", "Frm_reparcard", "Frm_repardeposit", "Frm_reparinvoice", "Frm_reparreduce", "Frm_repcashmoney", "Frm_reppresale", "Frm_repsale", "Frm_repsaleanalysis", "Frm_repsalecash", "Frm_repsaledetail", "Frm_showanalysis", "Frm_showanalysis_stocktotal"}, opened)
+        Assert.Empty(Ui.Messages)
+        main.Dispose()
+    End Sub
+End Class
