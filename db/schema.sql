@@ -1973,6 +1973,14 @@ SELECT l.Stcode, l.Locationcode, l.Quan, m.Stdes, m.Stgroupcode FROM Stocklocati
 -- end: repstock
 
 -- part: repsales
+-- The lines of a sale, a debit note and a credit note with their serial numbers, which the detail
+-- reports by serial number read (Frm_repsaledetail, Frm_reparadd, Frm_reparreduce).
+CREATE OR REPLACE VIEW View_saledetailSN AS
+SELECT v.*, s.SN, s.SNLocation, s.Stcarditem FROM View_sale v JOIN SaleSN s ON s.Docno = v.Docno AND s.Item = v.Item;
+CREATE OR REPLACE VIEW View_aradddetailSN AS
+SELECT v.*, s.SN, s.SNLocation, s.Stcarditem FROM View_aradd v JOIN AraddSN s ON s.Docno = v.Docno AND s.Item = v.Item;
+CREATE OR REPLACE VIEW View_arreducedetailSN AS
+SELECT v.*, s.SN, s.SNLocation, s.Stcarditem FROM View_arreduce v JOIN ArreduceSN s ON s.Docno = v.Docno AND s.Item = v.Item;
 -- end: repsales
 
 -- part: settings

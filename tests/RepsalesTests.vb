@@ -146,6 +146,176 @@ Partial Public Class RepsalesTests
         NothingFound(f)
     End Sub
 
+    ' The documents of a head table by customer code: two customers in the range within the days,
+    ' one customer outside the range and one document outside the days; then a range with none.
+    Private Sub HeadsByCustomer(Of T As {Form, New})(table As String, Optional day As String = "Days", Optional columns As String = "", Optional values As String = "")
+        Db.Exec("Delete From " & table & " Where Docno Like 'RS-%'")
+        Db.Exec("Insert Into " & table & " (Docno, Arcode, " & day & ", BranchNo" & columns & ") Values ('RS-D2', 'RS-A2', '2001-01-20', '00'" & values & "), ('RS-D1', 'RS-A1', '2001-01-10', '00'" & values & "), " &
+                "('RS-D3', 'RS-A9', '2001-01-15', '00'" & values & "), ('RS-D4', 'RS-A1', '2001-02-15', '00'" & values & ")")
+        Ui.Answer()
+        Dim f = Open(Of T)()
+        CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
+        SetDays(f, #1/1/2001#, #1/31/2001#)
+        SetCodes(f, "RS-A1", "RS-A2")
+        Dim r = Print(f, "RadioButton2")
+        Assert.Equal("Show", r.Output)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal({"RS-D1", "RS-D2"}, Keys(r, table, "Docno").OrderBy(Function(k) k).ToArray())
+        Assert.Equal("Test company", r("Companyname"))
+        SetCodes(f, "RS-Z1", "RS-Z2")
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Debit_notes_by_customer_are_reported()
+        HeadsByCustomer(Of SolveBex.Frm_reparadd)("Araddhead")
+    End Sub
+
+    <Fact>
+    Public Sub Credit_notes_by_customer_are_reported()
+        HeadsByCustomer(Of SolveBex.Frm_reparreduce)("Arreducehead")
+    End Sub
+
+    <Fact>
+    Public Sub Deposits_by_customer_are_reported()
+        HeadsByCustomer(Of SolveBex.Frm_repardeposit)("Ardeposithead")
+    End Sub
+
+    <Fact>
+    Public Sub Invoices_by_customer_are_reported()
+        HeadsByCustomer(Of SolveBex.Frm_reparinvoice)("Arinvoicehead", "Docday")
+    End Sub
+
+    <Fact>
+    Public Sub Quotations_by_customer_are_reported()
+        ' The report lists the quotations of the status picked first (0 = quoted).
+        HeadsByCustomer(Of SolveBex.Frm_reppresale)("Presalehead", "Days", ", Presalestatus", ", '0'")
+    End Sub
+
+    <Fact>
+    Public Sub Sale_lines_by_customer_are_reported()
+        WriteSales()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_repsaledetail)()
+        CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
+        SetDays(f, #1/1/2001#, #1/31/2001#)
+        SetCodes(f, "RS-A1", "RS-A2")
+        Dim r = Print(f, "RadioButton2")
+        Assert.Empty(Ui.Messages)
+        Assert.Equal({"RS-S1", "RS-S1", "RS-S2", "RS-S3"}, Keys(r, "View_sale", "Docno").OrderBy(Function(k) k).ToArray())
+        Assert.Equal(230D, Rows(r, "View_sale").Sum(Function(x) CDec(x("Amount"))))
+        SetCodes(f, "RS-Z1", "RS-Z2")
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Receivables_are_summed_by_customer_and_listed_for_a_range()
+        Db.Exec("Delete From Arcard Where Arcode Like 'RS-%'")
+        Db.Exec("Delete From Arcode Where Arcode Like 'RS-%'")
+        Db.Exec("Insert Into Arcode (Arcode, Artitle, Arname) Values ('RS-A1', 'Co.', 'First customer')")
+        Db.Exec("Insert Into Arcard (Arcode, Refdoc, Days, Totalmoney, Totalpayment, Totalcredit, Status) Values " &
+                "('RS-A1', 'RS-S1', '2001-01-10', 100, 40, 60, 'X'), ('RS-A1', 'RS-S2', '2001-01-20', 50, 0, 50, 'X'), ('RS-A1', 'RS-S3', '2001-01-25', 70, 70, 0, 'X'), " &
+                "('RS-A1', 'RS-S4', '2001-01-26', 80, 0, 80, 'C'), ('RS-A9', 'RS-S5', '2001-01-26', 30, 0, 30, 'X')")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_reparcard)()
+        ' The outstanding receivables of every customer, summed.
+        Dim r = Print(f, "RadioButton2")
+        Dim a1 = r.DataSources.Tables("Arcard").Select("Arcode = 'RS-A1'").Single()
+        Assert.Equal(220D, CDec(a1("Totalmoneys")))
+        Assert.Equal(110D, CDec(a1("Totalpayments")))
+        Assert.Equal(110D, CDec(a1("Totalcredits")))
+        Assert.Equal("Co.  First customer", CStr(a1("Arname")))
+        ' The outstanding documents of a range of customers.
+        CType(Ctl(f, "RadioButton15"), RadioButton).Checked = True
+        SetCodes(f, "RS-A1", "RS-A2")
+        r = Print(f, "RadioButton15")
+        Assert.Equal({"RS-S1", "RS-S2"}, Keys(r, "View_arcard", "Refdoc"))
+        Assert.Empty(Ui.Messages)
+        SetCodes(f, "RS-Z1", "RS-Z2")
+        NothingFound(f)
+    End Sub
+
+    ' The till's takings: two sales paid on 10 January 2001 (cash and card), one other document,
+    ' and a sale of another day; all taken by salesman RS-P1 but the last.
+    Private Shared Sub WriteCash()
+        Db.Exec("Delete From Cashhead Where Refdoc Like 'RS-%'")
+        Db.Exec("Delete From Cashdetail Where Refdoc Like 'RS-%'")
+        Db.Exec("Insert Into Cashhead (Srcdoc, Srcdes, Refdoc, Cashstatus, Transday, Personcode, BranchNo) Values " &
+                "('Frm_sale', 'POS', 'RS-S1', 'R', '2001-01-10', 'RS-P1', '00'), ('Frm_sale', 'POS', 'RS-S2', 'R', '2001-01-10', 'RS-P1', '00'), " &
+                "('Frm_ardeposit', 'Deposit', 'RS-S7', 'R', '2001-01-10', 'RS-P1', '00'), ('Frm_sale', 'POS', 'RS-S3', 'R', '2001-01-11', 'RS-P2', '00')")
+        Db.Exec("Insert Into Cashdetail (Srcdoc, Refdoc, Item, Paytype, Cashmoney) Values " &
+                "('Frm_sale', 'RS-S1', 1, '1', 100), ('Frm_sale', 'RS-S2', 1, '1', 50), ('Frm_sale', 'RS-S2', 2, '3', 20), " &
+                "('Frm_ardeposit', 'RS-S7', 1, '1', 500), ('Frm_sale', 'RS-S3', 1, '1', 80)")
+    End Sub
+
+    <Fact>
+    Public Sub Sale_takings_of_a_day_are_summed_by_payment_type()
+        WriteCash()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_repsalecash)()
+        CType(Ctl(f, "RadioButton1"), RadioButton).Checked = True
+        Ctl(f, "TxtBeginday").DateTime = #1/10/2001#
+        Dim r = Print(f, "RadioButton1")
+        Assert.Empty(Ui.Messages)
+        Dim byType = Rows(r, "View_cash").OrderBy(Function(x) CStr(x("Paytype"))).ToArray()
+        Assert.Equal({"1", "3"}, byType.Select(Function(x) CStr(x("Paytype"))).ToArray())
+        Assert.Equal(150D, CDec(byType(0)("Cashmoneys")))
+        Assert.Equal(20D, CDec(byType(1)("Cashmoneys")))
+        Ctl(f, "TxtBeginday").DateTime = #1/1/1999#
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Cash_of_a_salesman_is_summed_by_day_and_payment_type()
+        WriteCash()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_repcashmoney)()
+        CType(Ctl(f, "RadioButton11"), RadioButton).Checked = True
+        SetDays(f, #1/1/2001#, #1/31/2001#)
+        Ctl(f, "TxtMulticode").Text = "RS-P1"
+        Dim r = Print(f, "RadioButton11")
+        Assert.Empty(Ui.Messages)
+        Dim sums = Rows(r, "View_cash").Where(Function(x) CDate(x("Transday")) = #1/10/2001#).OrderBy(Function(x) CStr(x("Paytype"))).ToArray()
+        Assert.Equal({"1", "3"}, sums.Select(Function(x) CStr(x("Paytype"))).ToArray())
+        Assert.Equal(650D, CDec(sums(0)("Totalcash")))
+        Assert.Equal(20D, CDec(sums(1)("Totalcash")))
+        Ctl(f, "TxtMulticode").Text = "RS-Z1"
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Sales_of_an_item_and_of_a_customer_are_analysed_by_month()
+        WriteSales()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_repsaleanalysis)()
+        ' The months of 2001 (Buddhist Era 2544) of item RS-I1.
+        CType(Ctl(f, "RadioButton3"), RadioButton).Checked = True
+        Ctl(f, "TxtYear").Text = "2544"
+        Ctl(f, "TxtMultibegin").Text = "RS-I1"
+        Dim r = Print(f, "RadioButton3")
+        Assert.Empty(Ui.Messages)
+        Dim months = Rows(r, "View_sale")
+        Assert.Equal(12, months.Length)
+        Assert.Equal(3D, CDec(months(0)("Quans")))
+        Assert.Equal(110D, CDec(months(0)("Totalalls")))
+        Assert.Equal(70D, CDec(months(1)("Totalalls")))
+        Assert.Equal(0D, CDec(months(2)("Totalalls")))
+        ' The months of customer RS-A1.
+        CType(Ctl(f, "RadioButton7"), RadioButton).Checked = True
+        Ctl(f, "TxtYear").Text = "2544"
+        Ctl(f, "TxtMultibegin").Text = "RS-A1"
+        r = Print(f, "RadioButton7")
+        months = Rows(r, "Salehead")
+        Assert.Equal(12, months.Length)
+        Assert.Equal(2L, CLng(months(0)("Billcount")))
+        Assert.Equal(157D, CDec(months(0)("Totalalls")))
+        Assert.Equal(67D, CDec(months(0)("Totalprofits")))
+        Assert.Equal(70D, CDec(months(1)("Totalalls")))
+        ' A customer without sales.
+        Ctl(f, "TxtMultibegin").Text = "RS-Z1"
+        NothingFound(f)
+    End Sub
+
     <Fact>
     Public Sub Report_forms_open_from_their_menu_entries()
         Ui.Answer()

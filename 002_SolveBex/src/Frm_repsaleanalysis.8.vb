@@ -64,6 +64,7 @@ Partial Public Class Frm_repsaleanalysis
             If RadioButton7.Checked = True Then mCriteria = "Select Month(Days) As Months, Count(Docno) As Billcount, Sum(Totalall) As Totalalls, Sum(Totalcost) As Totalcosts, Sum(Totalall)-Sum(Totalcost) As Totalprofits " & mHead & "And Arcode = @Begin " : mCondition = mCondition & "          " & LbMultibegin.Text & " : " & TxtMultibegin.Text : mReportFilename = "Rep_saleanalysisbyarcode.mrt"
             If RadioButton11.Checked = True Then mCriteria = "Select Month(Days) As Months, Count(Docno) As Billcount, Sum(Totalall) As Totalalls, Sum(Totalcost) As Totalcosts, Sum(Totalall)-Sum(Totalcost) As Totalprofits " & mHead & "And Personcode = @Begin " : mCondition = mCondition & "          " & LbPersonbegin.Text & " : " & TxtMultibegin.Text : mReportFilename = "Rep_saleanalysisbypersoncode.mrt"
             mMonthly = mCriteria <> ""
+            If RadioButton2.Checked = True Or RadioButton3.Checked = True Or RadioButton4.Checked = True Or RadioButton6.Checked = True Or RadioButton16.Checked = True Then mTable = "View_sale"
             If mMonthly Then mCriteria = mCriteria & "Group By Month(Days) Order By Month(Days) "
 
             ' The ranks of the year.
