@@ -316,6 +316,83 @@ Partial Public Class RepsalesTests
         NothingFound(f)
     End Sub
 
+    ' Sales of 1991 (Buddhist Era 2534), a year no other part writes: customer RS-A7 buys in March
+    ' (two bills), RS-A8 in May; items RS-I7 and RS-I8.
+    Private Shared Sub WriteYear()
+        Db.Exec("Delete From Salehead Where Docno Like 'RS-Y%'")
+        Db.Exec("Delete From Saledetail Where Docno Like 'RS-Y%'")
+        Db.Exec("Delete From Arcode Where Arcode = 'RS-A7'")
+        Db.Exec("Insert Into Arcode (Arcode, Artitle, Arname, Araddr1, Araddr2) Values ('RS-A7', 'Co.', 'Seventh customer', 'Street', 'Town')")
+        Db.Exec("Insert Into Salehead (Docno, Days, Times, Arcode, Arname, Salestatus, BranchNo, Totalall, Totalcost) Values " &
+                "('RS-Y1', '1991-03-05', '09:10', 'RS-A7', 'Seventh customer', 'X', '00', 200, 120), ('RS-Y2', '1991-03-20', '15:00', 'RS-A7', 'Seventh customer', 'X', '00', 100, 70), " &
+                "('RS-Y3', '1991-05-02', '10:30', 'RS-A8', 'Eighth customer', 'X', '00', 50, 20)")
+        Db.Exec("Insert Into Saledetail (Docno, Item, Stcode, Stdes, Stitem, Quan, Stquan, Amount, Sumcost) Values " &
+                "('RS-Y1', 1, 'RS-I7', 'Item seven', 1, 4, 4, 160, 100), ('RS-Y1', 2, 'RS-I8', 'Item eight', 1, 1, 1, 40, 20), " &
+                "('RS-Y2', 1, 'RS-I7', 'Item seven', 1, 2, 2, 100, 70), ('RS-Y3', 1, 'RS-I8', 'Item eight', 1, 1, 1, 50, 20)")
+    End Sub
+
+    ' An analysis screen: the year's sales by month on its chart, a customer's months and items,
+    ' the items ranked over a period, and the report of the days' sales (not found for days
+    ' without sales).
+    Private Sub AnalysisScreen(Of T As {Form, New})()
+        WriteYear()
+        Ui.Answer()
+        Dim f = Open(Of T)()
+        ' The year's sales by month.
+        Ctl(f, "TxtSaleyear").Text = "2534"
+        CType(Ctl(f, "BtnGenSaleyear"), Button).PerformClick()
+        Dim points = CType(Ctl(f, "ChartSaleYear"), DevExpress.XtraCharts.ChartControl).Series(0).Points.Cast(Of DevExpress.XtraCharts.SeriesPoint)().ToArray()
+        Assert.Equal(12, points.Length)
+        Assert.Equal("03", points(2).Argument)
+        Assert.Equal(300.0, points(2).Values(0))
+        Assert.Equal(50.0, points(4).Values(0))
+        Assert.Equal(0.0, points(0).Values(0))
+        ' A customer's months and the items they bought.
+        Ctl(f, "TxtYearar").Text = "2534"
+        Ui.Invoke(f, "ShowArcode", "RS-A7")
+        Assert.Equal("Co. Seventh customer", CStr(Ctl(f, "TxtArname").Text))
+        Dim months = CType(CType(Ctl(f, "GridControlArmonth"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows.Cast(Of DataRow)().ToArray()
+        Assert.Equal(12, months.Length)
+        Assert.Equal(300D, CDec(months(2)("Totalall")))
+        Assert.Equal(190D, CDec(months(2)("Totalcost")))
+        Assert.Equal(110D, CDec(months(2)("Profits")))
+        Assert.Equal(0D, CDec(months(4)("Totalall")))
+        Dim items = CType(CType(Ctl(f, "GridControlAr"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows.Cast(Of DataRow)().ToArray()
+        Assert.Equal({"RS-I7", "RS-I8"}, items.Select(Function(x) CStr(x("Stcode"))).ToArray())
+        Assert.Equal(6D, CDec(items(0)("SumQuan")))
+        ' The items ranked by quantity sold over the year (the tab ranks them when it opens).
+        Ctl(f, "TxtBegintop").DateTime = #1/1/1991#
+        Ctl(f, "TxtEndtop").DateTime = #12/31/1991#
+        CType(Ctl(f, "TabControl"), TabControl).SelectedIndex = 3
+        Dim top = CType(CType(Ctl(f, "GridControlTop"), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows.Cast(Of DataRow)().Where(Function(x) x.RowState <> DataRowState.Deleted).ToArray()
+        Assert.Equal({"RS-I7", "RS-I8"}, top.Select(Function(x) CStr(x("Stcode"))).ToArray())
+        Assert.Equal(6D, CDec(top(0)("SumQuan")))
+        Assert.Equal(260D, CDec(top(0)("SumAmount")))
+        Assert.Equal(90D, CDec(top(1)("SumAmount")))
+        ' The report of the days' sales, then days without sales.
+        Ctl(f, "TxtBeginSaleday").DateTime = #3/1/1991#
+        Ctl(f, "TxtEndSaleday").DateTime = #3/31/1991#
+        CType(Ctl(f, "TabControl"), TabControl).SelectedIndex = 1
+        StiReport.LastReport = Nothing
+        Ui.Invoke(f, "PrintData", "P")
+        Dim days = Rows(StiReport.LastReport, "Salehead")
+        Assert.Equal({200D, 100D}, days.Select(Function(x) CDec(x("ShowTotalall"))).ToArray())
+        Assert.Empty(Ui.Messages)
+        Ctl(f, "TxtBeginSaleday").DateTime = #3/1/1985#
+        Ctl(f, "TxtEndSaleday").DateTime = #3/31/1985#
+        NothingFound(f)
+    End Sub
+
+    <Fact>
+    Public Sub Sales_analysis_screen_shows_sales_by_period()
+        AnalysisScreen(Of SolveBex.Frm_showanalysis)()
+    End Sub
+
+    <Fact>
+    Public Sub Sales_analysis_screen_with_stock_totals_shows_sales_by_period()
+        AnalysisScreen(Of SolveBex.Frm_showanalysis_stocktotal)()
+    End Sub
+
     <Fact>
     Public Sub Report_forms_open_from_their_menu_entries()
         Ui.Answer()
