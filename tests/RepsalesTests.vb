@@ -31,6 +31,7 @@ Partial Public Class RepsalesTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        DisposeViewers()
         For Each f In mOpened
             If Not f.IsDisposed Then f.Close()
         Next
@@ -44,18 +45,39 @@ Partial Public Class RepsalesTests
         Return f
     End Function
 
+    ' The report stand-in's previews: closed when they come up, and disposed here once they are
+    ' closed, so that none is left for the finalizer to tear down while later tests run.
+    Private ReadOnly mViewers As New List(Of Form)
+
+    Private Sub AnswerReports()
+        Ui.Answer(Function(w)
+                      If w.Name <> "StiReportViewer" Then Return False
+                      mViewers.Add(w)
+                      w.Close()
+                      Return True
+                  End Function)
+    End Sub
+
+    Private Sub DisposeViewers()
+        Application.DoEvents()
+        For Each v In mViewers
+            If Not v.IsDisposed AndAlso Not v.Visible Then v.Dispose()
+        Next
+        mViewers.RemoveAll(Function(v) v.IsDisposed)
+    End Sub
+
     Private Shared Function Ctl(f As Object, name As String) As Object
         Return Ui.Member(f, name)
     End Function
 
     ' Runs the form's PrintData("P") with the given report choice checked and returns the report
     ' that went out (Nothing when none did).
-    Private Shared Function Print(f As Form, choice As String) As StiReport
+    Private Function Print(f As Form, choice As String) As StiReport
         StiReport.LastReport = Nothing
         Ui.Messages.Clear()
         CType(Ctl(f, choice), RadioButton).Checked = True
         Ui.Invoke(f, "PrintData", "P")
-        Application.DoEvents()
+        DisposeViewers()
         Return StiReport.LastReport
     End Function
 
@@ -112,7 +134,7 @@ Partial Public Class RepsalesTests
     <Fact>
     Public Sub Sales_are_summed_by_customer_item_day_and_tax()
         WriteSales()
-        Ui.Answer()
+        AnswerReports()
         Dim f = Open(Of SolveBex.Frm_repsale)()
         ' By customer, for a range of customers.
         CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
@@ -152,7 +174,7 @@ Partial Public Class RepsalesTests
         Db.Exec("Delete From " & table & " Where Docno Like 'RS-%'")
         Db.Exec("Insert Into " & table & " (Docno, Arcode, " & day & ", BranchNo" & columns & ") Values ('RS-D2', 'RS-A2', '2001-01-20', '00'" & values & "), ('RS-D1', 'RS-A1', '2001-01-10', '00'" & values & "), " &
                 "('RS-D3', 'RS-A9', '2001-01-15', '00'" & values & "), ('RS-D4', 'RS-A1', '2001-02-15', '00'" & values & ")")
-        Ui.Answer()
+        AnswerReports()
         Dim f = Open(Of T)()
         CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
         SetDays(f, #1/1/2001#, #1/31/2001#)
@@ -195,7 +217,7 @@ Partial Public Class RepsalesTests
     <Fact>
     Public Sub Sale_lines_by_customer_are_reported()
         WriteSales()
-        Ui.Answer()
+        AnswerReports()
         Dim f = Open(Of SolveBex.Frm_repsaledetail)()
         CType(Ctl(f, "RadioButton2"), RadioButton).Checked = True
         SetDays(f, #1/1/2001#, #1/31/2001#)
@@ -216,7 +238,7 @@ Partial Public Class RepsalesTests
         Db.Exec("Insert Into Arcard (Arcode, Refdoc, Days, Totalmoney, Totalpayment, Totalcredit, Status) Values " &
                 "('RS-A1', 'RS-S1', '2001-01-10', 100, 40, 60, 'X'), ('RS-A1', 'RS-S2', '2001-01-20', 50, 0, 50, 'X'), ('RS-A1', 'RS-S3', '2001-01-25', 70, 70, 0, 'X'), " &
                 "('RS-A1', 'RS-S4', '2001-01-26', 80, 0, 80, 'C'), ('RS-A9', 'RS-S5', '2001-01-26', 30, 0, 30, 'X')")
-        Ui.Answer()
+        AnswerReports()
         Dim f = Open(Of SolveBex.Frm_reparcard)()
         ' The outstanding receivables of every customer, summed.
         Dim r = Print(f, "RadioButton2")
@@ -251,7 +273,7 @@ Partial Public Class RepsalesTests
     <Fact>
     Public Sub Sale_takings_of_a_day_are_summed_by_payment_type()
         WriteCash()
-        Ui.Answer()
+        AnswerReports()
         Dim f = Open(Of SolveBex.Frm_repsalecash)()
         CType(Ctl(f, "RadioButton1"), RadioButton).Checked = True
         Ctl(f, "TxtBeginday").DateTime = #1/10/2001#
@@ -268,7 +290,7 @@ Partial Public Class RepsalesTests
     <Fact>
     Public Sub Cash_of_a_salesman_is_summed_by_day_and_payment_type()
         WriteCash()
-        Ui.Answer()
+        AnswerReports()
         Dim f = Open(Of SolveBex.Frm_repcashmoney)()
         CType(Ctl(f, "RadioButton11"), RadioButton).Checked = True
         SetDays(f, #1/1/2001#, #1/31/2001#)
@@ -286,7 +308,7 @@ Partial Public Class RepsalesTests
     <Fact>
     Public Sub Sales_of_an_item_and_of_a_customer_are_analysed_by_month()
         WriteSales()
-        Ui.Answer()
+        AnswerReports()
         Dim f = Open(Of SolveBex.Frm_repsaleanalysis)()
         ' The months of 2001 (Buddhist Era 2544) of item RS-I1.
         CType(Ctl(f, "RadioButton3"), RadioButton).Checked = True
@@ -336,7 +358,7 @@ Partial Public Class RepsalesTests
     ' without sales).
     Private Sub AnalysisScreen(Of T As {Form, New})()
         WriteYear()
-        Ui.Answer()
+        AnswerReports()
         Dim f = Open(Of T)()
         ' The year's sales by month.
         Ctl(f, "TxtSaleyear").Text = "2534"
@@ -375,6 +397,7 @@ Partial Public Class RepsalesTests
         CType(Ctl(f, "TabControl"), TabControl).SelectedIndex = 1
         StiReport.LastReport = Nothing
         Ui.Invoke(f, "PrintData", "P")
+        DisposeViewers()
         Dim days = Rows(StiReport.LastReport, "Salehead")
         Assert.Equal({200D, 100D}, days.Select(Function(x) CDec(x("ShowTotalall"))).ToArray())
         Assert.Empty(Ui.Messages)
