@@ -43,6 +43,8 @@ Namespace Infragistics.Win.UltraWinEditors.UltraWinCalc
             Controls.Add(mKeys)
             Controls.Add(mDisplay)
             mDisplay.Text = "0"
+            ' The figure's changes are the calculator's TextChanged (Frm_receivecashmoney follows it).
+            AddHandler mDisplay.TextChanged, Sub(s, e) OnTextChanged(e)
         End Sub
 
         Public Property Appearance As Infragistics.Win.Appearance
