@@ -47,19 +47,51 @@ Public Class PaymentTests
 
     ' Opens the payment dialog with F2 and hands it to pay; the dialog is closed by pay (F12) or,
     ' when pay leaves it open, by its window's close, as the cashier would.
-    Private Sub Pay(pay As Action(Of Form))
+    ' The dialogs it opens in turn are handed to other (by form); the program's messages are kept.
+    Private Function Pay(work As Action(Of Form), Optional other As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Ui.Answer(Function(f)
-                      If f.GetType() IsNot GetType(ObdaBex.Frm_receivecashmoney) Then Return False
+                      If f.GetType() IsNot GetType(ObdaBex.Frm_receivecashmoney) Then
+                          Return other IsNot Nothing AndAlso other(f)
+                      End If
                       Try
-                          pay(f)
+                          work(f)
                       Finally
                           If Not f.IsDisposed AndAlso f.Visible Then f.Close()
                       End Try
                       Return True
                   End Function)
         Press(Keys.F2)
+        Dim said = Ui.Messages.ToList()
         Ui.Answer()
+        Return said
+    End Function
+
+    ' Frm_receivedes: the number, the bank or part and the date of a card, cheque, transfer or
+    ' other line, confirmed with OK.
+    Private Shared Function Details(f As Form, number As String, part As String) As Boolean
+        If f.GetType() IsNot GetType(ObdaBex.Frm_receivedes) Then Return False
+        Ui.Member(f, "TxtAccnumber").Text = number
+        Ui.Member(f, "TxtPart").Text = part
+        CType(Ui.Member(f, "BtnOK"), Button).PerformClick()
+        Return True
+    End Function
+
+    Private Shared Sub Click(f As Form, button As String, amount As String)
+        Ui.Member(f, "Calc").Text = amount
+        CType(Ui.Member(f, button), Button).PerformClick()
     End Sub
+
+    Private Shared Function Rows(sql As String, ParamArray values() As Object) As DataTable
+        Dim t As New DataTable
+        Using conn As New MySql.Data.MySqlClient.MySqlConnection(Db.ConnectionString), cmd As New MySql.Data.MySqlClient.MySqlCommand(sql, conn)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            conn.Open()
+            t.Load(cmd.ExecuteReader())
+        End Using
+        Return t
+    End Function
 
     Private Shared Sub Key(f As Form, key As Keys)
         Ui.Invoke(f, f.GetType().Name & "_KeyDown", f, New KeyEventArgs(key))
@@ -77,11 +109,12 @@ Public Class PaymentTests
         Dim doc = Docno
         Dim total = CDec(Db.Scalar("Select Totalall From Salehead Where Docno=@p0", doc))
         Dim change As String = ""
-        Pay(Sub(f)
+        Dim said = Pay(Sub(f)
                 Cash(f, "100")
                 change = CStr(Ui.Member(f, "TxtChangemoney").Text)
                 Key(f, Keys.F12)
             End Sub)
+        Assert.Empty(said)
         Assert.Equal(Format(100D - total, "##,##0.00"), change)
         Dim taxdoc = CStr(Db.Scalar("Select Taxdoc From Salehead Where Docno=@p0", doc))
         Assert.NotEqual("", taxdoc)
@@ -92,5 +125,37 @@ Public Class PaymentTests
         ' The screen is ready for the next sale.
         Assert.Equal(0, CInt(Ctl("GridView").RowCount))
         Assert.Equal("0.00", CStr(Ctl("LabelTotalall").Text))
+    End Sub
+
+    <Fact>
+    Public Sub Card_cheque_transfer_and_other_lines_pay_the_sale()
+        Scan("A002")
+        Scan("A002")
+        Dim doc = Docno
+        Dim total = CDec(Db.Scalar("Select Totalall From Salehead Where Docno=@p0", doc))
+        Dim said = Pay(Sub(f)
+                           Click(f, "BtnCredit", "1")
+                           Click(f, "BtnCheque", "2")
+                           Click(f, "BtnTrans", "3")
+                           Click(f, "BtnOther", CStr(total - 6D))
+                           Key(f, Keys.F12)
+                       End Sub,
+                       Function(f)
+                           Select Case CStr(Ui.Member(f, "mPaytype"))
+                               Case "2" : Return Details(f, "4111-1111", "Card Bank")
+                               Case "3" : Return Details(f, "CH-0001", "Cheque Bank")
+                               Case "4" : Return Details(f, "123-4-56789-0", "Transfer Bank")
+                               Case Else : Return Details(f, "V-77", "Voucher")
+                           End Select
+                       End Function)
+        Assert.Empty(said)
+        Dim lines = Rows("Select Item, Paytype, Accnumber, Part, Cashmoney From Cashdetail Where Srcdoc='Frm_sale' And Refdoc=@p0 Order By Item", doc)
+        Assert.Equal(4, lines.Rows.Count)
+        Assert.Equal({"2", "3", "4", "5"}, lines.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Paytype"))).ToArray())
+        Assert.Equal({"4111-1111", "CH-0001", "123-4-56789-0", "V-77"}, lines.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Accnumber"))).ToArray())
+        Assert.Equal({"Card Bank", "Cheque Bank", "Transfer Bank", "Voucher"}, lines.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Part"))).ToArray())
+        Assert.Equal({1D, 2D, 3D, total - 6D}, lines.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("Cashmoney"))).ToArray())
+        Assert.Equal(total, CDec(Db.Scalar("Select Totalcashmoney From Cashhead Where Srcdoc='Frm_sale' And Refdoc=@p0", doc)))
+        Assert.Equal(total, CDec(Db.Scalar("Select Recvmoney From Salehead Where Docno=@p0", doc)))
     End Sub
 End Class
