@@ -2182,6 +2182,14 @@ INSERT INTO Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, PriceC
 -- end: obda-start
 
 -- part: payment
+-- A member customer of the till (scanned as AR00001: Docno.Arcoderef is "AR") who keeps points:
+-- one point for every 10.00 of a closed sale (Scorecondition), and points are worth
+-- Pointmoney per Pointchg points when redeemed (Frm_point).
+INSERT INTO Arcode (Arcode, Artitle, Arname, Arpricetype, Armember)
+  SELECT 'AR00001', '', 'Member One', 'A', 'Y' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Arcode WHERE Arcode = 'AR00001');
+INSERT INTO Armember (Arcode, Keepscore, Memberscore, Scorecondition, Memberbeginday, Memberendday)
+  SELECT 'AR00001', 'Y', 100, 10, '2000-01-01', '2099-12-31' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Armember WHERE Arcode = 'AR00001');
+UPDATE Company SET Pointchg = 10, Pointmoney = 1 WHERE Pointchg = 0;
 -- end: payment
 
 -- part: lookups

@@ -158,4 +158,67 @@ Public Class PaymentTests
         Assert.Equal(total, CDec(Db.Scalar("Select Totalcashmoney From Cashhead Where Srcdoc='Frm_sale' And Refdoc=@p0", doc)))
         Assert.Equal(total, CDec(Db.Scalar("Select Recvmoney From Salehead Where Docno=@p0", doc)))
     End Sub
+
+    ' Opens a dialog of the sale screen with its button's handler and hands the dialog to work.
+    Private Function Dialog(button As String, type As Type, work As Action(Of Form), Optional other As Func(Of Form, Boolean) = Nothing) As List(Of String)
+        Ui.Answer(Function(f)
+                      If f.GetType() IsNot type Then Return other IsNot Nothing AndAlso other(f)
+                      Try
+                          work(f)
+                      Finally
+                          If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                      End Try
+                      Return True
+                  End Function)
+        Ui.Invoke(Till, button, Nothing, EventArgs.Empty)
+        Dim said = Ui.Messages.ToList()
+        Ui.Answer()
+        Return said
+    End Function
+
+    Private Function Line(doc As String, stcode As String, column As String) As Decimal
+        Return CDec(Db.Scalar("Select " & column & " From Saledetail Where Docno=@p0 And Stcode=@p1", doc, stcode))
+    End Function
+
+    Private Function Head(doc As String, column As String) As Decimal
+        Return CDec(Db.Scalar("Select " & column & " From Salehead Where Docno=@p0", doc))
+    End Function
+
+    <Fact>
+    Public Sub A_line_is_discounted_in_percent_and_in_money()
+        Scan("A001")
+        Scan("A002")
+        Dim doc = Docno
+        ' The focused line is the last one scanned (A002, 6.00).
+        Dim said = Dialog("BtnReduceitem_Click", GetType(ObdaBex.Frm_calcreduce), Sub(f) Click(f, "BtnReducepercent", "10"))
+        Assert.Empty(said)
+        Assert.Equal(10D, Line(doc, "A002", "Reduceitempercent"))
+        Assert.Equal(0.6D, Line(doc, "A002", "Reduceitemmoney"))
+        Assert.Equal(5.4D, Line(doc, "A002", "Amount"))
+        Ctl("GridView").FocusedRowHandle = 0
+        said = Dialog("BtnReduceitem_Click", GetType(ObdaBex.Frm_calcreduce), Sub(f) Click(f, "BtnReducemoney", "1.5"))
+        Assert.Empty(said)
+        Assert.Equal(0D, Line(doc, "A001", "Reduceitempercent"))
+        Assert.Equal(1.5D, Line(doc, "A001", "Reduceitemmoney"))
+        Assert.Equal(5.5D, Line(doc, "A001", "Amount"))
+        Assert.Equal(10.9D, Head(doc, "Totalamount"))
+    End Sub
+
+    <Fact>
+    Public Sub The_bill_is_discounted_in_percent_and_in_money()
+        Scan("A001")
+        Scan("A002")
+        Dim doc = Docno
+        Dim said = Dialog("BtnReduceall_Click", GetType(ObdaBex.Frm_calcreducetotal), Sub(f) Click(f, "BtnReducepercent", "10"))
+        Assert.Empty(said)
+        Assert.Equal(10D, Head(doc, "Totalreducepercent"))
+        Assert.Equal(1.3D, Head(doc, "Totalreducemoney"))
+        Assert.Equal(11.7D, Head(doc, "Totalall"))
+        said = Dialog("BtnReduceall_Click", GetType(ObdaBex.Frm_calcreducetotal), Sub(f) Click(f, "BtnReducemoney", "2"))
+        Assert.Empty(said)
+        Assert.Equal(0D, Head(doc, "Totalreducepercent"))
+        Assert.Equal(2D, Head(doc, "Totalreducemoney"))
+        Assert.Equal(11D, Head(doc, "Totalall"))
+        Assert.Equal("11.00", CStr(Ctl("LabelTotalall").Text))
+    End Sub
 End Class
