@@ -221,4 +221,62 @@ Public Class PaymentTests
         Assert.Equal(11D, Head(doc, "Totalall"))
         Assert.Equal("11.00", CStr(Ctl("LabelTotalall").Text))
     End Sub
+
+    ' The member customer of the payment seed, with 100 points and one point a 10.00 of sale.
+    Private Function Member() As Decimal
+        Db.Exec("Update Armember Set Memberscore=100 Where Arcode='AR00001'")
+        Scan("AR00001")
+        Assert.Equal("AR00001", CStr(Ctl("LabelArcode").Text))
+        Return 100D
+    End Function
+
+    Private Shared Function Score() As Decimal
+        Return CDec(Db.Scalar("Select Memberscore From Armember Where Arcode='AR00001'"))
+    End Function
+
+    <Fact>
+    Public Sub A_member_earns_points_when_the_sale_is_closed()
+        Dim before = Member()
+        Scan("A001")
+        Scan("A001")
+        Scan("A002")
+        Dim doc = Docno
+        Dim total = Head(doc, "Totalall")
+        Dim said = Pay(Sub(f)
+                           Cash(f, "0")
+                           Key(f, Keys.F12)
+                       End Sub)
+        Assert.Empty(said)
+        Assert.Equal(total, Head(doc, "Recvmoney"))
+        Assert.Equal(before + Math.Floor(total / 10D), Score())
+    End Sub
+
+    <Fact>
+    Public Sub A_member_redeems_points_as_a_bill_discount()
+        Dim before = Member()
+        Scan("A001")
+        Scan("A002")
+        Dim doc = Docno
+        Dim shown As String = ""
+        Dim said = Dialog("BtnReduceall_Click", GetType(ObdaBex.Frm_calcreducetotal),
+                          Sub(f)
+                              shown = CStr(Ui.Member(f, "LbPoint").Text)
+                              CType(Ui.Member(f, "BtnReducepoint"), Button).PerformClick()
+                          End Sub,
+                          Function(f)
+                              If f.GetType() IsNot GetType(ObdaBex.Frm_point) Then Return False
+                              Ui.Member(f, "TxtPoint").Value = 30D
+                              Ui.Invoke(f, "TxtPoint_Leave", Nothing, EventArgs.Empty)
+                              CType(Ui.Member(f, "BtnOK"), Button).PerformClick()
+                              Return True
+                          End Function)
+        Assert.Empty(said)
+        Assert.Equal(before, CDec(shown))
+        ' 30 points at 1.00 a 10 points are 3.00 off the bill.
+        Assert.Equal(before - 30D, Score())
+        Assert.Equal(3D, Head(doc, "Totalreducemoney"))
+        Assert.Equal(10D, Head(doc, "Totalall"))
+        Assert.Equal(30D, CDec(Db.Scalar("Select Reducerate From Salereduce Where Docno=@p0 And Reducetype='3'", doc)))
+        Assert.Equal(3D, CDec(Db.Scalar("Select Reducemoney From Salereduce Where Docno=@p0 And Reducetype='3'", doc)))
+    End Sub
 End Class
