@@ -279,4 +279,86 @@ Public Class PaymentTests
         Assert.Equal(30D, CDec(Db.Scalar("Select Reducerate From Salereduce Where Docno=@p0 And Reducetype='3'", doc)))
         Assert.Equal(3D, CDec(Db.Scalar("Select Reducemoney From Salereduce Where Docno=@p0 And Reducetype='3'", doc)))
     End Sub
+
+    ' Waits for the default printer (the CUPS PDF printer) to put out a page holding all the texts.
+    Private Shared Function Printed(since As DateTime, ParamArray texts() As String) As Boolean
+        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Return Ui.WaitFor(Function()
+                              If Not IO.Directory.Exists(folder) Then Return False
+                              For Each pdf In New IO.DirectoryInfo(folder).GetFiles("*.pdf").Where(Function(x) x.LastWriteTime >= since.AddSeconds(-1))
+                                  Dim text = Squeeze(PdfText(pdf.FullName))
+                                  If texts.All(Function(t) text.Contains(Squeeze(t))) Then Return True
+                              Next
+                              Return False
+                          End Function, 30000)
+    End Function
+
+    ' The PDF's text keeps the words, not the spaces between them.
+    Private Shared Function Squeeze(text As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(text, "\s+", " ")
+    End Function
+
+    Private Shared Function PdfText(file As String) As String
+        Try
+            Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim text = p.StandardOutput.ReadToEnd()
+                p.WaitForExit(10000)
+                Return text
+            End Using
+        Catch
+            Return ""
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub The_tax_receipt_prints_on_the_slip_printer()
+        Assert.StartsWith("1", CStr(Ctl("LabelTaxtype").Text))
+        Scan("A001")
+        Dim doc = Docno
+        Dim since = DateTime.Now
+        Dim taxdoc As String = ""
+        Dim said = Pay(Sub(f)
+                           Cash(f, "10")
+                           taxdoc = CStr(Ui.Member(f, "LabelTaxdoc").Text)
+                           Key(f, Keys.F5)
+                           Key(f, Keys.F12)
+                       End Sub)
+        Assert.Empty(said)
+        Assert.NotEqual("", taxdoc)
+        Assert.True(Printed(since, "Doc No : " & taxdoc, "Ref Doc No : " & doc), "no slip with " & taxdoc & " came out of the printer")
+    End Sub
+
+    <Fact>
+    Public Sub A_bill_without_tax_prints_as_the_plain_bill_report()
+        Dim was = M.myPOSPrintbilltype
+        M.myPOSPrintbilltype = "3"
+        Try
+            ' The tax type turns 1 -> 2 -> 3 (no tax) before the first line.
+            Ui.Invoke(Till, "ToolsBtnTaxtype_Click", Nothing, EventArgs.Empty)
+            Ui.Invoke(Till, "ToolsBtnTaxtype_Click", Nothing, EventArgs.Empty)
+            Assert.StartsWith("3", CStr(Ctl("LabelTaxtype").Text))
+            Scan("A001")
+            Scan("A002")
+            Dim doc = Docno
+            Dim since = DateTime.Now
+            Stimulsoft.Report.StiReport.LastReport = Nothing
+            Dim said = Pay(Sub(f)
+                               Cash(f, "20")
+                               Key(f, Keys.F5)
+                               Key(f, Keys.F12)
+                           End Sub)
+            Assert.Empty(said)
+            Dim report = Stimulsoft.Report.StiReport.LastReport
+            Assert.NotNull(report)
+            Assert.Equal("Print", report.Output)
+            Assert.EndsWith("Rep_saletempbill.mrt", report.ReportFile)
+            Assert.Equal("เงินสด", CStr(report("Payby")))
+            Assert.Equal(2, report.DataSources.Tables("View_sale").Rows.Count)
+            Assert.Equal(doc, CStr(report.DataSources.Tables("View_sale").Rows(0)("Docno")))
+            Assert.Equal(13D, CDec(report.DataSources.Tables("Cashdetail").Rows(0)("Cashmoney")))
+            Assert.True(Printed(since, "Rep_saletempbill.mrt", doc), "no bill of " & doc & " came out of the printer")
+        Finally
+            M.myPOSPrintbilltype = was
+        End Try
+    End Sub
 End Class
