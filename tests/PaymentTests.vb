@@ -361,4 +361,96 @@ Public Class PaymentTests
             M.myPOSPrintbilltype = was
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Closing_the_sale_writes_its_tax_document_and_money_and_a_new_sale_starts()
+        Scan("A001")
+        Dim doc = Docno
+        Dim run = CInt(Db.Scalar("Select Taxslipdocrun From Docno Where BranchNo='00'"))
+        Dim said = Pay(Sub(f)
+                           Cash(f, "5")
+                           Cash(f, "5")
+                           Key(f, Keys.F12)
+                       End Sub)
+        Assert.Empty(said)
+        Dim taxdoc = CStr(Db.Scalar("Select Taxdoc From Salehead Where Docno=@p0", doc))
+        Assert.Equal(CStr(Db.Scalar("Select Taxslipdocref From Docno Where BranchNo='00'")) & M.RunDigit(run + 1), taxdoc)
+        Assert.Equal(run + 1, CInt(Db.Scalar("Select Taxslipdocrun From Docno Where BranchNo='00'")))
+        Assert.Equal(10D, Head(doc, "Recvmoney"))
+        Assert.Equal(3D, Head(doc, "Changemoney"))
+        Assert.Equal("1", CStr(Db.Scalar("Select Cashstatus From Cashhead Where Srcdoc='Frm_sale' And Refdoc=@p0", doc)))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Totalcashmoney From Cashhead Where Srcdoc='Frm_sale' And Refdoc=@p0", doc)))
+        ' The second 5.00 is capped at what was still owed.
+        Assert.Equal({5D, 2D}, Rows("Select Cashmoney From Cashdetail Where Srcdoc='Frm_sale' And Refdoc=@p0 Order By Item", doc).Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
+        Assert.Equal(1L, CLng(Db.Scalar("Select Count(*) From Programlog Where Docno=@p0 And Formname='Frm_sale' And Logtype='A'", doc)))
+        ' The screen is empty and the next scan starts a new sale.
+        Assert.Equal("", CStr(Ctl("LabelDocno").Text))
+        Assert.Equal(0, CInt(Ctl("GridView").RowCount))
+        Scan("A002")
+        Assert.NotEqual(doc, Docno)
+        Assert.Equal("", CStr(Db.Scalar("Select Taxdoc From Salehead Where Docno=@p0", Docno)))
+    End Sub
+
+    <Fact>
+    Public Sub Closing_with_too_little_money_is_refused()
+        Scan("A001")
+        Scan("A002")
+        Dim doc = Docno
+        Dim refusal As String = ""
+        Dim said = Pay(Sub(f)
+                           refusal = CStr(Ui.Member(f, "mMoneyMsg"))
+                           Cash(f, "5")
+                           Key(f, Keys.F12)
+                           Assert.True(f.Visible)
+                       End Sub)
+        Assert.Equal({refusal}, said.ToArray())
+        Assert.Equal(5D, Head(doc, "Recvmoney"))
+        ' The sale stays on the screen, unpaid.
+        Assert.Equal(doc, Docno)
+        Assert.Equal(2, CInt(Ctl("GridView").RowCount))
+    End Sub
+
+    <Fact>
+    Public Sub The_PromptPay_QR_carries_the_transfer_amount()
+        Dim options = IO.Path.Combine(Application.StartupPath, "PromptpayOption.txt")
+        IO.File.WriteAllLines(options, {"Acctype=01", "ID=0812345678", "Name=Sample Shop"})
+        Try
+            Scan("A001")
+            Scan("A002")
+            Dim qr As String = "", shown As String = ""
+            Pay(Sub(f) Click(f, "BtnTrans", "0"),
+                Function(f)
+                    If f.GetType() Is GetType(ObdaBex.Frm_receivedes) Then
+                        CType(Ui.Member(f, "BtnQR"), Button).PerformClick()
+                        CType(Ui.Member(f, "BtnOK"), Button).PerformClick()
+                        Return True
+                    End If
+                    If f.GetType() Is GetType(ObdaBex.Frm_promptpay) Then
+                        qr = System.Text.Encoding.UTF8.GetString(CType(Ui.Member(f, "QRCode").BinaryData, Byte()))
+                        shown = CStr(Ui.Member(f, "LbMoneyShow").Text)
+                        f.Close()
+                        Return True
+                    End If
+                    Return False
+                End Function)
+            ' EMVCo PromptPay: phone 0066812345678, amount 13.00, then the CRC-16/CCITT of all before it.
+            Assert.StartsWith("00020101021129370016A000000677010111011300668123456785802TH540513.00530376463", qr)
+            Assert.Equal(Crc(qr.Substring(0, qr.Length - 4)), qr.Substring(qr.Length - 4))
+            Assert.Contains("13.00", shown)
+        Finally
+            IO.File.Delete(options)
+        End Try
+    End Sub
+
+    ' CRC-16/CCITT-FALSE (poly 0x1021, start 0xFFFF), as the EMVCo QR payload ends with.
+    Private Shared Function Crc(text As String) As String
+        Dim c As Integer = &HFFFF
+        For Each b In System.Text.Encoding.ASCII.GetBytes(text)
+            c = c Xor (CInt(b) << 8)
+            For i = 1 To 8
+                c = If((c And &H8000) <> 0, ((c << 1) Xor &H1021), c << 1) And &HFFFF
+            Next
+        Next
+        Return c.ToString("X4")
+    End Function
 End Class
