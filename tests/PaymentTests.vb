@@ -300,7 +300,7 @@ Public Class PaymentTests
 
     Private Shared Function PdfText(file As String) As String
         Try
-            Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Using p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
                 Dim text = p.StandardOutput.ReadToEnd()
                 p.WaitForExit(10000)
                 Return text
@@ -453,4 +453,28 @@ Public Class PaymentTests
         Next
         Return c.ToString("X4")
     End Function
+
+    <Fact>
+    Public Sub A_credit_sale_is_closed_onto_the_customer_account_through_Frm_receiveother()
+        ' The sale type turns 1 (cash) -> 2 (credit) before the first line.
+        Ui.Invoke(Till, "ToolsBtnSaletype_Click", Nothing, EventArgs.Empty)
+        Assert.StartsWith("2", CStr(Ctl("LabelSaletype").Text))
+        Member()
+        Scan("A001")
+        Dim doc = Docno
+        Dim taxdoc As String = ""
+        Ui.Answer(Function(f)
+                      If f.GetType() IsNot GetType(ObdaBex.Frm_receiveother) Then Return False
+                      taxdoc = CStr(Ui.Member(f, "LabelTaxdoc").Text)
+                      Key(f, Keys.F12)
+                      If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                      Return True
+                  End Function)
+        Press(Keys.F2)
+        Ui.Answer()
+        Assert.NotEqual("", taxdoc)
+        Assert.Equal(taxdoc, CStr(Db.Scalar("Select Taxdoc From Salehead Where Docno=@p0", doc)))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Totalmoney From Arcard Where Arcode='AR00001' And Refdoc=@p0", doc)))
+        Assert.Equal("", CStr(Ctl("LabelDocno").Text))
+    End Sub
 End Class
