@@ -1976,6 +1976,11 @@ SELECT l.Stcode, l.Locationcode, l.Quan, m.Stdes, m.Stgroupcode FROM Stocklocati
 -- end: repsales
 
 -- part: settings
+-- Running numbers that only Frm_docno reads and writes (the other parts add the rest of Docno).
+CREATE TABLE IF NOT EXISTS Docno (BranchNo VARCHAR(50) NOT NULL DEFAULT '');
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Stcoderef VARCHAR(20) NOT NULL DEFAULT 'ST', ADD COLUMN IF NOT EXISTS Stcoderun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Procoderef VARCHAR(20) NOT NULL DEFAULT 'PRO', ADD COLUMN IF NOT EXISTS Procoderun INT NOT NULL DEFAULT 0;
+ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Setdocref VARCHAR(20) NOT NULL DEFAULT 'SET', ADD COLUMN IF NOT EXISTS Setdocrun INT NOT NULL DEFAULT 0;
 -- end: settings
 
 -- part: obda-start
