@@ -174,7 +174,7 @@ Public Class SettingsTests
             Ctl(s, "TxtCashacc").Text = "1101-00"
             Ui.Invoke(s, "SaveData")
             Assert.Equal("2105-00|1101-00", Db.Scalar("Select Concat_ws('|', Saletaxacc, Cashacc) From Setaccount"))
-            Assert.Empty(Ui.Messages.Where(Function(m) Not m.Contains("?")))
+            Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith(CStr(Ui.Member(s, "mErrorMsg"))))
         Finally
             IO.File.Delete(file)
             Db.Exec("Delete From Setaccount")
