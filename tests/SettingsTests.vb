@@ -67,7 +67,7 @@ Public Class SettingsTests
                    Dim owner = FieldOf(w, "owner")
                    If TypeOf owner IsNot FileDialog Then Return False
                    CType(FieldOf(owner, "fileNameComboBox"), Control).Text = path
-                   owner.GetType().GetMethod("OnClickOpenSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(owner, {Nothing, EventArgs.Empty})
+                   CType(FieldOf(owner, "openSaveButton"), Button).PerformClick()
                    Return True
                End Function
     End Function
