@@ -253,4 +253,16 @@ Public Class SettingsTests
         Assert.True(CType(Ctl(c, "Calc"), Control).Visible)
         Assert.Empty(Ui.Messages)
     End Sub
+    ' For MySQL (type 2) the menu entry hands the backup to the outside tool Backup\MySqlBackup.exe,
+    ' which is not shipped: the program reports that it could not start it (Frm_backup serves types
+    ' 0 and 1 only, which this machine cannot have).
+    <Fact>
+    Public Sub Backup_for_MySQL_starts_the_outside_backup_tool()
+        Ui.Answer()
+        Dim f = Main()
+        Ctl(f, "mnuBackupdata").RaiseClick()
+        Application.DoEvents()
+        Assert.Empty(f.MdiChildren)
+        Assert.Contains(Ui.Messages, Function(m) m.StartsWith(CStr(Ctl(f, "mErrorMsg"))))
+    End Sub
 End Class
