@@ -708,9 +708,11 @@ CREATE TABLE IF NOT EXISTS Recvlotno (
   Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
   Lotamountcost DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Expdate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Expdate VARCHAR(50) NOT NULL DEFAULT '',
   KEY ix_Recvlotno (Docno)
 );
+-- The lot windows write the expiry as dd/MM/yyyy text, or '' when the item has none.
+ALTER TABLE Recvlotno MODIFY COLUMN Expdate VARCHAR(50) NOT NULL DEFAULT '';
 CREATE TABLE IF NOT EXISTS RecvSN (
   Docno VARCHAR(50) NOT NULL DEFAULT '',
   Item INT NOT NULL DEFAULT 0,
@@ -767,9 +769,10 @@ CREATE TABLE IF NOT EXISTS Recvotherlotno (
   Lotsumcost DECIMAL(18,4) NOT NULL DEFAULT 0,
   Lotreducemoney DECIMAL(18,4) NOT NULL DEFAULT 0,
   Lotamountcost DECIMAL(18,4) NOT NULL DEFAULT 0,
-  Expdate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  Expdate VARCHAR(50) NOT NULL DEFAULT '',
   KEY ix_Recvotherlotno (Docno)
 );
+ALTER TABLE Recvotherlotno MODIFY COLUMN Expdate VARCHAR(50) NOT NULL DEFAULT '';
 CREATE TABLE IF NOT EXISTS RecvotherSN (
   Docno VARCHAR(50) NOT NULL DEFAULT '',
   Item INT NOT NULL DEFAULT 0,
@@ -991,6 +994,8 @@ CREATE TABLE IF NOT EXISTS Appayhead (
   BranchNo VARCHAR(50) NOT NULL DEFAULT '',
   KEY ix_Appayhead (Docno)
 );
+-- Totalnetpay joined this table after databases were first made from it: setup.sh brings them up.
+ALTER TABLE Appayhead ADD COLUMN IF NOT EXISTS Totalnetpay DECIMAL(18,4) NOT NULL DEFAULT 0 AFTER Totalplusmoney;
 CREATE TABLE IF NOT EXISTS Appaydetail (
   Docno VARCHAR(50) NOT NULL DEFAULT '',
   Item INT NOT NULL DEFAULT 0,
