@@ -251,6 +251,128 @@ Public Class StockTests
         Assert.Equal(New Date(2026, 2, 1), CDate(Db.Scalar("Select Stdayprocess From Company Where BranchNo='00'")))
     End Sub
 
+    ' The item picker a transfer line opens (Frm_seekstcard): the item found by its code, then 2 of
+    ' T-N from T-L1, serials SN1 and SN3, or 2 of LOT1 as the new lot T-LOTB; all go to T-L2.
+    Private Function TransferPicker(w As Form) As Boolean
+        If w.Name <> "Frm_seekstcard" Then Return False
+        Dim code = mPick
+        Ctl(w, "RadioButton2").Checked = True
+        Ctl(w, "TxtSeek").Text = code
+        Ui.Invoke(w, "SeekData")
+        Select Case code
+            Case "T-N"
+                Ctl(w, "TxtQuan").Value = 2D
+            Case "T-S"
+                Dim g = Ctl(w, "GridViewSN")
+                For i = 0 To g.RowCount - 1
+                    If {"SN1", "SN3"}.Contains(CStr(g.GetRowCellValue(i, "Inseries"))) Then g.SetRowCellValue(i, "Chkconf", "Y")
+                Next
+            Case "T-F"
+                Dim g = Ctl(w, "GridViewLot")
+                For i = 0 To g.RowCount - 1
+                    If CStr(g.GetRowCellValue(i, "Inseries")) = "LOT1" Then g.FocusedRowHandle = i
+                Next
+                Ctl(w, "TxtBarcode").Text = "T-LOTB"
+                Ctl(w, "TxtQuan").Value = 2D
+        End Select
+        Dim combo = CType(Ctl(w, "ComboLocationmain"), ComboBox)
+        combo.SelectedIndex = combo.Items.IndexOf("T-L2 = Second store")
+        Ui.Invoke(w, "SaveData", code)
+        Return True
+    End Function
+    Private mPick As String
+
+    ' A transfer T-TR1 from T-L1 to T-L2 with a plain line, two serials and a lot, saved through the form.
+    Private Function NewTransfer() As SolveBex.Frm_transfer
+        Ui.Answer(AddressOf TransferPicker)
+        Dim f = Open(Of SolveBex.Frm_transfer)()
+        Ctl(f, "TxtDocno").Text = "T-TR1"
+        Ctl(f, "TxtComments").Text = "to the second store"
+        For Each it In {"T-N", "T-S", "T-F"}
+            mPick = it
+            Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Next
+        Ui.Invoke(f, "SaveData")
+        Return f
+    End Function
+
+    Private Shared Function Stock(stcode As String, location As String) As Decimal
+        Return CDec(Db.Scalar("Select Coalesce(Sum(Instock-Outstock),0) From Stcard Where Stcode=@p0 And Locationcode=@p1", stcode, location))
+    End Function
+
+    <Fact>
+    Public Sub Transfer_between_two_locations_with_lots_and_serials_moves_stock()
+        Dim f = NewTransfer()
+        Assert.Equal({CStr(Ui.Member(f, "mAddMsg"))}, Ui.Messages.ToArray())
+        Assert.Equal(1L, Db.Scalar("Select Count(*) From Transferhead Where Docno='T-TR1'"))
+        Assert.Equal(4L, Db.Scalar("Select Count(*) From Transferdetail Where Docno='T-TR1'"))
+        ' Out of T-L1, into T-L2.
+        Assert.Equal(8D, Stock("T-N", "T-L1"))
+        Assert.Equal(2D, Stock("T-N", "T-L2"))
+        Assert.Equal(1D, Stock("T-S", "T-L1"))
+        Assert.Equal(2D, Stock("T-S", "T-L2"))
+        Assert.Equal(8D, Stock("T-F", "T-L1"))
+        Assert.Equal(2D, Stock("T-F", "T-L2"))
+        ' The serials are in stock at T-L2 only; the lot keeps 4 at T-L1 and T-LOTB holds 2 at T-L2.
+        Assert.Equal("SN1,SN3", CStr(Db.Scalar("Select Group_concat(Inseries Order By Inseries) From Stcard Where Stcode='T-S' And SNstatus='Y' And Locationcode='T-L2'")))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Stcode='T-S' And SNstatus='Y' And Locationcode='T-L1' And Inseries In ('SN1','SN3')"))
+        Assert.Equal(4D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='LOT1' And Instock>0")))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='T-LOTB' And Locationcode='T-L2'")))
+    End Sub
+
+    <Fact>
+    Public Sub Transfer_is_found_edited_printed_and_cancelled()
+        NewTransfer().Close()
+        ' Found through Frm_seektransfer by its number.
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seektransfer" Then Return False
+                      Ctl(w, "RadioButton4").Checked = True
+                      Ctl(w, "TxtSeek").Text = "T-TR1"
+                      Ui.Invoke(w, "SeekData")
+                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_transfer)()
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("T-TR1", Ctl(f, "TxtDocno").Text)
+        Assert.Equal("to the second store", Ctl(f, "TxtComments").Text)
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal(4, CInt(g.RowCount))
+        ' Edited: 3 of T-N instead of 2.
+        Ctl(f, "TxtComments").Text = "edited"
+        For i = 0 To g.RowCount - 1
+            If CStr(g.GetRowCellValue(i, "Stcode")) = "T-N" Then
+                g.FocusedRowHandle = i
+                g.SetFocusedRowCellValue("Quan", 3D)
+            End If
+        Next
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("edited", Db.Scalar("Select Comments From Transferhead Where Docno='T-TR1'"))
+        Assert.Equal(3D, CDec(Db.Scalar("Select Quan From Transferdetail Where Docno='T-TR1' And Stcode='T-N'")))
+        Assert.Equal(7D, Stock("T-N", "T-L1"))
+        Assert.Equal(3D, Stock("T-N", "T-L2"))
+        Assert.Equal(2D, Stock("T-S", "T-L2"))
+        Assert.Equal(2D, Stock("T-F", "T-L2"))
+        ' Printed: the transfer's lines go to its report.
+        Ui.Answer()
+        Ui.Invoke(f, "ShowTransfer", "T-TR1")
+        Ui.Invoke(f, "PrintData", "P")
+        Application.DoEvents()
+        Assert.Empty(Ui.Messages)
+        Dim report = Stimulsoft.Report.StiReport.LastReport
+        Assert.Contains("Rep_transfer", report.ReportFile)
+        Assert.Equal(4, report.DataSources.Tables("View_transfer").Rows.Count)
+        ' Cancelled: the document and its stock moves are gone, the stock is back in T-L1.
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Transferhead Where Docno='T-TR1'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Transferdetail Where Docno='T-TR1'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc='T-TR1'"))
+        Assert.Equal(10D, Stock("T-N", "T-L1"))
+        Assert.Equal(3D, Stock("T-S", "T-L1"))
+        Assert.Equal(6D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='LOT1' And Instock>0")))
+        Assert.Equal(3L, Db.Scalar("Select Count(*) From Stcard Where Stcode='T-S' And SNstatus='Y' And Locationcode='T-L1'"))
+    End Sub
+
     ' All the text a window shows (its controls and the cells of its grids).
     Private Shared Function Texts(w As Control) As String
         Dim s = w.Text & vbLf
