@@ -37,6 +37,8 @@ Public Class SalesTests
             Db.Exec("Delete From " & t & " Where Stcode Like 'T-%'")
         Next
         Db.Exec("Delete From Arcode Where Arcode Like 'T-%'")
+        Db.Exec("Delete From Promotionhead Where Promotioncode Like 'T-%'")
+        Db.Exec("Delete From Proreduce Where Promotioncode Like 'T-%'")
         Db.Exec("Insert Into Arcode (Arcode, Artitle, Arname, Araddr1, Araddr2, Artaxid, Arbranchcode, Arcreditmoney, Arcreditday) Values ('T-AR1', 'Co.', 'Customer One', 'Road 1', 'City', '1234567890123', '00000', 100000, 30)")
         For Each s In {"T-ST1", "T-ST2"}
             Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values (@p0, @p1, '', 'Y', '1', 10, 'pc', 'T-L1', 'N', 'Y', 'Y')", s, "Item " & s)
@@ -46,6 +48,8 @@ Public Class SalesTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ui.CloseForms()
+        ' A running promotion left behind would be taken by every later sale screen (its SetPromotion).
+        Db.Exec("Delete From Promotionhead Where Promotioncode Like 'T-%'")
     End Sub
 
     Private Function Open(Of T As {Form, New})() As T
@@ -499,5 +503,72 @@ Public Class SalesTests
         Assert.Equal(7D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-LOT' And Inseries='LOT-1'")))
         Assert.Equal("N", Db.Scalar("Select SNstatus From Stcard Where Stcode='T-SN' And Inseries='SN-1'"))
         Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV19'")), CDec(Db.Scalar("Select Totalcredit From Arcard Where Refdoc='T-IV19'")))
+    End Sub
+
+    <Fact>
+    Public Sub Sale_gets_the_discount_promotion_picked_for_it()
+        ' A running promotion on two items: 5 off for each 2 of T-ST1, 10 percent off T-ST2 from 50 worth.
+        Db.Exec("Insert Into Promotionhead (Promotioncode, Promotiondes, Promotionexp, Proformember, Probeginday, Proendday, Protype) Values ('T-PR1', 'Item promotion', 'Y', 'N', @p0, @p0, 'R3')", Date.Today)
+        Db.Exec("Insert Into Proreduce (Promotioncode, Procode, Prodes, Procalc, Provalue, Proreduceby, Proreduce) Values ('T-PR1', 'T-ST1', 'Item T-ST1', '2', 2, '2', 5)")
+        Db.Exec("Insert Into Proreduce (Promotioncode, Procode, Prodes, Procalc, Provalue, Proreduceby, Proreduce) Values ('T-PR1', 'T-ST2', 'Item T-ST2', '1', 50, '1', 10)")
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekpromotionreduce" Then Return False
+                      Ctl(w, "TxtSeek").Text = "T-PR1"
+                      Ui.Invoke(w, "SeekData")
+                      Ui.Invoke(w, "BtnOK_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = "T-IV20"
+        Ctl(f, "TxtTaxdoc").Text = "T-IV20"
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "ComboSaletype").SelectedIndex = 1
+        Ui.Invoke(f, "BtnPromotioncode_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("T-PR1", Ctl(f, "TxtPromotioncode").Text)
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 4, 20)
+        AddLine(f, "BtnAddItem_Click", "T-ST2", 3, 30)
+        Assert.Equal(19D, CDec(Ctl(f, "TxtTotalpromotion").Value))
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("T-PR1", Db.Scalar("Select Promotioncode From Salehead Where Docno='T-IV20'"))
+        Assert.Equal(19D, CDec(Db.Scalar("Select Totalpromotion From Salehead Where Docno='T-IV20'")))
+        Assert.Equal(151D, CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV20'")))
+        Assert.Equal(151D, CDec(Db.Scalar("Select Totalcredit From Arcard Where Refdoc='T-IV20'")))
+    End Sub
+
+    <Fact>
+    Public Sub Invoices_are_worked_out_for_the_sales_due_in_a_date_range()
+        Ui.Answer()
+        MakeSale("T-IV21", 1).Close()
+        MakeSale("T-IV22", 1).Close()
+        Dim run = CLng(Db.Scalar("Select Arinvoicedocrun From Docno"))
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekcalcarcard" Then Return False
+                      Ctl(w, "ComboShow").SelectedIndex = 1
+                      Ctl(w, "TxtBeginday").DateTime = Date.Today
+                      Ctl(w, "TxtEndday").DateTime = Date.Today.AddDays(60)
+                      Ui.Invoke(w, "ToolStripSave_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_calcinvoice)()
+        Ui.Invoke(f, "BtnAddcard_Click", Nothing, EventArgs.Empty)
+        ' Other parts' customers with open credit are taken off the list through the form's remove button.
+        Dim g = Ctl(f, "GridView")
+        For i = g.RowCount - 1 To 0 Step -1
+            If CStr(g.GetRowCellValue(i, "Arcode")) <> "T-AR1" Then
+                g.FocusedRowHandle = i
+                Ui.Invoke(f, "BtnRemoveItem_Click", Nothing, EventArgs.Empty)
+            End If
+        Next
+        Assert.Equal(1, g.RowCount)
+        Dim total = CDec(Db.Scalar("Select Sum(Totalcredit) From Arcard Where Refdoc In ('T-IV21','T-IV22')"))
+        Assert.Equal(total, CDec(g.GetRowCellValue(0, "Totalall")))
+        Ui.Invoke(f, "SaveData")
+        Dim docno = CStr(Db.Scalar("Select Docno From Arinvoicehead Where Arcode='T-AR1'"))
+        Assert.Equal("BL", Left(docno, 2))
+        Assert.Equal(run + 1, CLng(Db.Scalar("Select Arinvoicedocrun From Docno")))
+        Assert.Equal(total, CDec(Db.Scalar("Select Totalall From Arinvoicehead Where Docno=@p0", docno)))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Arinvoicedetail Where Docno=@p0", docno))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Arcard Where Refarinvoice=@p0", docno))
     End Sub
 End Class
