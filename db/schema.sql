@@ -2324,4 +2324,23 @@ INSERT INTO Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, PriceC
 -- end: payment
 
 -- part: lookups
+-- Seed for the till's lookups: a customer (price level B) and a salesperson to find through
+-- Frm_seekdata, an item sold by serial number (SNtype Y) with two serials in stock and an item
+-- sold by lot (SNtype F) with two lots (Stcard lines with Lotremain).
+INSERT INTO Arcode (Arcode, Artitle, Arname, Arpricetype) SELECT 'AR-L01', 'Khun', 'Lookup Customer', 'B' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Arcode WHERE Arcode = 'AR-L01');
+INSERT INTO Personcode (Personcode, Personname) SELECT 'P-L01', 'Lookup Seller' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Personcode WHERE Personcode = 'P-L01');
+INSERT INTO Stcodemain (Stcode, Stbarcode, Stdes, Stgroupcode, Locationmain, Cuttype, Costtype, SNtype, Stminus, Vatcalc, Stdcost)
+  SELECT * FROM (SELECT 'S001' a, '8850001000062' b, 'Phone (serial)' c, '02' d, '01' e, 'Y' f, '1' g, 'Y' h, 'Y' i, 'Y' j, 900 k UNION ALL
+                 SELECT 'L001', '8850001000079', 'Milk powder (lot)', '01', '01', 'Y', '1', 'F', 'Y', 'Y', 40) s
+  WHERE NOT EXISTS (SELECT 1 FROM Stcodemain WHERE Stcode = s.a);
+INSERT INTO Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, PriceC, PriceD, PriceE, Barcodeitem)
+  SELECT * FROM (SELECT 'S001' a, 1 b, 'Set' c, 1 d, 1200 e, 1150 f, 1100 g, 1100 h, 1000 i, '8850001000062' j UNION ALL
+                 SELECT 'L001', 1, 'Can', 1, 50, 48, 46, 45, 44, '8850001000079') s
+  WHERE NOT EXISTS (SELECT 1 FROM Stcodecount WHERE Stcode = s.a AND Stitem = s.b);
+INSERT INTO Stcard (Stcarditem, Stcode, Locationcode, Days, Times, Srcdoc, Refdoc, Inseries, SNstatus, Instock, Incost, Insumcost, Lotremain)
+  SELECT * FROM (SELECT 90001 a, 'S001' b, '01' c, CURDATE() d, '08:00:00' e, 'Seed' f, 'SEED-L' g, 'SN-0001' h, 'Y' i, 1 j, 900 k, 900 l, 0 m UNION ALL
+                 SELECT 90002, 'S001', '01', CURDATE(), '08:00:01', 'Seed', 'SEED-L', 'SN-0002', 'Y', 1, 900, 900, 0 UNION ALL
+                 SELECT 90003, 'L001', '01', CURDATE(), '08:00:02', 'Seed', 'SEED-L', 'LOT-A', 'Y', 5, 40, 200, 5 UNION ALL
+                 SELECT 90004, 'L001', '01', CURDATE(), '08:00:03', 'Seed', 'SEED-L', 'LOT-B', 'Y', 3, 42, 126, 3) s
+  WHERE NOT EXISTS (SELECT 1 FROM Stcard WHERE Stcarditem = s.a);
 -- end: lookups
