@@ -79,9 +79,12 @@ Public Class LookupsTests
 
     <Fact>
     Public Sub An_unknown_code_in_the_lookup_puts_nothing_on_the_sale()
+        ' The till has no not-found message of its own here: an unknown code finds no row, OK
+        ' takes none, and the sale stays empty without a word.
         SeekWith("RadioButton1", "NO-SUCH-ITEM")
         Assert.Equal(0, CInt(Ctl("GridView").RowCount))
         Assert.Equal("", Docno)
+        Assert.Empty(Ui.Messages)
     End Sub
 
     <Fact>
