@@ -1978,6 +1978,14 @@ SELECT l.Stcode, l.Locationcode, l.Quan, m.Stdes, m.Stgroupcode FROM Stocklocati
 -- end: repstock
 
 -- part: repsales
+-- The lines of a sale, a debit note and a credit note with their serial numbers, which the detail
+-- reports by serial number read (Frm_repsaledetail, Frm_reparadd, Frm_reparreduce).
+CREATE OR REPLACE VIEW View_saledetailSN AS
+SELECT v.*, s.SN, s.SNLocation, s.Stcarditem FROM View_sale v JOIN SaleSN s ON s.Docno = v.Docno AND s.Item = v.Item;
+CREATE OR REPLACE VIEW View_aradddetailSN AS
+SELECT v.*, s.SN, s.SNLocation, s.Stcarditem FROM View_aradd v JOIN AraddSN s ON s.Docno = v.Docno AND s.Item = v.Item;
+CREATE OR REPLACE VIEW View_arreducedetailSN AS
+SELECT v.*, s.SN, s.SNLocation, s.Stcarditem FROM View_arreduce v JOIN ArreduceSN s ON s.Docno = v.Docno AND s.Item = v.Item;
 -- end: repsales
 
 -- part: settings
@@ -2326,6 +2334,14 @@ INSERT INTO Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, PriceC
 -- end: obda-start
 
 -- part: payment
+-- A member customer of the till (scanned as AR00001: Docno.Arcoderef is "AR") who keeps points:
+-- one point for every 10.00 of a closed sale (Scorecondition), and points are worth
+-- Pointmoney per Pointchg points when redeemed (Frm_point).
+INSERT INTO Arcode (Arcode, Artitle, Arname, Arpricetype, Armember)
+  SELECT 'AR00001', '', 'Member One', 'A', 'Y' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Arcode WHERE Arcode = 'AR00001');
+INSERT INTO Armember (Arcode, Keepscore, Memberscore, Scorecondition, Memberbeginday, Memberendday)
+  SELECT 'AR00001', 'Y', 100, 10, '2000-01-01', '2099-12-31' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Armember WHERE Arcode = 'AR00001');
+UPDATE Company SET Pointchg = 10, Pointmoney = 1 WHERE Pointchg = 0;
 -- end: payment
 
 -- part: lookups
