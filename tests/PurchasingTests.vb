@@ -494,4 +494,117 @@ Public Class PurchasingTests
         Assert.Equal(2D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-RR20' And Stcode='T-SN1'")))
         Assert.Equal(3D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-RR20' And Stcode='T-LT1'")))
     End Sub
+
+    ' Answers the serial windows (adds serials prefix1..2), the new-lot windows (one lot of 3 at 10)
+    ' and the note lot windows (first lot of the receipt: 1 at 10), then OK; the credit note's
+    ' serial window (all the receipt's serials ticked) keeps the first and unticks the second.
+    Private Shared Function LotOrSerial(prefix As String, lotno As String) As Func(Of Form, Boolean)
+        Return Function(w)
+                   Select Case w.Name
+                       Case "Frm_sntemprecv", "Frm_sntemprecvother", "Frm_sntempapadd"
+                           Ctl(w, "TxtSeries").Text = prefix
+                           Ctl(w, "TxtNumbegin").Value = 1D
+                           Ctl(w, "TxtNumend").Value = 2D
+                           Ui.Invoke(w, "BtnAddSN_Click", Nothing, EventArgs.Empty)
+                       Case "Frm_recvlotnumber", "Frm_recvotherlotnumber"
+                           Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+                           Dim lg = Ctl(w, "GridView")
+                           lg.SetFocusedRowCellValue(lg.Columns("Lotno"), lotno)
+                           lg.SetFocusedRowCellValue(lg.Columns("Lotquan"), 3D)
+                           lg.SetFocusedRowCellValue(lg.Columns("Lotcost"), 10D)
+                       Case "Frm_apaddlotnumber", "Frm_apreducelotnumber"
+                           Dim lg = Ctl(w, "GridView")
+                           lg.FocusedRowHandle = 0
+                           lg.SetFocusedRowCellValue(lg.Columns("Lotquan"), 1D)
+                           lg.SetFocusedRowCellValue(lg.Columns("Lotcost"), 10D)
+                       Case "Frm_sntempapreduce"
+                           Dim sg = Ctl(w, "GridView")
+                           sg.FocusedRowHandle = 1
+                           sg.SetFocusedRowCellValue(sg.Columns("Chktype"), "N")
+                       Case Else
+                           Return False
+                   End Select
+                   Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                   If w.Visible Then w.Close() ' refused: the asserts tell
+                   Return True
+               End Function
+    End Function
+
+    ' Adds a line of a serial item and one of a lot item to a receipt form; their windows answer.
+    Private Shared Sub AddSerialAndLotLines(f As Form)
+        Dim g = Ctl(f, "GridView")
+        For Each stcode In {"T-SN1", "T-LT1"}
+            Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+            g.FocusedRowHandle = g.RowCount - 1
+            g.SetFocusedRowCellValue(g.Columns("Stcode"), stcode)
+            g.SetFocusedRowCellValue(g.Columns("Cost"), 10D)
+        Next
+    End Sub
+
+    ' Opens the serial or lot window of each line of a note (the button in the line's SN cell).
+    Private Shared Sub NoteSerialsAndLots(f As Form)
+        Dim g = Ctl(f, "GridView")
+        For i = 0 To g.RowCount - 1
+            g.FocusedRowHandle = i
+            Ui.Invoke(f, "RpSN_ButtonClick", Nothing, Nothing)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Lots_and_serials_of_other_receipt_debit_note_and_credit_note()
+        ' Other receipt: serials T-SO-1..2 and lot T-LOT30 of 3.
+        Ui.Answer(LotOrSerial("T-SO-", "T-LOT30"))
+        Dim f As Form = Open(Of SolveBex.Frm_recvother)()
+        Ctl(f, "TxtDocno").Text = "T-RO30"
+        AddSerialAndLotLines(f)
+        Ui.Invoke(f, "SaveData")
+        f.Close()
+        Assert.True(Ui.Messages.Count = 1, String.Join(" | ", Ui.Messages)) ' the question whether to save
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From RecvotherSN Where Docno='T-RO30'"))
+        Assert.Equal(3D, CDec(Db.Scalar("Select Lotquan From Recvotherlotno Where Docno='T-RO30' And Lotno='T-LOT30'")))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-RO30' And Stcode='T-SN1'")))
+        Assert.Equal(3D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-RO30' And Stcode='T-LT1'")))
+
+        ' A receipt on credit with serials T-SR-1..2 and lot T-LOT31, the notes' source.
+        Ui.Answer(LotOrSerial("T-SR-", "T-LOT31"))
+        f = Open(Of SolveBex.Frm_recv)()
+        Ctl(f, "TxtDocno").Text = "T-RR31"
+        Ctl(f, "TxtApcode").Text = "T-AP1"
+        Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "ComboBuytype").SelectedIndex = 1
+        AddSerialAndLotLines(f)
+        Ui.Invoke(f, "SaveData")
+        f.Close()
+
+        ' Debit note: two more serials T-SD-1..2 and 1 more of lot T-LOT31.
+        Ui.Answer(LotOrSerial("T-SD-", ""))
+        f = Open(Of SolveBex.Frm_apadd)()
+        Ctl(f, "TxtDocno").Text = "T-DN31"
+        Ctl(f, "TxtRecvdoc").Text = "T-RR31"
+        Ui.Invoke(f, "TxtRecvcode_Leave", Nothing, EventArgs.Empty)
+        NoteSerialsAndLots(f)
+        Ui.Invoke(f, "SaveData")
+        f.Close()
+        Assert.True(Ui.Messages.Count = 1, String.Join(" | ", Ui.Messages))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From ApaddSN Where Docno='T-DN31'"))
+        Assert.Equal(1D, CDec(Db.Scalar("Select Lotquan From Apaddlotno Where Docno='T-DN31' And Lotno='T-LOT31'")))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-DN31' And Stcode='T-SN1'")))
+        Assert.Equal(4D, CDec(Db.Scalar("Select Lotremain From Stcard Where Refdoc='T-RR31' And Inseries='T-LOT31'")))
+
+        ' Credit note: serial T-SR-1 and 1 of lot T-LOT31 go back.
+        Ui.Answer(LotOrSerial("", ""))
+        f = Open(Of SolveBex.Frm_apreduce)()
+        Ctl(f, "TxtDocno").Text = "T-CN31"
+        Ctl(f, "TxtRecvdoc").Text = "T-RR31"
+        Ui.Invoke(f, "TxtRecvcode_Leave", Nothing, EventArgs.Empty)
+        NoteSerialsAndLots(f)
+        Ui.Invoke(f, "SaveData")
+        f.Close()
+        Assert.True(Ui.Messages.Count = 1, String.Join(" | ", Ui.Messages))
+        Assert.Equal("T-SR-1", Db.Scalar("Select Group_Concat(SN) From ApreduceSN Where Docno='T-CN31'"))
+        Assert.Equal(1D, CDec(Db.Scalar("Select Lotquan From Apreducelotno Where Docno='T-CN31' And Lotno='T-LOT31'")))
+        Assert.Equal("T-SR-1", Db.Scalar("Select Group_Concat(Outseries) From Stcard Where Refdoc='T-CN31' And Stcode='T-SN1'"))
+        Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Outstock) From Stcard Where Refdoc='T-CN31' And Stcode='T-LT1'")))
+        Assert.Equal(3D, CDec(Db.Scalar("Select Lotremain From Stcard Where Refdoc='T-RR31' And Inseries='T-LOT31'")))
+    End Sub
 End Class
