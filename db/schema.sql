@@ -1158,6 +1158,7 @@ ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Apemail VARCHAR(255) NOT NULL DEFAUL
 ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Aptaxid VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Apbranchcode VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Acccode VARCHAR(50) NOT NULL DEFAULT '';
+ALTER TABLE Apcode ADD COLUMN IF NOT EXISTS Apcreditmoney DECIMAL(18,4) NOT NULL DEFAULT 0;
 CREATE OR REPLACE VIEW View_po AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.Quan, d.Stquan, d.Cost, d.Sumcost, d.Reduceitempercent, d.Reduceitemmoney, d.Amount, d.Buyacc, d.Vatcalc FROM Pohead h JOIN Podetail d ON h.Docno=d.Docno;
 CREATE OR REPLACE VIEW View_recv AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Quan, d.Stquan, d.Cost, d.Sumcost, d.Reduceitempercent, d.Reduceitemmoney, d.Amount, d.Buyacc, d.Vatcalc FROM Recvhead h JOIN Recvdetail d ON h.Docno=d.Docno;
 CREATE OR REPLACE VIEW View_recvother AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Locationcode, d.Cuttype, d.Costtype, d.Stminus, d.SNtype, d.SNshow, d.Quan, d.Stquan, d.Cost, d.Sumcost, d.Amount FROM Recvotherhead h JOIN Recvotherdetail d ON h.Docno=d.Docno;
@@ -1166,7 +1167,7 @@ CREATE OR REPLACE VIEW View_apreduce AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d
 CREATE OR REPLACE VIEW View_appay AS SELECT h.*, d.Item, d.Refdoc, d.Podoc, d.Dateline, d.Totalmoney, d.Totalpayment, d.Totalcredit, d.Paymoney, d.Reduceitempercent, d.Reduceitemmoney, d.Taxcostpercent, d.Taxcostmoney, d.Plusmoney, d.Netpay, d.Remainmoney FROM Appayhead h JOIN Appaydetail d ON h.Docno=d.Docno;
 CREATE OR REPLACE VIEW View_cash AS SELECT h.*, d.Item, d.Paytype, d.Part, d.Accnumber, d.Accdays, d.Cashmoney, d.Acccode FROM Cashhead h JOIN Cashdetail d ON h.Srcdoc=d.Srcdoc AND h.Refdoc=d.Refdoc;
 CREATE OR REPLACE VIEW View_apreduceSN AS SELECT s.Docno, s.Item, s.SN, s.SNLocation, s.Stcarditem, d.Stcode, d.Stdes, d.SNtype, d.Locationcode FROM ApreduceSN s JOIN Apreducedetail d ON s.Docno=d.Docno AND s.Item=d.Item;
-CREATE OR REPLACE VIEW View_apcard AS SELECT a.*, c.Aptitle, c.Apname, c.Apaddr1, c.Apaddr2, c.Apemail, c.Aptaxid, c.Apbranchcode, c.Acccode FROM Apcard a LEFT JOIN Apcode c ON a.Apcode=c.Apcode;
+CREATE OR REPLACE VIEW View_apcard AS SELECT a.*, c.Aptitle, c.Apname, c.Apaddr1, c.Apaddr2, c.Apemail, c.Aptaxid, c.Apbranchcode, c.Acccode, c.Apcreditmoney FROM Apcard a LEFT JOIN Apcode c ON a.Apcode=c.Apcode;
 -- Frm_holdtax spells the table HoldTax, Frm_seekholdtax Holdtax: with case-sensitive table names
 -- this view lets both reach the one table (with lower_case_table_names=1 it is only a note).
 CREATE VIEW IF NOT EXISTS HoldTax AS SELECT * FROM Holdtax;

@@ -607,4 +607,38 @@ Public Class PurchasingTests
         Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Outstock) From Stcard Where Refdoc='T-CN31' And Stcode='T-LT1'")))
         Assert.Equal(3D, CDec(Db.Scalar("Select Lotremain From Stcard Where Refdoc='T-RR31' And Inseries='T-LOT31'")))
     End Sub
+
+    <Fact>
+    Public Sub Supplier_card_is_found_and_printed()
+        Ui.Answer()
+        MakeReceipt("40")
+        Dim found = -1
+        ' The seek form looks the supplier up by code (open items only), and the user double-clicks it.
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_seekapcard" Then Return False
+                      Ctl(w, "RadioButton2").Checked = True
+                      Ctl(w, "ComboShow").SelectedIndex = 1
+                      Ctl(w, "TxtSeek").Text = "T-AP1"
+                      Ui.Invoke(w, "BtnSeek_Click", Nothing, EventArgs.Empty)
+                      Dim sg = Ctl(w, "GridView")
+                      found = sg.RowCount
+                      sg.FocusedRowHandle = 0
+                      Ui.Invoke(w, "GridView_DoubleClick", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_apcard)()
+        Ui.Invoke(f, "BtnSeekApcode_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(1, found)
+        Assert.Equal("Supplier One", Ctl(f, "TxtApname").Text)
+        Assert.Equal(1, Ctl(f, "ComboShow").SelectedIndex)
+        Dim g = Ctl(f, "GridView")
+        Assert.Contains("T-RR40", Enumerable.Range(0, g.RowCount).Select(Function(i) CStr(g.GetRowCellValue(i, "Refdoc"))))
+        Stimulsoft.Report.StiReport.LastReport = Nothing
+        Ui.Invoke(f, "ToolStripPrint_Click", Nothing, EventArgs.Empty)
+        Dim report = Stimulsoft.Report.StiReport.LastReport
+        Assert.True(report IsNot Nothing, "no report; messages: " & String.Join(" | ", Ui.Messages))
+        Assert.EndsWith("Rep_apcard.mrt", report.ReportFile)
+        Assert.Contains("T-RR40", report.Listing())
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+    End Sub
 End Class
