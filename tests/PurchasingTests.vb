@@ -238,10 +238,12 @@ Public Class PurchasingTests
     Public Sub Supplier_card_shows_the_open_receipts()
         Ui.Answer()
         MakeReceipt("7")
+        Ui.Messages.Clear()
         Dim f = Open(Of SolveBex.Frm_apcard)()
         Ctl(f, "TxtApcode").Text = "T-AP1"
         Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
         Assert.True(Ctl(f, "GridView").RowCount >= 1)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
     End Sub
 
     Private Sub MakeHoldtax(docno As String, n As String)
