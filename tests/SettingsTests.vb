@@ -253,16 +253,20 @@ Public Class SettingsTests
         Assert.True(CType(Ctl(c, "Calc"), Control).Visible)
         Assert.Empty(Ui.Messages)
     End Sub
-    ' For MySQL (type 2) the menu entry hands the backup to the outside tool Backup\MySqlBackup.exe,
-    ' which is not shipped: the program reports that it could not start it (Frm_backup serves types
-    ' 0 and 1 only, which this machine cannot have).
+    ' For MySQL (type 2) the menu entry hands the backup to the outside tool Backup\MySqlBackup.exe
+    ' (its stand-in dumps the database into that folder; Frm_backup serves types 0 and 1 only, which
+    ' this machine cannot have).
     <Fact>
     Public Sub Backup_for_MySQL_starts_the_outside_backup_tool()
         Ui.Answer()
+        Dim folder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Backup")
+        For Each old In IO.Directory.GetFiles(folder, "*.sql")
+            IO.File.Delete(old)
+        Next
         Dim f = Main()
         Ctl(f, "mnuBackupdata").RaiseClick()
-        Application.DoEvents()
+        Assert.True(Ui.WaitFor(Function() IO.Directory.GetFiles(folder, Db.Name & "-*.sql").Any(Function(x) IO.File.ReadAllText(x).Contains("CREATE TABLE `Company`")), 60000))
         Assert.Empty(f.MdiChildren)
-        Assert.Contains(Ui.Messages, Function(m) m.StartsWith(CStr(Ctl(f, "mErrorMsg"))))
+        Assert.Empty(Ui.Messages)
     End Sub
 End Class

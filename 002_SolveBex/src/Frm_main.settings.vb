@@ -134,10 +134,9 @@ Partial Public Class Frm_main
                     ' A missing or unstartable executable raises an exception here, which is
                     ' caught and reported instead of ending the program.
                     Try
-                        ' StartupPath has no trailing backslash, so the literal starts with one.
                         ' The tool is looked up under the program's own folder, not the current
                         ' directory.
-                        Dim MyAppPath As String = Application.StartupPath + "\Backup\MySqlBackup.exe"
+                        Dim MyAppPath As String = IO.Path.Combine(Application.StartupPath, "Backup", "MySqlBackup.exe")
 
                         ' Process.Start returns as soon as the tool is launched; this handler does
                         ' not wait for the backup to finish or look at its result.
