@@ -2,7 +2,8 @@
 -- Each part keeps its tables in its own section below.
 
 -- part: start
--- Tables the start reads and writes: the users and their rights, the rounds, the company
+-- Tables the start reads and writes: the users (columns in the order of Frm_branchcode's
+-- INSERT INTO Usercode VALUES) and their rights, the rounds, the company
 -- settings, the accounting codes and the program log. Passwords are stored as ShowEncode
 -- (myModule) gives them.
 CREATE TABLE IF NOT EXISTS Usercode (
@@ -18,10 +19,10 @@ CREATE TABLE IF NOT EXISTS Usercode (
   Userfax VARCHAR(50) NOT NULL DEFAULT '',
   Usermail VARCHAR(100) NOT NULL DEFAULT '',
   Userwebsite VARCHAR(100) NOT NULL DEFAULT '',
+  Userpicture LONGBLOB NULL,
   Prguser CHAR(1) NOT NULL DEFAULT 'Y',
   Passwords VARCHAR(255) NOT NULL DEFAULT '',
-  BranchNo VARCHAR(10) NOT NULL DEFAULT '00',
-  Userpicture LONGBLOB NULL
+  BranchNo VARCHAR(10) NOT NULL DEFAULT '00'
 );
 CREATE TABLE IF NOT EXISTS Permission (
   Usercode VARCHAR(30) NOT NULL,
@@ -2371,3 +2372,21 @@ INSERT INTO Stcard (Stcarditem, Stcode, Locationcode, Days, Times, Srcdoc, Refdo
                  SELECT 90004, 'L001', '01', CURDATE(), '08:00:03', 'Seed', 'SEED-L', 'LOT-B', 'Y', 3, 42, 126, 3) s
   WHERE NOT EXISTS (SELECT 1 FROM Stcard WHERE Stcarditem = s.a);
 -- end: lookups
+
+-- part: branches
+-- Frm_branchcode adds a branch other than 00 with INSERT INTO company / docno VALUES (...), which
+-- list no columns: these views give Company's and Docno's columns in that INSERT's order, so the
+-- row goes into the tables and the columns left out (Calcstocktotal) take their defaults. The
+-- names differ from the tables only in case (MariaDB's table names are case-sensitive here).
+CREATE OR REPLACE VIEW company AS SELECT Companyname, Companyshortname, Companybranchcode, Companyaddr1, Companyaddr2, Companytel, Companyfax, Companymail, Companyweb, Companytax, Companyreg,
+  Settax, Taxrate, Runningdoc, Runningdigit, Cleartext, Seekauto, Logclear, Formcolor, Setbarcode, Pricetype, Printbilltype, Printbillpreview,
+  Billtaxfile1, Billtaxfile2, Billtaxfile3, Billtaxfile4, Billtaxfile5, Billtmpfile1, Billtmpfile2, POSPrintbilltype, POSBilltaxfile, POSBilltmpfile, POSBilladv,
+  POSPrintbillpreview, POSPrintnow, Workround, Transday, Roundcode, Stdayprocess, Linkaccount, Pointchg, Pointmoney, BranchNo, Digitalscale, Digitalstcode, Digitalprice
+  FROM Company;
+CREATE OR REPLACE VIEW docno AS SELECT Arcoderef, Arcoderun, Apcoderef, Apcoderun, Stcoderef, Stcoderun, Procoderef, Procoderun, Personcoderef, Personcoderun,
+  Apdepositdocref, Apdepositdocrun, Ardepositdocref, Ardepositdocrun, Podocref, Podocrun, Arpaydocref, Arpaydocrun, Presaledocref, Presaledocrun,
+  Saledocref, Saledocrun, Taxdocref, Taxdocrun, Tempdocref, Tempdocrun, Recvdocref, Recvdocrun, Appaydocref, Appaydocrun, Arreducedocref, Arreducedocrun,
+  Apreducedocref, Apreducedocrun, Aradddocref, Aradddocrun, Apadddocref, Apadddocrun, Recvotherdocref, Recvotherdocrun, Opendocref, Opendocrun,
+  Transferdocref, Transferdocrun, Setdocref, Setdocrun, Arinvoicedocref, Arinvoicedocrun, Taxslipdocref, Taxslipdocrun, Usercoderef, Usercoderun,
+  Holdtaxdocref, Holdtaxdocrun, BranchNo FROM Docno;
+-- end: branches

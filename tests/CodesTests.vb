@@ -328,6 +328,30 @@ Public Class CodesTests
     End Sub
 
     <Fact>
+    Public Sub Other_branch_gets_its_company_numbering_and_admin()
+        ' The branch's rows go again afterwards, so that the other parts' tests see branch 00 alone.
+        Dim clear = Sub()
+                        For Each t In {"Branchcode", "Company", "Docno", "Usercode"}
+                            Db.Exec("Delete From " & t & " Where BranchNo='07'")
+                        Next
+                        Db.Exec("Delete From Locationcode Where Locationcode='07'")
+                    End Sub
+        clear()
+        M.myLanguage = "EN"
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_branchcode)()
+        Ctl(f, "ComboBranchNo").SelectedIndex = 7
+        Ctl(f, "TxtBranchname").Text = "North"
+        Ui.Invoke(f, "BtnAdd_Click", Nothing, EventArgs.Empty)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("Store North", Db.Scalar("Select Locationdes From Locationcode Where Locationcode='07'"))
+        Assert.Equal("00007", Db.Scalar("Select Companybranchcode From Company Where BranchNo='07'"))
+        Assert.Equal("SA", Db.Scalar("Select Saledocref From Docno Where BranchNo='07'"))
+        Assert.Equal("07", Db.Scalar("Select BranchNo From Usercode Where Usercode='UC07-00001' And Prguser='Y'"))
+        clear()
+    End Sub
+
+    <Fact>
     Public Sub Customer_list_is_printed_for_a_range()
         Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-A1', 'First'), ('T-A2', 'Second'), ('T-A3', 'Third')")
         Dim f = Open(Of SolveBex.Frm_repbasiccode)()

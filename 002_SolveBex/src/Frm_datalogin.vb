@@ -2,15 +2,16 @@
 ' them: 0 type ("0" Access, "1" SQL Server, "2" MySQL), 1 Access file, 2 server, 3 database,
 ' 4 login, 5 password (ShowEncode with myKey), 6 "0" = do not connect, 7 SQL Server login mode
 ' ("S" SQL login, else Windows), 8 server version. The program reads it when it starts.
-' Used by SolveBex and ObdaBex alike.
+' Used by SolveBex and ObdaBex alike; Frm_accdatalogin edits the accounting database's file with it.
 Public Class Frm_datalogin
-    Dim mFileName As String = Application.StartupPath & "\DatabaseOption.txt"
+    Protected mFileName As String = Application.StartupPath & "\DatabaseOption.txt"
+    Protected mCaption As String = "Database connection"
     Dim mSaveMsg As String = "บันทึกข้อมูลเรียบร้อย จะใช้เมื่อเปิดโปรแกรมครั้งต่อไป"
     Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
 
     Private Sub Frm_datalogin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If myLanguage <> "TH" Then
-            Me.Text = "Database connection"
+            Me.Text = mCaption
             LbDatabasetype.Text = "Database type"
             LbAccessfile.Text = "Access file"
             LbServer.Text = "Server name"
@@ -41,8 +42,7 @@ Public Class Frm_datalogin
             TxtServer.Text = mLines(2) & ""
             TxtDatabase.Text = mLines(3) & ""
             TxtLogin.Text = mLines(4) & ""
-            TxtPassword.Text = ""
-            If Trim(mLines(5)).Length > 0 Then TxtPassword.Text = ShowDecode(mLines(5), myKey)
+            TxtPassword.Text = ReadPassword(mLines(5) & "")
             If mLines(6) = "0" Then ComboConnect.SelectedIndex = 1 Else ComboConnect.SelectedIndex = 0
             If (mLines(7) & "") = "" Or mLines(7) = "S" Then ComboAuth.SelectedIndex = 0 Else ComboAuth.SelectedIndex = 1
             TxtVersion.Text = mLines(8) & ""
@@ -53,8 +53,7 @@ Public Class Frm_datalogin
 
     Private Sub SaveData()
         Try
-            Dim mPassword As String = ""
-            If Trim(TxtPassword.Text).Length > 0 Then mPassword = ShowEncode(TxtPassword.Text, myKey)
+            Dim mPassword As String = WritePassword(TxtPassword.Text)
             Using objWriter As System.IO.StreamWriter = System.IO.File.CreateText(mFileName)
                 objWriter.WriteLine(Mid(ComboDatabasetype.Text, 1, 1))
                 objWriter.WriteLine(Trim(TxtAccessfile.Text))
@@ -72,6 +71,17 @@ Public Class Frm_datalogin
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
+
+    ' The password line holds ShowEncode with myKey.
+    Protected Overridable Function ReadPassword(ByVal mLine As String) As String
+        If Trim(mLine).Length = 0 Then Return ""
+        Return ShowDecode(mLine, myKey)
+    End Function
+
+    Protected Overridable Function WritePassword(ByVal mText As String) As String
+        If Trim(mText).Length = 0 Then Return ""
+        Return ShowEncode(mText, myKey)
+    End Function
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         SaveData()
