@@ -309,46 +309,37 @@ Public Class CodesTests
     ' ---- branches and the basic-code report ----
 
     <Fact>
-    Public Sub Branch_is_added_with_its_store()
+    Public Sub Branches_are_added_with_their_store_and_another_with_its_company_numbering_and_admin()
         ' Branch 00's store is location 00, which other parts' rows may use: its description is
         ' put back afterwards.
         Dim oldDes = Db.Scalar("Select Locationdes From Locationcode Where Locationcode='00'")
-        Db.Exec("Delete From Branchcode Where BranchNo='00'")
-        Db.Exec("Delete From Locationcode Where Locationcode='00'")
+        Db.Exec("Delete From Branchcode Where BranchNo In ('00', '07')")
+        Db.Exec("Delete From Locationcode Where Locationcode In ('00', '07')")
+        For Each t In {"Company", "Docno", "Usercode"}
+            Db.Exec("Delete From " & t & " Where BranchNo='07'")
+        Next
         M.myLanguage = "EN"
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_branchcode)()
-        Ctl(f, "ComboBranchNo").SelectedIndex = 0
-        Ctl(f, "TxtBranchname").Text = "Head office"
-        Ui.Invoke(f, "BtnAdd_Click", Nothing, EventArgs.Empty)
+        For Each b In {"00 Head office", "07 North"}
+            Ctl(f, "ComboBranchNo").SelectedIndex = CInt(b.Substring(0, 2))
+            Ctl(f, "TxtBranchname").Text = b.Substring(3)
+            Ui.Invoke(f, "BtnAdd_Click", Nothing, EventArgs.Empty)
+        Next
         Assert.Empty(Ui.Messages)
         Assert.Equal("Head office", Db.Scalar("Select Branchname From Branchcode Where BranchNo='00'"))
         Assert.Equal("Store Head office", Db.Scalar("Select Locationdes From Locationcode Where Locationcode='00'"))
         If oldDes IsNot Nothing Then Db.Exec("Update Locationcode Set Locationdes=@p0 Where Locationcode='00'", oldDes)
-    End Sub
-
-    <Fact>
-    Public Sub Other_branch_gets_its_company_numbering_and_admin()
-        ' The branch's rows go again afterwards, so that the other parts' tests see branch 00 alone.
-        Dim clear = Sub()
-                        For Each t In {"Branchcode", "Company", "Docno", "Usercode"}
-                            Db.Exec("Delete From " & t & " Where BranchNo='07'")
-                        Next
-                        Db.Exec("Delete From Locationcode Where Locationcode='07'")
-                    End Sub
-        clear()
-        M.myLanguage = "EN"
-        Ui.Answer()
-        Dim f = Open(Of SolveBex.Frm_branchcode)()
-        Ctl(f, "ComboBranchNo").SelectedIndex = 7
-        Ctl(f, "TxtBranchname").Text = "North"
-        Ui.Invoke(f, "BtnAdd_Click", Nothing, EventArgs.Empty)
-        Assert.Empty(Ui.Messages)
+        ' A branch other than 00 gets its company row, numbering and admin user.
         Assert.Equal("Store North", Db.Scalar("Select Locationdes From Locationcode Where Locationcode='07'"))
         Assert.Equal("00007", Db.Scalar("Select Companybranchcode From Company Where BranchNo='07'"))
         Assert.Equal("SA", Db.Scalar("Select Saledocref From Docno Where BranchNo='07'"))
         Assert.Equal("07", Db.Scalar("Select BranchNo From Usercode Where Usercode='UC07-00001' And Prguser='Y'"))
-        clear()
+        ' Deleting it takes its store, company row, numbering and users with it.
+        Ctl(f, "ComboBranchNo").SelectedIndex = 7
+        Ui.Invoke(f, "BtnDelete_Click", Nothing, EventArgs.Empty)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal(0L, CLng(Db.Scalar("Select (Select Count(*) From Branchcode Where BranchNo='07') + (Select Count(*) From Locationcode Where Locationcode='07') + (Select Count(*) From Company Where BranchNo='07') + (Select Count(*) From Docno Where BranchNo='07') + (Select Count(*) From Usercode Where BranchNo='07')")))
     End Sub
 
     <Fact>
