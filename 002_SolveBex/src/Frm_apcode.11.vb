@@ -461,81 +461,19 @@ Partial Public Class Frm_apcode
     ''' While a grid has focus, its own KeyDown handler deals with the function keys. KeyPreview is
     ''' switched back on when focus leaves.
     ''' </summary>
-    Private Sub GridViewContact_GotFocus(sender As Object, e As EventArgs) Handles GridViewContact.GotFocus
+    Private Sub GridViewContact_GotFocus(sender As Object, e As EventArgs) Handles GridViewContact.GotFocus, GridViewApdoclink.GotFocus
         KeyPreview = False
     End Sub
 
-    Private Sub GridViewContact_LostFocus(sender As Object, e As EventArgs) Handles GridViewContact.LostFocus
-        KeyPreview = True
-    End Sub
-
-    Private Sub GridViewApdoclink_GotFocus(sender As Object, e As EventArgs) Handles GridViewApdoclink.GotFocus
-        KeyPreview = False
-    End Sub
-
-    Private Sub GridViewApdoclink_LostFocus(sender As Object, e As EventArgs) Handles GridViewApdoclink.LostFocus
+    Private Sub GridViewContact_LostFocus(sender As Object, e As EventArgs) Handles GridViewContact.LostFocus, GridViewApdoclink.LostFocus
         KeyPreview = True
     End Sub
 
     ''' <summary>
     ''' F2 save, F3 delete, F4 clear, F5 preview, F6 design, F9 close, F12 toggles the mode shown in
-    ''' the title. The three grid KeyDown handlers carry the same map and must be kept in step.
+    ''' the title: one map for the three grids.
     ''' </summary>
-    Private Sub GridView_KeyDown(sender As Object, e As KeyEventArgs) Handles GridView.KeyDown
-
-        If e.KeyCode = Keys.F2 Then
-            SaveData()
-
-        ElseIf e.KeyCode = Keys.F3 Then
-            DeleteData()
-
-        ElseIf e.KeyCode = Keys.F4 Then
-            ClearText()
-
-        ElseIf e.KeyCode = Keys.F5 Then
-            PrintData("P")
-
-        ElseIf e.KeyCode = Keys.F6 Then
-            PrintData("D")
-
-        ElseIf e.KeyCode = Keys.F9 Then
-            Close()
-
-        ElseIf e.KeyCode = Keys.F12 Then
-            Text = SwitchMode(Text)
-
-        End If
-
-    End Sub
-
-    Private Sub GridViewContact_KeyDown(sender As Object, e As KeyEventArgs) Handles GridViewContact.KeyDown
-
-        If e.KeyCode = Keys.F2 Then
-            SaveData()
-
-        ElseIf e.KeyCode = Keys.F3 Then
-            DeleteData()
-
-        ElseIf e.KeyCode = Keys.F4 Then
-            ClearText()
-
-        ElseIf e.KeyCode = Keys.F5 Then
-            PrintData("P")
-
-        ElseIf e.KeyCode = Keys.F6 Then
-            PrintData("D")
-
-        ElseIf e.KeyCode = Keys.F9 Then
-            Close()
-
-        ElseIf e.KeyCode = Keys.F12 Then
-            Text = SwitchMode(Text)
-
-        End If
-
-    End Sub
-
-    Private Sub GridViewApdoclink_KeyDown(sender As Object, e As KeyEventArgs) Handles GridViewApdoclink.KeyDown
+    Private Sub GridView_KeyDown(sender As Object, e As KeyEventArgs) Handles GridView.KeyDown, GridViewContact.KeyDown, GridViewApdoclink.KeyDown
 
         If e.KeyCode = Keys.F2 Then
             SaveData()

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Frm_seekpersoncode
+Partial Class Frm_seekbasiccode
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -23,7 +23,7 @@ Partial Class Frm_seekpersoncode
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_seekpersoncode))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_seekbasiccode))
         Me.ToolStrip = New System.Windows.Forms.ToolStrip()
         Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
@@ -35,8 +35,8 @@ Partial Class Frm_seekpersoncode
         Me.BtnSeek = New System.Windows.Forms.Button()
         Me.GridControl = New DevExpress.XtraGrid.GridControl()
         Me.GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
-        Me.Personcode = New DevExpress.XtraGrid.Columns.GridColumn()
-        Me.Personname = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Code = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Des = New DevExpress.XtraGrid.Columns.GridColumn()
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ToolStrip.SuspendLayout()
@@ -135,35 +135,34 @@ Partial Class Frm_seekpersoncode
         '
         'GridView
         '
-        Me.GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Personcode, Me.Personname})
+        Me.GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Code, Me.Des})
         Me.GridView.GridControl = Me.GridControl
         Me.GridView.Name = "GridView"
         Me.GridView.OptionsBehavior.AutoPopulateColumns = False
         Me.GridView.OptionsView.ShowGroupPanel = False
         '
-        'Personcode
+        'Code
         '
-        Me.Personcode.Caption = "รหัสพนักงาน"
-        Me.Personcode.FieldName = "Personcode"
-        Me.Personcode.Name = "Personcode"
-        Me.Personcode.OptionsColumn.AllowEdit = False
-        Me.Personcode.OptionsColumn.AllowFocus = False
-        Me.Personcode.Visible = True
-        Me.Personcode.VisibleIndex = 0
-        Me.Personcode.Width = 120
+        Me.Code.FieldName = "Code"
+        Me.Code.Name = "Code"
+        Me.Code.OptionsColumn.AllowEdit = False
+        Me.Code.OptionsColumn.AllowFocus = False
+        Me.Code.Visible = True
+        Me.Code.VisibleIndex = 0
+        Me.Code.Width = 120
         '
-        'Personname
+        'Des
         '
-        Me.Personname.Caption = "ชื่อพนักงาน"
-        Me.Personname.FieldName = "Personname"
-        Me.Personname.Name = "Personname"
-        Me.Personname.OptionsColumn.AllowEdit = False
-        Me.Personname.OptionsColumn.AllowFocus = False
-        Me.Personname.Visible = True
-        Me.Personname.VisibleIndex = 1
-        Me.Personname.Width = 400
+        Me.Des.Caption = "รายละเอียด"
+        Me.Des.FieldName = "Des"
+        Me.Des.Name = "Des"
+        Me.Des.OptionsColumn.AllowEdit = False
+        Me.Des.OptionsColumn.AllowFocus = False
+        Me.Des.Visible = True
+        Me.Des.VisibleIndex = 1
+        Me.Des.Width = 400
         '
-        'Frm_seekpersoncode
+        'Frm_seekbasiccode
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -173,9 +172,8 @@ Partial Class Frm_seekpersoncode
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.KeyPreview = True
         Me.MaximizeBox = False
-        Me.Name = "Frm_seekpersoncode"
+        Me.Name = "Frm_seekbasiccode"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
-        Me.Text = "ค้นหารหัสพนักงาน"
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GridView, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ToolStrip.ResumeLayout(False)
@@ -198,6 +196,6 @@ Partial Class Frm_seekpersoncode
     Friend WithEvents BtnSeek As System.Windows.Forms.Button
     Friend WithEvents GridControl As DevExpress.XtraGrid.GridControl
     Friend WithEvents GridView As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents Personcode As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents Personname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Code As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Des As DevExpress.XtraGrid.Columns.GridColumn
 End Class
