@@ -39,17 +39,6 @@ Public Class CodesTests
         Ui.CloseForms()
     End Sub
 
-    Private Function Open(Of T As {Form, New})() As T
-        Dim f As New T
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return Ui.Member(f, name)
-    End Function
-
     ' Answers the seek form of the given name: types the text, searches and double-clicks the row.
     Private Shared Function Pick(seekForm As String, text As String) As Func(Of Form, Boolean)
         Return Function(w)

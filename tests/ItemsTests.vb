@@ -43,17 +43,6 @@ Public Class ItemsTests
         Ui.CloseForms()
     End Sub
 
-    Private Function Open(Of T As {Form, New})() As T
-        Dim f As New T
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return Ui.Member(f, name)
-    End Function
-
     ' An item with two units (piece and box of 12), each with its prices and barcode.
     Private Sub AddItem(code As String, des As String)
         Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Stcount, Stdcost, Locationmain, Costtype, Cuttype, SNtype, Stminus, Stdayprocess) Values (@p0, @p1, 'TI-G1', 'PCS', 5, 'TI-L1', '1', 'Y', 'N', 'Y', '2026-01-01')", code, des)

@@ -26,17 +26,6 @@ Public Class PeopleTests
         M.myUserCode = "001"
     End Sub
 
-    Private Function Open(Of T As {Form, New})() As T
-        Dim f As New T
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return Ui.Member(f, name)
-    End Function
-
     ' A contact and a document link, typed into the rows that the form's own buttons add.
     Private Sub AddContactAndLink(f As Form, p As String)
         Ui.Invoke(f, "BtnAddcontact_Click", Nothing, EventArgs.Empty)

@@ -50,17 +50,6 @@ Public Class PurchasingTests
         Ui.CloseForms(mOpenBefore)
     End Sub
 
-    Private Function Open(Of T As {Form, New})() As T
-        Dim f As New T
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return Ui.Member(f, name)
-    End Function
-
     ' A line typed into the row that the form's own add button gives: the item code, then quantity and cost.
     Private Sub AddLine(f As Form, addButton As String, stcode As String, quan As Decimal, cost As Decimal)
         Ui.Invoke(f, addButton, Nothing, EventArgs.Empty)

@@ -66,10 +66,6 @@ Partial Public Class RepsalesTests
         mViewers.RemoveAll(Function(v) v.IsDisposed)
     End Sub
 
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return Ui.Member(f, name)
-    End Function
-
     ' Runs the form's PrintData("P") with the given report choice checked and returns the report
     ' that went out (Nothing when none did).
     Private Function Print(f As Form, choice As String) As StiReport

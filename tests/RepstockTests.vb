@@ -50,10 +50,6 @@ Partial Public Class RepstockTests
         Return f
     End Function
 
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return Ui.Member(f, name)
-    End Function
-
     ' Answers the report stand-in's window (closes it) and the program's message boxes.
     Private Shared Sub AnswerReports()
         Ui.Answer(Function(w)

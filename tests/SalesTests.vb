@@ -52,17 +52,6 @@ Public Class SalesTests
         Db.Exec("Delete From Promotionhead Where Promotioncode Like 'T-%'")
     End Sub
 
-    Private Function Open(Of T As {Form, New})() As T
-        Dim f As New T
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return Ui.Member(f, name)
-    End Function
-
     ' A line typed into the row that the form's own add button gives: the item code, quantity and price.
     Private Sub AddLine(f As Form, addButton As String, stcode As String, quan As Decimal, price As Decimal)
         Ui.Invoke(f, addButton, Nothing, EventArgs.Empty)

@@ -48,10 +48,6 @@ Public Class SettingsTests
         Return f
     End Function
 
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return Ui.Member(f, name)
-    End Function
-
     ' The main window as a login leaves it, not shown (its menu handlers open the screens).
     Private Function Main() As SolveBex.Frm_main
         Dim f As New SolveBex.Frm_main

@@ -60,17 +60,6 @@ Public Class StockTests
         Ui.CloseForms()
     End Sub
 
-    Private Function Open(Of T As {Form, New})() As T
-        Dim f As New T
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Function Ctl(f As Object, name As String) As Object
-        Return Ui.Member(f, name)
-    End Function
-
     ' The pickers an issue line opens: the lot window takes 3 of LOT1, the serial window ticks SN2.
     Private Function IssuePickers(w As Form) As Boolean
         If w.Name = "Frm_openlotnumber" Then

@@ -120,4 +120,17 @@ Public Module Ui
         Dim p = target.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
         Return If(p IsNot Nothing, p.GetValue(target), Field(target, name))
     End Function
+
+    ' A control of a form by its name (Member), as the tests read and set them.
+    Public Function Ctl(f As Object, name As String) As Object
+        Return Member(f, name)
+    End Function
+
+    ' A form opened as its menu entry opens it: shown, its Load run.
+    Public Function Open(Of T As {Form, New})() As T
+        Dim f As New T
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
 End Module
