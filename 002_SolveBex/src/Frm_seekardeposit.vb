@@ -8,6 +8,12 @@ Imports DevExpress.XtraGrid.Columns
 
 Public Class Frm_seekardeposit
     Private mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
+    ' The table searched, its date column and its name and code columns; the pickers that inherit
+    ' this form (Frm_seekaradd, Frm_seeksale, Frm_seektransfer, ...) set them to their own table's.
+    Protected mTable As String = "Ardeposithead"
+    Protected mDaysColumn As String = "Days"
+    Protected mNameColumn As String = "Arname"
+    Protected mCodeColumn As String = "Arcode"
 
     Private Sub Frm_seekardeposit_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         CreateLanguageFileWithGrid(Me, TabControl, GridControl)
@@ -98,23 +104,23 @@ Public Class Frm_seekardeposit
         If RadioButton1.Checked = True Then
             ' The dates are built into the SQL text through SeekDate, so only the branch value is
             ' passed as a parameter in this mode.
-            stractivity = "Select * From Ardeposithead Where Days Between " & SeekDate(TxtBegin.DateTime) & " And " & SeekDate(TxtEnd.DateTime) & " "
+            stractivity = "Select * From " & mTable & " Where " & mDaysColumn & " Between " & SeekDate(TxtBegin.DateTime) & " And " & SeekDate(TxtEnd.DateTime) & " "
         End If
         If RadioButton2.Checked = True Then
-            stractivity = "Select * From Ardeposithead Where Arname Like " & ParamSeek & " "
+            stractivity = "Select * From " & mTable & " Where " & mNameColumn & " Like " & ParamSeek & " "
             UseSeek = True
         End If
         If RadioButton3.Checked = True Then
-            stractivity = "Select * From Ardeposithead Where Arcode Like " & ParamSeek & " "
+            stractivity = "Select * From " & mTable & " Where " & mCodeColumn & " Like " & ParamSeek & " "
             UseSeek = True
         End If
         If RadioButton4.Checked = True Then
-            stractivity = "Select * From Ardeposithead Where Docno Like " & ParamSeek & " "
+            stractivity = "Select * From " & mTable & " Where Docno Like " & ParamSeek & " "
             UseSeek = True
         End If
         ' Every search mode above ends in a Where clause, so the branch filter is joined with And
         ' and results stay limited to the current branch.
-        stractivity = stractivity & " And BranchNo=" & ParamBranch & " Order By Days,Docno"
+        stractivity = stractivity & " And BranchNo=" & ParamBranch & " Order By " & mDaysColumn & ",Docno"
         Try
             With myConn
                 ' The connection object is shared, so it is closed first before its connection
@@ -145,8 +151,8 @@ Public Class Frm_seekardeposit
             End If
             myAdapter.SelectCommand.Parameters.AddWithValue(ParamBranch, myBranchNo)
             ds = New DataSet
-            myAdapter.Fill(ds, "Ardeposithead")
-            GridControl.DataSource = ds.Tables("Ardeposithead")
+            myAdapter.Fill(ds, mTable)
+            GridControl.DataSource = ds.Tables(mTable)
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
