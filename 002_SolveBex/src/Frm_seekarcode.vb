@@ -7,6 +7,10 @@ Imports MySql.Data.MySqlClient
 Imports System.IO
 Public Class Frm_seekarcode
     Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
+    ' The table searched, named as its code column, and its name column; the pickers that inherit
+    ' this form (Frm_seekapcode, Frm_seekusercode) set them to their own table's.
+    Protected mTable As String = "Arcode"
+    Protected mNameColumn As String = "Arname"
     Private Sub Frm_seekarcode_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         CreateLanguageFileWithGrid(Me, TabControl, GridControl)
         SetLanguage()
@@ -93,10 +97,10 @@ Public Class Frm_seekarcode
             mySeekParam = "@Seek"
         End If
         If RadioButton1.Checked = True Then
-            mySql = "Select * From Arcode Where Arname Like " & mySeekParam & " Order By Arcode"
+            mySql = "Select * From " & mTable & " Where " & mNameColumn & " Like " & mySeekParam & " Order By " & mTable
         End If
         If RadioButton2.Checked = True Then
-            mySql = "Select * From Arcode Where Arcode Like " & mySeekParam & " Order By Arcode"
+            mySql = "Select * From " & mTable & " Where " & mTable & " Like " & mySeekParam & " Order By " & mTable
         End If
         Try
             With myConn
@@ -122,8 +126,8 @@ Public Class Frm_seekarcode
                     myAdapter.SelectCommand = myMySqlCommand
             End Select
             myDataset = New DataSet
-            myAdapter.Fill(myDataset, "Arcode")
-            GridControl.DataSource = myDataset.Tables("Arcode")
+            myAdapter.Fill(myDataset, mTable)
+            GridControl.DataSource = myDataset.Tables(mTable)
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -171,8 +175,8 @@ Public Class Frm_seekarcode
     End Sub
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
         If GridView.RowCount > 0 Then
-            myFormParameterStrA = GridView.GetFocusedRowCellValue("Arcode")
-            myFormParameterStrB = GridView.GetFocusedRowCellValue("Arname")
+            myFormParameterStrA = GridView.GetFocusedRowCellValue(mTable)
+            myFormParameterStrB = GridView.GetFocusedRowCellValue(mNameColumn)
         End If
         Me.Close()
     End Sub

@@ -6,6 +6,8 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Public Class Frm_seekpromotionfree
     Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
+    ' The first letter of Protype that the picker lists; Frm_seekpromotionreduce sets "R".
+    Protected mProtype As String = "F"
 
     Private Sub Frm_seekpromotionfree_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         CreateLanguageFileWithGrid(Me, TabControl, GridControl)
@@ -82,7 +84,7 @@ Public Class Frm_seekpromotionfree
         End Select
 
         Strsql = "Select Promotioncode,Promotiondes,Probeginday,Proendday,Promotionexp,Protype From Promotionhead "
-        Strsql = Strsql & "Where Protype Like 'F%' And (Promotioncode Like " & mParamCode & " Or Promotiondes Like " & mParamDes & ") "
+        Strsql = Strsql & "Where Protype Like '" & mProtype & "%' And (Promotioncode Like " & mParamCode & " Or Promotiondes Like " & mParamDes & ") "
         Strsql = Strsql & "Order By Promotioncode"
         Try
             With myConn
