@@ -29,6 +29,14 @@ Public Class Frm_seekpo
     ''' This is the default prefix for error messages, and the language file may replace it.
     ''' </summary>
     Private mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
+    ''' <summary>
+    ''' The head table searched, its name and code columns (RadioButton2 and 3) and the second date
+    ''' column (RadioButton5). The forms that inherit this one set them in their Sub New.
+    ''' </summary>
+    Protected mSeekTable As String = "Pohead"
+    Protected mSeekName As String = "Apname"
+    Protected mSeekCode As String = "Apcode"
+    Protected mSeekDay As String = "Sendday"
 
 #End Region
 
@@ -144,19 +152,19 @@ Public Class Frm_seekpo
         If RadioButton1.Checked = True Then
             ' The dates from SeekDate are written straight into the SQL, so their format has to
             ' suit the current database type.
-            mySQL = "Select * From Pohead Where Days Between " + SeekDate(TxtBegin.DateTime) + " And " + SeekDate(TxtEnd.DateTime) + " "
+            mySQL = "Select * From " + mSeekTable + " Where Days Between " + SeekDate(TxtBegin.DateTime) + " And " + SeekDate(TxtEnd.DateTime) + " "
         End If
         If RadioButton2.Checked = True Then
-            mySQL = "Select * From Pohead Where Apname Like " + mySeekParam + " "
+            mySQL = "Select * From " + mSeekTable + " Where " + mSeekName + " Like " + mySeekParam + " "
         End If
         If RadioButton3.Checked = True Then
-            mySQL = "Select * From Pohead Where Apcode Like " + mySeekParam + " "
+            mySQL = "Select * From " + mSeekTable + " Where " + mSeekCode + " Like " + mySeekParam + " "
         End If
         If RadioButton4.Checked = True Then
-            mySQL = "Select * From Pohead Where Docno Like " + mySeekParam + " "
+            mySQL = "Select * From " + mSeekTable + " Where Docno Like " + mySeekParam + " "
         End If
         If RadioButton5.Checked = True Then
-            mySQL = "Select * From Pohead Where Sendday Between " + SeekDate(TxtBegin.DateTime) + " And " + SeekDate(TxtEnd.DateTime) + " "
+            mySQL = "Select * From " + mSeekTable + " Where " + mSeekDay + " Between " + SeekDate(TxtBegin.DateTime) + " And " + SeekDate(TxtEnd.DateTime) + " "
         End If
         ' Every branch above ends with an open WHERE condition, so the branch filter can always be
         ' appended with And. A new search mode must keep that shape.
@@ -189,10 +197,10 @@ Public Class Frm_seekpo
                 myAdapter.SelectCommand.Parameters.AddWithValue(mySeekParam, "%" + TxtSeek.Text + "%")
             End If
             Dim DS As New DataSet
-            myAdapter.Fill(DS, "Pohead")
-            ' The grid does not add columns from the data, so only the fields named in its six
-            ' columns are shown.
-            GridControl.DataSource = DS.Tables("Pohead")
+            myAdapter.Fill(DS, mSeekTable)
+            ' The grid does not add columns from the data, so only the fields named in its columns
+            ' are shown.
+            GridControl.DataSource = DS.Tables(mSeekTable)
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
