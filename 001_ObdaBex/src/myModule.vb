@@ -1,4 +1,5 @@
-' The program's shared values and helpers (the start's part; other parts add theirs as Partial Module myModule).
+' The till's own values and helpers (the start's part); those both programs use are in
+' 002_SolveBex/src/myModule.shared.vb, linked into this project.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
@@ -10,148 +11,33 @@ Partial Public Module myModule
     Public Const MSSQLServerDB As Integer = 1
     Public Const MySQLServerDB As Integer = 2
 
-    '----- Connection / data objects (late bound: OleDb, SqlClient or MySql by myDatabasetype) -----
-    Public myConn As Object
-    Public myCmd As Object
-    Public myTr As Object
-    Public mySqldr As Object
-    Public myAdapter As Object
-    Public myStrConn As String = ""
-    Public myDatabasetype As Integer = 2
-    Public mySQLServerVersion As String = ""
-    Public myAccConn As Object
-    Public myAccStrConn As String = "N"
-    Public myDbType As Object
+    '----- Data -----
     Public myDsLotno As DataSet
     Public myWinsockConnect As Boolean = False
 
-    '----- Dialog channel -----
-    Public myFormParameterStrA As String = ""
-    Public myFormParameterStrB As String = ""
-    Public myFormParameterStrC As String = ""
-    Public myFormParameterStrD As String = ""
-    Public myFormParameterStrE As String = ""
-
     '----- Edition, identity, key file -----
     Public myEdition As String = "S"
-    Public myVersion As String = ""
-    Public myVersionNo As String = ""
     Public mySID As String = ""
     Public mySN As String = ""
-    Public myActivate As String = "Y"
-    Public myKey As String = "SolveBex"
     Public myXFile As String = "ObdaBex.sys"
-    Public myFilepath As String = ""
-    Public myWorkBranch As String = "N"
 
     '----- Session -----
-    Public myUserCode As String = ""
-    Public myUserName As String = ""
-    Public myTransday As Date = Now.Date
-    Public myRoundcode As String = ""
-    Public myWorkround As String = "N"
     ' Srcdoc of the sale's Stcard, Cashhead/Cashdetail and log rows; the payment forms read back
     ' Srcdoc='Frm_sale'.
     Public myFormName As String = "Frm_sale"
 
     '----- ProgramOption.txt -----
-    Public myLanguage As String = "TH"
-    Public myMachineNo As String = ""
-    Public myLocationcode As String = ""
-    Public myCashdrawerComport As String = ""
-    Public myDisplayComport As String = ""
-    Public mySameuser As String = "N"
     Public mySmartcardTime As Integer = 2000
-    Public myBranchNo As String = "00"
-    Public myBranchName As String = ""
-    Public myRunsametaxdoc As String = "Y"
-    Public myCusDisplay As String = "N"
     Public myCusDisplayIPAddress As String = ""
-    Public myReportPath As String = ""
 
     '----- Company (defaults in Frm_main_Load, then the Company row at login) -----
-    Public myCompanyName As String = ""
-    Public myCompanySName As String = ""
-    Public myCompanyBranchcode As String = ""
-    Public myCompanyAddr1 As String = ""
-    Public myCompanyAddr2 As String = ""
-    Public myCompanyTel As String = ""
-    Public myCompanyFax As String = ""
-    Public myCompanyMail As String = ""
-    Public myCompanyWeb As String = ""
-    Public myCompanyTax As String = ""
-    Public myCompanyReg As String = ""
-    Public mySetTax As String = "1"
-    Public myTaxrate As Decimal = 7
-    Public myRunDoc As String = "Y"
-    Public myRunDigit As String = "5"
-    Public myClearText As String = "Y"
-    Public mySeekauto As String = "Y"
-    Public myLogclear As Integer = 15
-    Public myFormcolor As String = "1"
-    Public mySetbarcode As String = ""
-    Public myPricetype As String = "A"
     Public myPrintbilltype As String = ""
     Public myPrintbillpreview As String = ""
-    Public myBilltaxfile1 As String = ""
-    Public myBilltaxfile2 As String = ""
-    Public myBilltaxfile3 As String = ""
-    Public myBilltaxfile4 As String = ""
-    Public myBilltaxfile5 As String = ""
-    Public myBilltmpfile1 As String = ""
-    Public myBilltmpfile2 As String = ""
-    Public myPOSPrintbilltype As String = "1"
-    Public myPOSBilltaxfile As String = ""
-    Public myPOSBilltmpfile As String = ""
-    Public myPOSBilladv As String = ""
-    Public myPOSPrintbillpreview As String = "N"
     Public myPOSPrintnow As String = "N"
     Public myStdayprocess As String = ""
-    Public myLinkaccount As String = "0"
-    Public myPointchg As Decimal = 0
-    Public myPointmoney As Decimal = 0
-    Public myDigitalscale As String = ""
     Public myDigitalstcode As Integer = 0
     Public myDigitalprice As Integer = 0
     Public myDigitaltype As String = ""
-    Public myCalcStockTotal As String = "N"
-
-    '----- Setaccount (only when myLinkaccount <> "0") -----
-    Public mySaletaxacc As String = ""
-    Public myBuytaxacc As String = ""
-    Public mySaleacc As String = ""
-    Public myBuyacc As String = ""
-    Public myCashacc As String = ""
-    Public myPurchasediscountacc As String = ""
-    Public mySalediscountacc As String = ""
-    Public mySalereturnacc As String = ""
-    Public myPurchasereturnacc As String = ""
-
-    '----- Dates, times, numbers -----
-    ' Time of day for LabelTimes and the Times columns (sorted as text, so 24-hour).
-    Public Function Timenow() As String
-        Return Now.ToString("HH:mm:ss", CultureInfo.InvariantCulture)
-    End Function
-
-    ' A date as text for SQL without delimiters, Gregorian whatever the culture.
-    Public Function CheckDate(ByVal mDate As Date) As String
-        Return mDate.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
-    End Function
-
-    ' A complete SQL date literal for the current database type.
-    Public Function SeekDate(ByVal mDate As Date) As String
-        If myDatabasetype = 0 Then
-            Return "#" & mDate.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#"
-        End If
-        Return "'" & CheckDate(mDate) & "'"
-    End Function
-
-    ' The running number padded to myRunDigit digits: 42 -> "00042".
-    Public Function RunDigit(ByVal mNumber As Object) As String
-        Dim mDigit As Integer = 0
-        If IsNumeric(myRunDigit) Then mDigit = CInt(myRunDigit)
-        Return CLng(mNumber).ToString.PadLeft(mDigit, "0"c)
-    End Function
 
     ' An amount in Thai words (baht and satang), e.g. 21.50 -> "ยี่สิบเอ็ดบาทห้าสิบสตางค์".
     Public Function ThaiBaht(ByVal mAmount As Object) As String
@@ -193,15 +79,6 @@ Partial Public Module myModule
         Return mResult
     End Function
 
-    '----- Forms and permissions -----
-    ' True when a form of that name is open already.
-    Public Function CheckForm(ByVal mFormName As String) As Boolean
-        For Each mForm As Form In Application.OpenForms
-            If mForm.Name = mFormName Then Return True
-        Next
-        Return False
-    End Function
-
     ' "N" when the Permission table closes this form to the user, else "Y" (no row = allowed).
     Public Function OpenPermission(ByVal mFormName As String) As String
         Dim mResult As String = "Y"
@@ -238,58 +115,6 @@ Partial Public Module myModule
         Finally
             If mConn IsNot Nothing Then mConn.Close()
         End Try
-        Return mResult
-    End Function
-
-    '----- Program log (on the caller's connection and transaction; the caller commits) -----
-    Private Sub SaveLogRow(ByVal mSrc As String, ByVal mForm As String, ByVal mRef As String, ByVal mMode As String, ByVal mRemark As String, ByVal mConn As Object, ByVal mCmd As Object, ByVal mTran As Object, ByVal mMark As String)
-        ' The same Programlog row as SolveBex writes.
-        Dim mNames() As String = {"Days", "Times", "Usercode", "Username", "Formname", "Formtext", "Docno", "Logtype", "Remark", "MachineNo", "BranchNo"}
-        Dim mValues() As Object = {Now.Date, Timenow(), myUserCode & "", myUserName & "", mForm & "", mSrc & "", mRef & "", mMode & "", mRemark & "", myMachineNo & "", myBranchNo & ""}
-        Dim mSql As String = "Insert Into Programlog (" & Join(mNames, ",") & ") Values ("
-        For i As Integer = 0 To mNames.Length - 1
-            If i > 0 Then mSql = mSql & ","
-            If mMark = "?" Then mSql = mSql & "?" Else mSql = mSql & "@" & mNames(i)
-        Next
-        mSql = mSql & ")"
-        With mCmd
-            .CommandType = CommandType.Text
-            .CommandText = mSql
-            .Connection = mConn
-            .Transaction = mTran
-            .Parameters.Clear()
-            For i As Integer = 0 To mNames.Length - 1
-                .Parameters.AddWithValue("@" & mNames(i), mValues(i))
-            Next
-            .ExecuteNonQuery()
-            .Parameters.Clear()
-        End With
-    End Sub
-
-    Public Sub SaveLogAccess(ByVal mSrc As String, ByVal mForm As String, ByVal mRef As String, ByVal mMode As String, ByVal mRemark As String, ByVal mConn As Object, ByVal mCmd As Object, ByVal mTran As Object)
-        SaveLogRow(mSrc, mForm, mRef, mMode, mRemark, mConn, mCmd, mTran, "?")
-    End Sub
-
-    Public Sub SaveLogSQLServer(ByVal mSrc As String, ByVal mForm As String, ByVal mRef As String, ByVal mMode As String, ByVal mRemark As String, ByVal mConn As Object, ByVal mCmd As Object, ByVal mTran As Object)
-        SaveLogRow(mSrc, mForm, mRef, mMode, mRemark, mConn, mCmd, mTran, "@")
-    End Sub
-
-    Public Sub SaveLogMySQL(ByVal mSrc As String, ByVal mForm As String, ByVal mRef As String, ByVal mMode As String, ByVal mRemark As String, ByVal mConn As Object, ByVal mCmd As Object, ByVal mTran As Object)
-        SaveLogRow(mSrc, mForm, mRef, mMode, mRemark, mConn, mCmd, mTran, "@")
-    End Sub
-
-    '----- Password cipher (DatabaseOption.txt line 6, Usercode.Passwords) -----
-    ' The reverse of SolveBex's ShowEncode(plain, myKey): four hex digits per character, each the
-    ' character plus the key's character; both programs share the key, so they read the same
-    ' option file and Usercode rows.
-    Public Function ShowDecode(ByVal mText As String, ByVal mKey As String) As String
-        Dim mResult As String = ""
-        If mKey.Length = 0 Then mKey = " "
-        mText = Trim(mText & "")
-        For i As Integer = 0 To mText.Length \ 4 - 1
-            Dim mCode As Integer = (Convert.ToInt32(mText.Substring(i * 4, 4), 16) - AscW(mKey(i Mod mKey.Length))) And &HFFFF
-            mResult = mResult & ChrW(mCode)
-        Next
         Return mResult
     End Function
 
