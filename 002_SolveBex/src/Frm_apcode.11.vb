@@ -63,99 +63,33 @@ Partial Public Class Frm_apcode
 
             End With
 
-            mSQL = "Select * From Apcode Where Apcode=" & mParam
-
-            Select Case myDatabasetype
-
-                Case Is = 0 'Access
-                    myAdapter = New System.Data.OleDb.OleDbDataAdapter
-                    myAdapter.SelectCommand = New System.Data.OleDb.OleDbCommand(mSQL, myConn)
-
-                Case Is = 1 'SQL
-                    myAdapter = New System.Data.SqlClient.SqlDataAdapter
-                    myAdapter.SelectCommand = New System.Data.SqlClient.SqlCommand(mSQL, myConn)
-
-                Case Is = 2 'MySql
-                    myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-                    myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSQL, myConn)
-            End Select
-
-            ' Every query gets a fresh command, so the supplier code is bound again for each one.
-            myAdapter.SelectCommand.Parameters.AddWithValue(mParam, TxtApcode.Text)
-
             Dim rsData As New DataSet
 
-            ' The table name given to Fill is the name under which RegData exposes the table to
-            ' the report, so it has to match the data source names in Rep_apcode.mrt.
-            myAdapter.Fill(rsData, "Apcode")
+            ' The supplier and its phones, contacts and document links. Every query gets a fresh
+            ' command, so the supplier code is bound again for each one. The table name given to
+            ' Fill is the name under which RegData exposes the table to the report, so it has to
+            ' match the data source names in Rep_apcode.mrt.
+            For Each mTable As String In {"Apcode", "Apphone", "Apcontact", "Apdoclink"}
+                mSQL = "Select * From " & mTable & " Where Apcode=" & mParam
 
-            '----------------------------------
-            mSQL = "Select * From Apphone Where Apcode=" & mParam
+                Select Case myDatabasetype
 
-            Select Case myDatabasetype
+                    Case Is = 0 'Access
+                        myAdapter = New System.Data.OleDb.OleDbDataAdapter
+                        myAdapter.SelectCommand = New System.Data.OleDb.OleDbCommand(mSQL, myConn)
 
-                Case Is = 0 'Access
-                    myAdapter = New System.Data.OleDb.OleDbDataAdapter
-                    myAdapter.SelectCommand = New System.Data.OleDb.OleDbCommand(mSQL, myConn)
+                    Case Is = 1 'SQL
+                        myAdapter = New System.Data.SqlClient.SqlDataAdapter
+                        myAdapter.SelectCommand = New System.Data.SqlClient.SqlCommand(mSQL, myConn)
 
-                Case Is = 1 'SQL
-                    myAdapter = New System.Data.SqlClient.SqlDataAdapter
-                    myAdapter.SelectCommand = New System.Data.SqlClient.SqlCommand(mSQL, myConn)
+                    Case Is = 2 'MySql
+                        myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
+                        myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSQL, myConn)
+                End Select
 
-                Case Is = 2 'MySql
-                    myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-                    myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSQL, myConn)
-
-            End Select
-
-            myAdapter.SelectCommand.Parameters.AddWithValue(mParam, TxtApcode.Text)
-
-            myAdapter.Fill(rsData, "Apphone")
-            '----------------------------------
-            mSQL = "Select * From Apcontact Where Apcode=" & mParam
-
-            Select Case myDatabasetype
-
-                Case Is = 0 'Access
-                    myAdapter = New System.Data.OleDb.OleDbDataAdapter
-                    myAdapter.SelectCommand = New System.Data.OleDb.OleDbCommand(mSQL, myConn)
-
-                Case Is = 1 'SQL
-                    myAdapter = New System.Data.SqlClient.SqlDataAdapter
-                    myAdapter.SelectCommand = New System.Data.SqlClient.SqlCommand(mSQL, myConn)
-
-                Case Is = 2 'MySql
-                    myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-                    myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSQL, myConn)
-
-            End Select
-
-            myAdapter.SelectCommand.Parameters.AddWithValue(mParam, TxtApcode.Text)
-
-            myAdapter.Fill(rsData, "Apcontact")
-
-            '----------------------------------
-            mSQL = "Select * From Apdoclink Where Apcode=" & mParam
-
-            Select Case myDatabasetype
-
-                Case Is = 0 'Access
-                    myAdapter = New System.Data.OleDb.OleDbDataAdapter
-                    myAdapter.SelectCommand = New System.Data.OleDb.OleDbCommand(mSQL, myConn)
-
-                Case Is = 1 'SQL
-                    myAdapter = New System.Data.SqlClient.SqlDataAdapter
-                    myAdapter.SelectCommand = New System.Data.SqlClient.SqlCommand(mSQL, myConn)
-
-                Case Is = 2 'MySql
-                    myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-                    myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSQL, myConn)
-
-            End Select
-
-            myAdapter.SelectCommand.Parameters.AddWithValue(mParam, TxtApcode.Text)
-
-            myAdapter.Fill(rsData, "Apdoclink")
+                myAdapter.SelectCommand.Parameters.AddWithValue(mParam, TxtApcode.Text)
+                myAdapter.Fill(rsData, mTable)
+            Next
 
             ' The not-found check applies only to preview, so the designer still opens for an
             ' unknown or empty code with empty tables.
