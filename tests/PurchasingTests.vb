@@ -177,6 +177,8 @@ Public Class PurchasingTests
         MakeNote(Of SolveBex.Frm_apreduce)("T-CN1", "4", "Quan", 2D)
         Assert.Equal("T-RR4", Db.Scalar("Select Recvdoc From Apreducehead Where Docno='T-CN1'"))
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Apreducedetail Where Docno='T-CN1'"))
+        ' The receipt's 110 less the note's 2 x 10 + 3 x 20.
+        Assert.Equal(30D, CDec(Db.Scalar("Select Totalcredit From Apcard Where Refdoc='T-RR4'")))
     End Sub
 
     ' Answers Frm_cashmoney: 100 in cash, the rest by cheque, then OK.

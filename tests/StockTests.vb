@@ -227,6 +227,7 @@ Public Class StockTests
         Assert.Equal(10D, CDec(g.GetRowCellValue(0, "Totalcard")))
         Ui.Invoke(f, "SaveData")
         Assert.Equal(10D, CDec(Db.Scalar("Select Totalquan From Stocktotal Where Stcode='T-N'")))
+        Assert.Equal(100D, CDec(Db.Scalar("Select Sumcost From Stocktotal Where Stcode='T-N'")))
     End Sub
 
     <Fact>

@@ -808,7 +808,7 @@ Partial Class Frm_apreduce
         Me.Amount.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[True]
         Me.Amount.OptionsFilter.AllowAutoFilter = False
         Me.Amount.OptionsFilter.AllowFilter = False
-        Me.Amount.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem()})
+        Me.Amount.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum)})
         Me.Amount.Visible = True
         Me.Amount.VisibleIndex = 10
         Me.Amount.Width = 84

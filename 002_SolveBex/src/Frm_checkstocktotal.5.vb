@@ -159,11 +159,11 @@ Partial Public Class Frm_checkstocktotal
                         ' Cost itself is not changed here. Only Totalquan and Sumcost are updated.
                         mySQL = "Update Stocktotal Set "
                         If GridView.GetRowCellValue(il, GridView.Columns("Totalall")) > GridView.GetRowCellValue(il, GridView.Columns("Totalcard")) Then
-                            mySQL = mySQL & "Totalquan=Totalquan - " & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & ","
-                            mySQL = mySQL & "Sumcost=Cost * (Totalquan - " & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & ") "
+                            mySQL = mySQL & "Sumcost=Cost * (Totalquan - " & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & "),"
+                            mySQL = mySQL & "Totalquan=Totalquan - " & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & " "
                         Else
-                            mySQL = mySQL & "Totalquan=Totalquan + " & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & ","
-                            mySQL = mySQL & "Sumcost=Cost * (Totalquan + " & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & ") "
+                            mySQL = mySQL & "Sumcost=Cost * (Totalquan + " & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & "),"
+                            mySQL = mySQL & "Totalquan=Totalquan + " & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & " "
                         End If
                         mySQL = mySQL & " Where Stcode='" & SqlText(GridView.GetRowCellValue(il, GridView.Columns("Stcode"))) & "' "
                         With myCmd
