@@ -258,6 +258,7 @@ Public Class PaymentTests
         Scan("A002")
         Dim doc = Docno
         Dim shown As String = ""
+        Dim point As Form = Nothing
         Dim said = Dialog("BtnReduceall_Click", GetType(ObdaBex.Frm_calcreducetotal),
                           Sub(f)
                               shown = CStr(Ui.Member(f, "LbPoint").Text)
@@ -265,6 +266,7 @@ Public Class PaymentTests
                           End Sub,
                           Function(f)
                               If f.GetType() IsNot GetType(ObdaBex.Frm_point) Then Return False
+                              point = f
                               Ui.Member(f, "TxtPoint").Value = 30D
                               Ui.Invoke(f, "TxtPoint_Leave", Nothing, EventArgs.Empty)
                               CType(Ui.Member(f, "BtnOK"), Button).PerformClick()
@@ -278,6 +280,8 @@ Public Class PaymentTests
         Assert.Equal(10D, Head(doc, "Totalall"))
         Assert.Equal(30D, CDec(Db.Scalar("Select Reducerate From Salereduce Where Docno=@p0 And Reducetype='3'", doc)))
         Assert.Equal(3D, CDec(Db.Scalar("Select Reducemoney From Salereduce Where Docno=@p0 And Reducetype='3'", doc)))
+        ' Disposed when it returns: left to Mono's finalizer, its owner already closed, it could bring the till down.
+        Assert.True(point.IsDisposed)
     End Sub
 
     ' Waits for the default printer (the CUPS PDF printer) to put out a page holding all the texts.

@@ -306,6 +306,7 @@ Public Class Frm_calcreducetotal
         myFormParameterStrA = ""
         Me.Close()
         mshow.ShowDialog(Me)
+        mshow.Dispose()
 
     End Sub
 
@@ -330,6 +331,7 @@ Public Class Frm_calcreducetotal
         myFormParameterStrA = ""
         Me.Close()
         mshow.ShowDialog(Me)
+        mshow.Dispose()
     End Sub
 
 End Class
