@@ -481,4 +481,26 @@ Public Class PaymentTests
         Assert.Equal(7D, CDec(Db.Scalar("Select Totalmoney From Arcard Where Arcode='AR00001' And Refdoc=@p0", doc)))
         Assert.Equal("", CStr(Ctl("LabelDocno").Text))
     End Sub
+
+    ' Frm_smartcard's button starts the ID card reader (stubs/SmartCardReader beside the program), whose
+    ' card is SmartCard.txt: its name, address and photo fill the dialog.
+    <Fact>
+    Public Sub The_smart_card_reader_fills_the_customer_with_name_address_and_photo()
+        Dim card = IO.Path.Combine(Application.StartupPath, "SmartCard.txt")
+        IO.File.WriteAllText(card, "3100000000991,Mr.,Somchai,Cardholder,,,,01/01/1980,1,,,9 Card Road,Bangkok")
+        Dim name = "", address = "", photo As Drawing.Image = Nothing
+        Dim said = Dialog("BtnSmartcard_Click", GetType(ObdaBex.Frm_smartcard),
+                          Sub(f)
+                              CType(Ui.Member(f, "BtnSmartCard"), Button).PerformClick()
+                              Ui.WaitFor(Function() Ui.Member(f, "Picture").Image IsNot Nothing)
+                              name = CStr(Ui.Member(f, "TxtArname").Text)
+                              address = Ui.Member(f, "TxtAraddr1").Text & " " & Ui.Member(f, "TxtAraddr2").Text
+                              photo = Ui.Member(f, "Picture").Image
+                          End Sub)
+        IO.File.Delete(card)
+        Assert.Empty(said)
+        Assert.Equal("Somchai Cardholder", name)
+        Assert.Equal("9 Card Road Bangkok", address)
+        Assert.Equal(New Drawing.Size(100, 120), photo.Size)
+    End Sub
 End Class

@@ -942,7 +942,7 @@ Public Class Frm_smartcard
                 End If
             End If
             Picture.Image = Nothing
-            Dim mPrgPath As String = Application.StartupPath & "\Prisarix Smart Card Reader.exe"
+            Dim mPrgPath As String = IO.Path.Combine(Application.StartupPath, "Prisarix Smart Card Reader.exe")
             ' The reader program runs separately. Its results are read from Id.txt after
             ' mySmartcardTime milliseconds, and this replaces the designer interval of 2000.
             Dim mProcs As Process = Process.Start(mPrgPath)
@@ -1004,7 +1004,7 @@ Public Class Frm_smartcard
         Dim mPicture() As Byte
         ' The reader's photo is expected as Img<taxid>.jpg in the startup folder. Setting
         ' mPathfile makes AddData read this file when saving.
-        mPathfile = Application.StartupPath & "\Img" & Trim(TxtArtaxid.Text) & ".jpg"
+        mPathfile = IO.Path.Combine(Application.StartupPath, "Img" & Trim(TxtArtaxid.Text) & ".jpg")
         If mPathfile.Length > 0 Then
             mPicture = File.ReadAllBytes(mPathfile)
             mAlert = "Picture file is too big click ok for resize image ?"
