@@ -258,6 +258,7 @@ Public Class PaymentTests
         Scan("A002")
         Dim doc = Docno
         Dim shown As String = ""
+        Dim point As Form = Nothing
         Dim said = Dialog("BtnReduceall_Click", GetType(ObdaBex.Frm_calcreducetotal),
                           Sub(f)
                               shown = CStr(Ui.Member(f, "LbPoint").Text)
@@ -265,6 +266,7 @@ Public Class PaymentTests
                           End Sub,
                           Function(f)
                               If f.GetType() IsNot GetType(ObdaBex.Frm_point) Then Return False
+                              point = f
                               Ui.Member(f, "TxtPoint").Value = 30D
                               Ui.Invoke(f, "TxtPoint_Leave", Nothing, EventArgs.Empty)
                               CType(Ui.Member(f, "BtnOK"), Button).PerformClick()
@@ -278,6 +280,8 @@ Public Class PaymentTests
         Assert.Equal(10D, Head(doc, "Totalall"))
         Assert.Equal(30D, CDec(Db.Scalar("Select Reducerate From Salereduce Where Docno=@p0 And Reducetype='3'", doc)))
         Assert.Equal(3D, CDec(Db.Scalar("Select Reducemoney From Salereduce Where Docno=@p0 And Reducetype='3'", doc)))
+        ' Disposed when it returns: left to Mono's finalizer, its owner already closed, it could bring the till down.
+        Assert.True(point.IsDisposed)
     End Sub
 
     ' Waits for the default printer (the CUPS PDF printer) to put out a page holding all the texts.
@@ -476,5 +480,27 @@ Public Class PaymentTests
         Assert.Equal(taxdoc, CStr(Db.Scalar("Select Taxdoc From Salehead Where Docno=@p0", doc)))
         Assert.Equal(7D, CDec(Db.Scalar("Select Totalmoney From Arcard Where Arcode='AR00001' And Refdoc=@p0", doc)))
         Assert.Equal("", CStr(Ctl("LabelDocno").Text))
+    End Sub
+
+    ' Frm_smartcard's button starts the ID card reader (stubs/SmartCardReader beside the program), whose
+    ' card is SmartCard.txt: its name, address and photo fill the dialog.
+    <Fact>
+    Public Sub The_smart_card_reader_fills_the_customer_with_name_address_and_photo()
+        Dim card = IO.Path.Combine(Application.StartupPath, "SmartCard.txt")
+        IO.File.WriteAllText(card, "3100000000991,Mr.,Somchai,Cardholder,,,,01/01/1980,1,,,9 Card Road,Bangkok")
+        Dim name = "", address = "", photo As Drawing.Image = Nothing
+        Dim said = Dialog("BtnSmartcard_Click", GetType(ObdaBex.Frm_smartcard),
+                          Sub(f)
+                              CType(Ui.Member(f, "BtnSmartCard"), Button).PerformClick()
+                              Ui.WaitFor(Function() Ui.Member(f, "Picture").Image IsNot Nothing)
+                              name = CStr(Ui.Member(f, "TxtArname").Text)
+                              address = Ui.Member(f, "TxtAraddr1").Text & " " & Ui.Member(f, "TxtAraddr2").Text
+                              photo = Ui.Member(f, "Picture").Image
+                          End Sub)
+        IO.File.Delete(card)
+        Assert.Empty(said)
+        Assert.Equal("Somchai Cardholder", name)
+        Assert.Equal("9 Card Road Bangkok", address)
+        Assert.Equal(New Drawing.Size(100, 120), photo.Size)
     End Sub
 End Class
