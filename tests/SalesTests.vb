@@ -282,6 +282,23 @@ Public Class SalesTests
         Assert.True(Ctl(f, "GridView").RowCount >= 1)
     End Sub
 
+    ' The sale's card button starts the ID card reader beside the program (its card: SmartCard.txt);
+    ' its timer reads id.txt and finds the customer by the card's tax ID.
+    <Fact>
+    Public Sub Sale_takes_the_customer_from_the_smart_card()
+        Dim card = IO.Path.Combine(Application.StartupPath, "SmartCard.txt")
+        IO.File.WriteAllText(card, "1234567890123,Co.,Customer,One,,,,01/01/1980,1,,,Road 1,City")
+        IO.File.Delete(IO.Path.Combine(Application.StartupPath, "id.txt"))
+        M.mySmartcardTime = 1000
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ui.Invoke(f, "BtnSmartCard_Click", Nothing, EventArgs.Empty)
+        Ui.WaitFor(Function() CStr(Ctl(f, "TxtArcode").Text) = "T-AR1", 10000)
+        IO.File.Delete(card)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("T-AR1", CStr(Ctl(f, "TxtArcode").Text))
+    End Sub
+
     <Fact>
     Public Sub PromptPay_QR_is_made_for_an_amount()
         IO.File.WriteAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PromptpayOption.txt"), {"Acctype=01", "ID=0812345678", "Name=Sample Shop"})

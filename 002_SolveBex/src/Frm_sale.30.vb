@@ -272,7 +272,7 @@ Partial Public Class Frm_sale
                     Exit Sub
                 End If
             End If
-            Dim vrAppPath As String = Application.StartupPath() & "\Prisarix Smart Card Reader.exe"
+            Dim vrAppPath As String = IO.Path.Combine(Application.StartupPath, "Prisarix Smart Card Reader.exe")
             Dim MyProcess As Process
             ' The reader runs on its own and is not waited for. The timer gives it mySmartcardTime
             ' milliseconds before id.txt is read.
