@@ -130,6 +130,24 @@ Public Class ItemsTests
         Assert.Equal(120D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-ST3' And Stitem=2")))
     End Sub
 
+    ' An item loaded by its code, a price typed into its unit grid and a Tab to the next cell: the
+    ' closing cell editor leaves the focus on the grid (the code box's Leave would reload the item).
+    <Fact>
+    Public Sub Item_price_typed_in_the_unit_grid_takes_a_Tab_and_is_saved()
+        AddItem("TI-ST9", "Tabbed item")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_stcode)()
+        Ctl(f, "TxtStcode").Text = "TI-ST9"
+        Dim g As DataGridView = Ctl(Ctl(f, "GridControl"), "Grid")
+        g.Focus()
+        g.CurrentCell = g.Rows(1).Cells("PriceA")
+        g.BeginEdit(True)
+        g.EditingControl.Text = "120"
+        Ui.Invoke(g, "ProcessDialogKey", Keys.Tab)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(120D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-ST9' And Stitem=2")))
+    End Sub
+
     <Fact>
     Public Sub Item_is_deleted()
         AddItem("TI-ST4", "Gone")

@@ -266,4 +266,29 @@ Public Class PeopleTests
         Assert.Equal({"ไม่มีการป้อนรหัสโปรดตรวจสอบ !"}, Ui.Messages.ToArray())
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Arcode Where Arname='No code'"))
     End Sub
+
+    ' "-" and "+" in a person's phone grid, a phone typed into the new row and a Tab to the next cell:
+    ' the closing cell editor leaves the focus on the grid (the code box's Leave would reload the person).
+    <Fact>
+    Public Sub Person_phone_typed_into_a_new_row_takes_a_Tab_and_is_saved()
+        Db.Exec("Delete From Personphone Where Personcode='T-P9'")
+        Db.Exec("Insert Into Personcode (Personcode, Personname, BranchNo) Values ('T-P9', 'Malee', '00')")
+        Db.Exec("Insert Into Personphone (Personcode, Personphonetype, Personphoneno) Values ('T-P9', 'M', '0899999999'), ('T-P9', 'H', '021111111')")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_personcode)()
+        Ctl(f, "TxtPersoncode").Text = "T-P9"
+        Ctl(f, "BtnRemoveItem").Focus()
+        Ctl(f, "BtnRemoveItem").PerformClick()
+        Ctl(f, "BtnAddItem").PerformClick()
+        Dim g As DataGridView = Ctl(Ctl(f, "GridControl"), "Grid")
+        g.Focus()
+        g.CurrentCell = g.Rows(1).Cells("Personphoneno")
+        g.BeginEdit(True)
+        g.EditingControl.Text = "0812345678"
+        Ui.Invoke(g, "ProcessDialogKey", Keys.Tab)
+        Assert.Equal("Personphoneext", g.CurrentCell.OwningColumn.Name)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Personphone Where Personcode='T-P9'"))
+        Assert.Equal(1L, Db.Scalar("Select Count(*) From Personphone Where Personcode='T-P9' And Personphoneno='0812345678'"))
+    End Sub
 End Class

@@ -105,6 +105,11 @@ Namespace DevExpress.XtraGrid
                                          ' Enter stays on the row (the code's KeyDown handlers act on the focused row)
                                          If e.KeyCode = Keys.Enter AndAlso Not Grid.IsCurrentCellInEditMode Then e.Handled = True
                                      End Sub
+            ' Mono hands the focus of a closing cell editor to the form's first control, whose Leave then runs
+            ' (a form reloading its record there rebuilds the grid under the moving cell): it stays on the grid.
+            AddHandler Grid.ControlRemoved, Sub(s, e)
+                                                If Grid.GetContainerControl()?.ActiveControl Is e.Control Then Grid.Focus()
+                                            End Sub
             AddHandler Grid.KeyPress, Sub(s, e) OnKeyPress(e)
             AddHandler Grid.KeyUp, Sub(s, e) OnKeyUp(e)
             AddHandler Grid.GotFocus, Sub(s, e) OnGotFocus(e)
