@@ -634,4 +634,26 @@ Public Class PurchasingTests
         Assert.Contains("T-RR40", report.Listing())
         Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
     End Sub
+
+    ' A debit note's serial dialog: a serial typed twice into its grid, each followed by a Tab. The
+    ' form deletes the duplicate row from its CellValueChanged while the grid still ends the edit.
+    <Fact>
+    Public Sub Duplicate_serial_typed_into_the_debit_note_dialog_takes_a_Tab_and_is_removed()
+        Ui.Answer()
+        Open(Of SolveBex.Frm_apadd)() ' the debit note, whose serial table (mySN) the dialog reads
+        Dim f = Open(Of SolveBex.Frm_sntempapadd)()
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Dim g As DataGridView = Ctl(Ctl(f, "GridControl"), "Grid")
+        g.Focus()
+        For i = 0 To 1
+            g.CurrentCell = g.Rows(i).Cells("SN")
+            g.BeginEdit(True)
+            g.EditingControl.Text = "T-SN-1"
+            Ui.Invoke(g, "ProcessDialogKey", Keys.Tab)
+        Next
+        Application.DoEvents()
+        Assert.Equal({"T-SN-1 " & CStr(Ui.Member(f, "mWarningMsg2"))}, Ui.Messages.ToArray())
+        Assert.Equal(1, Ctl(f, "GridView").RowCount)
+    End Sub
 End Class

@@ -232,6 +232,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private mSyncing As Boolean
         Private mBound As Boolean
         Private mSettingValue As Boolean
+        Private mEndingEdit As Boolean
 
         Public Event CellValueChanged As CellValueChangedEventHandler
         Public Event CellValueChanging As CellValueChangedEventHandler
@@ -535,6 +536,12 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub DeleteRow(ByVal rowHandle As Integer)
             Dim r As DataRow = GetDataRow(rowHandle)
             If r Is Nothing Then Return
+            ' A row the form deletes while the user's edit ends goes once the DataGridView is done (under Mono its
+            ' Tab would enter a cell of the removed row).
+            If mEndingEdit AndAlso mGrid.IsHandleCreated Then
+                mGrid.BeginInvoke(New Action(Sub() If r.RowState <> DataRowState.Deleted AndAlso r.RowState <> DataRowState.Detached Then DeleteRow(HandleOfRow(r))))
+                Return
+            End If
             If mGrid IsNot Nothing Then mGrid.Grid.CancelEdit()
             Dim prev As Integer = FocusedRowHandle
             r.Delete()
@@ -813,8 +820,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim gc As GridColumn = TryCast(g.Columns(e.ColumnIndex).Tag, GridColumn)
             If gc Is Nothing Then Return
             Dim v As Object = GetRowCellValue(e.RowIndex, gc)
-            RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(e.RowIndex, gc, v))
-            RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(e.RowIndex, gc, v))
+            mEndingEdit = True
+            Try
+                RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(e.RowIndex, gc, v))
+                RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(e.RowIndex, gc, v))
+            Finally
+                mEndingEdit = False
+            End Try
         End Sub
 
         ' A click (or Space) on an editable check cell flips it between ValueChecked and ValueUnchecked.
