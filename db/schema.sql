@@ -1832,8 +1832,8 @@ ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arcreditmoney DECIMAL(18,2) NOT NULL
 ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Arcreditday INT NOT NULL DEFAULT 0;
 ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Acccode VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE Arcode ADD COLUMN IF NOT EXISTS Armember VARCHAR(10) NOT NULL DEFAULT 'N';
--- A customer with its member row (Frm_salereduce reads Armember and Memberscore; Frm_repbasiccode lists it).
-CREATE OR REPLACE VIEW View_armember AS SELECT c.Arcode, c.Artitle, c.Arname, c.Armember, m.Memberbeginday, m.Memberendday, m.Keepscore, m.Memberscore, m.Scorecondition, m.Promotioncode, m.Promotiondes, m.Membercondition1, m.Membercondition2 FROM Arcode c LEFT JOIN Armember m ON c.Arcode = m.Arcode;
+-- A customer with its member row (Frm_salereduce reads Armember and Memberscore; Frm_repbasiccode lists it, by customer group too).
+CREATE OR REPLACE VIEW View_armember AS SELECT c.Arcode, c.Artitle, c.Arname, c.Argroupcode, c.Armember, m.Memberbeginday, m.Memberendday, m.Keepscore, m.Memberscore, m.Scorecondition, m.Promotioncode, m.Promotiondes, m.Membercondition1, m.Membercondition2 FROM Arcode c LEFT JOIN Armember m ON c.Arcode = m.Arcode;
 CREATE OR REPLACE VIEW View_arcard AS SELECT a.*, c.Artitle, c.Arname, c.Araddr1, c.Araddr2, c.Aremail, c.Arbranchcode, c.Artaxid, c.Arcreditmoney, c.Arcreditday, c.Acccode FROM Arcard a LEFT JOIN Arcode c ON a.Arcode = c.Arcode;
 CREATE OR REPLACE VIEW View_presale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitempercent, d.Reduceitemmoney, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Presalehead h LEFT JOIN Presaledetail d ON h.Docno = d.Docno;
 CREATE OR REPLACE VIEW View_sale AS SELECT h.*, d.Amount, d.Cost, d.Costtype, d.Cuttype, d.Freelink, d.Freestatus, d.Item, d.Locationcode, d.Price, d.Quan, d.Reduceitemmoney, d.Reduceitempercent, d.Saleacc, d.SNshow, d.SNtype, d.Stcode, d.Stcut, d.Stdes, d.Stgroupcode, d.Stitem, d.Stminus, d.Stquan, d.Sumcost, d.Sumprice, d.Usecount, d.Vatcalc FROM Salehead h LEFT JOIN Saledetail d ON h.Docno = d.Docno;
@@ -2338,6 +2338,9 @@ INSERT INTO Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, PriceC
                  SELECT 'B001', 1, 'Book', 1, 25, 24, 23, 22, 20, '8850001000048' UNION ALL
                  SELECT 'C001', 1, 'Pack', 1, 20, 20, 20, 20, 20, '8850001000055') s
   WHERE NOT EXISTS (SELECT 1 FROM Stcodecount WHERE Stcode = s.a AND Stitem = s.b);
+-- The store (location 01) and the item groups (01, 02) that the seed items and their stock name.
+INSERT IGNORE INTO Locationcode (Locationcode, Locationdes) VALUES ('01', 'Main store');
+INSERT IGNORE INTO Stgroupcode (Stgroupcode, Stgroupdes) VALUES ('01', 'Food and drinks'), ('02', 'Goods');
 -- end: obda-start
 
 -- part: payment

@@ -343,6 +343,18 @@ Public Class CodesTests
         Assert.Contains("Second", shown)
         Assert.DoesNotContain("Third", shown)
     End Sub
+
+    <Fact>
+    Public Sub Member_cards_are_printed_for_a_customer_group()
+        Db.Exec("Insert Into Argroupcode (Argroupcode, Argroupdes) Values ('T-G9', 'Members')")
+        Db.Exec("Insert Into Arcode (Arcode, Arname, Argroupcode, Armember) Values ('T-A4', 'In group', 'T-G9', 'Y'), ('T-A5', 'Other group', '', 'Y')")
+        Dim f = Open(Of SolveBex.Frm_repbasiccode)()
+        Ctl(f, "RadioButton5").Checked = True
+        Ctl(f, "ComboArgroupcode").SelectedItem = "T-G9 = Members"
+        Dim shown = Printed(f, Sub() Ui.Invoke(f, "PrintData", "P"))
+        Assert.Contains("In group", shown)
+        Assert.DoesNotContain("Other group", shown)
+    End Sub
     <Fact>
     Public Sub Menu_entries_open_the_code_forms()
         Ui.Answer()
