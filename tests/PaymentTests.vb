@@ -412,34 +412,28 @@ Public Class PaymentTests
 
     <Fact>
     Public Sub The_PromptPay_QR_carries_the_transfer_amount()
-        Dim options = IO.Path.Combine(Application.StartupPath, "PromptpayOption.txt")
-        IO.File.WriteAllLines(options, {"Acctype=01", "ID=0812345678", "Name=Sample Shop"})
-        Try
-            Scan("A001")
-            Scan("A002")
-            Dim qr As String = "", shown As String = ""
-            Pay(Sub(f) Click(f, "BtnTrans", "0"),
-                Function(f)
-                    If f.GetType() Is GetType(ObdaBex.Frm_receivedes) Then
-                        CType(Ui.Member(f, "BtnQR"), Button).PerformClick()
-                        CType(Ui.Member(f, "BtnOK"), Button).PerformClick()
-                        Return True
-                    End If
-                    If f.GetType() Is GetType(ObdaBex.Frm_promptpay) Then
-                        qr = System.Text.Encoding.UTF8.GetString(CType(Ui.Member(f, "QRCode").BinaryData, Byte()))
-                        shown = CStr(Ui.Member(f, "LbMoneyShow").Text)
-                        f.Close()
-                        Return True
-                    End If
-                    Return False
-                End Function)
-            ' EMVCo PromptPay: phone 0066812345678, amount 13.00, then the CRC-16/CCITT of all before it.
-            Assert.StartsWith("00020101021129370016A000000677010111011300668123456785802TH540513.00530376463", qr)
-            Assert.Equal(Crc(qr.Substring(0, qr.Length - 4)), qr.Substring(qr.Length - 4))
-            Assert.Contains("13.00", shown)
-        Finally
-            IO.File.Delete(options)
-        End Try
+        Scan("A001")
+        Scan("A002")
+        Dim qr As String = "", shown As String = ""
+        Pay(Sub(f) Click(f, "BtnTrans", "0"),
+            Function(f)
+                If f.GetType() Is GetType(ObdaBex.Frm_receivedes) Then
+                    CType(Ui.Member(f, "BtnQR"), Button).PerformClick()
+                    CType(Ui.Member(f, "BtnOK"), Button).PerformClick()
+                    Return True
+                End If
+                If f.GetType() Is GetType(ObdaBex.Frm_promptpay) Then
+                    f.Close()
+                    shown = CStr(Ui.Member(f, "LbMoneyShow").Text)
+                    qr = System.Text.Encoding.UTF8.GetString(CType(Ui.Member(f, "QRCode").BinaryData, Byte()))
+                    Return True
+                End If
+                Return False
+            End Function)
+        ' EMVCo PromptPay: phone 0066812345678, amount 13.00, then the CRC-16/CCITT of all before it.
+        Assert.StartsWith("00020101021129370016A000000677010111011300668123456785802TH540513.00530376463", qr)
+        Assert.Equal(Crc(qr.Substring(0, qr.Length - 4)), qr.Substring(qr.Length - 4))
+        Assert.Contains("13.00", shown)
     End Sub
 
     ' CRC-16/CCITT-FALSE (poly 0x1021, start 0xFFFF), as the EMVCo QR payload ends with.

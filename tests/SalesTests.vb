@@ -284,7 +284,6 @@ Public Class SalesTests
 
     <Fact>
     Public Sub PromptPay_QR_is_made_for_an_amount()
-        IO.File.WriteAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PromptpayOption.txt"), {"Acctype=01", "ID=0812345678", "Name=Sample Shop"})
         Ui.Answer()
         Dim f As New SolveBex.Frm_promptpay
         Ctl(f, "TxtMoney").Text = "150.50"
@@ -479,14 +478,16 @@ Public Class SalesTests
         Ctl(f, "TxtArcode").Text = "T-AR1"
         Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
         Ctl(f, "ComboSaletype").SelectedIndex = 1
-        For Each s In {"T-LOT", "T-SN"}
+        For Each s In {"T-LOT", "T-SN", "L001"}
             Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
             Dim g = Ctl(f, "GridView")
             g.FocusedRowHandle = g.RowCount - 1
             g.SetFocusedRowCellValue(g.Columns("Stcode"), s)
         Next
         Ui.Invoke(f, "SaveData")
-        Assert.Equal({"Frm_salelotnumber", "Frm_sntempsale"}, seen.ToArray())
+        Assert.Equal({"Frm_salelotnumber", "Frm_sntempsale", "Frm_salelotnumber"}, seen.ToArray())
+        ' The seed lot item's lot line keeps its seed location (01).
+        Assert.Equal("01", Db.Scalar("Select Lotlocation From Salelotno Where Docno='T-IV19' And Stcode='L001'"))
         Assert.Equal(3D, CDec(Db.Scalar("Select Lotquan From Salelotno Where Docno='T-IV19' And Lotno='LOT-1'")))
         Assert.Equal("SN-1", Db.Scalar("Select SN From SaleSN Where Docno='T-IV19'"))
         Assert.Equal(7D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-LOT' And Inseries='LOT-1'")))
