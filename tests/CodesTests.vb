@@ -153,18 +153,19 @@ Public Class CodesTests
     <Fact>
     Public Sub Person_is_added_with_a_phone()
         Ui.Answer()
+        Ui.NoLanguageFile("Frm_personcode")
         Dim f = Open(Of SolveBex.Frm_personcode)()
         Ctl(f, "TxtPersoncode").Text = "T-P1"
         Ctl(f, "TxtPersonname").Text = "Somchai"
         Ctl(f, "TxtPersonaddr1").Text = "1 Road"
         Ui.Invoke(f, "BtnCopy_Click", Nothing, EventArgs.Empty)
         Dim grid = Ctl(f, "GridView")
-        grid.SetRowCellValue(0, "Personphonetype", "M")
+        grid.SetRowCellValue(0, "Personphonetype", Ctl(f, "RpPersonphoneno").Items(1))
         grid.SetRowCellValue(0, "Personphoneno", "0812345678")
         Ui.Invoke(f, "SaveData")
         Assert.Equal("Somchai", Db.Scalar("Select Personname From Personcode Where Personcode='T-P1'"))
         Assert.Equal("1 Road", Db.Scalar("Select Personlawaddr1 From Personcode Where Personcode='T-P1'"))
-        Assert.Equal("0812345678", Db.Scalar("Select Personphoneno From Personphone Where Personcode='T-P1'"))
+        Assert.Equal("2", Db.Scalar("Select Personphonetype From Personphone Where Personcode='T-P1' And Personphoneno='0812345678'"))
     End Sub
 
     <Fact>

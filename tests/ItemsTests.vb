@@ -198,6 +198,7 @@ Public Class ItemsTests
         AddItem("TI-FR1", "Bought item")
         AddItem("TI-FR2", "Free item")
         Ui.Answer()
+        Ui.NoLanguageFile("Frm_promotionfree")
         Dim f = Open(Of SolveBex.Frm_promotionfree)()
         Ctl(f, "TxtPromotioncode").Text = "TI-PF1"
         Ctl(f, "TxtPromotiondes").Text = "Buy ten get one"
@@ -205,6 +206,8 @@ Public Class ItemsTests
         Dim cond = Ctl(f, "GridView")
         cond.SetRowCellValue(0, "Procode", "TI-FR1")
         cond.SetRowCellValue(0, "Provalue", 10)
+        cond.SetRowCellValue(0, "Procalc", Ctl(f, "RpProcalc").Items(1))
+        cond.SetRowCellValue(0, "Profreeby", Ctl(f, "RpProfreeby").Items(1))
         ' The form starts both grids with blank lines; the first ones are filled in.
         Dim free = Ctl(f, "GridViewStcode")
         free.FocusedRowHandle = 0
@@ -213,7 +216,7 @@ Public Class ItemsTests
         Ui.Invoke(f, "SaveData")
         Assert.Equal("Buy ten get one", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='TI-PF1'"))
         Assert.Equal("F3", Db.Scalar("Select Protype From Promotionhead Where Promotioncode='TI-PF1'"))
-        Assert.Equal("TI-FR1", Db.Scalar("Select Procode From Profreehead Where Promotioncode='TI-PF1'"))
+        Assert.Equal("TI-FR1 22", Db.Scalar("Select Concat(Procode, ' ', Procalc, Profreeby) From Profreehead Where Promotioncode='TI-PF1'"))
         Assert.Equal("Free item", Db.Scalar("Select Stdes From Profreedetail Where Promotioncode='TI-PF1' And Stcode='TI-FR2'"))
     End Sub
 
@@ -266,6 +269,7 @@ Public Class ItemsTests
     Public Sub Discount_promotion_is_added()
         AddItem("TI-RD1", "Discounted item")
         Ui.Answer()
+        Ui.NoLanguageFile("Frm_promotionreduce")
         Dim f = Open(Of SolveBex.Frm_promotionreduce)()
         Ctl(f, "TxtPromotioncode").Text = "TI-PR1"
         Ctl(f, "TxtPromotiondes").Text = "Five off"
@@ -275,10 +279,12 @@ Public Class ItemsTests
         grid.SetRowCellValue(0, "Procode", "TI-RD1")
         grid.SetRowCellValue(0, "Provalue", 100)
         grid.SetRowCellValue(0, "Proreduce", 5)
+        grid.SetRowCellValue(0, "Procalc", Ctl(f, "RpProcalc").Items(1))
+        grid.SetRowCellValue(0, "Proreduceby", Ctl(f, "RpProreduceby").Items(1))
         Ui.Invoke(f, "SaveData")
         Assert.Equal("Five off", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='TI-PR1'"))
         Assert.Equal("R3", Db.Scalar("Select Protype From Promotionhead Where Promotioncode='TI-PR1'"))
-        Assert.Equal(5D, CDec(Db.Scalar("Select Proreduce From Proreduce Where Promotioncode='TI-PR1' And Procode='TI-RD1'")))
+        Assert.Equal("5.0000 22", Db.Scalar("Select Concat(Proreduce, ' ', Procalc, Proreduceby) From Proreduce Where Promotioncode='TI-PR1' And Procode='TI-RD1'"))
     End Sub
 
     <Fact>

@@ -189,19 +189,21 @@ Public Class LookupsTests
     <Fact>
     Public Sub A_caption_edited_with_Ctrl_L_shows_at_the_next_start()
         Dim file = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Language", "Frm_pos.ns")
-        Dim before As String = If(IO.File.Exists(file), IO.File.ReadAllText(file), Nothing)
+        ' The till's captions ship with it (config/Language/Frm_pos.ns).
+        Dim before As String = IO.File.ReadAllText(file)
         Dim caption = CStr(Ctl("LbDrop").Text)
         Try
-            IO.File.WriteAllText(file, "LAB,LbDrop,,พักบิล,Hold,Hold" & vbCrLf)
             OnDialog("Frm_language", Sub(f)
                                          Dim grid = CType(Ui.Member(f, "GridLanguage"), DataGridView)
-                                         grid.Rows(0).Cells(4).Value = "Bills on hold"
+                                         For Each r As DataGridViewRow In grid.Rows
+                                             If CStr(r.Cells(1).Value) = "LbDrop" Then r.Cells(4).Value = "Bills on hold"
+                                         Next
                                          CType(Ui.Member(f, "BtnSave"), Button).PerformClick()
                                          CType(Ui.Member(f, "BtnExit"), Button).PerformClick()
                                      End Sub)
             Ui.Invoke(Till, "Frm_main_KeyDown", Till, New KeyEventArgs(Keys.Control Or Keys.L))
             Assert.Equal("Frm_pos", M.myFormParameterStrA)
-            Assert.Contains("LAB,LbDrop,,พักบิล,Bills on hold,Hold", IO.File.ReadAllText(file))
+            Assert.Contains("LAB,LbDrop,0,พักการขาย,Bills on hold,พักการขาย", IO.File.ReadAllText(file))
             ' The start reads the captions of the chosen language (SetLanguage in Frm_main_Load).
             M.myLanguage = "EN"
             Ui.Invoke(Till, "SetLanguage")
@@ -210,7 +212,7 @@ Public Class LookupsTests
             M.myLanguage = "TH"
             Ui.Invoke(Till, "SetLanguage")
             Ctl("LbDrop").Text = caption
-            If before Is Nothing Then IO.File.Delete(file) Else IO.File.WriteAllText(file, before)
+            IO.File.WriteAllText(file, before)
         End Try
     End Sub
 

@@ -28,6 +28,7 @@ Public Class PeopleTests
 
     ' A contact and a document link, typed into the rows that the form's own buttons add.
     Private Sub AddContactAndLink(f As Form, p As String)
+        Assert.Equal("2 = ที่บ้าน", Ctl(f, "Rp" & p & "phonetype").Items(1))
         Ui.Invoke(f, "BtnAddcontact_Click", Nothing, EventArgs.Empty)
         Dim contact = Ctl(f, "GridViewContact")
         contact.SetRowCellValue(0, p & "contactname", "Somchai")
@@ -41,6 +42,7 @@ Public Class PeopleTests
     <Fact>
     Public Sub Customer_is_added_with_contact_and_document_link()
         Ui.Answer()
+        Ui.NoLanguageFile("Frm_arcode")
         Dim f = Open(Of SolveBex.Frm_arcode)()
         Ctl(f, "TxtArcode").Text = "T-AR1"
         Ctl(f, "TxtArname").Text = "Customer One"
@@ -115,6 +117,7 @@ Public Class PeopleTests
     <Fact>
     Public Sub Supplier_is_added_with_contact_and_document_link()
         Ui.Answer()
+        Ui.NoLanguageFile("Frm_apcode")
         Dim f = Open(Of SolveBex.Frm_apcode)()
         Ctl(f, "TxtApcode").Text = "T-AP1"
         Ctl(f, "TxtApname").Text = "Supplier One"

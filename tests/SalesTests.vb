@@ -62,14 +62,15 @@ Public Class SalesTests
         g.SetFocusedRowCellValue(g.Columns("Price"), price)
     End Sub
 
-    ' The cash receipt window (Frm_cashmoney): 100 in cash, the rest by cheque.
+    ' The cash receipt window (Frm_cashmoney): 100 in cash, the rest by cheque (picked from its list).
     Private Function PayInTwoLines(w As Form) As Boolean
         If w.Name <> "Frm_cashmoney" Then Return False
         Dim cg = Ctl(w, "GridView")
         If cg.RowCount < 2 Then
             cg.SetRowCellValue(0, "Cashmoney", 100D)
             Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
-            cg.SetRowCellValue(cg.RowCount - 1, "Paytype", "2")
+            Dim types = Ctl(w, "RpPaytype").Items
+            cg.SetRowCellValue(cg.RowCount - 1, "Paytype", If(types.Count > 2, types(2), ""))
             cg.SetRowCellValue(cg.RowCount - 1, "Accnumber", "CHQ-001")
             cg.SetRowCellValue(cg.RowCount - 1, "Cashmoney", CDec(Ctl(w, "TxtTotalremain").Value) - 100D)
         End If
@@ -90,6 +91,7 @@ Public Class SalesTests
                       End If
                       Return PayInTwoLines(w)
                   End Function)
+        Ui.NoLanguageFile("Frm_cashmoney")
         Dim f = Open(Of SolveBex.Frm_sale)()
         Ctl(f, "TxtDocno").Text = "T-IV1"
         Ctl(f, "TxtTaxdoc").Text = "T-IV1"
@@ -105,6 +107,7 @@ Public Class SalesTests
         Assert.Equal(1L, Db.Scalar("Select Count(*) From Salereduce Where Docno='T-IV1'"))
         Assert.Equal(-2D, CDec(Db.Scalar("Select Sum(Instock - Outstock) From Stcard Where Refdoc='T-IV1' And Stcode='T-ST1'")))
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-IV1'"))
+        Assert.Equal("3", Db.Scalar("Select Paytype From Cashdetail Where Refdoc='T-IV1' And Accnumber='CHQ-001'"))
         Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV1'")), CDec(Db.Scalar("Select Sum(Cashmoney) From Cashdetail Where Refdoc='T-IV1'")))
     End Sub
 

@@ -218,7 +218,9 @@ Public Class StockTests
         Db.Exec("Insert Into Stocktotal (Stcode, Totalquan, Cost, Sumcost) Values ('T-N', 4, 10, 40)")
         Db.Exec("Insert Into Stocklocation (Stcode, Locationcode, Quan) Values ('T-N', 'T-L1', 4)")
         Ui.Answer()
+        Ui.NoLanguageFile("Frm_checkstocktotal")
         Dim f = Open(Of SolveBex.Frm_checkstocktotal)()
+        Assert.Equal("2 = ใช้ จำนวนรวม", Ctl(f, "RpAdjusttype").Items(1))
         Ctl(f, "TxtMultibegin").Text = "T-N"
         Ctl(f, "TxtMultiend").Text = "T-N"
         Ui.Invoke(f, "BtnLoad_Click", Nothing, EventArgs.Empty)

@@ -497,6 +497,7 @@ Partial Class Frm_apcode
         '
         Me.RpApphonetype.AutoHeight = False
         Me.RpApphonetype.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RpApphonetype.Items.AddRange(New Object() {"1 = มือถือ", "2 = ที่บ้าน", "3 = ที่ทำงาน", "4 = แฟกซ์", "5 = อื่นๆ"})
         Me.RpApphonetype.Name = "RpApphonetype"
         '
         'Apphoneno

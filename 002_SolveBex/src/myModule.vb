@@ -180,8 +180,8 @@ Partial Public Module myModule
         SetLangItem(mRp.Items, mData)
     End Sub
 
-    ' Writes Language\<form>.ns from the form's controls and the grid's columns when it does not
-    ' exist yet; every language column starts with the designer's text.
+    ' Writes Language\<form>.ns from the form's controls, the grid's columns and their combo boxes'
+    ' items when it does not exist yet; every language column starts with the designer's text.
     Public Sub CreateLanguageFileWithGrid(ByVal mForm As Form, ByVal mTab As TabControl, ByVal mGrid As Object)
         CreateLanguageFile(mForm, mTab, mGrid)
     End Sub
@@ -189,6 +189,9 @@ Partial Public Module myModule
     Public Sub CreateLanguageFileNoGrid(ByVal mForm As Form, ByVal mTab As TabControl)
         CreateLanguageFile(mForm, mTab, Nothing)
     End Sub
+
+    ' The tag of the lines from which a form's SetLanguage refills a grid's combo box, by its name.
+    Private ReadOnly mLangRpTags As New Dictionary(Of String, String) From {{"RpPaytype", "GRDRPP"}, {"RpArphonetype", "GRDRPP"}, {"RpApphonetype", "GRDRPP"}, {"RpPersonphoneno", "GRDRPP"}, {"RpAdjusttype", "GRDRP"}, {"RpProcalc", "GRDRPC"}, {"RpProreduceby", "GRDRPR"}, {"RpProfreeby", "GRDRPF"}}
 
     Private Sub CreateLanguageFile(ByVal mForm As Form, ByVal mTab As TabControl, ByVal mGrid As Object)
         Try
@@ -209,6 +212,12 @@ Partial Public Module myModule
             If mGrid IsNot Nothing Then
                 For Each mCol As Object In mGrid.MainView.Columns
                     mLines.Add(LangLine("GRD", mCol.FieldName, "0", mCol.Caption))
+                    Dim mRp As Object = mCol.ColumnEdit
+                    If mRp IsNot Nothing AndAlso mLangRpTags.ContainsKey(mRp.Name) Then
+                        For mI As Integer = 0 To mRp.Items.Count - 1
+                            mLines.Add(LangLine(mLangRpTags(mRp.Name), mRp.Name, CStr(mI), mRp.Items(mI).ToString))
+                        Next
+                    End If
                 Next
             End If
             File.WriteAllLines(mFile, mLines.ToArray())

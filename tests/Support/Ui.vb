@@ -126,6 +126,11 @@ Public Module Ui
         Return Member(f, name)
     End Function
 
+    ' As on a new installation: the form finds no language file, and writes it at its open.
+    Public Sub NoLanguageFile(formName As String)
+        IO.File.Delete(IO.Path.Combine(Application.StartupPath, "Language", formName & ".ns"))
+    End Sub
+
     ' A form opened as its menu entry opens it: shown, its Load run.
     Public Function Open(Of T As {Form, New})() As T
         Dim f As New T
