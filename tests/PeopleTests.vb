@@ -257,6 +257,59 @@ Public Class PeopleTests
         Assert.Equal({"Frm_arcode", "Frm_apcode", "Frm_usercode", "Frm_permission", "Frm_programlog"}, mMain.MdiChildren.Select(Function(c) c.Name).ToArray())
     End Sub
 
+    ' At FormSize=ORG these forms fix their own size; with the fonts of config/fonts.conf their
+    ' controls keep the designed size under Mono, and the buttons stay inside the form.
+    <Fact>
+    Public Sub Buttons_stay_inside_the_forms_that_fix_their_size()
+        Ui.Answer()
+        Dim buttons = {"mnuPersoncode_Click:BtnAddPicture,BtnRemovePicture,BtnWebcam", "mnuApcode_Click:BtnOpenFile,BtnClearImg,BtnWebcam,BtnOpenlinkfile",
+                       "ToolsBtnAppay_Click:BtnAddMoney", "mnuAdjustprice_Click:BtnCalc", "mnuAdjuststdcost_Click:BtnCalc", "ToolsBtnSale_Click:BtnAddMoney",
+                       "ToolsBtnArinvoice_Click:BtnAddcard", "ToolsBtnArpay_Click:BtnAddMoney", "ToolsBtnCalcinvoice_Click:BtnAddcard"}
+        Dim outside As New List(Of String)
+        For Each entry In buttons
+            Dim part = entry.Split(":"c)
+            Ui.Invoke(mMain, part(0), Nothing, EventArgs.Empty)
+            Dim form = mMain.MdiChildren.Last()
+            For Each button In part(1).Split(","c)
+                Dim b = CType(Ctl(form, button), Control)
+                Dim r = b.Bounds
+                Dim c = b.Parent
+                Do Until c Is form
+                    r.Offset(c.Location) : c = c.Parent
+                Loop
+                If Not form.ClientRectangle.Contains(r) Then outside.Add(form.Name & "." & button)
+            Next
+        Next
+        Assert.Empty(outside)
+    End Sub
+
+    ' The webcam window's stand-in camera: Start, Capture, OK; the photo is saved and shown.
+    <Fact>
+    Public Sub Supplier_photo_is_taken_with_the_webcam()
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_webcam" Then Return False
+                      For Each handler In {"BtnStart_Click", "BtnCapture_Click", "BtnOk_Click"}
+                          Ui.Invoke(w, handler, Nothing, EventArgs.Empty)
+                      Next
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_apcode)()
+        Ui.Invoke(f, "BtnWebcam_Click", Nothing, EventArgs.Empty)
+        Assert.True(IO.File.Exists(CStr(Ui.Member(f, "mPathfile"))))
+        Assert.NotNull(Ctl(f, "Picture").Image)
+    End Sub
+
+    ' Where no program opens the linked document, the program's own message says so.
+    <Fact>
+    Public Sub Document_link_without_a_viewer_gives_the_programs_message()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_apcode)()
+        AddContactAndLink(f, "Ap")
+        Ctl(f, "GridViewApdoclink").FocusedRowHandle = 0
+        Ui.Invoke(f, "BtnOpenlinkfile_Click", Nothing, EventArgs.Empty)
+        Assert.StartsWith(CStr(Ui.Member(f, "mErrorMsg")), Ui.LastMessage)
+    End Sub
+
     <Fact>
     Public Sub Blank_customer_code_is_refused_with_the_programs_message()
         Ui.Answer()
