@@ -138,12 +138,7 @@ Public Class ItemsTests
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_stcode)()
         Ctl(f, "TxtStcode").Text = "TI-ST9"
-        Dim g As DataGridView = Ctl(Ctl(f, "GridControl"), "Grid")
-        g.Focus()
-        g.CurrentCell = g.Rows(1).Cells("PriceA")
-        g.BeginEdit(True)
-        g.EditingControl.Text = "120"
-        Ui.Invoke(g, "ProcessDialogKey", Keys.Tab)
+        Ui.TypeAndTab(f, 1, "PriceA", "120")
         Ui.Invoke(f, "SaveData")
         Assert.Equal(120D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-ST9' And Stitem=2")))
     End Sub

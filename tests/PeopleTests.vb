@@ -336,12 +336,7 @@ Public Class PeopleTests
         Ctl(f, "BtnRemoveItem").Focus()
         Ctl(f, "BtnRemoveItem").PerformClick()
         Ctl(f, "BtnAddItem").PerformClick()
-        Dim g As DataGridView = Ctl(Ctl(f, "GridControl"), "Grid")
-        g.Focus()
-        g.CurrentCell = g.Rows(1).Cells("Personphoneno")
-        g.BeginEdit(True)
-        g.EditingControl.Text = "0812345678"
-        Ui.Invoke(g, "ProcessDialogKey", Keys.Tab)
+        Dim g = Ui.TypeAndTab(f, 1, "Personphoneno", "0812345678")
         Assert.Equal("Personphoneext", g.CurrentCell.OwningColumn.Name)
         Ui.Invoke(f, "SaveData")
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Personphone Where Personcode='T-P9'"))

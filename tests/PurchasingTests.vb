@@ -644,13 +644,8 @@ Public Class PurchasingTests
         Dim f = Open(Of SolveBex.Frm_sntempapadd)()
         Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
-        Dim g As DataGridView = Ctl(Ctl(f, "GridControl"), "Grid")
-        g.Focus()
         For i = 0 To 1
-            g.CurrentCell = g.Rows(i).Cells("SN")
-            g.BeginEdit(True)
-            g.EditingControl.Text = "T-SN-1"
-            Ui.Invoke(g, "ProcessDialogKey", Keys.Tab)
+            Ui.TypeAndTab(f, i, "SN", "T-SN-1")
         Next
         Application.DoEvents()
         Assert.Equal({"T-SN-1 " & CStr(Ui.Member(f, "mWarningMsg2"))}, Ui.Messages.ToArray())

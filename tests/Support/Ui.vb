@@ -131,6 +131,17 @@ Public Module Ui
         IO.File.Delete(IO.Path.Combine(Application.StartupPath, "Language", formName & ".ns"))
     End Sub
 
+    ' Text typed into a cell of the form's grid (the stand-in's hosted DataGridView), then Tab, as the user does.
+    Public Function TypeAndTab(f As Form, row As Integer, column As String, text As String) As DataGridView
+        Dim g As DataGridView = Member(Member(f, "GridControl"), "Grid")
+        g.Focus()
+        g.CurrentCell = g.Rows(row).Cells(column)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        Invoke(g, "ProcessDialogKey", Keys.Tab)
+        Return g
+    End Function
+
     ' A form opened as its menu entry opens it: shown, its Load run.
     Public Function Open(Of T As {Form, New})() As T
         Dim f As New T
