@@ -2346,9 +2346,11 @@ INSERT IGNORE INTO Stgroupcode (Stgroupcode, Stgroupdes) VALUES ('01', 'Food and
 -- part: payment
 -- A member customer of the till (scanned as AR00001: Docno.Arcoderef is "AR") who keeps points:
 -- one point for every 10.00 of a closed sale (Scorecondition), and points are worth
--- Pointmoney per Pointchg points when redeemed (Frm_point).
+-- Pointmoney per Pointchg points when redeemed (Frm_point). As the customer screens do when they
+-- save a new code, Docno.Arcoderun counts it, so that their next code is AR00002.
 INSERT INTO Arcode (Arcode, Artitle, Arname, Arpricetype, Armember)
   SELECT 'AR00001', '', 'Member One', 'A', 'Y' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Arcode WHERE Arcode = 'AR00001');
+UPDATE Docno SET Arcoderun = 1 WHERE BranchNo = '00' AND Arcoderun < 1;
 INSERT INTO Armember (Arcode, Keepscore, Memberscore, Scorecondition, Memberbeginday, Memberendday)
   SELECT 'AR00001', 'Y', 100, 10, '2000-01-01', '2099-12-31' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Armember WHERE Arcode = 'AR00001');
 UPDATE Company SET Pointchg = 10, Pointmoney = 1 WHERE Pointchg = 0;

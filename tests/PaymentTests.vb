@@ -497,4 +497,21 @@ Public Class PaymentTests
         Assert.Equal("9 Card Road Bangkok", address)
         Assert.Equal(New Drawing.Size(100, 120), photo.Size)
     End Sub
+
+    ' The dialog's R button proposes the next code from Docno.Arcoderun; OK saves the card holder
+    ' under it and the sale takes him.
+    <Fact>
+    Public Sub The_smart_card_dialogs_new_code_saves_the_card_holder()
+        Dim code = ""
+        Dim said = Dialog("BtnSmartcard_Click", GetType(ObdaBex.Frm_smartcard),
+                          Sub(f)
+                              CType(Ui.Member(f, "BtnRundoc"), Button).PerformClick()
+                              code = CStr(Ui.Member(f, "TxtArcode").Text)
+                              Ui.Member(f, "TxtArname").Text = "New Cardholder"
+                              CType(Ui.Member(f, "BtnOK"), Button).PerformClick()
+                          End Sub)
+        Assert.Empty(said)
+        Assert.Equal("New Cardholder", Db.Scalar("Select Arname From Arcode Where Arcode=@p0", code))
+        Assert.Equal(code, CStr(Ctl("LabelArcode").Text))
+    End Sub
 End Class
