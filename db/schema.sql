@@ -2308,6 +2308,7 @@ CREATE VIEW IF NOT EXISTS View_sale AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.
 CREATE OR REPLACE VIEW View_proreduce AS SELECT h.Promotioncode, h.Promotiondes, h.Promotionexp, h.Proformember, h.Probeginday, h.Proendday, h.Protype, d.Procode, d.Prodes, d.Procalc, d.Provalue, d.Proreduceby, d.Proreduce FROM Promotionhead h JOIN Proreduce d ON h.Promotioncode = d.Promotioncode;
 -- Seed for a try at the till: the branch's running numbers, the shop's POS settings, five items
 -- (one with two units) and their barcodes, and one item without stock that may not go below zero.
+-- The items carry, as Frm_stcode writes them, their main unit (Stcount) and the company's day-process date.
 INSERT INTO Docno (BranchNo, Arcoderef, Saledocref, Taxslipdocref, Tempdocref)
   SELECT '00', 'AR', 'PS', 'TS', 'TP' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Docno WHERE BranchNo = '00');
 INSERT INTO Company (Companyname, Transday) SELECT 'Sample Shop', CURDATE() FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Company);
@@ -2323,12 +2324,12 @@ UPDATE Company SET Calcstocktotal = 'N' WHERE Calcstocktotal = '';
 UPDATE Company SET POSPrintbilltype = '1' WHERE POSPrintbilltype = '';
 UPDATE Company SET POSPrintnow = 'N' WHERE POSPrintnow = '';
 UPDATE Company SET POSPrintbillpreview = 'N' WHERE POSPrintbillpreview = '';
-INSERT INTO Stcodemain (Stcode, Stbarcode, Stdes, Stgroupcode, Locationmain, Cuttype, Costtype, SNtype, Stminus, Vatcalc, Stdcost)
-  SELECT * FROM (SELECT 'A001' a, '8850001000017' b, 'Drinking water 600 ml' c, '01' d, '01' e, 'Y' f, '1' g, 'N' h, 'Y' i, 'Y' j, 5 k UNION ALL
-                 SELECT 'A002', '8850001000024', 'Instant noodles', '01', '01', 'Y', '1', 'N', 'Y', 'Y', 4 UNION ALL
-                 SELECT 'A003', '8850001000031', 'Coffee 3in1', '01', '01', 'Y', '1', 'N', 'Y', 'Y', 2 UNION ALL
-                 SELECT 'B001', '8850001000048', 'Notebook A5', '02', '01', 'Y', '1', 'N', 'Y', 'Y', 15 UNION ALL
-                 SELECT 'C001', '8850001000055', 'Battery AA (no stock, may not go below zero)', '02', '01', 'Y', '1', 'N', 'N', 'Y', 10) s
+INSERT INTO Stcodemain (Stcode, Stbarcode, Stdes, Stgroupcode, Locationmain, Cuttype, Costtype, SNtype, Stminus, Vatcalc, Stdcost, Stcount, Stdayprocess)
+  SELECT s.*, (SELECT Stdayprocess FROM Company WHERE BranchNo = '00') FROM (SELECT 'A001' a, '8850001000017' b, 'Drinking water 600 ml' c, '01' d, '01' e, 'Y' f, '1' g, 'N' h, 'Y' i, 'Y' j, 5 k, 'Bottle' l UNION ALL
+                 SELECT 'A002', '8850001000024', 'Instant noodles', '01', '01', 'Y', '1', 'N', 'Y', 'Y', 4, 'Pack' UNION ALL
+                 SELECT 'A003', '8850001000031', 'Coffee 3in1', '01', '01', 'Y', '1', 'N', 'Y', 'Y', 2, 'Sachet' UNION ALL
+                 SELECT 'B001', '8850001000048', 'Notebook A5', '02', '01', 'Y', '1', 'N', 'Y', 'Y', 15, 'Book' UNION ALL
+                 SELECT 'C001', '8850001000055', 'Battery AA (no stock, may not go below zero)', '02', '01', 'Y', '1', 'N', 'N', 'Y', 10, 'Pack') s
   WHERE NOT EXISTS (SELECT 1 FROM Stcodemain WHERE Stcode = s.a);
 INSERT INTO Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, PriceC, PriceD, PriceE, Barcodeitem)
   SELECT * FROM (SELECT 'A001' a, 1 b, 'Bottle' c, 1 d, 7 e, 7 f, 6.5 g, 6.5 h, 6 i, '8850001000017' j UNION ALL
@@ -2360,9 +2361,9 @@ UPDATE Company SET Pointchg = 10, Pointmoney = 1 WHERE Pointchg = 0;
 -- sold by lot (SNtype F) with two lots (Stcard lines with Lotremain).
 INSERT INTO Arcode (Arcode, Artitle, Arname, Arpricetype) SELECT 'AR-L01', 'Khun', 'Lookup Customer', 'B' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Arcode WHERE Arcode = 'AR-L01');
 INSERT INTO Personcode (Personcode, Personname) SELECT 'P-L01', 'Lookup Seller' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Personcode WHERE Personcode = 'P-L01');
-INSERT INTO Stcodemain (Stcode, Stbarcode, Stdes, Stgroupcode, Locationmain, Cuttype, Costtype, SNtype, Stminus, Vatcalc, Stdcost)
-  SELECT * FROM (SELECT 'S001' a, '8850001000062' b, 'Phone (serial)' c, '02' d, '01' e, 'Y' f, '1' g, 'Y' h, 'Y' i, 'Y' j, 900 k UNION ALL
-                 SELECT 'L001', '8850001000079', 'Milk powder (lot)', '01', '01', 'Y', '1', 'F', 'Y', 'Y', 40) s
+INSERT INTO Stcodemain (Stcode, Stbarcode, Stdes, Stgroupcode, Locationmain, Cuttype, Costtype, SNtype, Stminus, Vatcalc, Stdcost, Stcount, Stdayprocess)
+  SELECT s.*, (SELECT Stdayprocess FROM Company WHERE BranchNo = '00') FROM (SELECT 'S001' a, '8850001000062' b, 'Phone (serial)' c, '02' d, '01' e, 'Y' f, '1' g, 'Y' h, 'Y' i, 'Y' j, 900 k, 'Set' l UNION ALL
+                 SELECT 'L001', '8850001000079', 'Milk powder (lot)', '01', '01', 'Y', '1', 'F', 'Y', 'Y', 40, 'Can') s
   WHERE NOT EXISTS (SELECT 1 FROM Stcodemain WHERE Stcode = s.a);
 INSERT INTO Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, PriceB, PriceC, PriceD, PriceE, Barcodeitem)
   SELECT * FROM (SELECT 'S001' a, 1 b, 'Set' c, 1 d, 1200 e, 1150 f, 1100 g, 1100 h, 1000 i, '8850001000062' j UNION ALL

@@ -130,6 +130,24 @@ Public Class ItemsTests
         Assert.Equal(120D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-ST3' And Stitem=2")))
     End Sub
 
+    ' A seed item of db/schema.sql, typed and Tab: it loads (the day-process date and main unit
+    ' that the screen reads are there) with its units in the grid, and its save is accepted.
+    <Fact>
+    Public Sub Seed_item_loads_with_its_units_and_is_saved()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_stcode)()
+        Ctl(f, "TxtStcode").Text = "B001"
+        Ctl(f, "TxtStdes").Focus()
+        Application.DoEvents()
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("Notebook A5", Ctl(f, "TxtStdes").Text)
+        Assert.Equal("Book", Ctl(f, "GridView").GetRowCellValue(0, "Usecount"))
+        Ctl(f, "TxtStcomments").Text = "Saved from the item screen"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("Saved from the item screen", Db.Scalar("Select Stcomments From Stcodemain Where Stcode='B001'"))
+        Assert.Equal("Book", Db.Scalar("Select Usecount From Stcodecount Where Stcode='B001' And Stitem=1"))
+    End Sub
+
     ' An item loaded by its code, a price typed into its unit grid and a Tab to the next cell: the
     ' closing cell editor leaves the focus on the grid (the code box's Leave would reload the item).
     <Fact>
