@@ -216,6 +216,44 @@ Public Class LookupsTests
         End Try
     End Sub
 
+    ' Issue 26: F2 saves and F9 closes for the form alone; the grid doesn't also take the F2 and
+    ' start an edit under the message box, whose editing control then keeps F2 and F9 from the form.
+    <Fact>
+    Public Sub F2_in_the_caption_editor_saves_and_the_editor_still_takes_an_edit_a_save_and_F9()
+        Dim file = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Language", "Frm_pos.ns")
+        Dim before As String = IO.File.ReadAllText(file)
+        Dim saves As New List(Of String)
+        Dim saveMsg As String = ""
+        Dim closedByF9 As Boolean
+        Try
+            OnDialog("Frm_language", Sub(f)
+                                         Dim closing As Boolean
+                                         AddHandler f.FormClosing, Sub() closing = True
+                                         Dim grid = CType(Ui.Member(f, "GridLanguage"), DataGridView)
+                                         saveMsg = CStr(Ui.Member(f, "mSaveMsg"))
+                                         Try
+                                             Ui.TypeAndTab(grid, 0, "ColEN", "Cancel the sale")
+                                             Ui.PressKey(f, Keys.F2)
+                                             saves.Add(IO.File.ReadAllLines(file)(0))
+                                             Ui.TypeAndTab(grid, 1, "ColEN", "Hold the sale")
+                                             Ui.PressKey(f, Keys.F2)
+                                             saves.Add(IO.File.ReadAllLines(file)(1))
+                                             Ui.PressKey(f, Keys.F9)
+                                             closedByF9 = closing
+                                         Finally
+                                             If Not closing Then f.Close()
+                                         End Try
+                                     End Sub)
+            Ui.Invoke(Till, "Frm_main_KeyDown", Till, New KeyEventArgs(Keys.Control Or Keys.L))
+            Assert.Equal({"TBN,ToolsBtnCancelsale,0,ยกเลิกการขาย (F5),Cancel the sale,ยกเลิกการขาย (F5)",
+                          "TBN,ToolsBtnDropsale,0,พักการขาย (F6),Hold the sale,พักการขาย (F6)"}, saves.ToArray())
+            Assert.Equal({saveMsg, saveMsg}, Ui.Messages.ToArray())
+            Assert.True(closedByF9)
+        Finally
+            IO.File.WriteAllText(file, before)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub The_connection_settings_are_changed_in_Frm_datalogin()
         Dim file = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DatabaseOption.txt")

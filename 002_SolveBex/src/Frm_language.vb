@@ -74,5 +74,6 @@ Public Class Frm_language
             SaveData()
         End If
         If e.KeyCode = Keys.F9 Then Me.Close()
+        If e.KeyCode = Keys.F2 OrElse e.KeyCode = Keys.F9 Then e.SuppressKeyPress = True
     End Sub
 End Class

@@ -133,7 +133,10 @@ Public Module Ui
 
     ' Text typed into a cell of the form's grid (the stand-in's hosted DataGridView), then Tab, as the user does.
     Public Function TypeAndTab(f As Form, row As Integer, column As String, text As String) As DataGridView
-        Dim g As DataGridView = Member(Member(f, "GridControl"), "Grid")
+        Return TypeAndTab(CType(Member(Member(f, "GridControl"), "Grid"), DataGridView), row, column, text)
+    End Function
+
+    Public Function TypeAndTab(g As DataGridView, row As Integer, column As String, text As String) As DataGridView
         g.Focus()
         g.CurrentCell = g.Rows(row).Cells(column)
         g.BeginEdit(True)
@@ -141,6 +144,22 @@ Public Module Ui
         Invoke(g, "ProcessDialogKey", Keys.Tab)
         Return g
     End Function
+
+    ' A key pressed by the user: its key-down and key-up go to the control of f that has the focus,
+    ' as the message loop hands them on (PreProcessControlMessage for command and dialog keys, then
+    ' the control's window, where the form's KeyPreview sees the key before the control).
+    Public Sub PressKey(f As Form, key As Keys)
+        Dim c As Control = f
+        Do
+            Dim child = c.Controls.Cast(Of Control)().FirstOrDefault(Function(x) x.ContainsFocus)
+            If child Is Nothing Then Exit Do
+            c = child
+        Loop
+        For Each msg In {&H100, &H101}
+            Dim m = Message.Create(c.Handle, msg, New IntPtr(key), IntPtr.Zero)
+            If c.PreProcessControlMessage(m) <> PreProcessControlState.MessageProcessed Then Invoke(c, "WndProc", m)
+        Next
+    End Sub
 
     ' A form opened as its menu entry opens it: shown, its Load run.
     Public Function Open(Of T As {Form, New})() As T
