@@ -91,7 +91,7 @@ Public Class Frm_calcreducetotal
 
 
                 mDistype = mySqldr.Item("Reducetype")
-                If mDistype = "1" Or "2" Then
+                If mDistype = "1" Or mDistype = "2" Then
                     BtnReducepercent.Enabled = True
                     BtnReducemoney.Enabled = True
 
