@@ -138,16 +138,17 @@ Public Class Frm_login
                 Do While mySqldr.Read
                     ComboRoundcode.Items.Add(mySqldr.Item("Roundcode"))
                 Loop
-                ComboUserName.SelectedIndex = 0
+                ComboRoundcode.SelectedIndex = 0
             End If
             mySqldr.Close()
 
-            mSql = "Select * From Company "
+            mSql = "Select * From Company Where BranchNo=" & SqlParam("BranchNo", myBranchNo)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
                 .Connection = myConn
                 mySqldr = .ExecuteReader
+                .Parameters.Clear()
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
@@ -181,6 +182,7 @@ Public Class Frm_login
             LabelShowID.Text = "[ " & mySID & " : " & mCPU & " - " & LabelShowID.Text & " ]"
 
         Catch ex As Exception
+            MessageBox.Show(mErrorMSG & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
     End Sub
@@ -565,6 +567,7 @@ Public Class Frm_login
             mSql = "Update Company Set "
             mSql = mSql & "Transday='" & CheckDate(myTransday) & "',"
             mSql = mSql & "Roundcode=" & SqlParam("Roundcode", ComboRoundcode.Text) & " "
+            mSql = mSql & "Where BranchNo=" & SqlParam("BranchNo", myBranchNo)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
@@ -668,6 +671,7 @@ Public Class Frm_login
         mfrm.Top = (Screen.PrimaryScreen.WorkingArea.Height - mfrm.Height) / 1
         mfrm.Left = (Screen.PrimaryScreen.WorkingArea.Width - mfrm.Width) / 2
         mfrm.ShowDialog(Me)
+        mfrm.Dispose()
         TxtPassword.Text = myFormParameterStrA
         TxtPassword.Focus()
         myFormParameterStrA = ""
@@ -680,6 +684,7 @@ Public Class Frm_login
         mfrm.Top = (Screen.PrimaryScreen.WorkingArea.Height - mfrm.Height) / 1
         mfrm.Left = (Screen.PrimaryScreen.WorkingArea.Width - mfrm.Width) / 2
         mfrm.ShowDialog(Me)
+        mfrm.Dispose()
         TxtKey.Text = myFormParameterStrA
         TxtKey.Focus()
         myFormParameterStrA = ""
