@@ -214,7 +214,7 @@ Partial Public Class Frm_main
                     ' restore is driven by those rows. This is a new command, so its placeholders
                     ' start again at @p0.
                     StrSql = "Select * From SaleSN "
-                    StrSql = StrSql & " Where Docno = " & AddSqlParam(mySelectCommand, LabelDocno.Text) & " And Item = " & AddSqlParam(mySelectCommand, GridView.GetFocusedRowCellValue("Item")) & " "
+                    StrSql = StrSql & " Where Docno = " & AddSqlParam(mySelectCommand, LabelDocno.Text) & " And Item = " & AddSqlParam(mySelectCommand, GridView.GetFocusedRowCellValue("Item")) & " And SN = " & AddSqlParam(mySelectCommand, Convert.ToString(GridView.GetFocusedRowCellValue("SN"))) & " "
                     StrSql = StrSql & " Order by SNlocation "
                     mySelectCommand.CommandText = StrSql
 
@@ -308,8 +308,8 @@ Partial Public Class Frm_main
 
                 'ลบ SaleSN
                 myCommand.Parameters.Clear()
-                ' Only the SaleSN row for this line's own SN is removed, while the loop above
-                ' counted every SaleSN row of the item.
+                ' Only the SaleSN row for this line's own SN is removed, the same row the loop
+                ' above counted.
                 StrSql = "Delete From SaleSN "
                 StrSql = StrSql & "Where Docno=" & AddSqlParam(myCommand, LabelDocno.Text) & " And SN=" & AddSqlParam(myCommand, Convert.ToString(GridView.GetFocusedRowCellValue("SN"))) & " And "
                 StrSql = StrSql & "Item=" & AddSqlParam(myCommand, GridView.GetFocusedRowCellValue("Item")) & " "
@@ -551,16 +551,16 @@ Partial Public Class Frm_main
             StrSql = "Update Salehead  Set "
             StrSql = StrSql & "Days=" & AddSqlParam(myCommand, Convert.ToString(myModule.CheckDate(TxtDays.DateTime))) & ","
             StrSql = StrSql & "Times=" & AddSqlParam(myCommand, LabelTimes.Text) & ","
-            StrSql = StrSql & "Totalamount=" & CDec(LabelTotalamount.Text) & ","
-            StrSql = StrSql & "Totalreducepercent=" & CDec(LabelTotalreducepercent.Text) & ","
-            StrSql = StrSql & "Totalreducemoney=" & CDec(LabelTotalreducemoney.Text) & ","
-            StrSql = StrSql & "Totalpromotion=" & CDec(LabelTotalpromotion.Text) & ","
-            StrSql = StrSql & "Totalall=" & CDec(LabelTotalall.Text) & ","
-            StrSql = StrSql & "Totaltrade=" & CDec(LabelTotaltrade.Text) & ","
-            StrSql = StrSql & "Totaltax=" & CDec(LabelTotaltax.Text) & ","
-            StrSql = StrSql & "Totalremain=" & CDec(LabelTotalall.Text) & ","
+            StrSql = StrSql & "Totalamount=" & CDec(LabelTotalamount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            StrSql = StrSql & "Totalreducepercent=" & CDec(LabelTotalreducepercent.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            StrSql = StrSql & "Totalreducemoney=" & CDec(LabelTotalreducemoney.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            StrSql = StrSql & "Totalpromotion=" & CDec(LabelTotalpromotion.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            StrSql = StrSql & "Totalall=" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            StrSql = StrSql & "Totaltrade=" & CDec(LabelTotaltrade.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            StrSql = StrSql & "Totaltax=" & CDec(LabelTotaltax.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            StrSql = StrSql & "Totalremain=" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             StrSql = StrSql & "Totalcost=" & mySum & ","
-            StrSql = StrSql & "Totalnovat=" & CDec(LabelTotalnovat.Text) & ","
+            StrSql = StrSql & "Totalnovat=" & CDec(LabelTotalnovat.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             ' Received and change amounts go back to 0 because the sale total has changed.
             StrSql = StrSql & "Recvmoney=" & 0 & ","
             StrSql = StrSql & "Changemoney=" & 0 & ","
