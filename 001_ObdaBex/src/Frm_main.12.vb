@@ -121,6 +121,7 @@ Partial Public Class Frm_main
         mdlg.Top = (Screen.PrimaryScreen.WorkingArea.Height - mdlg.Height) / 1
         mdlg.Left = (Screen.PrimaryScreen.WorkingArea.Width - mdlg.Width) / 2
         mdlg.ShowDialog(Me)
+        mdlg.Dispose()
 
         If myFormParameterStrA.Length > 0 Then
             TxtInputdata.Text = Trim(myFormParameterStrA)
@@ -314,6 +315,12 @@ Partial Public Class Frm_main
     End Sub
 
     Private Sub UpdatePriceforSN()
+        ' The totals are recalculated first, so that the header statement saves the new totals.
+        ' CalcPromotion opens its own myConn, so it runs before this routine's connection.
+        CalcAmount()
+        CalcPromotion(LabelPromotioncode.Text)
+        CalcTax()
+
         ' 0 is OleDb, 1 is SQL Server, 2 is MySQL; any other value reuses whatever myConn and
         ' myCmd already hold.
         Select Case myDatabasetype
@@ -368,16 +375,16 @@ Partial Public Class Frm_main
             sSql = "Update Salehead  Set "
             sSql = sSql & "Arpricetype='" & Mid(LabelArpricetype.Text, 1, 1) & "',"
             sSql = sSql & "Taxtype='" & Mid(LabelTaxtype.Text, 1, 1) & "',"
-            sSql = sSql & "Totalamount=" & CDec(LabelTotalamount.Text) & ","
-            sSql = sSql & "Totalreducepercent=" & CDec(LabelTotalreducepercent.Text) & ","
-            sSql = sSql & "Totalreducemoney=" & CDec(LabelTotalreducemoney.Text) & ","
-            sSql = sSql & "Totalpromotion=" & CDec(LabelTotalpromotion.Text) & ","
-            sSql = sSql & "Totalall=" & CDec(LabelTotalall.Text) & ","
-            sSql = sSql & "Totaltrade=" & CDec(LabelTotaltrade.Text) & ","
-            sSql = sSql & "Totaltax=" & CDec(LabelTotaltax.Text) & ","
-            sSql = sSql & "Totalnovat=" & CDec(LabelTotalnovat.Text) & ","
+            sSql = sSql & "Totalamount=" & CDec(LabelTotalamount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            sSql = sSql & "Totalreducepercent=" & CDec(LabelTotalreducepercent.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            sSql = sSql & "Totalreducemoney=" & CDec(LabelTotalreducemoney.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            sSql = sSql & "Totalpromotion=" & CDec(LabelTotalpromotion.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            sSql = sSql & "Totalall=" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            sSql = sSql & "Totaltrade=" & CDec(LabelTotaltrade.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            sSql = sSql & "Totaltax=" & CDec(LabelTotaltax.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+            sSql = sSql & "Totalnovat=" & CDec(LabelTotalnovat.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             ' Totalremain is saved equal to Totalall.
-            sSql = sSql & "Totalremain=" & CDec(LabelTotalall.Text) & " "
+            sSql = sSql & "Totalremain=" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
             sSql = sSql & "Where Docno='" & Replace(LabelDocno.Text, "'", "''") & "' "
 
             With myCmd
@@ -388,12 +395,6 @@ Partial Public Class Frm_main
                 .ExecuteNonQuery()
             End With
 
-
-            ' This recalculation runs after both statements; moving it earlier would change which
-            ' totals are saved.
-            CalcAmount()
-            CalcPromotion(LabelPromotioncode.Text)
-            CalcTax()
 
             myTr.Commit()
             myConn.Close()
