@@ -252,7 +252,7 @@ Partial Public Class Frm_main
 
     Private Sub ChkPoint()
         ' A cash customer ("-") or an empty code clears the points and skips the query.
-        If Me.LbArcode.Text = "-" Or Trim(Me.LbArcode.Text).Length = 0 Then
+        If Me.LabelArcode.Text = "-" Or Trim(Me.LabelArcode.Text).Length = 0 Then
             Me.LabelPoint.Text = ""
             Exit Sub
         End If
