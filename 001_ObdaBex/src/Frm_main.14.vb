@@ -198,7 +198,11 @@ Partial Public Class Frm_main
             End If
             ' The reader must be closed before the connection runs the update. Closing a reader
             ' that is already closed has no effect, so this line is safe on both branches above.
-            mySqldr.Close()
+            If mySqldr IsNot Nothing Then mySqldr.Close()
+            If myConn.State <> ConnectionState.Open Then
+                myConn.ConnectionString = mystrConn
+                myConn.Open()
+            End If
             ' The update runs in a transaction so that the Catch can roll it back. Errors raised
             ' by the rollback itself are swallowed there.
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
@@ -228,7 +232,7 @@ Partial Public Class Frm_main
                 .ExecuteNonQuery()
             End With
             myTr.Commit()
-            mySqldr.Close()
+            If mySqldr IsNot Nothing Then mySqldr.Close()
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
