@@ -36,9 +36,10 @@ Partial Public Class Frm_main
 
         If mRecordno.Length = 0 Then Exit Sub
 
-        ' The entry leaves the list before any database work, so an error later in the load leaves
-        ' it out of the list.
-        ListDropsale.Items.Remove(ListDropsale.SelectedItem)
+        ' The entry leaves the list before any database work; an error later in the load puts it
+        ' back at the top of the list.
+        Dim mRecallItem As Object = ListDropsale.SelectedItem
+        ListDropsale.Items.Remove(mRecallItem)
 
         ClearText()
         SetTemp()
@@ -224,6 +225,7 @@ Partial Public Class Frm_main
             TxtInputdata.Focus()
 
         Catch ex As Exception
+            ListDropsale.Items.Insert(0, mRecallItem)
             MessageBox.Show(mErrorMsg & ex.Message, "Message", _
                              MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
