@@ -240,6 +240,8 @@ Partial Public Class Frm_main
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myModule.myConn.Close()
 
+        Finally
+            myModule.myConn.Close()
         End Try
 
     End Function
