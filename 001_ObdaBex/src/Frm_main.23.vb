@@ -253,6 +253,7 @@ Partial Public Class Frm_main
                     mDsTemp.Tables("GJtempdetail").Rows.Add(newRow)
 
                 End If
+                mItem += 1
             Else
                 ' Any other sale type leaves before anything is inserted. The Finally block still
                 ' closes the connection.
@@ -292,28 +293,30 @@ Partial Public Class Frm_main
                 mySqldr.Close()
 
 
-                Dim newRow As DataRow
-                newRow = mDsTemp.Tables("GJtempdetail").NewRow()
-                newRow.Item("ID") = mDocno
-                Dim mIDs As String = ""
-                If mItem < 10 Then
-                    mIDs = "100" & mItem
-                ElseIf mItem >= 10 And mItem < 100 Then
-                    mIDs = "10" & mItem
-                Else
-                    mIDs = "1" & mItem
+                If mCheck = True Then
+                    Dim newRow As DataRow
+                    newRow = mDsTemp.Tables("GJtempdetail").NewRow()
+                    newRow.Item("ID") = mDocno
+                    Dim mIDs As String = ""
+                    If mItem < 10 Then
+                        mIDs = "100" & mItem
+                    ElseIf mItem >= 10 And mItem < 100 Then
+                        mIDs = "10" & mItem
+                    Else
+                        mIDs = "1" & mItem
+                    End If
+                    newRow.Item("Item") = CInt(mIDs)
+                    newRow.Item("Acccode") = mAcccode
+                    newRow.Item("Accdes") = mAccdes
+                    newRow.Item("Accgroup") = mAccgroup
+                    newRow.Item("Accmaincode") = mAccmaincode
+                    newRow.Item("Accmaindes") = mAccmaindes
+                    newRow.Item("Acctype") = mAcctype
+                    newRow.Item("Comments") = ""
+                    newRow.Item("Dabit") = CDec(mCashDabit)
+                    newRow.Item("Credit") = CDec(mCashCredit)
+                    mDsTemp.Tables("GJtempdetail").Rows.Add(newRow)
                 End If
-                newRow.Item("Item") = CInt(mIDs)
-                newRow.Item("Acccode") = mAcccode
-                newRow.Item("Accdes") = mAccdes
-                newRow.Item("Accgroup") = mAccgroup
-                newRow.Item("Accmaincode") = mAccmaincode
-                newRow.Item("Accmaindes") = mAccmaindes
-                newRow.Item("Acctype") = mAcctype
-                newRow.Item("Comments") = ""
-                newRow.Item("Dabit") = CDec(mCashDabit)
-                newRow.Item("Credit") = CDec(mCashCredit)
-                mDsTemp.Tables("GJtempdetail").Rows.Add(newRow)
 
             End If
 
