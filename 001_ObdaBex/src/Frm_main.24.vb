@@ -144,7 +144,8 @@ Partial Public Class Frm_main
         Try
             If SerialPort.IsOpen = True Then
                 SerialPort.Close()
-            Else
+            End If
+            If SerialPort.IsOpen = False Then
                 SerialPort.PortName = myCashdrawerComport
                 SerialPort.BaudRate = 9600
                 SerialPort.Open()
