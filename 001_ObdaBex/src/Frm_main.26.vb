@@ -39,8 +39,8 @@ Partial Public Class Frm_main
         Me.LabelTotalamount.Text = Format(Me.Amount.SummaryItem.SummaryValue, "#,###,###,###.00")
         mSumQuan = Me.Quan.SummaryItem.SummaryValue
 
-        ' myDatabasetype is also set by ConnectAccountDB from the settings file, so it decides the
-        ' provider used here too.
+        ' myDatabasetype describes the main sales database and decides the provider used
+        ' here.
         Select Case myDatabasetype
             Case MSAccessDB
                 myConn = New System.Data.OleDb.OleDbConnection
@@ -351,6 +351,7 @@ Partial Public Class Frm_main
         Dim mIntegrate As String = ""
         ' If the file stops before the authentication line, this stays "S" and SQL login is used.
         Dim mAuthen As String = "S"
+        Dim mAccDatabasetype = myDatabasetype
         Dim TextLine As String
 
         If Not File.Exists(mFileini) Then
@@ -370,13 +371,13 @@ Partial Public Class Frm_main
                 If cnt = 0 Then
                     '----------------------- ประกาศชนิดฐานข้อมูล ------------------------------------
                     If TextLine = "0" Then
-                        myDatabasetype = MSAccessDB
+                        mAccDatabasetype = MSAccessDB
                     End If
                     If TextLine = "1" Then
-                        myDatabasetype = MSSQLServerDB
+                        mAccDatabasetype = MSSQLServerDB
                     End If
                     If TextLine = "2" Then
-                        myDatabasetype = MySQLServerDB
+                        mAccDatabasetype = MySQLServerDB
                     End If
                 End If
 
@@ -434,12 +435,12 @@ Partial Public Class Frm_main
 
         '---------------------- แปรงค่าให้อยู่ใน Connectionstring -----------------------
         '------------------------- ms access -------------------------
-        If myDatabasetype = MSAccessDB Then
+        If mAccDatabasetype = MSAccessDB Then
             myAccStrConn = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & mDBPath
         End If
 
         '------------------------ ms sqlserver ------------------------
-        If myDatabasetype = MSSQLServerDB Then
+        If mAccDatabasetype = MSSQLServerDB Then
             If mAuthen = "S" Then
                 Dim mPoint As Integer = 0
                 ' A server name whose first character is a digit counts as an address that needs
@@ -474,7 +475,7 @@ Partial Public Class Frm_main
 
         End If
 
-        If myDatabasetype = MySQLServerDB Then
+        If mAccDatabasetype = MySQLServerDB Then
             ' MySQL is always reached on port 3306. The file gives no port setting.
             myAccStrConn = "Server=" & mServer & ";Port=3306;Database=" & mDatabase & ";"
             myAccStrConn = myAccStrConn & "Uid=" & mUserid & ";Pwd=" & mPassword & ";"
@@ -484,7 +485,7 @@ Partial Public Class Frm_main
         Try
 
             '----------------------- กำหนดประเภท Database ---------------------------
-            Select Case myDatabasetype
+            Select Case mAccDatabasetype
 
                 Case MSAccessDB  'MS Access
                     myAccConn = New System.Data.OleDb.OleDbConnection  'ตัวเชื่อมต่อ
