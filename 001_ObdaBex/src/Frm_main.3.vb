@@ -32,12 +32,11 @@ Partial Public Class Frm_main
                 StrLine = SR.ReadLine
                 Do Until StrLine Is Nothing
                     ' Each line is split on "=" and only the first two pieces are kept, so
-                    ' "Key=a=b" yields "a". A line with no "=" throws at the next line. The outer
-                    ' Catch then swallows it, so later keys, the branch handling and the language
-                    ' override are all skipped.
+                    ' "Key=a=b" yields "a". A line with no "=" matches no key and is skipped.
                     MyStrCol = Split(StrLine, "=")
                     Xcol = Trim(MyStrCol(0))
-                    Xdata = Trim(MyStrCol(1))
+                    Xdata = ""
+                    If UBound(MyStrCol) >= 1 Then Xdata = Trim(MyStrCol(1)) Else Xcol = ""
 
                     If Xcol = "Language" Then myLanguage = Xdata
                     If Xcol = "MachineNo" Then myMachineNo = Xdata
@@ -231,7 +230,7 @@ Partial Public Class Frm_main
                     If MyStrCol(1) = "WAN3" Then mClosesaleMsg = ShowLangMSG(MyStrCol(1), MyStrCol)
                     If MyStrCol(1) = "WAN4" Then mWarningMsg4 = ShowLangMSG(MyStrCol(1), MyStrCol)
                     If MyStrCol(1) = "SALE1" Then mSaleMsg1 = ShowLangMSG(MyStrCol(1), MyStrCol)
-                    If MyStrCol(1) = "SALE2" Then mSaleMsg1 = ShowLangMSG(MyStrCol(1), MyStrCol)
+                    If MyStrCol(1) = "SALE2" Then mSaleMsg2 = ShowLangMSG(MyStrCol(1), MyStrCol)
                     If MyStrCol(1) = "SALE3" Then mSaleMsg3 = ShowLangMSG(MyStrCol(1), MyStrCol)
                     If MyStrCol(1) = "SALE4" Then mSaleMsg4 = ShowLangMSG(MyStrCol(1), MyStrCol)
                 End If
