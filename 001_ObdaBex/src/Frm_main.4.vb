@@ -91,7 +91,7 @@ Partial Public Class Frm_main
 
                 ' This keeps the text between the first and second underscore, so "POS_cancelsale"
                 ' gives "cancelsale". A Formname with no underscore raises an error that ends the
-                ' loop in the Catch, and the rights read up to then stay.
+                ' loop in the Catch, which sets every right to "N".
                 _Fieldname = Split(mySqldr.Item("Formname"), "_")(1)
                 _Fieldname = Trim(_Fieldname)
                 Select Case _Fieldname
@@ -170,8 +170,24 @@ Partial Public Class Frm_main
             mySqldr.Close()
             myConn.Close()
         Catch ex As Exception
-            ' After an error the rights stay at the "Y" defaults plus any "N" read before the
-            ' failure.
+            ' After an error every right is set to "N", since the permissions could not be read.
+            POS_arcode = "N"
+            POS_cancelsale = "N"
+            POS_cashdrawer = "N"
+            POS_deleteall = "N"
+            POS_deleteitem = "N"
+            POS_dropsale = "N"
+            POS_personcode = "N"
+            POS_price = "N"
+            POS_pricetype = "N"
+            POS_quan = "N"
+            POS_recallsale = "N"
+            POS_receivemoney = "N"
+            POS_reduceall = "N"
+            POS_reduceitem = "N"
+            POS_saletype = "N"
+            POS_taxtype = "N"
+            POS_usercount = "N"
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
