@@ -14,6 +14,7 @@ Partial Public Class Frm_main
         Dim StrResult, StrAuth, StrDecode As String
         Dim mCountrec As String
         Dim I, U, mChkIP As Integer
+        Dim mConnOK As Boolean = False
 
         ' The timer is switched off first so the tick runs only once; left on, it would reconnect
         ' and reopen the login dialog every interval.
@@ -134,6 +135,7 @@ Partial Public Class Frm_main
                 End With
 
                 myConn.Close()
+                mConnOK = True
                 DataStatus.ForeColor = Color.Green
                 ' The first letter "C" or "N" of DataStatus is the connection flag. Login, product
                 ' lookup and code checks test it, so keep the prefix when changing this text.
@@ -166,12 +168,17 @@ Partial Public Class Frm_main
                     End If
                 End If
 
-            Catch
-                DataStatus.ForeColor = Color.Red
-                DataStatus.Text = "N-Database Status : No Connection"
-                UserStatus.Text = ""
-                MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                TxtInputdata.Focus()
+            Catch Ex As Exception
+                If mConnOK Then
+                    MessageBox.Show(mErrorMsg & Ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    TxtInputdata.Focus()
+                Else
+                    DataStatus.ForeColor = Color.Red
+                    DataStatus.Text = "N-Database Status : No Connection"
+                    UserStatus.Text = ""
+                    MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    TxtInputdata.Focus()
+                End If
             End Try
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default 'Set MouseIcon to next Default
         End If
