@@ -37,6 +37,7 @@ Partial Public Class Frm_main
         Dim xHavecount As String = ""
         Dim mPart As String = ""
         Dim xDateNow As Date
+        Dim xNewDoc As Boolean = False
 
         ' With no lines there is nothing to save, so focus goes back to the input box.
         If GridView.RowCount = 0 Then
@@ -183,6 +184,7 @@ Partial Public Class Frm_main
             ' allocated and the header inserted. Otherwise the existing header is updated in
             ' place.
             If Trim(LabelDocno.Text).Length = 0 Then
+                xNewDoc = True
 
                 ' With myWorkround "Y" the sale keeps the round's transaction day. Otherwise
                 ' today's date is used and the round code is cleared.
@@ -265,19 +267,19 @@ Partial Public Class Frm_main
                     mySql &= "'" & CheckDate(TxtDays.DateTime) & "'," '## Sendday
                     mySql &= SqlText(Mid(LabelTaxtype.Text, 1, 1)) & "," '## Taxtype
                     mySql &= "''," '## Taxdoc
-                    mySql &= "" & myTaxrate & "," '## Taxrate
+                    mySql &= "" & myTaxrate.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Taxrate
                     mySql &= SqlText(LabelPersoncode.Text) & "," '## Personcode
-                    mySql &= "" & CDec(LabelTotalamount.Text) & "," '## Totalamount
-                    mySql &= "" & CDec(LabelTotalreducepercent.Text) & "," '## Totalreducepercent
-                    mySql &= "" & CDec(LabelTotalreducemoney.Text) & "," '## Totalreducemoney
-                    mySql &= "" & CDec(LabelTotalpromotion.Text) & "," '## Totalpromotion
-                    mySql &= "" & CDec(LabelTotalall.Text) & "," '## Totalall
-                    mySql &= "" & CDec(LabelTotaltrade.Text) & "," '## Totaltrade
-                    mySql &= "" & CDec(LabelTotaltax.Text) & "," '## Totaltax
+                    mySql &= "" & CDec(LabelTotalamount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalamount
+                    mySql &= "" & CDec(LabelTotalreducepercent.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalreducepercent
+                    mySql &= "" & CDec(LabelTotalreducemoney.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalreducemoney
+                    mySql &= "" & CDec(LabelTotalpromotion.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalpromotion
+                    mySql &= "" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalall
+                    mySql &= "" & CDec(LabelTotaltrade.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totaltrade
+                    mySql &= "" & CDec(LabelTotaltax.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totaltax
                     mySql &= "''," '## Refdeposit
                     mySql &= "" & 0 & "," '## Totaldeposit
-                    mySql &= "" & CDec(LabelTotalall.Text) & "," '## Totalremain
-                    mySql &= "" & xTotalcost & "," '## Totalcost
+                    mySql &= "" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalremain
+                    mySql &= "" & xTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalcost
                     mySql &= "''," '## Comments
                     mySql &= "" & 0 & "," '## Recvmoney
                     mySql &= "0.0," '## Changemoney
@@ -288,7 +290,7 @@ Partial Public Class Frm_main
                     mySql &= SqlText(xArTaxid) & "," '## Artaxid
                     mySql &= SqlText(Trim(xArbranchcode)) & "," '## Arbranchcode
                     mySql &= SqlText(myBranchNo) & "," '## BranchNo
-                    mySql &= "" & CDec(LabelTotalnovat.Text) & "," '## Totalnovat
+                    mySql &= "" & CDec(LabelTotalnovat.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalnovat
                     mySql &= "'" & "P" & "')" '## Salesrc
 
                     .CommandType = CommandType.Text
@@ -323,16 +325,16 @@ Partial Public Class Frm_main
                 mySql &= "Sendday='" & CheckDate(TxtDays.DateTime) & "'," '## Sendday
                 mySql &= "Taxtype=" & SqlText(Mid(LabelTaxtype.Text, 1, 1)) & "," '## Taxtype
                 mySql &= "Personcode=" & SqlText(LabelPersoncode.Text) & "," '## Personcode
-                mySql &= "Totalamount=" & CDec(LabelTotalamount.Text) & "," '## Totalamount
-                mySql &= "Totalreducepercent=" & CDec(LabelTotalreducepercent.Text) & "," '## Totalreducepercent
-                mySql &= "Totalreducemoney=" & CDec(LabelTotalreducemoney.Text) & "," '## Totalreducemoney
-                mySql &= "Totalpromotion=" & CDec(LabelTotalpromotion.Text) & "," '## Totalpromotion
-                mySql &= "Totalall=" & CDec(LabelTotalall.Text) & "," '## Totalall
-                mySql &= "Totaltrade=" & CDec(LabelTotaltrade.Text) & "," '## Totaltrade
-                mySql &= "Totaltax=" & CDec(LabelTotaltax.Text) & "," '## Totaltax
-                mySql &= "Totalnovat=" & CDec(LabelTotalnovat.Text) & "," '## Totalnovat
-                mySql &= "Totalremain=" & CDec(LabelTotalall.Text) & "," '## Totalremain
-                mySql &= "Totalcost=" & xTotalcost & "," '## Totalcost
+                mySql &= "Totalamount=" & CDec(LabelTotalamount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalamount
+                mySql &= "Totalreducepercent=" & CDec(LabelTotalreducepercent.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalreducepercent
+                mySql &= "Totalreducemoney=" & CDec(LabelTotalreducemoney.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalreducemoney
+                mySql &= "Totalpromotion=" & CDec(LabelTotalpromotion.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalpromotion
+                mySql &= "Totalall=" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalall
+                mySql &= "Totaltrade=" & CDec(LabelTotaltrade.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totaltrade
+                mySql &= "Totaltax=" & CDec(LabelTotaltax.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totaltax
+                mySql &= "Totalnovat=" & CDec(LabelTotalnovat.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalnovat
+                mySql &= "Totalremain=" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalremain
+                mySql &= "Totalcost=" & xTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," '## Totalcost
                 ' Status, received money and the document number are left untouched, while
                 ' Totalremain is reset to Totalall.
                 mySql &= "Usercode=" & SqlText(myUserCode) & " " '## Usercode
@@ -730,6 +732,7 @@ Partial Public Class Frm_main
                 myTr.Rollback()
             Catch
             End Try
+            If xNewDoc Then LabelDocno.Text = ""
         Finally
             ' Runs on success and failure alike. The flag applies to one save only, and closing an
             ' already closed connection does nothing.
