@@ -22,6 +22,8 @@ Partial Public Class Frm_main
 
         If myCalcStockTotal = "N" Then Exit Sub
         If Trim(mStcode).Length = 0 Then Exit Sub
+        mStcode = mStcode.Replace("'", "''")
+        mLocationcode = mLocationcode.Replace("'", "''")
         Dim StrSql As String = ""
         Dim _mTotalcost, _mSlTotalcost As Decimal
         Dim _mSlQuan, _mStQuan, _mTotalquan, _mQuan, _Totalcost, _Totalquan As Decimal
@@ -108,7 +110,11 @@ Partial Public Class Frm_main
             End If
 
             If mCosttype = "4" Then  ' MOVING - AVERAGE COST
-                _mTotalcost = _Totalcost - mTotalcost
+                If mChk = "CUT" Then
+                    _mTotalcost = _Totalcost - mTotalcost
+                Else
+                    _mTotalcost = _Totalcost + mTotalcost
+                End If
                 If mChk = "CUT" Then
                     _mQuan = _Totalquan - mStquan
                 Else
@@ -232,7 +238,7 @@ Partial Public Class Frm_main
                     End With
                 End If
                 '''''---------- Start Serial No. -------------------------
-                StrSql = "Select  SNLocation,Count(*) As QTY  From SaleSN Where Docno='" & LabelDocno.Text & "' And " _
+                StrSql = "Select  SNLocation,Count(*) As QTY  From SaleSN Where Docno='" & LabelDocno.Text.Replace("'", "''") & "' And " _
                 & "Item = " & mItem & " Group By  SNLocation"
                 Select Case myDatabasetype
                     Case 0
@@ -347,7 +353,7 @@ Partial Public Class Frm_main
                     End With
                 End If
 
-                StrSql = "Select  * From Salelotno  Where Docno='" & LabelDocno.Text & "' And Item = " & mItem & " "
+                StrSql = "Select  * From Salelotno  Where Docno='" & LabelDocno.Text.Replace("'", "''") & "' And Item = " & mItem & " "
                 Select Case myDatabasetype
                     Case 0
                         myAdapter = New OleDbDataAdapter
@@ -434,6 +440,10 @@ Partial Public Class Frm_main
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Try
+                If mySqldr IsNot Nothing Then mySqldr.Close()
+            Catch
+            End Try
             Try
                 myTr.Rollback()
             Catch
