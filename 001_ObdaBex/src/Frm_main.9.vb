@@ -41,6 +41,8 @@ Partial Public Class Frm_main
         Dim mSQLstring As String = ""
         Dim mStstockfactor As Decimal = 0
 
+        ' The caller's connection is closed before myConn is replaced, so it is not left open.
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0 'ACCESS
                 myConn = New OleDb.OleDbConnection
@@ -220,6 +222,8 @@ Partial Public Class Frm_main
             ' previous value.
             MessageBox.Show(mErrorMsg + ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
+        Finally
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
 
     End Sub
@@ -243,6 +247,8 @@ Partial Public Class Frm_main
         Dim mSQLstring As String = ""
         Dim mStstockfactor As Decimal = 0
 
+        ' The caller's connection is closed before myConn is replaced, so it is not left open.
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0 'ACCESS
                 myConn = New OleDb.OleDbConnection
@@ -351,6 +357,8 @@ Partial Public Class Frm_main
         Catch ex As Exception
             MessageBox.Show(mErrorMsg + ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
+        Finally
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
 
     End Sub
