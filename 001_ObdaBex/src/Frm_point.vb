@@ -134,8 +134,10 @@ Public Class Frm_point
         ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
-            ' F2 saves through OKData alone. The duplicate-coupon check runs only from BtnOK.
-            OKData()
+            ' F2 saves through OKData after the same duplicate-coupon check as BtnOK.
+            If CheckDupCoupon() = False Then
+                OKData()
+            End If
         ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
         End If
@@ -268,7 +270,9 @@ Public Class Frm_point
                 Exit Sub
             End If
         Else
-            ' Only a zero point count is rejected here. Range checks happen in TxtPoint_Leave.
+            ' The range checks in TxtPoint_Leave run first, so a point count they reset to zero is
+            ' rejected here.
+            TxtPoint_Leave(TxtPoint, EventArgs.Empty)
             If TxtPoint.Value = 0 Then
                 MessageBox.Show(mPointMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
@@ -276,8 +280,10 @@ Public Class Frm_point
         End If
 
         ' The main-form labels and recalculated totals are changed before the transaction starts
-        ' and are not restored if it rolls back.
+        ' and are restored if it rolls back.
         If TxtReducemoney.Value > 0 Then
+            Dim mPrevReducemoneyText As String = Frm_main.LabelTotalreducemoney.Text
+            Dim mPrevReducepercentText As String = Frm_main.LabelTotalreducepercent.Text
             Frm_main.LabelTotalreducemoney.Text = Format(TxtReducemoney.Value, "#,###,###,###.00")
             Frm_main.LabelTotalreducepercent.Text = "0"
             ' Promotion and tax must be recalculated before the Salehead update, because that
@@ -388,7 +394,7 @@ Public Class Frm_point
                             mSql = "Update Armember Set "
                             ' Returns the earlier redemption to the member. Example: a score of
                             ' 300 with 200 redeemed before becomes 500.
-                            mSql = mSql & "Memberscore=" & (mMemberscore + mOldTotalreducemoney) & " "
+                            mSql = mSql & "Memberscore=Memberscore+(" & mOldTotalreducemoney & ") "
                             mSql = mSql & " Where Arcode =" & AddParam(myCmd, "Arcode", Frm_main.LabelArcode.Text) & " "
                             Dim myCmd2A As Object
                             myCmd2A = myCmd
@@ -457,12 +463,11 @@ Public Class Frm_point
                 If myFormParameterStrC = "P" Then
                     myCmd.Parameters.Clear()
                     mSql = "Update Armember Set "
-                    ' This writes the final balance rather than subtracting from the stored score.
-                    ' In EDIT mode LbCurrpoint already includes the refunded points added in
-                    ' CheckLastData, which matches the refund written above. Example: stored 300
-                    ' and earlier redemption 200 gives a refund to 500 and a display of 500.00;
-                    ' redeeming 150 then stores 350.
-                    mSql = mSql & "Memberscore=" & CDec(LbCurrpoint.Text) - TxtPoint.Value & " "
+                    ' This subtracts from the stored score, so points another terminal added
+                    ' meanwhile stay. In EDIT mode the refund above comes first. Example: stored 300
+                    ' and earlier redemption 200 gives a refund to 500; redeeming 150 then stores
+                    ' 350.
+                    mSql = mSql & "Memberscore=Memberscore-(" & TxtPoint.Value & ") "
                     mSql = mSql & " Where Arcode =" & AddParam(myCmd, "Arcode", Frm_main.LabelArcode.Text) & " "
                     Dim myCmd2 As Object
                     myCmd2 = myCmd
@@ -484,6 +489,10 @@ Public Class Frm_point
                     myTr.Rollback()
                 Catch
                 End Try
+                Frm_main.LabelTotalreducemoney.Text = mPrevReducemoneyText
+                Frm_main.LabelTotalreducepercent.Text = mPrevReducepercentText
+                Frm_main.CalcPromotion(Frm_main.LabelPromotioncode.Text)
+                Frm_main.CalcTax()
             Finally
                 myConn.Close()
                 Me.Close()
@@ -604,7 +613,7 @@ Public Class Frm_point
                     If mok = True Then
                         myCmd.Parameters.Clear()
                         mSql = "Update Armember Set "
-                        mSql = mSql & "Memberscore=" & (mMemberscore + mOldTotalreducemoney) & " "
+                        mSql = mSql & "Memberscore=Memberscore+(" & mOldTotalreducemoney & ") "
                         mSql = mSql & " Where Arcode =" & AddParam(myCmd, "Arcode", Frm_main.LabelArcode.Text) & " "
                         Dim myCmd2A As Object
                         myCmd2A = myCmd
@@ -659,10 +668,6 @@ Public Class Frm_point
         If myFormParameterStrC = "P" Then
             Return aOK
         End If
-        ' In EDIT mode the sale's own stored coupon row would match, so the check is skipped.
-        If mMode = "EDIT" Then
-            Return aOK
-        End If
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDb.OleDbConnection
@@ -686,6 +691,10 @@ Public Class Frm_point
             ' Searches coupon rows of every document, so a coupon number can be used on only one
             ' sale.
             mSql = "Select * From Salereduce  Where Reducetype = '4' And  Refreduce = " & AddParam(myCmd, "Refreduce", Trim(TxtRefreduce.Text)) & " "
+            ' In EDIT mode the sale's own stored coupon row would match, so it is left out.
+            If mMode = "EDIT" Then
+                mSql = mSql & "And Docno <> " & AddParam(myCmd, "Docno", Frm_main.LabelDocno.Text) & " "
+            End If
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
@@ -705,8 +714,9 @@ Public Class Frm_point
             TxtRefreduce.Focus()
             Return aOK
         Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             TxtRefreduce.Focus()
-            ' A failed lookup also counts as a duplicate, which blocks the save without a message.
+            ' A failed lookup also counts as a duplicate, which blocks the save.
             Return True
         Finally
             myConn.Close()
