@@ -97,8 +97,10 @@ Partial Public Class Frm_receivecashmoney
     Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
         If GridView.RowCount > 0 Then
             ' The database row is deleted before the grid row. DeleteItem reports its own errors,
-            ' and the grid row is removed either way.
+            ' and the grid row is kept when the database delete fails.
+            mDeleteItemFailed = False
             DeleteItem(GridView.GetFocusedRowCellValue("Item"))
+            If mDeleteItemFailed Then Exit Sub
             GridView.DeleteRow(GridView.FocusedRowHandle)
             GridView.UpdateTotalSummary()
 
@@ -119,6 +121,7 @@ Partial Public Class Frm_receivecashmoney
             mChkOpencashdrawer = True
         End If
     End Sub
+    Private mDeleteItemFailed As Boolean
     ''' <summary>
     ''' Removes one payment line of this document from Cashdetail.
     ''' </summary>
@@ -169,6 +172,7 @@ Partial Public Class Frm_receivecashmoney
             myTr.Commit()
             myConn.Close()
         Catch ex As Exception
+            mDeleteItemFailed = True
             MessageBox.Show((mErrorMsg) & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) '---MultiLanguages---
             Try
                 myTr.Rollback()
