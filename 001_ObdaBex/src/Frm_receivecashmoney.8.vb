@@ -214,7 +214,10 @@ Partial Public Class Frm_receivecashmoney
 
          End If
 
-         Dim mTaxtype As String = Trim(ds.Tables("View_sale").Rows(0).Item("Taxtype"))
+         Dim mTaxtype As String = ""
+         If ds.Tables("View_sale").Rows.Count > 0 Then
+            mTaxtype = Trim(ds.Tables("View_sale").Rows(0).Item("Taxtype"))
+         End If
 
          ' Taxtype 1 or 2 prints the tax receipt template and any other value prints the temporary
          ' bill. Print bill type "4" replaces either one with a configured file path.
@@ -334,8 +337,8 @@ Partial Public Class Frm_receivecashmoney
 
          End With
 
-         ' The member read and the score update share this transaction, so the new score is built
-         ' from the value read inside it.
+         ' The member read and the score update share this transaction, and the update changes the
+         ' stored score by the difference rather than writing a total.
          myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
 
          ' Only members with Keepscore 'Y' whose membership dates cover mCurrday qualify. The date
@@ -390,7 +393,7 @@ Partial Public Class Frm_receivecashmoney
             End If
 
             mSql = "Update Armember Set "
-            mSql = mSql & "Memberscore=" & mResultpoint & " "
+            mSql = mSql & "Memberscore=Memberscore+(" & (mResultpoint - mMemberscore) & ") "
             mSql = mSql & " Where Arcode =@Arcode "
 
             With myCmd
