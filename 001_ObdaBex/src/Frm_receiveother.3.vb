@@ -85,7 +85,6 @@ Partial Public Class Frm_receiveother
                         End If
 
                         myCmd.Parameters.Clear()
-                        mSql = "Update Docno Set Tempdocrun=" & mTempdocrun & ""
 
                         With myCmd
                             .CommandType = CommandType.Text
