@@ -133,7 +133,7 @@ Partial Public Class Frm_receiveother
 
             ' Tax types 1 and 2 print the tax bill, anything else prints the temporary bill. Print
             ' bill type "4" swaps in the configured template files.
-            Select Case Trim(myDs.Tables("View_sale").Rows(0).Item("Taxtype"))
+            Select Case If(myDs.Tables("View_sale").Rows.Count > 0, Trim(myDs.Tables("View_sale").Rows(0).Item("Taxtype")), "")
                 Case "1", "2"
                     mReportFileName = myReportPath & "\" & "Rep_saletaxbillreceipttax.mrt"
                     If myPOSPrintbilltype = "4" Then
