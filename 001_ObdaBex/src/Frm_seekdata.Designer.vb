@@ -22,6 +22,7 @@ Partial Class Frm_seekdata
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_seekdata))
         Me.BtnExit = New System.Windows.Forms.Button()
         Me.BtnOK = New System.Windows.Forms.Button()
@@ -63,8 +64,8 @@ Partial Class Frm_seekdata
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.LbStremain = New System.Windows.Forms.Label()
         Me.LabelRemain = New System.Windows.Forms.Label()
-        Me.ImageList = New System.Windows.Forms.ImageList()
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         CType(Me.GridControlStcode, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridViewStcode, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RpQuan, System.ComponentModel.ISupportInitialize).BeginInit()
