@@ -383,12 +383,15 @@ Public Class Frm_seekdata
         myForm.Top = (Screen.PrimaryScreen.WorkingArea.Height - myForm.Height) / 1
         myForm.Left = (Screen.PrimaryScreen.WorkingArea.Width - myForm.Width) / 2
         myForm.ShowDialog(Me)
+        myForm.Dispose()
 
         If myFormParameterStrA.Length > 0 Then
             TxtSeek.Text = Trim(myFormParameterStrA)
         Else
             TxtSeek.Text = ""
         End If
+        myFormParameterStrA = ""
+        myFormParameterStrB = ""
         TxtSeek.Focus()
     End Sub
 
@@ -477,12 +480,12 @@ Public Class Frm_seekdata
             ' Stock left is movements in, minus movements out, plus the Stcoderemain figure. For
             ' example, 120 in, 45 out and 10 remain gives 85.
             StremainTotal = Instock - Outstock + StremainQuan
-            ' Zero is written out by hand because the "#,###,###,###.00" pattern has no digit
-            ' before the point and would show ".00".
+            ' Zero is written out by hand. The pattern keeps one digit before the point, so
+            ' fractions such as half a unit show "0.50".
             If StremainTotal = 0 Then
                 LbStremain.Text = "0.00"
             Else
-                LbStremain.Text = Format(StremainTotal, "#,###,###,###.00")
+                LbStremain.Text = Format(StremainTotal, "#,###,###,##0.00")
             End If
             myConn.Close()
 
