@@ -197,11 +197,14 @@ Public Class Frm_snshow
         myform.Top = (Screen.PrimaryScreen.WorkingArea.Height - myform.Height) / 1
         myform.Left = (Screen.PrimaryScreen.WorkingArea.Width - myform.Width) / 2
         myform.ShowDialog(Me)
+        myform.Dispose()
         If myFormParameterStrA.Length > 0 Then
             TxtSeek.Text = Trim(myFormParameterStrA)
         Else
             TxtSeek.Text = ""
         End If
+        myFormParameterStrA = ""
+        myFormParameterStrB = ""
         SeekData()
         TxtSeek.SelectionStart = TxtSeek.Text.Length
         TxtSeek.SelectionLength = TxtSeek.Text.Length
@@ -218,6 +221,7 @@ Public Class Frm_snshow
             Dim myform As New Frm_language
             myform.Location = New Point(129, 101)
             myform.ShowDialog()
+            myFormParameterStrA = ""
 
         End If
         
