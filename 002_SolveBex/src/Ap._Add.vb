@@ -348,7 +348,7 @@ Partial Public Class Frm_apadd
                     myRow("Credit") = mCredit
                     mDsTemp.Tables("GJtempdetail").Rows.Add(myRow)
                 End If
-                mTotalD += mNettotal
+                If mFound = True Then mTotalD += mNettotal
             End If
             ' The journal description joins mApMsg, the supplier title and the supplier name with
             ' single spaces.
