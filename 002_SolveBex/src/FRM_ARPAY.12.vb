@@ -57,7 +57,11 @@ Partial Public Class Frm_arpay
             mySqldr.Read()
             ' If a receipt head with this document number already exists, loading stops here and
             ' the grid keeps its current contents.
-            If mySqldr.HasRows = True Then Exit Sub
+            If mySqldr.HasRows = True Then
+                mySqldr.Close()
+                myConn.Close()
+                Exit Sub
+            End If
             mySqldr.Close()
 
             'FIRST 1. DETAILS LOAD
@@ -130,6 +134,8 @@ Partial Public Class Frm_arpay
                 TxtAremail.Text = ""
                 TxtArtel.Text = ""
                 TxtArfax.Text = ""
+                TxtTaxid.Text = ""
+                TxtBranchcode.Text = ""
                 mAracc = ""
             End If
             mySqldr.Close()
@@ -168,6 +174,7 @@ Partial Public Class Frm_arpay
                     End If
                 End While
                 mySqldr.Close()
+                TxtArtel.Text = "" : TxtArfax.Text = ""
                 If sPhone.Length > 0 Then
                     ' Each entry is added as ",number-ext", and Mid from position 2 drops the
                     ' leading comma. For example, numbers 021234567 (ext 12) and 029999999 give
