@@ -119,6 +119,8 @@ Partial Public Class Frm_apcode
                 ' The "code = description" format is what GetApgroupcode parses back, so both must
                 ' change together.
                 ComboApgroupcode.Text = mySqldr("Apgroupcode") & " = " & mySqldr("Apgroupdes")
+            Else
+                ComboApgroupcode.Text = ""
             End If
             mySqldr.Close()
 
@@ -195,7 +197,9 @@ Partial Public Class Frm_apcode
         imageBys = CType(imageObj, Byte())
         Dim ms As New MemoryStream(imageBys)
         Using (ms)
-            Return Image.FromStream(ms)
+            Using img As Image = Image.FromStream(ms)
+                Return New Bitmap(img)
+            End Using
         End Using
     End Function
 
