@@ -87,8 +87,9 @@ Public Class Frm_cashmoney
         If myLinkaccount = "0" Then
             GridView.Columns.Item("Acccode").Visible = False
             mCashacc = ""
+        Else
+            mCashacc = myCashacc
         End If
-        mCashacc = myCashacc
         ShowSeekStitem(TxtDocno.Text)
         If myEdition = "L" Then
             BtnQR.Visible = False
@@ -147,7 +148,7 @@ Public Class Frm_cashmoney
                         mWarningMsg1 = ShowLangMSG(mLine(1), mLine)
                     End If
                     If mLine(1) = "WAN2" Then
-                        mWarningMsg1 = ShowLangMSG(mLine(1), mLine)
+                        mWarningMsg2 = ShowLangMSG(mLine(1), mLine)
                     End If
                     If mLine(1) = "WAN3" Then
                         mWarningMsg3 = ShowLangMSG(mLine(1), mLine)
@@ -296,6 +297,7 @@ Public Class Frm_cashmoney
 
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            CashConn.Close()
             Exit Sub
         End Try
     End Sub
@@ -405,6 +407,7 @@ Public Class Frm_cashmoney
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            CashConn.Close()
             Exit Sub
         End Try
     End Sub
@@ -611,9 +614,11 @@ Public Class Frm_cashmoney
                 TxtPersoncode.Text = ds.Tables("Personcode").Rows(0).Item("Personcode")
                 TxtPersonname.Text = ds.Tables("Personcode").Rows(0).Item("Personname")
             End If
+            CashConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            CashConn.Close()
         End Try
     End Sub
 
