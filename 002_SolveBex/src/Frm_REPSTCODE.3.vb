@@ -20,9 +20,9 @@ Partial Public Class Frm_repstcode
             End If
             'Data
             s.Points.Clear()
-            ' Each series keeps a single placeholder point whose argument is the same letter as
+            ' Each series keeps a single placeholder point whose argument is the same text as
             ' its name.
-            Dim p As New SeriesPoint(Labels(i))
+            Dim p As New SeriesPoint(s.Name)
             s.Points.Add(p)
         Next
         For i = 0 To ChartTopsaleProductAmount.Series.Count - 1
@@ -34,7 +34,7 @@ Partial Public Class Frm_repstcode
             End If
             'Data
             s.Points.Clear()
-            Dim p As New SeriesPoint(Labels(i))
+            Dim p As New SeriesPoint(s.Name)
             s.Points.Add(p)
         Next
     End Sub
@@ -100,6 +100,7 @@ Partial Public Class Frm_repstcode
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             ' Always true, because "ALL" was just added.
             If ComboStgroupcode.Items.Count > 0 Then
                 ComboStgroupcode.SelectedIndex = 0
@@ -183,6 +184,7 @@ Partial Public Class Frm_repstcode
                 ComboLocationmain.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboLocationmain.Items.Count > 0 Then
                 ComboLocationmain.SelectedIndex = 0
             End If
@@ -256,6 +258,7 @@ Partial Public Class Frm_repstcode
                 ComboBrandcode.Items.Add(mySqldr.Item("Brandcode") & " = " & mySqldr.Item("Branddes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboBrandcode.Items.Count > 0 Then
                 ComboBrandcode.SelectedIndex = 0
             End If
@@ -329,6 +332,7 @@ Partial Public Class Frm_repstcode
                 ComboColorcode.Items.Add(mySqldr.Item("Colorcode") & " = " & mySqldr.Item("Colordes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboColorcode.Items.Count > 0 Then
                 ComboColorcode.SelectedIndex = 0
             End If
