@@ -314,7 +314,7 @@ Partial Public Class Frm_reptransfer
                 mRep.Compile()
                 mRep("Showcondition") = LbBeginday.Text & ": " & TxtBeginday.DateTime.Date & _
                                         "  " & LbEndday.Text & ": " & TxtEndday.DateTime.Date & _
-                                        LbLocationmain.Text & ": " & ComboLocationmain.Text
+                                        "  " & LbLocationmain.Text & ": " & ComboLocationmain.Text
                 mRep("Companyname") = myCompanyName
                 mRep("Companytel") = myCompanyTel
                 mRep("Printname") = myUserName
