@@ -106,6 +106,7 @@ Partial Public Class Frm_sale
                 End If
             End With
             mySqldr.Close()
+            myConn.Close()
             ' For example, with a limit of 10000, 8000 outstanding and a 2500 sale, the total is
             ' 10500 and the check fails. A total exactly equal to the limit passes.
             If mTotalRemain + TxtTotalremain.Value > mCreditMoney Then
