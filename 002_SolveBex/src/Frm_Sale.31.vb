@@ -45,6 +45,7 @@ Partial Public Class Frm_sale
     End Sub
     Sub SortItem()
         Dim wSnpID As Integer = 0
+        Dim wMoved As New System.Collections.Generic.List(Of DataRow)
         For c As Integer = 0 To GridView.RowCount - 1 Step 1
             ' The old number must be read before it is overwritten, because the linked rows are
             ' still keyed by it.
@@ -53,18 +54,20 @@ Partial Public Class Frm_sale
             If GridView.GetRowCellValue(c, GridView.Columns("SNtype")) = "Y" Then '12/12/2011
                 If myDsSaleSN.Tables("mySN").Rows.Count > 0 Then
                     For j As Integer = 0 To myDsSaleSN.Tables("mySN").Rows.Count - 1 Step 1
-                        ' Every linked row that carries the old number is changed. Nothing else
-                        ' ties a serial or lot row to its line.
-                        If myDsSaleSN.Tables("mySN").Rows(j).Item("Item") = wSnpID Then
+                        ' Every linked row that carries the old number and has not been moved yet
+                        ' is changed. Nothing else ties a serial or lot row to its line.
+                        If myDsSaleSN.Tables("mySN").Rows(j).Item("Item") = wSnpID AndAlso Not wMoved.Contains(myDsSaleSN.Tables("mySN").Rows(j)) Then
                             myDsSaleSN.Tables("mySN").Rows(j).Item("Item") = c + 1
+                            wMoved.Add(myDsSaleSN.Tables("mySN").Rows(j))
                         End If
                     Next
                 End If
             ElseIf GridView.GetRowCellValue(c, GridView.Columns("SNtype")) = "F" Then 'R8.8 14/6/2013
                 If myDsSaleLot.Tables("Salelotno").Rows.Count > 0 Then
                     For j As Integer = 0 To myDsSaleLot.Tables("Salelotno").Rows.Count - 1 Step 1
-                        If myDsSaleLot.Tables("Salelotno").Rows(j).Item("Item") = wSnpID Then
+                        If myDsSaleLot.Tables("Salelotno").Rows(j).Item("Item") = wSnpID AndAlso Not wMoved.Contains(myDsSaleLot.Tables("Salelotno").Rows(j)) Then
                             myDsSaleLot.Tables("Salelotno").Rows(j).Item("Item") = c + 1
+                            wMoved.Add(myDsSaleLot.Tables("Salelotno").Rows(j))
                         End If
                     Next
                 End If
@@ -276,6 +279,7 @@ Partial Public Class Frm_sale
             ' After the insert, this position holds the new blank line, so the focus lands on it
             ' ready for input.
             GridView.FocusedRowHandle = wSaveFocus
+            myConn.Close()
             mChkLoop = True
         Catch ex As Exception
             ' Errors are not shown to the user. The only traces are the closed connection and
