@@ -105,7 +105,7 @@ Partial Public Class Frm_sale
         Dim crcCalc As CRC16CCITT = New CRC16CCITT(CRC16CCITT.InitialCRCValue.NonZero1)
         Dim bytes As Byte() = System.Text.Encoding.ASCII.GetBytes(QRCodeStr)
         ' Only types 01 and 02 get a checksum; type 03 returns without one.
-        If AccType = "01" Or AccType = "02" Then QRCodeStr = QRCodeStr + Format(crcCalc.ComputeCheckSum(bytes), "X2")
+        If AccType = "01" Or AccType = "02" Then QRCodeStr = QRCodeStr + Format(crcCalc.ComputeCheckSum(bytes), "X4")
         mQRName = CusName
         Return QRCodeStr
     End Function
