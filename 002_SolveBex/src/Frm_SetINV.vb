@@ -70,6 +70,7 @@ Partial Public Class Frm_set
                 If mySqldr.Item("Locationcode") = myLocationcode Then mLocationdes = mySqldr.Item("Locationdes")
             End While
             mySqldr.Close()
+            myConn.Close()
 
             If ComboSetLocationcode.Items.Count > 0 Then ComboSetLocationcode.SelectedIndex = 0
             ' In branch mode the list is cut down to the user's own location.
@@ -202,7 +203,7 @@ Partial Public Class Frm_set
                 Else
                     mSeekname1 = "@Seek1" : mSeekname2 = "@Seek2"
                 End If
-                mysql = mysql & " And Docno Like " & mSeekname1 & " or Setdes Like " & mSeekname2
+                mysql = mysql & " And (Docno Like " & mSeekname1 & " or Setdes Like " & mSeekname2 & ")"
             End If
             mysql = mysql + " Order by Days,Docno "
 
@@ -261,7 +262,7 @@ Partial Public Class Frm_set
         End If
 
         Dim dDate As String = ""
-        dDate = TxtDays.DateTime.ToString("dd/MM/yyyy")
+        dDate = TxtDays.DateTime.ToString("dd\/MM\/yyyy")
 
         ' The serial is the set code, a dash, the year taken from TxtDays, then the current month
         ' and day padded to two digits and the current long time with colons removed. A month of 3
