@@ -215,6 +215,7 @@ Partial Public Class Frm_stcode
                 ComboLocationSeek.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
 
             If ComboLocationSeek.Items.Count > 0 Then
                 If myWorkBranch = "Y" Then
@@ -260,8 +261,7 @@ Partial Public Class Frm_stcode
     Private Sub RpStdoclinlpath_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpStdoclinlpath.ButtonClick
         OpenFileDialog.Filter = "All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        If OpenFileDialog.FileName.Length > 0 Then
+        If OpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso OpenFileDialog.FileName.Length > 0 Then
             ' The file name fills the description only when it is empty, so a typed description is
             ' kept.
             If Len(GridViewStdoclink.GetFocusedRowCellValue("Stdoclinkdes")) = 0 Then GridViewStdoclink.SetFocusedRowCellValue(GridViewStdoclink.Columns("Stdoclinkdes"), OpenFileDialog.SafeFileName)
