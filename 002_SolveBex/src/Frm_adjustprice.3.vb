@@ -178,7 +178,7 @@ Partial Public Class Frm_adjustprice
                 .CommandType = CommandType.Text
                 .CommandText = StQuery
                 .Connection = myConn
-                mySqldr = .ExecuteReader
+                mySqldr = .ExecuteReader(CommandBehavior.CloseConnection)
             End With
             ComboUsecount.Items.Clear()
             ' "ALL" is always index 0 and is followed by the distinct Stitem values in sorted
