@@ -59,6 +59,7 @@ Partial Public Class Frm_adjustprice
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             If ComboStgroupcode.Items.Count > 0 Then
                 ComboStgroupcode.SelectedIndex = 0
             End If
@@ -183,6 +184,7 @@ Partial Public Class Frm_adjustprice
                     myfrm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myfrm.ShowDialog()
+                myfrm.Dispose()
             End If
         End If
     End Sub
