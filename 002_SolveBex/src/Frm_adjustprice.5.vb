@@ -257,6 +257,7 @@ Partial Public Class Frm_adjustprice
         End If
         ' The lookup is modal, and its choice comes back through the shared myFormParameterStrA.
         myForm.ShowDialog(Me)
+        myForm.Dispose()
         ' A blank or whitespace-only result leaves the current start code as it was.
         If Trim(myFormParameterStrA).Length > 0 Then
             Me.TxtStcodebegin.Text = myFormParameterStrA
@@ -276,6 +277,7 @@ Partial Public Class Frm_adjustprice
             myForm.StartPosition = FormStartPosition.CenterScreen
         End If
         myForm.ShowDialog(Me)
+        myForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             Me.TxtStcodeend.Text = myFormParameterStrA
         End If
