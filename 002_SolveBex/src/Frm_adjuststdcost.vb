@@ -268,6 +268,7 @@ Public Class Frm_adjuststdcost
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             ' Setting the index fires SelectedIndexChanged, which reloads the grid through
             ' ShowStcode.
             If ComboStgroupcode.Items.Count > 0 Then ComboStgroupcode.SelectedIndex = 0
@@ -712,7 +713,7 @@ Public Class Frm_adjuststdcost
     End Sub
 
     Private Sub GridView_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView.KeyDown
-        If e.KeyCode = Keys.F2 Then Call EditData()
+        If e.KeyCode = Keys.F2 AndAlso mCanadd <> "N" Then Call EditData()
         If e.KeyCode = Keys.F4 Then Call ClearText()
         If e.KeyCode = Keys.F9 Then Me.Close()
         If e.Control And e.KeyCode = Keys.L Then
