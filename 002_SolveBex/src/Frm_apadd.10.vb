@@ -474,7 +474,7 @@ Partial Public Class Frm_apadd
                                                         ' zero or less, Lotcost stays 0 and no division
                                                         ' happens.
                                                         If Vinstock + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") > 0 Then
-                                                            Lotcost = (Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotsumcost")) / (Vinstock + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan"))
+                                                            Lotcost = (Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotamountcost")) / (Vinstock + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan"))
                                                         End If
                                                         ' A remaining quantity of exactly zero marks the lot
                                                         ' SNstatus 'N', and any other result marks it 'Y'.
@@ -485,7 +485,7 @@ Partial Public Class Frm_apadd
                                                             Vdocument = "Update Stcard Set Lotremain=" & Lotremain + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") & " ,"
                                                             Vdocument = Vdocument & " Instock=" & Vinstock + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") & ","
                                                             Vdocument = Vdocument & " Incost=" & Math.Round(Lotcost, 2) & ","
-                                                            Vdocument = Vdocument & " Insumcost=" & Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotsumcost") & ","
+                                                            Vdocument = Vdocument & " Insumcost=" & Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotamountcost") & ","
                                                             Vdocument = Vdocument & " SNstatus='N' "
                                                             Vdocument = Vdocument & " Where Stcode =" & AddCmdParam(Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                                                             Vdocument = Vdocument & " And Inseries =" & AddCmdParam(Convert.ToString(myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotno"))) & " "
@@ -501,7 +501,7 @@ Partial Public Class Frm_apadd
                                                             Vdocument = "Update Stcard Set Lotremain=" & Lotremain + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") & ", "
                                                             Vdocument = Vdocument & " Instock=" & Vinstock + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") & ","
                                                             Vdocument = Vdocument & " Incost=" & Math.Round(Lotcost, 2) & ","
-                                                            Vdocument = Vdocument & " Insumcost=" & Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotsumcost") & ","
+                                                            Vdocument = Vdocument & " Insumcost=" & Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotamountcost") & ","
                                                             Vdocument = Vdocument & " SNstatus='Y' "
                                                             Vdocument = Vdocument & "  Where Stcode =" & AddCmdParam(Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                                                             Vdocument = Vdocument & " And Inseries =" & AddCmdParam(Convert.ToString(myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotno"))) & " "
@@ -580,11 +580,13 @@ Partial Public Class Frm_apadd
             ' Index 0 writes Cashhead and Cashdetail rows; index 1 updates Apcard instead. Any
             ' other index does neither.
             If ComboBuytype.SelectedIndex = 0 Then
+                Dim bCashhead As Boolean = False
                 For J = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
-                    ' The Cashhead row is written only when the matching row is at index 0 of
-                    ' View_cash. A matching row at a later index adds a Cashdetail line only.
+                    ' The Cashhead row is written for the first row of View_cash that matches this
+                    ' document. A later matching row adds a Cashdetail line only.
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(J).Item("Refdoc") Then
-                        If J = 0 Then
+                        If Not bCashhead Then
+                            bCashhead = True
                             myCmd.Parameters.Clear()
                             Vdocument = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                             Vdocument = Vdocument & " Comments,Personcode,Personname,Usercode,BranchNo) "
@@ -661,16 +663,16 @@ Partial Public Class Frm_apadd
                     Vtotaladd = mySqldr.Item("Totaladd")
                 End If
                 mySqldr.Close()
-                ' The stored Totaladd is replaced by this note's Newall rather than added to.
-                ' Totalcredit is then rebuilt from the stored totals.
-                Vtotaladd = TxtNewall.Value
-                ' For example, Totalmoney 10000, Totalpayment 4000, Totalreduce 500 and Newall
-                ' 1200 give a Totalcredit of 6700. With no Apcard row for the receipt, the first
+                ' This note's Newall is added to the stored Totaladd. Totalcredit is then
+                ' rebuilt from the stored totals.
+                Vtotaladd = Vtotaladd + TxtNewall.Value
+                ' For example, Totalmoney 10000, Totalpayment 4000, Totalreduce 500, Totaladd 0
+                ' and Newall 1200 give a Totalcredit of 6700. With no Apcard row for the receipt, the first
                 ' three are 0 and the Update below matches nothing.
                 Vtotalcredit = Vtotalmoney - Vtotalpayment - Vtotalreduce + Vtotaladd
                 myCmd.Parameters.Clear()
                 Vdocument = "Update Apcard Set "
-                Vdocument = Vdocument & "Totaladd=" & TxtNewall.Value & ","
+                Vdocument = Vdocument & "Totaladd=" & Vtotaladd & ","
                 Vdocument = Vdocument & "Totalcredit=" & Vtotalcredit & " "
                 Vdocument = Vdocument & "Where Refdoc=" & AddCmdParam(TxtRecvdoc.Text) & " "
                 With myCmd
