@@ -197,9 +197,9 @@ Partial Public Class Frm_apadd
                     If myDs.Tables("Apadddetail").Rows(i).Item("SNType") = "N" Then 'Normal
                         If mStocktotalExist = True Then
                             mCmd = "Update Stocktotal Set "
-                            mCmd = mCmd & "Totalquan = " & mQua1 & ","
-                            mCmd = mCmd & "Cost = " & mCost & ","
-                            mCmd = mCmd & "Sumcost = " & mTrancost & " "
+                            mCmd = mCmd & "Totalquan = " & mQua1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "Sumcost = " & mTrancost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mCmd = mCmd & "Where Stcode = " & ParamMark(0) & " "
                             SetCommandParameters(myCmd, myDs.Tables("Apadddetail").Rows(i).Item("Stcode"))
                             With myCmd
@@ -529,10 +529,9 @@ Partial Public Class Frm_apadd
                 End If
             Next
         Catch ex As Exception
-            ' The error is only shown, not rethrown, so the caller isn't told. Statements that
-            ' already ran stay in myTr, and committing or rolling back remains the caller's
-            ' decision.
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            Throw
         End Try
 
 
