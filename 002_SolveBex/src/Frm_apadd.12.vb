@@ -197,6 +197,7 @@ Partial Public Class Frm_apadd
                     ' the same Refdoc.
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(i).Item("Refdoc") Then
                         n = n + 1
+                        myDrNew = myDsCash.Tables("View_cash").Rows(i)
                     End If
                 Next
                 If n = 0 Then
@@ -220,15 +221,15 @@ Partial Public Class Frm_apadd
                     myDrNew.Item("Cashmoney") = TxtNewall.Value
                     myDrNew.Item("Acccode") = myCashacc
                     myDsCash.Tables("View_cash").Rows.Add(myDrNew)
-                End If
+                Else
                 ' When the total has changed and there is a single payment row, that row is
                 ' updated in place. With several rows the split cannot be adjusted automatically,
                 ' so the user is warned and Frm_cashmoney opens with the new total as the
                 ' remaining amount.
-                If TxtNewall.Value <> myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") Then
-                    If myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                        myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") = TxtNewall.Value
-                        myDsCash.Tables("View_cash").Rows(0).Item("Cashmoney") = TxtNewall.Value
+                If TxtNewall.Value <> myDrNew.Item("Totalcashmoney") Then
+                    If n = 1 Then
+                        myDrNew.Item("Totalcashmoney") = TxtNewall.Value
+                        myDrNew.Item("Cashmoney") = TxtNewall.Value
                     Else
                         MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Dim myF As New Frm_cashmoney
@@ -239,6 +240,7 @@ Partial Public Class Frm_apadd
                         myF.ShowDialog(Me)
                     End If
 
+                End If
                 End If
             End If
         End If
