@@ -75,7 +75,7 @@ Partial Public Class Frm_apadd
             mySqlConns.Open()
             mySqlConns = Nothing
 
-            strs = "Select * From View_cash Where Refdoc='" & TxtDocno.Text & "' "
+            strs = "Select * From View_cash Where Refdoc='" & EscSqlText(TxtDocno.Text) & "' "
             Select Case myDatabasetype
                 Case 0
                     myAdapter = New OleDb.OleDbDataAdapter
@@ -90,7 +90,7 @@ Partial Public Class Frm_apadd
             myds = New DataSet
             myAdapter.Fill(myds, "View_cash")
 
-            strs = "Select * From  Apaddhead Where Docno='" & TxtDocno.Text & "' "
+            strs = "Select * From  Apaddhead Where Docno='" & EscSqlText(TxtDocno.Text) & "' "
             myCmds = myCmd
             myCmds.CommandType = CommandType.Text
             myCmds.CommandText = strs
@@ -111,7 +111,7 @@ Partial Public Class Frm_apadd
             RecalcStcardLot(myTr)
             AddCash()
             mOldnewall = 0
-            strs = "Select * From Apaddhead Where Docno ='" & TxtDocno.Text & "' "
+            strs = "Select * From Apaddhead Where Docno ='" & EscSqlText(TxtDocno.Text) & "' "
             mySqlTrans = myCmd
             mySqlTrans.CommandType = CommandType.Text
             mySqlTrans.CommandText = strs
@@ -125,23 +125,23 @@ Partial Public Class Frm_apadd
 
             strs = "Update Apaddhead Set "
             strs = strs & "Days='" & CheckDate(TxtDays.DateTime) & "',"
-            strs = strs & "Times='" & TxtTimes.Text & "',"
-            strs = strs & "Recvdoc='" & TxtRecvdoc.Text & "',"
+            strs = strs & "Times='" & EscSqlText(TxtTimes.Text) & "',"
+            strs = strs & "Recvdoc='" & EscSqlText(TxtRecvdoc.Text) & "',"
             strs = strs & "Recvday='" & CheckDate(TxtRecvday.DateTime) & "',"
-            strs = strs & "Refdoc='" & TxtPodoc.Text & "',"
-            strs = strs & "Apcode='" & TxtApcode.Text & "',"
-            strs = strs & "Aptitle='" & TxtAptitle.Text & "',"
-            strs = strs & "Apname='" & TxtApname.Text & "',"
-            strs = strs & "Apaddr1='" & TxtApaddr1.Text & "',"
-            strs = strs & "Apaddr2='" & TxtApaddr2.Text & "',"
-            strs = strs & "Apemail='" & TxtApemail.Text & "',"
-            strs = strs & "Aptel='" & TxtAptel.Text & "',"
-            strs = strs & "Apfax='" & TxtApfax.Text & "',"
+            strs = strs & "Refdoc='" & EscSqlText(TxtPodoc.Text) & "',"
+            strs = strs & "Apcode='" & EscSqlText(TxtApcode.Text) & "',"
+            strs = strs & "Aptitle='" & EscSqlText(TxtAptitle.Text) & "',"
+            strs = strs & "Apname='" & EscSqlText(TxtApname.Text) & "',"
+            strs = strs & "Apaddr1='" & EscSqlText(TxtApaddr1.Text) & "',"
+            strs = strs & "Apaddr2='" & EscSqlText(TxtApaddr2.Text) & "',"
+            strs = strs & "Apemail='" & EscSqlText(TxtApemail.Text) & "',"
+            strs = strs & "Aptel='" & EscSqlText(TxtAptel.Text) & "',"
+            strs = strs & "Apfax='" & EscSqlText(TxtApfax.Text) & "',"
             strs = strs & "Buytype='" & Mid(ComboBuytype.Text, 1, 1) & "',"
             strs = strs & "Taxtype='" & Mid(ComboTaxtype.Text, 1, 1) & "',"
             strs = strs & "Taxrate=" & TxtTaxrate.Value & ","
-            strs = strs & "Reason='" & TxtReason.Text & "',"
-            strs = strs & "Comments='" & TxtComments.Text & "',"
+            strs = strs & "Reason='" & EscSqlText(TxtReason.Text) & "',"
+            strs = strs & "Comments='" & EscSqlText(TxtComments.Text) & "',"
             strs = strs & "Totalamount=" & TxtTotalamount.Value & ","
             strs = strs & "Totaltrade=" & TxtTotaltrade.Value & ","
             strs = strs & "Totaltax=" & TxtTotaltax.Value & ","
@@ -155,7 +155,7 @@ Partial Public Class Frm_apadd
             strs = strs & "Aptaxid='" & LbAptaxid.Text & "',"
             strs = strs & "Apbranchcode='" & Trim(LbApbranchcode.Text) & "',"
             strs = strs & "Totalnovat=" & TxtTotalnovat.Value & " "
-            strs = strs & " Where Docno ='" & TxtDocno.Text & "' "
+            strs = strs & " Where Docno ='" & EscSqlText(TxtDocno.Text) & "' "
             myCmds = myCmd
             myCmds.CommandType = CommandType.Text
             myCmds.CommandText = strs
@@ -165,7 +165,7 @@ Partial Public Class Frm_apadd
             myCmds = Nothing
 
             strs = "Delete From Apadddetail "
-            strs = strs & "Where Docno='" & TxtDocno.Text & "'"
+            strs = strs & "Where Docno='" & EscSqlText(TxtDocno.Text) & "'"
             mySqlTrans = myCmd
             mySqlTrans.CommandType = CommandType.Text
             mySqlTrans.CommandText = strs
@@ -175,7 +175,7 @@ Partial Public Class Frm_apadd
             mySqlTrans = Nothing
 
             strs = "Delete From Apaddlotno "
-            strs = strs & "Where Docno='" & TxtDocno.Text & "' "
+            strs = strs & "Where Docno='" & EscSqlText(TxtDocno.Text) & "' "
             mySqlTrans = myCmd
             mySqlTrans.CommandType = CommandType.Text
             mySqlTrans.CommandText = strs
@@ -185,7 +185,7 @@ Partial Public Class Frm_apadd
             mySqlTrans = Nothing
 
             strs = "Delete From Stcard "
-            strs = strs & "Where Refdoc='" & Me.TxtDocno.Text & "' And Srcdoc= '" & Me.Name & "' "
+            strs = strs & "Where Refdoc='" & EscSqlText(Me.TxtDocno.Text) & "' And Srcdoc= '" & Me.Name & "' "
             mySqlTrans = myCmd
             mySqlTrans.CommandType = CommandType.Text
             mySqlTrans.CommandText = strs
@@ -202,21 +202,21 @@ Partial Public Class Frm_apadd
 
                     strs = "Insert Into Apadddetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,Locationcode,Cuttype,"
                     strs = strs & " Costtype,Stminus,SNtype,SNshow,Oldquan,Quan,Stquan,Cost,Oldsumcost,Sumcost,Reduceitempercent,Reduceitemmoney,Amount,Vatcalc)"
-                    strs = strs & " Values ('" & TxtDocno.Text & "',"
+                    strs = strs & " Values ('" & EscSqlText(TxtDocno.Text) & "',"
                     strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Item") & ","
-                    strs = strs & "'" & Me.GridView.GetFocusedRowCellValue("Stcode") & "',"
-                    strs = strs & "'" & Me.GridView.GetFocusedRowCellValue("Stdes") & "',"
-                    strs = strs & "'" & Me.GridView.GetFocusedRowCellValue("Stgroupcode") & "',"
+                    strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                    strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Stdes")) & "',"
+                    strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Stgroupcode")) & "',"
 
                     strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Stitem") & ","
-                    strs = strs & "'" & Me.GridView.GetFocusedRowCellValue("Usecount") & "',"
+                    strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Usecount")) & "',"
                     strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Stcut") & ","
-                    strs = strs & "'" & Me.GridView.GetFocusedRowCellValue("Locationcode") & "',"
-                    strs = strs & "'" & Mid(Me.GridView.GetFocusedRowCellValue("Cuttype"), 1, 1) & "',"
-                    strs = strs & "'" & Mid(Me.GridView.GetFocusedRowCellValue("Costtype"), 1, 1) & "',"
-                    strs = strs & "'" & Mid(Me.GridView.GetFocusedRowCellValue("Stminus"), 1, 1) & "',"
-                    strs = strs & "'" & Mid(Me.GridView.GetFocusedRowCellValue("SNtype"), 1, 1) & "',"
-                    strs = strs & "'" & Mid(Me.GridView.GetFocusedRowCellValue("SNshow"), 1, 1) & "',"
+                    strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Locationcode")) & "',"
+                    strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("Cuttype"), 1, 1)) & "',"
+                    strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("Costtype"), 1, 1)) & "',"
+                    strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("Stminus"), 1, 1)) & "',"
+                    strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("SNtype"), 1, 1)) & "',"
+                    strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("SNshow"), 1, 1)) & "',"
                     strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Oldquan") & ","
                     strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Quan") & ","
                     strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Stquan") & ","
@@ -226,7 +226,7 @@ Partial Public Class Frm_apadd
                     strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
                     strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
                     strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Amount") & ","
-                    strs = strs & "'" & Me.GridView.GetFocusedRowCellValue("Vatcalc") & "')"
+                    strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Vatcalc")) & "')"
                     mySqlTrans = myCmd
                     mySqlTrans.CommandType = CommandType.Text
                     mySqlTrans.CommandText = strs
@@ -277,9 +277,9 @@ Partial Public Class Frm_apadd
                                                 strs = strs & "'" & CheckDate(TxtDays.DateTime) & "',"
                                                 strs = strs & "'" & Me.TxtTimes.Text & "',"
                                                 strs = strs & "'" & Me.Name & "',"
-                                                strs = strs & "'" & Me.TxtDocno.Text & "',"
+                                                strs = strs & "'" & EscSqlText(Me.TxtDocno.Text) & "',"
                                                 strs = strs & "'" & ShowFormText(Me.Text) & "',"
-                                                strs = strs & "'" & myDataset.Tables("mySN").Rows.Item(k).Item("SN") & "',"
+                                                strs = strs & "'" & EscSqlText(myDataset.Tables("mySN").Rows.Item(k).Item("SN")) & "',"
                                                 strs = strs & "'" & "Y" & "',"
                                                 strs = strs & "" & "1" & ","
                                                 strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Cost") & ","
@@ -330,7 +330,7 @@ Partial Public Class Frm_apadd
                                     strs = strs & "'" & CheckDate(TxtDays.DateTime) & "',"
                                     strs = strs & "'" & Me.TxtTimes.Text & "',"
                                     strs = strs & "'" & Me.Name & "',"
-                                    strs = strs & "'" & Me.TxtDocno.Text & "',"
+                                    strs = strs & "'" & EscSqlText(Me.TxtDocno.Text) & "',"
                                     strs = strs & "'" & ShowFormText(Me.Text) & "',"
                                     strs = strs & "''" & ","
                                     strs = strs & "''" & ","
@@ -390,7 +390,7 @@ Partial Public Class Frm_apadd
                                                 strs = strs & "'" & CheckDate(TxtDays.DateTime) & "',"
                                                 strs = strs & "'" & Me.TxtTimes.Text & "',"
                                                 strs = strs & "'" & Me.Name & "',"
-                                                strs = strs & "'" & Me.TxtDocno.Text & "',"
+                                                strs = strs & "'" & EscSqlText(Me.TxtDocno.Text) & "',"
                                                 strs = strs & "'" & ShowFormText(Me.Text) & "',"
                                                 strs = strs & "''" & ","
                                                 strs = strs & "'N',"
@@ -418,7 +418,7 @@ Partial Public Class Frm_apadd
                                                 mMasterSumCost = 0
                                                 strs = "Select Instock,Lotremain,Insumcost From Stcard  "
                                                 strs = strs & "  Where Stcode ='" & Me.GridView.GetFocusedRowCellValue("Stcode") & "' "
-                                                strs = strs & " And Inseries ='" & myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno") & "' "
+                                                strs = strs & " And Inseries ='" & EscSqlText(myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno")) & "' "
                                                 mySqlTrans = myCmd
                                                 mySqlTrans.CommandType = CommandType.Text
                                                 mySqlTrans.CommandText = strs
@@ -436,16 +436,16 @@ Partial Public Class Frm_apadd
                                                 End If
                                                 mySqldr.Close()
                                                 If mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") > 0 Then
-                                                    mLotCostIn = (mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotsumcost")) / (mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan"))
+                                                    mLotCostIn = (mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost")) / (mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan"))
                                                 End If
                                                 If mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") = 0 Then
                                                     strs = "Update Stcard Set Lotremain=" & mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") & " ,"
                                                     strs = strs & " Instock=" & mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") & ","
                                                     strs = strs & " Incost=" & Math.Round(mLotCostIn, 2) & ","
-                                                    strs = strs & " Insumcost=" & mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotsumcost") & ","
+                                                    strs = strs & " Insumcost=" & mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost") & ","
                                                     strs = strs & " SNstatus='N' "
                                                     strs = strs & " Where Stcode ='" & Me.GridView.GetFocusedRowCellValue("Stcode") & "' "
-                                                    strs = strs & " And Inseries ='" & myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno") & "' "
+                                                    strs = strs & " And Inseries ='" & EscSqlText(myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno")) & "' "
                                                     mySqlTrans = myCmd
                                                     mySqlTrans.CommandType = CommandType.Text
                                                     mySqlTrans.CommandText = strs
@@ -459,10 +459,10 @@ Partial Public Class Frm_apadd
                                                     strs = "Update Stcard Set Lotremain=" & mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") & ", "
                                                     strs = strs & " Instock=" & mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") & ","
                                                     strs = strs & " Incost=" & Math.Round(mLotCostIn, 2) & ","
-                                                    strs = strs & " Insumcost=" & mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotsumcost") & ","
+                                                    strs = strs & " Insumcost=" & mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost") & ","
                                                     strs = strs & " SNstatus='Y' "
                                                     strs = strs & "  Where Stcode ='" & Me.GridView.GetFocusedRowCellValue("Stcode") & "' "
-                                                    strs = strs & " And Inseries ='" & myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno") & "' "
+                                                    strs = strs & " And Inseries ='" & EscSqlText(myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno")) & "' "
                                                     mySqlTrans = myCmd
                                                     mySqlTrans.CommandType = CommandType.Text
                                                     mySqlTrans.CommandText = strs
@@ -472,10 +472,10 @@ Partial Public Class Frm_apadd
                                                     mySqlTrans = Nothing
                                                 End If
                                                 strs = "Insert Into Apaddlotno(Docno,Item,Stcode,Lotno,Lotlocation,Lotquan,Lotcost,Lotsumcost,Lotreducemoney,Lotamountcost)"
-                                                strs = strs & " Values ('" & TxtDocno.Text & "',"
+                                                strs = strs & " Values ('" & EscSqlText(TxtDocno.Text) & "',"
                                                 strs = strs & "" & myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Item") & ","
                                                 strs = strs & "'" & myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Stcode") & "',"
-                                                strs = strs & "'" & myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno") & "',"
+                                                strs = strs & "'" & EscSqlText(myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno")) & "',"
                                                 strs = strs & "'" & myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotlocation") & "',"
                                                 strs = strs & "" & myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") & ","
                                                 strs = strs & "" & myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotcost") & ","
@@ -503,7 +503,7 @@ Partial Public Class Frm_apadd
             Next
 
             strs = "Delete From ApaddSN "
-            strs = strs & "Where Docno='" & TxtDocno.Text & "'"
+            strs = strs & "Where Docno='" & EscSqlText(TxtDocno.Text) & "'"
             mySqlTrans = myCmd
             mySqlTrans.CommandType = CommandType.Text
             mySqlTrans.CommandText = strs
@@ -515,9 +515,9 @@ Partial Public Class Frm_apadd
             For i = 0 To myDataset.Tables("mySN").Rows.Count - 1
                 If Trim(myDataset.Tables("mySN").Rows.Item(i).Item("SN")).Length > 0 Then
                     strs = "Insert Into ApaddSN(Docno,Item,SN,SNLocation)"
-                    strs = strs & " Values ('" & TxtDocno.Text & "',"
+                    strs = strs & " Values ('" & EscSqlText(TxtDocno.Text) & "',"
                     strs = strs & "" & myDataset.Tables("mySN").Rows.Item(i).Item("Item") & ","
-                    strs = strs & "'" & myDataset.Tables("mySN").Rows.Item(i).Item("SN") & "',"
+                    strs = strs & "'" & EscSqlText(myDataset.Tables("mySN").Rows.Item(i).Item("SN")) & "',"
                     strs = strs & "'" & myDataset.Tables("mySN").Rows.Item(i).Item("SNLocation") & "')"
                     mySqlTrans = myCmd
                     mySqlTrans.CommandType = CommandType.Text
@@ -529,7 +529,7 @@ Partial Public Class Frm_apadd
                 End If
             Next
             strs = "Delete From Cashhead "
-            strs = strs & "Where Refdoc='" & Me.TxtDocno.Text & "' And Srcdoc= '" & Me.Name & "' "
+            strs = strs & "Where Refdoc='" & EscSqlText(Me.TxtDocno.Text) & "' And Srcdoc= '" & Me.Name & "' "
             mySqlTrans = myCmd
             mySqlTrans.CommandType = CommandType.Text
             mySqlTrans.CommandText = strs
@@ -539,7 +539,7 @@ Partial Public Class Frm_apadd
             mySqlTrans = Nothing
 
             strs = "Delete From Cashdetail "
-            strs = strs & "Where Refdoc='" & Me.TxtDocno.Text & "' And Srcdoc= '" & Me.Name & "' "
+            strs = strs & "Where Refdoc='" & EscSqlText(Me.TxtDocno.Text) & "' And Srcdoc= '" & Me.Name & "' "
             mySqlTrans = myCmd
             mySqlTrans.CommandType = CommandType.Text
             mySqlTrans.CommandText = strs
@@ -549,22 +549,24 @@ Partial Public Class Frm_apadd
             mySqlTrans = Nothing
 
             If Me.ComboBuytype.SelectedIndex = 0 Then
+                Dim bCashhead As Boolean = False
                 For i = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     If Me.TxtDocno.Text = myDsCash.Tables("View_cash").Rows.Item(i).Item("Refdoc") Then
-                        If i = 0 Then
+                        If Not bCashhead Then
+                            bCashhead = True
                             strs = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                             strs = strs & " Comments,Personcode,Personname,Usercode,BranchNo) "
                             strs = strs & "Values ('" & Me.Name & "',"
                             strs = strs & "'" & ShowFormText(Me.Text) & "',"
-                            strs = strs & "'" & Me.TxtDocno.Text & "',"
+                            strs = strs & "'" & EscSqlText(Me.TxtDocno.Text) & "',"
                             strs = strs & "'" & "2" & "',"
                             strs = strs & "'" & CheckDate(TxtRecvday.DateTime) & "',"
                             strs = strs & "'" & myRoundcode & "',"
                             strs = strs & "'" & myMachineNo & "',"
                             strs = strs & "" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Totalcashmoney") & ","
-                            strs = strs & "'" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Comments") & "',"
-                            strs = strs & "'" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Personcode") & "',"
-                            strs = strs & "'" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Personname") & "',"
+                            strs = strs & "'" & EscSqlText(myDsCash.Tables("View_cash").Rows.Item(i).Item("Comments")) & "',"
+                            strs = strs & "'" & EscSqlText(myDsCash.Tables("View_cash").Rows.Item(i).Item("Personcode")) & "',"
+                            strs = strs & "'" & EscSqlText(myDsCash.Tables("View_cash").Rows.Item(i).Item("Personname")) & "',"
                             strs = strs & "'" & myUserCode & "',"
                             strs = strs & "'" & myBranchNo & "')"
                             mySqlTrans = myCmd
@@ -578,14 +580,14 @@ Partial Public Class Frm_apadd
 
                         strs = "Insert Into Cashdetail (Srcdoc,Refdoc,Item,Paytype,Part,Accnumber,Accdays,Cashmoney,Acccode)"
                         strs = strs & "Values ('" & Me.Name & "',"
-                        strs = strs & "'" & Me.TxtDocno.Text & "',"
+                        strs = strs & "'" & EscSqlText(Me.TxtDocno.Text) & "',"
                         strs = strs & "" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Item") & ","
-                        strs = strs & "'" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Paytype") & "',"
-                        strs = strs & "'" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Part") & "',"
-                        strs = strs & "'" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Accnumber") & "',"
+                        strs = strs & "'" & EscSqlText(myDsCash.Tables("View_cash").Rows.Item(i).Item("Paytype")) & "',"
+                        strs = strs & "'" & EscSqlText(myDsCash.Tables("View_cash").Rows.Item(i).Item("Part")) & "',"
+                        strs = strs & "'" & EscSqlText(myDsCash.Tables("View_cash").Rows.Item(i).Item("Accnumber")) & "',"
                         strs = strs & "'" & CheckDate(myDsCash.Tables("View_cash").Rows.Item(i).Item("Accdays")) & "',"
                         strs = strs & "" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Cashmoney") & ","
-                        strs = strs & "'" & myDsCash.Tables("View_cash").Rows.Item(i).Item("Acccode") & "')"
+                        strs = strs & "'" & EscSqlText(myDsCash.Tables("View_cash").Rows.Item(i).Item("Acccode")) & "')"
                         mySqlTrans = myCmd
                         mySqlTrans.CommandType = CommandType.Text
                         mySqlTrans.CommandText = strs
@@ -623,11 +625,11 @@ Partial Public Class Frm_apadd
                 End If
                 mySqldr.Close()
 
-                mTotaladd = TxtNewall.Value
+                mTotaladd = mTotaladd - mOldnewall + TxtNewall.Value
 
                 mTotalcredit = ((mTotalpurchasemoney - mTotalpay) - mTotalreduce) + mTotaladd
                 strs = "Update Apcard Set "
-                strs = strs & "Totaladd=" & TxtNewall.Value & ","
+                strs = strs & "Totaladd=" & mTotaladd & ","
                 strs = strs & "Totalcredit=" & mTotalcredit & " "
                 strs = strs & "Where Refdoc='" & TxtRecvdoc.Text & "' "
                 mySqlTrans = myCmd
@@ -689,6 +691,13 @@ Partial Public Class Frm_apadd
             myConn.Close()
         End Try
     End Sub
+
+    Private Function EscSqlText(ByVal value As Object) As String
+        Dim s As String = ""
+        If value IsNot Nothing AndAlso Not IsDBNull(value) Then s = value.ToString()
+        If myDatabasetype = 2 Then s = s.Replace("\", "\\")
+        Return s.Replace("'", "''")
+    End Function
 
 
 #End Region
