@@ -69,11 +69,15 @@ Partial Public Class Frm_apadd
             ' HasRows reports whether the result has rows whether or not Read found one.
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                ' With no Stcard row or a null Lotremain, all three values stay 0, so the update
-                ' below writes zero minus the lot quantity and cost.
-                If Not IsDBNull(mySqldr.Item("Lotremain")) Then
+                ' With no Stcard row all three values stay 0, and a null column leaves only its own
+                ' value at 0, so the update below writes zero minus the lot quantity and cost.
+                If Not IsDBNull(mySqldr.Item("Instock")) Then
                     myStinstockx = CDec(mySqldr.Item("Instock"))
+                End If
+                If Not IsDBNull(mySqldr.Item("Lotremain")) Then
                     myStlotremainx = CDec(mySqldr.Item("Lotremain"))
+                End If
+                If Not IsDBNull(mySqldr.Item("Insumcost")) Then
                     myStinsumcostx = CDec(mySqldr.Item("Insumcost"))
                 End If
             End If
@@ -83,9 +87,9 @@ Partial Public Class Frm_apadd
             myCmd.Parameters.Clear()
             ' Average cost is recomputed only while stock stays above zero after the reversal.
             ' Otherwise it stays 0 and Incost is written as 0. Example: Instock 100, Insumcost
-            ' 1000, Lotquan 40, Lotsumcost 400 gives (1000-400)/(100-40) = 10.
+            ' 1000, Lotquan 40, Lotamountcost 400 gives (1000-400)/(100-40) = 10.
             If myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan") > 0 Then
-                myStincostx = CDec((myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotsumcost")) / (myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")))
+                myStincostx = CDec((myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotamountcost")) / (myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")))
             End If
             ' A lot whose remainder drops exactly to zero is marked SNstatus 'N'. Any other
             ' result, including a negative one, is marked 'Y'.
@@ -93,7 +97,7 @@ Partial Public Class Frm_apadd
                 strSqlx = "Update Stcard Set Lotremain=" & (myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")) & ","
                 strSqlx += " Instock=" & (myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")) & ","
                 strSqlx += " Incost=" & Math.Round(myStincostx, 2) & ","
-                strSqlx += " Insumcost=" & (myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotsumcost")) & ","
+                strSqlx += " Insumcost=" & (myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotamountcost")) & ","
                 strSqlx += " SNstatus='N' "
                 strSqlx += " Where Stcode =" & ParamMark("Stcode") & " "
                 strSqlx += " And Inseries =" & ParamMark("Lotno") & " "
@@ -112,7 +116,7 @@ Partial Public Class Frm_apadd
                 strSqlx = "Update Stcard Set Lotremain=" & (myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")) & ", "
                 strSqlx += " Instock=" & (myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")) & ","
                 strSqlx += " Incost=" & Math.Round(myStincostx, 2) & ","
-                strSqlx += " Insumcost=" & (myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotsumcost")) & ","
+                strSqlx += " Insumcost=" & (myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotamountcost")) & ","
                 strSqlx += " SNstatus='Y' "
                 strSqlx += "  Where Stcode =" & ParamMark("Stcode") & " "
                 strSqlx += " And Inseries =" & ParamMark("Lotno") & " "
