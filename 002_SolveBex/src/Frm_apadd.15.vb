@@ -209,16 +209,16 @@ Partial Public Class Frm_apadd
                     mtemp4 = mySqldr.Item("Totaladd")
                 End If
                 mySqldr.Close()
-                ' With no Apcard row all four totals stay zero, so Totaladd becomes
-                ' TxtNewall.Value and Totalcredit its negative. The update below then matches no
+                ' With no Apcard row all four totals stay zero, so Totaladd and Totalcredit both
+                ' become the negative of TxtNewall.Value. The update below then matches no
                 ' row. Example: money 1000, payment 300, reduce 100, add 150, new 50 gives
-                ' Totaladd 50-150=-100 and credit 1000-300-100+100=700.
-                mtemp4 = TxtNewall.Value - mtemp4
-                mtemp5 = mtemp1 - mtemp2 - mtemp3 - mtemp4
+                ' Totaladd 150-50=100 and credit 1000-300-100+100=700.
+                mtemp4 = mtemp4 - TxtNewall.Value
+                mtemp5 = mtemp1 - mtemp2 - mtemp3 + mtemp4
                 'Update Apcard
                 mysql = "Update Apcard Set "
-                mysql = mysql & "Totaladd=" & mtemp4 & ","
-                mysql = mysql & "Totalcredit=" & mtemp5 & " "
+                mysql = mysql & "Totaladd=" & mtemp4.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mysql = mysql & "Totalcredit=" & mtemp5.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                 mysql = mysql & "Where Refdoc=@Refdoc "
                 With myCmd
                     .CommandType = CommandType.Text
