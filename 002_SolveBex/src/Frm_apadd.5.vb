@@ -104,13 +104,15 @@ Partial Public Class Frm_apadd
                 ' Stcut is copied into Lo_Cut before Close, because the reader cannot be read once
                 ' it is closed.
                 mySqldr.Close()
+                ' CalcCost puts its own connection in myConn, so this one is closed first.
+                myConn.Close()
                 CalcCost(Lo_Cost, Lo_Cut, Lo_Costtype)
                 CalcAmountCost()
                 CalcTax()
 
-                ' SeekCode is passed here, not the Stcode read from the row. The check runs only
+                ' The Stcode read from the row is passed here, not SeekCode. The check runs only
                 ' after the row has been filled and costed.
-                If CheckDup(SeekCode, "Stcode", GridView) = True Then
+                If CheckDup(Lo_Cost, "Stcode", GridView) = True Then
                     If MessageBox.Show(mDupMsg2, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                         GridView.SetFocusedRowCellValue(GridView.Columns("Stcode"), "")
                         GridView.SetFocusedRowCellValue(GridView.Columns("Stdes"), "")
