@@ -188,6 +188,8 @@ Partial Public Class Frm_apadd
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
+        Finally
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Sub
 
