@@ -204,13 +204,14 @@ Public Class Frm_apaddlotnumber
             Dim j As Integer
             Dim mChk As Boolean
 
-            ' Values already entered for a lot come back from myDsApLot, matched on Lotno alone. A
+            ' Values already entered for a lot come back from myDsApLot, matched on Item and Lotno. A
             ' lot with no earlier entry starts with quantity and totals at 0. Its Lotcost and
             ' Lotreducemoney keep the stored values.
             For i = 0 To ds.Tables("Recvlotno").Rows.Count - 1
                 mChk = False
                 For j = 0 To myDsApLot.Tables("Apaddlotno").Rows.Count - 1
-                    If ds.Tables("Recvlotno").Rows(i)("Lotno") = myDsApLot.Tables("Apaddlotno").Rows(j)("Lotno") Then
+                    If ds.Tables("Recvlotno").Rows(i)("Lotno") = myDsApLot.Tables("Apaddlotno").Rows(j)("Lotno") _
+                        And TxtItem.Value = myDsApLot.Tables("Apaddlotno").Rows(j)("Item") Then
                         ds.Tables("Recvlotno").Rows(i)("Lotquan") = myDsApLot.Tables("Apaddlotno").Rows(j)("Lotquan")
                         ds.Tables("Recvlotno").Rows(i)("Lotcost") = myDsApLot.Tables("Apaddlotno").Rows(j)("Lotcost")
                         ds.Tables("Recvlotno").Rows(i)("Lotsumcost") = myDsApLot.Tables("Apaddlotno").Rows(j)("Lotsumcost")
@@ -295,6 +296,7 @@ Public Class Frm_apaddlotnumber
             If mCount > 0 Then
                 mChk = True
             End If
+            myConn.Close()
             ChkDupLotno = mChk
             Exit Function
         Catch ex As Exception
@@ -533,8 +535,8 @@ Public Class Frm_apaddlotnumber
         ' until ShowLotno has loaded the grid, and also while Calcamount itself writes cells.
         If mChkLoop = True Then
             ' A changed lot number is checked twice: first against the other rows in the grid,
-            ' then against Stcard rows from other documents. On the first hit, focus returns to
-            ' the edited row and its lot number is cleared.
+            ' then against Stcard rows from other documents. Focus then returns to the edited row;
+            ' on the first hit its lot number is cleared.
             If e.Column.Name = "Lotno" Then
                 mChecklotno = GridView.FocusedRowHandle
                 ' ChkDupGrid and ChkDupLotno read the focused row, so the scan moves the focus one
@@ -561,6 +563,7 @@ Public Class Frm_apaddlotnumber
                     End If
                     GridView.MoveNext()
                 Next
+                GridView.FocusedRowHandle = mChecklotno
             End If
             If e.Column.Name = "Lotquan" Then
                 Call Calcamount()
@@ -620,7 +623,7 @@ Public Class Frm_apaddlotnumber
     Private Sub RpLotreducemoney_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpLotreducemoney.ButtonClick
         Dim mForm As New Frm_calcreduce
         mForm.Location = New Point(159, 101)
-        mForm.Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
+        mForm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Lotreducemoney"))
         myFormParameterStrC = "$"
         mForm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan")
         mForm.ShowDialog(Me)
