@@ -107,6 +107,8 @@ Partial Public Class Frm_apcard
                 TxtApcreditmoney.Value = 0
             End If
             mySqldr.Close()
+            TxtAptel.Text = ""
+            TxtApfax.Text = ""
             ' Phone numbers are loaded only when a ledger row supplied the supplier code.
             If Trim(TxtApcode.Text).Length > 0 Then
                 'Phone
@@ -223,7 +225,7 @@ Partial Public Class Frm_apcard
         mNumberModen = 0
         ' Format rounds to two decimals with the current culture's separators before the string is
         ' converted back, e.g. 1234.567 gives "1,234.57" and then 1234.57.
-        mNumberModen = Format(mNumbercon, "#,###,###,###.##")
+        mNumberModen = Format(mNumbercon, "#,###,###,##0.##")
         Return mNumberModen
     End Function
 
