@@ -109,11 +109,15 @@ Partial Public Class Frm_apcode
     ''' </summary>
     Private Sub TimerSmartcard_Tick(sender As Object, e As EventArgs) Handles TimerSmartcard.Tick
         TimerSmartcard.Enabled = False
-        ReadTextNationID()
-        '----- Open Picture
-        If Trim(TxtAptaxid.Text).Length > 0 Then
-            OpenImageNationIDFile()
-        End If
+        Try
+            ReadTextNationID()
+            '----- Open Picture
+            If Trim(TxtAptaxid.Text).Length > 0 Then
+                OpenImageNationIDFile()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
         '---------------
     End Sub
 
@@ -160,7 +164,7 @@ Partial Public Class Frm_apcode
         ' The photo file name is built from the tax ID, so the reader is expected to save it as
         ' Img<taxid>.jpg next to the program.
         mPathfile = IO.Path.Combine(Application.StartupPath, "Img" & Trim(TxtAptaxid.Text) & ".jpg")
-        If mPathfile.Length > 0 Then
+        If File.Exists(mPathfile) Then
             Dim ImgData As Byte()
             ImgData = File.ReadAllBytes(mPathfile)
             '----- Resize picture file past 150 kb
@@ -175,13 +179,13 @@ Partial Public Class Frm_apcode
                 If (MessageBox.Show(mMsg, "Message", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK) Then
                     AutosizeImage(mPathfile, Picture, PictureBoxSizeMode.CenterImage)
                 Else
-                    Picture.Image = Image.FromFile((mPathfile))
+                    Picture.Image = Image.FromStream(New MemoryStream(ImgData))
                     If Trim(mPathfile).Length > 0 Then
                         mByte = File.ReadAllBytes(mPathfile)
                     End If
                 End If
             Else
-                Picture.Image = Image.FromFile((mPathfile))
+                Picture.Image = Image.FromStream(New MemoryStream(ImgData))
                 If Trim(mPathfile).Length > 0 Then
                     mByte = File.ReadAllBytes(mPathfile)
                 End If
