@@ -229,13 +229,14 @@ Partial Public Class Frm_apcode
                 ComboApgroupcode.Items.Add(mySqldr.Item("Apgroupcode") & " = " & mySqldr.Item("Apgroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             ' The first group is selected only when at least one exists; with no groups the list
             ' stays empty and unselected.
             If ComboApgroupcode.Items.Count > 0 Then ComboApgroupcode.SelectedIndex = 0
 
         Catch ex As Exception
-            ' The connection is closed here only on failure; the success path leaves it to the
-            ' next caller, which closes it before reopening.
+            ' The connection is closed here on failure; the success path closes it once the
+            ' reader is done.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
             Exit Sub
