@@ -59,21 +59,21 @@ Partial Public Class Frm_apdeposit
                 ' to choose between AddData and EditData.
                 Me.Text = SetMode(mFormtext, "Edit") 'ตั้งค่าฟอร์ม
                 TxtDocno.Text = mySqldr.Item("Docno")
-                ' A NULL column makes its assignment throw, so the form is left partly filled and
-                ' the error message is shown.
+                ' A NULL text column is shown as empty; a NULL date or amount makes its assignment
+                ' throw, so the form is left partly filled and the error message is shown.
                 TxtDays.DateTime = mySqldr.Item("Days")
-                TxtTimes.Text = mySqldr.Item("Times")
-                TxtApcode.Text = mySqldr.Item("Apcode")
-                TxtAptitle.Text = mySqldr.Item("Aptitle")
-                TxtApname.Text = mySqldr.Item("Apname")
-                TxtApaddr1.Text = mySqldr.Item("Apaddr1")
-                TxtApaddr2.Text = mySqldr.Item("Apaddr2")
-                TxtApemail.Text = mySqldr.Item("Apemail")
-                TxtAptel.Text = mySqldr.Item("Aptel")
-                TxtApfax.Text = mySqldr.Item("Apfax")
+                TxtTimes.Text = mySqldr.Item("Times").ToString()
+                TxtApcode.Text = mySqldr.Item("Apcode").ToString()
+                TxtAptitle.Text = mySqldr.Item("Aptitle").ToString()
+                TxtApname.Text = mySqldr.Item("Apname").ToString()
+                TxtApaddr1.Text = mySqldr.Item("Apaddr1").ToString()
+                TxtApaddr2.Text = mySqldr.Item("Apaddr2").ToString()
+                TxtApemail.Text = mySqldr.Item("Apemail").ToString()
+                TxtAptel.Text = mySqldr.Item("Aptel").ToString()
+                TxtApfax.Text = mySqldr.Item("Apfax").ToString()
                 TxtTotaldeposit.Value = mySqldr.Item("Totaldeposit")
 
-                TxtComments.Text = mySqldr.Item("Comments")
+                TxtComments.Text = mySqldr.Item("Comments").ToString()
                 ' The reader must be closed before the adapters run, because they use the same
                 ' open connection.
                 mySqldr.Close()
