@@ -34,11 +34,13 @@ Partial Public Class Frm_apdeposit
 
         Else
             Dim mV As Integer = 0
+            Dim mR As Integer = 0
 
             ' Counts the lines already tied to this document; a new line is added only when none
             ' is found.
             For mI As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(mI).Item("Refdoc") Then
+                    If mV = 0 Then mR = mI
                     mV = mV + 1
                 End If
             Next
@@ -63,17 +65,18 @@ Partial Public Class Frm_apdeposit
                 drNew("Cashmoney") = TxtTotaldeposit.Value
                 drNew("Acccode") = myCashacc
                 myDsCash.Tables("View_cash").Rows.Add(drNew)
+                mR = myDsCash.Tables("View_cash").Rows.Count - 1
             End If
 
-            ' The change test reads the first cash row's total, whichever row matched the document
+            ' The change test reads the total of the first cash row that matched the document
             ' number.
-            If TxtTotaldeposit.Value <> myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") Then
+            If TxtTotaldeposit.Value <> myDsCash.Tables("View_cash").Rows(mR).Item("Totalcashmoney") Then
                 ' A single cash line can take the new total directly, so its line amount and total
                 ' stay equal. With several lines the split is ambiguous, so the user re-allocates
                 ' instead.
-                If myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                    myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") = TxtTotaldeposit.Value
-                    myDsCash.Tables("View_cash").Rows(0).Item("Cashmoney") = TxtTotaldeposit.Value
+                If mV = 1 Then
+                    myDsCash.Tables("View_cash").Rows(mR).Item("Totalcashmoney") = TxtTotaldeposit.Value
+                    myDsCash.Tables("View_cash").Rows(mR).Item("Cashmoney") = TxtTotaldeposit.Value
                 Else
                     MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Dim F As New Frm_cashmoney
