@@ -62,7 +62,7 @@ Partial Public Class Frm_apdeposit
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
 
 
-            mySql = "Select * From  Apdeposithead Where Docno='" & TxtDocno.Text & "'"
+            mySql = "Select * From  Apdeposithead Where Docno='" & SqlText(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySql
@@ -82,19 +82,19 @@ Partial Public Class Frm_apdeposit
 
             mySql = "Update Apdeposithead Set "
             mySql = mySql & "Days='" & CheckDate(TxtDays.DateTime) & "', "
-            mySql = mySql & "Times='" & TxtTimes.Text & "', "
-            mySql = mySql & "Apcode='" & TxtApcode.Text & "', "
-            mySql = mySql & "Aptitle='" & TxtAptitle.Text & "', "
-            mySql = mySql & "Apname='" & TxtApname.Text & "', "
-            mySql = mySql & "Apaddr1='" & TxtApaddr1.Text & "', "
-            mySql = mySql & "Apaddr2='" & TxtApaddr2.Text & "', "
-            mySql = mySql & "Apemail='" & TxtApemail.Text & "', "
-            mySql = mySql & "Aptel='" & TxtAptel.Text & "', "
-            mySql = mySql & "Apfax='" & TxtApfax.Text & "', "
+            mySql = mySql & "Times='" & SqlText(TxtTimes.Text) & "', "
+            mySql = mySql & "Apcode='" & SqlText(TxtApcode.Text) & "', "
+            mySql = mySql & "Aptitle='" & SqlText(TxtAptitle.Text) & "', "
+            mySql = mySql & "Apname='" & SqlText(TxtApname.Text) & "', "
+            mySql = mySql & "Apaddr1='" & SqlText(TxtApaddr1.Text) & "', "
+            mySql = mySql & "Apaddr2='" & SqlText(TxtApaddr2.Text) & "', "
+            mySql = mySql & "Apemail='" & SqlText(TxtApemail.Text) & "', "
+            mySql = mySql & "Aptel='" & SqlText(TxtAptel.Text) & "', "
+            mySql = mySql & "Apfax='" & SqlText(TxtApfax.Text) & "', "
             mySql = mySql & "Totaldeposit=" & TxtTotaldeposit.Value & ", "
-            mySql = mySql & "Comments='" & TxtComments.Text & "',"
+            mySql = mySql & "Comments='" & SqlText(TxtComments.Text) & "',"
             mySql = mySql & "Usercode='" & myUserCode & "' "
-            mySql = mySql & "Where Docno='" & TxtDocno.Text & "' "
+            mySql = mySql & "Where Docno='" & SqlText(TxtDocno.Text) & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySql
@@ -104,7 +104,7 @@ Partial Public Class Frm_apdeposit
             End With
 
             mySql = "Delete From Apdepositdetail "
-            mySql = mySql & "Where Docno='" & TxtDocno.Text & "'"
+            mySql = mySql & "Where Docno='" & SqlText(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySql
@@ -119,9 +119,9 @@ Partial Public Class Frm_apdeposit
                 If GridView.GetFocusedRowCellValue("Deposit") > 0 Then
                     'insert into Apdepositdetail
                     mySql = "Insert Into Apdepositdetail(Docno,Item,Part,Deposit)"
-                    mySql = mySql & " Values ('" & TxtDocno.Text & "',"
+                    mySql = mySql & " Values ('" & SqlText(TxtDocno.Text) & "',"
                     mySql = mySql & "" & myRow + 1 & ","
-                    mySql = mySql & "'" & GridView.GetFocusedRowCellValue("Part") & "',"
+                    mySql = mySql & "'" & SqlText(GridView.GetFocusedRowCellValue("Part")) & "',"
                     mySql = mySql & "" & GridView.GetFocusedRowCellValue("Deposit") & ")"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -138,7 +138,7 @@ Partial Public Class Frm_apdeposit
 
             'ลบข้อมูลเดิม
             mySql = "Delete From Cashhead "
-            mySql = mySql & "Where Refdoc='" & TxtDocno.Text & "' And Srcdoc='" & [Name] & "' "
+            mySql = mySql & "Where Refdoc='" & SqlText(TxtDocno.Text) & "' And Srcdoc='" & [Name] & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySql
@@ -148,7 +148,7 @@ Partial Public Class Frm_apdeposit
             End With
 
             mySql = "Delete From Cashdetail "
-            mySql = mySql & "Where Refdoc='" & TxtDocno.Text & "' And Srcdoc='" & [Name] & "' "
+            mySql = mySql & "Where Refdoc='" & SqlText(TxtDocno.Text) & "' And Srcdoc='" & [Name] & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySql
@@ -157,22 +157,24 @@ Partial Public Class Frm_apdeposit
                 .ExecuteNonQuery()
             End With
 
+            Dim myCashHeadAdded As Boolean = False
             For RCash = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(RCash)("Refdoc") Then
-                    If RCash = 0 Then
+                    If Not myCashHeadAdded Then
+                        myCashHeadAdded = True
                         mySql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                         mySql = mySql & " Comments,Personcode,Personname,Usercode,BranchNo) "
                         mySql = mySql & "Values ('" & Me.Name & "',"
                         mySql = mySql & "'" & ShowFormText(Me.Text) & "',"
-                        mySql = mySql & "'" & TxtDocno.Text & "',"
+                        mySql = mySql & "'" & SqlText(TxtDocno.Text) & "',"
                         mySql = mySql & "'2',"
                         mySql = mySql & "'" & CheckDate(TxtDays.DateTime) & "',"
                         mySql = mySql & "'" & myRoundcode & "',"
                         mySql = mySql & "'" & myMachineNo & "',"
                         mySql = mySql & "" & myDsCash.Tables("View_cash").Rows(RCash)("Totalcashmoney") & ","
-                        mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(RCash)("Comments") & "',"
-                        mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(RCash)("Personcode") & "',"
-                        mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(RCash)("Personname") & "',"
+                        mySql = mySql & "'" & SqlText(myDsCash.Tables("View_cash").Rows(RCash)("Comments")) & "',"
+                        mySql = mySql & "'" & SqlText(myDsCash.Tables("View_cash").Rows(RCash)("Personcode")) & "',"
+                        mySql = mySql & "'" & SqlText(myDsCash.Tables("View_cash").Rows(RCash)("Personname")) & "',"
                         mySql = mySql & "'" & myUserCode & "',"
                         mySql = mySql & "'" & myBranchNo & "')"
                         With myCmd
@@ -186,14 +188,14 @@ Partial Public Class Frm_apdeposit
 
                     mySql = "Insert Into Cashdetail (Srcdoc,Refdoc,Item,Paytype,Part,Accnumber,Accdays,Cashmoney,Acccode)"
                     mySql = mySql & "Values ('" & Me.Name & "',"
-                    mySql = mySql & "'" & TxtDocno.Text & "',"
+                    mySql = mySql & "'" & SqlText(TxtDocno.Text) & "',"
                     mySql = mySql & "" & myDsCash.Tables("View_cash").Rows(RCash)("Item") & ","
-                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(RCash)("Paytype") & "',"
-                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(RCash)("Part") & "',"
-                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(RCash)("Accnumber") & "',"
+                    mySql = mySql & "'" & SqlText(myDsCash.Tables("View_cash").Rows(RCash)("Paytype")) & "',"
+                    mySql = mySql & "'" & SqlText(myDsCash.Tables("View_cash").Rows(RCash)("Part")) & "',"
+                    mySql = mySql & "'" & SqlText(myDsCash.Tables("View_cash").Rows(RCash)("Accnumber")) & "',"
                     mySql = mySql & "'" & CheckDate(CDate(myDsCash.Tables("View_cash").Rows(RCash)("Accdays"))) & "',"
                     mySql = mySql & "" & myDsCash.Tables("View_cash").Rows(RCash)("Cashmoney") & ","
-                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(RCash)("Acccode") & "')"
+                    mySql = mySql & "'" & SqlText(myDsCash.Tables("View_cash").Rows(RCash)("Acccode")) & "')"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySql
