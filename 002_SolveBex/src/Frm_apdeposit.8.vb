@@ -30,9 +30,9 @@ Partial Public Class Frm_apdeposit
         End If
         For r = 0 To GridViewSeekapdeposit.RowCount - 1
             If GridViewSeekapdeposit.GetRowCellValue(r, GridViewSeekapdeposit.Columns("Docno")) = TxtDocno.Text Then
-                GridViewSeekapdeposit.SetFocusedRowCellValue(GridViewSeekapdeposit.Columns("Days"), TxtDays.Text)
-                GridViewSeekapdeposit.SetFocusedRowCellValue(GridViewSeekapdeposit.Columns("Apname"), TxtApname.Text)
-                GridViewSeekapdeposit.SetFocusedRowCellValue(GridViewSeekapdeposit.Columns("Totaldeposit"), TxtTotaldeposit.Value)
+                GridViewSeekapdeposit.SetRowCellValue(r, GridViewSeekapdeposit.Columns("Days"), TxtDays.Text)
+                GridViewSeekapdeposit.SetRowCellValue(r, GridViewSeekapdeposit.Columns("Apname"), TxtApname.Text)
+                GridViewSeekapdeposit.SetRowCellValue(r, GridViewSeekapdeposit.Columns("Totaldeposit"), TxtTotaldeposit.Value)
             End If
         Next
         ' Only an empty grid gets a new row here. A non-empty grid without this document gets
