@@ -518,6 +518,8 @@ Public Class Frm_apgroupcode
                 mySqldr.Read()
                 If mySqldr.HasRows = False Then
                     MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    ' A code that is no longer stored can only be added, so the next Save inserts it.
+                    Me.Text = SetMode(mFormtext, "Add")
                     mySqldr.Close() : myConn.Close()
                     Exit Sub
                 End If
@@ -553,11 +555,8 @@ Public Class Frm_apgroupcode
                     myTr.Rollback()
                 Catch : End Try
             Finally
-                ' This runs on every path after the confirmation, including "not found" and
-                ' errors. Once an edit has been attempted, the next Save is an insert. If
-                ' myClearText is not "Y", the same code stays on screen and a second Save reports
-                ' a duplicate.
-                Me.Text = SetMode(mFormtext, "Add")
+                ' The form stays in Edit mode, so a code still on screen is updated again by the
+                ' next Save; ClearText returns it to Add mode.
                 myConn.Close()
             End Try
         End If
