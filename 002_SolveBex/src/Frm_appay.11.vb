@@ -64,6 +64,8 @@ Partial Public Class Frm_appay
             ' the grid and supplier fields are not reloaded.
             mySqldr.Read()
             If mySqldr.HasRows = True Then
+                mySqldr.Close()
+                myConn.Close()
                 Exit Sub
             End If
             mySqldr.Close()
@@ -137,6 +139,8 @@ Partial Public Class Frm_appay
                 TxtApemail.Text = ""
                 TxtAptel.Text = ""
                 TxtApfax.Text = ""
+                TxtTaxid.Text = ""
+                TxtBranchcode.Text = ""
                 mApacc = ""
             End If
 
@@ -182,6 +186,7 @@ Partial Public Class Frm_appay
                     End If
                 End While
                 mySqldr.Close()
+                TxtAptel.Text = "" : TxtApfax.Text = ""
                 If Phoneno1.Length > 0 Then
                     ' Starting at character 2 drops the leading comma, so the example shows as
                     ' "0211-5,0222".
