@@ -30,7 +30,7 @@ Partial Public Class Frm_appay
         End If
         ' Entering an invoice reference loads that received invoice; a blank reference is ignored.
         If e.Column.Name = "Refdoc" Then
-            vCol = e.Value
+            vCol = Convert.ToString(e.Value)
             If (Trim(vCol).Length > 0) Then
                 Call ShowRecv(vCol)
             End If
