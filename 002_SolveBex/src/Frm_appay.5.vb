@@ -69,25 +69,26 @@ Partial Public Class Frm_appay
             If mySqldr.HasRows = True Then
                 Me.Text = SetMode(mFormtext, "Edit")
                 With mySqldr
-                    ' A NULL column comes back as DBNull, which cannot convert to these controls'
-                    ' types; the exception is caught below and mChkLoop stays False.
+                    ' Optional text columns are read with ToString, so a NULL there shows as empty;
+                    ' a NULL in the other columns comes back as DBNull, which cannot convert to these
+                    ' controls' types; the exception is caught below and mChkLoop stays False.
                     TxtDocno.Text = .Item("Docno")
                     TxtDays.DateTime = .Item("Days")
                     TxtTimes.Text = .Item("Times")
                     TxtApcode.Text = .Item("Apcode")
-                    TxtAptitle.Text = .Item("Aptitle")
-                    TxtApname.Text = .Item("Apname")
-                    TxtApaddr1.Text = .Item("Apaddr1")
-                    TxtApaddr2.Text = .Item("Apaddr2")
-                    TxtApemail.Text = .Item("Apemail")
-                    TxtAptel.Text = .Item("Aptel")
-                    TxtApfax.Text = .Item("Apfax")
+                    TxtAptitle.Text = .Item("Aptitle").ToString()
+                    TxtApname.Text = .Item("Apname").ToString()
+                    TxtApaddr1.Text = .Item("Apaddr1").ToString()
+                    TxtApaddr2.Text = .Item("Apaddr2").ToString()
+                    TxtApemail.Text = .Item("Apemail").ToString()
+                    TxtAptel.Text = .Item("Aptel").ToString()
+                    TxtApfax.Text = .Item("Apfax").ToString()
                     TxtTotalpaymoney.Value = .Item("Totalpaymoney")
                     TxtTotalreduceitem.Value = .Item("Totalreduceitem")
                     TxtTotaltaxcost.Value = .Item("Totaltaxcost")
                     TxtTotalplusmoney.Value = .Item("Totalplusmoney")
                     TxtTotalnetpay.Value = .Item("TotalNetpay")
-                    TxtComments.Text = .Item("Comments")
+                    TxtComments.Text = .Item("Comments").ToString()
                     ' The reader must be closed before the next ExecuteReader on the same
                     ' connection, which allows only one open reader.
                     .Close()
