@@ -81,7 +81,7 @@ Partial Public Class Frm_appay
                     mySqldr.Close()
                 End If
             End If
-            mySql = "Select * From  Appayhead Where Docno='" & TxtDocno.Text & "'"
+            mySql = "Select * From  Appayhead Where Docno='" & SqlTextValue(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySql
@@ -102,23 +102,23 @@ Partial Public Class Frm_appay
 
             mySql = "Insert Into Appayhead (Docno,Days,Times,Apcode,Aptitle,Apname,Apaddr1,Apaddr2,Apemail,Aptel,Apfax,"
             mySql = mySql & " Totalpaymoney,Totalreduceitem,Totaltaxcost,Totalplusmoney,Totalnetpay,Comments,Usercode,BranchNo) "
-            mySql = mySql & " Values ('" & TxtDocno.Text & "',"
+            mySql = mySql & " Values ('" & SqlTextValue(TxtDocno.Text) & "',"
             mySql = mySql & "'" & CheckDate(TxtDays.DateTime) & "',"
-            mySql = mySql & "'" & TxtTimes.Text & "',"
-            mySql = mySql & "'" & TxtApcode.Text & "',"
-            mySql = mySql & "'" & TxtAptitle.Text & "',"
-            mySql = mySql & "'" & TxtApname.Text & "',"
-            mySql = mySql & "'" & TxtApaddr1.Text & "',"
-            mySql = mySql & "'" & TxtApaddr2.Text & "',"
-            mySql = mySql & "'" & TxtApemail.Text & "',"
-            mySql = mySql & "'" & TxtAptel.Text & "',"
-            mySql = mySql & "'" & TxtApfax.Text & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtTimes.Text) & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtApcode.Text) & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtAptitle.Text) & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtApname.Text) & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtApaddr1.Text) & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtApaddr2.Text) & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtApemail.Text) & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtAptel.Text) & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtApfax.Text) & "',"
             mySql = mySql & "" & TxtTotalpaymoney.Value & ","
             mySql = mySql & "" & TxtTotalreduceitem.Value & ","
             mySql = mySql & "" & TxtTotaltaxcost.Value & ","
             mySql = mySql & "" & TxtTotalplusmoney.Value & ","
             mySql = mySql & "" & TxtTotalnetpay.Value & ","
-            mySql = mySql & "'" & TxtComments.Text & "',"
+            mySql = mySql & "'" & SqlTextValue(TxtComments.Text) & "',"
             mySql = mySql & "'" & myUserCode & "',"
             mySql = mySql & "'" & myBranchNo & "')"
             With myCmd
@@ -133,10 +133,10 @@ Partial Public Class Frm_appay
                 If Trim(GridView.GetFocusedRowCellValue("Refdoc")).Length > 0 And GridView.GetFocusedRowCellValue("Paymoney") <> 0 Then
                     mySql = "Insert Into Appaydetail(Docno,Item,Refdoc,Podoc,Dateline,Totalmoney,Totalpayment,Totalcredit,Paymoney,"
                     mySql = mySql & " Reduceitempercent,Reduceitemmoney,Taxcostpercent,Taxcostmoney,Plusmoney,Netpay,Remainmoney)"
-                    mySql = mySql & " Values ('" & TxtDocno.Text & "',"
+                    mySql = mySql & " Values ('" & SqlTextValue(TxtDocno.Text) & "',"
                     mySql = mySql & "" & GridView.GetFocusedRowCellValue("Item") & ","
-                    mySql = mySql & "'" & GridView.GetFocusedRowCellValue("Refdoc") & "',"
-                    mySql = mySql & "'" & GridView.GetFocusedRowCellValue("Podoc") & "',"
+                    mySql = mySql & "'" & SqlTextValue(GridView.GetFocusedRowCellValue("Refdoc")) & "',"
+                    mySql = mySql & "'" & SqlTextValue(GridView.GetFocusedRowCellValue("Podoc")) & "',"
                     mySql = mySql & "'" & CheckDate(GridView.GetFocusedRowCellValue("Dateline")) & "',"
                     mySql = mySql & "" & GridView.GetFocusedRowCellValue("Totalmoney") & ","
                     mySql = mySql & "" & GridView.GetFocusedRowCellValue("Totalpayment") & ","
@@ -157,7 +157,7 @@ Partial Public Class Frm_appay
                         .Transaction = myTr
                         .ExecuteNonQuery()
                     End With
-                    mySql = "Select * From  Apcard  Where Refdoc='" & GridView.GetFocusedRowCellValue("Refdoc") & "'"
+                    mySql = "Select * From  Apcard  Where Refdoc='" & SqlTextValue(GridView.GetFocusedRowCellValue("Refdoc")) & "'"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySql
@@ -173,7 +173,7 @@ Partial Public Class Frm_appay
                         mySql = "Update Apcard Set "
                         mySql = mySql & "Totalcredit=" & GridView.GetFocusedRowCellValue("Remainmoney") & ","
                         mySql = mySql & "Totalpayment=" & mTopaymoney + GridView.GetFocusedRowCellValue("Paymoney") & " "
-                        mySql = mySql & " Where Refdoc ='" & GridView.GetFocusedRowCellValue("Refdoc") & "' "
+                        mySql = mySql & " Where Refdoc ='" & SqlTextValue(GridView.GetFocusedRowCellValue("Refdoc")) & "' "
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mySql
@@ -189,22 +189,24 @@ Partial Public Class Frm_appay
                 End If
                 GridView.MoveNext()
             Next
+            Dim bCashhead As Boolean = False
             For I = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(I).Item("Refdoc") Then
-                    If I = 0 Then
+                    If Not bCashhead Then
+                        bCashhead = True
                         mySql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                         mySql = mySql & " Comments,Personcode,Personname,Usercode,BranchNo) "
                         mySql = mySql & "Values ('" & Name & "',"
                         mySql = mySql & "'" & ShowFormText(Text) & "',"
-                        mySql = mySql & "'" & TxtDocno.Text & "',"
+                        mySql = mySql & "'" & SqlTextValue(TxtDocno.Text) & "',"
                         mySql = mySql & "'2',"
                         mySql = mySql & "'" & CheckDate(TxtDays.DateTime) & "',"
                         mySql = mySql & "'" & myRoundcode & "',"
                         mySql = mySql & "'" & myMachineNo & "',"
                         mySql = mySql & "" & myDsCash.Tables("View_cash").Rows(I).Item("Totalcashmoney") & ","
-                        mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Comments") & "',"
-                        mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Personcode") & "',"
-                        mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Personname") & "',"
+                        mySql = mySql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I).Item("Comments")) & "',"
+                        mySql = mySql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I).Item("Personcode")) & "',"
+                        mySql = mySql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I).Item("Personname")) & "',"
                         mySql = mySql & "'" & myUserCode & "',"
                         mySql = mySql & "'" & myBranchNo & "')"
                         With myCmd
@@ -217,14 +219,14 @@ Partial Public Class Frm_appay
                     End If
                     mySql = "Insert Into Cashdetail (Srcdoc,Refdoc,Item,Paytype,Part,Accnumber,Accdays,Cashmoney,Acccode)"
                     mySql = mySql & "Values ('" & Name & "',"
-                    mySql = mySql & "'" & TxtDocno.Text & "',"
+                    mySql = mySql & "'" & SqlTextValue(TxtDocno.Text) & "',"
                     mySql = mySql & "" & myDsCash.Tables("View_cash").Rows(I).Item("Item") & ","
-                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Paytype") & "',"
-                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Part") & "',"
-                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Accnumber") & "',"
+                    mySql = mySql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I).Item("Paytype")) & "',"
+                    mySql = mySql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I).Item("Part")) & "',"
+                    mySql = mySql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I).Item("Accnumber")) & "',"
                     mySql = mySql & "'" & CheckDate(myDsCash.Tables("View_cash").Rows(I).Item("Accdays")) & "',"
                     mySql = mySql & "" & myDsCash.Tables("View_cash").Rows(I).Item("Cashmoney") & ","
-                    mySql = mySql & "'" & myDsCash.Tables("View_cash").Rows(I).Item("Acccode") & "')"
+                    mySql = mySql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I).Item("Acccode")) & "')"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySql
@@ -261,4 +263,10 @@ Partial Public Class Frm_appay
             myConn.Close()
         End Try
     End Sub
+
+    Private Function SqlTextValue(ByVal value As Object) As String
+        Dim s As String = Convert.ToString(value)
+        If myDatabasetype = 2 Then s = s.Replace("\", "\\")
+        Return s.Replace("'", "''")
+    End Function
 End Class
