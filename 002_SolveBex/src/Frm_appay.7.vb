@@ -201,13 +201,13 @@ Partial Public Class Frm_appay
                         Dim myfind As Boolean = False
                         Dim myAmount As Decimal = 0
 
-                        ' An account already in the list gets no new row; only that row's Dabit is
-                        ' increased by this line's D_Dabit.
+                        ' An account already in the list gets no new row; only that row's Credit is
+                        ' increased by this line's D_Credit.
                         For IX As Integer = 0 To mDsTemp.Tables("GJtempdetail").Rows.Count - 1
                             If D_Acccode = mDsTemp.Tables("GJtempdetail").Rows(IX)("Acccode") Then
-                                myAmount = mDsTemp.Tables("GJtempdetail").Rows(IX)("Dabit")
+                                myAmount = mDsTemp.Tables("GJtempdetail").Rows(IX)("Credit")
                                 myfind = True
-                                mDsTemp.Tables("GJtempdetail").Rows(IX)("Dabit") = myAmount + D_Dabit
+                                mDsTemp.Tables("GJtempdetail").Rows(IX)("Credit") = myAmount + D_Credit
                             End If
                         Next IX
 
