@@ -51,7 +51,7 @@ Partial Public Class Frm_appay
                 .Open()
             End With
 
-            strSql = "Select * From View_cash Where Refdoc='" & TxtDocno.Text & "' "
+            strSql = "Select * From View_cash Where Refdoc='" & SqlTextValue(TxtDocno.Text) & "' "
             Select Case myDatabasetype
                 Case 0
                     myAdapter = New OleDbDataAdapter
@@ -68,7 +68,7 @@ Partial Public Class Frm_appay
 
 
             ' Update Header. 
-            strSql = "Select * From  Appayhead Where Docno='" & TxtDocno.Text & "' "
+            strSql = "Select * From  Appayhead Where Docno='" & SqlTextValue(TxtDocno.Text) & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -96,23 +96,23 @@ Partial Public Class Frm_appay
 
             strSql = "Update Appayhead Set "
             strSql = strSql & "Days='" & CheckDate(TxtDays.DateTime) & "',"
-            strSql = strSql & "Times='" & TxtTimes.Text & "',"
-            strSql = strSql & "Apcode='" & TxtApcode.Text & "',"
-            strSql = strSql & "Aptitle='" & TxtAptitle.Text & "',"
-            strSql = strSql & "Apname='" & TxtApname.Text & "',"
-            strSql = strSql & "Apaddr1='" & TxtApaddr1.Text & "',"
-            strSql = strSql & "Apaddr2='" & TxtApaddr2.Text & "',"
-            strSql = strSql & "Apemail='" & TxtApemail.Text & "',"
-            strSql = strSql & "Aptel='" & TxtAptel.Text & "',"
-            strSql = strSql & "Apfax='" & TxtApfax.Text & "',"
+            strSql = strSql & "Times='" & SqlTextValue(TxtTimes.Text) & "',"
+            strSql = strSql & "Apcode='" & SqlTextValue(TxtApcode.Text) & "',"
+            strSql = strSql & "Aptitle='" & SqlTextValue(TxtAptitle.Text) & "',"
+            strSql = strSql & "Apname='" & SqlTextValue(TxtApname.Text) & "',"
+            strSql = strSql & "Apaddr1='" & SqlTextValue(TxtApaddr1.Text) & "',"
+            strSql = strSql & "Apaddr2='" & SqlTextValue(TxtApaddr2.Text) & "',"
+            strSql = strSql & "Apemail='" & SqlTextValue(TxtApemail.Text) & "',"
+            strSql = strSql & "Aptel='" & SqlTextValue(TxtAptel.Text) & "',"
+            strSql = strSql & "Apfax='" & SqlTextValue(TxtApfax.Text) & "',"
             strSql = strSql & "Totalpaymoney=" & TxtTotalpaymoney.Value & ","
             strSql = strSql & "Totalreduceitem=" & TxtTotalreduceitem.Value & ","
             strSql = strSql & "Totaltaxcost=" & TxtTotaltaxcost.Value & ","
             strSql = strSql & "Totalplusmoney=" & TxtTotalplusmoney.Value & ","
             strSql = strSql & "TotalNetpay=" & TxtTotalnetpay.Value & ","
-            strSql = strSql & "Comments='" & TxtComments.Text & "',"
+            strSql = strSql & "Comments='" & SqlTextValue(TxtComments.Text) & "',"
             strSql = strSql & "Usercode='" & myUserCode & "' "
-            strSql = strSql & " Where Docno ='" & TxtDocno.Text & "' "
+            strSql = strSql & " Where Docno ='" & SqlTextValue(TxtDocno.Text) & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -123,7 +123,7 @@ Partial Public Class Frm_appay
 
             ' Delete Table Detail  
             strSql = "Delete From Appaydetail "
-            strSql = strSql & "Where Docno='" & TxtDocno.Text & "'"
+            strSql = strSql & "Where Docno='" & SqlTextValue(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -140,10 +140,10 @@ Partial Public Class Frm_appay
 
                         strSql = "Insert Into Appaydetail(Docno,Item,Refdoc,Podoc,Dateline,Totalmoney,Totalpayment,Totalcredit,Paymoney,"
                         strSql &= " Reduceitempercent,Reduceitemmoney,Taxcostpercent,Taxcostmoney,Plusmoney,Netpay,Remainmoney)"
-                        strSql = strSql & " Values ('" & TxtDocno.Text & "',"
+                        strSql = strSql & " Values ('" & SqlTextValue(TxtDocno.Text) & "',"
                         strSql &= "" & .GetFocusedRowCellValue("Item") & ","
-                        strSql &= "'" & .GetFocusedRowCellValue("Refdoc") & "',"
-                        strSql &= "'" & .GetFocusedRowCellValue("Podoc") & "',"
+                        strSql &= "'" & SqlTextValue(.GetFocusedRowCellValue("Refdoc")) & "',"
+                        strSql &= "'" & SqlTextValue(.GetFocusedRowCellValue("Podoc")) & "',"
                         strSql &= "'" & CheckDate(CType(.GetFocusedRowCellValue("Dateline"), Date)) & "',"
                         strSql &= "" & .GetFocusedRowCellValue("Totalmoney") & ","
                         strSql &= "" & .GetFocusedRowCellValue("Totalpayment") & ","
@@ -165,7 +165,7 @@ Partial Public Class Frm_appay
                         End With
 
                         ' Update Card  
-                        strSql = "Select * From  Apcard" & " Where Refdoc='" & .GetFocusedRowCellValue("Refdoc") & "'"
+                        strSql = "Select * From  Apcard" & " Where Refdoc='" & SqlTextValue(.GetFocusedRowCellValue("Refdoc")) & "'"
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = strSql
@@ -184,7 +184,7 @@ Partial Public Class Frm_appay
                             strSql = "Update Apcard Set "
                             strSql = strSql & "Totalcredit=" & .GetFocusedRowCellValue("Remainmoney") & ","
                             strSql = strSql & "Totalpayment=" & Paymoney + .GetFocusedRowCellValue("Paymoney") & " "
-                            strSql = strSql & " Where Refdoc ='" & .GetFocusedRowCellValue("Refdoc") & "' "
+                            strSql = strSql & " Where Refdoc ='" & SqlTextValue(.GetFocusedRowCellValue("Refdoc")) & "' "
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = strSql
@@ -204,7 +204,7 @@ Partial Public Class Frm_appay
             ' Update Cash.  
             ' Delete Header.  
             strSql = "Delete From Cashhead "
-            strSql = strSql & "Where Refdoc='" & TxtDocno.Text & "'"
+            strSql = strSql & "Where Refdoc='" & SqlTextValue(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -215,7 +215,7 @@ Partial Public Class Frm_appay
 
             ' Delete Detail.  
             strSql = "Delete From Cashdetail "
-            strSql = strSql & "Where Refdoc='" & TxtDocno.Text & "'"
+            strSql = strSql & "Where Refdoc='" & SqlTextValue(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -225,22 +225,24 @@ Partial Public Class Frm_appay
             End With
 
             ' Insert Header  
+            Dim bCashhead As Boolean = False
             For I = 0 To myDsCash.Tables("View_cash").Rows.Count - 1 Step 1
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(I)("Refdoc") Then
-                    If I = 0 Then
+                    If Not bCashhead Then
+                        bCashhead = True
                         strSql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                         strSql &= " Comments,Personcode,Personname,Usercode,BranchNo) "
                         strSql = strSql & "Values ('" & Me.Name & "',"
                         strSql = strSql & "'" & ShowFormText(Me.Text) & "',"
-                        strSql = strSql & "'" & TxtDocno.Text & "',"
+                        strSql = strSql & "'" & SqlTextValue(TxtDocno.Text) & "',"
                         strSql &= "'2',"
                         strSql = strSql & "'" & CheckDate(TxtDays.DateTime) & "',"
                         strSql = strSql & "'" & myRoundcode & "',"
                         strSql = strSql & "'" & myMachineNo & "',"
                         strSql = strSql & "" & myDsCash.Tables("View_cash").Rows(I)("Totalcashmoney") & ","
-                        strSql = strSql & "'" & myDsCash.Tables("View_cash").Rows(I)("Comments") & "',"
-                        strSql = strSql & "'" & myDsCash.Tables("View_cash").Rows(I)("Personcode") & "',"
-                        strSql = strSql & "'" & myDsCash.Tables("View_cash").Rows(I)("Personname") & "',"
+                        strSql = strSql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I)("Comments")) & "',"
+                        strSql = strSql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I)("Personcode")) & "',"
+                        strSql = strSql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I)("Personname")) & "',"
                         strSql = strSql & "'" & myUserCode & "',"
                         strSql = strSql & "'" & myBranchNo & "')"
                         With myCmd
@@ -255,14 +257,14 @@ Partial Public Class Frm_appay
                     ' Insert Detail  
                     strSql = "Insert Into Cashdetail (Srcdoc,Refdoc,Item,Paytype,Part,Accnumber,Accdays,Cashmoney,Acccode)"
                     strSql = strSql & "Values ('" & Me.Name & "',"
-                    strSql = strSql & "'" & TxtDocno.Text & "',"
+                    strSql = strSql & "'" & SqlTextValue(TxtDocno.Text) & "',"
                     strSql = strSql & "" & myDsCash.Tables("View_cash").Rows(I)("Item") & ","
-                    strSql = strSql & "'" & myDsCash.Tables("View_cash").Rows(I)("Paytype") & "',"
-                    strSql = strSql & "'" & myDsCash.Tables("View_cash").Rows(I)("Part") & "',"
-                    strSql = strSql & "'" & myDsCash.Tables("View_cash").Rows(I)("Accnumber") & "',"
+                    strSql = strSql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I)("Paytype")) & "',"
+                    strSql = strSql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I)("Part")) & "',"
+                    strSql = strSql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I)("Accnumber")) & "',"
                     strSql = strSql & "'" & CheckDate(myDsCash.Tables("View_cash").Rows(I)("Accdays")) & "',"
                     strSql = strSql & "" & myDsCash.Tables("View_cash").Rows(I)("Cashmoney") & ","
-                    strSql = strSql & "'" & myDsCash.Tables("View_cash").Rows(I)("Acccode") & "')"
+                    strSql = strSql & "'" & SqlTextValue(myDsCash.Tables("View_cash").Rows(I)("Acccode")) & "')"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = strSql
