@@ -24,10 +24,11 @@ Partial Public Class Frm_apreduce
     Private Sub CalcValue()
         Dim i As Integer
         mChkLoop = False '// เป็นการปิดการทำงานของ Event ของ Grid (ถ้าต้องการให้ทำงานเปิดเป็น True)
-        ' Cell reads below use the focused row, so the loop walks by moving focus from the first
+        ' Cell reads below use the focused row, so the loop focuses each row in turn from the last
         ' row.
         GridView.MoveFirst()
-        For i = 0 To GridView.RowCount - 1
+        For i = GridView.RowCount - 1 To 0 Step -1
+            GridView.FocusedRowHandle = i
             If GridView.GetFocusedRowCellValue("Oldsumcost") = GridView.GetFocusedRowCellValue("Amount") Then
                 If GridView.GetFocusedRowCellValue("Quan") = 0 Then
                     GridView.DeleteRow(GridView.FocusedRowHandle)
