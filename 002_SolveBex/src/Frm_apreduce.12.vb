@@ -89,6 +89,8 @@ Partial Public Class Frm_apreduce
             mysumitem2 = 0
             'ตรวจสอบสินค้าทั้งหมด
             For I1 = 0 To ds.Tables("Recvdetail").Rows.Count - 1
+                mysumitem1 = 0
+                mysumitem2 = 0
                 myCmd.Parameters.Clear()
                 mySql = "Select Sum(Instock) As Instocks,Sum(Outstock) As Outstocks From Stcard Where Stcode=" & SqlText(myCmd, ds.Tables("Recvdetail").Rows(I1).Item("Stcode")) & " And Locationcode=" & SqlText(myCmd, ds.Tables("Recvdetail").Rows(I1).Item("Locationcode")) & " "
                 With myCmd
@@ -443,6 +445,7 @@ Partial Public Class Frm_apreduce
                                                     If GridView.GetFocusedRowCellValue("Item") = myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Item") Then
                                                         myLotAmountCost = Math.Round(myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost") / myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan"), 2)
                                                         myinstock = myinstock + 1
+                                                        mystcarditem = myinstock
                                                         'Insert Stcard
                                                         myCmd.Parameters.Clear()
                                                         mySql = "Insert Into Stcard(Stcarditem,Stcode,Locationcode,Days,Times,Srcdoc,Refdoc,Part,Inseries,SNstatus,Instock,"
@@ -506,14 +509,14 @@ Partial Public Class Frm_apreduce
                                                             Exit Sub
                                                         End If
                                                         If mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan") > 0 Then
-                                                            myincost = (myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotsumcost")) / (mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan"))
+                                                            myincost = (myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost")) / (mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan"))
                                                         End If
                                                         If myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan") = 0 Then
                                                             myCmd.Parameters.Clear()
                                                             mySql = "Update Stcard Set Lotremain=" & myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan") & " ,"
                                                             mySql = mySql & " Instock=" & mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan") & ","
                                                             mySql = mySql & " Incost=" & Math.Round(myincost, 2) & ","
-                                                            mySql = mySql & " Insumcost=" & myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotsumcost") & ","
+                                                            mySql = mySql & " Insumcost=" & myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost") & ","
                                                             mySql = mySql & " SNstatus='N' "
                                                             mySql = mySql & " Where Stcode =" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                             mySql = mySql & " And Inseries =" & SqlText(myCmd, myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotno")) & " "
@@ -530,7 +533,7 @@ Partial Public Class Frm_apreduce
                                                             mySql = "Update Stcard Set Lotremain=" & myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan") & ", "
                                                             mySql = mySql & " Instock=" & (mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")) & ","
                                                             mySql = mySql & " Incost=" & Math.Round(myincost, 2) & ","
-                                                            mySql = mySql & " Insumcost=" & myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotsumcost") & ","
+                                                            mySql = mySql & " Insumcost=" & myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost") & ","
                                                             mySql = mySql & " SNstatus='Y' "
                                                             mySql = mySql & "  Where Stcode =" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                             mySql = mySql & " And Inseries =" & SqlText(myCmd, myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotno")) & " "
@@ -604,9 +607,11 @@ Partial Public Class Frm_apreduce
 
             '==========================================Cash Account===============================================
             If ComboBuytype.SelectedIndex = 0 Then
+                Dim bCashhead As Boolean = False
                 For myRow = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(myRow).Item("Refdoc") Then
-                        If myRow = 0 Then
+                        If Not bCashhead Then
+                            bCashhead = True
                             myCmd.Parameters.Clear()
                             mySql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                             mySql = mySql & " Comments,Personcode,Personname,Usercode,BranchNo) "
@@ -681,7 +686,7 @@ Partial Public Class Frm_apreduce
                 myarremain = mytotalgetmoney - mytotalpayment - (mytotalreducemoney + TxtNewall.Value) + mytotaladdmoney
                 myCmd.Parameters.Clear()
                 mySql = "Update Apcard Set "
-                mySql = mySql & "Totalreduce=" & TxtNewall.Value & ","                  'Apreducemoney
+                mySql = mySql & "Totalreduce=" & (mytotalreducemoney + TxtNewall.Value) & ","                  'Apreducemoney
                 mySql = mySql & "Totalcredit=" & myarremain & " "                       'Apdiff
                 mySql = mySql & "Where Refdoc=" & SqlText(myCmd, TxtRecvdoc.Text) & " "
                 With myCmd
