@@ -191,9 +191,9 @@ Partial Public Class Frm_apreduce
                             mSQL = "Update Stocktotal Set "
                             ' The numbers are written into the SQL text as literals; only the key
                             ' values go through parameters.
-                            mSQL = mSQL & "Totalquan = " & mStPrice & ","
-                            mSQL = mSQL & "Cost = " & mArcost & ","
-                            mSQL = mSQL & "Sumcost = " & mStSum & " "
+                            mSQL = mSQL & "Totalquan = " & mStPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSQL = mSQL & "Cost = " & mArcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSQL = mSQL & "Sumcost = " & mStSum.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mSQL = mSQL & "Where Stcode = " & SqlPrm("Stcode") & " "
                             mycmd2 = myCmd
                             With mycmd2
@@ -567,9 +567,8 @@ Partial Public Class Frm_apreduce
                 End If
             Next i
         Catch ex As Exception
-            ' The error is shown to the user and not rethrown. The caller gets no signal, and the
-            ' caller decides whether to commit myTr.
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         End Try
         ' Leaves the shared myCmd without this method's parameters so its next user starts empty.
         If myCmd IsNot Nothing Then myCmd.Parameters.Clear()
