@@ -333,7 +333,7 @@ Partial Public Class Frm_apreduce
             mStockacc = ""
             GridView.MoveFirst()
             For mIndex = 0 To GridView.RowCount - 1
-                mQty = mQty + GridView.GetFocusedRowCellValue("Quan")
+                mQty = mQty + GridView.GetRowCellValue(mIndex, "Quan")
             Next
 
             ' A positive total quantity credits the purchase return account. A zero or negative
