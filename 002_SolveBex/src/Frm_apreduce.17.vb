@@ -58,10 +58,10 @@ Partial Public Class Frm_apreduce
             mySqldr.Close()
             ' The average cost is worked out only when the new stock is above zero, which avoids a
             ' division by zero. Otherwise Incost is written as 0. For example, Instock 10,
-            ' Insumcost 500, Lotquan 2 and Lotsumcost 120 give (500 + 120) / 12 = 51.67 after
+            ' Insumcost 500, Lotquan 2 and Lotamountcost 120 give (500 + 120) / 12 = 51.67 after
             ' rounding.
             If (Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) > 0 Then
-                Aveitem = (Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotsumcost")) / (Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan"))
+                Aveitem = (Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotamountcost")) / (Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan"))
             End If
             ' When the lot's remaining quantity comes to exactly zero, the lot gets SNstatus 'N'.
             ' Any other result gets 'Y'.
@@ -69,7 +69,7 @@ Partial Public Class Frm_apreduce
                 mystr = "Update Stcard Set Lotremain=" & (Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) & ","
                 mystr = mystr & " Instock=" & (Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) & ","
                 mystr = mystr & " Incost=" & Math.Round(Aveitem, 2) & ","
-                mystr = mystr & " Insumcost=" & (Totalremain - mydt.Tables("Apreducelotno").Rows(I)("Lotsumcost")) & ","
+                mystr = mystr & " Insumcost=" & (Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotamountcost")) & ","
                 mystr = mystr & " SNstatus='N' "
                 mystr = mystr & " Where Stcode ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Stcode") & "", "'", "''") & "' "
                 mystr = mystr & " And Inseries ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Lotno") & "", "'", "''") & "' "
@@ -84,7 +84,7 @@ Partial Public Class Frm_apreduce
                 mystr = "Update Stcard Set Lotremain=" & (Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) & ", "
                 mystr = mystr & " Instock=" & (Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) & ","
                 mystr = mystr & " Incost=" & Math.Round(Aveitem, 2) & ","
-                mystr = mystr & " Insumcost=" & (Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotsumcost")) & ","
+                mystr = mystr & " Insumcost=" & (Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotamountcost")) & ","
                 mystr = mystr & " SNstatus='Y' "
                 mystr = mystr & "  Where Stcode ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Stcode") & "", "'", "''") & "' "
                 mystr = mystr & " And Inseries ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Lotno") & "", "'", "''") & "' "
