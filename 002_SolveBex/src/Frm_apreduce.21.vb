@@ -124,8 +124,8 @@ Partial Public Class Frm_apreduce
                     mSeekParam2 = "@Seektopic2"
                 End If
                 mSqlsentence = mSqlsentence & " And " & _
-                        "Docno Like " & mSeekParam1 & " or " & _
-                        "Arname Like " & mSeekParam2
+                        "(Docno Like " & mSeekParam1 & " or " & _
+                        "Arname Like " & mSeekParam2 & ") "
             End If
 
             ' Results are ordered by day, then by document number within a day.
