@@ -214,6 +214,7 @@ Partial Public Class Frm_apreduce
             myFormX.StartPosition = FormStartPosition.CenterScreen
         End If
         myFormX.ShowDialog(Me)
+        myFormX.Dispose()
 
         ' Trim turns Nothing into an empty string, so a blank or missing choice skips ShowStcode.
         If Trim(myFormParameterStrA).Length > 0 Then
