@@ -134,7 +134,7 @@ Partial Public Class Frm_apreduce
                 CalcTax()
                 '*****
 
-                If CheckDup(SeekCode, "Stcode", GridView) = True Then
+                If CheckDup(myStcode, "Stcode", GridView) = True Then
                     ' Yes resets the row to blank and default values and leaves with mChkLoop
                     ' still False. No keeps the filled row.
                     If MessageBox.Show(mDupMsg2, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
@@ -160,6 +160,7 @@ Partial Public Class Frm_apreduce
                         GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitempercent"), 0.0)
                         GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitemmoney"), 0.0)
                         GridView.SetFocusedRowCellValue(GridView.Columns("Amount"), 0.0)
+                        myConn.Close()
                         Exit Sub
                     End If
                 End If
