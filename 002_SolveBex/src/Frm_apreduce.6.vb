@@ -25,6 +25,9 @@ Partial Public Class Frm_apreduce
         Dim mQuanapreducedtl As Decimal
 
         Dim mSql As String = ""
+        ' A connection and command of its own, so the caller's open myConn is not replaced.
+        Dim myConn As Object = Nothing
+        Dim myCmd As Object = Nothing
         ' OleDb (type 0) needs the positional "?" placeholder, while the other providers bind the
         ' named @Stcode. The single parameter added below serves both.
         Dim mStcodeParam As String = If(myDatabasetype = 0, "?", "@Stcode")
@@ -199,6 +202,8 @@ Partial Public Class Frm_apreduce
         Catch ex As Exception
             ' On any error the message is shown and Cost keeps its previous value.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Sub
     Private Sub GridView_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridView.CellValueChanged
@@ -267,7 +272,7 @@ Partial Public Class Frm_apreduce
 
             ' Stock quantity is the return quantity in stock units. For example, 3 × Stcut 12 =
             ' 36.
-            mQuancal = e.Value * GridView.GetFocusedRowCellValue("Stcut")
+            mQuancal = GridView.GetFocusedRowCellValue("Quan") * GridView.GetFocusedRowCellValue("Stcut")
             GridView.SetFocusedRowCellValue(GridView.Columns!Stquan, mQuancal)
 
             CalcAmount()
