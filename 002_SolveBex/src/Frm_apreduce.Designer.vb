@@ -794,7 +794,7 @@ Partial Class Frm_apreduce
         Me.RpReduceitemmoney.EditFormat.FormatString = "n2"
         Me.RpReduceitemmoney.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.RpReduceitemmoney.Mask.EditMask = "n2"
-        Me.RpReduceitemmoney.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
+        Me.RpReduceitemmoney.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.RpReduceitemmoney.Name = "RpReduceitemmoney"
         '
         'Amount
