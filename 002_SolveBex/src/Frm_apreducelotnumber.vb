@@ -249,9 +249,9 @@ Public Class Frm_apreducelotnumber
             For i As Integer = 0 To ds.Tables("Recvlotno").Rows.Count - 1
                 Dim mChk As Boolean = False
                 For j As Integer = 0 To myDsApLot.Tables("Apreducelotno").Rows.Count - 1
-                    ' Rows are matched by Lotno alone, not by Item, so a saved row with the same
-                    ' lot number under another item also fills this row.
-                    If ds.Tables("Recvlotno").Rows(i).Item("Lotno") = myDsApLot.Tables("Apreducelotno").Rows(j).Item("Lotno") Then
+                    ' Rows are matched by Lotno and Item, so a saved row with the same lot number
+                    ' under another item does not fill this row.
+                    If ds.Tables("Recvlotno").Rows(i).Item("Lotno") = myDsApLot.Tables("Apreducelotno").Rows(j).Item("Lotno") AndAlso Me.TxtItem.Value = myDsApLot.Tables("Apreducelotno").Rows(j).Item("Item") Then
                         ds.Tables("Recvlotno").Rows(i).Item("Lotquan") = myDsApLot.Tables("Apreducelotno").Rows(j).Item("Lotquan")
                         ds.Tables("Recvlotno").Rows(i).Item("Lotcost") = myDsApLot.Tables("Apreducelotno").Rows(j).Item("Lotcost")
                         ds.Tables("Recvlotno").Rows(i).Item("Lotsumcost") = myDsApLot.Tables("Apreducelotno").Rows(j).Item("Lotsumcost")
@@ -343,6 +343,7 @@ Public Class Frm_apreducelotnumber
             ' On an exception the result is never assigned and the function returns Nothing, which
             ' callers do not treat as True.
             ChkDupLotno = mChk
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -591,8 +592,8 @@ Public Class Frm_apreducelotnumber
         If mChkLoop = True Then
             If e.Column.Name = "Lotno" Then
 
-                ' The scans below move focus row by row. Focus is put back on the edited row only
-                ' when a duplicate is found.
+                ' The scans below move focus row by row. Focus is put back on the edited row
+                ' afterwards.
                 mtmprecno = GridView.FocusedRowHandle
 
                 GridView.MoveFirst()
@@ -619,6 +620,7 @@ Public Class Frm_apreducelotnumber
                     End If
                     Call GridView.MoveNext()
                 Next
+                GridView.FocusedRowHandle = mtmprecno
             End If
             If e.Column.Name = "Lotquan" Then Call Calcamount()
             If e.Column.Name = "Lotcost" Then Call Calcamount()
@@ -645,6 +647,7 @@ Public Class Frm_apreducelotnumber
                 If GridView.GetFocusedRowCellValue("Lotremain") < GridView.GetFocusedRowCellValue("Lotquan") Then
                     MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     GridView.SetFocusedRowCellValue(GridView.Columns("Lotquan"), 0)
+                    Call Calcamount()
                     mChkLoop = True
                     Exit Sub
                 End If
