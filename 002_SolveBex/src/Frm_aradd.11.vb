@@ -161,6 +161,7 @@ Partial Public Class Frm_aradd
         Dim i As Integer
         Dim mStr As String = ""
         Dim mTotalrowcash As Integer
+        Dim mRow As DataRow = Nothing
         ' Only sale types whose text begins with "1" record a cash receipt.
         If Mid(ComboSaletype.Text, 1, 1) = "1" Then
             If myDsCash.Tables("View_cash").Rows.Count = 0 Then
@@ -197,6 +198,7 @@ Partial Public Class Frm_aradd
 
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(i).Item("Refdoc") Then
                         mTotalrowcash += 1
+                        mRow = myDsCash.Tables("View_cash").Rows(i)
                     End If
 
                 Next
@@ -221,13 +223,14 @@ Partial Public Class Frm_aradd
                     NewRow("Cashmoney") = TxtNewall.Value
                     NewRow("Acccode") = myCashacc
                     myDsCash.Tables("View_cash").Rows.Add(NewRow)
+                    mRow = NewRow
                 End If
-                ' Row 0's Totalcashmoney is taken as the current receipt total for comparison.
-                If TxtNewall.Value <> myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") Then
+                ' This document's row Totalcashmoney is taken as the current receipt total for comparison.
+                If TxtNewall.Value <> mRow.Item("Totalcashmoney") Then
                     ' With one row, the new total can simply replace both amounts.
-                    If myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                        myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") = TxtNewall.Value
-                        myDsCash.Tables("View_cash").Rows(0).Item("Cashmoney") = TxtNewall.Value
+                    If mTotalrowcash = 1 Then
+                        mRow.Item("Totalcashmoney") = TxtNewall.Value
+                        mRow.Item("Cashmoney") = TxtNewall.Value
                     Else
                         ' With several rows, the split across them cannot be derived. The user is
                         ' warned and must redistribute the new total, passed as the remaining
@@ -239,6 +242,7 @@ Partial Public Class Frm_aradd
                         frm.TxtDays.DateTime = TxtDays.DateTime
                         frm.TxtTotalremain.Value = TxtNewall.Value
                         frm.ShowDialog(Me)
+                        frm.Dispose()
                     End If
                 End If
             End If
