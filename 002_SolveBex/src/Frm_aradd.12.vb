@@ -649,11 +649,13 @@ Partial Public Class Frm_aradd
       End With
 
       If ComboSaletype.SelectedIndex = 0 Then
-        ' Cashhead is written once, from row 0 of View_cash, and only if that row belongs to this
-        ' document. Every matching row becomes one Cashdetail line with its own Item.
+        ' Cashhead is written once, from the first View_cash row that belongs to this document.
+        ' Every matching row becomes one Cashdetail line with its own Item.
+        Dim bCashhead As Boolean = False
         For I = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
           If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(I).Item("Refdoc") Then
-            If I = 0 Then
+            If Not bCashhead Then
+              bCashhead = True
               myCmd.Parameters.Clear()
               mySql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
               mySql = mySql & " Comments,Personcode,Personname,Usercode,BranchNo) "
@@ -734,8 +736,8 @@ Partial Public Class Frm_aradd
         mTX = mTotalmoney - mTotalpayment - mTotalReduce + (mTotaladd - mOldall + TxtNewall.Value)
         myCmd.Parameters.Clear()
         mySql = "Update Arcard Set "
-        ' Totaladd is replaced with this document's charge, not added to.
-        mySql = mySql & "Totaladd =" & TxtNewall.Value & ","
+        ' Totaladd has this document's old charge taken out and the new one added.
+        mySql = mySql & "Totaladd =" & (mTotaladd - mOldall + TxtNewall.Value) & ","
         mySql = mySql & "Totalcredit =" & mTX & " "
         mySql = mySql & " Where Refdoc =" & AddSqlParam(myCmd, "Refdoc", TxtSaledoc.Text) & " "
         With myCmd
