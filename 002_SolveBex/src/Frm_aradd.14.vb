@@ -206,8 +206,8 @@ Partial Public Class Frm_aradd
                 ' 120 gives Totaladd 80 and Totalcredit 1000 - 300 - 50 + 80 = 730.
                 TmpTotalcredit = TmpTotalmoney - TmpTotalpayment - TmpTotalreduce + (TmpTotaladd - TmpQuantity)
                 TmpSql = "Update Arcard Set "
-                TmpSql = TmpSql & "Totaladd =" & TmpTotaladd - TmpQuantity & ","
-                TmpSql = TmpSql & "Totalcredit =" & TmpTotalcredit & " "
+                TmpSql = TmpSql & "Totaladd =" & (TmpTotaladd - TmpQuantity).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                TmpSql = TmpSql & "Totalcredit =" & TmpTotalcredit.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                 TmpSql = TmpSql & " Where Refdoc =@Refdoc "
                 With myCmd
                     .CommandType = CommandType.Text
