@@ -62,6 +62,8 @@ Partial Public Class Frm_aradd
                 ' HasRows tells whether the query returned any row, regardless of the Read result.
                 .Read()
                 If .HasRows = True Then
+                    mySqldr.Close()
+                    myConn.Close()
                     Exit Sub
                 End If
             End With
@@ -84,6 +86,9 @@ Partial Public Class Frm_aradd
                 .Read()
                 If .HasRows = True Then
                     MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    ' Closed before SetTemp, which opens a new shared myConn in its place.
+                    mySqldr.Close()
+                    myConn.Close()
                     TxtSaledoc.Text = ""
                     TxtSaleday.DateTime = myTransday
                     TxtTaxdoc.Text = ""
