@@ -69,9 +69,9 @@ Partial Public Class Frm_aradd
             If CDec(myFormParameterStrA) > 0 Then
                 Dim mySumprice As Decimal = 0
                 If CDec(myFormParameterStrA) > 0 Then
-                    ' Unit price is the dialog's total (StrB) divided by its quantity (StrA),
+                    ' Unit price is the dialog's gross total (StrD) divided by its quantity (StrA),
                     ' rounded to 2 places: 100 over 3 gives 33.33.
-                    mySumprice = Math.Round(CDec(myFormParameterStrB) / CDec(myFormParameterStrA), 2)
+                    mySumprice = Math.Round(CDec(myFormParameterStrD) / CDec(myFormParameterStrA), 2)
                 End If
                 Dim mySumcost As Decimal = 0
                 If CDec(myFormParameterStrA) > 0 Then
@@ -228,9 +228,9 @@ Partial Public Class Frm_aradd
                 If myDatabasetype = 0 Then
                     ' OLE DB uses positional ? markers, so the two values must be added in this
                     ' order. Their names below are not used to match them.
-                    mySql &= " And Docno Like ? or Arname Like ?"
+                    mySql &= " And (Docno Like ? or Arname Like ?)"
                 Else
-                    mySql &= " And Docno Like @Seek1 or Arname Like @Seek2"
+                    mySql &= " And (Docno Like @Seek1 or Arname Like @Seek2)"
                 End If
             End If
             ' Results are sorted by date, then by document number within the same date.
