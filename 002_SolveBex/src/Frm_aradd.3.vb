@@ -200,13 +200,14 @@ Partial Public Class Frm_aradd
 
     ''' <summary>
     ''' Rounds to two decimals by formatting and then parsing back under the current culture. For
-    ''' example, 1234.567 becomes "1,234.57" and then 1234.57. Zero returns a Double 0.0, and other
-    ''' values return a Decimal.
+    ''' example, 1234.567 becomes "1,234.57" and then 1234.57. A value that rounds to zero returns a
+    ''' Double 0.0, and other values return a Decimal.
     ''' </summary>
     Public Function ConV2Unit(ByVal mNumbercon As Decimal) As Object
         Dim mResult As Decimal
-        ' The pattern has no 0 placeholders, so zero would format to text that CDec can't parse.
-        If mNumbercon = 0 Then
+        ' The pattern has no 0 placeholders, so a value that rounds to zero would format to text
+        ' that CDec can't parse.
+        If Math.Round(mNumbercon, 2, MidpointRounding.AwayFromZero) = 0 Then
             ConV2Unit = 0.0
             Exit Function
         End If
