@@ -188,6 +188,8 @@ Partial Public Class Frm_aradd
         Catch ex As Exception
             ' Any failure before the cell is set leaves Cost at its previous value.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Sub
 
