@@ -56,29 +56,6 @@ Partial Public Class Frm_aradd
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
             '------------------------------เพิ่มข้อมูลเงินสด-----------------------------
             AddCash()
-            '------------------------------ เช็คเลขที่เอกสาร -----------------------------
-            myCmd.Parameters.Clear()
-            ' This checks the number as it stands in TxtDocno now. When running numbers are
-            ' generated below, TxtDocno is replaced after this check.
-            strsql = "Select * From  Araddhead Where Docno=" & AddSqlParam(TxtDocno.Text)
-            With myCmd
-                .CommandType = CommandType.Text
-                .CommandText = strsql
-                .Connection = myConn
-                .Transaction = myTr
-                mySqldr = .ExecuteReader
-            End With
-            mySqldr.Read()
-            ' With no matching row, Read returns False and HasRows is False, so only an existing
-            ' header counts as a duplicate.
-            If mySqldr.HasRows = True Then
-                MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                mySqldr.Close()
-                myConn.Close()
-                Return
-            Else
-                mySqldr.Close()
-            End If
             ' A new number is drawn only when both flags are "Y". mChkrundoc is reset to "N" in
             ' Finally, so it must be set again before every save.
             If myRunDoc = "Y" Then
@@ -128,6 +105,29 @@ Partial Public Class Frm_aradd
                     ' TxtDocno keeps its typed value and the counter is not touched.
                     mySqldr.Close()
                 End If
+            End If
+            '------------------------------ เช็คเลขที่เอกสาร -----------------------------
+            myCmd.Parameters.Clear()
+            ' This checks the final number in TxtDocno, after any running number has been
+            ' generated above.
+            strsql = "Select * From  Araddhead Where Docno=" & AddSqlParam(TxtDocno.Text)
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = strsql
+                .Connection = myConn
+                .Transaction = myTr
+                mySqldr = .ExecuteReader
+            End With
+            mySqldr.Read()
+            ' With no matching row, Read returns False and HasRows is False, so only an existing
+            ' header counts as a duplicate.
+            If mySqldr.HasRows = True Then
+                MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                mySqldr.Close()
+                myConn.Close()
+                Return
+            Else
+                mySqldr.Close()
             End If
             '------------------------------------------------------------------------------------------------------------------
             myCmd.Parameters.Clear()
@@ -606,12 +606,14 @@ Partial Public Class Frm_aradd
             Next
             '--------------------------------------------------------------------------------
             If ComboSaletype.SelectedIndex = 0 Then
+                Dim bCashhead As Boolean = False
                 For ix As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     ' Only cash rows whose Refdoc equals the final document number are written.
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(ix).Item("Refdoc") Then
-                        ' The cash header is written only when the matching row is the table's
-                        ' first row, so at most one header is written per save.
-                        If ix = 0 Then
+                        ' The cash header is written once per save, for the first row that
+                        ' matches this document.
+                        If Not bCashhead Then
+                            bCashhead = True
                             myCmd.Parameters.Clear()
                             strsql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                             strsql &= " Comments,Personcode,Personname,Usercode,BranchNo) "
@@ -695,8 +697,8 @@ Partial Public Class Frm_aradd
                 '-----------------------------------------------------------------------------------------------
                 myCmd.Parameters.Clear()
                 strsql = "Update Arcard Set "
-                ' Totaladd receives this document's net total, TxtNewall.Value.
-                strsql = strsql & "Totaladd =" & TxtNewall.Value & ","
+                ' Totaladd receives the previous added total plus this document's net total.
+                strsql = strsql & "Totaladd =" & (vadd + TxtNewall.Value) & ","
                 strsql = strsql & "Totalcredit =" & vcredit & " "
                 strsql = strsql & " Where Refdoc =" & AddSqlParam(TxtSaledoc.Text) & " "
                 With myCmd
@@ -752,15 +754,15 @@ Partial Public Class Frm_aradd
             ' commit.
             If myClearText = "Y" Then ClearText()
         Catch ex As Exception
-            ' The message is shown before the rollback, so the transaction stays pending while the
-            ' dialog is open.
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            ' The rollback runs before the message is shown, so the transaction is ended before the
+            ' dialog opens.
             ' The rollback is guarded because the transaction may already have been committed or
             ' ended when the error arrives.
             Try
                 myTr.Rollback()
             Catch
             End Try
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             ' Finally also runs for the warning Returns inside the Try, so the run flag, the title
             ' and the connection are reset on every exit.
