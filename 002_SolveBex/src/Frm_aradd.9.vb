@@ -24,6 +24,7 @@ Partial Public Class Frm_aradd
         Dim Myrow2 As Integer
         If myModule.myCalcStockTotal = "N" Then Exit Sub
         If VB.Trim(mDocno).Length = 0 Then Exit Sub
+        mDocno = mDocno.Replace("'", "''")
         mySql = ""
 
         mySql = "Select * From Aradddetail Where Docno='" & mDocno & "' Order By Item"
@@ -420,7 +421,8 @@ Partial Public Class Frm_aradd
                 End If
             Next Myrow
         Catch ex As Exception
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         End Try
     End Sub
 
