@@ -152,6 +152,7 @@ Partial Public Class Frm_araddlotnumber
                                         ' quantity is copied.
                                         If ds.Tables("Araddlotno").Rows(VR).Item("Lotno") = myDsArLot.Tables("Araddlotno").Rows(I).Item("Lotno") Then
                                             ds.Tables("Araddlotno").Rows(VR).Item("Lotquan") = myDsArLot.Tables("Araddlotno").Rows(I).Item("Lotquan")
+                                            Chk = True
                                         End If
                                     End If
                                 Next
