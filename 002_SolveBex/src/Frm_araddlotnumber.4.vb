@@ -74,6 +74,8 @@ Partial Public Class Frm_araddlotnumber
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ChkDupLotno = False
             Exit Function
+        Finally
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Function
 
