@@ -48,6 +48,7 @@ Partial Public Class Frm_araddlotnumber
                         GridView.MoveNext()
                     End If
                 Next
+                GridView.FocusedRowHandle = aFocusedRow
 
             End If
             If e.Column.Name = "Lotquan" Then
@@ -82,6 +83,7 @@ Partial Public Class Frm_araddlotnumber
                     MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     GridView.SetFocusedRowCellValue(GridView.Columns("Lotquan"), 0)
                     mChkLoop = True
+                    Calcamount()
                     ' Exit Sub inside Try still runs Finally, so mChkLoop is restored on this path
                     ' too.
                     Exit Sub
