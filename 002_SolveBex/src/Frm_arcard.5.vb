@@ -200,10 +200,14 @@ Partial Public Class Frm_arcard
                     ' Starting at character 2 drops the leading comma, leaving "021234-12,029876".
                     If Tel.Length > 0 Then
                         TxtArtel.Text = Mid(Tel, 2, Tel.Length)
+                    Else
+                        TxtArtel.Text = ""
                     End If
 
                     If Fax.Length > 0 Then
                         TxtArfax.Text = Mid(Fax, 2, Fax.Length)
+                    Else
+                        TxtArfax.Text = ""
                     End If
 
                 End If
