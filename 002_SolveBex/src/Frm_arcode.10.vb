@@ -288,7 +288,7 @@ Partial Public Class Frm_arcode
                         AutosizeImage(mPathfile, Picture, System.Windows.Forms.PictureBoxSizeMode.CenterImage)
 
                     Else
-                        Picture.Image = System.Drawing.Image.FromFile(mPathfile)
+                        ReplacePicture(System.Drawing.Image.FromFile(mPathfile))
 
                         If Trim(mPathfile).Length > 0 Then
                             ' mByte holds the file's bytes exactly as read, not bytes re-encoded
@@ -299,7 +299,7 @@ Partial Public Class Frm_arcode
 
                 Else
                     ' Image.FromFile keeps the file open until the image is disposed.
-                    Picture.Image = System.Drawing.Image.FromFile(mPathfile)
+                    ReplacePicture(System.Drawing.Image.FromFile(mPathfile))
 
                     If Trim(mPathfile).Length > 0 Then
                         mByte = File.ReadAllBytes(mPathfile)
@@ -327,10 +327,16 @@ Partial Public Class Frm_arcode
                 Exit Sub
             End If
 
-            Picture.Image = Nothing
+            ReplacePicture(Nothing)
             mPathfile = ""
         End If
 
+    End Sub
+
+    Private Sub ReplacePicture(ByVal mNewImage As System.Drawing.Image)
+        Dim mOldImage As System.Drawing.Image = Picture.Image
+        Picture.Image = mNewImage
+        If mOldImage IsNot Nothing Then mOldImage.Dispose()
     End Sub
 
     Private Sub BtnSeekmap_Click(sender As Object, e As EventArgs) Handles BtnSeekMap.Click
@@ -346,12 +352,12 @@ Partial Public Class Frm_arcode
 
         mMapfile = ""
 
-        ' Both coordinates must be present. They and the name go into the URL as typed, and the
-        ' name in parentheses is shown as the pin label.
+        ' Both coordinates must be present. They go into the URL as typed, the name is escaped, and
+        ' the name in parentheses is shown as the pin label.
         If Trim(TxtLatitude.Text).Length > 0 And Trim(TxtLongitude.Text).Length > 0 Then
 
             If Trim(TxtArname.Text).Length > 0 Then
-                mMapfile = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & "(" & TxtArname.Text & ")"
+                mMapfile = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & "(" & Uri.EscapeDataString(TxtArname.Text) & ")"
 
             Else
                 mMapfile = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & ""
@@ -421,6 +427,7 @@ Partial Public Class Frm_arcode
         OpenFileDialog.Filter = "All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
 
+        OpenFileDialog.FileName = ""
         OpenFileDialog.ShowDialog()
 
         If OpenFileDialog.FileName.Length > 0 Then
@@ -592,7 +599,7 @@ Partial Public Class Frm_arcode
         End If
 
         If Trim(myFormParameterStrA).Length > 0 Then
-            Picture.Image = System.Drawing.Image.FromFile(myFormParameterStrA)
+            ReplacePicture(System.Drawing.Image.FromFile(myFormParameterStrA))
             mPathfile = myFormParameterStrA
             ' Cleared after use so a later check of the shared parameter does not load the same
             ' picture again.
