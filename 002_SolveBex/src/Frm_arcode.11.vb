@@ -142,6 +142,7 @@ Partial Public Class Frm_arcode
                 TxtArname.Text = ""
                 TxtAraddr1.Text = ""
                 TxtAraddr2.Text = ""
+                TxtArbirthday.Text = ""
                 ComboArsex.SelectedIndex = 0
             End If
             Fileid.Close()
@@ -152,7 +153,7 @@ Partial Public Class Frm_arcode
         mPathfile = IO.Path.Combine(Application.StartupPath, "Img" + Trim(TxtArtaxid.Text) + ".jpg")
         Dim mfilesize As Byte()
         Dim mMessageFileMb As String
-        If mPathfile.Length > 0 Then
+        If File.Exists(mPathfile) Then
             mfilesize = File.ReadAllBytes(mPathfile)
             mMessageFileMb = "Picture file is too big click ok for resize image ?"
             If myLanguage = "TH" Then
@@ -164,13 +165,13 @@ Partial Public Class Frm_arcode
                 If MessageBox.Show(mMessageFileMb, "Message", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
                     AutosizeImage(mPathfile, Picture, PictureBoxSizeMode.CenterImage)
                 Else
-                    Picture.Image = System.Drawing.Image.FromFile(mPathfile)
+                    Picture.Image = System.Drawing.Image.FromStream(New MemoryStream(mfilesize))
                     If Trim(mPathfile).Length > 0 Then
                         mByte = File.ReadAllBytes(mPathfile)
                     End If
                 End If
             Else
-                Picture.Image = System.Drawing.Image.FromFile(mPathfile)
+                Picture.Image = System.Drawing.Image.FromStream(New MemoryStream(mfilesize))
                 If Trim(mPathfile).Length > 0 Then
                     mByte = File.ReadAllBytes(mPathfile)
                 End If
@@ -184,6 +185,7 @@ Partial Public Class Frm_arcode
     Private Function CheckLastNantionIDText() As String
         Dim ntext As String = ""
         Dim PathFileId As String = Application.StartupPath + "\id.txt"
+        If Not File.Exists(PathFileId) Then Return ntext
         Using Fileid As IO.StreamReader = IO.File.OpenText(PathFileId)
             Dim Linedata As String
             Dim Linedatasplit() As String
