@@ -217,7 +217,7 @@ Partial Public Class Frm_arcode
                 If mCandelete = "N" Then ToolStripDel.Enabled = False
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
 
             End If
             myConn.Close()
@@ -268,6 +268,7 @@ Partial Public Class Frm_arcode
                 If myFormSize = "ORG" Then frm.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub
