@@ -321,6 +321,7 @@ Partial Public Class Frm_arcode
             ' The reader is closed before the selection changes, so any code that runs when the
             ' selection changes does not share the connection with an open reader.
             mySqldr.Close()
+            myConn.Close()
 
             ' When the table has no groups, the combo stays empty and nothing is selected.
             If ComboArgroupcode.Items.Count > 0 Then
