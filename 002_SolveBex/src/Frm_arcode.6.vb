@@ -9,7 +9,9 @@ Partial Public Class Frm_arcode
         Dim bytes As Byte() = CType(imageObj, Byte())
         Dim ms As MemoryStream = New MemoryStream(bytes)
         Using (ms)
-            Return Image.FromStream(ms)
+            Using img As Image = Image.FromStream(ms)
+                Return New Bitmap(img)
+            End Using
         End Using
     End Function
     Public Function GetArgroupcode() As String
@@ -29,7 +31,7 @@ Partial Public Class Frm_arcode
         SaveData()
     End Sub
     ''' <summary>
-    ''' Exits only when both rights are "N"; either right alone lets the save go on.
+    ''' Exits when both rights are "N"; AddData and EditData each check their own right.
     ''' </summary>
     Private Sub SaveData()
 
