@@ -138,8 +138,8 @@ Partial Public Class Frm_arcode
             End If
             ' These numbers are written straight into the SQL text, so they take no placeholder
             ' and do not shift the Access parameter order.
-            mSQL += "Arcreditmoney=" & TxtArcreditmoney.Value & ", "
-            mSQL += "Arcreditday=" & TxtArcreditday.Value & ", "
+            mSQL += "Arcreditmoney=" & Convert.ToString(TxtArcreditmoney.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
+            mSQL += "Arcreditday=" & Convert.ToString(TxtArcreditday.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
             If ComboArmember.SelectedIndex = 0 Then
                 mSQL += "Armember='N', "
             ElseIf ComboArmember.SelectedIndex = 1 Then
@@ -411,8 +411,8 @@ Partial Public Class Frm_arcode
             End If
             ' The score values are inlined like the credit fields, so they add no placeholder
             ' between Memberendday and Promotioncode.
-            mSQL += "" & TxtMemberscore.Value & ", "
-            mSQL += "" & TxtScorecondition.Value & ", "
+            mSQL += "" & Convert.ToString(TxtMemberscore.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
+            mSQL += "" & Convert.ToString(TxtScorecondition.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
             mSQL += ParamName("Promotioncode") & ", "
             AddTextParam("Promotioncode", TxtPromotioncode.Text)
             mSQL += ParamName("Promotiondes") & ", "
