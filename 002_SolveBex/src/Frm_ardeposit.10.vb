@@ -84,9 +84,9 @@ Partial Public Class Frm_ardeposit
                 ' OleDb binds "?" placeholders by position, not by name, so the parameters added
                 ' below must stay in Docno-then-Arname order.
                 If myDatabasetype = 0 Then
-                    mySql = mySql + " And Docno Like ? or Arname Like ?"
+                    mySql = mySql + " And (Docno Like ? or Arname Like ?)"
                 Else
-                    mySql = mySql + " And Docno Like @Seek1 or Arname Like @Seek2"
+                    mySql = mySql + " And (Docno Like @Seek1 or Arname Like @Seek2)"
                 End If
             End If
             mySql = mySql + " Order by Days,Docno "
