@@ -232,10 +232,12 @@ Partial Public Class Frm_ardeposit
             '------------------- Saving Cash Bank-------------------------
             GridView.MoveFirst()
             ' Only cash rows whose Refdoc matches this document are saved.
+            Dim bCashhead As Boolean = False
             For i As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(i)("Refdoc") Then
                     '-----------------------------------------------------
-                    If i = 0 Then
+                    If Not bCashhead Then
+                        bCashhead = True
                         mySQL = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                         mySQL = mySQL & " Comments,Personcode,Personname,Usercode,BranchNo) "
                         mySQL = mySQL & "Values ('" & Me.Name & "',"
