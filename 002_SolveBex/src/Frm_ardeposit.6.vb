@@ -8,8 +8,8 @@ Partial Public Class Frm_ardeposit
 
     ''' <summary>
     ''' Writes this deposit into the shared View_cash table. An empty table gets one new row.
-    ''' Otherwise a row is added only if none carries this document number, and the first row's
-    ''' total is then reconciled.
+    ''' Otherwise a row is added only if none carries this document number, and this document's
+    ''' row total is then reconciled.
     ''' </summary>
     Private Sub AddCash()
         Dim StrReference As String = ""
@@ -45,6 +45,7 @@ Partial Public Class Frm_ardeposit
             For i As Integer = 0 To myModule.myDsCash.Tables("View_cash").Rows.Count - 1 Step 1
                 If TxtDocno.Text = myModule.myDsCash.Tables("View_cash").Rows(i).Item("Refdoc") Then
                     mtotalcash += 1
+                    dsRows = myModule.myDsCash.Tables("View_cash").Rows(i)
                 End If
             Next
             If mtotalcash = 0 Then
@@ -70,13 +71,13 @@ Partial Public Class Frm_ardeposit
                 myModule.myDsCash.Tables("View_cash").Rows.Add(dsRows)
             End If
 
-            ' The comparison always reads the first row, whichever document it belongs to.
-            If TxtTotaldeposit.Value <> myModule.myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") Then
+            ' The comparison reads this document's row.
+            If TxtTotaldeposit.Value <> dsRows.Item("Totalcashmoney") Then
                 ' A single entry can be set to the new total directly. With several entries, the
                 ' split is left to the user.
-                If myModule.myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                    myModule.myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") = TxtTotaldeposit.Value
-                    myModule.myDsCash.Tables("View_cash").Rows(0).Item("Cashmoney") = TxtTotaldeposit.Value
+                If mtotalcash = 1 Then
+                    dsRows.Item("Totalcashmoney") = TxtTotaldeposit.Value
+                    dsRows.Item("Cashmoney") = TxtTotaldeposit.Value
                 Else
                     MessageBox.Show(mWarningMsg2, "Message", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
                     Dim myFrm As New Frm_cashmoney
@@ -88,6 +89,7 @@ Partial Public Class Frm_ardeposit
                         .TxtTotalremain.Value = TxtTotaldeposit.Value
                         .ShowDialog(Me)
                     End With
+                    myFrm.Dispose()
                 End If
 
 
