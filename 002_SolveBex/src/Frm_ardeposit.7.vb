@@ -183,14 +183,16 @@ Partial Public Class Frm_ardeposit
 
 
             Dim i As Integer
+            Dim headDone As Boolean = False
             For i = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
 
                 ' Only View_cash rows whose Refdoc equals the current document number are written.
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(i)("Refdoc") Then
-                    ' The Cashhead row is inserted only when row 0 of View_cash matches this
+                    ' The Cashhead row is inserted for the first View_cash row that matches this
                     ' document, and it takes Totalcashmoney, Comments and the person fields from
                     ' that row alone.
-                    If i = 0 Then
+                    If Not headDone Then
+                        headDone = True
                         mySql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                         mySql &= " Comments,Personcode,Personname,Usercode,BranchNo) "
                         mySql &= "Values ('" & Name & "',"
