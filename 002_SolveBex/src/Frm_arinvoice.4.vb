@@ -143,7 +143,7 @@ Partial Public Class Frm_arinvoice
             & "'" & SqlText(TxtArfax.Text) & "'," _
             & "'" & SqlText(TxtArtaxid.Text) & "'," _
             & "'" & SqlText(TxtArbranchcode.Text) & "'," _
-            & "" & TxtTotalall.Value & ","
+            & "" & SqlNumber(TxtTotalall.Value) & ","
             Str = Str _
             & "'" & SqlText(myUserCode) & "'," _
             & "'" & SqlText(TxtComments.Text) & "'," _
@@ -185,7 +185,7 @@ Partial Public Class Frm_arinvoice
                 End With
                 'update ar card
                 Str = " Update Arcard Set Refarinvoice='" & SqlText(TxtDocno.Text) & "'  "
-                Str = Str & " Where Refdoc='" & SqlText(GridView.GetFocusedRowCellValue("Refdoc")) & "' "
+                Str = Str & " Where Refdoc='" & SqlText(GridView.GetFocusedRowCellValue("Refdoc")) & "' And Refdoc<>'' "
                 With myCmd
                     .CommandType = CommandType.Text
                     .CommandText = Str
