@@ -120,6 +120,21 @@ Partial Public Class Frm_arinvoice
 
             End With
 
+            ' Arcard links to this document are cleared first; the reinserted lines link them again.
+            mySql = " Update Arcard Set Refarinvoice=''  "
+            mySql &= " Where Refarinvoice=@Refarinvoice "
+            myCmd.Parameters.Clear()
+            AddCommandParameter("@Refarinvoice", TxtDocno.Text)
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mySql
+                .Connection = myConn
+                .Transaction = myTr
+
+                .ExecuteNonQuery()
+
+            End With
+
             ' Detail lines are replaced wholesale. Delete and reinsert run in one transaction, so
             ' a failed insert restores the old lines.
             mySql = "Delete From Arinvoicedetail "
@@ -172,9 +187,9 @@ Partial Public Class Frm_arinvoice
 
 
                 ' Every Arcard row with this Refdoc is linked to the document. A line without a
-                ' Refdoc sends an empty string, so it matches Arcard rows whose Refdoc is empty.
+                ' Refdoc sends an empty string, which links no Arcard row.
                 mySql = " Update Arcard Set Refarinvoice=@Refarinvoice  "
-                mySql &= " Where Refdoc=@Refdoc "
+                mySql &= " Where Refdoc=@Refdoc And Refdoc<>'' "
                 myCmd.Parameters.Clear()
                 AddCommandParameter("@Refarinvoice", TxtDocno.Text)
                 AddCommandParameter("@Refdoc", "" & GridView.GetFocusedRowCellValue("Refdoc"))
