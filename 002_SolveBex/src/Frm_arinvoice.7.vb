@@ -165,9 +165,13 @@ Partial Public Class Frm_arinvoice
                If mitelno.Length > 0 Then
                   ' Mid from position 2 drops the leading comma, giving "021234567-12,029999999".
                   TxtArtel.Text = Mid(mitelno, 2, mitelno.Length)
+               Else
+                  TxtArtel.Text = ""
                End If
                If mifaxno.Length > 0 Then
                   TxtArfax.Text = Mid(mifaxno, 2, mifaxno.Length)
+               Else
+                  TxtArfax.Text = ""
                End If
 
             End If
