@@ -73,6 +73,7 @@ Partial Public Class Frm_arpay
             If mySqldr.HasRows = True Then
                 MessageBox.Show(mDupMsg1, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mySqldr.Close()
+                myConn.Close()
                 Exit Sub
             End If
 
@@ -188,7 +189,7 @@ Partial Public Class Frm_arpay
             If Trim(Me.TxtSeekarpay.Text) = "" Then
                 SeekText = SeekText & " And Days Between " & SeekDate(Me.TxtBeginday.DateTime) & " And " & SeekDate(Me.TxtEndday.DateTime) & " "
             Else
-                SeekText = SeekText & " And Docno Like " & SeekParam(1) & " or Arname Like " & SeekParam(2)
+                SeekText = SeekText & " And (Docno Like " & SeekParam(1) & " or Arname Like " & SeekParam(2) & ")"
             End If
             SeekText = SeekText & " Order by Days,Docno "
 
