@@ -257,11 +257,13 @@ Partial Public Class Frm_arpay
                 GridView.MoveNext()
             Next
             ' Only View_cash rows whose Refdoc equals this document number are written.
+            Dim bCashhead As Boolean = False
             For K As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(K).Item("Refdoc") Then
-                    ' Cashhead is inserted only at index 0, so at most once per save. This depends
-                    ' on the first View_cash row carrying this document number.
-                    If K = 0 Then
+                    ' Cashhead is inserted once per save, for the first View_cash row that carries
+                    ' this document number.
+                    If Not bCashhead Then
+                        bCashhead = True
 
                         strsql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                         strsql &= " Comments,Personcode,Personname,Usercode,BranchNo) "
@@ -333,8 +335,8 @@ Partial Public Class Frm_arpay
             myTr.Commit()
             myConn.Close()
             ' LinkToAccount runs after Commit and after the connection is closed, so it is outside
-            ' the transaction. If it throws, the Catch block's Rollback cannot undo the saved
-            ' receipt, and that Rollback's own error is swallowed.
+            ' the transaction. It shows and rolls back its own errors (Frm_arpay.7), so the saved
+            ' receipt still goes on to clear the form and reset the flag.
             LinkToAccount()
             GridView.MoveFirst()
             If myClearText = "Y" Then ClearText()
