@@ -198,6 +198,7 @@ Partial Public Class Frm_arpay
             For i As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(i).Item("Refdoc") Then
                     K = K + 1
+                    mDr = myDsCash.Tables("View_cash").Rows(i)
                 End If
             Next
             If K = 0 Then
@@ -222,13 +223,13 @@ Partial Public Class Frm_arpay
                 mDr("Acccode") = myCashacc
                 myDsCash.Tables("View_cash").Rows.Add(mDr)
             End If
-            ' The received amount is checked only against the first row's total.
-            If TxtTotalreceivemoney.Value <> myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") Then
+            ' The received amount is checked against this document's row.
+            If TxtTotalreceivemoney.Value <> mDr.Item("Totalcashmoney") Then
                 ' A single row just takes the new amount. With several rows, the user must split
                 ' the amount in Frm_cashmoney, which starts with the whole amount remaining.
-                If myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                    myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") = TxtTotalreceivemoney.Value
-                    myDsCash.Tables("View_cash").Rows(0).Item("Cashmoney") = TxtTotalreceivemoney.Value
+                If K = 1 Then
+                    mDr.Item("Totalcashmoney") = TxtTotalreceivemoney.Value
+                    mDr.Item("Cashmoney") = TxtTotalreceivemoney.Value
                 Else
                     MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Dim frm As New Frm_cashmoney
@@ -237,6 +238,7 @@ Partial Public Class Frm_arpay
                     frm.TxtDays.DateTime = TxtDays.DateTime
                     frm.TxtTotalremain.Value = TxtTotalreceivemoney.Value
                     frm.ShowDialog(Me)
+                    frm.Dispose()
                 End If
 
             End If
