@@ -62,7 +62,7 @@ Partial Public Class Frm_arpay
             myAdapter.Fill(myDS, "View_cash")
 
             mySql = "Select * From  Arpayhead "
-            mySql += "Where Docno='" & TxtDocno.Text & "' "
+            mySql += "Where Docno='" & EscapeSqlText(TxtDocno.Text) & "' "
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -89,24 +89,24 @@ Partial Public Class Frm_arpay
 
             mySql = "Update Arpayhead Set "
             mySql += "Days='" & CheckDate(TxtDays.DateTime) & "',"
-            mySql += "Times='" & TxtTimes.Text & "',"
-            mySql += "Arcode='" & TxtArcode.Text & "',"
-            mySql += "Artitle='" & TxtArtitle.Text & "',"
-            mySql += "Arname='" & TxtArname.Text & "',"
-            mySql += "Araddr1='" & TxtAraddr1.Text & "',"
-            mySql += "Araddr2='" & TxtAraddr2.Text & "',"
-            mySql += "Aremail='" & TxtAremail.Text & "',"
-            mySql += "Artel='" & TxtArtel.Text & "',"
-            mySql += "Arfax='" & TxtArfax.Text & "',"
+            mySql += "Times='" & EscapeSqlText(TxtTimes.Text) & "',"
+            mySql += "Arcode='" & EscapeSqlText(TxtArcode.Text) & "',"
+            mySql += "Artitle='" & EscapeSqlText(TxtArtitle.Text) & "',"
+            mySql += "Arname='" & EscapeSqlText(TxtArname.Text) & "',"
+            mySql += "Araddr1='" & EscapeSqlText(TxtAraddr1.Text) & "',"
+            mySql += "Araddr2='" & EscapeSqlText(TxtAraddr2.Text) & "',"
+            mySql += "Aremail='" & EscapeSqlText(TxtAremail.Text) & "',"
+            mySql += "Artel='" & EscapeSqlText(TxtArtel.Text) & "',"
+            mySql += "Arfax='" & EscapeSqlText(TxtArfax.Text) & "',"
             mySql += "Totalpaymoney=" & TxtTotalpaymoney.Value & ","
             mySql += "Totalreduceitem=" & TxtTotalreduceitem.Value & ","
             mySql += "Totaltaxcost=" & TxtTotaltaxcost.Value & ","
             mySql += "Totalplusmoney=" & TxtTotalplusmoney.Value & ","
             mySql += "Totalreceivemoney=" & TxtTotalreceivemoney.Value & ","
-            mySql += "Comments='" & TxtComments.Text & "',"
+            mySql += "Comments='" & EscapeSqlText(TxtComments.Text) & "',"
             mySql += "Usercode='" & myUserCode & "',"
-            mySql += "Refarinvoice='" & TxtRefarinvoice.Text & "' "
-            mySql += " Where Docno ='" & TxtDocno.Text & "' "
+            mySql += "Refarinvoice='" & EscapeSqlText(TxtRefarinvoice.Text) & "' "
+            mySql += " Where Docno ='" & EscapeSqlText(TxtDocno.Text) & "' "
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -245,9 +245,11 @@ Partial Public Class Frm_arpay
                 .ExecuteNonQuery()
             End With
 
+            Dim bCashhead As Boolean = False
             For n As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(n).Item("Refdoc") Then
-                    If n = 0 Then
+                    If Not bCashhead Then
+                        bCashhead = True
                         mySql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                         mySql += " Comments,Personcode,Personname,Usercode,BranchNo) "
                         mySql += "Values ('" & Me.Name & "',"
@@ -324,5 +326,11 @@ Partial Public Class Frm_arpay
             myConn.Close()
         End Try
     End Sub
+
+    Private Function EscapeSqlText(ByVal s As String) As String
+        If s Is Nothing Then Return ""
+        If myDatabasetype = 2 Then s = s.Replace("\", "\\")
+        Return s.Replace("'", "''")
+    End Function
 
 End Class
