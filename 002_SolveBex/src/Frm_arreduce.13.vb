@@ -104,19 +104,19 @@ Partial Public Class Frm_arreduce
             mySql = mySql + "Saleday='" + CheckDate(TxtSaleday.DateTime) + "',"
             mySql = mySql + "Taxdoc='" + TxtTaxdoc.Text + "',"
             mySql = mySql + "Arcode='" + TxtArcode.Text + "',"
-            mySql = mySql + "Artitle='" + TxtArtitle.Text + "',"
-            mySql = mySql + "Arname='" + TxtArname.Text + "',"
-            mySql = mySql + "Araddr1='" + TxtAraddr1.Text + "',"
-            mySql = mySql + "Araddr2='" + TxtAraddr2.Text + "',"
-            mySql = mySql + "Aremail='" + TxtAremail.Text + "',"
-            mySql = mySql + "Artel='" + TxtArtel.Text + "',"
-            mySql = mySql + "Arfax='" + TxtArfax.Text + "',"
+            mySql = mySql + "Artitle='" + QuoteSqlText(TxtArtitle.Text) + "',"
+            mySql = mySql + "Arname='" + QuoteSqlText(TxtArname.Text) + "',"
+            mySql = mySql + "Araddr1='" + QuoteSqlText(TxtAraddr1.Text) + "',"
+            mySql = mySql + "Araddr2='" + QuoteSqlText(TxtAraddr2.Text) + "',"
+            mySql = mySql + "Aremail='" + QuoteSqlText(TxtAremail.Text) + "',"
+            mySql = mySql + "Artel='" + QuoteSqlText(TxtArtel.Text) + "',"
+            mySql = mySql + "Arfax='" + QuoteSqlText(TxtArfax.Text) + "',"
             mySql = mySql + "Arpricetype='" + Mid(ComboArpricetype.Text, 1, 1) + "',"
             mySql = mySql + "Saletype='" + Mid(ComboSaletype.Text, 1, 1) + "',"
             mySql = mySql + "Taxtype='" + Mid(ComboTaxtype.Text, 1, 1) + "',"
             mySql = mySql + "Taxrate=" & TxtTaxrate.Value & ","
-            mySql = mySql + "Reason='" + TxtReason.Text + "',"
-            mySql = mySql + "Comments='" + TxtComments.Text + "',"
+            mySql = mySql + "Reason='" + QuoteSqlText(TxtReason.Text) + "',"
+            mySql = mySql + "Comments='" + QuoteSqlText(TxtComments.Text) + "',"
             mySql = mySql + "Totalamount=" & TxtTotalamount.Value & ","
             mySql = mySql + "Totaltrade=" & TxtTotaltrade.Value & ","
             mySql = mySql + "Totaltax=" & TxtTotaltax.Value & ","
@@ -498,9 +498,11 @@ Partial Public Class Frm_arreduce
                 .ExecuteNonQuery()
             End With
             If ComboSaletype.SelectedIndex = 0 Then
+                Dim bCashhead As Boolean = False
                 For myI = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(myI)("Refdoc") Then
-                        If myI = 0 Then
+                        If Not bCashhead Then
+                            bCashhead = True
                             mySql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                             mySql = mySql + " Comments,Personcode,Personname,Usercode,BranchNo) "
                             mySql = mySql + "Values ('" + Name + "',"
@@ -573,7 +575,7 @@ Partial Public Class Frm_arreduce
                 myArTotalcredit = myArTotalmoney - myArTotalpayment - (myArTotalreduce - myOldcashmoney + TxtNewall.Value) + myArTotaladd
 
                 mySql = "Update Arcard Set "
-                mySql = mySql + "Totalreduce =" & TxtNewall.Value & ","
+                mySql = mySql + "Totalreduce =" & (myArTotalreduce - myOldcashmoney + TxtNewall.Value) & ","
                 mySql = mySql + "Totalcredit =" & myArTotalcredit & " "
                 mySql = mySql + " Where Refdoc ='" + TxtSaledoc.Text + "' "
 
