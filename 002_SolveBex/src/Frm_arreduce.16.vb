@@ -175,6 +175,7 @@ Partial Public Class Frm_arreduce
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The picked document arrives through myFormParameterStrA, and only a non-blank value is
         ' loaded.
         If Trim(myFormParameterStrA).Length > 0 Then
