@@ -55,6 +55,9 @@ Partial Public Class Frm_arreduce
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
+                mySqldr.Close()
+                myConn.Close()
+                mChkLoop = True
                 Exit Sub
             Else
                 mySqldr.Close()
@@ -72,6 +75,9 @@ Partial Public Class Frm_arreduce
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
+                ' Closed before SetTemp and SetTempSN, which put their own connection in myConn.
+                mySqldr.Close()
+                myConn.Close()
                 MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 TxtSaledoc.Text = ""
                 TxtSaleday.DateTime = myTransday
