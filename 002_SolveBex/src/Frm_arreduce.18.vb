@@ -66,10 +66,10 @@ Partial Public Class Frm_arreduce
             ' A zero quantity leaves the row untouched.
             If CDec(myFormParameterStrA) > 0 Then
                 mSaleprice = Nothing
-                ' Unit price is the amount divided by the quantity and rounded to 2 places. For
-                ' example, 250 / 3 = 83.33, so Price times Quan need not equal Amount exactly.
+                ' Unit price is the gross total (StrD) over the quantity, rounded to 2 places. For
+                ' example, 250 / 3 = 83.33, so Price times Quan need not equal Sumprice exactly.
                 If CDec(myFormParameterStrA) > 0 Then
-                    mSaleprice = Math.Round(CDec(myFormParameterStrB) / CDec(myFormParameterStrA), 2)
+                    mSaleprice = Math.Round(CDec(myFormParameterStrD) / CDec(myFormParameterStrA), 2)
                 End If
                 mCost = Nothing
                 ' Unit cost is derived the same way from the total cost. For example, 100 / 3 =
@@ -234,11 +234,11 @@ Partial Public Class Frm_arreduce
                 ' OleDb placeholders are positional "?". Each one needs its own parameter, added
                 ' in the order they appear in the SQL.
                 If myDatabasetype = 0 Then
-                    mySql += " And Docno Like ?" & " or Arname Like ?"
+                    mySql += " And (Docno Like ?" & " or Arname Like ?)"
                 Else
                     ' SqlClient and MySQL use named parameters, so both clauses share the single
                     ' @Seek value.
-                    mySql += " And Docno Like @Seek" & " or Arname Like @Seek"
+                    mySql += " And (Docno Like @Seek" & " or Arname Like @Seek)"
                 End If
             End If
 
