@@ -205,9 +205,9 @@ Partial Public Class Frm_arreduce
     ''' Decimal.
     ''' </summary>
     Public Function ConV2Unit(ByVal mNumbercon As Decimal)
-        ' Under this pattern, zero formats as an empty string, which would not convert back to
-        ' Decimal, so zero returns early.
-        If mNumbercon = 0 Then Return 0.0
+        ' Under this pattern, any value that rounds to zero formats as an empty string, which would
+        ' not convert back to Decimal, so such values return early.
+        If Math.Round(mNumbercon, 2, MidpointRounding.AwayFromZero) = 0 Then Return 0.0
         Dim mNumbertmp As Decimal = 0
         mNumbertmp = Format(mNumbercon, "#,###,###,###.##")
         Return mNumbertmp
