@@ -186,6 +186,9 @@ Partial Public Class Frm_arreduce
         Catch ex As Exception
             ' On any error Cost keeps its previous value.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Sub
 #End Region
