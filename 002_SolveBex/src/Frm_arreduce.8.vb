@@ -24,6 +24,7 @@ Partial Public Class Frm_arreduce
                     GridView.DeleteRow(GridView.FocusedRowHandle)
                     CalcAmount()
                     CalcTax()
+                    Continue For
                 End If
             End If
             GridView.MoveNext()
