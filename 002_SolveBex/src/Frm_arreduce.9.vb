@@ -518,12 +518,14 @@ Partial Public Class Frm_arreduce
             If ComboSaletype.SelectedIndex = 0 Then
                 ' Cash rows are posted only for sale type 0, and only View_cash rows whose Refdoc
                 ' equals the final document number.
+                Dim bCashhead As Boolean = False
                 For i = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(i).Item("Refdoc") Then
-                        ' Cashhead is inserted only while i is 0, so its totals, comments and
-                        ' person come from the first row of View_cash. Each row whose Refdoc
-                        ' matches adds one Cashdetail line.
-                        If i = 0 Then
+                        ' Cashhead is inserted once, for the first row whose Refdoc matches, so
+                        ' its totals, comments and person come from that row. Each row whose
+                        ' Refdoc matches adds one Cashdetail line.
+                        If Not bCashhead Then
+                            bCashhead = True
                             Sql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                             Sql = Sql & " Comments,Personcode,Personname,Usercode,BranchNo) "
                             Sql = Sql & "Values ('" & Me.Name & "',"
@@ -599,9 +601,9 @@ Partial Public Class Frm_arreduce
                 ' all the read values stay 0.
                 Totalarcard = Totalmoney - Totalpayment - (Totalreduce + TxtNewall.Value) + Totaladd
                 Sql = "Update Arcard Set "
-                ' Totalreduce is set to this note's TxtNewall value itself, while the Totalcredit
-                ' above also subtracts the Totalreduce that was read before.
-                Sql = Sql & "Totalreduce =" & TxtNewall.Value & ","
+                ' Totalreduce adds this note's TxtNewall value to the Totalreduce that was read
+                ' before, matching the Totalcredit above.
+                Sql = Sql & "Totalreduce =" & (Totalreduce + TxtNewall.Value) & ","
                 Sql = Sql & "Totalcredit =" & Totalarcard & " "
                 Sql = Sql & " Where Refdoc =" & SqlParam(TxtSaledoc.Text) & " "
                 With myCmd
