@@ -196,10 +196,10 @@ Public Class Frm_arreducelotnumber
 
             For mIns As Integer = 0 To ds.Tables("Salelotno").Rows.Count - 1
                 Dim mFound As Boolean = False
-                ' Matching is on Lotno alone, with no check on Item. There is no Exit For, so if
-                ' several rows in myDsArLot share the lot, the last one wins.
+                ' Matching is on Lotno and Item. There is no Exit For, so if several rows in
+                ' myDsArLot share the lot and item, the last one wins.
                 For mIns2 As Integer = 0 To myDsArLot.Tables("Arreducelotno").Rows.Count - 1
-                    If ds.Tables("Salelotno").Rows(mIns)("Lotno") = myDsArLot.Tables("Arreducelotno").Rows(mIns2)("Lotno") Then
+                    If ds.Tables("Salelotno").Rows(mIns)("Lotno") = myDsArLot.Tables("Arreducelotno").Rows(mIns2)("Lotno") AndAlso TxtItem.Value = myDsArLot.Tables("Arreducelotno").Rows(mIns2)("Item") Then
                         ds.Tables("Salelotno").Rows(mIns)("Lotquan") = myDsArLot.Tables("Arreducelotno").Rows(mIns2)("Lotquan")
                         ds.Tables("Salelotno").Rows(mIns)("Lotprice") = myDsArLot.Tables("Arreducelotno").Rows(mIns2)("Lotprice")
                         ds.Tables("Salelotno").Rows(mIns)("Lotsumprice") = myDsArLot.Tables("Arreducelotno").Rows(mIns2)("Lotsumprice")
@@ -280,6 +280,7 @@ Public Class Frm_arreducelotnumber
             If mCount > 0 Then
                 mFound = True
             End If
+            myConn.Close()
             Return mFound
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -518,7 +519,7 @@ Public Class Frm_arreducelotnumber
             Exit Sub
         End If
         ' Each pass moves focus through every row. When it finds a duplicate, it returns to the
-        ' edited row and blanks its lot.
+        ' edited row and blanks its lot; otherwise focus goes back to the edited row afterwards.
         If e.Column.Name = "Lotno" Then
             mPosition = GridView.FocusedRowHandle
             GridView.MoveFirst()
@@ -543,6 +544,7 @@ Public Class Frm_arreducelotnumber
                 End If
                 GridView.MoveNext()
             Next
+            GridView.FocusedRowHandle = mPosition
         End If
         If e.Column.Name = "Lotquan" Then Calcamount()
         If e.Column.Name = "Lotprice" Then Calcamount()
@@ -564,8 +566,9 @@ Public Class Frm_arreducelotnumber
                 If GridView.GetFocusedRowCellValue("Lotremain") < GridView.GetFocusedRowCellValue("Lotquan") Then
                     MessageBox.Show(mWarningMsg4, "Message", System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     ' The reset happens while mChkLoop is False, so it does not call Calcamount
-                    ' again. The totals are not refreshed on this path.
+                    ' again. The row and totals are then recalculated directly.
                     GridView.SetFocusedRowCellValue(GridView.Columns("Lotquan"), 0)
+                    Calcamount()
                     mChkLoop = True
                     Exit Sub
                 End If
