@@ -44,6 +44,8 @@ Partial Public Class Frm_barcode
                 mQuery = mQuery & "PriceD As Price"
             ElseIf ComboPricetype.SelectedIndex = 4 Then
                 mQuery = mQuery & "PriceE As Price"
+            Else
+                mQuery = mQuery.TrimEnd(" "c, ","c)
             End If
             ' Minquan and Cuttype are read only to supply the Quan and Pricetype columns; the loop
             ' below overwrites their values.
