@@ -100,6 +100,7 @@ Partial Public Class Frm_barcode
                     If mdataset1.Tables("View_stcode").Rows.Count = 0 Then
                         System.Windows.Forms.Cursor.Current = Cursors.Default
                         MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Me.GridView.FocusedRowHandle = mI
                         myConn.Close()
                         ' Exit Sub inside Try still runs Finally, which resets the cursor and
                         ' closes the connection again.
