@@ -93,10 +93,11 @@ Partial Public Class Frm_barcode
             End If
             mySqldr.Close() '''- ** เลือกปิดเพื่อป้องกันการค้างของฐานข้อมูล
             myConn.Close()
-            mChkLoop = True
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
+        Finally
+            mChkLoop = True
         End Try
     End Sub
     Private Sub RpUsecount_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpUsecount.ButtonClick
