@@ -21,7 +21,7 @@ Partial Public Class Frm_barcode
         Dim mParam As Object
 
         ' Keeps GridView_CellValueChanged from starting another lookup for each cell this routine
-        ' writes. It is set back to True only when the whole pass succeeds.
+        ' writes. It is set back to True when the pass ends.
         mChkLoop = False
 
         ' 0 is OLE DB, 1 is SQL Server, 2 is MySQL. Any other value keeps whatever connection and
@@ -108,6 +108,7 @@ Partial Public Class Frm_barcode
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
+            mChkLoop = True
         End Try
     End Sub
     Private Sub GridView_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridView.CellValueChanged
@@ -209,6 +210,7 @@ Partial Public Class Frm_barcode
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
+            mChkLoop = True
         End Try
     End Sub
 
@@ -294,7 +296,7 @@ Partial Public Class Frm_barcode
                     ' this creates is then deleted, so only filled rows remain.
                     GridView.AddNewRow()
                     GridView.DeleteRow(GridView.FocusedRowHandle)
-                    ProgressBar.Value = 1
+                    ProgressBar.Value = CInt(mNumber - TxtBarcodebegin.Value)
                 Next
                 ProgressBar.Value = ProgressBar.Maximum
                 GridView.MoveFirst()
