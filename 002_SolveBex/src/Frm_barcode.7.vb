@@ -122,7 +122,7 @@ Partial Public Class Frm_barcode
             If GridView.GetRowCellValue(i, Me.GridView.Columns("Barcodeitem")) = "" Then
                 GridView.SetRowCellValue(i, Me.GridView.Columns("Barcodeitem"), Me.GridViewSeekstcode.GetFocusedRowCellValue(Me.GridViewSeekstcode.Columns("Barcodeitem")))
                 ' The details lookup runs only when the picked barcode is not blank.
-                If Trim(Me.GridViewSeekstcode.GetFocusedRowCellValue(Me.GridViewSeekstcode.Columns("Barcodeitem"))).Length > 0 Then
+                If Trim(Convert.ToString(Me.GridViewSeekstcode.GetFocusedRowCellValue(Me.GridViewSeekstcode.Columns("Barcodeitem")))).Length > 0 Then
                     ShowStcodeseek(CStr(Me.GridViewSeekstcode.GetFocusedRowCellValue(Me.GridViewSeekstcode.Columns("Barcodeitem"))), i)
                 End If
                 Exit For
