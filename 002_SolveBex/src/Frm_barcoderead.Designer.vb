@@ -22,9 +22,10 @@ Partial Class Frm_barcoderead
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_barcoderead))
-        Me.ImageList = New System.Windows.Forms.ImageList()
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.TabControl = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.BtnOK = New System.Windows.Forms.Button()
