@@ -197,6 +197,7 @@ Partial Public Class Frm_barcodereadtrans
             If ComboLocationtrans.Items.Count > 0 Then
                 ComboLocationtrans.SelectedIndex = 0
             End If
+            myConn.Close()
         Catch ex
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
