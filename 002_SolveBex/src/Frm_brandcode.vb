@@ -253,6 +253,7 @@ Public Class Frm_brandcode
                 End If
                 If mCanopen = "N" Then
                     myModule.myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myModule.myConn.Close()
