@@ -52,13 +52,14 @@ Partial Public Class Frm_calcinvoice
             ' succeed or fail together.
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
             Dim myCondateline, myCondateline2 As New Date
-            ' If either parameter fails to convert, the exception is swallowed and that date keeps
-            ' its default value. These dates are used only when myFormParameterStrA is "1".
+            ' If either parameter fails to convert while myFormParameterStrA is "1", the run stops
+            ' with an error; otherwise that date keeps its default value. These dates are used only
+            ' when myFormParameterStrA is "1".
             Try
                 myCondateline = myFormParameterStrB
                 myCondateline2 = myFormParameterStrC
             Catch ex As Exception
-
+                If myFormParameterStrA = "1" Then Throw
             End Try
 
             Dim myOldCode As String = ""
