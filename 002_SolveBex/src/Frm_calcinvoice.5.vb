@@ -153,7 +153,7 @@ Partial Public Class Frm_calcinvoice
 
             ' A header row with a blank Docno lists the customer's open credit items instead of
             ' invoice lines.
-            If GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Docno")) = "" Then
+            If Convert.ToString(GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Docno"))) = "" Then
                 mSql = "Select * From View_arcard Where Arcode=" & ParamMarker("Arcode") & " "
                 ' The date range applies only when myFormParameterStrA is "1"; ShowArinvoice resets
                 ' it, so after a search no range is applied.
@@ -214,7 +214,7 @@ Partial Public Class Frm_calcinvoice
         End If
         ' Opens the invoice only for a non-null, non-empty Docno, when OpenPermission returns "Y"
         ' and CheckForm returns False.
-        If Not IsDBNull(GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Docno"))) And _
+        If Not IsDBNull(GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Docno"))) AndAlso _
             GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Docno")) <> "" Then
             If OpenPermission("Frm_arinvoice") = "Y" Then
                 If CheckForm("Frm_arinvoice") = False Then
@@ -236,7 +236,7 @@ Partial Public Class Frm_calcinvoice
         If GridView.RowCount = 0 Then
             Exit Sub
         End If
-        If Not IsDBNull(GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Docno"))) And _
+        If Not IsDBNull(GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Docno"))) AndAlso _
             GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Docno")) <> "" Then
             If OpenPermission("Frm_arinvoice") = "Y" Then
                 If CheckForm("Frm_arinvoice") = False Then
@@ -292,9 +292,11 @@ Partial Public Class Frm_calcinvoice
             ' overwrites with the amount in words.
             mySqlpr = "Select View_arinvoice.*,Docno As Thaibaht,Docno As Engbaht "
             mySqlpr = mySqlpr & " From View_arinvoice "
-            ' This reads the editor's date directly, without the year-below-1900 fallback used by
+            ' This reads the editor's date with the same year-below-1900 fallback used by
             ' ShowArinvoice.
-            mySqlpr = mySqlpr & " Where Docday=" & SeekDate(TxtDocday.DateTime) & " "
+            Dim mPrDte As Date = TxtDocday.DateTime
+            If mPrDte.Date.Year < 1900 Then mPrDte = Date.Now
+            mySqlpr = mySqlpr & " Where Docday=" & SeekDate(mPrDte) & " "
 
             mySqlpr = mySqlpr & " Order by Arcode,Refdoc "
 
