@@ -11,6 +11,9 @@ Partial Public Class Frm_checkstocktotal
     Public Function CalcCost(ByVal mStcode As String, ByVal mQuan As Decimal, ByVal mStcosttype As String)
         If Trim(mStcode).Length = 0 Then Return 0
         Dim mSql As String = "" : Dim mCost As Decimal = 0
+        ' ShowData goes on reading through its own open myConn after each call, so that one is
+        ' put back in Finally once this function's own connection is closed.
+        Dim mCallerConn As Object = myConn
         Select Case myDatabasetype
             Case 0 : myConn = New OleDb.OleDbConnection : myCmd = New OleDb.OleDbCommand
             Case 1 : myConn = New SqlClient.SqlConnection : myCmd = New SqlClient.SqlCommand
@@ -116,6 +119,10 @@ Partial Public Class Frm_checkstocktotal
             ' After the warning, the function ends without a Return, so the caller gets Nothing
             ' instead of a cost.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
+            myConn = mCallerConn
         End Try
     End Function
 
