@@ -117,6 +117,7 @@ Partial Public Class Frm_checkstocktotal
                 ComboLocationmain.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboLocationmain.Items.Count > 0 Then
                 ' For branch workers the list is replaced by their own branch, so "ALL" and all
                 ' other locations are gone.
@@ -129,7 +130,7 @@ Partial Public Class Frm_checkstocktotal
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            ' The connection is closed here only on failure.
+            ' The connection is also closed here on failure.
             myConn.Close()
         Finally
             Cursor.Current = Cursors.Default
@@ -195,6 +196,7 @@ Partial Public Class Frm_checkstocktotal
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboStgroupcode.Items.Count > 0 Then
                 ComboStgroupcode.SelectedIndex = 0
             End If
