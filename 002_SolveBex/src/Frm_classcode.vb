@@ -48,6 +48,10 @@ Public Class Frm_classcode
         mFormtext = Me.Text
 
         CheckPermission()
+        If mCanopen = "N" Then
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            Exit Sub
+        End If
 
         Formsizemode()
 
