@@ -33,6 +33,10 @@ Public Class Frm_colorcode
         ' the title from this value, never from the current Text.
         mFormtext = Text
         Call CheckPermission()
+        If mCanopen = "N" Then
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            Exit Sub
+        End If
         Call Formsizemode()
         Call ClearText()
     End Sub
