@@ -298,71 +298,61 @@ Partial Public Class Frm_company
     End Sub
 
     ''' <summary>
-    ''' All the Seek buttons share one dialog. Its result is not checked, so on Cancel the box
-    ''' receives whatever FileName the dialog still holds from an earlier pick. FilterIndex is
-    ''' one-based, so 1 selects *.mrt.
+    ''' All the Seek buttons share one dialog. The box is updated only when the dialog returns
+    ''' OK. FilterIndex is one-based, so 1 selects *.mrt.
     ''' </summary>
     Private Sub BtnSeekBilltaxfile1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekBilltaxfile1.Click
-        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*)"
+        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtBilltaxfile1.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then TxtBilltaxfile1.Text = OpenFileDialog.FileName
     End Sub
 
     Private Sub BtnSeekBilltaxfile2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekBilltaxfile2.Click
-        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*)"
+        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtBilltaxfile2.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then TxtBilltaxfile2.Text = OpenFileDialog.FileName
     End Sub
 
     Private Sub BtnSeekBilltaxfile3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekBilltaxfile3.Click
-        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*)"
+        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtBilltaxfile3.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then TxtBilltaxfile3.Text = OpenFileDialog.FileName
     End Sub
 
     Private Sub BtnSeekBilltaxfile4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekBilltaxfile4.Click
-        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*)"
+        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtBilltaxfile4.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then TxtBilltaxfile4.Text = OpenFileDialog.FileName
     End Sub
 
     Private Sub BtnSeekBilltaxfile5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekBilltaxfile5.Click
-        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*)"
+        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtBilltaxfile5.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then TxtBilltaxfile5.Text = OpenFileDialog.FileName
     End Sub
 
     Private Sub BtnSeekBilltmpfile1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekBilltmpfile1.Click
-        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*)"
+        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtBilltmpfile1.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then TxtBilltmpfile1.Text = OpenFileDialog.FileName
     End Sub
 
     Private Sub BtnSeekBilltmpfile2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekBilltmpfile2.Click
-        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*)"
+        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtBilltmpfile2.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then TxtBilltmpfile2.Text = OpenFileDialog.FileName
     End Sub
 
     Private Sub BtnSeekPOSBilltaxfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekPOSBilltaxfile.Click
-        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*)"
+        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtPOSBilltaxfile.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then TxtPOSBilltaxfile.Text = OpenFileDialog.FileName
     End Sub
 
     Private Sub BtnSeekPOSBilltmpfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekPOSBilltmpfile.Click
-        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*)"
+        OpenFileDialog.Filter = "Report file (*.mrt)|*.mrt|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
-        TxtPOSBilltmpfile.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = DialogResult.OK Then TxtPOSBilltmpfile.Text = OpenFileDialog.FileName
     End Sub
 
 
@@ -480,6 +470,7 @@ Partial Public Class Frm_company
             '*** เรียกใช้ report ***
             myReport.ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
             myReport.Load(mPath)
+            myReport.RegData(mData)
             myReport.Design()
 
             '*** Close Connection ***
