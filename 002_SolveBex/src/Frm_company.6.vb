@@ -9,7 +9,7 @@ Partial Public Class Frm_company
     ''' <summary>
     ''' Reads key=value lines from ProgramOption.txt beside the executable into the shared options
     ''' and shows some of them on this form. A missing file leaves every option unchanged. Any
-    ''' exception is swallowed, which also skips the branch step below.
+    ''' exception is shown in a message box, and the branch step below is then skipped.
     ''' </summary>
     Private Sub ReadProgramOptionFile()
         Try
@@ -32,9 +32,9 @@ Partial Public Class Frm_company
                     ' contains "=" is cut short.
                     rTmp = Split(txtObj, "=")
                     varname = Trim(rTmp(0))
-                    ' A line without "=" throws here, which ends the read and skips the branch
-                    ' step.
-                    varvalue = Trim(rTmp(1))
+                    ' A line without "=" matches no option and is skipped.
+                    varvalue = ""
+                    If UBound(rTmp) >= 1 Then varvalue = Trim(rTmp(1)) Else varname = ""
                     If varname = "Language" Then myLanguage = varvalue
                     If varname = "MachineNo" Then myMachineNo = varvalue
                     If varname = "Locationcode" Then myLocationcode = varvalue
@@ -80,7 +80,9 @@ Partial Public Class Frm_company
                     myRunsametaxdoc = "Y"
                 End If
             End Using
-        Catch : End Try
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
     End Sub
 
 
