@@ -8,8 +8,8 @@ Partial Public Class Frm_docno
 
 #Region "Form_Load"
     Private Sub Frm_docno_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' SetLanguage runs after CreateLanguageFileNoGrid, and Formsizemode runs last so its
-        ' positions and sizes are the ones left in place after loading.
+        ' SetLanguage runs after CreateLanguageFileNoGrid, and SetEdition runs after Formsizemode
+        ' so the rows it moves up keep their places after loading.
         CreateLanguageFileNoGrid(Me, TabControl)
         SetLanguage()
         ' Captured after SetLanguage so it holds the translated title when the language file has
@@ -17,8 +17,8 @@ Partial Public Class Frm_docno
         mFormtext = Me.Text
         CleckPermission()
         ShowDocno()
-        SetEdition()
         Formsizemode()
+        SetEdition()
     End Sub
     ''' <summary>
     ''' Only "ORG" and "FHD" change the layout; any other myFormSize value keeps the designer
@@ -249,19 +249,19 @@ Partial Public Class Frm_docno
             TxtSetdocrun.Visible = False
             TxtArinvoicedocrun.Visible = False
 
-            ' The three rows still shown move up into the first three right-hand rows. This uses
-            ' the ORG column positions (539 / 704 / 832).
-            LbRecvother.Location = New Point(539, 24)
-            TxtRecvotherdocref.Location = New Point(704, 22)
-            TxtRecvotherdocrun.Location = New Point(832, 22)
+            ' The three rows still shown move up into the first three right-hand rows. Each
+            ' control keeps its current column position.
+            LbRecvother.Location = New Point(LbRecvother.Left, 24)
+            TxtRecvotherdocref.Location = New Point(TxtRecvotherdocref.Left, 22)
+            TxtRecvotherdocrun.Location = New Point(TxtRecvotherdocrun.Left, 22)
 
-            LbOpen.Location = New Point(539, 49)
-            TxtOpendocref.Location = New Point(704, 48)
-            TxtOpendocrun.Location = New Point(832, 48)
+            LbOpen.Location = New Point(LbOpen.Left, 49)
+            TxtOpendocref.Location = New Point(TxtOpendocref.Left, 48)
+            TxtOpendocrun.Location = New Point(TxtOpendocrun.Left, 48)
 
-            LbHoldtax.Location = New Point(539, 75)
-            TxtHoldtaxdocref.Location = New Point(704, 74)
-            TxtHoldtaxdocrun.Location = New Point(832, 74)
+            LbHoldtax.Location = New Point(LbHoldtax.Left, 75)
+            TxtHoldtaxdocref.Location = New Point(TxtHoldtaxdocref.Left, 74)
+            TxtHoldtaxdocrun.Location = New Point(TxtHoldtaxdocrun.Left, 74)
 
         End If
 
