@@ -37,11 +37,12 @@ Partial Public Class Frm_exportdata
             Dim path As String = ""
             path = Save.FileName
 
+            Dim ObjExcel As Excel.Application = Nothing
             Try
                 Me.Cursor = Cursors.WaitCursor
                 ' A new Excel instance is started for every export, so Excel must be installed on
                 ' the machine. It is closed by Quit on the success path.
-                Dim ObjExcel = New Excel.Application
+                ObjExcel = New Excel.Application
                 Dim ObjBook As Excel.Workbook
                 Dim mCol As Integer
                 Dim mSheetNum As Integer = 13
@@ -1056,6 +1057,13 @@ Partial Public Class Frm_exportdata
                 ' The book is closed before Quit so Excel does not ask about it on exit.
                 ObjBook.Close()
                 ObjExcel.Quit()
+                ' Releasing the COM objects lets the Excel process end.
+                For Each mObj As Object In New Object() {Stcodemain, Stcodecount, Stgroupcode, Locationcode, Arcode, Arcontact, Argroupcode, Armember, Arphone, Apcode, Apcontact, Apgroupcode, Apphone, ObjBook, ObjExcel}
+                    If System.Runtime.InteropServices.Marshal.IsComObject(mObj) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(mObj)
+                Next
+                ObjExcel = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
                 ' The cursor is reset on the success path here and on the error path in the Catch.
                 Me.Cursor = Cursors.Arrow
                 'จบ
@@ -1064,11 +1072,17 @@ Partial Public Class Frm_exportdata
             Catch ex As Exception
                 ' Chr(13) puts the exception text on a line under the general error message.
                 MessageBox.Show(mErrorMsg & Chr(13) & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Dim examProcess() As Process
-                examProcess = System.Diagnostics.Process.GetProcessesByName("EXCEL")
-                For Each bProcess As Process In examProcess
-                    If bProcess.MainModule.ModuleName.ToUpper.Equals("EXCEL.EXE") Then bProcess.Kill()
-                Next
+                If ObjExcel IsNot Nothing Then
+                    Try
+                        ObjExcel.DisplayAlerts = False
+                        ObjExcel.Quit()
+                    Catch
+                    End Try
+                    If System.Runtime.InteropServices.Marshal.IsComObject(ObjExcel) Then System.Runtime.InteropServices.Marshal.FinalReleaseComObject(ObjExcel)
+                    ObjExcel = Nothing
+                    GC.Collect()
+                    GC.WaitForPendingFinalizers()
+                End If
                 Me.Cursor = Cursors.Arrow
             End Try
         End If
