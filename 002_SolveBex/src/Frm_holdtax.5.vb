@@ -22,6 +22,7 @@ Partial Public Class Frm_holdtax
         Dim crd As OleDbDataReader
         Dim rd As SqlDataReader
         Dim myrd As MySqlDataReader
+        Dim ownConn As System.Data.IDbConnection = Nothing
 
         Try
 
@@ -36,6 +37,7 @@ Partial Public Class Frm_holdtax
                     myConn = New MySqlConnection
                     myCmd = New MySqlCommand
             End Select
+            ownConn = myConn
             With myConn
                 If .State = ConnectionState.Open Then .Close()
                 .ConnectionString = myStrConn
@@ -75,7 +77,7 @@ Partial Public Class Frm_holdtax
             ' rethrown.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
-            myConn.Close()
+            If ownConn IsNot Nothing Then ownConn.Close()
         End Try
 
     End Sub
