@@ -140,15 +140,15 @@ Partial Public Class Frm_holdtax
             mySqldr.Read()
             ' With no matching receiving document, all fields stay as they were.
             If mySqldr.HasRows = True Then
-                ' A null column cannot be assigned to Text, so it raises an error, shows the
-                ' message box and leaves the fields partly filled.
-                TxtRefdoc.Text = mySqldr.Item("Docno")
-                TxtApcode.Text = mySqldr.Item("Apcode")
+                ' Text columns are read with ToString, so a null column gives an empty string
+                ' instead of an error.
+                TxtRefdoc.Text = mySqldr.Item("Docno").ToString()
+                TxtApcode.Text = mySqldr.Item("Apcode").ToString()
                 TxtApname.Text = mySqldr.Item("Aptitle") & " " & mySqldr.Item("Apname")
-                TxtApaddr1.Text = mySqldr.Item("Apaddr1")
-                TxtApaddr2.Text = mySqldr.Item("Apaddr2")
-                TxtAptaxno.Text = mySqldr.Item("Aptaxid")
-                TxtBranchcodeap.Text = mySqldr.Item("Apbranchcode")
+                TxtApaddr1.Text = mySqldr.Item("Apaddr1").ToString()
+                TxtApaddr2.Text = mySqldr.Item("Apaddr2").ToString()
+                TxtAptaxno.Text = mySqldr.Item("Aptaxid").ToString()
+                TxtBranchcodeap.Text = mySqldr.Item("Apbranchcode").ToString()
                 ' The supplier number is cleared so that no value from an earlier supplier stays
                 ' on this document.
                 TxtApno.Text = ""
@@ -221,7 +221,7 @@ Partial Public Class Frm_holdtax
                 ' this branch.
                 mySql &= " And Days Between " & SeekDate(TxtBeginday.DateTime) & " And " & SeekDate(TxtEndday.DateTime) & " "
             Else
-                mySql &= " And Docno Like " & mSeekParam1 & " or Apname Like " & mSeekParam2
+                mySql &= " And (Docno Like " & mSeekParam1 & " or Apname Like " & mSeekParam2 & ") "
             End If
             mySql &= " Order by Days,Docno "
             Select Case myDatabasetype
