@@ -100,6 +100,7 @@ Partial Public Class Frm_importdata
                     F.StartPosition = FormStartPosition.CenterScreen
                 End If
                 F.ShowDialog()
+                F.Dispose()
             End If
         End If
     End Sub
