@@ -26,6 +26,7 @@ Partial Public Class Frm_importdata
         Dim i As Integer
         Dim myRow As DataRow
         Dim mSelect As String = ""
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             With myConn
                 ' ConnectionString can only be set while the connection is closed, so an open
@@ -70,6 +71,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Apcode")
                 'Fill data ลงใน DataGridView
                 Dim ex1 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex1
                 ' Each sheet opens its own Excel instance and its own copy of the workbook, and
                 ' closes both after its loop.
                 Dim objBook As Microsoft.Office.Interop.Excel.Workbook = ex1.Workbooks.Open(filePath & fileN)
@@ -183,6 +185,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Apcontact")
                 'Fill data ลงใน DataGridView
                 Dim ex21 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex21
                 Dim objBook21 As Microsoft.Office.Interop.Excel.Workbook = ex21.Workbooks.Open(filePath & fileN)
                 Dim objSheets21 As Microsoft.Office.Interop.Excel.Worksheet = objBook21.Worksheets("Apcontact")
                 ' Same stop rule as the main sheet: data from row 3, ending at the first blank
@@ -230,6 +233,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Apgroupcode")
                 'Fill data ลงใน DataGridView
                 Dim ex31 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex31
                 Dim objBook31 As Microsoft.Office.Interop.Excel.Workbook = ex31.Workbooks.Open(filePath & fileN)
                 Dim objSheets31 As Microsoft.Office.Interop.Excel.Worksheet = objBook31.Worksheets("Apgroupcode")
                 For i = 3 To objSheets31.Rows.Count
@@ -270,6 +274,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Apphone")
                 'Fill data ลงใน DataGridView
                 Dim ex41 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex41
                 Dim objBook41 As Microsoft.Office.Interop.Excel.Workbook = ex41.Workbooks.Open(filePath & fileN)
                 Dim objSheets41 As Microsoft.Office.Interop.Excel.Worksheet = objBook41.Worksheets("Apphone")
                 For i = 3 To objSheets41.Rows.Count
@@ -316,6 +321,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Arcode")
                 'Fill data ลงใน DataGridView
                 Dim ex11 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex11
                 Dim objBook11 As Microsoft.Office.Interop.Excel.Workbook = ex11.Workbooks.Open(filePath & fileN)
                 ' This objSheets is declared inside the Ar block, so it does not clash with the
                 ' one in the Ap block.
@@ -434,6 +440,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Arcontact")
                 'Fill data ลงใน DataGridView
                 Dim ex2 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex2
                 Dim objBook2 As Microsoft.Office.Interop.Excel.Workbook = ex2.Workbooks.Open(filePath & fileN)
                 Dim objSheets2 As Microsoft.Office.Interop.Excel.Worksheet = objBook2.Worksheets("Arcontact")
                 For i = 3 To objSheets2.Rows.Count
@@ -479,6 +486,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Argroupcode")
                 'Fill data ลงใน DataGridView
                 Dim ex3 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex3
                 Dim objBook3 As Microsoft.Office.Interop.Excel.Workbook = ex3.Workbooks.Open(filePath & fileN)
                 Dim objSheets3 As Microsoft.Office.Interop.Excel.Worksheet = objBook3.Worksheets("Argroupcode")
                 For i = 3 To objSheets3.Rows.Count
@@ -520,6 +528,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Armember")
                 'Fill data ลงใน DataGridView
                 Dim ex4 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex4
                 Dim objBook4 As Microsoft.Office.Interop.Excel.Workbook = ex4.Workbooks.Open(filePath & fileN)
                 Dim objSheets4 As Microsoft.Office.Interop.Excel.Worksheet = objBook4.Worksheets("Armember")
                 For i = 3 To objSheets4.Rows.Count
@@ -614,6 +623,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Arphone")
                 'Fill data ลงใน DataGridView
                 Dim ex5 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex5
                 Dim objBook5 As Microsoft.Office.Interop.Excel.Workbook = ex5.Workbooks.Open(filePath & fileN)
                 Dim objSheets5 As Microsoft.Office.Interop.Excel.Worksheet = objBook5.Worksheets("Arphone")
                 For i = 3 To objSheets5.Rows.Count
@@ -661,6 +671,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Stcodemain")
                 'Fill data ลงใน DataGridView
                 Dim ex1 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex1
                 Dim objBook1 As Microsoft.Office.Interop.Excel.Workbook = ex1.Workbooks.Open(filePath & fileN)
                 Dim objSheets1 As Microsoft.Office.Interop.Excel.Worksheet = objBook1.Worksheets("Stcodemain")
                 For i = 3 To objSheets1.Rows.Count
@@ -757,6 +768,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Stcodecount")
                 'Fill data ลงใน DataGridView
                 Dim ex2 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex2
                 Dim objBook2 As Microsoft.Office.Interop.Excel.Workbook = ex2.Workbooks.Open(filePath & fileN)
                 Dim objSheets2 As Microsoft.Office.Interop.Excel.Worksheet = objBook2.Worksheets("Stcodecount")
                 For i = 3 To objSheets2.Rows.Count
@@ -848,6 +860,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Stgroupcode")
                 'Fill data ลงใน DataGridView
                 Dim ex3 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex3
                 Dim objBook3 As Microsoft.Office.Interop.Excel.Workbook = ex3.Workbooks.Open(filePath & fileN)
                 Dim objSheets3 As Microsoft.Office.Interop.Excel.Worksheet = objBook3.Worksheets("Stgroupcode")
                 For i = 3 To objSheets3.Rows.Count
@@ -888,6 +901,7 @@ Partial Public Class Frm_importdata
                 myAdapter.Fill(myData, "Locationcode")
                 'Fill data ลงใน DataGridView
                 Dim ex4 = New Microsoft.Office.Interop.Excel.Application
+                xlApp = ex4
                 Dim objBook4 As Microsoft.Office.Interop.Excel.Workbook = ex4.Workbooks.Open(filePath & fileN)
                 Dim objSheets4 As Microsoft.Office.Interop.Excel.Worksheet = objBook4.Worksheets("Locationcode")
                 For i = 3 To objSheets4.Rows.Count
@@ -916,6 +930,13 @@ Partial Public Class Frm_importdata
             ' is left where it stopped rather than filled, and the cursor is restored before
             ' leaving.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If xlApp IsNot Nothing Then
+                Try
+                    xlApp.DisplayAlerts = False
+                    xlApp.Quit()
+                Catch
+                End Try
+            End If
             System.Windows.Forms.Cursor.Current = Cursors.Default
             Exit Sub
         End Try
