@@ -40,7 +40,12 @@ Partial Public Class Frm_importdata
 
         ' The trailing $ names the worksheet, and the brackets allow spaces in the sheet name.
         mQuery = "SELECT * FROM [" & sheetName & "$]"
-        mQuery = mQuery & " WHERE " & mPk & " <> NULL"
+        mQuery = mQuery & " WHERE " & mPk & " IS NOT NULL"
+        If mCheckversionexcel Then
+            CnStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & filePath & fileName & ";Extended Properties=""Excel 8.0;HDR=YES"""
+        Else
+            CnStr = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & filePath & fileName & ";Extended Properties=""Excel 12.0 Xml;HDR=YES"""
+        End If
         mConnection = New OleDbConnection(CnStr)
         ' Any error while opening or filling returns Nothing, never a partly filled data set.
         ' The Finally block still closes the connection.
