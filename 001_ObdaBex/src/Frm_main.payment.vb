@@ -107,20 +107,20 @@ Partial Public Class Frm_main
 
                 'update head
                 sql = "Update Salehead " & " Set "
-                ' Text values are quoted with single quotes doubled. Decimals are inserted through
-                ' their default string conversion.
+                ' Text values are quoted with single quotes doubled. Decimals are written in the
+                ' invariant culture, so a comma decimal separator does not reach the SQL.
                 sql = sql & "Days='" & CheckDate(TxtDays.DateTime) & "',"
                 sql = sql & "Times='" & Replace(LabelTimes.Text, "'", "''") & "',"
-                sql = sql & "Totalamount=" & CDec(LabelTotalamount.Text) & ","
-                sql = sql & "Totalreducepercent=" & CDec(LabelTotalreducepercent.Text) & ","
-                sql = sql & "Totalreducemoney=" & CDec(LabelTotalreducemoney.Text) & ","
-                sql = sql & "Totalpromotion=" & CDec(LabelTotalpromotion.Text) & ","
-                sql = sql & "Totalall=" & CDec(LabelTotalall.Text) & ","
-                sql = sql & "Totaltrade=" & CDec(LabelTotaltrade.Text) & ","
-                sql = sql & "Totaltax=" & CDec(LabelTotaltax.Text) & ","
-                sql = sql & "Totalnovat=" & CDec(LabelTotalnovat.Text) & ","
+                sql = sql & "Totalamount=" & CDec(LabelTotalamount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sql = sql & "Totalreducepercent=" & CDec(LabelTotalreducepercent.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sql = sql & "Totalreducemoney=" & CDec(LabelTotalreducemoney.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sql = sql & "Totalpromotion=" & CDec(LabelTotalpromotion.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sql = sql & "Totalall=" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sql = sql & "Totaltrade=" & CDec(LabelTotaltrade.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sql = sql & "Totaltax=" & CDec(LabelTotaltax.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                sql = sql & "Totalnovat=" & CDec(LabelTotalnovat.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 ' The remaining amount is saved equal to the full total.
-                sql = sql & "Totalremain=" & CDec(LabelTotalall.Text) & ","
+                sql = sql & "Totalremain=" & CDec(LabelTotalall.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 sql = sql & "Usercode='" & Replace(myUserCode, "'", "''") & "' "
                 ' Only the row with this bill number is updated; if none matches, nothing changes
                 ' and no error is raised.
