@@ -258,6 +258,7 @@ Public Class Frm_receivedes
         mDialogForm.Top = (System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height - mDialogForm.Height) / 1
         mDialogForm.Left = (System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width - mDialogForm.Width) / 2
         mDialogForm.ShowDialog(Me)
+        mDialogForm.Dispose()
 
         TxtAccnumber.Text = myFormParameterStrA
         TxtAccnumber.Focus()
@@ -274,6 +275,7 @@ Public Class Frm_receivedes
         mDialogForm.Top = (System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height - mDialogForm.Height) / 1
         mDialogForm.Left = (System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width - mDialogForm.Width) / 2
         mDialogForm.ShowDialog(Me)
+        mDialogForm.Dispose()
 
         TxtPart.Text = myFormParameterStrA
         TxtPart.Focus()
