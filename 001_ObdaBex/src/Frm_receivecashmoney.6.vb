@@ -202,11 +202,12 @@ Partial Public Class Frm_receivecashmoney
             PrintOpencash.Print()
         Else
             Try
+                ' A port left open by an earlier call is closed first, so the command is still
+                ' sent on this press.
                 If Frm_main.SerialPort.IsOpen Then
-                    ' If the port is already open, it is only closed, and no drawer command is
-                    ' sent on this press.
                     Frm_main.SerialPort.Close()
-                Else
+                End If
+                If Frm_main.SerialPort.IsOpen = False Then
                     Frm_main.SerialPort.PortName = myCashdrawerComport
                     Frm_main.SerialPort.BaudRate = 9600
                     Frm_main.SerialPort.Open()
