@@ -134,15 +134,17 @@ Public Class Frm_login
                 Do While mySqldr.Read
                     ComboRoundcode.Items.Add(mySqldr.Item("Roundcode"))
                 Loop
-                ComboUserName.SelectedIndex = 0
+                ComboRoundcode.SelectedIndex = 0
             End If
             mySqldr.Close()
 
-            mSqlstr = "Select * From Company "
+            mSqlstr = "Select * From Company Where BranchNo=@BranchNo"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSqlstr
                 .Connection = myConn
+                .Parameters.Clear()
+                .Parameters.AddWithValue("@BranchNo", myBranchNo & "")
                 mySqldr = .ExecuteReader
             End With
             mySqldr.Read()
@@ -179,6 +181,7 @@ Public Class Frm_login
             LabelShowID.Text = ShowMacaddress(Me.getMacAddress)  ' @MAC Address
             LabelShowID.Text = "[ " & mySID & " : " & mComyear & " - " & LabelShowID.Text & " ]"
         Catch ex As Exception
+            MessageBox.Show(mErrorMSG & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
     End Sub
@@ -629,6 +632,7 @@ Public Class Frm_login
             mSqlstr = "Update Company Set "
             mSqlstr = mSqlstr & "Transday='" & myModule.CheckDate(myTransday) & "',"
             mSqlstr = mSqlstr & "Roundcode=@Roundcode "
+            mSqlstr = mSqlstr & "Where BranchNo=@BranchNo"
             ' Update 
             With myCmd
                 .CommandType = CommandType.Text
@@ -637,6 +641,7 @@ Public Class Frm_login
                 .Transaction = myTr
                 .Parameters.Clear()
                 .Parameters.AddWithValue("@Roundcode", ComboRoundcode.Text)
+                .Parameters.AddWithValue("@BranchNo", myBranchNo & "")
                 .ExecuteNonQuery()
             End With
 
