@@ -20,6 +20,8 @@ Partial Public Class Frm_main
         ' than a Windows login.
         Dim d_combinewinlogin As String = "S"
         Dim d_srvtype As String = ""
+        ' The accounting database's own type; myDatabasetype stays the main database's.
+        Dim mAccDatabasetype = myDatabasetype
         Dim myFileOpen As Boolean = File.Exists(account_file_option)
         ' With no option file, nothing changes: the connection string, the connection and the
         ' status label keep their earlier values.
@@ -33,16 +35,15 @@ Partial Public Class Frm_main
             Dim line As String = objReader.ReadLine()
             While (Not line Is Nothing)
                 If count = 0 Then
-                    ' A first line other than "0", "1" or "2" leaves myDatabasetype at its earlier
-                    ' value.
+                    ' A first line other than "0", "1" or "2" takes the main database's type.
                     If line = "0" Then
-                        myDatabasetype = 0
+                        mAccDatabasetype = 0
                     End If
                     If line = "1" Then
-                        myDatabasetype = 1
+                        mAccDatabasetype = 1
                     End If
                     If line = "2" Then
-                        myDatabasetype = 2
+                        mAccDatabasetype = 2
                     End If
                 End If
                 If count = 1 Then
@@ -86,10 +87,10 @@ Partial Public Class Frm_main
                 DirectCast(objReader, IDisposable).Dispose()
             End If
         End Try
-        If myDatabasetype = 0 Then
+        If mAccDatabasetype = 0 Then
             myAccStrConn = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & d_accessfile
         End If
-        If myDatabasetype = 1 Then
+        If mAccDatabasetype = 1 Then
             If d_combinewinlogin = "S" Then
                 ' A data source that starts with a digit, or has ":" as its fifth character, gets
                 ' the fixed port 1433 over TCP; any other name gets no port.
@@ -126,13 +127,13 @@ Partial Public Class Frm_main
                 myAccStrConn = myAccStrConn & "Trusted_Connection=Yes;"
             End If
         End If
-        If myDatabasetype = 2 Then
+        If mAccDatabasetype = 2 Then
             ' MySQL always uses port 3306; the Access file line is used only for type 0.
             myAccStrConn = "Server=" & d_datasource & ";Port=3306;Database=" & d_initialcatalog & ";"
             myAccStrConn = myAccStrConn & "Uid=" & d_userid & ";Pwd=" & d_password & ";"
         End If
         Try
-            Select Case myDatabasetype
+            Select Case mAccDatabasetype
                 Case 0
                     myAccConn = New OleDb.OleDbConnection
                 Case 1
@@ -140,7 +141,7 @@ Partial Public Class Frm_main
                 Case 2
                     myAccConn = New MySql.Data.MySqlClient.MySqlConnection
             End Select
-            ' If myDatabasetype is outside 0 to 2, no new object is made and the previous
+            ' If mAccDatabasetype is outside 0 to 2, no new object is made and the previous
             ' connection is reused. It is closed first because the connection string cannot be
             ' changed while it is open.
             With myAccConn
