@@ -74,6 +74,25 @@ Public Class ObdaStartTests
     End Sub
 
     <Fact>
+    Public Sub Login_sets_the_day_of_its_own_branch_only()
+        ' Another branch's Company row keeps its transaction day when this till (branch 00) logs in.
+        Db.Exec("Insert Into Company (BranchNo, Companyname, Transday) Values ('01', 'Branch 01', '2000-01-01')")
+        Try
+            Dim login As New ObdaBex.Frm_login
+            Ui.Answer(Function(f)
+                          If f IsNot login OrElse MessageBoxOpen() Then Return False
+                          Start.Login(login, Start.ShippedPassword)
+                          Return True
+                      End Function)
+            login.ShowDialog(Till)
+            login.Dispose()
+            Assert.Equal(#1/1/2000#, CDate(Db.Scalar("Select Transday From Company Where BranchNo='01'")))
+        Finally
+            Db.Exec("Delete From Company Where BranchNo='01'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Item_code_and_barcode_are_added_and_written_at_once()
         Scan("A001")
         Dim doc = Docno
