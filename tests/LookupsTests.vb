@@ -118,6 +118,34 @@ Public Class LookupsTests
         Assert.Equal(1200D, CDec(Db.Scalar("Select Amount From Saledetail Where Docno=@p0", doc)))
     End Sub
 
+    ' The customer brings a running promotion (5 % from 100.00). F4 on a serial line saves it
+    ' through UpdatePriceforSN, and the sale's header gets the new totals and discount.
+    <Fact>
+    Public Sub The_price_of_a_serial_line_is_changed_with_F4()
+        Db.Exec("Insert Into Promotionhead (Promotioncode, Promotiondes, Protype, Promotionexp, Proformember) Values ('PR-T', 'Five percent', 'R1', 'N', 'N')")
+        Db.Exec("Insert Into Proreduce (Promotioncode, Procode, Procalc, Proreduceby, Provalue, Proreduce) Values ('PR-T', 1, '1', '1', 100, 5)")
+        Try
+            Scan("AR-L01")
+            OnDialog("Frm_snshow", Sub(f)
+                                       Dim grid = Ui.Member(f, "GridView")
+                                       For i = 0 To grid.RowCount - 1
+                                           If CStr(grid.GetRowCellValue(i, "Inseries")) = "SN-0001" Then grid.FocusedRowHandle = i
+                                       Next
+                                       CType(Ui.Member(f, "BtnOk"), Button).PerformClick()
+                                   End Sub)
+            Scan("S001")
+            Dim doc = Docno
+            Ctl("TxtInputdata").Text = "1000"
+            Ui.Invoke(Till, "Frm_main_KeyDown", Till, New KeyEventArgs(Keys.F4))
+            Assert.Equal(1000D, CDec(Db.Scalar("Select Price From Saledetail Where Docno=@p0", doc)))
+            Assert.Equal(1000D, CDec(Db.Scalar("Select Totalamount From Salehead Where Docno=@p0", doc)))
+            Assert.Equal(50D, CDec(Db.Scalar("Select Totalpromotion From Salehead Where Docno=@p0", doc)))
+        Finally
+            Db.Exec("Delete From Proreduce Where Promotioncode='PR-T'")
+            Db.Exec("Delete From Promotionhead Where Promotioncode='PR-T'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub An_item_is_sold_by_lot_from_Frm_salelotnumber()
         Dim remainA = CDec(Db.Scalar("Select Lotremain From Stcard Where Stcarditem=90003"))
