@@ -111,7 +111,7 @@ Public Class Frm_sntempopen
                     If Data(1) = "EDT" Then mEditMsg = ShowLangMSG(Data(1), Data)
                     If Data(1) = "DEL" Then mDeleteMsg = ShowLangMSG(Data(1), Data)
                     If Data(1) = "WAN1" Then mWarningMsg1 = ShowLangMSG(Data(1), Data)
-                    If Data(1) = "WAN2" Then mWarningMsg1 = ShowLangMSG(Data(1), Data)
+                    If Data(1) = "WAN2" Then mWarningMsg2 = ShowLangMSG(Data(1), Data)
                     If Data(1) = "DUP" Then mDupMsg = ShowLangMSG(Data(1), Data)
                     If Data(1) = "NFD" Then mNotFoundMsg = ShowLangMSG(Data(1), Data)
                     If Data(1) = "ERR" Then mErrorMsg = ShowLangMSG(Data(1), Data)
@@ -402,6 +402,7 @@ Public Class Frm_sntempopen
                 ComboLocationSeek.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboLocationSeek.Items.Count > 0 Then
                 ' In branch mode, the entry whose first two characters equal myLocationcode is
                 ' selected and the list is locked. Each SelectedIndex assignment raises
