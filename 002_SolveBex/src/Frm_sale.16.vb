@@ -271,6 +271,7 @@ Partial Public Class Frm_sale
                     mDsTemp.Tables("GJtempdetail").Rows.Add(dsrow)
 
                 End If
+                dCnt = dCnt + 1
 
             Else
                 ' Any other sale type posts nothing. Only lookups have run so far, and Finally
@@ -316,28 +317,30 @@ Partial Public Class Frm_sale
                 End With
 
 
-                dsrow = mDsTemp.Tables("GJtempdetail").NewRow
-                dsrow.Item("ID") = mNo
-                mItemStr = ""
-                If dCnt < 10 Then
-                    mItemStr = "100" & dCnt
-                ElseIf dCnt >= 10 And dCnt < 100 Then
-                    mItemStr = "10" & dCnt
-                Else
-                    mItemStr = "1" & dCnt
-                End If
-                dsrow.Item("Item") = CInt(mItemStr)
-                dsrow.Item("Acccode") = mAcccode
-                dsrow.Item("Accdes") = mAccdes
-                dsrow.Item("Accgroup") = mAccgroup
-                dsrow.Item("Accmaincode") = mAccmaincode
-                dsrow.Item("Accmaindes") = mAccmaindes
-                dsrow.Item("Acctype") = mAcctype
-                dsrow.Item("Comments") = ""
-                dsrow.Item("Dabit") = mDabit
-                dsrow.Item("Credit") = mCredit
+                If myAccok = True Then
+                    dsrow = mDsTemp.Tables("GJtempdetail").NewRow
+                    dsrow.Item("ID") = mNo
+                    mItemStr = ""
+                    If dCnt < 10 Then
+                        mItemStr = "100" & dCnt
+                    ElseIf dCnt >= 10 And dCnt < 100 Then
+                        mItemStr = "10" & dCnt
+                    Else
+                        mItemStr = "1" & dCnt
+                    End If
+                    dsrow.Item("Item") = CInt(mItemStr)
+                    dsrow.Item("Acccode") = mAcccode
+                    dsrow.Item("Accdes") = mAccdes
+                    dsrow.Item("Accgroup") = mAccgroup
+                    dsrow.Item("Accmaincode") = mAccmaincode
+                    dsrow.Item("Accmaindes") = mAccmaindes
+                    dsrow.Item("Acctype") = mAcctype
+                    dsrow.Item("Comments") = ""
+                    dsrow.Item("Dabit") = mDabit
+                    dsrow.Item("Credit") = mCredit
 
-                mDsTemp.Tables("GJtempdetail").Rows.Add(dsrow)
+                    mDsTemp.Tables("GJtempdetail").Rows.Add(dsrow)
+                End If
 
             End If
             ' Link mode 1 credits a single sales account with the whole sale. Other modes credit
