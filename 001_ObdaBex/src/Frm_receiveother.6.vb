@@ -265,7 +265,7 @@ Partial Public Class Frm_receiveother
             End If
             myCmd.Parameters.Clear()
             mStr = "Update Armember Set "
-            mStr = mStr & "Memberscore=" & mCalcMemberscore & " "
+            mStr = mStr & "Memberscore=Memberscore+(" & (mCalcMemberscore - mCheckMemberscore) & ") "
             mStr = mStr & " Where Arcode =" & SqlParam("Arcode", mArcode) & " "
             With myCmd
                .CommandType = CommandType.Text
