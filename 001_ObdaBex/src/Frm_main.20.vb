@@ -520,7 +520,7 @@ Partial Public Class Frm_main
                 If Mfound = True Then
                     myCmd.Parameters.Clear()
                     xsql = "Update Armember Set "
-                    xsql &= "Memberscore=" & m_Totalremians + mDiscount & " "
+                    xsql &= "Memberscore=Memberscore+(" & mDiscount & ") "
                     xsql &= " Where Arcode =" & AddCmdParam(myCmd, LabelArcode.Text) & " "
                     With myCmd
                         .CommandType = CommandType.Text
