@@ -284,6 +284,31 @@ Public Class PaymentTests
         Assert.True(point.IsDisposed)
     End Sub
 
+    ' Points typed over the balance after the box was left once, saved with F2 from within the box.
+    <Fact>
+    Public Sub Points_over_the_balance_saved_with_F2_are_refused()
+        Dim before = Member()
+        Scan("A001")
+        Scan("A002")
+        Dim doc = Docno
+        Dim point As Form = Nothing
+        Dim said = Dialog("BtnReduceall_Click", GetType(ObdaBex.Frm_calcreducetotal),
+                          Sub(f) CType(Ui.Member(f, "BtnReducepoint"), Button).PerformClick(),
+                          Function(f)
+                              If f.GetType() IsNot GetType(ObdaBex.Frm_point) Then Return False
+                              point = f
+                              Ui.Member(f, "TxtPoint").Value = 30D
+                              Ui.Invoke(f, "TxtPoint_Leave", Nothing, EventArgs.Empty)
+                              Ui.Member(f, "TxtPoint").Value = before + 50D
+                              Key(f, Keys.F2)
+                              If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                              Return True
+                          End Function)
+        Assert.Equal(before, Score())
+        Assert.Contains(CStr(Ui.Member(point, "mPointMsg")), said)
+        Assert.Equal(0L, CLng(Db.Scalar("Select Count(*) From Salereduce Where Docno=@p0", doc)))
+    End Sub
+
     ' Waits for the default printer (the CUPS PDF printer) to put out a page holding all the texts.
     Private Shared Function Printed(since As DateTime, ParamArray texts() As String) As Boolean
         Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
