@@ -501,6 +501,35 @@ Public Class PaymentTests
         Assert.Equal("", CStr(Ctl("LabelDocno").Text))
     End Sub
 
+    ' With a counter for each branch, a sale without tax takes its number from its own branch's
+    ' temporary document counter and leaves the other branch's as it was.
+    <Fact>
+    Public Sub A_sale_without_tax_counts_on_its_own_branch_only()
+        Dim same = M.myRunsametaxdoc
+        Db.Exec("Insert Into Docno (BranchNo, Tempdocref, Tempdocrun) Values ('01', 'TS', 40)")
+        Try
+            M.myRunsametaxdoc = "N"
+            Ui.Invoke(Till, "ToolsBtnSaletype_Click", Nothing, EventArgs.Empty)
+            Ctl("LabelTaxtype").Text = "3"
+            Member()
+            Scan("A001")
+            Dim run = CInt(Db.Scalar("Select Tempdocrun From Docno Where BranchNo='00'"))
+            Ui.Answer(Function(f)
+                          If f.GetType() IsNot GetType(ObdaBex.Frm_receiveother) Then Return False
+                          Key(f, Keys.F12)
+                          If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                          Return True
+                      End Function)
+            Press(Keys.F2)
+            Ui.Answer()
+            Assert.Equal(run + 1, CInt(Db.Scalar("Select Tempdocrun From Docno Where BranchNo='00'")))
+            Assert.Equal(40, CInt(Db.Scalar("Select Tempdocrun From Docno Where BranchNo='01'")))
+        Finally
+            M.myRunsametaxdoc = same
+            Db.Exec("Delete From Docno Where BranchNo='01'")
+        End Try
+    End Sub
+
     ' Frm_smartcard's button starts the ID card reader (stubs/SmartCardReader beside the program), whose
     ' card is SmartCard.txt: its name, address and photo fill the dialog.
     <Fact>
