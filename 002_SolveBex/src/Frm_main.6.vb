@@ -172,6 +172,7 @@ Partial Public Class Frm_main
                                 "Database=" & mDatabaseName & ";"
                     myStrConn = myStrConn & "Uid=" & mLogin & ";Pwd=" & mPassword & ";"
                 End If
+                Dim mConnOK As Boolean = False
                 Try
 
                     Select Case myDatabasetype
@@ -191,6 +192,7 @@ Partial Public Class Frm_main
                     ' The open is only a reachability test. myConn is closed again and keeps the
                     ' connection string.
                     myConn.Close()
+                    mConnOK = True
 
                     ' The "C" prefix marks the database as reachable for the screen handlers.
                     DataStatus.ForeColor = Color.Green
@@ -242,14 +244,17 @@ Partial Public Class Frm_main
                         End If
                     End If
                     '-----------------------------
-                Catch
-                    ' Any exception in the Try lands here, including one from the login dialog or
-                    ' ConnectAccountDB after a successful test. Every such case shows "No
-                    ' Connection".
-                    DataStatus.ForeColor = Color.Red
-                    DataStatus.Text = "N-Database Status : No Connection"
-                    UserStatus.Text = ""
-                    MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Catch ex As Exception
+                    ' An error after a successful test, from the login dialog or ConnectAccountDB,
+                    ' is shown as it is; only a failed test shows "No Connection".
+                    If mConnOK Then
+                        MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Else
+                        DataStatus.ForeColor = Color.Red
+                        DataStatus.Text = "N-Database Status : No Connection"
+                        UserStatus.Text = ""
+                        MessageBox.Show(mConnectMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    End If
                 End Try
                 Cursor.Current = Cursors.Default
 
