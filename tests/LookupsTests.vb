@@ -101,6 +101,26 @@ Public Class LookupsTests
         Assert.Equal(12D, CDec(Db.Scalar("Select Sum(Outstock) From Stcard Where Refdoc=@p0", doc)))
     End Sub
 
+    ' Frm_seekstcount closed from its window after its captions were edited (Ctrl+L) chooses nothing.
+    <Fact>
+    Public Sub Frm_seekstcount_closed_after_Ctrl_L_leaves_the_line()
+        Scan("A001")
+        Dim doc = Docno
+        Ui.Answer(Function(f)
+                      If f.GetType().Name = "Frm_language" Then
+                          f.Close()
+                          Return True
+                      End If
+                      If f.GetType().Name <> "Frm_seekstcount" Then Return False
+                      Ui.Invoke(f, "Frm_seekstcount_KeyDown", f, New KeyEventArgs(Keys.Control Or Keys.L))
+                      f.Close()
+                      Return True
+                  End Function)
+        Click("BtnUsercount_Click")
+        Assert.Equal("Bottle", Db.Scalar("Select Usecount From Saledetail Where Docno=@p0", doc))
+        Assert.Equal(7D, CDec(Db.Scalar("Select Amount From Saledetail Where Docno=@p0", doc)))
+    End Sub
+
     <Fact>
     Public Sub An_item_is_sold_by_its_serial_number_from_Frm_snshow()
         OnDialog("Frm_snshow", Sub(f)
