@@ -363,6 +363,8 @@ Partial Public Class Frm_apadd
             End If
 
             mySqldr.Close()
+            ' CalcCost puts its own connection in myConn, so this one is closed first.
+            myConn.Close()
 
             mCostType = CType(GridView.GetFocusedRowCellValue("Costtype"), String)
             ' Cost, then line amount, then tax are recalculated in this order, each using the
