@@ -201,7 +201,7 @@ Partial Public Class Frm_updatestock
                 'End Calc
                 CalcCost(mStcode, mRemainstcode, mCosttype)
                 '***
-                If myModule.CheckDup(SeekCode, "Stcode", GridView) = True Then
+                If myModule.CheckDup(mStcode, "Stcode", GridView) = True Then
                     ' Answering No blanks the row and leaves early, so mChkLoop stays False.
                     If MessageBox.Show(mDupMsg2, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                         GridView.SetFocusedRowCellValue(GridView.Columns("Stcode"), "")
