@@ -16,7 +16,7 @@ Partial Public Class Frm_presale
     ''' </summary>
     Function ConV2Unit(ByVal mNumbercon As Decimal) As Object
         Dim mCelsius As Decimal = 0.0
-        mCelsius = Format(mNumbercon, "#,###,###,###.##")
+        mCelsius = Format(mNumbercon, "#,###,###,##0.##")
         Return mCelsius
     End Function
 
