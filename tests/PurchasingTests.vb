@@ -127,11 +127,12 @@ Public Class PurchasingTests
         Assert.Equal(4D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-RO1' And Stcode='T-ST1'")))
     End Sub
 
-    Private Sub MakeDeposit(docno As String)
+    Private Sub MakeDeposit(docno As String, Optional comments As String = "")
         Dim f = Open(Of SolveBex.Frm_apdeposit)()
         Ctl(f, "TxtDocno").Text = docno
         Ctl(f, "TxtApcode").Text = "T-AP1"
         Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "TxtComments").Text = comments
         Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
         Dim g = Ctl(f, "GridView")
         g.SetFocusedRowCellValue(g.Columns("Part"), "advance")
@@ -369,6 +370,20 @@ Public Class PurchasingTests
                                                        End Sub,
                                                        "Select Totaldeposit From Apdeposithead Where Docno=@p0", 600, "Select Count(*) From Apdeposithead Where Docno=@p0")
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Cashdetail Where Refdoc='T-AD10'"))
+    End Sub
+
+    <Fact>
+    Public Sub Supplier_deposit_with_an_apostrophe_in_its_comment_is_edited()
+        Ui.Answer()
+        MakeDeposit("T-AD11", "Smith's advance")
+        Dim f = Open(Of SolveBex.Frm_apdeposit)()
+        Ui.Invoke(f, "ShowApdeposit", "T-AD11")
+        Dim g = Ctl(f, "GridView")
+        g.FocusedRowHandle = 0
+        g.SetFocusedRowCellValue(g.Columns("Deposit"), 600D)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(600D, CDec(Db.Scalar("Select Totaldeposit From Apdeposithead Where Docno='T-AD11'")))
+        Assert.Equal("Smith's advance", Db.Scalar("Select Comments From Cashhead Where Refdoc='T-AD11'"))
     End Sub
 
     <Fact>
