@@ -399,6 +399,36 @@ Public Class PurchasingTests
                                                    "Select Cost From Apadddetail Where Docno=@p0 And Stcode='T-ST1'", 15, "Select Count(*) From Apaddhead Where Docno=@p0")
     End Sub
 
+    ' The supplier card's Totaladd may hold an addition of its own (Frm_apcard edits it): the debit
+    ' note adds to it, and editing or cancelling the note changes only the note's share.
+    <Fact>
+    Public Sub Debit_note_adds_to_the_supplier_card_addition()
+        Ui.Answer()
+        MakeReceipt("16")
+        Db.Exec("Update Apcard Set Totaladd=7 Where Refdoc='T-RR16'")
+        Dim newall = Function() CDec(Db.Scalar("Select Newall From Apaddhead Where Docno='T-DN11'"))
+        Dim totaladd = Function() CDec(Db.Scalar("Select Totaladd From Apcard Where Refdoc='T-RR16'"))
+        Dim f = Open(Of SolveBex.Frm_apadd)()
+        Ctl(f, "TxtDocno").Text = "T-DN11"
+        Ctl(f, "TxtRecvdoc").Text = "T-RR16"
+        Ui.Invoke(f, "TxtRecvcode_Leave", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        g.FocusedRowHandle = 0
+        g.SetFocusedRowCellValue(g.Columns("Cost"), 12D)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(7D + newall(), totaladd())
+        Ui.Answer(FindOrView("Frm_seekapadd", "T-DN11"))
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        g.FocusedRowHandle = 0
+        g.SetFocusedRowCellValue(g.Columns("Cost"), 15D)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(7D + newall(), totaladd())
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "ToolStripDel_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(7D, totaladd())
+        Assert.Equal(117D, CDec(Db.Scalar("Select Totalcredit From Apcard Where Refdoc='T-RR16'")))
+    End Sub
+
     <Fact>
     Public Sub Credit_note_is_found_edited_printed_and_cancelled()
         Ui.Answer()
