@@ -182,6 +182,15 @@ Public Class PurchasingTests
         Assert.Equal(30D, CDec(Db.Scalar("Select Totalcredit From Apcard Where Refdoc='T-RR4'")))
     End Sub
 
+    <Fact>
+    Public Sub Credit_note_returns_no_more_than_the_receipt_took_in()
+        Ui.Answer()
+        ' 9 of the first line's 5: the quantity goes back to 5, and so does the stock taken out.
+        MakeNote(Of SolveBex.Frm_apreduce)("T-CN2", "16", "Quan", 9D)
+        Assert.Equal(5D, CDec(Db.Scalar("Select Quan From Apreducedetail Where Docno='T-CN2' And Stcode='T-ST1'")))
+        Assert.Equal(5D, CDec(Db.Scalar("Select Stquan From Apreducedetail Where Docno='T-CN2' And Stcode='T-ST1'")))
+    End Sub
+
     ' Answers Frm_cashmoney: 100 in cash, the rest by cheque, then OK.
     Private Shared Function CashAndCheque(w As Form) As Boolean
         If w.Name <> "Frm_cashmoney" Then Return False
