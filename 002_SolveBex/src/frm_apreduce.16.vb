@@ -615,11 +615,11 @@ Partial Public Class Frm_apreduce
 
                                                         ' Unit cost of what stays in the lot after this
                                                         ' return. Example: Instock 10, Insumcost 1000,
-                                                        ' Lotquan 4 and Lotsumcost 400 give (1000 - 400) /
+                                                        ' Lotquan 4 and Lotamountcost 400 give (1000 - 400) /
                                                         ' (10 - 4) = 100. When nothing would remain, the
                                                         ' cost stays 0 and the division does not run.
                                                         If mLotInstock - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") > 0 Then
-                                                            mLotIncostnew = (myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotsumcost")) / (mLotInstock - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan"))
+                                                            mLotIncostnew = (myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotamountcost")) / (mLotInstock - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan"))
                                                         End If
                                                         ' A lot that reaches exactly zero remaining is
                                                         ' marked SNstatus 'N', and any remainder keeps it
@@ -631,7 +631,7 @@ Partial Public Class Frm_apreduce
                                                             mSql = "Update Stcard Set Lotremain=" & myChkstremain - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") & " ,"
                                                             mSql = mSql & " Instock=" & mLotInstock - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") & ","
                                                             mSql = mSql & " Incost=" & Math.Round(mLotIncostnew, 2) & ","
-                                                            mSql = mSql & " Insumcost=" & myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotsumcost") & ","
+                                                            mSql = mSql & " Insumcost=" & myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotamountcost") & ","
                                                             mSql = mSql & " SNstatus='N' "
                                                             mSql = mSql & " Where Stcode =" & AddSqlParam(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                             mSql = mSql & " And Inseries =" & AddSqlParam(myCmd, myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotno")) & " "
@@ -647,7 +647,7 @@ Partial Public Class Frm_apreduce
                                                             mSql = "Update Stcard Set Lotremain=" & myChkstremain - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") & ", "
                                                             mSql = mSql & " Instock=" & mLotInstock - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") & ","
                                                             mSql = mSql & " Incost=" & Math.Round(mLotIncostnew, 2) & ","
-                                                            mSql = mSql & " Insumcost=" & myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotsumcost") & ","
+                                                            mSql = mSql & " Insumcost=" & myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotamountcost") & ","
                                                             mSql = mSql & " SNstatus='Y' "
                                                             mSql = mSql & "  Where Stcode =" & AddSqlParam(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                             mSql = mSql & " And Inseries =" & AddSqlParam(myCmd, myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotno")) & " "
@@ -764,12 +764,14 @@ Partial Public Class Frm_apreduce
             'Save Cash
             If ComboBuytype.SelectedIndex = 0 Then
                 'Add Detail
+                Dim bCashhead As Boolean = False
                 For mRowcash = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     ' Only rows of myDsCash whose Refdoc equals this document are written.
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(mRowcash).Item("Refdoc") Then
-                        ' Cashhead is written once, from the first row of myDsCash. Later rows add
+                        ' Cashhead is written once, from the first row that matches. Later rows add
                         ' Cashdetail lines only.
-                        If mRowcash = 0 Then
+                        If Not bCashhead Then
+                            bCashhead = True
                             myCmd.Parameters.Clear()
                             mSql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                             mSql = mSql & " Comments,Personcode,Personname,Usercode,BranchNo) "
@@ -852,8 +854,8 @@ Partial Public Class Frm_apreduce
                 mTotalcredit = mTotalApcash - mTotalpayment - (mTotalreduce - mChkAprecv + TxtNewall.Value) + mTotaladd
                 myCmd.Parameters.Clear()
                 mSql = "Update Apcard Set "
-                ' Totalreduce is set to this document's new total.
-                mSql = mSql & "Totalreduce=" & TxtNewall.Value & ","
+                ' Totalreduce has this document's old total taken out and the new one added.
+                mSql = mSql & "Totalreduce=" & (mTotalreduce - mChkAprecv + TxtNewall.Value) & ","
                 mSql = mSql & "Totalcredit=" & mTotalcredit & " "
                 mSql = mSql & "Where Refdoc=" & AddSqlParam(myCmd, TxtRecvdoc.Text) & " "
                 With myCmd
