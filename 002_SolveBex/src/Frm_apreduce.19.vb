@@ -322,13 +322,13 @@ Partial Public Class Frm_apreduce
             FindForm.LbRefdoc.Text = TxtDocno.Text
             FindForm.ShowDialog(Me)
 
-            ' The lot picker returns quantity in A, amount in B and reduce money in C. Nothing is
-            ' written unless the quantity is above zero.
+            ' The lot picker returns quantity in A, amount in B, reduce money in C and the total
+            ' cost before it in E. Nothing is written unless the quantity is above zero.
             If CDec(myFormParameterStrA) > 0 Then
                 mQuan = 0
-                ' Unit cost is amount divided by quantity, rounded to 2 places. For example, 100 /
-                ' 3 gives 33.33.
-                If CDec(myFormParameterStrA) > 0 Then mQuan = Math.Round(CDec(myFormParameterStrB) / CDec(myFormParameterStrA), 2)
+                ' Unit cost is the total cost divided by quantity, rounded to 2 places. For example,
+                ' 100 / 3 gives 33.33.
+                If CDec(myFormParameterStrA) > 0 Then mQuan = Math.Round(CDec(myFormParameterStrE) / CDec(myFormParameterStrA), 2)
 
                 GridView.SetFocusedRowCellValue(GridView.Columns("Quan"), CDec(myFormParameterStrA))
                 GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), mQuan)
