@@ -168,7 +168,7 @@ Partial Public Class Frm_recv
         Me.KeyPreview = False
     End Sub
     Private Sub ShowRecvlot()
-        Dim S As String = TxtDays.DateTime.ToString("dd/MM/yyyy")
+        Dim S As String = TxtDays.DateTime.ToString("dd\/MM\/yyyy")
         Dim unitCost As Decimal
 
         If GridView.GetFocusedRowCellValue("SNtype") = "F" Then
@@ -188,9 +188,9 @@ Partial Public Class Frm_recv
 
             If CDec(myFormParameterStrA) > 0 Then
                 unitCost = 0
-                ' Unit cost is the total amount divided by the quantity, rounded to 2 places. For
-                ' example, 100 / 3 gives 33.33.
-                If CDec(myFormParameterStrA) > 0 Then unitCost = Math.Round(CDec(myFormParameterStrB) / CDec(myFormParameterStrA), 2)
+                ' Unit cost is the total amount before the lot discounts (StrB plus StrC) divided by
+                ' the quantity, rounded to 2 places. For example, 100 / 3 gives 33.33.
+                If CDec(myFormParameterStrA) > 0 Then unitCost = Math.Round((CDec(myFormParameterStrB) + CDec(myFormParameterStrC)) / CDec(myFormParameterStrA), 2)
                 GridView.SetFocusedRowCellValue(GridView.Columns("Quan"), CDec(myFormParameterStrA))
                 GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), unitCost)
                 GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitemmoney"), CDec(myFormParameterStrC))
