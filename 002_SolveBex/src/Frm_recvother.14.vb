@@ -232,7 +232,7 @@ Partial Public Class Frm_recvother
         KeyPreview = False
     End Sub
     Private Sub ShowRecvlot()
-        Dim mDate As String = TxtDays.DateTime.ToString("dd/MM/yyyy")
+        Dim mDate As String = TxtDays.DateTime.ToString("dd\/MM\/yyyy")
         Dim mUnitcost As Decimal
         If GridView.GetFocusedRowCellValue("SNtype") = "F" Then
             Dim FormSeek As New Frm_recvotherlotnumber
@@ -255,10 +255,10 @@ Partial Public Class Frm_recvother
             ' quantity leaves the row unchanged.
             If CDec(myFormParameterStrA) > 0 Then
                 mUnitcost = 0
-                ' Unit cost is total divided by quantity, rounded to 2 places. For example, 100 /
-                ' 3 gives 33.33. Amount stays 100, so Cost times Quan need not equal Amount
-                ' exactly.
-                If CDec(myFormParameterStrA) > 0 Then mUnitcost = Round(CDec(myFormParameterStrB) / CDec(myFormParameterStrA), 2)
+                ' Unit cost is the total before the lot discounts (StrB plus StrC) divided by
+                ' quantity, rounded to 2 places. For example, 100 / 3 gives 33.33. Amount stays
+                ' 100, so Cost times Quan need not equal Amount exactly.
+                If CDec(myFormParameterStrA) > 0 Then mUnitcost = Round((CDec(myFormParameterStrB) + CDec(myFormParameterStrC)) / CDec(myFormParameterStrA), 2)
                 GridView.SetFocusedRowCellValue(GridView.Columns("Quan"), CDec(myFormParameterStrA))
                 GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), mUnitcost)
                 GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitemmoney"), CDec(myFormParameterStrC))
