@@ -853,10 +853,11 @@ Public Class Frm_openlotnumber
             If GridView.GetFocusedRowCellValue("Lotremain") > 0 Then '70-01-19
                 If GridView.GetFocusedRowCellValue("Lotremain") < GridView.GetFocusedRowCellValue("Lotquan") Then
                     MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                    ' A quantity above the remaining stock is reset to 0 and the method exits. The
-                    ' row total and the footer totals are not recomputed on this path.
+                    ' A quantity above the remaining stock is reset to 0, and the row total and the
+                    ' footer totals are worked out again for it.
                     GridView.SetFocusedRowCellValue(GridView.Columns("Lotquan"), 0)
                     mChkLoop = True
+                    Calcamount()
                     Exit Sub '69-12-03
                 End If
             End If
