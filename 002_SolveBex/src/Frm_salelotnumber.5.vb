@@ -68,8 +68,8 @@ Partial Public Class Frm_salelotnumber
                 If GridView.GetFocusedRowCellValue("Lotremain") < GridView.GetFocusedRowCellValue("Lotquan") Then
                     MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     GridView.SetFocusedRowCellValue(GridView.Columns("Lotquan"), 0)
-                    ' The rejected quantity is reset to 0 and the totals are left as they were.
-                    mChkLoop = True : Exit Sub
+                    ' The rejected quantity is reset to 0 and the totals are worked out again.
+                    mChkLoop = True : Calcamount() : Exit Sub
                 End If
             End If
 
