@@ -830,11 +830,12 @@ Public Class Frm_setlotnumber
             ' with zero or less skip it.
             If GridView.GetFocusedRowCellValue("Lotremain") > 0 Then
                 If GridView.GetFocusedRowCellValue("Lotremain") < GridView.GetFocusedRowCellValue("Lotquan") Then
-                    ' The quantity is reset to 0 and the method exits before the totals are read,
-                    ' so the footer boxes keep their earlier values.
+                    ' The quantity is reset to 0, and the row and the footer boxes are worked out
+                    ' again for it.
                     MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     GridView.SetFocusedRowCellValue(GridView.Columns("Lotquan"), 0)
                     mChkLoop = True
+                    Calcamount()
                     Exit Sub
                 End If
             End If
