@@ -213,7 +213,7 @@ Partial Public Class Frm_transfer
             Else
                 ' OleDb ignores parameter names and binds by position, so the two AddWithValue
                 ' calls below must stay in the same order as these placeholders.
-                mSql &= " And Docno Like @Seekdocno or Personname Like @Seekperson"
+                mSql &= " And (Docno Like @Seekdocno or Personname Like @Seekperson)"
             End If
             ' Results are sorted by day first, then by document number within a day.
             mSql &= " Order by Days,Docno "
