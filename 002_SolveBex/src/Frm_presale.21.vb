@@ -45,9 +45,9 @@ Partial Public Class Frm_presale
                 If myDatabasetype = 0 Then
                     ' OleDb matches "?" placeholders by position, not name, so the two parameters
                     ' added below must stay in this order.
-                    StrSql = StrSql & " And Docno Like ? or Arname Like ?"
+                    StrSql = StrSql & " And (Docno Like ? or Arname Like ?)"
                 Else
-                    StrSql = StrSql & " And Docno Like @Seek1 or Arname Like @Seek2"
+                    StrSql = StrSql & " And (Docno Like @Seek1 or Arname Like @Seek2)"
                 End If
             End If
             StrSql &= " Order by Days,Docno "
