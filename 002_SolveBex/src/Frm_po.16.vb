@@ -244,9 +244,9 @@ Partial Public Class Frm_po
                 ' OleDb binds ? placeholders by position and ignores parameter names, so the two
                 ' parameters added below must stay in this order.
                 If myDatabasetype = 0 Then
-                    mStr = mStr & " And Docno Like ? or Apname Like ?"
+                    mStr = mStr & " And (Docno Like ? or Apname Like ?)"
                 Else
-                    mStr = mStr & " And Docno Like @Seekpo1 or Apname Like @Seekpo2"
+                    mStr = mStr & " And (Docno Like @Seekpo1 or Apname Like @Seekpo2)"
                 End If
             End If
             ' Results are sorted by date, then by document number.
