@@ -226,7 +226,7 @@ Partial Public Class Frm_open
                 mSQL = mSQL & " And Days Between " & SeekDate(TxtBeginday.DateTime) & " And " & SeekDate(TxtEndday.DateTime) & " "
             Else
                 ' The search text can match anywhere in Docno or in Personname.
-                mSQL = mSQL & " And Docno Like @Seek1 or Personname Like @Seek2"
+                mSQL = mSQL & " And (Docno Like @Seek1 or Personname Like @Seek2)"
             End If
 
             ' Rows are sorted by day first, then by document number within each day.
