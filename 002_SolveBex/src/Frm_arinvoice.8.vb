@@ -218,7 +218,7 @@ Partial Public Class Frm_arinvoice
             If Trim(TxtSeekarinvoice.Text) = "" Then
                 SqlSt &= " And Docday Between " & SeekDate(TxtBeginday.DateTime) & " And " & SeekDate(TxtEndday.DateTime) & " "
             Else
-                SqlSt &= " And Docno Like " & If(myDatabasetype = 0, "?", "@SeekDocno") & " or Arname Like " & If(myDatabasetype = 0, "?", "@SeekArname")
+                SqlSt &= " And (Docno Like " & If(myDatabasetype = 0, "?", "@SeekDocno") & " or Arname Like " & If(myDatabasetype = 0, "?", "@SeekArname") & ")"
             End If
             SqlSt &= " Order by Docday,Docno "
             Select Case myDatabasetype
