@@ -8,6 +8,7 @@ Partial Public Class Frm_sale
             Exit Sub
         End If
         If Trim(mDocno).Length = 0 Then Exit Sub
+        mDocno = mDocno.Replace("'", "''")
         Dim mTotalcost As Decimal
         Dim mBalTotalcost As Decimal
         Dim mLocationTotal As Decimal
@@ -427,8 +428,8 @@ Partial Public Class Frm_sale
                 End If
             Next I
         Catch ex As Exception
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         End Try
     End Sub
     
