@@ -27,6 +27,7 @@ Partial Public Class Frm_recv
         If Trim(mDocno).Length = 0 Then
             Exit Sub
         End If
+        mDocno = mDocno.Replace("'", "''")
 
         'Get details
         mSQL = ""
@@ -366,11 +367,8 @@ Partial Public Class Frm_recv
 
 
         Catch ex As Exception
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Try
-                Exit Sub
-            Catch
-            End Try
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         End Try
 
 
