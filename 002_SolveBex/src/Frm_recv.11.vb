@@ -25,6 +25,7 @@ Partial Public Class Frm_recv
             Exit Sub
         End If
         If Trim(mDocno).Length = 0 Then Exit Sub
+        mDocno = mDocno.Replace("'", "''")
 
         mCmd = ""
         mCmd = "Select * From Recvdetail Where Docno='" & mDocno & "' Order By Item"
@@ -307,11 +308,8 @@ Partial Public Class Frm_recv
                 End If
             Next I
         Catch ex As Exception
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Try
-                Exit Sub
-            Catch ex2 As Exception
-            End Try
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         End Try
 
     End Sub
