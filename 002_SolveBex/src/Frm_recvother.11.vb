@@ -25,6 +25,7 @@ Partial Public Class Frm_recvother
 
         If myCalcStockTotal = "N" Then Exit Sub
         If Trim(mDocno).Length = 0 Then Exit Sub
+        mDocno = mDocno.Replace("'", "''")
 
         mysql = ""
         mysql = "Select * From Recvotherdetail Where Docno='" & mDocno & "' Order By Item"
@@ -315,11 +316,8 @@ Partial Public Class Frm_recvother
             Next
 
         Catch ex As Exception
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Try
-                Exit Sub
-            Catch
-            End Try
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         End Try
     End Sub
 
