@@ -392,14 +392,8 @@ Partial Public Class Frm_recvother
 
             Next
         Catch ex As Exception
-            ' Any failure ends posting at the current row and shows the message. Writes already
-            ' made stay in myTr, and the exception is not passed on to the caller.
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Try
-                Exit Sub
-            Catch
-            End Try
-            Exit Sub
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         End Try
 
     End Sub
