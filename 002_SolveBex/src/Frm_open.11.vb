@@ -487,13 +487,8 @@ Partial Public Class Frm_open
                 End If
             Next
         Catch ex As Exception
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Try
-                Exit Sub
-            Catch
-
-            End Try
-
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         Finally
             ' myCmd is shared, so clearing here stops this method's parameters from shifting the
             ' @p numbering of the next statement built on it.
