@@ -595,14 +595,8 @@ Partial Public Class Frm_set
                 End If
             Next
         Catch ex As Exception
-            ' The exception is shown and not rethrown, so the caller gets no failure signal from
-            ' this method. Statements that ran before the failure stay pending in myTr.
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Try
-                Exit Sub
-            Catch
-
-            End Try
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         End Try
 
     End Sub
