@@ -528,9 +528,8 @@ Partial Public Class Frm_arreduce
             Next I
 
         Catch ex As Exception
-            ' The error is shown and not rethrown. The caller gets no failure signal from this
-            ' method, and any statements that already ran remain in myTr.
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            Throw
         End Try
 
     End Sub
