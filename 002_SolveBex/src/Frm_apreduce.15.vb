@@ -182,10 +182,12 @@ Partial Public Class Frm_apreduce
 
                 ' Counts existing lines for this document so a second line is never added for it.
                 Dim mycount As Integer = 0
+                Dim mRow As DataRow = Nothing
                 Dim mymax As Integer = myDsCash.Tables("View_cash").Rows.Count - 1
                 For i As Integer = 0 To mymax
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(i)("Refdoc") Then
                         mycount = mycount + 1
+                        mRow = myDsCash.Tables("View_cash").Rows(i)
 
                     End If
                 Next
@@ -210,15 +212,16 @@ Partial Public Class Frm_apreduce
                     dr("Cashmoney") = TxtNewall.Value
                     dr("Acccode") = myCashacc
                     myDsCash.Tables("View_cash").Rows.Add(dr)
+                    mRow = dr
                 End If
 
-                ' The amount is compared with the first row only. With one row the amount is
+                ' The amount is compared with this document's line. With one line the amount is
                 ' overwritten; for example, 500 stored and 450 entered makes both fields 450. With
-                ' several rows the user is warned and must split the amount in the cash dialog.
-                If TxtNewall.Value <> myDsCash.Tables("View_cash").Rows(0)("Totalcashmoney") Then
-                    If myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                        myDsCash.Tables("View_cash").Rows(0)("Totalcashmoney") = TxtNewall.Value
-                        myDsCash.Tables("View_cash").Rows(0)("Cashmoney") = TxtNewall.Value
+                ' several lines the user is warned and must split the amount in the cash dialog.
+                If TxtNewall.Value <> mRow("Totalcashmoney") Then
+                    If mycount = 1 Then
+                        mRow("Totalcashmoney") = TxtNewall.Value
+                        mRow("Cashmoney") = TxtNewall.Value
                     Else
                         MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Dim frmcash As Frm_cashmoney
@@ -230,6 +233,7 @@ Partial Public Class Frm_apreduce
                         ' lines.
                         frmcash.TxtTotalremain.Value = TxtNewall.Value
                         frmcash.ShowDialog(Me)
+                        frmcash.Dispose()
                     End If
 
                 End If
