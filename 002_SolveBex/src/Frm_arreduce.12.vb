@@ -190,7 +190,10 @@ Partial Public Class Frm_arreduce
             Else
                 For mRow As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     ' Counts the rows that already belong to this document so none is added twice.
-                    If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(mRow)("Refdoc") Then mRowcount = mRowcount + 1
+                    If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(mRow)("Refdoc") Then
+                        mRowcount = mRowcount + 1
+                        DtRow = myDsCash.Tables("View_cash").Rows(mRow)
+                    End If
                 Next
                 If mRowcount = 0 Then
                     DtRow = myDsCash.Tables("View_cash").NewRow
@@ -215,12 +218,12 @@ Partial Public Class Frm_arreduce
 
                     myDsCash.Tables("View_cash").Rows.Add(DtRow)
                 End If
-                ' The comparison uses the first row, whichever document it belongs to.
-                If TxtNewall.Value <> myDsCash.Tables("View_cash").Rows(0)("Totalcashmoney") Then
+                ' The comparison uses this document's row.
+                If TxtNewall.Value <> DtRow("Totalcashmoney") Then
                     ' With a single row, the new amount simply replaces both totals.
-                    If myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                        myDsCash.Tables("View_cash").Rows(0)("Totalcashmoney") = TxtNewall.Value
-                        myDsCash.Tables("View_cash").Rows(0)("Cashmoney") = TxtNewall.Value
+                    If mRowcount = 1 Then
+                        DtRow("Totalcashmoney") = TxtNewall.Value
+                        DtRow("Cashmoney") = TxtNewall.Value
                     Else
                         ' With several rows the amount cannot be reassigned automatically, so the
                         ' user splits it in Frm_cashmoney, starting from the new total as the
@@ -232,6 +235,7 @@ Partial Public Class Frm_arreduce
                         Frm_cashmoney.TxtDays.DateTime = TxtDays.DateTime
                         Frm_cashmoney.TxtTotalremain.Value = TxtNewall.Value
                         Frm_cashmoney.ShowDialog(Me)
+                        Frm_cashmoney.Dispose()
                     End If
                 End If
             End If
