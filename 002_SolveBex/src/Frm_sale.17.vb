@@ -188,6 +188,7 @@ Partial Public Class Frm_sale
                 For I = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(I).Item("Refdoc") Then
                         mCount = mCount + 1
+                        TRow = myDsCash.Tables("View_cash").Rows(I)
                     End If
                 Next
                 If mCount = 0 Then
@@ -210,13 +211,14 @@ Partial Public Class Frm_sale
                     TRow("Accdays") = TxtDays.DateTime
                     TRow("Cashmoney") = TxtTotalremain.Value
                     TRow("Acccode") = myCashacc
+                    myDsCash.Tables("View_cash").Rows.Add(TRow)
                 End If
-                ' Compares against the first cash row only. With one row, its total and cash
+                ' Compares against this document's cash row. With one row, its total and cash
                 ' amount follow the new remaining total.
-                If TxtTotalremain.Value <> myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") Then
-                    If myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                        myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") = TxtTotalremain.Value
-                        myDsCash.Tables("View_cash").Rows(0).Item("Cashmoney") = TxtTotalremain.Value
+                If TxtTotalremain.Value <> TRow.Item("Totalcashmoney") Then
+                    If mCount = 1 Then
+                        TRow.Item("Totalcashmoney") = TxtTotalremain.Value
+                        TRow.Item("Cashmoney") = TxtTotalremain.Value
                     Else
                         ' With several cash rows the code cannot pick which one to change. It
                         ' warns the user and opens Frm_cashmoney on the same document, date and
@@ -228,6 +230,7 @@ Partial Public Class Frm_sale
                         vFrm.TxtDays.DateTime = TxtDays.DateTime
                         vFrm.TxtTotalremain.Value = TxtTotalremain.Value
                         vFrm.ShowDialog(Me)
+                        vFrm.Dispose()
                     End If
                 End If
             End If
@@ -302,7 +305,7 @@ Partial Public Class Frm_sale
                 If mNewscore < 0 Then mNewscore = 0
                 With myCmd
                     mSql = "Update Armember Set "
-                    mSql = mSql & "Memberscore=" & mNewscore & " "
+                    mSql = mSql & "Memberscore=Memberscore+(" & (mNewscore - mOldscore) & ") "
                     mSql = mSql & " Where Arcode =@Arcode "
                     .CommandType = CommandType.Text
                     .CommandText = mSql
