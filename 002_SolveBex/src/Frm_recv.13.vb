@@ -216,12 +216,14 @@ Partial Public Class Frm_recv
                 myDsCash.Tables("View_cash").Rows.Add(dr)
             Else
                 Dim mRecno As Integer = 0
+                Dim mRow As DataRow = Nothing
 
                 ' Counts the existing cash rows for this document so that a second row for the
                 ' same Refdoc is not added.
                 For i As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                     If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(i).Item("Refdoc") Then
                         mRecno = mRecno + 1
+                        mRow = myDsCash.Tables("View_cash").Rows(i)
                     End If
                 Next
 
@@ -248,16 +250,17 @@ Partial Public Class Frm_recv
                     dr("Acccode") = myCashacc
 
                     myDsCash.Tables("View_cash").Rows.Add(dr)
+                    mRow = dr
                 End If
 
-                ' The current total is checked against row 0. A row that was just added always
-                ' matches, so nothing happens for it.
-                If TxtTotalremain.Value <> myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") Then
+                ' The current total is checked against this document's row. A row that was just
+                ' added always matches, so nothing happens for it.
+                If TxtTotalremain.Value <> mRow.Item("Totalcashmoney") Then
                     ' With a single payment row, both amounts follow the new total, e.g. 500
                     ' changed to 600 sets Totalcashmoney and Cashmoney to 600.
-                    If myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                        myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") = TxtTotalremain.Value
-                        myDsCash.Tables("View_cash").Rows(0).Item("Cashmoney") = TxtTotalremain.Value
+                    If mRecno = 1 Then
+                        mRow.Item("Totalcashmoney") = TxtTotalremain.Value
+                        mRow.Item("Cashmoney") = TxtTotalremain.Value
 
                     Else
                         ' A payment split over several rows can't be rescaled automatically, so
@@ -269,6 +272,7 @@ Partial Public Class Frm_recv
                         frm.TxtDays.DateTime = TxtDays.DateTime
                         frm.TxtTotalremain.Value = TxtTotalremain.Value
                         frm.ShowDialog(Me)
+                        frm.Dispose()
                     End If
                 End If
             End If
