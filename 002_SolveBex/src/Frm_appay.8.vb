@@ -218,12 +218,12 @@ Partial Public Class Frm_appay
             For j As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(j).Item("Refdoc") Then
                     mCount += 1
+                    mDr = myDsCash.Tables("View_cash").Rows(j)
                 End If
             Next
 
             ' A row is added only when this document has none, so calling again does not add a
-            ' duplicate. If the table already held another document's row, there are now two, and
-            ' a changed total goes to the split dialog.
+            ' duplicate.
             If mCount = 0 Then
                 mDr = myDsCash.Tables("View_cash").NewRow
                 mDr("Srcdoc") = Me.Name
@@ -252,13 +252,13 @@ Partial Public Class Frm_appay
                 myDsCash.Tables("View_cash").Rows.Add(mDr)
             End If
 
-            ' This is checked only against the first row's total. With one row, both amounts are
+            ' This is checked against this document's row. With one row, both amounts are
             ' overwritten, so a 500 row with a net pay of 650 becomes 650. With more rows, the
             ' user splits the full net pay in Frm_cashmoney.
-            If TxtTotalnetpay.Value <> myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") Then
-                If myDsCash.Tables("View_cash").Rows.Count = 1 Then
-                    myDsCash.Tables("View_cash").Rows(0).Item("Totalcashmoney") = TxtTotalnetpay.Value
-                    myDsCash.Tables("View_cash").Rows(0).Item("Cashmoney") = TxtTotalnetpay.Value
+            If TxtTotalnetpay.Value <> mDr.Item("Totalcashmoney") Then
+                If mCount = 1 Then
+                    mDr.Item("Totalcashmoney") = TxtTotalnetpay.Value
+                    mDr.Item("Cashmoney") = TxtTotalnetpay.Value
                 Else
                     MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Dim frm As New Frm_cashmoney
@@ -267,6 +267,7 @@ Partial Public Class Frm_appay
                     frm.TxtDays.DateTime = TxtDays.DateTime
                     frm.TxtTotalremain.Value = TxtTotalnetpay.Value
                     frm.ShowDialog(Me)
+                    frm.Dispose()
                 End If
             End If
         End If
