@@ -810,8 +810,10 @@ Partial Public Class Frm_showanalysis_stocktotal
 
                 If myArtele.Length > 0 Then
                     ' Drops the leading comma, turning ",A-12,B" into "A-12,B". When no number
-                    ' qualifies, TxtArtel keeps whatever text it already had.
+                    ' qualifies, TxtArtel is emptied.
                     TxtArtel.Text = Mid(myArtele, 2, myArtele.Length)
+                Else
+                    TxtArtel.Text = ""
                 End If
 
                 Dim mDocdate As Date = Now.Date
