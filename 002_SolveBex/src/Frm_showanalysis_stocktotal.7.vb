@@ -94,7 +94,7 @@ Partial Public Class Frm_showanalysis_stocktotal
             With mySqldr
                 .Close()
             End With
-            If mPhoneno.Length > 0 Then TxtArtel.Text = Mid(mPhoneno, 2, mPhoneno.Length)
+            If mPhoneno.Length > 0 Then TxtArtel.Text = Mid(mPhoneno, 2, mPhoneno.Length) Else TxtArtel.Text = ""
             Call GenProfitAr()
 
             With myConn
