@@ -91,6 +91,8 @@ Partial Public Class Frm_showanalysis
                 ' Mid from position 2 drops the leading comma, so ",0123-45,0678" becomes
                 ' "0123-45,0678".
                 TxtArtel.Text = Mid(mArtel, 2, mArtel.Length)
+            Else
+                TxtArtel.Text = ""
             End If
 
             GenProfitAr()
