@@ -179,8 +179,8 @@ Partial Public Class Frm_arcode
             ElseIf ComboArpricetype.SelectedIndex = 5 Then
                 vcmdstr = vcmdstr & "'L', "
             End If
-            vcmdstr = vcmdstr & "" & TxtArcreditmoney.Value & ", "
-            vcmdstr = vcmdstr & "" & TxtArcreditday.Value & ", "
+            vcmdstr = vcmdstr & "" & Convert.ToString(TxtArcreditmoney.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
+            vcmdstr = vcmdstr & "" & Convert.ToString(TxtArcreditday.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
 
             If ComboArmember.SelectedIndex = 0 Then
                 vcmdstr = vcmdstr & "'N', "
@@ -370,8 +370,8 @@ Partial Public Class Frm_arcode
                 vcmdstr = vcmdstr & "'N', "
             End If
 
-            vcmdstr = vcmdstr & "" & TxtMemberscore.Value & ", "
-            vcmdstr = vcmdstr & "" & TxtScorecondition.Value & ", "
+            vcmdstr = vcmdstr & "" & Convert.ToString(TxtMemberscore.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
+            vcmdstr = vcmdstr & "" & Convert.ToString(TxtScorecondition.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
 
             vcmdstr = vcmdstr & AddTextParam(TxtPromotioncode.Text) & ", "
             vcmdstr = vcmdstr & AddTextParam(TxtPromotiondes.Text) & ", "
