@@ -107,8 +107,8 @@ Partial Public Class Frm_apcode
                 mStr = mStr & "Aplevel='F', "
             End If
             '----------------------------------------------------------
-            mStr = mStr & "Apcreditmoney=" & TxtApcreditmoney.Value & ", "
-            mStr = mStr & "Apcreditday=" & TxtApcreditday.Value & ", "
+            mStr = mStr & "Apcreditmoney=" & Convert.ToString(TxtApcreditmoney.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
+            mStr = mStr & "Apcreditday=" & Convert.ToString(TxtApcreditday.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
 
             mStr = mStr & "Apcomments='" & TxtApcomments.Text & "',"
 
