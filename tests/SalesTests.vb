@@ -185,9 +185,10 @@ Public Class SalesTests
     End Sub
 
     ' A debit (Frm_aradd) or credit (Frm_arreduce) note against a new credit sale: the first line's
-    ' price or quantity changed.
-    Private Function MakeNote(Of T As {Form, New})(docno As String, sale As String, column As String, value As Decimal) As T
+    ' price or quantity changed. cardReduce is a reduction already on the sale's card line.
+    Private Function MakeNote(Of T As {Form, New})(docno As String, sale As String, column As String, value As Decimal, Optional cardReduce As Decimal = 0) As T
         MakeSale(sale, 1).Close()
+        If cardReduce <> 0 Then Db.Exec("Update Arcard Set Totalreduce=@p0 Where Refdoc=@p1", cardReduce, sale)
         Dim f = Open(Of T)()
         Ctl(f, "TxtDocno").Text = docno
         Ctl(f, "TxtSaledoc").Text = sale
@@ -214,6 +215,15 @@ Public Class SalesTests
         MakeNote(Of SolveBex.Frm_arreduce)("T-CN1", "T-IV5", "Quan", 1D)
         Assert.Equal("T-IV5", Db.Scalar("Select Saledoc From Arreducehead Where Docno='T-CN1'"))
         Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-CN1' And Stcode='T-ST1'")))
+    End Sub
+
+    <Fact>
+    Public Sub Credit_note_adds_to_the_reduction_already_on_the_card()
+        Ui.Answer()
+        MakeNote(Of SolveBex.Frm_arreduce)("T-CN9", "T-IV32", "Quan", 1D, 5D)
+        Dim newall = CDec(Db.Scalar("Select Newall From Arreducehead Where Docno='T-CN9'"))
+        Assert.True(newall > 0)
+        Assert.Equal(5D + newall, CDec(Db.Scalar("Select Totalreduce From Arcard Where Refdoc='T-IV32'")))
     End Sub
 
     ' A billing invoice T-BLn over the credit sales given, picked through Frm_seekinvoice.
