@@ -260,6 +260,19 @@ Public Class SalesTests
         Assert.Equal(2L, Db.Scalar("Select Count(*) From Arcard Where Refarinvoice='T-BL1'"))
     End Sub
 
+    <Fact>
+    Public Sub Sale_taken_off_an_edited_billing_invoice_is_unlinked_from_it()
+        Dim f = MakeInvoice("T-BL9", "T-IV30", "T-IV31")
+        Ui.Answer()
+        Ui.Invoke(f, "ShowArinvoice", "T-BL9")
+        Dim g = Ctl(f, "GridView")
+        g.FocusedRowHandle = If(CStr(g.GetRowCellValue(0, "Refdoc")) = "T-IV31", 0, 1)
+        Ui.Invoke(f, "BtnRemoveItem_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("T-IV30", Db.Scalar("Select Refdoc From Arinvoicedetail Where Docno='T-BL9'"))
+        Assert.Equal("", Db.Scalar("Select Refarinvoice From Arcard Where Refdoc='T-IV31'"))
+    End Sub
+
     ' A receipt T-RCn paying the billing invoice given, in two payment lines, through Frm_arpay.
     Private Function MakeReceipt(docno As String, invoice As String) As SolveBex.Frm_arpay
         Ui.Answer(AddressOf PayInTwoLines)
