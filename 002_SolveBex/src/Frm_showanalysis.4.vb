@@ -977,6 +977,8 @@ Partial Public Class Frm_showanalysis
                 If myArtel.Length > 0 Then
                     ' Drops the leading comma. For example, ",A,B-12" becomes "A,B-12".
                     TxtArtel.Text = Mid(myArtel, 2, myArtel.Length)
+                Else
+                    TxtArtel.Text = ""
                 End If
                 Dim myStartdate As Date
                 myStartdate = Date.Now
