@@ -68,6 +68,7 @@ Partial Public Class Frm_repbasiccode
             Loop
 
             mySqldr.Close()
+            myConn.Close()
 
             If ComboArgroupcode.Items.Count > 0 Then
                 ComboArgroupcode.SelectedIndex = 0
@@ -160,6 +161,7 @@ Partial Public Class Frm_repbasiccode
             Loop
 
             mySqldr.Close()
+            myConn.Close()
 
             If ComboApgroupcode.Items.Count > 0 Then
                 ComboApgroupcode.SelectedIndex = 0
@@ -246,6 +248,7 @@ Partial Public Class Frm_repbasiccode
             Loop
 
             mySqldr.Close()
+            myConn.Close()
 
             If ComboStgroupcode.Items.Count > 0 Then
                 ComboStgroupcode.SelectedIndex = 0
@@ -331,6 +334,7 @@ Partial Public Class Frm_repbasiccode
             Loop
 
             mySqldr.Close()
+            myConn.Close()
 
             ' This check matters here. With no Stcodecount rows there is nothing to select, and
             ' ComboStcount is left without a selection.
