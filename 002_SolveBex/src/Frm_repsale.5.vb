@@ -207,6 +207,7 @@ Partial Public Class Frm_repsale
                 ComboArgroupcode.Items.Add(mySqldr.Item("Argroupcode") & " = " & mySqldr.Item("Argroupdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             If ComboArgroupcode.Items.Count > 0 Then
                 ComboArgroupcode.SelectedIndex = 0
             End If
