@@ -299,6 +299,17 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Receipt_is_edited_with_an_apostrophe_in_its_comment()
+        MakeInvoice("T-BL8", "T-IV33", "T-IV34").Close()
+        Dim f = MakeReceipt("T-RC8", "T-BL8")
+        Ui.Answer()
+        Ui.Invoke(f, "ShowArpay", "T-RC8")
+        Ctl(f, "TxtComments").Text = "Somchai's cheque"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("Somchai's cheque", Db.Scalar("Select Comments From Arpayhead Where Docno='T-RC8'"))
+    End Sub
+
+    <Fact>
     Public Sub Customer_card_shows_the_open_sales()
         Ui.Answer()
         MakeSale("T-IV10", 1).Close()
