@@ -200,12 +200,12 @@ Partial Public Class Frm_main
                 Using Sr As System.IO.StreamReader = System.IO.File.OpenText(FileName)
                     myData = Sr.ReadLine
                     Do Until myData Is Nothing
-                        ' A line with no "=" makes Arr(1) throw. The outer Catch then ends reading
-                        ' and skips the branch and SS handling. A value holding a further "="
-                        ' keeps only the text before it.
+                        ' A line with no "=" matches no setting and is skipped. A value holding a
+                        ' further "=" keeps only the text before it.
                         Arr = Split(myData, "=")
                         myType = Trim(Arr(0))
-                        myVal = Trim(Arr(1))
+                        myVal = ""
+                        If UBound(Arr) >= 1 Then myVal = Trim(Arr(1)) Else myType = ""
                         If myType = "Language" Then
                             myLanguage = myVal
                         End If
