@@ -358,6 +358,7 @@ Partial Public Class Frm_apcode
         OpenFileDialog.Filter = "All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
 
+        OpenFileDialog.FileName = ""
         OpenFileDialog.ShowDialog()
 
         If OpenFileDialog.FileName.Length > 0 Then
