@@ -332,7 +332,7 @@ Partial Public Class Frm_personcode
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|Bitmap files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         ' FilterIndex is 1-based, so Jpg files are selected first.
         Me.OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
+        If OpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         'set our picturebox image to our selected image
 
         mPathfile = OpenFileDialog.FileName
