@@ -124,6 +124,21 @@ Public Class SettingsTests
         End Try
     End Sub
 
+    ' Seek's dialog cancelled: the box keeps its report file (Frm_company.5).
+    <Fact>
+    Public Sub Cancelled_report_file_choice_keeps_the_file()
+        Ui.Answer(Function(w)
+                      Dim owner = FieldOf(w, "owner")
+                      If TypeOf owner IsNot FileDialog Then Return False
+                      CType(FieldOf(owner, "cancelButton"), Button).PerformClick()
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_company)()
+        Ctl(f, "TxtBilltaxfile1").Text = "Rep_billtax.mrt"
+        Ui.Invoke(f, "BtnSeekBilltaxfile1_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("Rep_billtax.mrt", Ctl(f, "TxtBilltaxfile1").Text)
+    End Sub
+
     <Fact>
     Public Sub Document_number_prefixes_and_running_numbers_are_set()
         Dim before = CStr(Db.Scalar("Select Concat_ws('|', Stcoderef, Stcoderun, Podocref, Podocrun) From Docno Where BranchNo='00'")).Split("|"c)
