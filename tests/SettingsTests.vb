@@ -157,6 +157,21 @@ Public Class SettingsTests
         End Try
     End Sub
 
+    ' The lite edition hides nine rows; the three left move up to the top rows (Frm_docno.2).
+    <Fact>
+    Public Sub Lite_edition_shows_its_document_rows_at_the_top()
+        Dim before = M.myEdition
+        M.myEdition = "L"
+        Try
+            Ui.Answer()
+            Dim f = Open(Of SolveBex.Frm_docno)()
+            Assert.Equal({24, 49, 75}, {CInt(Ctl(f, "LbRecvother").Top), CInt(Ctl(f, "LbOpen").Top), CInt(Ctl(f, "LbHoldtax").Top)})
+            Assert.Equal({22, 48, 74}, {CInt(Ctl(f, "TxtRecvotherdocrun").Top), CInt(Ctl(f, "TxtOpendocrun").Top), CInt(Ctl(f, "TxtHoldtaxdocrun").Top)})
+        Finally
+            M.myEdition = before
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Accounting_link_and_accounts_are_set()
         Dim file = IO.Path.Combine(mDir, "AccountDatabaseOption.txt")
