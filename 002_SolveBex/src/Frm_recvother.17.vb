@@ -304,7 +304,7 @@ Partial Public Class Frm_recvother
             If Trim(TxtSeekrecvother.Text) = "" Then
                 strCmd &= " And Days Between " & SeekDate(TxtBeginday.DateTime) & " And " & SeekDate(TxtEndday.DateTime) & " "
             Else
-                strCmd &= " And Docno Like " & ParamMarker("Docno") & " or Personname Like " & ParamMarker("Personname")
+                strCmd &= " And (Docno Like " & ParamMarker("Docno") & " or Personname Like " & ParamMarker("Personname") & ")"
             End If
             strCmd &= " Order by Days,Docno "
             Select Case myDatabasetype
