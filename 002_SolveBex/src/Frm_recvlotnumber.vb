@@ -734,14 +734,14 @@ Public Class Frm_recvlotnumber
                     ' zero padding, so day 5 and month 3 become "05/03/...". TxtDays is
                     ' overwritten with the result, so each later lot adds the days to the previous
                     ' expiry rather than to the starting date.
-                    Dim mMY As String = TxtDays.DateTime.ToString("dd/MM/yyyy").Split("/")(2)
+                    Dim mMY As String = TxtDays.DateTime.ToString("dd\/MM\/yyyy").Split("/")(2)
                     Dim dtx As Date = CDate(TxtDays.DateTime.Day & "/" & TxtDays.DateTime.Month & "/" & mMY)
                     Dim mD As Date = CDate(dtx.ToString("dd/MM/yyyy"))
                     mD = DateAdd(DateInterval.Day, mExpdate, mD)
                     TxtDays.DateTime = mD
                     mStr = Trim(TxtDays.DateTime.Day)
                     mMM = Trim(TxtDays.DateTime.Month)
-                    mMY = TxtDays.DateTime.ToString("dd/MM/yyyy").Split("/")(2)
+                    mMY = TxtDays.DateTime.ToString("dd\/MM\/yyyy").Split("/")(2)
                     If mStr.Length = 1 Then mStr = "0" & mStr
                     If mMM.Length = 1 Then mMM = "0" & mMM
                     Dim mXdate As String = mStr & "/" & mMM & "/" & mMY
