@@ -829,7 +829,7 @@ Public Class Frm_recvotherlotnumber
             GridView.SetFocusedRowCellValue(Me.GridView.Columns("Lotreducemoney"), 0.0)
             GridView.SetFocusedRowCellValue(Me.GridView.Columns("Lotamountcost"), 0.0)
             If mExpmonth > 0 Then
-                mYeara = TxtDays.DateTime.ToString("dd/MM/yyyy").Split("/")(2)
+                mYeara = TxtDays.DateTime.ToString("dd\/MM\/yyyy").Split("/")(2)
                 ' The date is rebuilt as text and parsed by CDate in the current culture, so this
                 ' works only where the culture reads day/month/year. The year is written by the
                 ' culture's own calendar, so formatting and parsing use the same calendar.
@@ -838,7 +838,7 @@ Public Class Frm_recvotherlotnumber
                 Me.TxtDays.DateTime = mDateloop
                 mDay = Trim(TxtDays.DateTime.Day)
                 mMonth = Trim(TxtDays.DateTime.Month)
-                mYeara = TxtDays.DateTime.ToString("dd/MM/yyyy").Split("/")(2)
+                mYeara = TxtDays.DateTime.ToString("dd\/MM\/yyyy").Split("/")(2)
                 ' Day and month are zero-padded to fit the grid's 99/99/0000 mask. 5 March gives
                 ' "05/03/" followed by the year.
                 If mDay.Length = 1 Then mDay = "0" & mDay
