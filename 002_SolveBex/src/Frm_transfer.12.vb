@@ -115,7 +115,7 @@ Partial Public Class Frm_transfer
 
    
     Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddItem.Click
-        Dim DateByDoc1 As String = TxtDays.DateTime.ToString("dd/MM/yyyy")
+        Dim DateByDoc1 As String = TxtDays.DateTime.ToString("dd\/MM\/yyyy")
         Dim Frm As New Frm_seekstcard
         If myFormSize = "ORG" Then
             Frm.Location = New System.Drawing.Point(myScreenX, myScreenY)
