@@ -361,7 +361,7 @@ Partial Public Class Frm_barcodereadtrans
                         ' and element 2 of the split is the four-digit year.
                         Dim mDate As Date = Date.Now
                         Dim myYears As String
-                        myYears = (mDate.Date.ToString("dd/MM/yyyy"))
+                        myYears = (mDate.Date.ToString("dd\/MM\/yyyy"))
                         ' For lot items, each non-blank row that the dialog leaves in myDsStLot
                         ' "Trans" becomes its own line. With several entries the dialog opens with
                         ' no lot number preset.
