@@ -182,9 +182,9 @@ Public Class Frm_promptpay
         If mChkID = "01" Or mChkID = "02" Or mChkID = "04" Or (mChkID = "06") Then
             mDes = Format(myCRC.ComputeCheckSum(mByteCode), "X2")
             ' Format "X2" gives at least two hex digits, while four are wanted here, so a
-            ' three-digit result gets one leading zero, e.g. "ABC" becomes "0ABC".
+            ' shorter result gets leading zeros, e.g. "ABC" becomes "0ABC" and "4E" "004E".
             If mDes.Length < 4 Then
-                ResultCode = ResultCode & "0" & mDes
+                ResultCode = ResultCode & mDes.PadLeft(4, "0"c)
             Else
                 ResultCode = ResultCode & mDes
             End If
@@ -212,7 +212,7 @@ Public Class Frm_promptpay
         ' ---------------------------------------------
         Dim mByteCode() As Byte, mByteCode2() As Byte, mRes As String = "" : mRes = mGenHeader : myCRC = New CRC16CCITT(CRC16CCITT.InitialCRCValue.NonZero1)
         mByteCode = System.Text.Encoding.UTF8.GetBytes(mRes)
-        mRes = mRes & Format(myCRC.ComputeCheckSum(mByteCode), "X2") : mByteCode2 = System.Text.Encoding.UTF8.GetBytes(mRes)
+        mRes = mRes & Format(myCRC.ComputeCheckSum(mByteCode), "X4") : mByteCode2 = System.Text.Encoding.UTF8.GetBytes(mRes)
         QRCode.BinaryData = mByteCode2
     End Sub
 
