@@ -351,6 +351,18 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub PromptPay_QR_checksum_keeps_its_leading_zeros()
+        ' 6.29 gives the checksum 004E.
+        Ui.Answer()
+        Dim f As New SolveBex.Frm_promptpay
+        Ctl(f, "TxtMoney").Text = "6.29"
+        f.Show()
+        Application.DoEvents()
+        Dim payload = System.Text.Encoding.UTF8.GetString(CType(Ctl(f, "QRCode").BinaryData, Byte()))
+        Assert.EndsWith("54046.2953037646304004E", payload)
+    End Sub
+
+    <Fact>
     Public Sub Sale_is_found_edited_printed_and_cancelled()
         Ui.Answer()
         MakeSale("T-IV11", 1).Close()
