@@ -225,6 +225,23 @@ Public Class ItemsTests
     End Sub
 
     <Fact>
+    Public Sub Standard_cost_is_not_saved_by_F2_without_the_add_right()
+        AddItem("TI-SC1", "Costed one")
+        Db.Exec("Delete From Permission Where Usercode='TI-U1'")
+        Db.Exec("Insert Into Permission (Usercode, Formname, Canadd) Values ('TI-U1', 'Frm_adjuststdcost', 'N')")
+        M.myUserCode = "TI-U1"
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_adjuststdcost)()
+        Assert.False(Ctl(f, "ToolStripSave").Enabled)
+        Ctl(f, "TxtStcodebegin").Text = "TI-SC1"
+        Ctl(f, "TxtStcodeend").Text = "TI-SC1"
+        Ui.Invoke(f, "TxtStcodeend_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "GridView").SetRowCellValue(0, "Adjstdcost", 9D)
+        Ui.Invoke(f, "GridView_KeyDown", Nothing, New KeyEventArgs(Keys.F2))
+        Assert.Equal(5D, CDec(Db.Scalar("Select Stdcost From Stcodemain Where Stcode='TI-SC1'")))
+    End Sub
+
+    <Fact>
     Public Sub Free_goods_promotion_is_added()
         AddItem("TI-FR1", "Bought item")
         AddItem("TI-FR2", "Free item")
