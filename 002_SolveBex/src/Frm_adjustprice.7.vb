@@ -212,8 +212,8 @@ Partial Public Class Frm_adjustprice
 
 #Region ""
     Private Sub GridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView.KeyDown
-        ' Shortcuts while the grid has focus: F2 saves, F4 clears, F9 closes the form.
-        If e.KeyCode = Keys.F2 Then EditData()
+        ' Shortcuts while the grid has focus: F2 saves (with the add right), F4 clears, F9 closes.
+        If e.KeyCode = Keys.F2 AndAlso mCanadd <> "N" Then EditData()
         If e.KeyCode = Keys.F4 Then ClearText()
         If e.KeyCode = Keys.F9 Then Me.Close()
 
