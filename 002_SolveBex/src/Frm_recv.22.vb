@@ -27,6 +27,7 @@ Partial Public Class Frm_recv
     ''' </summary>
     Public Sub SortItem()
         Dim myStitem As Integer = 0
+        Dim myMoved As New System.Collections.Generic.List(Of DataRow)
         Dim i As Integer
         For i = 0 To GridView.RowCount - 1
             ' The old number must be read before the cell is overwritten, because it is the key
@@ -35,12 +36,13 @@ Partial Public Class Frm_recv
             GridView.SetRowCellValue(i, GridView.Columns("Item"), i + 1)
 
             ' SNtype "Y" rows own records in the mySN table. Every record carrying the old number
-            ' is moved to the new one.
+            ' and not moved yet is moved to the new one.
             If GridView.GetRowCellValue(i, GridView.Columns("SNtype")) = "Y" Then
                 If myDsRecvSN.Tables("mySN").Rows.Count > 0 Then
                     For kk = 0 To myDsRecvSN.Tables("mySN").Rows.Count - 1
-                        If myDsRecvSN.Tables("mySN").Rows(kk).Item("Item") = myStitem Then
+                        If myDsRecvSN.Tables("mySN").Rows(kk).Item("Item") = myStitem AndAlso Not myMoved.Contains(myDsRecvSN.Tables("mySN").Rows(kk)) Then
                             myDsRecvSN.Tables("mySN").Rows(kk).Item("Item") = i + 1
+                            myMoved.Add(myDsRecvSN.Tables("mySN").Rows(kk))
                         End If
                     Next
                 End If
@@ -48,8 +50,9 @@ Partial Public Class Frm_recv
                 ' SNtype "F" rows own records in Recvlotno instead, and are remapped the same way.
                 If myDsRecvLot.Tables("Recvlotno").Rows.Count > 0 Then
                     For kk = 0 To myDsRecvLot.Tables("Recvlotno").Rows.Count - 1
-                        If myDsRecvLot.Tables("Recvlotno").Rows(kk).Item("Item") = myStitem Then
+                        If myDsRecvLot.Tables("Recvlotno").Rows(kk).Item("Item") = myStitem AndAlso Not myMoved.Contains(myDsRecvLot.Tables("Recvlotno").Rows(kk)) Then
                             myDsRecvLot.Tables("Recvlotno").Rows(kk).Item("Item") = i + 1
+                            myMoved.Add(myDsRecvLot.Tables("Recvlotno").Rows(kk))
                         End If
                     Next
                 End If
@@ -255,7 +258,7 @@ Partial Public Class Frm_recv
             ' The focused handle stays the same number, so focus lands on the inserted blank row,
             ' which now occupies that position.
             GridView.FocusedRowHandle = mycurrentrow
-
+            myConn.Close()
             mChkLoop = True
         Catch ex As Exception
             ' On failure the connection is closed and the grid keeps whatever data source it had
