@@ -248,7 +248,7 @@ Partial Public Class Frm_presale
             ' After the insert, the same index now holds the blank row, so focus lands on the new
             ' line.
             Me.GridView.FocusedRowHandle = Nowrow
-
+            myConn.Close()
             Me.mChkLoop = True
         Catch ex As Exception
             ' On failure the grid keeps its old DataSource and mChkLoop remains False.
