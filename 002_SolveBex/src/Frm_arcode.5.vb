@@ -154,6 +154,8 @@ Partial Public Class Frm_arcode
                 ' The combo shows the code and description joined by " = ", for example "G1 =
                 ' Wholesale".
                 ComboArgroupcode.Text = mySqldr.Item("Argroupcode") & " = " & mySqldr.Item("Argroupdes")
+            Else
+                ComboArgroupcode.Text = ""
             End If
             mySqldr.Close()
 
