@@ -206,7 +206,9 @@ Partial Public Class Frm_stcode
         Dim memStream As New System.IO.MemoryStream(binaryImage)
 
         Using (memStream)
-            Return Image.FromStream(memStream)
+            Using img As Image = Image.FromStream(memStream)
+                Return New Bitmap(img)
+            End Using
         End Using
     End Function
 
