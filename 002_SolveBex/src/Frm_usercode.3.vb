@@ -273,7 +273,9 @@ Partial Public Class Frm_usercode
         Dim imageBytes As Byte() = DirectCast(imageObj, Byte())
         Dim imageStream As MemoryStream = New MemoryStream(imageBytes)
         Using imageStream
-            Return Image.FromStream(imageStream)
+            Using img As Image = Image.FromStream(imageStream)
+                Return New Bitmap(img)
+            End Using
         End Using
     End Function
     Private Sub TxtUsercode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtUsercode.Leave
