@@ -91,7 +91,9 @@ Partial Public Class Frm_personcode
 
         Using _MemoryStream
             _Image = Image.FromStream(_MemoryStream)
-            Return _Image
+            Using _Image
+                Return New Bitmap(_Image)
+            End Using
         End Using
 
     End Function
