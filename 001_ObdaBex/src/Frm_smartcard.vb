@@ -214,6 +214,7 @@ Public Class Frm_smartcard
                 ComboArgroupcode.Items.Add(mySqldr.Item("Argroupcode") & " = " & mySqldr.Item("Argroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboArgroupcode.Items.Count > 0 Then ComboArgroupcode.SelectedIndex = 0
             Exit Sub
 
@@ -453,7 +454,9 @@ Public Class Frm_smartcard
     Private Shared Function ConvertToImage(imageObj As Object) As Image
         Dim bytes As Byte() = CType(imageObj, Byte())
         Using imgStream As New System.IO.MemoryStream(bytes)
-            Return Image.FromStream(imgStream)
+            Using img As Image = Image.FromStream(imgStream)
+                Return New Bitmap(img)
+            End Using
         End Using
     End Function
     ''' <summary>
