@@ -369,6 +369,7 @@ Partial Public Class Frm_reprecv
                     ComboLocationmain.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
                 Loop
                 mySqldr.Close()
+                myConn.Close()
                 If ComboLocationmain.Items.Count > 0 Then
                     ComboLocationmain.SelectedIndex = 0
                 End If
