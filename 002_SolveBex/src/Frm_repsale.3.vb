@@ -314,6 +314,7 @@ Partial Public Class Frm_repsale
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboStgroupcode.Items.Count > 0 Then
                 ComboStgroupcode.SelectedIndex = 0
             End If
