@@ -61,6 +61,7 @@ Partial Public Class Frm_repstcode_stocktotal
                     .Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
                 End While
                 mySqldr.Close()
+                myConn.Close()
                 ' Starts the filter at "ALL".
                 If ComboStgroupcode.Items.Count > 0 Then ComboStgroupcode.SelectedIndex = 0
 
@@ -153,6 +154,7 @@ Partial Public Class Frm_repstcode_stocktotal
                     .Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
                 End While
                 mySqldr.Close()
+                myConn.Close()
                 If ComboLocationmain.Items.Count > 0 Then ComboLocationmain.SelectedIndex = 0
 
             End With
@@ -237,6 +239,7 @@ Partial Public Class Frm_repstcode_stocktotal
                     .Items.Add(mySqldr.Item("Brandcode") & " = " & mySqldr.Item("Branddes"))
                 End While
                 mySqldr.Close()
+                myConn.Close()
                 If ComboBrandcode.Items.Count > 0 Then ComboBrandcode.SelectedIndex = 0
 
             End With
@@ -321,6 +324,7 @@ Partial Public Class Frm_repstcode_stocktotal
                     .Items.Add(mySqldr.Item("Colorcode") & " = " & mySqldr.Item("Colordes"))
                 End While
                 mySqldr.Close()
+                myConn.Close()
                 If ComboColorcode.Items.Count > 0 Then ComboColorcode.SelectedIndex = 0
 
             End With
