@@ -286,6 +286,7 @@ Partial Public Class Frm_reptransfer
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboStgroupcode.Items.Count > 0 Then
                 ComboStgroupcode.SelectedIndex = 0
             End If
@@ -366,6 +367,7 @@ Partial Public Class Frm_reptransfer
                 ComboLocationmain.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboLocationmain.Items.Count > 0 Then
                 ComboLocationmain.SelectedIndex = 0
             End If
