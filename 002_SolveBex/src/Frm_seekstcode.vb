@@ -582,6 +582,7 @@ Public Class Frm_seekstcode
 
             Loop
             mySqldr.Close()
+            myConn.Close()
             ' Selecting the first entry gives GetStgroupcode a value. An empty table leaves the
             ' text empty, and a group search then matches only an empty group code.
             If ComboStgroupcode.Items.Count > 0 Then ComboStgroupcode.SelectedIndex = 0
@@ -668,6 +669,7 @@ Public Class Frm_seekstcode
 
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboBrandcode.Items.Count > 0 Then ComboBrandcode.SelectedIndex = 0
             Exit Sub
         Catch ex As Exception
