@@ -289,6 +289,7 @@ Partial Public Class Frm_showanalysis
                 ComboStgroupcode.Items.Add(mySqldr("Stgroupcode") & " = " & mySqldr("Stgroupdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             If ComboStgroupcode.Items.Count > 0 Then
                 ComboStgroupcode.SelectedIndex = 0
             End If
