@@ -396,6 +396,7 @@ Public Class Frm_sntemparadd
                 ComboLocationSeek.Items.Add(mySqldr("Locationcode") & " = " & mySqldr("Locationdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             If ComboLocationSeek.Items.Count > 0 Then
                 ' In branch mode, steps through the entries until the first two characters equal
                 ' myLocationcode, then locks the list on that entry. Only two characters are
