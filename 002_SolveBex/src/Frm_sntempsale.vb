@@ -463,6 +463,7 @@ Public Class Frm_sntempsale
                 ComboLocationSeek.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             If ComboLocationSeek.Items.Count > 0 Then
                 If myWorkBranch = "Y" Then
                     Dim jj As Integer = 0
