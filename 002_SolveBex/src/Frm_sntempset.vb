@@ -416,6 +416,7 @@ Public Class Frm_sntempset
                 ComboLocationSeek.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboLocationSeek.Items.Count > 0 Then
                 ' In branch mode the combo is stepped through one item at a time, which runs
                 ' SeekStcardSN for each item. It stops and locks on the first entry whose first
