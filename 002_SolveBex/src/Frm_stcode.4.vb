@@ -87,6 +87,7 @@ Partial Public Class Frm_stcode
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             ' An empty table leaves no selection and an empty Text, which GetStgroupcode turns
             ' into "".
             If ComboStgroupcode.Items.Count > 0 Then
@@ -158,6 +159,7 @@ Partial Public Class Frm_stcode
                     ComboLocationmain.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
                 End While
                 mySqldr.Close()
+                myConn.Close()
                 If ComboLocationmain.Items.Count > 0 Then
                     ComboLocationmain.SelectedIndex = 0
                     ' Each item is selected in turn so GetLocationcode can read it from the
@@ -220,6 +222,7 @@ Partial Public Class Frm_stcode
                 ComboBrandcode.Items.Add(mySqldr.Item("Brandcode") & " = " & mySqldr.Item("Branddes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             ' Always true because of the blank entry, so index 0 selects the blank entry, not the
             ' first brand.
             If ComboBrandcode.Items.Count > 0 Then
@@ -285,6 +288,7 @@ Partial Public Class Frm_stcode
                 ComboColorcode.Items.Add(mySqldr.Item("Colorcode") & " = " & mySqldr.Item("Colordes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             If ComboColorcode.Items.Count > 0 Then
                 ComboColorcode.SelectedIndex = 0
             End If
