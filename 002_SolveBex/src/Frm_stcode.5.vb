@@ -75,6 +75,7 @@ Partial Public Class Frm_stcode
                 ComboClasscode.Items.Add(mySqldr.Item("Classcode") & " = " & mySqldr.Item("Classdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboClasscode.Items.Count > 0 Then ComboClasscode.SelectedIndex = 0
 
         Catch ex As Exception
