@@ -562,6 +562,38 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Lots_stay_with_their_lines_after_a_row_is_inserted_above_them()
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values ('T-LOT', 'T-LOT', '', 'Y', '1', 10, 'pc', 'T-L1', 'F', 'Y', 'Y')")
+        Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, Barcodeitem) Values ('T-LOT', 1, 'pc', 1, 20, 'T-LOT')")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RR1', 'T-LOT', 'T-L1', 10, 5, 50, 'LOT-1', 10, 'Y', 9001)")
+        Dim quan = 3
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_salelotnumber" Then Return False
+                      Ctl(w, "GridView").SetRowCellValue(0, "Lotquan", quan)
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = "T-IV23"
+        Ctl(f, "TxtTaxdoc").Text = "T-IV23"
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        For Each q In {3, 2}
+            quan = q
+            Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+            g.FocusedRowHandle = g.RowCount - 1
+            g.SetFocusedRowCellValue(g.Columns("Stcode"), "T-LOT")
+        Next
+        ' A blank line goes in above the two lot lines, numbered 1 like the first of them.
+        g.FocusedRowHandle = 0
+        Ui.Invoke(f, "BtnInsertrow_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "SaveData")
+        ' Each lot row keeps the number of the line it was taken for.
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Salelotno l Join Saledetail d On d.Docno=l.Docno And d.Item=l.Item And d.Quan=l.Lotquan Where l.Docno='T-IV23'"))
+    End Sub
+
+    <Fact>
     Public Sub Sale_gets_the_discount_promotion_picked_for_it()
         ' A running promotion on two items: 5 off for each 2 of T-ST1, 10 percent off T-ST2 from 50 worth.
         Db.Exec("Insert Into Promotionhead (Promotioncode, Promotiondes, Promotionexp, Proformember, Probeginday, Proendday, Protype) Values ('T-PR1', 'Item promotion', 'Y', 'N', @p0, @p0, 'R3')", Date.Today)
