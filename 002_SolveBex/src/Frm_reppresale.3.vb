@@ -70,6 +70,7 @@ Partial Public Class Frm_reppresale
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
 
             ' Count is never 0 after "ALL" is added, so this always selects "ALL".
             If ComboStgroupcode.Items.Count > 0 Then ComboStgroupcode.SelectedIndex = 0
