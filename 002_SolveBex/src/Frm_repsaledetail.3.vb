@@ -64,6 +64,7 @@ Partial Public Class Frm_repsaledetail
             Loop
 
             mySqldr.Close()
+            myConn.Close()
 
             ' Always true because "ALL" was just added, so "ALL" becomes the default selection.
             If ComboStgroupcode.Items.Count > 0 Then
@@ -167,6 +168,7 @@ Partial Public Class Frm_repsaledetail
             Loop
 
             mySqldr.Close()
+            myConn.Close()
 
             If ComboLocationmain.Items.Count > 0 Then
                 ' Branch-bound users lose "ALL" and every other location; only their own branch is
