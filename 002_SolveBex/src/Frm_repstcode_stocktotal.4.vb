@@ -57,6 +57,7 @@ Partial Public Class Frm_repstcode_stocktotal
                 ComboClasscode.Items.Add(mySqldr.Item("Classcode") & " = " & mySqldr.Item("Classdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
 
             ' The count is at least 1 here because of "ALL", so the default choice is always
             ' "ALL".
