@@ -535,6 +535,7 @@ Public Class Frm_seekpocondition
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
 
             If ComboStgroupcode.Items.Count > 0 Then
                 ComboStgroupcode.SelectedIndex = 0
