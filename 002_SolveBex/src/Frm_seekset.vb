@@ -282,6 +282,7 @@ Public Class Frm_seekset
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
 
             ' Selecting the first group ensures a group search has a code to use.
             If ComboStgroupcode.Items.Count > 0 Then ComboStgroupcode.SelectedIndex = 0
