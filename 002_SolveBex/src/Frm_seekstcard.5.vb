@@ -309,6 +309,7 @@ Partial Public Class Frm_seekstcard
                 ComboLocationmain.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             ' Selecting the first entry means GetLocationcode returns a code without user action.
             ' An empty table leaves nothing selected.
             If ComboLocationmain.Items.Count > 0 Then ComboLocationmain.SelectedIndex = 0
