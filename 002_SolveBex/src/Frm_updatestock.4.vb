@@ -68,6 +68,7 @@ Partial Public Class Frm_updatestock
                 ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & " = " & mySqldr.Item("Stgroupdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
 
 
             'Select First Row
