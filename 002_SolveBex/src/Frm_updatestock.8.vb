@@ -49,6 +49,7 @@ Partial Public Class Frm_updatestock
                 ComboLocationSeek.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
 
             ' An empty table leaves the picker with nothing selected.
             If ComboLocationSeek.Items.Count > 0 Then
