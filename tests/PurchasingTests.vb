@@ -543,7 +543,7 @@ Public Class PurchasingTests
     End Sub
 
     ' Answers the serial windows (adds serials prefix1..2), the new-lot windows (one lot of 3 at 10)
-    ' and the note lot windows (first lot of the receipt: 1 at 10), then OK; the credit note's
+    ' and the note lot windows (first lot of the receipt: 1 at 10 less 2), then OK; the credit note's
     ' serial window (all the receipt's serials ticked) keeps the first and unticks the second.
     Private Shared Function LotOrSerial(prefix As String, lotno As String) As Func(Of Form, Boolean)
         Return Function(w)
@@ -564,6 +564,7 @@ Public Class PurchasingTests
                            lg.FocusedRowHandle = 0
                            lg.SetFocusedRowCellValue(lg.Columns("Lotquan"), 1D)
                            lg.SetFocusedRowCellValue(lg.Columns("Lotcost"), 10D)
+                           lg.SetFocusedRowCellValue(lg.Columns("Lotreducemoney"), 2D)
                        Case "Frm_sntempapreduce"
                            Dim sg = Ctl(w, "GridView")
                            sg.FocusedRowHandle = 1
@@ -637,6 +638,7 @@ Public Class PurchasingTests
         Assert.Equal(1D, CDec(Db.Scalar("Select Lotquan From Apaddlotno Where Docno='T-DN31' And Lotno='T-LOT31'")))
         Assert.Equal(2D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-DN31' And Stcode='T-SN1'")))
         Assert.Equal(4D, CDec(Db.Scalar("Select Lotremain From Stcard Where Refdoc='T-RR31' And Inseries='T-LOT31'")))
+        Assert.Equal(38D, CDec(Db.Scalar("Select Insumcost From Stcard Where Refdoc='T-RR31' And Inseries='T-LOT31'")))
 
         ' Credit note: serial T-SR-1 and 1 of lot T-LOT31 go back.
         Ui.Answer(LotOrSerial("", ""))
@@ -653,6 +655,7 @@ Public Class PurchasingTests
         Assert.Equal("T-SR-1", Db.Scalar("Select Group_Concat(Outseries) From Stcard Where Refdoc='T-CN31' And Stcode='T-SN1'"))
         Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Outstock) From Stcard Where Refdoc='T-CN31' And Stcode='T-LT1'")))
         Assert.Equal(3D, CDec(Db.Scalar("Select Lotremain From Stcard Where Refdoc='T-RR31' And Inseries='T-LOT31'")))
+        Assert.Equal(30D, CDec(Db.Scalar("Select Insumcost From Stcard Where Refdoc='T-RR31' And Inseries='T-LOT31'")))
     End Sub
 
     <Fact>
