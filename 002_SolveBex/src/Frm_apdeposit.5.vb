@@ -173,13 +173,15 @@ Partial Public Class Frm_apdeposit
 
             GridView.MoveFirst()
             ' ********************************* Save Cash ******************************
+            Dim bCashhead As Boolean = False
             For m As Integer = 0 To myDsCash.Tables("View_cash").Rows.Count - 1
                 ' Only cash rows whose Refdoc matches this document number are written.
                 If TxtDocno.Text = myDsCash.Tables("View_cash").Rows(m)("Refdoc") Then
 
-                    ' Cashhead is inserted only while handling the first row of the table (m = 0).
+                    ' Cashhead is inserted only for the first matching row of the table.
                     ' Every matching row gets its own Cashdetail line.
-                    If m = 0 Then
+                    If Not bCashhead Then
+                        bCashhead = True
                         mySql = "Insert Into Cashhead (Srcdoc,Srcdes,Refdoc,Cashstatus,Transday,Roundcode,Machineno,Totalcashmoney,"
                         mySql = mySql & " Comments,Personcode,Personname,Usercode,BranchNo) "
                         mySql = mySql & "Values ('" & Me.Name & "',"
