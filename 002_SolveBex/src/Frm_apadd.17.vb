@@ -236,7 +236,7 @@ Partial Public Class Frm_apadd
             If Trim(TxtSeektopic.Text) = "" Then
                 ' Between includes both the begin day and the end day.
                 mSql &= " And Days Between " & SeekDate(TxtBeginday.DateTime) & " And " & SeekDate(TxtEndday.DateTime) & " "
-            Else : mSql &= " And Docno Like " & If(myDatabasetype = 0, "?", "@Seektopic1") & " or Apname Like " & If(myDatabasetype = 0, "?", "@Seektopic2")
+            Else : mSql &= " And (Docno Like " & If(myDatabasetype = 0, "?", "@Seektopic1") & " or Apname Like " & If(myDatabasetype = 0, "?", "@Seektopic2") & ")"
             End If
 
             mSql &= " Order by Days,Docno "
