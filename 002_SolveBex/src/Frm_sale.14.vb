@@ -968,10 +968,10 @@ Partial Public Class Frm_sale
             End With
 
 
-            ' Points redeemed in this sale are those on discount rows of Reducetype "3". bo1 is an
-            ' Integer, so the running total is kept as a whole number. Example: Memberscore 500
-            ' and 120 redeemed leave 380. Without an Armember row, x1 stays 0 and the update
-            ' matches no row.
+            ' Points redeemed in this sale are those on discount rows of Reducetype "3". The update
+            ' subtracts them from the stored score, so points another terminal posted meanwhile
+            ' stay. Example: Memberscore 500 and 120 redeemed leave 380. Without an Armember row
+            ' the update matches no row.
             If Mid(ComboArmember.Text, 1, 1) = "Y" Then
                 bo1 = 0
                 For gc1 = 0 To myDsreduce.Tables("Salereduce").Rows.Count - 1
@@ -1003,7 +1003,7 @@ Partial Public Class Frm_sale
 
                 myCmd.Parameters.Clear()
                 myStrsql = "Update Armember Set "
-                myStrsql = myStrsql & "Memberscore=" & x1 & " "
+                myStrsql = myStrsql & "Memberscore=Memberscore-(" & bo1 & ") "
                 myStrsql = myStrsql & " Where Arcode =" & SqlParam(TxtArcode.Text) & " "
 
                 With myCmd
