@@ -996,7 +996,7 @@ Partial Public Class Frm_sale
             mySqldr.Close()
             myCmd.Parameters.Clear()
             StrTemp = "Update Armember Set "
-            StrTemp = StrTemp & "Memberscore=" & Memberscore & " "
+            StrTemp = StrTemp & "Memberscore=Memberscore+(" & Reducerates & ") "
             StrTemp = StrTemp & " Where Arcode =" & SqlParam(myCmd, TxtArcode.Text) & " "
             With myCmd
                 .CommandType = CommandType.Text
@@ -1041,7 +1041,7 @@ Partial Public Class Frm_sale
             mySqldr.Close()
             myCmd.Parameters.Clear()
             StrTemp = "Update Armember Set "
-            StrTemp = StrTemp & "Memberscore=" & Memberscore & " "
+            StrTemp = StrTemp & "Memberscore=Memberscore-(" & Reducerates & ") "
             StrTemp = StrTemp & " Where Arcode =" & SqlParam(myCmd, TxtArcode.Text) & " "
             With myCmd
                 .CommandType = CommandType.Text
