@@ -226,7 +226,7 @@ Partial Public Class Frm_sale
             mySqldr.Close()
 
             mSql = "Update Armember Set "
-            mSql = mSql & "Memberscore=" & CType(mOldmember, String) & " "
+            mSql = mSql & "Memberscore=Memberscore+(" & CType(mUsedScoreRate, String) & ") "
             mSql = mSql & " Where Arcode =@Arcode "
             With myCmd
                 .CommandType = CommandType.Text
