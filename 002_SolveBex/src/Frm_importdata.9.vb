@@ -101,7 +101,7 @@ Partial Public Class Frm_importdata
                         ' This group is cleaned column by column, so every column in the view is
                         ' covered without naming it. A failing cell skips only itself rather than
                         ' the rest of the row.
-                        GridViewApgroupcode.SetRowCellValue(IApgroupcode, GridViewApgroupcode.Columns(iApgroupcodeColmn).Name, GridViewApgroupcode.GetFocusedRowCellValue(GridViewApgroupcode.Columns(iApgroupcodeColmn).Name).Replace("'", ""))
+                        GridViewApgroupcode.SetRowCellValue(IApgroupcode, GridViewApgroupcode.Columns(iApgroupcodeColmn).FieldName, GridViewApgroupcode.GetFocusedRowCellValue(GridViewApgroupcode.Columns(iApgroupcodeColmn).FieldName).Replace("'", ""))
                     Catch ex As Exception
                     End Try
                 Next iApgroupcodeColmn
@@ -114,7 +114,7 @@ Partial Public Class Frm_importdata
             For IApphoneCode As Integer = 0 To GridViewApphone.RowCount - 1
                 For iApphoneColmn As Integer = 0 To GridViewApphone.Columns.Count - 1
                     Try
-                        GridViewApphone.SetRowCellValue(IApphoneCode, GridViewApphone.Columns(iApphoneColmn).Name, GridViewApphone.GetFocusedRowCellValue(GridViewApphone.Columns(iApphoneColmn).Name).Replace("'", ""))
+                        GridViewApphone.SetRowCellValue(IApphoneCode, GridViewApphone.Columns(iApphoneColmn).FieldName, GridViewApphone.GetFocusedRowCellValue(GridViewApphone.Columns(iApphoneColmn).FieldName).Replace("'", ""))
                     Catch ex As Exception
                     End Try
                 Next iApphoneColmn
@@ -180,7 +180,7 @@ Partial Public Class Frm_importdata
             For IArgroupcode As Integer = 0 To GridViewArgroupcode.RowCount - 1
                 For ArgroupcodeColmn As Integer = 0 To GridViewArgroupcode.Columns.Count - 1
                     Try
-                        GridViewArgroupcode.SetRowCellValue(IArgroupcode, GridViewArgroupcode.Columns(ArgroupcodeColmn).Name, GridViewArgroupcode.GetFocusedRowCellValue(GridViewArgroupcode.Columns(ArgroupcodeColmn).Name).Replace("'", ""))
+                        GridViewArgroupcode.SetRowCellValue(IArgroupcode, GridViewArgroupcode.Columns(ArgroupcodeColmn).FieldName, GridViewArgroupcode.GetFocusedRowCellValue(GridViewArgroupcode.Columns(ArgroupcodeColmn).FieldName).Replace("'", ""))
                     Catch ex As Exception
                     End Try
                 Next ArgroupcodeColmn
@@ -211,7 +211,7 @@ Partial Public Class Frm_importdata
             For IArphoneCode As Integer = 0 To GridViewArphone.RowCount - 1
                 For iArphoneColmn As Integer = 0 To GridViewArphone.Columns.Count - 1
                     Try
-                        GridViewArphone.SetRowCellValue(IArphoneCode, GridViewArphone.Columns(iArphoneColmn).Name, GridViewArphone.GetFocusedRowCellValue(GridViewArphone.Columns(iArphoneColmn).Name).Replace("'", ""))
+                        GridViewArphone.SetRowCellValue(IArphoneCode, GridViewArphone.Columns(iArphoneColmn).FieldName, GridViewArphone.GetFocusedRowCellValue(GridViewArphone.Columns(iArphoneColmn).FieldName).Replace("'", ""))
                     Catch ex As Exception
                     End Try
                 Next iArphoneColmn
@@ -256,7 +256,7 @@ Partial Public Class Frm_importdata
                     Try
                         ' Cleaned column by column like the other group grids, so a bad cell here
                         ' does not stop the remaining columns of the row.
-                        GridViewStgroupcode.SetRowCellValue(IstGroupCode, GridViewStgroupcode.Columns(iStgroupcodeColmn).Name, GridViewStgroupcode.GetFocusedRowCellValue(GridViewStgroupcode.Columns(iStgroupcodeColmn).Name).Replace("'", ""))
+                        GridViewStgroupcode.SetRowCellValue(IstGroupCode, GridViewStgroupcode.Columns(iStgroupcodeColmn).FieldName, GridViewStgroupcode.GetFocusedRowCellValue(GridViewStgroupcode.Columns(iStgroupcodeColmn).FieldName).Replace("'", ""))
                     Catch ex As Exception
                     End Try
                 Next iStgroupcodeColmn
@@ -269,7 +269,7 @@ Partial Public Class Frm_importdata
             For iLocationcode As Integer = 0 To GridViewLocationcode.RowCount - 1
                 For iLocationcodeColmn As Integer = 0 To GridViewLocationcode.Columns.Count - 1
                     Try
-                        GridViewLocationcode.SetRowCellValue(iLocationcode, GridViewLocationcode.Columns(iLocationcodeColmn).Name, GridViewLocationcode.GetFocusedRowCellValue(GridViewLocationcode.Columns(iLocationcodeColmn).Name).Replace("'", ""))
+                        GridViewLocationcode.SetRowCellValue(iLocationcode, GridViewLocationcode.Columns(iLocationcodeColmn).FieldName, GridViewLocationcode.GetFocusedRowCellValue(GridViewLocationcode.Columns(iLocationcodeColmn).FieldName).Replace("'", ""))
                     Catch ex As Exception
                     End Try
                 Next iLocationcodeColmn
