@@ -151,10 +151,10 @@ Partial Public Class Frm_open
                 End If
             End If
             mySqldr.Close()
-            ' SNstatus becomes 'N' only when the stored remainder equals this lot quantity. For
-            ' example, a remainder of 5 and a quantity of 5 write Lotremain 10 with 'N'. A
+            ' SNstatus becomes 'N' only when the new remainder is zero. For
+            ' example, a remainder of -5 and a quantity of 5 write Lotremain 0 with 'N'. A
             ' remainder of 3 and a quantity of 5 write 8 with 'Y'.
-            If myLotremain - ds.Tables("Openlotno").Rows(i)("Lotquan") = 0 Then
+            If myLotremain + ds.Tables("Openlotno").Rows(i)("Lotquan") = 0 Then
                 myS = "Update Stcard Set Lotremain=" & myLotremain + ds.Tables("Openlotno").Rows(i)("Lotquan") & " ,"
                 myS = myS & "SNstatus='N' "
                 myS = myS & " Where Stcode ='" & Replace(ds.Tables("Openlotno").Rows(i)("Stcode").ToString, "'", "''") & "' "
