@@ -127,12 +127,12 @@ Partial Public Class Frm_open
             For i = 0 To myDsBarcode.Tables("View_stcode").Rows.Count - 1
                 mChkLoop = False
                 mItem = mItem + 1
-                ' A DBNull in Stcode, Quan, Productmoney or Stbarcode fails the conversion and
+                ' A DBNull in Stcode, Quan or Productmoney fails the conversion and
                 ' throws. The Catch then shows the error, and later rows are not added.
                 mStcode = myDsBarcode.Tables("View_stcode").Rows(i)("Stcode")
                 mQuan = myDsBarcode.Tables("View_stcode").Rows(i)("Quan")
                 mSumcost = myDsBarcode.Tables("View_stcode").Rows(i)("Productmoney")
-                mStbarcode = myDsBarcode.Tables("View_stcode").Rows(i)("Stbarcode")
+                mStbarcode = myDsBarcode.Tables("View_stcode").Rows(i)("Stbarcode").ToString()
                 ' Defaults are written first. ShowStcode then fills in the line for the code and
                 ' quantity.
                 GridView.AddNewRow()
@@ -211,6 +211,7 @@ Partial Public Class Frm_open
         strSql = "Select View_stcode.*,Stdcost As Quan,Stdcost As Stquan, Locationmain As Locationcode,Stdcost As Productmoney "
         strSql = strSql & " From View_stcode Where Stcode='XXXXXBLANKXXXXX' "
 
+        myDsBarcode = New DataSet
         Try
             With myConn
                 ' ADO.NET connections reject a ConnectionString change while open, so the
