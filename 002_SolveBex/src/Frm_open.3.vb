@@ -72,6 +72,7 @@ Partial Public Class Frm_open
                 End If
                 If mCanopen = "N" Then
                     myModule.myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
 
             End If
@@ -166,7 +167,7 @@ Partial Public Class Frm_open
                 myModule.mySqldr.Read()
                 If myModule.mySqldr.HasRows = True Then
                     Me.TxtPersoncode.Text = myModule.mySqldr.Item("Personcode")
-                    Me.TxtPersonname.Text = myModule.mySqldr.Item("Personname")
+                    Me.TxtPersonname.Text = myModule.mySqldr.Item("Personname").ToString
                 Else
                     Me.TxtPersoncode.Text = myModule.myUserCode
                     Me.TxtPersonname.Text = myModule.myUserName
@@ -183,6 +184,7 @@ Partial Public Class Frm_open
 
             Me.TxtComments.Text = ""
 
+            myModule.myConn.Close()
             ' The blank grid and lot tables are built only after the header fields are reset.
             Call SetTemp()
             Call SetTempSN()
