@@ -35,6 +35,7 @@ Partial Public Class Frm_open
 
         ' New provider objects are made on each call, so myConn and myCmd match myDatabasetype 0,
         ' 1 or 2.
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -169,6 +170,9 @@ Partial Public Class Frm_open
         Catch ex As Exception
             ' mErrorMsg is placed before the exception text.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
 
 
@@ -190,6 +194,7 @@ Partial Public Class Frm_open
         Dim myDateFirst As Date
         Dim mCost2, mCost3, mStTotalCostPrice As Decimal
 
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -266,6 +271,9 @@ Partial Public Class Frm_open
         Catch ex As Exception
 
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
 
 
