@@ -109,8 +109,10 @@ Partial Public Class Frm_open
                             .SetFocusedRowCellValue(.Columns("Sumcost"), 0)
                             .SetFocusedRowCellValue(.Columns("Amount"), 0)
                         End If
-
+                        .SetFocusedRowCellValue(.Columns("Stquan"), mQuanF * .GetFocusedRowCellValue("Stcut"))
+                        .UpdateTotalSummary()
                     End With
+                    TxtTotalamount.Value = Amount.SummaryItem.SummaryValue
                     mChkLoop = True
 
                     Return
