@@ -72,6 +72,7 @@ Partial Public Class Frm_open
             BrowseForm.StartPosition = FormStartPosition.CenterScreen
         End If
         BrowseForm.ShowDialog(Me)
+        BrowseForm.Dispose()
         ' The browse form returns its choice through this shared parameter. A blank value means
         ' nothing was picked.
         If Trim(myModule.myFormParameterStrA).Length > 0 Then
@@ -209,6 +210,8 @@ Partial Public Class Frm_open
     '------------------------------------------------------------------------------
     Sub SortItem()
         Dim myOldItem As Integer = 0
+        ' Serial and lot rows already moved to a new number are not moved again by a later line.
+        Dim movedRows As New System.Collections.Generic.HashSet(Of DataRow)
         For xRow As Integer = 0 To GridView.RowCount - 1
             myOldItem = GridView.GetRowCellValue(xRow, "Item")
             ' Lines are renumbered 1..n in grid order. The old number is read first so that the
@@ -219,16 +222,18 @@ Partial Public Class Frm_open
             If GridView.GetRowCellValue(xRow, "SNtype") = "Y" Then
                 If myModule.myDsOpenSN.Tables("mySN").Rows.Count > 0 Then
                     For xSN As Integer = 0 To myModule.myDsOpenSN.Tables("mySN").Rows.Count - 1
-                        If myModule.myDsOpenSN.Tables("mySN").Rows(xSN).Item("Item") = myOldItem Then
+                        If Not movedRows.Contains(myModule.myDsOpenSN.Tables("mySN").Rows(xSN)) AndAlso myModule.myDsOpenSN.Tables("mySN").Rows(xSN).Item("Item") = myOldItem Then
                             myModule.myDsOpenSN.Tables("mySN").Rows(xSN).Item("Item") = xRow + 1
+                            movedRows.Add(myModule.myDsOpenSN.Tables("mySN").Rows(xSN))
                         End If
                     Next
                 End If
             ElseIf GridView.GetRowCellValue(xRow, "SNtype") = "F" Then
                 If myModule.myDsOpenLot.Tables("Openlotno").Rows.Count > 0 Then
                     For xLot As Integer = 0 To myModule.myDsOpenLot.Tables("Openlotno").Rows.Count - 1
-                        If myModule.myDsOpenLot.Tables("Openlotno").Rows(xLot).Item("Item") = myOldItem Then
+                        If Not movedRows.Contains(myModule.myDsOpenLot.Tables("Openlotno").Rows(xLot)) AndAlso myModule.myDsOpenLot.Tables("Openlotno").Rows(xLot).Item("Item") = myOldItem Then
                             myModule.myDsOpenLot.Tables("Openlotno").Rows(xLot).Item("Item") = xRow + 1
+                            movedRows.Add(myModule.myDsOpenLot.Tables("Openlotno").Rows(xLot))
                         End If
                     Next
                 End If
