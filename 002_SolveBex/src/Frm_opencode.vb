@@ -213,6 +213,7 @@ Public Class Frm_opencode
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
@@ -472,6 +473,7 @@ Public Class Frm_opencode
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mySqldr.Close()
                 myConn.Close()
+                Me.Text = SetMode(mFormtext, "Add")
                 Exit Sub
             End If
             mySqldr.Close()
@@ -502,7 +504,6 @@ Public Class Frm_opencode
             Catch
             End Try
         Finally
-            Me.Text = SetMode(mFormtext, "Add")
             myConn.Close()
         End Try
 
@@ -654,6 +655,7 @@ Public Class Frm_opencode
             myFrm_seekopencode.StartPosition = FormStartPosition.CenterScreen
         End If
         myFrm_seekopencode.ShowDialog(Me)
+        myFrm_seekopencode.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowOpencode(myFormParameterStrA)
         End If
