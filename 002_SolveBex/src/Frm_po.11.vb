@@ -22,7 +22,7 @@ Partial Public Class Frm_po
         Dim F As Frm_calcreduce = New Frm_calcreduce
         F.Location = New System.Drawing.Point(159, 101)
         ' A stored percent opens the dialog in percent mode; otherwise it opens in amount mode.
-        If GridView.GetFocusedRowCellValue("Reduceitempercent") > 0 Then
+        If IsDBNull(GridView.GetFocusedRowCellValue("Reduceitempercent")) = False AndAlso GridView.GetFocusedRowCellValue("Reduceitempercent") > 0 Then
             F.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
             myFormParameterStrC = "%"
         Else
