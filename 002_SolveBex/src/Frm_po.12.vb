@@ -45,6 +45,7 @@ Partial Public Class Frm_po
         Dim mValue As Decimal = 0
 
         '0 --> Access;1-->SQL;2-->MySql
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -231,6 +232,8 @@ Partial Public Class Frm_po
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            myConn.Close()
         End Try
     End Sub
     ''' <summary>
@@ -269,6 +272,7 @@ Partial Public Class Frm_po
         Dim mValue As Decimal = 0
 
         '0 --> Access;1-->SQL;2-->MySql
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 ' Each call replaces the shared myConn and myCmd with new objects of the
@@ -375,6 +379,8 @@ Partial Public Class Frm_po
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            myConn.Close()
         End Try
     End Sub
 End Class
