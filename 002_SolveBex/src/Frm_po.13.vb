@@ -215,6 +215,9 @@ Partial Public Class Frm_po
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If myDsBarcode IsNot Nothing AndAlso myDsBarcode.Tables.Contains("View_stcode") Then
+                myDsBarcode.Tables("View_stcode").Rows.Clear()
+            End If
         Finally
             myConn.Close()
         End Try
