@@ -92,8 +92,7 @@ Partial Public Class Frm_po
     ''' blank line gets focus.
     ''' </summary>
     Private Sub BtnInsertrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnInsertrow.Click
-        ' This stays False unless the whole rebuild succeeds, so it reports whether the last
-        ' insert went through.
+        ' This stays False while the grid is rebuilt and is set True again at the end or on failure.
         mChkLoop = False
 
         Select Case myDatabasetype
@@ -187,8 +186,8 @@ Partial Public Class Frm_po
                 ' case the rows are copied unchanged and no blank line is added.
                 If i = mRow Then
                     mMydatarow = mDatatable.NewRow
-                    ' Item is always 1 here. The other lines keep their copied Item numbers, so
-                    ' nothing is renumbered.
+                    ' Item is set to 1 here. Every line is renumbered in order once the copy is
+                    ' done.
                     mMydatarow("Item") = 1
                     mMydatarow("Stcode") = ""
                     mMydatarow("Stdes") = ""
@@ -262,6 +261,9 @@ Partial Public Class Frm_po
                     mDatatable.Rows.Add(mMydatarow)
                 End If
             Next
+            For i = 0 To mDatatable.Rows.Count - 1
+                mDatatable.Rows(i)("Item") = i + 1
+            Next
             ' The grid is switched to the new table only at the end. Any earlier failure leaves
             ' the grid showing the old rows.
             GridControl.DataSource = mDatatable
@@ -270,9 +272,9 @@ Partial Public Class Frm_po
             myConn.Close()
             mChkLoop = True
         Catch ex As Exception
-            ' A failure is not reported to the user. The only sign of it is that mChkLoop stays
-            ' False.
+            mChkLoop = True
             myConn.Close()
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End Try
     End Sub
