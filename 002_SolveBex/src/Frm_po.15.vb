@@ -9,8 +9,7 @@ Partial Public Class Frm_po
     ''' rebinding the grid to that second table.
     ''' </summary>
     Private Sub BtnMoveuprow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMoveuprow.Click
-        ' mChkLoop becomes True only after the grid has been rebound, so it stays False whenever
-        ' any step below throws.
+        ' mChkLoop becomes True again after the grid has been rebound, or after a failed step.
         mChkLoop = False
         Select Case myDatabasetype
             Case 0
@@ -197,14 +196,21 @@ Partial Public Class Frm_po
             ' The grid is rebound to the new table, and myTable is discarded. Edits made later in
             ' the grid go to myTable2.
             GridControl.DataSource = myTable2
-            ' The focus follows the moved row to its new position. If the focus was on row 0, the
-            ' handle is set to -1.
-            GridView.FocusedRowHandle = mIRowFocus - 1
+            ' The focus follows the moved row to its new position. If the focus was on row 0, it
+            ' stays there.
+            If mIRowFocus > 0 Then
+                GridView.FocusedRowHandle = mIRowFocus - 1
+            Else
+                GridView.FocusedRowHandle = mIRowFocus
+            End If
             mChkLoop = True
-        Catch ex As Exception
-            ' On failure the grid keeps its previous data and order, mChkLoop stays False, and the
-            ' exception is not raised to the caller.
             myConn.Close()
+        Catch ex As Exception
+            ' On failure the grid keeps its previous data and order, and the exception is not
+            ' raised to the caller.
+            mChkLoop = True
+            myConn.Close()
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 End Class
