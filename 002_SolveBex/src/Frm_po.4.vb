@@ -79,6 +79,7 @@ Partial Public Class Frm_po
         If myFormSize = "ORG" Then myFrm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then myFrm.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' The dialog returns the chosen document number through myFormParameterStrA. Blank means
         ' nothing was picked.
         If Trim(myFormParameterStrA).Length > 0 Then ShowPo(myFormParameterStrA)
@@ -198,6 +199,9 @@ Partial Public Class Frm_po
 
                 myConn.Close()
 
+            Else
+                mySqldr.Close()
+                myConn.Close()
             End If
 
 
