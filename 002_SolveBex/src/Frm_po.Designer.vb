@@ -779,7 +779,7 @@ Partial Class Frm_po
         Me.Reduceitemmoney.OptionsColumn.AllowSort = DevExpress.Utils.DefaultBoolean.[False]
         Me.Reduceitemmoney.OptionsFilter.AllowAutoFilter = False
         Me.Reduceitemmoney.OptionsFilter.AllowFilter = False
-        Me.Reduceitemmoney.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "Reduceitem", "")})
+        Me.Reduceitemmoney.Summary.AddRange(New DevExpress.XtraGrid.GridSummaryItem() {New DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "Reduceitemmoney", "")})
         Me.Reduceitemmoney.Visible = True
         Me.Reduceitemmoney.VisibleIndex = 5
         Me.Reduceitemmoney.Width = 93
