@@ -221,6 +221,7 @@ Partial Public Class Frm_presale
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Throw
         Finally
             myConn.Close()
         End Try
