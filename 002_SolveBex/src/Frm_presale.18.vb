@@ -14,8 +14,7 @@ Partial Public Class Frm_presale
         Dim Rownum, Nowrow, i As Integer
         Dim strSql As String = ""
 
-        ' This stays False if any step below throws, and is set True only after the grid has been
-        ' rebuilt.
+        ' This stays False while the grid is rebuilt, and is set True again after it, or on failure.
         mChkLoop = False
         ' 0 selects OleDb for Access, 1 selects SqlClient and 2 selects MySQL Connector; any other
         ' value leaves myConn and myCmd as they were before this click.
@@ -251,8 +250,10 @@ Partial Public Class Frm_presale
             myConn.Close()
             Me.mChkLoop = True
         Catch ex As Exception
-            ' On failure the grid keeps its old DataSource and mChkLoop remains False.
+            ' On failure the grid keeps its old DataSource.
+            mChkLoop = True
             myConn.Close()
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
