@@ -7,8 +7,8 @@ Partial Public Class Frm_presale
     ''' and binds the grid to that second table.
     ''' </summary>
     Private Sub BtnMoveuprow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMoveuprow.Click
-        ' mChkLoop becomes True only after the new list has been bound and focused. If any step
-        ' throws, it stays False.
+        ' mChkLoop becomes True again after the new list has been bound and focused, or after a
+        ' failed step.
         mChkLoop = False
         ' myDatabasetype chooses the provider: 0 for OleDb, 1 for SqlClient, 2 for MySQL. Any
         ' other value creates no new connection or command objects here.
@@ -111,6 +111,7 @@ Partial Public Class Frm_presale
             mAdapter = New DataSet
             myAdapter.Fill(mAdapter, "Presaledetail")
             dt1 = mAdapter.Tables("Presaledetail")
+            myConn.Close()
             i = 0
             For i = 0 To dt.Rows.Count - 1
                 ' The swap fires only at the row above the focused one: row i + 1 (the focused
@@ -211,12 +212,18 @@ Partial Public Class Frm_presale
             GridControl.DataSource = dt1
             ' Focus follows the moved row to its new position, one above where it was. For the
             ' example above, n = 2 and focus goes to 1, which now holds C.
-            GridView.FocusedRowHandle = n - 1
+            If n > 0 Then
+                GridView.FocusedRowHandle = n - 1
+            Else
+                GridView.FocusedRowHandle = n
+            End If
             mChkLoop = True
         Catch ex As Exception
             ' The connection is closed here only on failure. On the next click it is closed, if it
             ' is open, and reopened at the top.
+            mChkLoop = True
             myConn.Close()
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 End Class
