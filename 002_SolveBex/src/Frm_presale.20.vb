@@ -26,7 +26,7 @@ Partial Public Class Frm_presale
         Dim myDt2 As DataTable
 
 
-        ' Cleared first so a failed move never leaves the flag set from an earlier success.
+        ' Cleared while the grid is rebuilt, and set True again at the end or on a failure.
         mChkLoop = False
 
         ' myDatabasetype chooses the provider: 0 is OLE DB, 1 is SQL Server and 2 is MySQL. The
@@ -240,7 +240,9 @@ Partial Public Class Frm_presale
             ' same item down.
             GridView.FocusedRowHandle = mRow + 1
             mChkLoop = True
+            myConn.Close()
         Catch ex As Exception
+            mChkLoop = True
             myConn.Close()
 
         End Try
