@@ -76,7 +76,7 @@ Partial Public Class Frm_presale
                 If mCandelete = "N" Then ToolStripDel.Enabled = False
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
 
             myConn.Close()
@@ -232,6 +232,7 @@ Partial Public Class Frm_presale
             TxtTotalremain.Value = 0
             TxtTotalnovat.Value = 0
 
+            myConn.Close()
             ' Runs after every total is zeroed.
             SetTemp()
             ' The promotion uses TxtDays, so this must come after TxtDays is set above.
