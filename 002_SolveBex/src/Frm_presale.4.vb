@@ -53,11 +53,10 @@ Partial Public Class Frm_presale
             'เรียกเอา promotioncode ที่ มีผลต่อวันปัจจุบัน
             '           หา  promotionของทั้งarmemberและpromotion program 
             'เรียก promotion armemberตาม promotioncode ที่เตรียมไว้ถ้ามี และเอาทั้ง2 แบบมารวมกัน
-            mStr = "Select * From Promotionhead Where Promotionexp = 'N' Or " & _
-                    SeekDate(mCurrday) & " Between Probeginday And Proendday And Proformember='N' "
-            ' In this query AND binds before OR, so every Promotionhead row with Promotionexp =
-            ' 'N' matches whatever its dates or Proformember. Only rows with another Promotionexp
-            ' need today's date in range and Proformember = 'N'.
+            mStr = "Select * From Promotionhead Where (Promotionexp = 'N' Or " & _
+                    SeekDate(mCurrday) & " Between Probeginday And Proendday) And Proformember='N' "
+            ' Promotionhead rows with Promotionexp = 'N' match whatever their dates. Rows with
+            ' another Promotionexp need today's date in range. All rows need Proformember = 'N'.
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mStr
@@ -77,9 +76,8 @@ Partial Public Class Frm_presale
                 mProformember = mySqldr.Item("Proformember")
                 mPromo = True
             End If
-            ' A member promotion can still arrive here through the Promotionexp = 'N' branch, so
-            ' it is dropped as the general code. mPromo stays True, so later fallbacks put back an
-            ' empty mPromocode.
+            ' A member promotion is never kept as the general code. If one is dropped here,
+            ' mPromo stays True, so later fallbacks put back an empty mPromocode.
             If mProformember = "Y" Then
                 TxtPromotioncode.Text = ""
                 mPromocode = ""
