@@ -181,6 +181,7 @@ Partial Public Class Frm_presale
                 mySqldr.Close()
 
                 If ComboArpricetype.SelectedIndex = 5 Then
+                    mPrice = mTotalprice
                     Dim mArcode As String
                     mArcode = TxtArcode.Text
                     If Trim(mArcode).Length > 0 Then
@@ -190,7 +191,7 @@ Partial Public Class Frm_presale
                             mArParam = "?"
                             mStParam = "?"
                         End If
-                        sqlstr = "Select * From View_sale  Where Arcode =" & mArParam & " And Stcode=" & mStParam & " And Stitem = " & mStitem & " Order By Days,Times DESC"
+                        sqlstr = "Select * From View_sale  Where Arcode =" & mArParam & " And Stcode=" & mStParam & " And Stitem = " & mStitem & " Order By Days DESC,Times DESC"
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = sqlstr
@@ -208,8 +209,8 @@ Partial Public Class Frm_presale
                         End If
                         mySqldr.close()
                     End If
-                    ' With no customer code or no earlier sale, PriceA is written, but mPrice
-                    ' stays at its previous value.
+                    ' With no customer code or no earlier sale, PriceA is written and is also
+                    ' used as mPrice.
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), mTotalprice)
                 End If
                 If mDigitalChk = True Then
