@@ -95,6 +95,18 @@ Partial Public Class Frm_presale
 
                     Dim pRun As Integer
 
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    myqr = "Update Docno Set Presaledocrun=Presaledocrun Where BranchNo = " & If(myDatabasetype = 0, "?", "@BranchNo")
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = myqr
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .Parameters.AddWithValue("@BranchNo", myBranchNo)
+                        .ExecuteNonQuery()
+                        .Parameters.Clear()
+                    End With
+
                     myqr = "Select * From Docno Where BranchNo = '" & SqlQuote(myBranchNo) & "'"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -395,10 +407,11 @@ Partial Public Class Frm_presale
 
     Private Function SqlNumber(ByVal value As Object) As String
         Dim s As String = "" & value
-        ' Empty text is returned as is. A non-string numeric value is returned as its own text. A
+        ' Empty text is returned as 0. A non-string numeric value is returned as its own text. A
         ' numeric string is re-read through CDec, and a non-numeric string makes CDec throw, which
         ' AddData catches and rolls back.
-        If s.Length = 0 OrElse Not TypeOf value Is String AndAlso IsNumeric(value) Then Return s
+        If s.Length = 0 Then Return "0"
+        If Not TypeOf value Is String AndAlso IsNumeric(value) Then Return s
         Return "" & CDec(s)
     End Function
 End Class
