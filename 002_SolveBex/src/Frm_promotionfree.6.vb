@@ -75,13 +75,13 @@ Partial Public Class Frm_promotionfree
                 Me.TxtProcondition2.Text = mySqldr.Item("Procondition2")
                 Me.TxtProcondition3.Text = mySqldr.Item("Procondition3")
 
-                If mySqldr.Item("Protype") = "R1" Then
+                If mySqldr.Item("Protype") = "F1" Then
                     Me.ComboProtype.SelectedIndex = 0
-                ElseIf mySqldr.Item("Protype") = "R2" Then
+                ElseIf mySqldr.Item("Protype") = "F2" Then
                     Me.ComboProtype.SelectedIndex = 1
-                ElseIf mySqldr.Item("Protype") = "R3" Then
+                ElseIf mySqldr.Item("Protype") = "F3" Then
                     Me.ComboProtype.SelectedIndex = 2
-                ElseIf mySqldr.Item("Protype") = "R4" Then
+                ElseIf mySqldr.Item("Protype") = "F4" Then
                     Me.ComboProtype.SelectedIndex = 3
                 End If
                 Me.TxtComments.Text = mySqldr.Item("Comments")
@@ -253,7 +253,7 @@ Partial Public Class Frm_promotionfree
 
     Private Sub ShowStgroupcode(ByVal SeekCode As String)
         Dim SQL As String = ""
-        ' mChkLoop is reset to True only on success. After an error it stays False.
+        ' mChkLoop is set back to True on success and after an error.
         mChkLoop = False
         Select Case myDatabasetype
             Case 0
@@ -315,6 +315,7 @@ Partial Public Class Frm_promotionfree
             myConn.Close()
             mChkLoop = True
         Catch ex
+            mChkLoop = True
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
             Exit Sub
