@@ -63,6 +63,7 @@ Partial Public Class Frm_promotionfree
             mChkLoop = True
 
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
