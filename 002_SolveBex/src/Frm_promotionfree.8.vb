@@ -6,8 +6,7 @@ Partial Public Class Frm_promotionfree
 
     Private Sub ShowStcodeDetail(ByVal SeekCode As String)
         Dim mSQLCmd As String = ""
-        ' Stays False unless the lookup runs to the end, so it remains False after an exception or
-        ' when the user clears a duplicate row.
+        ' Stays False while the lookup writes the row, and is set back to True on every way out.
         mChkLoop = False
 
         Select Case myDatabasetype
@@ -89,7 +88,7 @@ Partial Public Class Frm_promotionfree
                 If CheckDup(SeekCode, "Stcode", GridView) = True Then
                     If MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.YesNo,
                                        MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                        ' Yes resets the row to its defaults and leaves before mChkLoop is set.
+                        ' Yes resets the row to its defaults and leaves.
                         GridViewStcode.SetFocusedRowCellValue(GridViewStcode.Columns("Stcode"), "")
                         GridViewStcode.SetFocusedRowCellValue(GridViewStcode.Columns("Stdes"), "")
                         GridViewStcode.SetFocusedRowCellValue(GridViewStcode.Columns("Stgroupcode"), "")
@@ -105,6 +104,8 @@ Partial Public Class Frm_promotionfree
                         GridViewStcode.SetFocusedRowCellValue(GridViewStcode.Columns("Stquan"), 0.0)
                         GridViewStcode.SetFocusedRowCellValue(GridViewStcode.Columns("Cost"), 0.0)
                         GridViewStcode.SetFocusedRowCellValue(GridViewStcode.Columns("Sumcost"), 0.0)
+                        myConn.Close()
+                        mChkLoop = True
                         Exit Sub
                     End If
                 End If
@@ -113,6 +114,7 @@ Partial Public Class Frm_promotionfree
             myConn.Close()
             mChkLoop = True
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
         End Try
