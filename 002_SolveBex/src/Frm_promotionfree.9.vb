@@ -34,6 +34,7 @@ Partial Public Class Frm_promotionfree
         If Trim(mStcode).Length = 0 Then Exit Sub
         mSQLStr = ""
         mAveragecost = 0
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -70,11 +71,11 @@ Partial Public Class Frm_promotionfree
             mCostPerUnit = 0
             mTotalCost = 0
             mCostAdj = 0
-            mCostAdj = CDec(GridView.GetFocusedRowCellValue("Stcut"))
+            mCostAdj = CDec(GridViewStcode.GetFocusedRowCellValue("Stcut"))
             ' This product is only a gate. When quantity or Stcut is zero or negative, no cost
-            ' lookup runs and Cost is set to 0. Stcut is read from GridView's focused row, and
+            ' lookup runs and Cost is set to 0. Stcut is read from GridViewStcode's focused row, and
             ' type "2" later reuses the variable for a different total.
-            mTotalCost = CDec(mQuan * GridView.GetFocusedRowCellValue("Stcut"))
+            mTotalCost = CDec(mQuan * GridViewStcode.GetFocusedRowCellValue("Stcut"))
             If mTotalCost > 0 Then
                 ' Cost type "1" takes the standard cost from Stcodemain. A missing item gives 0.
                 If mStcosttype = "1" Then
@@ -198,13 +199,15 @@ Partial Public Class Frm_promotionfree
             ' Cost holds the price of one Quan unit, which is the unit cost times the cut ratio.
             ' For example, 53.33 per unit with Stcut 12 gives 640.
             If mCostPerUnit > 0 Then
-                GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), ConV2Unit((mCostPerUnit * mCostAdj)))
+                GridViewStcode.SetFocusedRowCellValue(GridViewStcode.Columns("Cost"), ConV2Unit((mCostPerUnit * mCostAdj)))
             Else
-                GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), CDbl(0))
+                GridViewStcode.SetFocusedRowCellValue(GridViewStcode.Columns("Cost"), CDbl(0))
             End If
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Sub
 
@@ -226,7 +229,7 @@ Partial Public Class Frm_promotionfree
                 ' Stock quantity is the entered quantity times the cut ratio. For example, 3 with
                 ' Stcut 12 gives 36.
                 Stquan = CDec(e.Value * GridViewStcode.GetFocusedRowCellValue("Stcut"))
-                GridViewStcode.SetFocusedRowCellValue(GridView.Columns("Stquan"), CDec(Stquan))
+                GridViewStcode.SetFocusedRowCellValue(GridViewStcode.Columns("Stquan"), CDec(Stquan))
                 CalcSumCost()
             End If
             If e.Column.Name = "Cost" Then
@@ -281,7 +284,7 @@ Partial Public Class Frm_promotionfree
     End Sub
 
     Private Sub BtnDeleteitemSt_Click(sender As System.Object, e As System.EventArgs) Handles BtnDeleteitemSt.Click
-        If GridView.RowCount > 0 Then
+        If GridViewStcode.RowCount > 0 Then
             GridViewStcode.DeleteRow(GridViewStcode.FocusedRowHandle)
         End If
     End Sub
