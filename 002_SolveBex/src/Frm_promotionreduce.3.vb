@@ -176,13 +176,13 @@ Partial Public Class Frm_promotionreduce
                         ' The counter is raised inside the same transaction as the inserts, so a
                         ' rollback also undoes the taken number. For example, with Procoderun 41
                         ' the stored value becomes 42 and the code ends in RunDigit(42).
-                        mSqlstr = "Update Docno Set Procoderun=" & mRun & " Where BranchNo = " & AddParam("BranchNo", myBranchNo)
+                        mSqlstr = "Update Docno Set Procoderun=" & mRun & " Where BranchNo = " & AddParam("BranchNo", myBranchNo) & " And Procoderun=" & (mRun - 1)
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mSqlstr
                             .Connection = myConn
                             .Transaction = myTr
-                            .ExecuteNonQuery()
+                            If .ExecuteNonQuery() = 0 Then Throw New Exception(mDupMsg)
                             .Parameters.Clear()
                         End With
                     End If
