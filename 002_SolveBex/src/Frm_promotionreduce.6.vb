@@ -319,6 +319,7 @@ Partial Public Class Frm_promotionreduce
             mChkLoop = True
 
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
