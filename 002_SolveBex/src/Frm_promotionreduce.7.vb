@@ -11,7 +11,7 @@ Partial Public Class Frm_promotionreduce
         Dim SqlSelect As String = ""
         ' Cleared first because the SetFocusedRowCellValue calls below raise CellValueChanged
         ' again; with the flag off, that handler skips the lookup instead of re-entering it. It is
-        ' set back to True only after the reader and connection are closed.
+        ' set back to True after the connection is closed, whether or not the lookup failed.
         mChkLoop = False
         If myDatabasetype = E_Database.Access Then
             myConn = New OleDbConnection
@@ -74,6 +74,7 @@ Partial Public Class Frm_promotionreduce
         Catch Ex
             MessageBox.Show(mErrorMsg & Ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
+            mChkLoop = True
         End Try
     End Sub
 
