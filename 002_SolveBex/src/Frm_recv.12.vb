@@ -228,6 +228,7 @@ Partial Public Class Frm_recv
                     mDsTemp.Tables("GJtempdetail").Rows.Add(myDr)
 
                 End If
+                myItem += 1
             Else
                 ' Any other buy type writes nothing. The transaction is never committed, and
                 ' Finally still closes the connection.
@@ -399,10 +400,10 @@ Partial Public Class Frm_recv
                                 ' out the tax. At a rate of 7, an amount of 107 gives 107 * 7 /
                                 ' 107 = 7 tax and 100 net.
                                 Taxamount = (GridView.GetFocusedRowCellValue("Amount") * myTaxrate) / (100 + myTaxrate)
-                                ' Format with "#.##" rounds to at most two decimals before the
+                                ' Format with "0.##" rounds to at most two decimals before the
                                 ' value goes back into the Decimal.
-                                Totaltax = Format(Totaltax + Taxamount, "#.##")
-                                Dabit = Format(Dabit - Taxamount, "#.##")
+                                Totaltax = Format(Totaltax + Taxamount, "0.##")
+                                Dabit = Format(Dabit - Taxamount, "0.##")
                             End If
 
                             ' Only rows whose account is found count toward the header debit
