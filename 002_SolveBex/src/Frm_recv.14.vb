@@ -754,7 +754,7 @@ Partial Public Class Frm_recv
                 mySqldr = .ExecuteReader
             End With
             mySqldr.Read()
-            Dim I4 As Integer = 0
+            Dim I4 As Decimal = 0
             If mySqldr.HasRows = True Then
                 If IsDBNull(mySqldr.Item("Totalremains")) = False Then
                     I4 = mySqldr.Item("Totalremains")
@@ -848,7 +848,7 @@ Partial Public Class Frm_recv
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                myFormParameterStrD = mySqldr.Item("Acccode")
+                If IsDBNull(mySqldr.Item("Acccode")) = False Then myFormParameterStrD = mySqldr.Item("Acccode")
             End If
 
             mySqldr.Close()
