@@ -28,7 +28,7 @@ Partial Public Class Frm_recv
         Dim myMySQLDr As MySql.Data.MySqlClient.MySqlDataReader
         Dim myMySQLTr As MySql.Data.MySqlClient.MySqlTransaction
         Dim myFound As Boolean
-        Dim myTotal As Integer
+        Dim myTotal As Decimal
         Dim ex As Exception
 
         ' When deleting is not permitted, the method returns without any message.
