@@ -28,8 +28,8 @@ Partial Public Class Frm_recv
         ' An empty document number loads nothing and leaves the form unchanged.
         If SeekDoc.Length = 0 Then Exit Sub
         ' This keeps ComboBuytype_SelectedIndexChanged from running its own lookup while this
-        ' routine sets SelectedIndex and the due date. It is set back to True only after a
-        ' complete load.
+        ' routine sets SelectedIndex and the due date. It is set back to True whenever the
+        ' routine returns.
         mChkLoop = False
         Select Case myDatabasetype
             Case 0
@@ -63,6 +63,8 @@ Partial Public Class Frm_recv
             If mySqldr.HasRows = True Then
                 If MessageBox.Show(mWarningMsg11, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                     mySqldr.Close()
+                    myConn.Close()
+                    mChkLoop = True
                     Exit Sub
                 End If
             End If
@@ -167,6 +169,7 @@ Partial Public Class Frm_recv
             mChkLoop = True
 
         Catch myExp As Exception
+            mChkLoop = True
             MessageBox.Show(mErrorMsg & myExp.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
         End Try
