@@ -222,7 +222,7 @@ Partial Public Class Frm_recv
                 mStcode = myDsBarcode.Tables("View_stcode").Rows(I).Item("Stcode")
                 mQuan = myDsBarcode.Tables("View_stcode").Rows(I).Item("Quan")
                 mProductMoney = myDsBarcode.Tables("View_stcode").Rows(I).Item("Productmoney")
-                mStbarcode = myDsBarcode.Tables("View_stcode").Rows(I).Item("Stbarcode")
+                mStbarcode = myDsBarcode.Tables("View_stcode").Rows(I).Item("Stbarcode").ToString()
 
                 GridView.AddNewRow()
                 GridView.SetFocusedRowCellValue(GridView.Columns("Item"), mCount)
@@ -307,6 +307,7 @@ Partial Public Class Frm_recv
         ' Fill still builds the columns when no row matches, so myDsBarcode gets the table layout.
         ' Rows come only from the copy loop or the reader.
         mCreateTable = mCreateTable & " From View_stcode Where Stcode='XXXXXBLANKXXXXX' "
+        myDsBarcode = New DataSet
         Try
             If myConn.State = ConnectionState.Open Then myConn.Close()
             myConn.ConnectionString = myStrConn
