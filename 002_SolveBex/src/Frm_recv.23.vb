@@ -11,8 +11,7 @@ Partial Public Class Frm_recv
     ''' it stays on C.
     ''' </summary>
     Private Sub BtnMoveuprow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMoveuprow.Click
-        ' mChkLoop is set True only after the new source is bound, so it stays False if any step
-        ' fails.
+        ' mChkLoop is set True again after the new source is bound, or after a failed step.
         mChkLoop = False
         Select Case myDatabasetype
             Case 0
@@ -207,11 +206,18 @@ Partial Public Class Frm_recv
             ' source are carried over only through the copied columns.
             GridControl.DataSource = tblTRG
             ' The moved line now sits one handle higher, so focus follows it there.
-            GridView.FocusedRowHandle = RowIndex - 1
+            If RowIndex > 0 Then
+                GridView.FocusedRowHandle = RowIndex - 1
+            Else
+                GridView.FocusedRowHandle = RowIndex
+            End If
             mChkLoop = True
-        Catch ex As Exception
-            ' On any failure the grid keeps its previous data source and mChkLoop stays False.
             myConn.Close()
+        Catch ex As Exception
+            ' On any failure the grid keeps its previous data source.
+            mChkLoop = True
+            myConn.Close()
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
