@@ -14,8 +14,8 @@ Partial Public Class Frm_recv
 
     ''' <summary>
     ''' Moves the focused line one place down by rebuilding the detail table in the new order and
-    ''' rebinding the grid. mChkLoop stays False until the rebuild succeeds, so any failure leaves
-    ''' it False.
+    ''' rebinding the grid. mChkLoop stays False during the rebuild and is set True again after it,
+    ''' or after a failure.
     ''' </summary>
     Private Sub BtnMovedownrow_Click(sender As Object, e As EventArgs) Handles BtnMovedownrow.Click
 
@@ -132,7 +132,7 @@ Partial Public Class Frm_recv
             For i = 0 To myDt.Rows.Count - 1
 
                 ' If the focused row is the last one, Rows(i + 1) is out of range and throws. The
-                ' Catch then runs, so the grid and mChkLoop keep their old state. If r1 matches no
+                ' Catch then runs, so the grid keeps its old state. If r1 matches no
                 ' index, every row is copied unchanged.
                 If i = r1 Then
                     myRow = myDv.NewRow
@@ -223,8 +223,10 @@ Partial Public Class Frm_recv
             ' the same line down.
             GridView.FocusedRowHandle = r1 + 1
             mChkLoop = True
+            myConn.Close()
 
         Catch ex As Exception
+            mChkLoop = True
             myConn.Close()
         End Try
 
