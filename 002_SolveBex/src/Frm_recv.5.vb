@@ -210,6 +210,8 @@ Partial Public Class Frm_recv
                             GridView.SetFocusedRowCellValue(GridView.Columns("Buyacc"), "")
                             GridView.SetFocusedRowCellValue(GridView.Columns("Vatcalc"), "Y")
 
+                            CalcAmount()
+                            CalcTax()
                             GridView.Focus()
                             Me.KeyPreview = True
                             ' Leaving here still runs the Finally block, which sets mChkLoop True,
