@@ -55,7 +55,8 @@ Partial Public Class Frm_recv
         Dim mAddDays As Date
 
         ' Each call replaces the shared connection and command with new objects for the configured
-        ' provider.
+        ' provider. The caller's connection is closed first, else it is lost open.
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New System.Data.OleDb.OleDbConnection
@@ -201,6 +202,9 @@ Partial Public Class Frm_recv
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Sub
 
@@ -227,6 +231,7 @@ Partial Public Class Frm_recv
         Dim mCutstock As Decimal
         Dim mQuanCut As Decimal
 
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New System.Data.OleDb.OleDbConnection
@@ -313,6 +318,9 @@ Partial Public Class Frm_recv
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Sub
 
