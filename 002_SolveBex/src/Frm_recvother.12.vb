@@ -57,7 +57,7 @@ Partial Public Class Frm_recvother
                 .Open()
             End With
 
-            mSql = "Select * From  Recvotherhead Where Docno='" & TxtDocno.Text & "' "
+            mSql = "Select * From  Recvotherhead Where Docno='" & QuoteStockText(TxtDocno.Text) & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
@@ -80,18 +80,18 @@ Partial Public Class Frm_recvother
             DeleteStockTotal(TxtDocno.Text, myTr)
 
             mSql = "Update Recvotherhead Set "
-            mSql = mSql & "Refdoc='" & TxtRefdoc.Text & "',"
+            mSql = mSql & "Refdoc='" & QuoteStockText(TxtRefdoc.Text) & "',"
             mSql = mSql & "Days='" & CheckDate(TxtDays.DateTime) & "',"
-            mSql = mSql & "Times='" & TxtTimes.Text & "',"
-            mSql = mSql & "Personcode='" & TxtPersoncode.Text & "',"
-            mSql = mSql & "Personname='" & TxtPersonname.Text & "',"
-            mSql = mSql & "Projectcode='" & TxtProjectcode.Text & "',"
-            mSql = mSql & "Opencode='" & TxtOpencode.Text & "',"
-            mSql = mSql & "Opendes='" & TxtOpendes.Text & "',"
+            mSql = mSql & "Times='" & QuoteStockText(TxtTimes.Text) & "',"
+            mSql = mSql & "Personcode='" & QuoteStockText(TxtPersoncode.Text) & "',"
+            mSql = mSql & "Personname='" & QuoteStockText(TxtPersonname.Text) & "',"
+            mSql = mSql & "Projectcode='" & QuoteStockText(TxtProjectcode.Text) & "',"
+            mSql = mSql & "Opencode='" & QuoteStockText(TxtOpencode.Text) & "',"
+            mSql = mSql & "Opendes='" & QuoteStockText(TxtOpendes.Text) & "',"
             mSql = mSql & "Totalall=" & TxtTotalamount.Value & ","
-            mSql = mSql & "Comments='" & TxtComments.Text & "',"
+            mSql = mSql & "Comments='" & QuoteStockText(TxtComments.Text) & "',"
             mSql = mSql & "Usercode='" & myUserCode & "' "
-            mSql = mSql & " Where Docno ='" & TxtDocno.Text & "' "
+            mSql = mSql & " Where Docno ='" & QuoteStockText(TxtDocno.Text) & "' "
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -103,7 +103,7 @@ Partial Public Class Frm_recvother
 
 
             mSql = "Delete From Recvotherdetail "
-            mSql = mSql & "Where Docno='" & TxtDocno.Text & "'"
+            mSql = mSql & "Where Docno='" & QuoteStockText(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
@@ -113,7 +113,7 @@ Partial Public Class Frm_recvother
             End With
 
             mSql = "Delete From Stcard "
-            mSql = mSql & "Where Refdoc='" & TxtDocno.Text & "' " & _
+            mSql = mSql & "Where Refdoc='" & QuoteStockText(TxtDocno.Text) & "' " & _
                           "And Srcdoc= '" & Me.Name & "' "
             With myCmd
                 .CommandType = CommandType.Text
@@ -125,7 +125,7 @@ Partial Public Class Frm_recvother
             End With
 
             mSql = "Delete From RecvotherSN "
-            mSql = mSql & "Where Docno='" & TxtDocno.Text & "'"
+            mSql = mSql & "Where Docno='" & QuoteStockText(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
@@ -135,7 +135,7 @@ Partial Public Class Frm_recvother
             End With
 
             mSql = "Delete From Recvotherlotno "
-            mSql = mSql & "Where Docno='" & TxtDocno.Text & "'"
+            mSql = mSql & "Where Docno='" & QuoteStockText(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
@@ -170,25 +170,25 @@ Partial Public Class Frm_recvother
 
                     mSql = "Insert Into Recvotherdetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,Locationcode,Cuttype,"
                     mSql = mSql & " Costtype,Stminus,SNtype,SNshow,Quan,Stquan,Cost,Sumcost,Amount)"
-                    mSql = mSql & " Values ('" & TxtDocno.Text & "',"
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Item") & ","
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stgroupcode") & "',"
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Usecount") & "',"
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Locationcode") & "',"
+                    mSql = mSql & " Values ('" & QuoteStockText(TxtDocno.Text) & "',"
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","
+                    mSql = mSql & "'" & QuoteStockText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                    mSql = mSql & "'" & QuoteStockText(GridView.GetFocusedRowCellValue("Stdes")) & "',"
+                    mSql = mSql & "'" & QuoteStockText(GridView.GetFocusedRowCellValue("Stgroupcode")) & "',"
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stitem")) & ","
+                    mSql = mSql & "'" & QuoteStockText(GridView.GetFocusedRowCellValue("Usecount")) & "',"
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & ","
+                    mSql = mSql & "'" & QuoteStockText(GridView.GetFocusedRowCellValue("Locationcode")) & "',"
                     mSql = mSql & "'" & Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1) & "',"
                     mSql = mSql & "'" & Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1) & "',"
                     mSql = mSql & "'" & Mid(GridView.GetFocusedRowCellValue("Stminus"), 1, 1) & "',"
                     mSql = mSql & "'" & Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1) & "',"
                     mSql = mSql & "'" & Mid(GridView.GetFocusedRowCellValue("SNshow"), 1, 1) & "',"
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Amount") & ")"
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & ")"
 
 
                     With myCmd
@@ -211,7 +211,7 @@ Partial Public Class Frm_recvother
                                     mSql = "Select * From  Stcard Where Stcode ='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
                                     mSql = mSql & " And Inseries='" & myDsRecvOtherSN.Tables("mySN").Rows(rowsn)("SN") & "' "
                                     mSql = mSql & " And SNstatus='Y' "
-                                    mSql = mSql & " And Refdoc<>'" & TxtDocno.Text & "' "
+                                    mSql = mSql & " And Refdoc<>'" & QuoteStockText(TxtDocno.Text) & "' "
 
                                     With myCmd
                                         .CommandType = CommandType.Text
@@ -257,7 +257,7 @@ Partial Public Class Frm_recvother
                                             mSql = mSql & "'" & CheckDate(TxtDays.DateTime) & "',"
                                             mSql = mSql & "'" & TxtTimes.Text & "',"
                                             mSql = mSql & "'" & Me.Name & "',"
-                                            mSql = mSql & "'" & TxtDocno.Text & "',"
+                                            mSql = mSql & "'" & QuoteStockText(TxtDocno.Text) & "',"
                                             mSql = mSql & "'" & ShowFormText(Me.Text) & "',"
                                             mSql = mSql & "'" & myDsRecvOtherSN.Tables("mySN").Rows(intsnRow)("SN") & "',"
                                             mSql = mSql & "'Y',"
@@ -282,7 +282,7 @@ Partial Public Class Frm_recvother
                                             End With
 
                                             mSql = "Insert Into RecvotherSN(Docno,Item,SN,SNLocation)"
-                                            mSql = mSql & " Values ('" & TxtDocno.Text & "',"
+                                            mSql = mSql & " Values ('" & QuoteStockText(TxtDocno.Text) & "',"
                                             mSql = mSql & "" & myDsRecvOtherSN.Tables("mySN").Rows(intsnRow)("Item") & ","
                                             mSql = mSql & "'" & myDsRecvOtherSN.Tables("mySN").Rows(intsnRow)("SN") & "',"
                                             mSql = mSql & "'" & myDsRecvOtherSN.Tables("mySN").Rows(intsnRow)("SNLocation") & "')"
@@ -322,11 +322,11 @@ Partial Public Class Frm_recvother
                                 mSql = mSql & "'" & CheckDate(TxtDays.DateTime) & "',"
                                 mSql = mSql & "'" & TxtTimes.Text & "',"
                                 mSql = mSql & "'" & Me.Name & "',"
-                                mSql = mSql & "'" & TxtDocno.Text & "',"
+                                mSql = mSql & "'" & QuoteStockText(TxtDocno.Text) & "',"
                                 mSql = mSql & "'" & ShowFormText(Me.Text) & "',"
                                 mSql = mSql & "'',"
                                 mSql = mSql & "'',"
-                                mSql = mSql & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
+                                mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
                                 mSql = mSql & "" & mCost & ","
                                 mSql = mSql & "" & mNetsumcost & ","
                                 mSql = mSql & "'',"
@@ -371,7 +371,7 @@ Partial Public Class Frm_recvother
                                             mSql = mSql & "'" & CheckDate(TxtDays.DateTime) & "',"
                                             mSql = mSql & "'" & TxtTimes.Text & "',"
                                             mSql = mSql & "'" & Me.Name & "',"
-                                            mSql = mSql & "'" & TxtDocno.Text & "',"
+                                            mSql = mSql & "'" & QuoteStockText(TxtDocno.Text) & "',"
                                             mSql = mSql & "'" & ShowFormText(Me.Text) & "',"
                                             mSql = mSql & "'" & myDsRecvOtherLot.Tables("Recvotherlotno").Rows(mRowLot)("Lotno") & "',"
                                             mSql = mSql & "'Y',"
@@ -396,7 +396,7 @@ Partial Public Class Frm_recvother
                                             End With
 
                                             mSql = "Insert Into Recvotherlotno(Docno,Item,Stcode,Lotno,Lotlocation,Lotquan,Lotcost,Lotsumcost,Lotreducemoney,Lotamountcost,Expdate)"
-                                            mSql = mSql & " Values ('" & TxtDocno.Text & "',"
+                                            mSql = mSql & " Values ('" & QuoteStockText(TxtDocno.Text) & "',"
                                             mSql = mSql & "" & myDsRecvOtherLot.Tables("Recvotherlotno").Rows(mRowLot)("Item") & ","
                                             mSql = mSql & "'" & myDsRecvOtherLot.Tables("Recvotherlotno").Rows(mRowLot)("Stcode") & "',"
                                             mSql = mSql & "'" & myDsRecvOtherLot.Tables("Recvotherlotno").Rows(mRowLot)("Lotno") & "',"
@@ -468,4 +468,9 @@ Partial Public Class Frm_recvother
             myConn.Close()
         End Try
     End Sub
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
+    End Function
 End Class
