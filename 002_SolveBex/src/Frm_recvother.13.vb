@@ -20,7 +20,8 @@ Partial Public Class Frm_recvother
                 If myDsRecvOtherSN.Tables("mySN").Rows.Count > 0 Then
                     For I = 0 To myDsRecvOtherSN.Tables("mySN").Rows.Count - 1
                         If myDsRecvOtherSN.Tables("mySN").Rows(I).Item("Item") = mItem Then
-                            myDsRecvOtherSN.Tables("mySN").Rows(I).Item("Item") = Ii + 1
+                            ' Stored negated until every line is done, so a later old number cannot match it.
+                            myDsRecvOtherSN.Tables("mySN").Rows(I).Item("Item") = -(Ii + 1)
                         End If
                     Next I
                 End If
@@ -28,13 +29,20 @@ Partial Public Class Frm_recvother
                 If myDsRecvOtherLot.Tables("Recvotherlotno").Rows.Count > 0 Then
                     For K = 0 To myDsRecvOtherLot.Tables("Recvotherlotno").Rows.Count - 1
                         If myDsRecvOtherLot.Tables("Recvotherlotno").Rows(K).Item("Item") = mItem Then
-                            myDsRecvOtherLot.Tables("Recvotherlotno").Rows(K).Item("Item") = Ii + 1
+                            myDsRecvOtherLot.Tables("Recvotherlotno").Rows(K).Item("Item") = -(Ii + 1)
                         End If
                     Next K
                 End If
             End If
 
         Next Ii
+
+        For I = 0 To myDsRecvOtherSN.Tables("mySN").Rows.Count - 1
+            If myDsRecvOtherSN.Tables("mySN").Rows(I).Item("Item") < 0 Then myDsRecvOtherSN.Tables("mySN").Rows(I).Item("Item") = -myDsRecvOtherSN.Tables("mySN").Rows(I).Item("Item")
+        Next I
+        For K = 0 To myDsRecvOtherLot.Tables("Recvotherlotno").Rows.Count - 1
+            If myDsRecvOtherLot.Tables("Recvotherlotno").Rows(K).Item("Item") < 0 Then myDsRecvOtherLot.Tables("Recvotherlotno").Rows(K).Item("Item") = -myDsRecvOtherLot.Tables("Recvotherlotno").Rows(K).Item("Item")
+        Next K
     End Sub
 
     Private Sub AdditemFHD()
