@@ -69,6 +69,7 @@ Partial Public Class Frm_recvother
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
@@ -173,7 +174,7 @@ Partial Public Class Frm_recvother
 
                 If mySqldr.HasRows = True Then
                     TxtPersoncode.Text = mySqldr.Item("Personcode")
-                    TxtPersonname.Text = mySqldr.Item("Personname")
+                    TxtPersonname.Text = mySqldr.Item("Personname").ToString
                 Else
                     TxtPersoncode.Text = myUserCode
                     TxtPersonname.Text = myUserName
@@ -192,6 +193,7 @@ Partial Public Class Frm_recvother
 
             ' SetTemp assigns a new connection object to myConn, so the person lookup on the
             ' earlier connection has to finish before this call.
+            myConn.Close()
             SetTemp()
             SetTempSN()
             TxtDocno.Focus()
