@@ -33,6 +33,8 @@ Partial Public Class Frm_recvother
         If Trim(mStcode).Length = 0 Then Exit Sub
         Dim mSqldr As String = ""
         Dim mStdcost As Decimal = 0
+        ' The caller's connection is closed before myConn is replaced, so it is not left open.
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case DBtype.Access ''ฐานข้อมูลเป็น Access Connection และ Command 
                 myConn = New OleDbConnection
@@ -179,6 +181,8 @@ Partial Public Class Frm_recvother
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If myConn IsNot Nothing AndAlso myConn.State = ConnectionState.Open Then myConn.Close()
         End Try
     End Sub
     ''' <summary>
@@ -191,6 +195,7 @@ Partial Public Class Frm_recvother
         If Trim(mStcode).Length = 0 Then Exit Sub
         Dim mSqldr As String = ""
         Dim mStdcost As Decimal = 0
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case DBtype.Access ''ฐานข้อมูลเป็น Access Connection และ Command 
                 myConn = New OleDbConnection
@@ -265,6 +270,8 @@ Partial Public Class Frm_recvother
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If myConn IsNot Nothing AndAlso myConn.State = ConnectionState.Open Then myConn.Close()
         End Try
     End Sub
 
