@@ -14,10 +14,10 @@ Partial Public Class Frm_repapadd
     Private Shared Function CaptureScreen(SomeForm As System.Windows.Forms.Form) As Bitmap
         Dim BMP As New Bitmap(SomeForm.Width, SomeForm.Height)
         Using g As Graphics = Graphics.FromImage(BMP)
-            ' Copies screen pixels from the fixed screen point (129, 110), not from the form's
-            ' location, so whatever is visible there, other windows included, lands in the
-            ' image.
-            g.CopyFromScreen(New Point(129, 110), New Point(0, 0), SomeForm.Size)
+            ' Copies screen pixels from the form's current screen location, so whatever is
+            ' visible there, other windows included, lands in the image.
+            Dim origin As Point = If(SomeForm.Parent Is Nothing, SomeForm.Location, SomeForm.Parent.PointToScreen(SomeForm.Location))
+            g.CopyFromScreen(origin, New Point(0, 0), SomeForm.Size)
         End Using
 
         Return BMP
@@ -25,7 +25,7 @@ Partial Public Class Frm_repapadd
 
     Private Sub SaveCapturedFormImage()
         ' 1. Capture the current form image
-        Dim bmp As New Bitmap(Me.Width, Me.Height)
+        Using bmp As New Bitmap(Me.Width, Me.Height)
         ' DrawToBitmap renders the form itself, so windows overlapping it on screen are not
         ' captured.
         Me.DrawToBitmap(bmp, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -44,15 +44,16 @@ Partial Public Class Frm_repapadd
                 ' file name decides the encoder, not the chosen filter.
                 Dim format As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
 
-                If fileName.EndsWith(".jpg") Then
+                If fileName.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Jpeg
-                ElseIf fileName.EndsWith(".bmp") Then
+                ElseIf fileName.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Bmp
                 End If
 
                 bmp.Save(fileName, format)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
