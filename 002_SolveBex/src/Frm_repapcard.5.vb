@@ -403,6 +403,7 @@ Partial Public Class Frm_repapcard
                 usersee.StartPosition = FormStartPosition.CenterScreen
             End If
             usersee.ShowDialog(Me)
+            usersee.Dispose()
         Else
             If RadioButton10.Checked = True Then
                 recvsee = New Frm_seekrecv
@@ -413,6 +414,7 @@ Partial Public Class Frm_repapcard
                     recvsee.StartPosition = FormStartPosition.CenterScreen
                 End If
                 recvsee.ShowDialog(Me)
+                recvsee.Dispose()
 
             Else
                 apcodesee = New Frm_seekapcode
@@ -423,6 +425,7 @@ Partial Public Class Frm_repapcard
                     apcodesee.StartPosition = FormStartPosition.CenterScreen
                 End If
                 apcodesee.ShowDialog(Me)
+                apcodesee.Dispose()
             End If
         End If
 
@@ -452,6 +455,7 @@ Partial Public Class Frm_repapcard
                 usersee.StartPosition = FormStartPosition.CenterScreen
             End If
             usersee.ShowDialog(Me)
+            usersee.Dispose()
         Else
             If RadioButton10.Checked = True Then
                 recvsee = New Frm_seekrecv
@@ -462,6 +466,7 @@ Partial Public Class Frm_repapcard
                     recvsee.StartPosition = FormStartPosition.CenterScreen
                 End If
                 recvsee.ShowDialog(Me)
+                recvsee.Dispose()
 
             Else
                 apcodesee = New Frm_seekapcode
@@ -472,6 +477,7 @@ Partial Public Class Frm_repapcard
                     apcodesee.StartPosition = FormStartPosition.CenterScreen
                 End If
                 apcodesee.ShowDialog(Me)
+                apcodesee.Dispose()
             End If
         End If
         If Trim(myFormParameterStrA).Length > 0 Then
