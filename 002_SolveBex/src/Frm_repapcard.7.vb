@@ -134,7 +134,7 @@ Partial Public Class Frm_repapcard
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
                     'Get Customer Name
-                    If IsDBNull(mySqldr.Item("Apcode")) = False Then
+                    If IsDBNull(mySqldr.Item("Apname")) = False Then
                         SecondArray(m) = mySqldr.Item("Apname")
                     Else
                         SecondArray(m) = "Empty" & m
@@ -183,7 +183,7 @@ Partial Public Class Frm_repapcard
     End Function
 
     Private Sub SaveCapturedFormImage()
-        Dim capturedImage As Bitmap = New Bitmap(Width, Height)
+        Using capturedImage As Bitmap = New Bitmap(Width, Height)
         ' DrawToBitmap renders the form's own controls, so windows lying over it do not appear in
         ' the image.
         Me.DrawToBitmap(capturedImage, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -199,16 +199,17 @@ Partial Public Class Frm_repapcard
                 Dim imagePath As String = saveFileDialog.FileName
                 ' Determine the image format based on the selected file extension
                 Dim format As System.Drawing.Imaging.ImageFormat = Imaging.ImageFormat.Png
-                ' The check is case-sensitive, so any other ending, ".JPG" included, is saved as
+                ' The check ignores case, so ".JPG" is saved as JPEG; any other ending is saved as
                 ' PNG.
-                If imagePath.EndsWith(".jpg") Then
+                If imagePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Jpeg
-                ElseIf imagePath.EndsWith(".bmp") Then
+                ElseIf imagePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Bmp
                 End If
                 capturedImage.Save(imagePath, format)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
