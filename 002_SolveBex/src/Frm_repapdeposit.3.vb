@@ -113,7 +113,7 @@ Partial Public Class Frm_repapdeposit
                 mCandesign = mySqldr.Item("Candesign").ToString.ToUpper
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then myConn.Close() : Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
@@ -167,7 +167,7 @@ Partial Public Class Frm_repapdeposit
             ' Each series is reset to a single point whose argument is its label. For example, the
             ' first profit series gets one point "Jan".
             series.Points.Clear()
-            Dim newPt = New SeriesPoint(month(i))
+            Dim newPt = New SeriesPoint(series.Name)
             series.Points.Add(newPt)
         Next
         supplier = New String() {"A", "B", "C", "D", "E"}
@@ -179,7 +179,7 @@ Partial Public Class Frm_repapdeposit
                 series.Name = "Unnamed"
             End If
             series.Points.Clear()
-            Dim newPt = New SeriesPoint(supplier(i))
+            Dim newPt = New SeriesPoint(series.Name)
             series.Points.Add(newPt)
         Next
     End Sub
