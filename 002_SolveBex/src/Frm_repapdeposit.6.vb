@@ -241,7 +241,7 @@ Partial Public Class Frm_repapdeposit
                     .Read()
 
                     If .HasRows = True Then
-                        If Not IsDBNull(mySqldr.Item("Apcode")) Then
+                        If Not IsDBNull(mySqldr.Item("Apname")) Then
                             MenuItemsS(I) = mySqldr.Item("Apname")
                         Else
                             MenuItemsS(I) = "Empty" & CStr(I)
@@ -300,9 +300,9 @@ Partial Public Class Frm_repapdeposit
                 Dim format As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
 
                 ' Any other ending keeps PNG, including a file name typed without .jpg or .bmp.
-                If filePath.EndsWith(".jpg") Then
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Bmp
                 End If
 
@@ -314,6 +314,7 @@ Partial Public Class Frm_repapdeposit
             If sfd IsNot Nothing Then
                 sfd.Dispose()
             End If
+            formBitmap.Dispose()
         End Try
     End Sub
 End Class
