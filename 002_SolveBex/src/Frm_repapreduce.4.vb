@@ -497,9 +497,9 @@ Partial Public Class Frm_repapreduce
                 ' Only serial-tracked lines, those with SNtype 'Y', are listed.
                 mySelect = mySelect + " And SNtype ='Y' "
                 mySelect = mySelect + " And BranchNo='" & myBranchNo & "' "
-                ' Ordering by Stcode then SN lets the loop below detect runs of the same item by
-                ' comparing each row with the previous one.
-                mySelect = mySelect & " Order by Stcode,SN "
+                ' Ordering by Stcode, Docno then SN lets the loop below detect runs of the same
+                ' item and document by comparing each row with the previous one.
+                mySelect = mySelect & " Order by Stcode,Docno,SN "
 
                 Select Case myDatabasetype
                     Case 0 : myAdapter = New OleDbDataAdapter : myAdapter.SelectCommand = New OleDbCommand(mySelect, myConn)
@@ -541,11 +541,9 @@ Partial Public Class Frm_repapreduce
                         myNewrow("Amount") = myds2.Tables("View_apreducedetailSN").Rows(i).Item("Amount") / myds2.Tables("View_apreducedetailSN").Rows(i).Item("Quan")
                     End If
 
-                    ' The received-document sums are queried again only when Docno changes from
-                    ' the previous row. Rows are ordered by Stcode and SN, not by Docno, so the
-                    ' same document can be queried more than once. If a sum comes back as DBNull,
-                    ' the value from the previous lookup is kept.
-                    If mprocess <> myds2.Tables("View_apreducedetailSN").Rows(i).Item("Docno") Then
+                    ' The received-document sums are queried again only when Docno or Stcode changes
+                    ' from the previous row. If a sum comes back as DBNull, it shows as 0.
+                    If mprocess <> myds2.Tables("View_apreducedetailSN").Rows(i).Item("Docno") OrElse moldcode <> myds2.Tables("View_apreducedetailSN").Rows(i).Item("Stcode") Then
                         'Load Old quan - old sumcost
                         myParams = New List(Of Object)
                         mySelect = "Select Sum(Quan) As Oldquans, Sum(Amount) As OldSumcosts "
@@ -559,6 +557,8 @@ Partial Public Class Frm_repapreduce
                             BindParams(myCmd, myParams)
                             mySqldr = .ExecuteReader
                         End With
+                        mOldquan = 0
+                        mOldsumcost = 0
                         mySqldr.Read()
                         If mySqldr.HasRows = True Then
                             If Not IsDBNull(mySqldr.Item("Oldquans")) Then
