@@ -497,9 +497,9 @@ Partial Public Class Frm_reparadd
                 End If
                 strsql &= " And BranchNo='" & myBranchNo & "' "
                 strsql &= " And SNtype ='Y' "
-                ' Ordering by Stcode keeps rows of one item next to each other, which the zeroing
-                ' rule in the copy loop relies on.
-                strsql &= " Order by Stcode,SN "
+                ' Ordering by Stcode, then Docno keeps rows of one item and document next to each
+                ' other, which the zeroing rule in the copy loop relies on.
+                strsql &= " Order by Stcode,Docno,SN "
                 Select Case myDatabasetype
                     Case 0
                         myAdapter = New OleDbDataAdapter With {.SelectCommand = New OleDbCommand(strsql, myConn)}
