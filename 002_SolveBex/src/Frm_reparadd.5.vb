@@ -402,11 +402,13 @@ Partial Public Class Frm_reparadd
             If myFormSize = "ORG" Then f2.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then f2.StartPosition = FormStartPosition.CenterScreen
             f2.ShowDialog(Me)
+            f2.Dispose()
         Else
             Dim f2 As New Frm_seekarcode
             If myFormSize = "ORG" Then f2.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then f2.StartPosition = FormStartPosition.CenterScreen
             f2.ShowDialog(Me)
+            f2.Dispose()
         End If
         ' The picked code comes back through myFormParameterStrA; a blank or space-only value
         ' leaves the box as it was.
@@ -419,11 +421,13 @@ Partial Public Class Frm_reparadd
             If myFormSize = "ORG" Then f2.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then f2.StartPosition = FormStartPosition.CenterScreen
             f2.ShowDialog(Me)
+            f2.Dispose()
         Else
             Dim f2 As New Frm_seekarcode
             If myFormSize = "ORG" Then f2.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then f2.StartPosition = FormStartPosition.CenterScreen
             f2.ShowDialog(Me)
+            f2.Dispose()
         End If
         ' As with the begin code, a blank or space-only value leaves the end code unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then TxtMultiend.Text = myFormParameterStrA
