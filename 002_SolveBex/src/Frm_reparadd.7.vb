@@ -22,7 +22,7 @@ Partial Public Class Frm_reparadd
 
 
     Private Sub SaveCapturedFormImage()
-        Dim bmp As New Bitmap(Me.Width, Me.Height)
+        Using bmp As New Bitmap(Me.Width, Me.Height)
         ' Renders the form itself, so windows covering it are left out.
         Me.DrawToBitmap(bmp, New Rectangle(0, 0, Me.Width, Me.Height))
 
@@ -33,20 +33,21 @@ Partial Public Class Frm_reparadd
             sfd.AddExtension = True
             If sfd.ShowDialog() = DialogResult.OK Then
                 Dim fileName As String = sfd.FileName
-                ' Stays PNG unless the name ends exactly in ".jpg" or ".bmp"; the match is
-                ' case-sensitive, so ".JPG" or ".jpeg" gets PNG data.
+                ' Stays PNG unless the name ends in ".jpg" or ".bmp" in any case; ".jpeg" still
+                ' gets PNG data.
                 Dim format As Imaging.ImageFormat = Imaging.ImageFormat.Png
 
                 ' Determine format based on file extension
-                If fileName.EndsWith(".jpg") Then
+                If fileName.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     format = Imaging.ImageFormat.Jpeg
-                ElseIf fileName.EndsWith(".bmp") Then
+                ElseIf fileName.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = Imaging.ImageFormat.Bmp
                 End If
 
                 bmp.Save(fileName, format)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
