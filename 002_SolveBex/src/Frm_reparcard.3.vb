@@ -207,7 +207,10 @@ Partial Public Class Frm_reparcard
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
 
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then
+                    myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+                End If
             End If
 
             myConn.Close()
