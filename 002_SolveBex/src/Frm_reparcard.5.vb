@@ -359,16 +359,19 @@ Partial Public Class Frm_reparcard
             ' ShowDialog blocks until the lookup closes, so the result below is read only after
             ' the user has finished choosing.
             myNewForm.ShowDialog(Me)
+            myNewForm.Dispose()
         ElseIf RadioButton10.Checked = True Then ' For Refdoc
             Dim myNewForm As New Frm_seeksale()
             If myFormSize = "ORG" Then myNewForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myNewForm.StartPosition = FormStartPosition.CenterScreen
             myNewForm.ShowDialog(Me)
+            myNewForm.Dispose()
         Else                                ' Ar-Code
             Dim myNewForm As New Frm_seekarcode()
             If myFormSize = "ORG" Then myNewForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myNewForm.StartPosition = FormStartPosition.CenterScreen
             myNewForm.ShowDialog(Me)
+            myNewForm.Dispose()
         End If
         ' The chosen code is read from the shared myFormParameterStrA. A blank or whitespace-only
         ' value leaves the current code in place.
@@ -389,16 +392,19 @@ Partial Public Class Frm_reparcard
             If myFormSize = "ORG" Then myNewForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myNewForm.StartPosition = FormStartPosition.CenterScreen
             myNewForm.ShowDialog(Me)
+            myNewForm.Dispose()
         ElseIf RadioButton10.Checked = True Then ' For Refdoc
             Dim myNewForm As New Frm_seeksale()
             If myFormSize = "ORG" Then myNewForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myNewForm.StartPosition = FormStartPosition.CenterScreen
             myNewForm.ShowDialog(Me)
+            myNewForm.Dispose()
         Else                                ' Ar-Code
             Dim myNewForm As New Frm_seekarcode()
             If myFormSize = "ORG" Then myNewForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myNewForm.StartPosition = FormStartPosition.CenterScreen
             myNewForm.ShowDialog(Me)
+            myNewForm.Dispose()
         End If
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend.Text = myFormParameterStrA
