@@ -139,11 +139,11 @@ Partial Public Class Frm_reparcard
                 ' Display Data
                 mySqldr.Read()
 
-                ' If no customer matches, or its Arcode is null, the label becomes "Empty" plus
+                ' If no customer matches, or its Arname is null, the label becomes "Empty" plus
                 ' the index, e.g. "Empty2".
                 If mySqldr.HasRows = True Then
 
-                    If IsDBNull(mySqldr.Item("Arcode")) = False Then ArFullName(j) = mySqldr.Item("Arname") Else ArFullName(j) = "Empty" & j
+                    If IsDBNull(mySqldr.Item("Arname")) = False Then ArFullName(j) = mySqldr.Item("Arname") Else ArFullName(j) = "Empty" & j
                 Else
                     ArFullName(j) = "Empty" & j
                 End If
@@ -205,7 +205,7 @@ Partial Public Class Frm_reparcard
 
     Private Sub SaveCapturedFormImage()
         ' สร้าง Bitmap ขนาดเท่ากับฟอร์ม
-        Dim bmp As New Bitmap(Me.Width, Me.Height)
+        Using bmp As New Bitmap(Me.Width, Me.Height)
 
         ' วาดภาพจากทั้งฟอร์มลงใน Bitmap
         Me.DrawToBitmap(bmp, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -222,9 +222,9 @@ Partial Public Class Frm_reparcard
                 Dim format As Imaging.ImageFormat = Imaging.ImageFormat.Png ' รูปแบบเริ่มต้น
 
                 ' กำหนด ImageFormat ตามนามสกุลไฟล์ที่เลือก
-                If filePath.EndsWith(".jpg") Then
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     format = Imaging.ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = Imaging.ImageFormat.Bmp
                 End If
 
@@ -232,6 +232,7 @@ Partial Public Class Frm_reparcard
                 bmp.Save(filePath, format)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
