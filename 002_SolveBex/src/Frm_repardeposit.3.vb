@@ -116,6 +116,7 @@ Partial Public Class Frm_repardeposit
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
 
@@ -280,6 +281,7 @@ Partial Public Class Frm_repardeposit
                     mFrmlo.StartPosition = FormStartPosition.CenterScreen
                 End If
                 mFrmlo.ShowDialog()
+                mFrmlo.Dispose()
             End If
         End If
     End Sub
