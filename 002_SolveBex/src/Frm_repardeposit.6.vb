@@ -215,7 +215,7 @@ Partial Public Class Frm_repardeposit
                 End With
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
-                    If Not IsDBNull(mySqldr.Item("Arcode")) Then
+                    If Not IsDBNull(mySqldr.Item("Arname")) Then
                         ' A found customer is labelled by its Arname; otherwise the label is
                         ' "Empty" plus the row index, such as "Empty2".
                         mAr(i) = mySqldr.Item("Arname")
@@ -262,7 +262,7 @@ Partial Public Class Frm_repardeposit
     ''' </summary>
     Private Sub SaveCapturedFormImage()
         ' Create a new bitmap with the same dimensions as the form
-        Dim capturedBitmap As New Bitmap(Me.Width, Me.Height)
+        Using capturedBitmap As New Bitmap(Me.Width, Me.Height)
 
         ' Draw the form's content onto the bitmap
         Me.DrawToBitmap(capturedBitmap, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -280,16 +280,17 @@ Partial Public Class Frm_repardeposit
                 Dim fileName As String = saveFileDialog.FileName
                 Dim format As System.Drawing.Imaging.ImageFormat = Imaging.ImageFormat.Png
 
-                ' Any name not ending in lowercase ".jpg" or ".bmp" is saved as PNG.
-                If fileName.EndsWith(".jpg") Then
+                ' Any name not ending in ".jpg" or ".bmp", in any case, is saved as PNG.
+                If fileName.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     format = Imaging.ImageFormat.Jpeg
-                ElseIf fileName.EndsWith(".bmp") Then
+                ElseIf fileName.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = Imaging.ImageFormat.Bmp
                 End If
 
                 capturedBitmap.Save(fileName, format)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
