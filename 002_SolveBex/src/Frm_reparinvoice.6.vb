@@ -227,7 +227,7 @@ Partial Public Class Frm_reparinvoice
     ' Method to save captured form image to a file
     Private Sub SaveCapturedFormImage()
         ' Capture the form
-        Dim capturedImage As Bitmap = New Bitmap(Me.Width, Me.Height)
+        Using capturedImage As Bitmap = New Bitmap(Me.Width, Me.Height)
         ' DrawToBitmap renders the form itself, so windows lying over it do not appear in the
         ' image.
         Me.DrawToBitmap(capturedImage, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -244,17 +244,18 @@ Partial Public Class Frm_reparinvoice
 
                 ' Determine the image format from the file extension
                 Dim format As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
-                ' Only lower-case .jpg and .bmp choose another format. Every other name is saved
-                ' as PNG.
-                If filePath.EndsWith(".jpg") Then
+                ' Only .jpg, .jpeg or .bmp, in any case, choose another format. Every other name
+                ' is saved as PNG.
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) OrElse filePath.EndsWith(".jpeg", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Bmp
                 End If
 
                 capturedImage.Save(filePath, format)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 End Class
