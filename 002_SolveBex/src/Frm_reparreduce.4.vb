@@ -607,10 +607,10 @@ Partial Public Class Frm_reparreduce
                 End If
                 mySqlCommand2 = mySqlCommand2 & " And BranchNo='" & myBranchNo & "' "
                 mySqlCommand2 = mySqlCommand2 & " And SNtype ='Y' "
-                ' The ordering by Stcode then SN decides which rows count as consecutive for the
+                ' The ordering by Stcode, Docno then SN decides which rows count as consecutive for the
                 ' oldmarkitem and oldmarkdocno checks below. A different ORDER BY changes which
                 ' rows receive OldQuan and OldSumprice.
-                mySqlCommand2 = mySqlCommand2 & " Order by Stcode,SN "
+                mySqlCommand2 = mySqlCommand2 & " Order by Stcode,Docno,SN "
 
 
                 Select Case myDatabasetype
@@ -663,10 +663,10 @@ Partial Public Class Frm_reparreduce
                     End If
 
 
-                    ' Sale totals are queried only when Docno changes from the previous row. Rows
-                    ' that share a Docno reuse oldquan and oldsumprice from the last query, even
-                    ' if their Stcode or Saledoc differs.
-                    If oldmarkdocno <> myDS2.Tables("View_arreducedetailSN").Rows(i)("Docno") Then
+                    ' Sale totals are queried only when Docno or Stcode changes from the previous row. Rows
+                    ' that share a Docno and Stcode reuse oldquan and oldsumprice from the last query, even
+                    ' if their Saledoc differs.
+                    If oldmarkdocno <> myDS2.Tables("View_arreducedetailSN").Rows(i)("Docno") Or oldmarkitem <> myDS2.Tables("View_arreducedetailSN").Rows(i)("Stcode") Then
                         ' The sale totals come from View_sale for the document in Saledoc and the
                         ' item in Stcode, within this branch.
                         mySqlCommand2 = "Select Sum(Quan) As Oldquans, Sum(Amount) As OldSumprices "
@@ -685,12 +685,13 @@ Partial Public Class Frm_reparreduce
                             mySqldr = .ExecuteReader
                         End With
 
+                        oldquan = 0
+                        oldsumprice = 0
                         mySqldr.Read()
                         If mySqldr.HasRows = True Then
 
-                            ' A DBNull sum leaves oldquan and oldsumprice at whatever they held
-                            ' before. They start at 0 and keep the previous document's values
-                            ' otherwise.
+                            ' A DBNull sum leaves oldquan and oldsumprice at 0, since they are
+                            ' reset before each lookup.
                             If Not IsDBNull(mySqldr.Item("Oldquans")) Then oldquan = mySqldr.Item("Oldquans")
                             If Not IsDBNull(mySqldr.Item("OldSumprices")) Then oldsumprice = mySqldr.Item("OldSumprices")
 
