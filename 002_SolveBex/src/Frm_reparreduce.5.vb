@@ -349,11 +349,13 @@ Partial Public Class Frm_reparreduce
             If myFormSize = "ORG" Then frmBsk.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmBsk.StartPosition = FormStartPosition.CenterScreen
             frmBsk.ShowDialog(Me)
+            frmBsk.Dispose()
         Else
             Dim frmBsk As New Frm_seekarcode
             If myFormSize = "ORG" Then frmBsk.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmBsk.StartPosition = FormStartPosition.CenterScreen
             frmBsk.ShowDialog(Me)
+            frmBsk.Dispose()
         End If
         ' The lookup result is read from myFormParameterStrA after the modal dialog closes. A
         ' blank or whitespace-only value leaves the current begin code unchanged.
@@ -366,11 +368,13 @@ Partial Public Class Frm_reparreduce
             If myFormSize = "ORG" Then frmBsk.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmBsk.StartPosition = FormStartPosition.CenterScreen
             frmBsk.ShowDialog(Me)
+            frmBsk.Dispose()
         Else
             Dim frmBsk As New Frm_seekarcode
             If myFormSize = "ORG" Then frmBsk.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmBsk.StartPosition = FormStartPosition.CenterScreen
             frmBsk.ShowDialog(Me)
+            frmBsk.Dispose()
         End If
         ' Same rule as the begin code: a blank result keeps the current end code.
         If Trim(myFormParameterStrA).Length > 0 Then TxtMultiend.Text = myFormParameterStrA
