@@ -6,15 +6,14 @@ Partial Public Class Frm_reparreduce
     Private Shared Function CaptureScreen(SomeForm As Form) As Bitmap
         Dim CapturedBmp As New Bitmap(SomeForm.Width, SomeForm.Height)
         Using g As Graphics = Graphics.FromImage(CapturedBmp)
-            ' Copies from the fixed screen point 129,110 whatever the form's position, so the
-            ' grabbed area moves with neither the form nor the screen.
-            g.CopyFromScreen(New Point(129, 110), New Point(0, 0), SomeForm.Size)
+            ' Copies from the form's own screen position, so the grabbed area follows the form.
+            g.CopyFromScreen(If(SomeForm.Parent Is Nothing, SomeForm.Location, SomeForm.Parent.PointToScreen(SomeForm.Location)), New Point(0, 0), SomeForm.Size)
         End Using
         Return CapturedBmp
     End Function
 
     Private Sub SaveCapturedFormImage()
-        Dim CapturedBmp As New Bitmap(Width, Height)
+        Using CapturedBmp As New Bitmap(Width, Height)
         ' Draw the form image into capturedBmp by calling the Form's public 
         ' method: DrawToBitmap.
 
@@ -32,11 +31,11 @@ Partial Public Class Frm_reparreduce
 
                 Dim formatImage As Imaging.ImageFormat = Imaging.ImageFormat.Png
 
-                ' The case-sensitive match means any other ending, including ".JPG", keeps the PNG
+                ' The match ignores case; any other ending keeps the PNG
                 ' default.
-                If path.EndsWith(".jpg") Then
+                If path.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     formatImage = Imaging.ImageFormat.Jpeg
-                ElseIf path.EndsWith(".bmp") Then
+                ElseIf path.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     formatImage = Imaging.ImageFormat.Bmp
                 End If
 
@@ -44,6 +43,7 @@ Partial Public Class Frm_reparreduce
 
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
