@@ -969,7 +969,7 @@ Partial Public Class Frm_repbasiccode
                 RPT.Load(mReportName)
                 RPT.Compile()
 
-                RPT("Showcondition") = LbMultibegin.Text & ": " & TxtMultibegin.Text & "  " & LbMultiend.Text & ": " & TxtMultiend.Text & " " & LbArgroupcode.Text & ": " & ComboArgroupcode.Text & " " & LbArlevel.Text & ": " & ComboArlevel.Text
+                RPT("Showcondition") = LbApcodebegin.Text & ": " & TxtMultibegin.Text & "  " & LbApcodeend.Text & ": " & TxtMultiend.Text & " " & LbApgroupcode.Text & ": " & ComboApgroupcode.Text & " " & LbAplevel.Text & ": " & ComboAplevel.Text
 
                 RPT("Companyname") = myCompanyName
                 RPT("Companytel") = myCompanyTel
