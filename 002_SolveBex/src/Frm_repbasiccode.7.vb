@@ -284,7 +284,7 @@ Partial Public Class Frm_repbasiccode
     Private Sub SaveCapturedFormImage()
         ' DrawToBitmap renders the form itself rather than screen pixels, so windows lying over it
         ' are not captured.
-        Dim bmp As New Bitmap(Me.Width, Me.Height)
+        Using bmp As New Bitmap(Me.Width, Me.Height)
         ' ใช้ DrawToBitmap เพื่อวาดฟอร์มลงใน Bitmap
         Me.DrawToBitmap(bmp, New Rectangle(0, 0, Me.Width, Me.Height))
         ' เปิดไดอะล็อกบันทึกไฟล์
@@ -300,11 +300,11 @@ Partial Public Class Frm_repbasiccode
 
                 ' เลือกประเภทของภาพที่จะบันทึก
                 Dim imageFormat As Imaging.ImageFormat = Imaging.ImageFormat.Png
-                ' The check is case-sensitive. ".JPG", ".jpeg" or any other ending falls back to
-                ' PNG, whatever the chosen filter.
-                If filePath.EndsWith(".jpg") Then
+                ' The check ignores case. ".jpeg" or any other ending falls back to PNG, whatever
+                ' the chosen filter.
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = Imaging.ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = Imaging.ImageFormat.Bmp
                 End If
 
@@ -312,6 +312,7 @@ Partial Public Class Frm_repbasiccode
                 bmp.Save(filePath, imageFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
