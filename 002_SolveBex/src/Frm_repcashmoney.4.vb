@@ -645,7 +645,7 @@ Partial Public Class Frm_repcashmoney
                 mstr = "Select Transday,Cashstatus,Paytype,Sum(Cashmoney) As Totalcash "
                 mstr = mstr & "From View_cash Where Transday Between " & SeekDate(TxtBeginday.DateTime) & " And " & SeekDate(TxtEndday.DateTime) & " "
                 ' Same daily totals, restricted to one person code.
-                mstr = mstr & "And Personcode = '" & EscapeSqlText(TxtMulticode.Text) & "' "
+                mstr = mstr & "And Personcode = '" & EscapeSqlText(Trim(TxtMulticode.Text)) & "' "
                 mstr = mstr & " And BranchNo='" & myBranchNo & "' "
                 mstr = mstr & "Group By Transday,Cashstatus,Paytype "
 
@@ -717,7 +717,7 @@ Partial Public Class Frm_repcashmoney
                 mstr = "Select Transday,Cashstatus,Paytype,Sum(Cashmoney) As Totalcash "
                 mstr = mstr & "From View_cash Where Transday Between " & SeekDate(TxtBeginday.DateTime) & " And " & SeekDate(TxtEndday.DateTime) & " "
                 ' Same daily totals, restricted to one user code.
-                mstr = mstr & "And Usercode = '" & EscapeSqlText(TxtMulticode.Text) & "' "
+                mstr = mstr & "And Usercode = '" & EscapeSqlText(Trim(TxtMulticode.Text)) & "' "
                 mstr = mstr & " And BranchNo='" & myBranchNo & "' "
                 mstr = mstr & "Group By Transday,Cashstatus,Paytype "
 
