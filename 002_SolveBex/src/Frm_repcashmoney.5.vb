@@ -409,6 +409,7 @@ Partial Public Class Frm_repcashmoney
             ' ShowDialog blocks until the lookup form closes, so myFormParameterStrA is read below
             ' only after the lookup has finished.
             courseform.ShowDialog(Me)
+            courseform.Dispose()
         End If
         If RadioButton7.Checked Or RadioButton12.Checked = True Then
             Dim courseform As Frm_seekusercode
@@ -420,6 +421,7 @@ Partial Public Class Frm_repcashmoney
                 courseform.StartPosition = FormStartPosition.CenterScreen
             End If
             courseform.ShowDialog(Me)
+            courseform.Dispose()
         End If
 
         ' The lookup result comes back through the shared myFormParameterStrA value, not from the
@@ -526,6 +528,7 @@ Partial Public Class Frm_repcashmoney
                 courseform.StartPosition = FormStartPosition.CenterScreen
             End If
             courseform.ShowDialog(Me)
+            courseform.Dispose()
         End If
 
         ' This uses the same hand-back as the start-code lookup: only a non-blank
