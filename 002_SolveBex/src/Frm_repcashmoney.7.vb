@@ -190,8 +190,8 @@ Partial Public Class Frm_repcashmoney
 
             ' Show the SaveFileDialog and check for the OK button
             If (Sfd.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-                ' Only a lower-case ".jpg" or ".bmp" ending changes the format. Every other name
-                ' is saved as PNG.
+                ' Only a ".jpg" or ".bmp" ending, in any case, changes the format. Every other
+                ' name is saved as PNG.
                 Dim FileName As String = Sfd.FileName
 
                 ' Set ImageFormat to Png
@@ -199,10 +199,10 @@ Partial Public Class Frm_repcashmoney
 
                 ' Depending on the extension selected in the SaveFileDialog, change the 
                 ' ImageFormat
-                If (FileName.EndsWith(".jpg")) Then
+                If (FileName.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase)) Then
                     ImgFormat = Imaging.ImageFormat.Jpeg
 
-                ElseIf (FileName.EndsWith(".bmp")) Then
+                ElseIf (FileName.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase)) Then
                     ImgFormat = Imaging.ImageFormat.Bmp
 
                 End If
@@ -214,6 +214,7 @@ Partial Public Class Frm_repcashmoney
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         End Using
+        bitmap.Dispose()
 
     End Sub
 End Class
