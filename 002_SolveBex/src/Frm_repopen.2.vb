@@ -180,6 +180,7 @@ Partial Public Class Frm_repopen
 
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
 
@@ -313,7 +314,7 @@ Partial Public Class Frm_repopen
                 RotateS.Name = "Unnamed"
             End If
             RotateS.Points.Clear()
-            mPointSum = New SeriesPoint(mStr1(Y))
+            mPointSum = New SeriesPoint(RotateS.Name)
             RotateS.Points.Add(mPointSum)
         Next
     End Sub
