@@ -861,6 +861,7 @@ Partial Public Class Frm_repopen
                     If ds2.Tables("View_open").Rows(mRow)("SNtype") = "Y" Then
                         mySQL = "Select * From View_openSN "
                         mySQL = mySQL & " Where Docno='" & SqlText(ds2.Tables("View_open").Rows(mRow)("Docno")) & "' "
+                        mySQL = mySQL & " And Stcode='" & SqlText(ds2.Tables("View_open").Rows(mRow)("Stcode")) & "' "
 
                         With myCmd
                             .CommandType = CommandType.Text
@@ -981,11 +982,12 @@ Partial Public Class Frm_repopen
                 ProgressBar.Minimum = 0
 
                 For mRow As Integer = 0 To ds2.Tables("View_open").Rows.Count - 1
-                    ' Lines with SNtype Y are expanded from View_openSN by document, and other
-                    ' lines are copied as they are.
+                    ' Lines with SNtype Y are expanded from View_openSN by document and item, and
+                    ' other lines are copied as they are.
                     If ds2.Tables("View_open").Rows(mRow)("SNtype") = "Y" Then
                         mySQL = "Select * From View_openSN "
                         mySQL = mySQL & " Where Docno='" & SqlText(ds2.Tables("View_open").Rows(mRow)("Docno")) & "' "
+                        mySQL = mySQL & " And Stcode='" & SqlText(ds2.Tables("View_open").Rows(mRow)("Stcode")) & "' "
 
                         With myCmd
                             .CommandType = CommandType.Text
@@ -1190,6 +1192,8 @@ Partial Public Class Frm_repopen
                     mYear = 0
                 ElseIf CDbl(TxtYear.Text) > 2500 Then
                     mYear = CInt(TxtYear.Text) - 543
+                Else
+                    mYear = CInt(TxtYear.Text)
                 End If
 
                 ProgressBar.Maximum = 12
@@ -1320,6 +1324,8 @@ Partial Public Class Frm_repopen
                     mYear = 0
                 ElseIf CDbl(TxtYear.Text) > 2500 Then
                     mYear = CInt(TxtYear.Text) - 543
+                Else
+                    mYear = CInt(TxtYear.Text)
                 End If
 
                 ProgressBar.Maximum = 12
@@ -1435,6 +1441,8 @@ Partial Public Class Frm_repopen
                     mYear = 0
                 ElseIf CDbl(TxtYear.Text) > 2500 Then
                     mYear = CInt(TxtYear.Text) - 543
+                Else
+                    mYear = CInt(TxtYear.Text)
                 End If
 
                 ProgressBar.Maximum = 12
