@@ -125,7 +125,9 @@ Partial Public Class Frm_repopen
         LbMultiend.Visible = True : TxtMultiend.Visible = True : BtnSeekEnd.Visible = True
         LbLocationcode.Visible = False : ComboLocationcode.Visible = False : BtnLocationrefresh.Visible = False
         LbStgroupcode.Visible = False : ComboStgroupcode.Visible = False : BtnStgrouprefresh.Visible = False
-        TxtMultibegin.Text = "" : TxtMultiend.Text = "" : ProgressBar.Value = 0
+        LbMulticode.Visible = False : TxtMulticode.Visible = False : BtnMulticode.Visible = False
+        LbYear.Visible = False : TxtYear.Visible = False
+        TxtMultibegin.Text = "" : TxtMultiend.Text = "" : TxtMulticode.Text = "" : ProgressBar.Value = 0
     End Sub
 
     Private Sub RadioButton10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton10.CheckedChanged
@@ -252,6 +254,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then Frm_a.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then Frm_a.StartPosition = FormStartPosition.CenterScreen
             Frm_a.ShowDialog(Me)
+            Frm_a.Dispose()
         End If
 
         ' Buttons 4 and 14 use the same lookup dialog, as do 2 and 9, and 3 and 12. A new report
@@ -262,6 +265,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then Frm_a.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then Frm_a.StartPosition = FormStartPosition.CenterScreen
             Frm_a.ShowDialog(Me)
+            Frm_a.Dispose()
         End If
 
         If RadioButton11.Checked = True Then
@@ -269,6 +273,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then Frm_a.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then Frm_a.StartPosition = FormStartPosition.CenterScreen
             Frm_a.ShowDialog(Me)
+            Frm_a.Dispose()
         End If
 
         If RadioButton3.Checked = True Or RadioButton12.Checked = True Then
@@ -276,6 +281,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then Frm_a.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then Frm_a.StartPosition = FormStartPosition.CenterScreen
             Frm_a.ShowDialog(Me)
+            Frm_a.Dispose()
         End If
 
         ' The shared parameter is read only after ShowDialog returns. A non-blank value replaces
@@ -294,6 +300,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then Frm_a.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then Frm_a.StartPosition = FormStartPosition.CenterScreen
             Frm_a.ShowDialog(Me)
+            Frm_a.Dispose()
         End If
 
         If RadioButton4.Checked = True Or RadioButton14.Checked = True Then
@@ -301,6 +308,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then Frm_a.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then Frm_a.StartPosition = FormStartPosition.CenterScreen
             Frm_a.ShowDialog(Me)
+            Frm_a.Dispose()
         End If
 
         If RadioButton11.Checked = True Then
@@ -308,6 +316,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then Frm_a.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then Frm_a.StartPosition = FormStartPosition.CenterScreen
             Frm_a.ShowDialog(Me)
+            Frm_a.Dispose()
         End If
 
         If RadioButton3.Checked = True Or RadioButton12.Checked = True Then
@@ -315,6 +324,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then Frm_a.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then Frm_a.StartPosition = FormStartPosition.CenterScreen
             Frm_a.ShowDialog(Me)
+            Frm_a.Dispose()
         End If
 
         ' Same rule as the begin box: only a non-blank shared value replaces the end code.
