@@ -134,7 +134,7 @@ Partial Public Class Frm_repopen
                 If rowCount > 4 Then
                     Exit For
                 End If
-                sSeries_name(rowCount) = myDs.Tables("Openhead").Rows(rowCount).Item("Opencode")
+                sSeries_name(rowCount) = myDs.Tables("Openhead").Rows(rowCount).Item("Opencode").ToString()
                 ' A blank code gets a label from its position, such as "Empty2", so the chart
                 ' argument is never empty.
                 If String.IsNullOrEmpty(sSeries_name(rowCount)) Or String.IsNullOrWhiteSpace(sSeries_name(rowCount)) Then
@@ -184,7 +184,7 @@ Partial Public Class Frm_repopen
 
     Private Sub SaveCapturedFormImage()
         ' Draw the form into a bitmap
-        Dim customBitmap As New Bitmap(Me.Width, Me.Height)
+        Using customBitmap As New Bitmap(Me.Width, Me.Height)
         ' DrawToBitmap renders the form itself, so windows lying over it do not appear in the
         ' image.
         Me.DrawToBitmap(customBitmap, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -200,13 +200,13 @@ Partial Public Class Frm_repopen
             If dlgSave.ShowDialog() = DialogResult.OK Then
                 ' Determine the image format based on the file's extension
                 Dim fileName As String = dlgSave.FileName
-                ' The extension check is case-sensitive. Anything other than ".jpg" or ".bmp" is
+                ' The extension check ignores case. Anything other than ".jpg" or ".bmp" is
                 ' written as PNG.
                 Dim fileFormat As System.Drawing.Imaging.ImageFormat = Imaging.ImageFormat.Png
 
-                If fileName.EndsWith(".jpg") Then
+                If fileName.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     fileFormat = Imaging.ImageFormat.Jpeg
-                ElseIf fileName.EndsWith(".bmp") Then
+                ElseIf fileName.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     fileFormat = Imaging.ImageFormat.Bmp
                 End If
 
@@ -216,6 +216,7 @@ Partial Public Class Frm_repopen
                 ' Notify the user of success
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
     ''' <summary>
