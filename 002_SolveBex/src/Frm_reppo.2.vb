@@ -221,6 +221,7 @@ Partial Public Class Frm_reppo
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
@@ -365,6 +366,7 @@ Partial Public Class Frm_reppo
             Loop
 
             mySqldr.Close()
+            myConn.Close()
 
             If ComboStgroupcode.Items.Count > 0 Then
                 ComboStgroupcode.SelectedIndex = 0
