@@ -366,21 +366,25 @@ Partial Public Class Frm_reppo
             ' ShowDialog blocks until the lookup closes, so myFormParameterStrA is read only after
             ' the user has made a choice.
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton5.Checked = True Then
             Dim myForm As New Frm_seekusercode()
             myForm.Location = New Point(129, 101)
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton7.Checked = True Then
             Dim myForm As New Frm_seekapcode()
             myForm.Location = New Point(129, 101)
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton9.Checked = True Then
             Dim myForm As New Frm_seekstcode()
             myForm.Location = New Point(129, 101)
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         ' A blank or whitespace-only result leaves TxtMultibegin as it was. VB's Trim returns an
         ' empty string for Nothing, so an unset value is treated as blank.
@@ -398,21 +402,25 @@ Partial Public Class Frm_reppo
             Dim myForm As New Frm_seekapcode()
             myForm.Location = New Point(129, 101)
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton5.Checked = True Then
             Dim myForm As New Frm_seekusercode()
             myForm.Location = New Point(129, 101)
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton7.Checked = True Then
             Dim myForm As New Frm_seekapcode()
             myForm.Location = New Point(129, 101)
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton9.Checked = True Then
             Dim myForm As New Frm_seekstcode()
             myForm.Location = New Point(129, 101)
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         ' A blank or whitespace-only result leaves TxtMultiend as it was.
         If Trim(myFormParameterStrA).Length > 0 Then
