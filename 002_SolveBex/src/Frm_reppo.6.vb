@@ -117,7 +117,7 @@ Partial Public Class Frm_reppo
                 ' "Empty2".
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
-                    If Not IsDBNull(mySqldr.Item("Apcode")) Then
+                    If Not IsDBNull(mySqldr.Item("Apname")) Then
                         ArrCodename(myIndx) = mySqldr.Item("Apname")
                     Else
                         ArrCodename(myIndx) = "Empty" & CStr(myIndx)
@@ -169,7 +169,7 @@ Partial Public Class Frm_reppo
     End Function
 
     Private Sub SaveCapturedFormImage()
-        Dim formImage As New Bitmap(Me.Width, Me.Height) ' Create bitmap object with form size
+        Using formImage As New Bitmap(Me.Width, Me.Height) ' Create bitmap object with form size
         ' The form's own rendering is used, not what is currently visible on screen.
         Me.DrawToBitmap(formImage, New Rectangle(0, 0, Me.Width, Me.Height)) ' Render form visual to bitmap
 
@@ -185,11 +185,10 @@ Partial Public Class Frm_reppo
 
                 ' Get image format depending on selected file extension
                 Dim imageFormat As ImageFormat = ImageFormat.Png ' Default format
-                ' Matching is case-sensitive, so any other ending, including ".JPG" or ".jpeg", is
-                ' saved as PNG.
-                If fileName.EndsWith(".jpg") Then
+                ' Matching ignores case; any other ending, including ".jpeg", is saved as PNG.
+                If fileName.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = ImageFormat.Jpeg
-                ElseIf fileName.EndsWith(".bmp") Then
+                ElseIf fileName.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = ImageFormat.Bmp
                 End If
 
@@ -198,6 +197,7 @@ Partial Public Class Frm_reppo
 
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 #End Region
