@@ -16,6 +16,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '----เรียกไปหน้าค้นหาพนักงาน
         If RadioButton5.Checked = True Then
@@ -23,6 +24,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '----เรียกไปหน้าค้นหาผู้ดูแลระบบ
         If RadioButton6.Checked = True Then
@@ -30,6 +32,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '-----เรียกไปค้นหาบาร์โค้ด
         If RadioButton8.Checked = True Then
@@ -37,6 +40,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '-------เรียกไปค้นหาผู้จำหน่าย
         If RadioButton10.Checked = True Then
@@ -44,6 +48,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '-------เรียกไปค้นหาผู้จำหน่าย
         If RadioButton12.Checked = True Then
@@ -51,6 +56,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '-------เรียกไปค้นหาพนักงาน
         If RadioButton13.Checked = True Then
@@ -58,6 +64,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         ' Only a non-blank shared parameter overwrites the begin code. If no radio button is
         ' checked, no dialog opens, but whatever value the parameter already holds is still
@@ -74,6 +81,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '----เรียกไปหน้าค้นหาพนักงาน
         If RadioButton5.Checked = True Then
@@ -81,6 +89,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '----เรียกไปหน้าค้นหาผู้ดูแลระบบ
         If RadioButton6.Checked = True Then
@@ -88,6 +97,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '-----เรียกไปค้นหาบาร์โค้ด
         If RadioButton8.Checked = True Then
@@ -95,6 +105,7 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         '-------เรียกไปค้นหาผู้จำหน่าย
         If RadioButton10.Checked = True Then
@@ -102,6 +113,23 @@ Partial Public Class Frm_reppresale
             If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
             dSearch.ShowDialog(Me)
+            dSearch.Dispose()
+        End If
+        '-------เรียกไปค้นหาผู้จำหน่าย
+        If RadioButton12.Checked = True Then
+            Dim dSearch As New Frm_seekstcode
+            If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
+            If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
+            dSearch.ShowDialog(Me)
+            dSearch.Dispose()
+        End If
+        '-------เรียกไปค้นหาพนักงาน
+        If RadioButton13.Checked = True Then
+            Dim dSearch As New Frm_seekpersoncode
+            If myFormSize = "ORG" Then dSearch.Location = New Point(myScreenX, myScreenY)
+            If myFormSize = "FHD" Then dSearch.StartPosition = FormStartPosition.CenterScreen
+            dSearch.ShowDialog(Me)
+            dSearch.Dispose()
         End If
         ' Same rule as the begin box: a blank shared parameter leaves the end code unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
