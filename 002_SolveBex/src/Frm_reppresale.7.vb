@@ -263,9 +263,9 @@ Partial Public Class Frm_reppresale
                 Dim selectedFileName As String = saveDialog.FileName
                 Dim imgFormat As Imaging.ImageFormat = Imaging.ImageFormat.Png
                 ' Determine the format based on the file extension.
-                If selectedFileName.EndsWith(".jpg") Then
+                If selectedFileName.EndsWith(".jpg", System.StringComparison.OrdinalIgnoreCase) Then
                     imgFormat = Imaging.ImageFormat.Jpeg
-                ElseIf selectedFileName.EndsWith(".bmp") Then
+                ElseIf selectedFileName.EndsWith(".bmp", System.StringComparison.OrdinalIgnoreCase) Then
                     imgFormat = Imaging.ImageFormat.Bmp
                 End If
                 ' Save the image.
@@ -278,6 +278,7 @@ Partial Public Class Frm_reppresale
             If saveDialog IsNot Nothing Then
                 saveDialog.Dispose()
             End If
+            FormImage.Dispose()
         End Try
 
     End Sub
