@@ -137,7 +137,7 @@ Partial Public Class Frm_reprecv
 
     Private Sub SaveCapturedFormImage()
         ' Create a Bitmap and draw the form on it
-        Dim formBitmap As New Bitmap(Me.Width, Me.Height)
+        Using formBitmap As New Bitmap(Me.Width, Me.Height)
         ' The form is rendered into the bitmap itself, so windows lying over it on screen are not
         ' captured.
         Me.DrawToBitmap(formBitmap, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -155,11 +155,10 @@ Partial Public Class Frm_reprecv
 
                 ' Determine the image format based on the selected file's extension
                 Dim format As ImageFormat = ImageFormat.Png
-                ' The extension test is case-sensitive, so names ending in ".JPG" or ".jpeg" are
-                ' saved as PNG.
-                If filePath.EndsWith(".jpg") Then
+                ' The extension test ignores case; names ending in ".jpeg" are saved as PNG.
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     format = ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = ImageFormat.Bmp
                 End If
 
@@ -169,6 +168,7 @@ Partial Public Class Frm_reprecv
                 ' Provide feedback to the user
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
