@@ -91,6 +91,8 @@ Partial Public Class Frm_reprecvanalysis
                     ' gives 2023.
                     If TxtYear.Text > 2500 Then
                         xyear = CInt(TxtYear.Text) - 543
+                    Else
+                        xyear = CInt(TxtYear.Text)
                     End If
                 End If
 
@@ -209,6 +211,8 @@ Partial Public Class Frm_reprecvanalysis
                 Else
                     If TxtYear.Text > 2500 Then
                         xyear = CInt(TxtYear.Text) - 543
+                    Else
+                        xyear = CInt(TxtYear.Text)
                     End If
                 End If
 
@@ -305,6 +309,8 @@ Partial Public Class Frm_reprecvanalysis
                 Else
                     If TxtYear.Text > 2500 Then
                         xyear = CInt(TxtYear.Text) - 543
+                    Else
+                        xyear = CInt(TxtYear.Text)
                     End If
                 End If
 
@@ -393,6 +399,8 @@ Partial Public Class Frm_reprecvanalysis
                 Else
                     If TxtYear.Text > 2500 Then
                         xyear = CInt(TxtYear.Text) - 543
+                    Else
+                        xyear = CInt(TxtYear.Text)
                     End If
                 End If
 
@@ -530,7 +538,11 @@ Partial Public Class Frm_reprecvanalysis
                         myAdddata("Quans") = ds2.Tables("View_recv").Rows(mLoop)("Sumquans")
                         ' Average cost is total cost divided by total quantity, so 1200 / 40 gives
                         ' 30 per unit.
-                        myAdddata("Costperunit") = ds2.Tables("View_recv").Rows(mLoop)("Sumcosts") / ds2.Tables("View_recv").Rows(mLoop)("Sumquans")
+                        If IsDBNull(ds2.Tables("View_recv").Rows(mLoop)("Sumquans")) OrElse IsDBNull(ds2.Tables("View_recv").Rows(mLoop)("Sumcosts")) OrElse ds2.Tables("View_recv").Rows(mLoop)("Sumquans") = 0 Then
+                            myAdddata("Costperunit") = 0
+                        Else
+                            myAdddata("Costperunit") = ds2.Tables("View_recv").Rows(mLoop)("Sumcosts") / ds2.Tables("View_recv").Rows(mLoop)("Sumquans")
+                        End If
                         ds.Tables("View_recv").Rows.Add(myAdddata)
                         ' The value runs from 0 to count - 1 inside the loop and is set to Maximum
                         ' after it.
