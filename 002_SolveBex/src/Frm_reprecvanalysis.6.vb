@@ -120,7 +120,7 @@ Partial Public Class Frm_reprecvanalysis
                 ' a missing code is shown as "Empty" plus its rank, for example "Empty2".
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
-                    If IsDBNull(mySqldr.Item("Apcode")) = False Then
+                    If IsDBNull(mySqldr.Item("Apcode")) = False AndAlso IsDBNull(mySqldr.Item("Apname")) = False Then
                         lnrecs(I) = mySqldr.Item("Apname")
                     Else
                         lnrecs(I) = "Empty" & I
@@ -302,7 +302,7 @@ Partial Public Class Frm_reprecvanalysis
 
     Private Sub SaveCapturedFormImage()
         ' Create a Bitmap to store the captured image
-        Dim bmp As New Bitmap(Me.Width, Me.Height)
+        Using bmp As New Bitmap(Me.Width, Me.Height)
 
         ' Capture the form into the Bitmap
         Me.DrawToBitmap(bmp, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -321,17 +321,18 @@ Partial Public Class Frm_reprecvanalysis
                 Dim filePath As String = saveDialog.FileName
                 Dim imgFormat As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
 
-                ' EndsWith is case-sensitive here. Only lowercase .jpg and .bmp endings change the
+                ' EndsWith ignores case here. Only .jpg and .bmp endings change the
                 ' format, and any other name is written as PNG.
-                If filePath.EndsWith(".jpg") Then
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     imgFormat = System.Drawing.Imaging.ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     imgFormat = System.Drawing.Imaging.ImageFormat.Bmp
                 End If
 
                 bmp.Save(filePath, imgFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
