@@ -164,16 +164,19 @@ Partial Public Class Frm_reprecvdetail
             Dim Frm As New Frm_seekapcode
             Frm.Location = New Point(myScreenX, myScreenY)
             Frm.ShowDialog(Me)
+            Frm.Dispose()
         End If
         If RadioButton4.Checked = True Then
             Dim Frm As New Frm_seekstcode
             Frm.Location = New Point(myScreenX, myScreenY)
             Frm.ShowDialog(Me)
+            Frm.Dispose()
         End If
         If RadioButton5.Checked = True Then
             Dim Frm As New Frm_seekstcode
             Frm.Location = New Point(myScreenX, myScreenY)
             Frm.ShowDialog(Me)
+            Frm.Dispose()
         End If
         ' Only a non-blank myFormParameterStrA overwrites the box, so a blank value leaves the
         ' current begin code in place.
@@ -187,16 +190,19 @@ Partial Public Class Frm_reprecvdetail
             Dim Frm As New Frm_seekapcode
             Frm.Location = New Point(myScreenX, myScreenY)
             Frm.ShowDialog(Me)
+            Frm.Dispose()
         End If
         If RadioButton4.Checked = True Then
             Dim Frm As New Frm_seekstcode
             Frm.Location = New Point(myScreenX, myScreenY)
             Frm.ShowDialog(Me)
+            Frm.Dispose()
         End If
         If RadioButton5.Checked = True Then
             Dim Frm As New Frm_seekstcode
             Frm.Location = New Point(myScreenX, myScreenY)
             Frm.ShowDialog(Me)
+            Frm.Dispose()
         End If
         ' Same rule as for the begin code: a blank myFormParameterStrA keeps the existing end
         ' code.
@@ -265,6 +271,7 @@ Partial Public Class Frm_reprecvdetail
             ' The reader is only closed on this path; after an exception only the connection is
             ' closed in the Catch block.
             mySqldr.Close()
+            myConn.Close()
 
             ' This is always true after "ALL" is added, so the selection resets to "ALL" on every
             ' reload.
