@@ -193,7 +193,7 @@ Partial Public Class Frm_reprecvdetail
     End Function
 
     Private Sub SaveCapturedFormImage()
-        Dim bmp As New Bitmap(Me.Width, Me.Height)
+        Using bmp As New Bitmap(Me.Width, Me.Height)
         Me.DrawToBitmap(bmp, New Rectangle(0, 0, Me.Width, Me.Height))
 
         Using saveFileDialog As New SaveFileDialog()
@@ -204,16 +204,17 @@ Partial Public Class Frm_reprecvdetail
             If saveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim filePath As String = saveFileDialog.FileName
                 Dim imageFormat As Imaging.ImageFormat = Imaging.ImageFormat.Png
-                ' Only lower-case ".jpg" and ".bmp" pick another format; every other name,
-                ' including upper-case extensions, is saved as PNG.
-                If filePath.EndsWith(".jpg") Then
+                ' Only ".jpg" and ".bmp", in any case, pick another format; every other name is
+                ' saved as PNG.
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = Imaging.ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = Imaging.ImageFormat.Bmp
                 End If
                 bmp.Save(filePath, imageFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 End Class
