@@ -916,13 +916,15 @@ Partial Public Class Frm_reprecvother
                     '===============================================
                     If mDatasetSN.Tables("View_recvother").Rows(i)("SNtype") = "Y" Then
                         mSqlstr = "Select * From View_recvotherSN "
-                        ' Serial records are fetched by document number alone. Only reader rows
-                        ' whose own SNtype is "Y" are kept.
+                        ' Serial records are fetched by document number and item code. Only reader
+                        ' rows whose own SNtype is "Y" are kept.
                         mSqlstr = mSqlstr & " Where Docno='" & mDatasetSN.Tables("View_recvother").Rows(i)("Docno") & "' "
+                        mSqlstr = mSqlstr & " And Stcode=" & ParamMark(0) & " "
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mSqlstr
                             .Connection = myConn
+                            AddParams(myCmd, New List(Of Object) From {mDatasetSN.Tables("View_recvother").Rows(i)("Stcode")})
                             mySqldr = .ExecuteReader
                         End With
                         While mySqldr.Read
@@ -948,6 +950,7 @@ Partial Public Class Frm_reprecvother
                             End If
                         End While
                         mySqldr.Close()
+                        myCmd.Parameters.Clear()
                     Else
                         Dim mDataRowSN As DataRow
                         mDataRowSN = mDataset.Tables("View_recvother").NewRow
@@ -1046,10 +1049,12 @@ Partial Public Class Frm_reprecvother
                     If mDatasetSN.Tables("View_recvother").Rows(i)("SNtype") = "Y" Then
                         mSqlstr = "Select * From View_recvotherSN "
                         mSqlstr = mSqlstr & " Where Docno='" & mDatasetSN.Tables("View_recvother").Rows(i)("Docno") & "' "
+                        mSqlstr = mSqlstr & " And Stcode=" & ParamMark(0) & " "
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mSqlstr
                             .Connection = myConn
+                            AddParams(myCmd, New List(Of Object) From {mDatasetSN.Tables("View_recvother").Rows(i)("Stcode")})
                             mySqldr = .ExecuteReader
                         End With
                         While mySqldr.Read
@@ -1083,6 +1088,7 @@ Partial Public Class Frm_reprecvother
                             End If
                         End While
                         mySqldr.Close()
+                        myCmd.Parameters.Clear()
                     Else
                         Dim mDataRowSN As DataRow
                         mDataRowSN = mDataset.Tables("View_recvother").NewRow
