@@ -275,7 +275,7 @@ Partial Public Class Frm_reprecvother
 
     ''' <summary>
     ''' Option 9 uses the date range plus a person-code range. The single-code and year controls are
-    ''' not touched here, so their visibility stays as the last handler left it.
+    ''' hidden here.
     ''' </summary>
     Private Sub RadioButton9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton9.CheckedChanged
         LbBeginday.Visible = True
@@ -294,6 +294,11 @@ Partial Public Class Frm_reprecvother
         LbStgroupcode.Visible = False
         ComboStgroupcode.Visible = False
         BtnStgrouprefresh.Visible = False
+        LbMulticode.Visible = False
+        TxtMulticode.Visible = False
+        BtnMulticode.Visible = False
+        LbYear.Visible = False
+        TxtYear.Visible = False
         ' Only the range fields are cleared. TxtMulticode keeps its text under this option.
         TxtMultibegin.Text = ""
         TxtMultiend.Text = ""
@@ -593,6 +598,7 @@ Partial Public Class Frm_reprecvother
             ' This call is modal with this form as owner. The line below therefore runs only after
             ' the dialog has closed.
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
 
         If RadioButton4.Checked = True Or RadioButton14.Checked = True Then
@@ -600,18 +606,21 @@ Partial Public Class Frm_reprecvother
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton11.Checked = True Then
             Dim myForm As New Frm_seekstcode
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton3.Checked = True Or RadioButton12.Checked = True Then
             Dim myForm As New Frm_seekprojectcode
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         ' This line runs even when no dialog was opened, so it uses whatever myFormParameterStrA
         ' holds at that moment. Trim is used only for the test, so the value is stored as is: " A1
@@ -630,6 +639,7 @@ Partial Public Class Frm_reprecvother
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
 
         If RadioButton4.Checked = True Or RadioButton14.Checked = True Then
@@ -637,18 +647,21 @@ Partial Public Class Frm_reprecvother
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton11.Checked = True Then
             Dim myForm As New Frm_seekstcode
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If RadioButton3.Checked = True Or RadioButton12.Checked = True Then
             Dim myForm As New Frm_seekprojectcode
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
         If Trim(myFormParameterStrA).Length > 0 Then TxtMultiend.Text = myFormParameterStrA
 
