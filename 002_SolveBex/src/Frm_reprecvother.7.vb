@@ -122,14 +122,14 @@ Partial Public Class Frm_reprecvother
                 ' Only the first five rows are charted, one row per chart series. Series(i) must
                 ' exist for every charted row.
                 If i > 4 Then Exit For
-                item(i) = myDs.Tables("Recvotherhead").Rows(i).Item("Opencode")
+                item(i) = myDs.Tables("Recvotherhead").Rows(i).Item("Opencode").ToString()
                 ' A blank or whitespace-only code gets a label made from its row position, e.g.
                 ' "Empty2", so the chart point still has a readable argument.
                 If String.IsNullOrEmpty(item(i)) Or String.IsNullOrWhiteSpace(item(i)) Then
                     item(i) = "Empty" & i
                 End If
 
-                mySqldr.Close()
+                If mySqldr IsNot Nothing Then mySqldr.Close()
                 ChartYearSummarybytype.Series(i).Points.Clear()
                 ' A qualitative argument scale treats codes as categories, so they are never read
                 ' as numbers or dates.
@@ -169,7 +169,7 @@ Partial Public Class Frm_reprecvother
 
     Private Sub SaveCapturedFormImage()
         ' Capture the form image
-        Dim formImage As New Bitmap(Me.Width, Me.Height)
+        Using formImage As New Bitmap(Me.Width, Me.Height)
         ' DrawToBitmap renders the form itself, so windows lying over it are not captured.
         Me.DrawToBitmap(formImage, New Rectangle(0, 0, Me.Width, Me.Height))
 
@@ -186,17 +186,18 @@ Partial Public Class Frm_reprecvother
                 Dim filePath As String = saveDialog.FileName
                 Dim saveFormat As ImageFormat = ImageFormat.Png
 
-                ' EndsWith is case-sensitive here, so only lower-case .jpg and .bmp pick their own
-                ' format. Every other name is saved as PNG.
-                If filePath.EndsWith(".jpg") Then
+                ' EndsWith ignores case here, so only .jpg and .bmp pick their own format. Every
+                ' other name is saved as PNG.
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     saveFormat = ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     saveFormat = ImageFormat.Bmp
                 End If
 
                 formImage.Save(filePath, saveFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
