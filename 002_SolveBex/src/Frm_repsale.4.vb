@@ -428,6 +428,7 @@ Partial Public Class Frm_repsale
             ' ShowDialog is modal with this form as owner. Code after it runs only once the dialog
             ' has closed, which is why the value read at the end comes after every dialog.
             frm_seekcode.ShowDialog(Me)
+            frm_seekcode.Dispose()
         End If
         If RadioButton3.Checked Then
             Dim frm_seekcode As New Frm_seekstcode
@@ -438,6 +439,7 @@ Partial Public Class Frm_repsale
                 frm_seekcode.StartPosition = FormStartPosition.CenterScreen
             End If
             frm_seekcode.ShowDialog(Me)
+            frm_seekcode.Dispose()
         End If
         If RadioButton4.Checked Then
             Dim frm_seekcode As New Frm_seekpersoncode
@@ -448,6 +450,7 @@ Partial Public Class Frm_repsale
                 frm_seekcode.StartPosition = FormStartPosition.CenterScreen
             End If
             frm_seekcode.ShowDialog(Me)
+            frm_seekcode.Dispose()
         End If
         If RadioButton5.Checked Then
             Dim frm_seekcode As New Frm_seekusercode
@@ -458,6 +461,7 @@ Partial Public Class Frm_repsale
                 frm_seekcode.StartPosition = FormStartPosition.CenterScreen
             End If
             frm_seekcode.ShowDialog(Me)
+            frm_seekcode.Dispose()
         End If
         ' Same dialog as RadioButton3, because both report types filter on the same kind of code.
         If RadioButton11.Checked Then
@@ -469,6 +473,7 @@ Partial Public Class Frm_repsale
                 frm_seekcode.StartPosition = FormStartPosition.CenterScreen
             End If
             frm_seekcode.ShowDialog(Me)
+            frm_seekcode.Dispose()
         End If
         ' RadioButton13 and RadioButton20 share the Frm_seekarcode lookup with RadioButton2.
         If RadioButton13.Checked Or RadioButton20.Checked Then
@@ -480,6 +485,7 @@ Partial Public Class Frm_repsale
                 frm_seekcode.StartPosition = FormStartPosition.CenterScreen
             End If
             frm_seekcode.ShowDialog(Me)
+            frm_seekcode.Dispose()
         End If
         ' Same dialog as RadioButton5.
         If RadioButton16.Checked Then
@@ -491,6 +497,7 @@ Partial Public Class Frm_repsale
                 frm_seekcode.StartPosition = FormStartPosition.CenterScreen
             End If
             frm_seekcode.ShowDialog(Me)
+            frm_seekcode.Dispose()
         End If
         ' Trim of Nothing gives an empty string, so a Nothing, empty or all-space value leaves the
         ' current text unchanged. A non-blank value is copied as it is, with no trimming.
