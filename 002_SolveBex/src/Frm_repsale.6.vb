@@ -115,7 +115,8 @@ Partial Public Class Frm_repsale
             Dim mSales, mCost As Decimal : mSales = 0.0 : mCost = 0.0
             If mySqldr.HasRows = True Then
                 If Not IsDBNull(mySqldr.Item("Sales")) Or Not IsDBNull(mySqldr.Item("Costsale")) Then
-                    mSales = mySqldr.Item("Sales") : mCost = mySqldr.Item("Costsale")
+                    If Not IsDBNull(mySqldr.Item("Sales")) Then mSales = mySqldr.Item("Sales")
+                    If Not IsDBNull(mySqldr.Item("Costsale")) Then mCost = mySqldr.Item("Costsale")
                 Else
                     mSales = 0.0 : mCost = 0.0
                 End If
@@ -208,7 +209,8 @@ Partial Public Class Frm_repsale
             Dim mTotalall, mTotalcost As Decimal : mTotalall = 0.0 : mTotalcost = 0.0
             If mySqldr.HasRows = True Then
                 If Not IsDBNull(mySqldr.Item("Totalalls")) Or Not IsDBNull(mySqldr.Item("Totalcost")) Then
-                    mTotalall = mySqldr.Item("Totalalls") : mTotalcost = mySqldr.Item("Totalcost")
+                    If Not IsDBNull(mySqldr.Item("Totalalls")) Then mTotalall = mySqldr.Item("Totalalls")
+                    If Not IsDBNull(mySqldr.Item("Totalcost")) Then mTotalcost = mySqldr.Item("Totalcost")
                 Else
                     mTotalall = 0.0 : mTotalcost = 0.0
                 End If
