@@ -136,7 +136,7 @@ Partial Public Class Frm_repsale
 
     Private Sub SaveCapturedFormImage()
         ' Create a Bitmap of the same size as the current form
-        Dim formBitmap As New Bitmap(Me.Width, Me.Height)
+        Using formBitmap As New Bitmap(Me.Width, Me.Height)
 
         ' Draw the form onto the Bitmap
         Me.DrawToBitmap(formBitmap, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -154,17 +154,18 @@ Partial Public Class Frm_repsale
                 ' Save the bitmap to the selected file
                 Dim filePath As String = saveDialog.FileName
                 Dim saveFormat As ImageFormat = ImageFormat.Png ' Default to PNG
-                ' Only the lowercase ".jpg" and ".bmp" endings change the format. Any other name
-                ' is saved as PNG.
-                If filePath.EndsWith(".jpg") Then
+                ' Only the ".jpg" and ".bmp" endings, in any case, change the format. Any other
+                ' name is saved as PNG.
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     saveFormat = ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     saveFormat = ImageFormat.Bmp
                 End If
 
                 formBitmap.Save(filePath, saveFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 End Class
