@@ -656,6 +656,7 @@ Partial Public Class Frm_repsaleanalysis
             ' ShowDialog is modal, so the code below does not run until the dialog closes. That is
             ' why myFormParameterStrA can be read straight after this call.
             myFrom.ShowDialog(Me)
+            myFrom.Dispose()
         End If
         If RadioButton7.Checked = True Or RadioButton17.Checked = True Then
             Dim myFrom As New Frm_seekarcode
@@ -667,6 +668,7 @@ Partial Public Class Frm_repsaleanalysis
             End If
 
             myFrom.ShowDialog(Me)
+            myFrom.Dispose()
         End If
 
         If RadioButton10.Checked = True Or RadioButton15.Checked = True Then
@@ -678,6 +680,7 @@ Partial Public Class Frm_repsaleanalysis
                 myFrom.StartPosition = FormStartPosition.CenterScreen
             End If
             myFrom.ShowDialog(Me)
+            myFrom.Dispose()
         End If
         ' RadioButton11 opens the same person-code dialog as RadioButton10 and RadioButton15, in
         ' its own block.
@@ -690,6 +693,7 @@ Partial Public Class Frm_repsaleanalysis
                 myFrom.StartPosition = FormStartPosition.CenterScreen
             End If
             myFrom.ShowDialog(Me)
+            myFrom.Dispose()
         End If
 
         ' The dialogs pass their result back through the shared myFormParameterStrA rather than a
@@ -719,6 +723,7 @@ Partial Public Class Frm_repsaleanalysis
                     myFrom.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myFrom.ShowDialog(Me)
+                myFrom.Dispose()
             End If
             If RadioButton17.Checked = True Then
                 Dim myFrom As New Frm_seekarcode
@@ -729,6 +734,7 @@ Partial Public Class Frm_repsaleanalysis
                     myFrom.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myFrom.ShowDialog(Me)
+                myFrom.Dispose()
             End If
 
         ' The result is read from the same shared value as BtnSeekBegin_Click uses, with the same
