@@ -294,8 +294,8 @@ Partial Public Class Frm_repsaleanalysis
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
                     If Not IsDBNull(mySqldr.Item("Totalsales")) Or Not IsDBNull(mySqldr.Item("Totalcosts")) Then
-                        mTotalsales = CDec(mySqldr.Item("Totalsales"))
-                        mTotalcosts = CDec(mySqldr.Item("Totalcosts"))
+                        mTotalsales = If(IsDBNull(mySqldr.Item("Totalsales")), 0D, CDec(mySqldr.Item("Totalsales")))
+                        mTotalcosts = If(IsDBNull(mySqldr.Item("Totalcosts")), 0D, CDec(mySqldr.Item("Totalcosts")))
                     Else
                         mTotalsales = 0
                         mTotalcosts = 0
