@@ -136,10 +136,10 @@ Partial Public Class Frm_repsaleanalysis
 
                 mySqldr.Read()
 
-                ' A missing customer, or a null Arcode, is labelled "Empty" plus its rank, such as
+                ' A missing customer, or a null Arname, is labelled "Empty" plus its rank, such as
                 ' "Empty2".
                 If mySqldr.HasRows = True Then
-                    If IsDBNull(mySqldr.Item("Arcode")) <> True Then
+                    If IsDBNull(mySqldr.Item("Arname")) <> True Then
                         mCusName(CntArco) = mySqldr.Item("Arname")
                     Else
                         mCusName(CntArco) = "Empty" & CntArco
@@ -193,7 +193,7 @@ Partial Public Class Frm_repsaleanalysis
     ''' </summary>
     Private Sub SaveCapturedFormImage()
         ' Create a new bitmap
-        Dim bmpDrawing As New Bitmap(Me.Width, Me.Height)
+        Using bmpDrawing As New Bitmap(Me.Width, Me.Height)
 
         ' Draw to the internal bitmap of the Form itself
         Me.DrawToBitmap(bmpDrawing, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -207,16 +207,17 @@ Partial Public Class Frm_repsaleanalysis
                 ' Save the image
                 Dim fileName As String = sfd.FileName
                 Dim format As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
-                ' The check is case-sensitive, so any other ending, such as ".JPG", saves as PNG.
-                If fileName.EndsWith(".jpg") Then
+                ' The check ignores case, so ".JPG" saves as JPEG; any other ending saves as PNG.
+                If fileName.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Jpeg
-                ElseIf fileName.EndsWith(".bmp") Then
+                ElseIf fileName.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Bmp
                 End If
 
                 bmpDrawing.Save(fileName, format)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
