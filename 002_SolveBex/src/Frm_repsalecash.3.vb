@@ -248,6 +248,7 @@ Partial Public Class Frm_repsalecash
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
@@ -381,7 +382,7 @@ Partial Public Class Frm_repsalecash
             ComboMachineno.Items.Clear()
             Do While mySqldr.Read()
                 ' Blank machine numbers are not offered in the list.
-                If mySqldr.Item("Machineno") <> "" Then
+                If mySqldr.Item("Machineno").ToString <> "" Then
                     ComboMachineno.Items.Add(mySqldr.Item("Machineno"))
                 End If
             Loop
