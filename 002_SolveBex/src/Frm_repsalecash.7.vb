@@ -314,11 +314,11 @@ Partial Public Class Frm_repsalecash
 
                 ' Determine the image format based on the file extension
                 Dim imageFormat As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
-                ' The extension test is case-sensitive; any name not ending exactly in ".jpg" or
-                ' ".bmp", such as ".JPG", is saved as PNG.
-                If filePath.EndsWith(".jpg") Then
+                ' The extension test ignores case; any name not ending in ".jpg" or ".bmp" is
+                ' saved as PNG.
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = System.Drawing.Imaging.ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = System.Drawing.Imaging.ImageFormat.Bmp
                 End If
 
@@ -330,6 +330,7 @@ Partial Public Class Frm_repsalecash
             ' The dialog is disposed even when Save throws; the exception itself still reaches the
             ' caller.
             If saveFileDialog IsNot Nothing Then saveFileDialog.Dispose()
+            formBitmap.Dispose()
         End Try
     End Sub
 
