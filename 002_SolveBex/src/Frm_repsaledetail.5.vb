@@ -433,18 +433,21 @@ Partial Public Class Frm_repsaledetail
             If myFormSize = "ORG" Then frmseek.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmseek.StartPosition = FormStartPosition.CenterScreen
             frmseek.ShowDialog(Me)
+            frmseek.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim frmseek As New Frm_seekpersoncode
             If myFormSize = "ORG" Then frmseek.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmseek.StartPosition = FormStartPosition.CenterScreen
             frmseek.ShowDialog(Me)
+            frmseek.Dispose()
         End If
         If RadioButton4.Checked = True Then
             Dim frmseek As New Frm_seekusercode
             If myFormSize = "ORG" Then frmseek.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmseek.StartPosition = FormStartPosition.CenterScreen
             frmseek.ShowDialog(Me)
+            frmseek.Dispose()
         End If
 
         If RadioButton12.Checked = True Then
@@ -452,6 +455,7 @@ Partial Public Class Frm_repsaledetail
             If myFormSize = "ORG" Then frmseek.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmseek.StartPosition = FormStartPosition.CenterScreen
             frmseek.ShowDialog(Me)
+            frmseek.Dispose()
         End If
 
         ' The lookup result is read from the shared myFormParameterStrA. A blank or
@@ -471,18 +475,21 @@ Partial Public Class Frm_repsaledetail
             If myFormSize = "ORG" Then frmseek.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmseek.StartPosition = FormStartPosition.CenterScreen
             frmseek.ShowDialog(Me)
+            frmseek.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim frmseek As New Frm_seekpersoncode
             If myFormSize = "ORG" Then frmseek.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmseek.StartPosition = FormStartPosition.CenterScreen
             frmseek.ShowDialog(Me)
+            frmseek.Dispose()
         End If
         If RadioButton4.Checked = True Then
             Dim frmseek As New Frm_seekusercode
             If myFormSize = "ORG" Then frmseek.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmseek.StartPosition = FormStartPosition.CenterScreen
             frmseek.ShowDialog(Me)
+            frmseek.Dispose()
         End If
 
         If RadioButton12.Checked = True Then
@@ -490,6 +497,7 @@ Partial Public Class Frm_repsaledetail
             If myFormSize = "ORG" Then frmseek.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmseek.StartPosition = FormStartPosition.CenterScreen
             frmseek.ShowDialog(Me)
+            frmseek.Dispose()
         End If
 
 
@@ -498,6 +506,7 @@ Partial Public Class Frm_repsaledetail
             If myFormSize = "ORG" Then frmseek.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmseek.StartPosition = FormStartPosition.CenterScreen
             frmseek.ShowDialog(Me)
+            frmseek.Dispose()
         End If
 
         ' A blank or whitespace-only value leaves the end box as it was.
@@ -543,6 +552,10 @@ Partial Public Class Frm_repsaledetail
         BtnSeekEnd.Visible = True
         BtnRefreshStgroup.Visible = True
         BtnRefreshLocation.Visible = False
+        ' The stock group row goes back below the code boxes, where RadioButton6 may have moved it from.
+        LbStgroupcode.Location = New Point(590, 131)
+        ComboStgroupcode.Location = New Point(695, 128)
+        BtnRefreshStgroup.Location = New Point(855, 126)
     End Sub
 
     ''' <summary>
