@@ -117,7 +117,7 @@ Partial Public Class Frm_repsaledetail
                 ' When no person row matches, the label becomes "Empty" plus the row index, so the
                 ' bar is still drawn.
                 If mySqldr.HasRows = True Then
-                    If Not IsDBNull(mySqldr.Item("Personcode")) Then
+                    If Not IsDBNull(mySqldr.Item("Personname")) Then
                         dk(Iw) = mySqldr.Item("Personname")
                     Else
                         dk(Iw) = "Empty" & CStr(Iw)
@@ -289,7 +289,7 @@ Partial Public Class Frm_repsaledetail
 
     Private Sub SaveCapturedFormImage()
         ' Create a bitmap from the current form
-        Dim capturedImage As New Bitmap(Me.Width, Me.Height)
+        Using capturedImage As New Bitmap(Me.Width, Me.Height)
         ' DrawToBitmap renders the form itself, so windows lying on top of it do not appear in the
         ' image.
         Me.DrawToBitmap(capturedImage, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -306,9 +306,9 @@ Partial Public Class Frm_repsaledetail
                 Dim saveFormat As ImageFormat = ImageFormat.Png
 
                 ' Determine the image format based on the file extension
-                If filePath.EndsWith(".jpg") Then
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) OrElse filePath.EndsWith(".jpeg", StringComparison.OrdinalIgnoreCase) Then
                     saveFormat = ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     saveFormat = ImageFormat.Bmp
                 End If
 
@@ -317,6 +317,7 @@ Partial Public Class Frm_repsaledetail
                 capturedImage.Save(filePath, saveFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
