@@ -245,7 +245,7 @@ Partial Public Class Frm_repset
                 ' best-selling sets.
                 If iCount > 4 Then Exit For
                 '==> Set Chart
-                iChairArray(iCount) = myDtSet.Tables("View_set").Rows(iCount).Item("Setdes")
+                iChairArray(iCount) = myDtSet.Tables("View_set").Rows(iCount).Item("Setdes").ToString()
                 ' A blank description becomes "Empty" plus its row index, for example "Empty2" for
                 ' the third row, so that every bar has a distinct argument.
                 If String.IsNullOrEmpty(iChairArray(iCount)) Or String.IsNullOrWhiteSpace(iChairArray(iCount)) Then
@@ -284,7 +284,7 @@ Partial Public Class Frm_repset
         Return bmp
     End Function
     Private Sub SaveCapturedFormImage()
-        Dim bmp As New Bitmap(Me.Width, Me.Height)
+        Using bmp As New Bitmap(Me.Width, Me.Height)
         ' DrawToBitmap renders the form itself, so windows lying over it do not appear in the
         ' image.
         Me.DrawToBitmap(bmp, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -297,20 +297,21 @@ Partial Public Class Frm_repset
 
             If saveDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim filePath As String = saveDialog.FileName
-                ' PNG is the fallback. The extension check is case-sensitive, so ".JPG" or any
-                ' other extension is saved as PNG data.
+                ' PNG is the fallback. The extension check ignores case, so ".JPG" is saved as
+                ' JPEG and any other extension as PNG data.
                 Dim imgFormat As ImageFormat = ImageFormat.Png
 
                 ' Determine the image format based on the file extension
-                If filePath.EndsWith(".jpg") Then
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     imgFormat = ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     imgFormat = ImageFormat.Bmp
                 End If
 
                 bmp.Save(filePath, imgFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
