@@ -76,13 +76,14 @@ Partial Public Class Frm_repstcode
                     ' multiple of its Stcut. With units 12 and 5, the quantity 13 gives counts 1
                     ' and 1.
                     If i = dtShowdata.Rows.Count - 1 Then
-                        Mode = ChkStquan1
+                        Mode = Math.Abs(ChkStquan1)
                     Else
-                        ' Math.Truncate rounds toward zero, so a negative quantity gives a
-                        ' negative count here. For example, -25 over 12 gives -2, and the
-                        ' remainder 1 is carried on.
-                        Mode = Math.Truncate(ChkStquan1 / dtShowdata.Rows(i).Item("Stcut"))
+                        ' The count is taken from the absolute value and the sign goes into the
+                        ' "-1" marker below. For example, -25 over 12 gives 2, and the remainder 1
+                        ' is carried on.
+                        Mode = Math.Truncate(Math.Abs(ChkStquan1) / dtShowdata.Rows(i).Item("Stcut"))
                     End If
+                    If Sign1 = "-" Then Sign1 = -1
                     ChkStquan1 = StN
                 Else
                     ' An even division ends the split. ChkStquan1 becomes 0, so every smaller unit
@@ -124,7 +125,7 @@ Partial Public Class Frm_repstcode
 
         ' If no text was built, the method returns "".
         If ReqStr.Length > 0 Then
-            ' Sign1 equals "-1" only when the even-division branch ran for a negative quantity. In
+            ' Sign1 equals "-1" only when either branch of the loop ran for a negative quantity. In
             ' every other case the text is returned without an added prefix.
             If Sign1 = "-1" Then
                 Sign1 = "-"
