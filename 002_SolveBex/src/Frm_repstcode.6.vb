@@ -383,6 +383,7 @@ Partial Public Class Frm_repstcode
         ' Blocks until the lookup closes. The picked code comes back through the shared
         ' myModule.myFormParameterStrA, which is not cleared here beforehand.
         A.ShowDialog(Me)
+        A.Dispose()
 
 
         ' Trim turns Nothing into an empty string, so a missing value counts as blank. Only a
@@ -407,6 +408,7 @@ Partial Public Class Frm_repstcode
             A.StartPosition = FormStartPosition.CenterScreen
         End If
         A.ShowDialog(Me)
+        A.Dispose()
 
 
         If Trim(myModule.myFormParameterStrA).Length > 0 Then
