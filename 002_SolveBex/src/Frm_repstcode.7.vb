@@ -245,7 +245,7 @@ Partial Public Class Frm_repstcode
                 ' as many series as rows used.
                 If i <= 4 Then
 
-                    xValues(i) = Mydataset.Tables("View_sale").Rows(i)("Stdes")
+                    xValues(i) = Mydataset.Tables("View_sale").Rows(i)("Stdes").ToString()
 
                     ' Blank descriptions get a distinct label, e.g. "Empty2", because the chart
                     ' argument is qualitative.
