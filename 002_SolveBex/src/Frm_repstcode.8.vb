@@ -157,7 +157,7 @@ Partial Public Class Frm_repstcode
     Private Sub SaveCapturedFormImage()
         ' DrawToBitmap renders the form itself rather than the screen, so windows lying over the
         ' form do not appear in the picture.
-        Dim CapturedFormImage As New Bitmap(Me.Width, Me.Height) ' Create a bitmap the size of the current form
+        Using CapturedFormImage As New Bitmap(Me.Width, Me.Height) ' Create a bitmap the size of the current form
         Me.DrawToBitmap(CapturedFormImage, _
           New Rectangle(0, 0, Me.Width, Me.Height))    ' Draw the form into the bitmap
         ' Create a Save File Dialog box and get the 
@@ -174,14 +174,15 @@ Partial Public Class Frm_repstcode
                 ' The default is the png format
                 Dim tmpformat As Imaging.ImageFormat = Imaging.ImageFormat.Png
                 ' Test the filename and set the file format by extension
-                If myFilename.EndsWith(".jpg") Then
+                If myFilename.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     tmpformat = Imaging.ImageFormat.Jpeg
-                ElseIf myFilename.EndsWith(".bmp") Then
+                ElseIf myFilename.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     tmpformat = Imaging.ImageFormat.Bmp
                 End If
                 CapturedFormImage.Save(myFilename, tmpformat) ' Save the image
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
