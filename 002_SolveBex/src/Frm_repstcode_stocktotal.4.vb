@@ -113,6 +113,7 @@ Partial Public Class Frm_repstcode_stocktotal
             If myFormSize = "ORG" Then myFrmName.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myFrmName.StartPosition = FormStartPosition.CenterScreen
             myFrmName.ShowDialog()
+            myFrmName.Dispose()
         End If
     End Sub
 
