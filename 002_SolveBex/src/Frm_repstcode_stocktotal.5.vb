@@ -74,11 +74,14 @@ Partial Public Class Frm_repstcode_stocktotal
                     ' count is shown under that unit's name, not a quotient. With units 12 and 6,
                     ' 25 gives "2 <12-unit> 1 <6-unit>".
                     If NewRow = tableShow.Rows.Count - 1 Then
-                        StValue = StCal
+                        StValue = Math.Abs(StCal)
                     Else
                         ' Truncate, not rounding, is used so the quotient never takes in part of
                         ' the next unit. 25/12 gives 2, not 2.08.
-                        StValue = Math.Truncate(StCal / tableShow.Rows(NewRow)("Stcut"))
+                        StValue = Math.Truncate(Math.Abs(StCal) / tableShow.Rows(NewRow)("Stcut"))
+                    End If
+                    If StPlus = "-" Then
+                        StPlus = "-1"
                     End If
                     ' From here on StCal holds only the remainder, and it is always non-negative
                     ' because it comes from Math.Abs.
@@ -121,7 +124,7 @@ Partial Public Class Frm_repstcode_stocktotal
         End If
         ' An empty result, where every unit came to zero, is returned as "" with no sign.
         If StRemain.Length > 0 Then
-            ' Only the "-1" marker set in the exact-division branch adds the prefix. A "-" that
+            ' Only the "-1" marker set in either branch of the loop adds the prefix. A "-" that
             ' was never changed adds nothing.
             If StPlus = "-1" Then
                 StPlus = "-"
