@@ -392,6 +392,7 @@ Partial Public Class Frm_repstcode_stocktotal
         ' ShowDialog blocks until the lookup closes, so myFormParameterStrA is read only after the
         ' lookup has finished.
         frmSeekBegin.ShowDialog(Me)
+        frmSeekBegin.Dispose()
         ' Only a result that is non-blank after trimming replaces the start code. An empty or
         ' space-only result leaves the current text. The value is stored as returned, without
         ' trimming.
@@ -409,6 +410,7 @@ Partial Public Class Frm_repstcode_stocktotal
             frmSeekEnd.StartPosition = FormStartPosition.CenterScreen
         End If
         frmSeekEnd.ShowDialog(Me)
+        frmSeekEnd.Dispose()
         ' Same rule as the start code: only a non-blank result overwrites the end code.
         If (Trim(myFormParameterStrA).Length > 0) Then
             TxtMultiend.Text = myFormParameterStrA
