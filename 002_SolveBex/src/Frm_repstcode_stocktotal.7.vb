@@ -227,7 +227,7 @@ Partial Public Class Frm_repstcode_stocktotal
                 ' Only the first five rows are charted. The chart must have at least one series
                 ' for each charted row, or Series(i) throws.
                 If i > 4 Then Exit For
-                myTitle(i) = CStr(myDs.Tables("View_sale").Rows(i).Item("Stdes"))
+                myTitle(i) = Convert.ToString(myDs.Tables("View_sale").Rows(i).Item("Stdes"))
                 ' A blank description becomes "Empty" plus its index, for example "Empty2", so
                 ' each point still gets its own label.
                 If String.IsNullOrEmpty(myTitle(i)) Or String.IsNullOrWhiteSpace(myTitle(i)) Then
