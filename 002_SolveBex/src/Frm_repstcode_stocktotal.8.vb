@@ -147,7 +147,7 @@ Partial Public Class Frm_repstcode_stocktotal
                     Exit For
                 End If
 
-                MultiArr(i) = dsTest.Tables("View_sale").Rows(i).Item("Stdes")
+                MultiArr(i) = dsTest.Tables("View_sale").Rows(i).Item("Stdes").ToString()
 
                 ' Blank or whitespace descriptions become "Empty0", "Empty1" and so on. This gives
                 ' the qualitative argument axis a non-empty label that differs per row.
@@ -206,7 +206,7 @@ Partial Public Class Frm_repstcode_stocktotal
 
         ' DrawToBitmap renders the form's own controls, so windows lying over the form do not
         ' appear in the image.
-        Dim bitmap As New Bitmap(Me.Width, Me.Height)
+        Using bitmap As New Bitmap(Me.Width, Me.Height)
         Me.DrawToBitmap(bitmap, New Rectangle(0, 0, Me.Width, Me.Height))
 
         Using saveFileDialog As New SaveFileDialog()
@@ -220,17 +220,18 @@ Partial Public Class Frm_repstcode_stocktotal
                 Dim filePath As String = saveFileDialog.FileName
                 Dim imageFormat As ImageFormat = ImageFormat.Png
 
-                ' The extension check is case-sensitive. Any other ending, such as ".JPG" or
-                ' ".jpeg", is saved as PNG data.
-                If filePath.EndsWith(".jpg") Then
+                ' The extension check ignores case. Any other ending, such as ".jpeg", is saved
+                ' as PNG data.
+                If filePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = ImageFormat.Jpeg
-                ElseIf filePath.EndsWith(".bmp") Then
+                ElseIf filePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = ImageFormat.Bmp
                 End If
 
                 bitmap.Save(filePath, imageFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
