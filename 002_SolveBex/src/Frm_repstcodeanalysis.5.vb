@@ -148,8 +148,8 @@ Partial Public Class Frm_repstcodeanalysis
 
                     '---------------------------- Instock and Outstock ------------------------'
                     mySql = "Select Sum(Instock) As Instocks, Sum(Insumcost) As Insumcosts, Sum(Outstock) As Outstocks From Stcard "
-                    ' BETWEEN includes both the process day and today.
-                    mySql = mySql & " Where Days Between " & SeekDate(myStdayprocess) & " And " & SeekDate(Date.Now) & " "
+                    ' BETWEEN includes both the day after the process day and today.
+                    mySql = mySql & " Where Days Between " & SeekDate(mStdayprocess) & " And " & SeekDate(Date.Now) & " "
                     mySql = mySql & " And Stcode ='" & Replace(myStcodemaindataset.Tables("Stcodemain").Rows(i)("Stcode").ToString(), "'", "''") & "' "
                     If myWorkBranch = "Y" Then
                         mySql = mySql & " And Locationcode = '" & Replace(myLocationcode, "'", "''") & "' "
