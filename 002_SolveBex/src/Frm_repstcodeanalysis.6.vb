@@ -118,7 +118,7 @@ Partial Public Class Frm_repstcodeanalysis
                 If i > 4 Then
                     Exit For
                 End If
-                ArrDay(i) = CStr(ds.Tables("View_sale").Rows(i).Item("Stdes"))
+                ArrDay(i) = Convert.ToString(ds.Tables("View_sale").Rows(i).Item("Stdes"))
 
                 ' A blank description is replaced with "Empty" plus the row index, so each charted
                 ' item still gets a distinct argument label.
@@ -286,7 +286,7 @@ Partial Public Class Frm_repstcodeanalysis
     'Function to save captured form image to a PNG file
     Private Sub SaveCapturedFormImage()
         ' Capture the form image
-        Dim formImage As Bitmap = New Bitmap(Me.Width, Me.Height)
+        Using formImage As Bitmap = New Bitmap(Me.Width, Me.Height)
         ' DrawToBitmap renders the form itself. Windows lying over it on screen do not appear in
         ' the image.
         Me.DrawToBitmap(formImage, New Rectangle(0, 0, Me.Width, Me.Height))
@@ -307,15 +307,16 @@ Partial Public Class Frm_repstcodeanalysis
                 Dim imageFormat As Imaging.ImageFormat = Imaging.ImageFormat.Png
 
                 ' Set image format based on file extension
-                If imagePath.EndsWith(".jpg") Then
+                If imagePath.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = Imaging.ImageFormat.Jpeg
-                ElseIf imagePath.EndsWith(".bmp") Then
+                ElseIf imagePath.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     imageFormat = Imaging.ImageFormat.Bmp
                 End If
 
                 formImage.Save(imagePath, imageFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
