@@ -163,7 +163,7 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                         ' takes the stored Stocktotal Sumcost as it is.
                         mSumCost = Math.Round(mQuan * mCost, 2)
                     Else
-                        mSumCost = myDs.Tables("Stcodemain").Rows(CntrRow).Item("Sumcost")
+                        If IsDBNull(myDs.Tables("Stcodemain").Rows(CntrRow).Item("Sumcost")) = False Then mSumCost = myDs.Tables("Stcodemain").Rows(CntrRow).Item("Sumcost")
                     End If
 
                     'Total
@@ -1050,6 +1050,11 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                 End Select
                 myDs1 = New DataSet
                 myAdapter.Fill(myDs1, "Stcodemain")
+                If myDs1.Tables("Stcodemain").Rows.Count = 0 Then
+                    Cursor.Current = Cursors.Default
+                    MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    myConn.Close() : Exit Sub
+                End If
 
                 Dim CntrRow, CntrRow2 As Integer, mCostavg, mSumcost, mInstock, mIncost, mIncostsum, mOutsumstock, mOutcostsum As Decimal
                 Dim mDayCount As Decimal
