@@ -113,10 +113,10 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                 ' connection.
                 mySqldr.close()
 
-                ' Movements run from the period start in myStdayprocess up to now, added on top of
+                ' Movements run from the day after the period start in myStdayprocess up to now, added on top of
                 ' the opening balance.
                 myQuery = "Select Sum(Instock) As Instocks, Sum(Insumcost) As Insumcosts, Sum(Outstock) As Outstocks From Stcard " _
-                             & " Where Days Between " & SeekDate(myStdayprocess) & " And " & SeekDate(Date.Now) & " "
+                             & " Where Days Between " & SeekDate(DayWork) & " And " & SeekDate(Date.Now) & " "
 
                 myQuery = myQuery & " And Stcode ='" & Replace(DtCtcode.Tables("Stcodemain").Rows(RowI).Item("Stcode").ToString, "'", "''") & "' "
                 If myWorkBranch = "Y" Then
