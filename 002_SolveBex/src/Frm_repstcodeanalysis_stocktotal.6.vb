@@ -129,7 +129,7 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                 If i > 4 Then
                     Exit For
                 End If
-                DsdaysArr(i) = ds.Tables("View_sale").Rows(i).Item("Stdes")
+                DsdaysArr(i) = Convert.ToString(ds.Tables("View_sale").Rows(i).Item("Stdes"))
                 ' A blank description gets a label unique to its rank, so the qualitative axis
                 ' still gets distinct arguments.
                 If String.IsNullOrEmpty(DsdaysArr(i)) Or String.IsNullOrWhiteSpace(DsdaysArr(i)) Then
@@ -268,7 +268,7 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                 If i > 4 Then
                     Exit For
                 End If
-                DsdaysArr(i) = ds.Tables("View_sale").Rows(i).Item("Stdes")
+                DsdaysArr(i) = Convert.ToString(ds.Tables("View_sale").Rows(i).Item("Stdes"))
                 If String.IsNullOrEmpty(DsdaysArr(i)) Or String.IsNullOrWhiteSpace(DsdaysArr(i)) Then
                     DsdaysArr(i) = "Empty" & i
                 End If
@@ -317,7 +317,7 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
     Private Sub SaveCapturedFormImage()
         ' DrawToBitmap renders the form's own controls, so windows overlapping it do not appear in
         ' the image.
-        Dim bmpForm As New Bitmap(Me.Width, Me.Height)
+        Using bmpForm As New Bitmap(Me.Width, Me.Height)
         Me.DrawToBitmap(bmpForm, New Rectangle(0, 0, Me.Width, Me.Height))
 
         Using sfd As New SaveFileDialog()
@@ -330,17 +330,18 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                 Dim path As String = sfd.FileName
                 Dim format As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
 
-                ' The extension check is case-sensitive. ".JPG", ".jpeg" or any unlisted extension
-                ' is saved as PNG.
-                If path.EndsWith(".jpg") Then
+                ' The extension check ignores case. ".jpeg" or any unlisted extension is saved as
+                ' PNG.
+                If path.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Jpeg
-                ElseIf path.EndsWith(".bmp") Then
+                ElseIf path.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     format = System.Drawing.Imaging.ImageFormat.Bmp
                 End If
 
                 bmpForm.Save(path, format)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+        End Using
         End Using
     End Sub
 
