@@ -175,7 +175,7 @@ Partial Public Class Frm_reptransfer
             For i = 0 To dblLeng - 1
                 ' Only the first five rows are charted, one per series.
                 If i > 4 Then Exit For
-                dblData(i) = mySds.Tables("View_transfer").Rows.Item(i).Item("Stdes")
+                dblData(i) = mySds.Tables("View_transfer").Rows.Item(i).Item("Stdes").ToString()
                 ' A blank description gets a label like "Empty2", which keeps each argument
                 ' distinct.
                 If String.IsNullOrEmpty(dblData(i)) Or String.IsNullOrWhiteSpace(dblData(i)) Then dblData(i) = "Empty" & CStr(i)
@@ -214,7 +214,7 @@ Partial Public Class Frm_reptransfer
 
 #Region "  Save Image"
     Private Sub SaveCapturedFormImage()
-        Dim myBitmap As New Bitmap(Width, Height)
+        Using myBitmap As New Bitmap(Width, Height)
         ' DrawToBitmap renders the form itself, so windows lying over it do not appear in the
         ' image.
         Me.DrawToBitmap(myBitmap, New Rectangle(0, 0, Width, Height))
@@ -229,17 +229,18 @@ Partial Public Class Frm_reptransfer
                 Dim fileName As String = dlgSave.FileName
                 Dim imgFormat As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
 
-                ' The format follows the file name's ending, compared case-sensitively. Any ending
+                ' The format follows the file name's ending, compared ignoring case. Any ending
                 ' other than ".jpg" or ".bmp" saves as PNG.
-                If fileName.EndsWith(".jpg") Then
+                If fileName.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase) Then
                     imgFormat = System.Drawing.Imaging.ImageFormat.Jpeg
-                ElseIf fileName.EndsWith(".bmp") Then
+                ElseIf fileName.EndsWith(".bmp", StringComparison.OrdinalIgnoreCase) Then
                     imgFormat = System.Drawing.Imaging.ImageFormat.Bmp
                 End If
 
                 myBitmap.Save(fileName, imgFormat)
                 MessageBox.Show("Form image saved successfully!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             End If
+        End Using
         End Using
     End Sub
 #End Region
