@@ -149,6 +149,16 @@ Partial Public Class Frm_sale
                         If mChkrundoc = "Y" Then
 
                             myCmd.Parameters.Clear()
+                            ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                            myStrsql = "Update Docno Set Saledocrun=Saledocrun Where BranchNo = " & SqlParam(myBranchNo)
+                            With myCmd
+                                .CommandType = CommandType.Text
+                                .CommandText = myStrsql
+                                .Connection = myConn
+                                .Transaction = myTr
+                                .ExecuteNonQuery()
+                            End With
+                            myCmd.Parameters.Clear()
                             myStrsql = "Select * From Docno Where BranchNo = " & SqlParam(myBranchNo)
 
                             With myCmd
@@ -203,6 +213,16 @@ Partial Public Class Frm_sale
                     If myRunDoc = "Y" Then
                         If mChkruntax = "Y" Then
 
+                            myCmd.Parameters.Clear()
+                            ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                            myStrsql = "Update Docno Set Tempdocrun=Tempdocrun, Taxdocrun=Taxdocrun Where BranchNo = " & SqlParam(myBranchNo)
+                            With myCmd
+                                .CommandType = CommandType.Text
+                                .CommandText = myStrsql
+                                .Connection = myConn
+                                .Transaction = myTr
+                                .ExecuteNonQuery()
+                            End With
                             myCmd.Parameters.Clear()
                             ' With myRunsametaxdoc "Y", one counter serves all branches. The
                             ' select reads whichever Docno row comes first, and the update has no
@@ -451,28 +471,28 @@ Partial Public Class Frm_sale
                             myStrsql = myStrsql & " Costtype,Stminus,SNtype,SNshow,Quan,Stquan,Price,Sumprice,Cost,Sumcost,"
                             myStrsql = myStrsql & " Reduceitempercent,Reduceitemmoney,Amount,Freestatus,Freelink,Saleacc,Vatcalc)"
                             myStrsql = myStrsql & " Values (" & SqlParam(TxtDocno.Text) & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Item") & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","
                             myStrsql = myStrsql & SqlParam(GridView.GetFocusedRowCellValue("Stcode")) & ","
                             myStrsql = myStrsql & SqlParam(GridView.GetFocusedRowCellValue("Stdes")) & ","
                             myStrsql = myStrsql & SqlParam(GridView.GetFocusedRowCellValue("Stgroupcode")) & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stitem")) & ","
                             myStrsql = myStrsql & SqlParam(GridView.GetFocusedRowCellValue("Usecount")) & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & ","
                             myStrsql = myStrsql & SqlParam(GridView.GetFocusedRowCellValue("Locationcode")) & ","
                             myStrsql = myStrsql & SqlParam(Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1)) & ","
                             myStrsql = myStrsql & SqlParam(Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1)) & ","
                             myStrsql = myStrsql & SqlParam(Mid(GridView.GetFocusedRowCellValue("Stminus"), 1, 1)) & ","
                             myStrsql = myStrsql & SqlParam(Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1)) & ","
                             myStrsql = myStrsql & SqlParam(Mid(GridView.GetFocusedRowCellValue("SNshow"), 1, 1)) & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Price") & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
-                            myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Amount") & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Price")) & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumprice")) & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                            myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & ","
                             ' Lines saved here are never flagged free: Freestatus is 'N' and
                             ' Freelink is 0.
                             myStrsql = myStrsql & "'N',"
@@ -548,8 +568,8 @@ Partial Public Class Frm_sale
                                                     myStrsql = myStrsql & SqlParam(myDsSaleSN.Tables("mySN").Rows(db1)("SN")) & ","
                                                     myStrsql = myStrsql & "" & myDsSaleSN.Tables("mySN").Rows(db1)("Stcarditem") & ","
                                                     myStrsql = myStrsql & "1,"
-                                                    myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                                                    myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                                                    myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                                                    myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
                                                     myStrsql = myStrsql & SqlParam(myUserCode) & ","
                                                     myStrsql = myStrsql & "0.0)"
 
@@ -611,7 +631,7 @@ Partial Public Class Frm_sale
                                         myStrsql = myStrsql & "0.0,"
                                         myStrsql = myStrsql & "'',"
                                         myStrsql = myStrsql & "0,"
-                                        myStrsql = myStrsql & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
+                                        myStrsql = myStrsql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
                                         myStrsql = myStrsql & "" & cqty & ","
                                         myStrsql = myStrsql & "" & cc & ","
                                         myStrsql = myStrsql & SqlParam(myUserCode) & ","
@@ -1069,7 +1089,7 @@ Partial Public Class Frm_sale
             With mySqldr
                 .Read()
                 If .HasRows = True Then
-                    myFormParameterStrD = .Item("Acccode")
+                    If IsDBNull(.Item("Acccode")) = False Then myFormParameterStrD = .Item("Acccode")
                 End If
             End With
 
@@ -1144,6 +1164,12 @@ Partial Public Class Frm_sale
         ' happen in the same left-to-right order as the markers in the statement.
         If myDatabasetype = 0 Then Return "?"
         Return p.ParameterName
+    End Function
+
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
     End Function
 
 
