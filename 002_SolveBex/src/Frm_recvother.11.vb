@@ -130,9 +130,9 @@ Partial Public Class Frm_recvother
 
                     If myAllowDeduct = True Then
                         mysql = "Update Stocktotal Set "
-                        mysql = mysql & "Totalquan = " & mytotalcost & ","
-                        mysql = mysql & "Cost = " & Math.Round(mycost, 2) & ","
-                        mysql = mysql & "Sumcost = " & mynewsumcost & " "
+                        mysql = mysql & "Totalquan = " & mytotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mysql = mysql & "Cost = " & Math.Round(mycost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mysql = mysql & "Sumcost = " & mynewsumcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                         mysql = mysql & "Where Stcode = '" & myDS.Tables("Recvotherdetail").Rows(j).Item("Stcode") & "' "
                         With myCmd
                             .CommandType = CommandType.Text
@@ -144,9 +144,9 @@ Partial Public Class Frm_recvother
                     Else
                         mysql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                         mysql = mysql & " Values ('" & myDS.Tables("Recvotherdetail").Rows(j).Item("Stcode") & "',"
-                        mysql = mysql & "" & mytotalcost & ","
-                        mysql = mysql & "" & Math.Round(mycost, 2) & ","
-                        mysql = mysql & "" & mynewsumcost & ")"
+                        mysql = mysql & "" & mytotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mysql = mysql & "" & Math.Round(mycost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mysql = mysql & "" & mynewsumcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mysql
@@ -317,6 +317,7 @@ Partial Public Class Frm_recvother
 
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             Throw
         End Try
     End Sub
