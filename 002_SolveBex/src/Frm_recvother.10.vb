@@ -158,11 +158,11 @@ Partial Public Class Frm_recvother
 
                     If blHaveStockClev = True Then
                         s = "Update Stocktotal Set "
-                        s = s & "Totalquan = " & mTotalQuan & ","
+                        s = s & "Totalquan = " & mTotalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                         ' Only the unit cost is rounded to 2 places. Sumcost keeps full precision,
                         ' so Cost times Totalquan can differ from Sumcost by the rounding.
-                        s = s & "Cost = " & Math.Round(mCost, 2) & ","
-                        s = s & "Sumcost = " & mSumCost & " "
+                        s = s & "Cost = " & Math.Round(mCost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        s = s & "Sumcost = " & mSumCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                         s = s & "Where Stcode = '" & QuoteStockText(myData.Tables("Recvotherdetail").Rows(i)("Stcode")) & "' "
 
                         With myCmd
@@ -178,9 +178,9 @@ Partial Public Class Frm_recvother
                         ' this line alone.
                         s = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                         s = s & " Values ('" & QuoteStockText(myData.Tables("Recvotherdetail").Rows(i)("Stcode")) & "',"
-                        s = s & "" & mTotalQuan & ","
-                        s = s & "" & Math.Round(mCost, 2) & ","
-                        s = s & "" & mSumCost & ")"
+                        s = s & "" & mTotalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        s = s & "" & Math.Round(mCost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        s = s & "" & mSumCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                         With myCmd
                             .CommandType = CommandType.Text
@@ -393,6 +393,7 @@ Partial Public Class Frm_recvother
             Next
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             Throw
         End Try
 
