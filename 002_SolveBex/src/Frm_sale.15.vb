@@ -141,9 +141,9 @@ Partial Public Class Frm_sale
                         '------------------Total------
                         If iFound_Total = True Then
                             mSelect = "Update Stocktotal Set "
-                            mSelect = mSelect & "Totalquan = " & mBalQuan & ","
-                            mSelect = mSelect & "Cost = " & mCost & ","
-                            mSelect = mSelect & "Sumcost = " & mBalTotalcost & " "
+                            mSelect = mSelect & "Totalquan = " & mBalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "Sumcost = " & mBalTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mSelect = mSelect & "Where Stcode = '" & ds.Tables("Saledetail").Rows(I)("Stcode") & "' "
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -155,9 +155,9 @@ Partial Public Class Frm_sale
                         Else
                             mSelect = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mSelect = mSelect & " Values ('" & ds.Tables("Saledetail").Rows(I).Item("Stcode") & "',"
-                            mSelect = mSelect & "" & mBalQuan & ","
-                            mSelect = mSelect & "" & mCost & ","
-                            mSelect = mSelect & "" & mBalTotalcost & ")"
+                            mSelect = mSelect & "" & mBalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "" & mBalTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mSelect
@@ -209,9 +209,9 @@ Partial Public Class Frm_sale
                         End If
                         If iFound_Total = True Then
                             mSelect = "Update Stocktotal Set "
-                            mSelect = mSelect & "Totalquan = " & mBalQuan & ","
-                            mSelect = mSelect & "Cost = " & mCost & ","
-                            mSelect = mSelect & "Sumcost = " & mBalQuan * mCost & " "
+                            mSelect = mSelect & "Totalquan = " & mBalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "Sumcost = " & (mBalQuan * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mSelect = mSelect & "Where Stcode = '" & ds.Tables("Saledetail").Rows(I)("Stcode") & "' "
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -223,9 +223,9 @@ Partial Public Class Frm_sale
                         Else
                             mSelect = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mSelect = mSelect & " Values ('" & ds.Tables("Saledetail").Rows(I).Item("Stcode") & "',"
-                            mSelect = mSelect & "" & mBalQuan & ","
-                            mSelect = mSelect & "" & mCost & ","
-                            mSelect = mSelect & "" & mBalQuan * mCost & ")"
+                            mSelect = mSelect & "" & mBalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "" & (mBalQuan * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mSelect
@@ -321,9 +321,9 @@ Partial Public Class Frm_sale
                         End If
                         If iFound_Total = True Then
                             mSelect = "Update Stocktotal Set "
-                            mSelect = mSelect & "Totalquan = " & mBalQuan & ","
-                            mSelect = mSelect & "Cost = " & mCost & ","
-                            mSelect = mSelect & "Sumcost = " & mBalQuan * mCost & " "
+                            mSelect = mSelect & "Totalquan = " & mBalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "Sumcost = " & (mBalQuan * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mSelect = mSelect & "Where Stcode = '" & ds.Tables("Saledetail").Rows(I)("Stcode") & "' "
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -335,9 +335,9 @@ Partial Public Class Frm_sale
                         Else
                             mSelect = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mSelect = mSelect & " Values ('" & ds.Tables("Saledetail").Rows(I).Item("Stcode") & "',"
-                            mSelect = mSelect & "" & mBalQuan & ","
-                            mSelect = mSelect & "" & mCost & ","
-                            mSelect = mSelect & "" & mBalQuan * mCost & ")"
+                            mSelect = mSelect & "" & mBalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSelect = mSelect & "" & (mBalQuan * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mSelect
@@ -429,6 +429,7 @@ Partial Public Class Frm_sale
             Next I
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             Throw
         End Try
     End Sub
