@@ -460,10 +460,10 @@ Partial Public Class Frm_sale
                                     ' amount × rate / (100 + rate). Example: 107 at 7% gives 7 of
                                     ' tax and a net credit of 100.
                                     mTaxAmt = (GridView.GetFocusedRowCellValue("Amount") * myTaxrate) / (100 + myTaxrate)
-                                    ' The "#.##" format rounds each step to two decimals, so the
+                                    ' The "0.##" format rounds each step to two decimals, so the
                                     ' net and tax parts are rounded per row.
-                                    mTaxall = Format(mTaxall + mTaxAmt, "#.##")
-                                    mCredit = Format(mCredit - mTaxAmt, "#.##")
+                                    mTaxall = Format(mTaxall + mTaxAmt, "0.##")
+                                    mCredit = Format(mCredit - mTaxAmt, "0.##")
 
                                 End If
 
