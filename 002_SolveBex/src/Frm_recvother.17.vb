@@ -29,6 +29,7 @@ Partial Public Class Frm_recvother
         ' so those columns take its type, and Locationmain appears as Locationcode.
         strCmd = "Select View_stcode.*,Stdcost As Quan,Stdcost As Stquan, Locationmain As Locationcode,Stdcost As Productmoney "
         strCmd &= " From View_stcode Where Stcode='XXXXXBLANKXXXXX' "
+        myDsBarcode = New System.Data.DataSet
         Try
             With myConn
                 If .State = ConnectionState.Open Then .Close()
@@ -67,6 +68,8 @@ Partial Public Class Frm_recvother
                 .FilterIndex = 1
                 .Title = "Import data from Text file"
             End With
+            fileN = ""
+            path = ""
             If dialog.ShowDialog() = DialogResult.OK Then
                 Dim fname As String = dialog.FileName
                 mNamedialog = fname
@@ -166,6 +169,7 @@ Partial Public Class Frm_recvother
             If fileName <> "" Then
                 lines = File.ReadAllLines(filePath & "\" & fileName)
             Else
+                myConn.Close()
                 Exit Sub
             End If
 
@@ -199,6 +203,7 @@ Partial Public Class Frm_recvother
             If myCheck = True Then
                 If MessageBox.Show(mDupImport, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     TxtComments.Text = ""
+                    myConn.Close()
                     Exit Sub
                 End If
             End If
