@@ -38,8 +38,7 @@ Public Class Frm_recvotherlotnumber
         ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
-            OKData()
-            Me.Close()
+            Call BtnOk_Click(BtnOk, EventArgs.Empty)
         ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
         ElseIf e.Control = True And e.KeyCode = Keys.L Then
@@ -281,6 +280,7 @@ Public Class Frm_recvotherlotnumber
             '-----------------------------------------------------------------------------------------------------------
         End If
 
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDb.OleDbConnection
@@ -322,6 +322,7 @@ Public Class Frm_recvotherlotnumber
             ' ShowLotno, so only later code that reads ds sees the Stcard rows.
             ds = New DataSet
             myAdapter.Fill(ds, "Stcard")
+            myConn.Close()
 
             myCount = 0
 
@@ -697,13 +698,15 @@ Public Class Frm_recvotherlotnumber
             GridView.AddNewRow()
             GridView.DeleteRow(GridView.FocusedRowHandle)
 
-            Me.TxtQuan.Value = Me.GridView.RowCount
+            GridView.UpdateTotalSummary()
+            Me.TxtQuan.Value = CDec(Lotquan.SummaryItem.SummaryValue)
 
             mChkLoop = True
             myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            mChkLoop = True
             myConn.Close()
             Exit Sub
         End Try
@@ -835,10 +838,9 @@ Public Class Frm_recvotherlotnumber
                 ' culture's own calendar, so formatting and parsing use the same calendar.
                 mDateloop = CDate(CDate(TxtDays.DateTime.Day & "/" & TxtDays.DateTime.Month & "/" & mYeara).ToString("dd/MM/yyyy"))
                 mDateloop = DateAdd(DateInterval.Day, CDbl(mExpmonth), mDateloop)
-                Me.TxtDays.DateTime = mDateloop
-                mDay = Trim(TxtDays.DateTime.Day)
-                mMonth = Trim(TxtDays.DateTime.Month)
-                mYeara = TxtDays.DateTime.ToString("dd\/MM\/yyyy").Split("/")(2)
+                mDay = Trim(mDateloop.Day)
+                mMonth = Trim(mDateloop.Month)
+                mYeara = mDateloop.ToString("dd\/MM\/yyyy").Split("/")(2)
                 ' Day and month are zero-padded to fit the grid's 99/99/0000 mask. 5 March gives
                 ' "05/03/" followed by the year.
                 If mDay.Length = 1 Then mDay = "0" & mDay
@@ -886,9 +888,8 @@ Public Class Frm_recvotherlotnumber
 
             Next
             GridView.UpdateTotalSummary()
-            ' The Lotno summary is a Count, so this is the number of rows. It equals the quantity
-            ' sum only while every row keeps Lotquan 1.
-            Me.TxtQuan.Value = CDec(Lotno.SummaryItem.SummaryValue)
+            ' The Lotquan summary is the quantity sum over all rows.
+            Me.TxtQuan.Value = CDec(Lotquan.SummaryItem.SummaryValue)
             Me.TxtTotallotamount.Value = CDec(Lotamountcost.SummaryItem.SummaryValue)
 
             myConn.Close()
@@ -901,6 +902,7 @@ Public Class Frm_recvotherlotnumber
         Finally
             ' Finally turns mChkLoop back on for every exit, including the duplicate branches
             ' above. Until then, the blanking writes there do not reach GridView_CellValueChanged.
+            myConn.Close()
             mChkLoop = True
         End Try
 
@@ -1017,6 +1019,8 @@ Public Class Frm_recvotherlotnumber
         Dim data As Frm_calcreduce = New Frm_calcreduce()
         data.Location = New Point(159, 101)
         data.Calc.Text = Me.GridView.GetFocusedRowCellValue("Lotreducemoney")
+        Dim mKeepA As String = myFormParameterStrA
+        Dim mKeepC As String = myFormParameterStrC
         ' myFormParameterStrA and myFormParameterStrC are also this form's return values. OKData
         ' and BtnExit_Click set them again on the way out.
         myFormParameterStrC = "$"
@@ -1030,6 +1034,8 @@ Public Class Frm_recvotherlotnumber
             ' Calcamount.
             Me.GridView.SetFocusedRowCellValue(Me.GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
         End If
+        myFormParameterStrA = mKeepA
+        myFormParameterStrC = mKeepC
         ' The grid has focus again after the dialog, so form-level keys stay off as in
         ' GridView_GotFocus.
         Me.KeyPreview = False
