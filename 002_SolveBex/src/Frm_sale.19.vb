@@ -29,7 +29,7 @@ Partial Public Class Frm_sale
         Dim Tempdocrun As Integer
 
         Dim Lottotalquan As Decimal
-        Dim xrow As Integer
+        Dim xrow As Decimal
         Dim Myremain As Decimal
         Dim DsCash As DataSet
 
@@ -196,6 +196,17 @@ Partial Public Class Frm_sale
             '---------------------------------------------
             If myRunDoc = "Y" Then
                 If mChkruntax = "Y" Then
+                    myCmd.Parameters.Clear()
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    StrTemp = "Update Docno Set Tempdocrun=Tempdocrun, Taxdocrun=Taxdocrun Where BranchNo = " & SqlParam(myCmd, myBranchNo)
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = StrTemp
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    myCmd.Parameters.Clear()
                     StrTemp = "Select * From Docno Where BranchNo = '" & myBranchNo & "'"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -456,28 +467,28 @@ Partial Public Class Frm_sale
                     StrTemp = StrTemp & " Costtype,Stminus,SNtype,SNshow,Quan,Stquan,Price,Sumprice,Cost,Sumcost,"
                     StrTemp = StrTemp & " Reduceitempercent,Reduceitemmoney,Amount,Freestatus,Freelink,Saleacc,Vatcalc)"
                     StrTemp = StrTemp & " Values (" & SqlParam(myCmd, TxtDocno.Text) & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Item") & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, GridView.GetFocusedRowCellValue("Stdes")) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, GridView.GetFocusedRowCellValue("Stgroupcode")) & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stitem")) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, GridView.GetFocusedRowCellValue("Usecount")) & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, GridView.GetFocusedRowCellValue("Locationcode")) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1)) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1)) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, Mid(GridView.GetFocusedRowCellValue("Stminus"), 1, 1)) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1)) & ","
                     StrTemp = StrTemp & SqlParam(myCmd, Mid(GridView.GetFocusedRowCellValue("SNshow"), 1, 1)) & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Price") & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
-                    StrTemp = StrTemp & "" & "" & GridView.GetFocusedRowCellValue("Amount") & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Price")) & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumprice")) & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                    StrTemp = StrTemp & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & ","
                     ' Lines saved here are always stored with Freestatus 'N' and Freelink 0.
                     StrTemp = StrTemp & "'N',"
                     StrTemp = StrTemp & "0,"
@@ -537,8 +548,8 @@ Partial Public Class Frm_sale
                                             ' Outsumcost are both the line's Cost.
                                             StrTemp = StrTemp & "" & myDsSaleSN.Tables("mySN").Rows(j).Item("Stcarditem") & ","
                                             StrTemp = StrTemp & "1,"
-                                            StrTemp = StrTemp & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                                            StrTemp = StrTemp & "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                                            StrTemp = StrTemp & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                                            StrTemp = StrTemp & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
                                             StrTemp = StrTemp & "'" & myUserCode & "')"
                                             With myCmd
                                                 .CommandType = CommandType.Text
@@ -612,7 +623,7 @@ Partial Public Class Frm_sale
                                     StrTemp = StrTemp & "0,"
                                     ' Stock goes out by Stquan. This out-row is tied to no
                                     ' incoming row: Refstcarditem is 0 and Outseries is empty.
-                                    StrTemp = StrTemp & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
+                                    StrTemp = StrTemp & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
                                     StrTemp = StrTemp & "" & Mycost & ","
                                     StrTemp = StrTemp & "" & Myamount & ","
                                     StrTemp = StrTemp & "'" & myUserCode & "')"
@@ -1092,7 +1103,7 @@ Partial Public Class Frm_sale
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                myFormParameterStrD = mySqldr.Item("Acccode")
+                If IsDBNull(mySqldr.Item("Acccode")) = False Then myFormParameterStrD = mySqldr.Item("Acccode")
             End If
             mySqldr.Close()
 
