@@ -124,7 +124,7 @@ Partial Public Class Frm_reprecvanalysis
 
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
@@ -278,6 +278,7 @@ Partial Public Class Frm_reprecvanalysis
         If myFormSize = "ORG" Then ofrmSKcode.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then ofrmSKcode.StartPosition = FormStartPosition.CenterScreen
         ofrmSKcode.ShowDialog(Me)
+        ofrmSKcode.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtStcode.Text = myFormParameterStrA
         End If
