@@ -154,6 +154,7 @@ Partial Public Class Frm_reprecvdetail
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
