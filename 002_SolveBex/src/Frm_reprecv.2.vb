@@ -227,6 +227,7 @@ Partial Public Class Frm_reprecv
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
@@ -376,6 +377,8 @@ Partial Public Class Frm_reprecv
             Else
                 ComboLocationmain.Items.Add(myLocationcode & " = " & myBranchName)
                 ComboLocationmain.SelectedIndex = 0
+                mySqldr.Close()
+                myConn.Close()
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
