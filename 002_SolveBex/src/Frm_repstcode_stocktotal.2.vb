@@ -187,7 +187,7 @@ Partial Public Class Frm_repstcode_stocktotal
                 ' Only an explicit "N" disables a button; any other value leaves it enabled.
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
