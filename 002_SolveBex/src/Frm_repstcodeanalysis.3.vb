@@ -124,7 +124,7 @@ Partial Public Class Frm_repstcodeanalysis
                 mCandesign = mySqldr.Item("Candesign").ToString.ToUpper
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
@@ -263,6 +263,7 @@ Partial Public Class Frm_repstcodeanalysis
         If myFormSize = "ORG" Then frm.Location = New System.Drawing.Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The seek dialog returns its choice through the shared myFormParameterStrA. A blank
         ' result leaves the field as it was.
         If Trim(myFormParameterStrA).Length > 0 Then TxtStcodebegin.Text = myFormParameterStrA
@@ -273,6 +274,7 @@ Partial Public Class Frm_repstcodeanalysis
         If myFormSize = "ORG" Then frm.Location = New System.Drawing.Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog(Me)
+        frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then TxtStcodeend.Text = myFormParameterStrA
     End Sub
 
