@@ -137,7 +137,7 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                 mCandesign = mySqldr.Item("Candesign").ToString.ToUpper
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
@@ -297,6 +297,7 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
             myForm.StartPosition = FormStartPosition.CenterScreen
         End If
         myForm.ShowDialog(Me)
+        myForm.Dispose()
 
         ' The picked code comes back through myFormParameterStrA. A blank or spaces-only result
         ' leaves the box as it was.
@@ -313,6 +314,7 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
             myForm.StartPosition = FormStartPosition.CenterScreen
         End If
         myForm.ShowDialog(Me)
+        myForm.Dispose()
 
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtStcodeend.Text = myFormParameterStrA
