@@ -257,7 +257,7 @@ Partial Public Class Frm_repsaleanalysis
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
-                    Me.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
 
