@@ -200,9 +200,11 @@ Partial Public Class Frm_po
             ' k+1 is where the moved row now sits, so the focus follows it down.
             GridView.FocusedRowHandle = k + 1
             mChkLoop = True
+            myConn.Close()
         Catch ex As Exception
             ' Any failure, including trying to move the last row down, closes the connection and
-            ' shows no message. mChkLoop is then still False.
+            ' shows no message.
+            mChkLoop = True
             myConn.Close()
         End Try
     End Sub
