@@ -50,6 +50,7 @@ Partial Public Class Frm_presale
 
         mCost = 0.0
 
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -219,6 +220,9 @@ Partial Public Class Frm_presale
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
 
     End Sub
@@ -245,6 +249,7 @@ Partial Public Class Frm_presale
         mSqlStr = ""
         mCost = 0.0
 
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -338,6 +343,9 @@ Partial Public Class Frm_presale
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
 
     End Sub
