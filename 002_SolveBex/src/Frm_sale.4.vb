@@ -39,10 +39,9 @@ Partial Public Class Frm_sale
                 .Open()
             End With
 
-            ' AND binds tighter than OR, so a promotion with Promotionexp 'N' matches whatever its
-            ' Proformember value is. Only the date-bound rows are limited to non-member
-            ' promotions.
-            sql = "Select * From Promotionhead Where Promotionexp = 'N' Or " + SeekDate(mCurrday) + " Between Probeginday And Proendday And Proformember='N' "
+            ' A promotion with Promotionexp 'N' matches whatever its dates; every row must have
+            ' Proformember 'N'.
+            sql = "Select * From Promotionhead Where (Promotionexp = 'N' Or " + SeekDate(mCurrday) + " Between Probeginday And Proendday) And Proformember='N' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = sql
@@ -62,8 +61,7 @@ Partial Public Class Frm_sale
                 mValue = True
             End If
 
-            ' A never-expiring member promotion can come in through the OR branch, so it is
-            ' cleared here rather than offered to every customer.
+            ' A member promotion is never offered to every customer.
             If mMember = "Y" Then
                 TxtPromotioncode.Text = ""
                 mCode = ""
