@@ -56,8 +56,8 @@ Partial Public Class Frm_main
             End With
 
 
-            mstrSql = "Select * From Promotionhead Where Promotionexp = 'N' Or " & SeekDate(mCurrday) & _
-                " Between Probeginday And Proendday And Proformember='N' "
+            mstrSql = "Select * From Promotionhead Where (Promotionexp = 'N' Or " & SeekDate(mCurrday) & _
+                " Between Probeginday And Proendday) And Proformember='N' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mstrSql
@@ -76,9 +76,8 @@ Partial Public Class Frm_main
                 mArmember = mySqldr("Proformember")
                 mExit = True
             End If
-            ' The first query also returns rows with Promotionexp = 'N' whatever their dates or
-            ' member flag, so a member-only row found that way is dropped here. mExit stays True,
-            ' so later fallbacks then show an empty code.
+            ' A member-only row is never kept as the general code. If one is dropped here, mExit
+            ' stays True, so later fallbacks then show an empty code.
             If mArmember = "Y" Then
                 LabelPromotioncode.Text = ""
                 mPromotioncode = ""
