@@ -273,6 +273,7 @@ Partial Public Class Frm_repbasiccode
 
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
 
             End If
