@@ -467,7 +467,7 @@ Partial Public Class Frm_repapadd
                 End If
                 mCriteria = mCriteria & " And SNtype ='Y' "
                 mCriteria = mCriteria & " And BranchNo='" & myBranchNo & "' "
-                mCriteria = mCriteria & " Order by Stcode,SN "
+                mCriteria = mCriteria & " Order by Stcode,Docno,SN "
 
                 Select Case myDatabasetype
                     Case 0 : myAdapter = New OleDbDataAdapter(mCriteria, CType(myConn, OleDbConnection))
@@ -508,9 +508,8 @@ Partial Public Class Frm_repapadd
                         mrow("Reduceitemmoney") = mDataSet1.Tables("View_apadddetailSN").Rows(i1)("Reduceitemmoney")
                         mrow("Amount") = mDataSet1.Tables("View_apadddetailSN").Rows(i1)("Amount")
                     Else
-                        ' This compares only against the previous row. So the zeroing works only
-                        ' where rows of the same item and document are next to each other in the
-                        ' Stcode,SN order.
+                        ' This compares only against the previous row, so the zeroing relies on
+                        ' the Stcode,Docno,SN order.
                         If mDocnolast <> mDataSet1.Tables("View_apadddetailSN").Rows(i1)("Docno") Then
                             mrow("OldQuan") = mDataSet1.Tables("View_apadddetailSN").Rows(i1)("OldQuan")
                             mrow("OldSumcost") = mDataSet1.Tables("View_apadddetailSN").Rows(i1)("OldSumcost")
