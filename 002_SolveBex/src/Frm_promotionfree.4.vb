@@ -98,14 +98,14 @@ Partial Public Class Frm_promotionfree
                             mySqldr.Close()
 
                             myCmd.Parameters.Clear()
-                            mySql = "Update Docno Set Procoderun=" & i & " Where BranchNo = " & ParamText(myBranchNo)
+                            mySql = "Update Docno Set Procoderun=" & i & " Where BranchNo = " & ParamText(myBranchNo) & " And Procoderun=" & (i - 1)
 
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mySql
                                 .Connection = myConn
                                 .Transaction = myTr
-                                .ExecuteNonQuery()
+                                If .ExecuteNonQuery() = 0 Then Throw New Exception(mDupMsg)
                             End With
                         End If
                         ' This also closes the reader when the branch has no Docno row.
