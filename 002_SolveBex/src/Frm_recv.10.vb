@@ -150,9 +150,9 @@ Partial Public Class Frm_recv
                     'Update Stocktotal
                     If mIsStockTotal = True Then
                         mSQL = "Update Stocktotal Set "
-                        mSQL = mSQL & "Totalquan = " & mTotalQuan & ","
-                        mSQL = mSQL & "Cost = " & Math.Round(mNewCost, 2) & ","
-                        mSQL = mSQL & "Sumcost = " & mSumAmount & " "
+                        mSQL = mSQL & "Totalquan = " & mTotalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mSQL = mSQL & "Cost = " & Math.Round(mNewCost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mSQL = mSQL & "Sumcost = " & mSumAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                         mSQL = mSQL & "Where Stcode = '" & mDs.Tables("Recvdetail").Rows(i).Item("Stcode") & "' "
                         With myCmd
                             .CommandType = CommandType.Text
@@ -164,9 +164,9 @@ Partial Public Class Frm_recv
                     Else
                         mSQL = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                         mSQL = mSQL & " Values ('" & mDs.Tables("Recvdetail").Rows(i).Item("Stcode") & "',"
-                        mSQL = mSQL & "" & mTotalQuan & ","
-                        mSQL = mSQL & "" & Math.Round(mNewCost, 2) & ","
-                        mSQL = mSQL & "" & mSumAmount & ")"
+                        mSQL = mSQL & "" & mTotalQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mSQL = mSQL & "" & Math.Round(mNewCost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mSQL = mSQL & "" & mSumAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mSQL
@@ -368,6 +368,8 @@ Partial Public Class Frm_recv
 
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            ' An open reader would make that rollback fail, so it is closed first.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             Throw
         End Try
 
