@@ -125,9 +125,9 @@ Partial Public Class Frm_recv
                     'update stocktotal 
                     If bolStockTotal = True Then
                         mCmd = "Update Stocktotal Set "
-                        mCmd = mCmd & "Totalquan = " & mQty2 & ","
-                        mCmd = mCmd & "Cost = " & Round(mCost, 2) & ","
-                        mCmd = mCmd & "Sumcost = " & mSumCost & " "
+                        mCmd = mCmd & "Totalquan = " & mQty2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mCmd = mCmd & "Cost = " & Round(mCost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mCmd = mCmd & "Sumcost = " & mSumCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                         mCmd = mCmd & "Where Stcode = '" & myDs.Tables("Recvdetail").Rows(I).Item("Stcode") & "' "
                         With myCmd
                             .CommandType = CommandType.Text
@@ -139,9 +139,9 @@ Partial Public Class Frm_recv
                     Else
                         mCmd = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                         mCmd = mCmd & " Values ('" & myDs.Tables("Recvdetail").Rows(I).Item("Stcode") & "',"
-                        mCmd = mCmd & "" & mQty2 & ","
-                        mCmd = mCmd & "" & Round(mCost, 2) & ","
-                        mCmd = mCmd & "" & mSumCost & ")"
+                        mCmd = mCmd & "" & mQty2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mCmd = mCmd & "" & Round(mCost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mCmd = mCmd & "" & mSumCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mCmd
@@ -309,6 +309,8 @@ Partial Public Class Frm_recv
             Next I
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            ' An open reader would make that rollback fail, so it is closed first.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             Throw
         End Try
 
