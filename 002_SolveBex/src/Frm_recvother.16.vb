@@ -227,7 +227,7 @@ Partial Public Class Frm_recvother
                 mStcode = myDsBarcode.Tables("View_stcode").Rows(mPg).Item("Stcode")
                 mQuan = myDsBarcode.Tables("View_stcode").Rows(mPg).Item("Quan")
                 mProductmoney = myDsBarcode.Tables("View_stcode").Rows(mPg).Item("Productmoney")
-                mStbarcode = myDsBarcode.Tables("View_stcode").Rows(mPg).Item("Stbarcode")
+                mStbarcode = myDsBarcode.Tables("View_stcode").Rows(mPg).Item("Stbarcode").ToString()
 
                 GridView.AddNewRow()
                 '=======================================================
