@@ -9,7 +9,7 @@ Partial Public Class Frm_sale
         Dim mArcode, mSaletype As String
         Dim mTotalall As Decimal
         Dim mUsedScoreRate As Integer
-        Dim mRemains As Integer
+        Dim mRemains As Decimal
 
         Dim qr1a As OleDb.OleDbDataReader
         Dim qr2a As OleDb.OleDbTransaction
@@ -182,7 +182,7 @@ Partial Public Class Frm_sale
             mRemains = 0
             If mySqldr.HasRows = True Then
                 If IsDBNull(mySqldr.Item("Totalremains")) = False Then
-                    mRemains = CType(mySqldr.Item("Totalremains"), Integer)
+                    mRemains = CType(mySqldr.Item("Totalremains"), Decimal)
                 End If
             End If
             mySqldr.Close()
