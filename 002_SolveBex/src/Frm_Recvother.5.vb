@@ -167,6 +167,7 @@ Partial Public Class Frm_recvother
                         GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), 0.0)
                         GridView.SetFocusedRowCellValue(GridView.Columns("Sumcost"), 0.0)
                         GridView.SetFocusedRowCellValue(GridView.Columns("Amount"), 0.0)
+                        CalcAmount()
                         GridView.Focus()
                         Me.KeyPreview = True
                         ' Exit Sub still runs Finally, which closes the connection and sets
