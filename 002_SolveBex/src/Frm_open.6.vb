@@ -140,6 +140,7 @@ Partial Public Class Frm_open
                         GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), 0.0)
                         GridView.SetFocusedRowCellValue(GridView.Columns("Sumcost"), 0.0)
                         GridView.SetFocusedRowCellValue(GridView.Columns("Amount"), 0.0)
+                        CalcAmount()
                         GridView.Focus()
                         Me.KeyPreview = True
                         Exit Sub
