@@ -313,6 +313,9 @@ Partial Public Class Frm_sale
                             GridView.SetFocusedRowCellValue(GridView.Columns("Saleacc"), "")
                             GridView.SetFocusedRowCellValue(GridView.Columns("Vatcalc"), "Y")
 
+                            CalcAmount()
+                            CalcPromotion(TxtPromotioncode.Text)
+                            CalcTax()
                             GridView.Focus()
                             Me.KeyPreview = True
                             Exit Sub
