@@ -171,9 +171,9 @@ Partial Public Class Frm_open
                             mSQL = "Update Stocktotal Set "
                             ' The same three values go to Update or Insert, so both branches leave
                             ' Stocktotal in the same state for a given line.
-                            mSQL = mSQL & "Totalquan = " & mCurrentQty & ","
-                            mSQL = mSQL & "Cost = " & mCost & ","
-                            mSQL = mSQL & "Sumcost = " & mCurrentSumCost & " "
+                            mSQL = mSQL & "Totalquan = " & AddSqlParam(myCmd, mCurrentQty) & ","
+                            mSQL = mSQL & "Cost = " & AddSqlParam(myCmd, mCost) & ","
+                            mSQL = mSQL & "Sumcost = " & AddSqlParam(myCmd, mCurrentSumCost) & " "
                             mSQL = mSQL & "Where Stcode = " & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & " "
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -187,9 +187,9 @@ Partial Public Class Frm_open
                             CType(myCmd, IDbCommand).Parameters.Clear()
                             mSQL = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mSQL = mSQL & " Values (" & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & ","
-                            mSQL = mSQL & "" & mCurrentQty & ","
-                            mSQL = mSQL & "" & mCost & ","
-                            mSQL = mSQL & "" & mCurrentSumCost & ")"
+                            mSQL = mSQL & "" & AddSqlParam(myCmd, mCurrentQty) & ","
+                            mSQL = mSQL & "" & AddSqlParam(myCmd, mCost) & ","
+                            mSQL = mSQL & "" & AddSqlParam(myCmd, mCurrentSumCost) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mSQL
@@ -250,9 +250,9 @@ Partial Public Class Frm_open
                             'Update Stocktotal
                             CType(myCmd, IDbCommand).Parameters.Clear()
                             mSQL = "Update Stocktotal Set "
-                            mSQL = mSQL & "Totalquan = " & mCurrentQty & ","
-                            mSQL = mSQL & "Cost = " & mCost & ","
-                            mSQL = mSQL & "Sumcost = " & mCurrentQty * mCost & " "
+                            mSQL = mSQL & "Totalquan = " & AddSqlParam(myCmd, mCurrentQty) & ","
+                            mSQL = mSQL & "Cost = " & AddSqlParam(myCmd, mCost) & ","
+                            mSQL = mSQL & "Sumcost = " & AddSqlParam(myCmd, mCurrentQty * mCost) & " "
                             mSQL = mSQL & "Where Stcode = " & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & " "
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -266,9 +266,9 @@ Partial Public Class Frm_open
                             CType(myCmd, IDbCommand).Parameters.Clear()
                             mSQL = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mSQL = mSQL & " Values (" & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & ","
-                            mSQL = mSQL & "" & mCurrentQty & ","
-                            mSQL = mSQL & "" & mCost & ","
-                            mSQL = mSQL & "" & mCurrentQty * mCost & ")"
+                            mSQL = mSQL & "" & AddSqlParam(myCmd, mCurrentQty) & ","
+                            mSQL = mSQL & "" & AddSqlParam(myCmd, mCost) & ","
+                            mSQL = mSQL & "" & AddSqlParam(myCmd, mCurrentQty * mCost) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mSQL
@@ -370,9 +370,9 @@ Partial Public Class Frm_open
                             'Update Stocktotal
                             CType(myCmd, IDbCommand).Parameters.Clear()
                             mSQL = "Update Stocktotal Set "
-                            mSQL = mSQL & "Totalquan = " & mCurrentQty & ","
-                            mSQL = mSQL & "Cost = " & mCost & ","
-                            mSQL = mSQL & "Sumcost = " & mCurrentQty * mCost & " "
+                            mSQL = mSQL & "Totalquan = " & AddSqlParam(myCmd, mCurrentQty) & ","
+                            mSQL = mSQL & "Cost = " & AddSqlParam(myCmd, mCost) & ","
+                            mSQL = mSQL & "Sumcost = " & AddSqlParam(myCmd, mCurrentQty * mCost) & " "
                             mSQL = mSQL & "Where Stcode = " & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & " "
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -386,9 +386,9 @@ Partial Public Class Frm_open
                             CType(myCmd, IDbCommand).Parameters.Clear()
                             mSQL = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mSQL = mSQL & " Values (" & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & ","
-                            mSQL = mSQL & "" & mCurrentQty & ","
-                            mSQL = mSQL & "" & mCost & ","
-                            mSQL = mSQL & "" & mCurrentQty * mCost & ")"
+                            mSQL = mSQL & "" & AddSqlParam(myCmd, mCurrentQty) & ","
+                            mSQL = mSQL & "" & AddSqlParam(myCmd, mCost) & ","
+                            mSQL = mSQL & "" & AddSqlParam(myCmd, mCurrentQty * mCost) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mSQL
@@ -488,6 +488,7 @@ Partial Public Class Frm_open
             Next
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             Throw
         Finally
             ' myCmd is shared, so clearing here stops this method's parameters from shifting the
