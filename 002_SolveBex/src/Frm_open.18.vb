@@ -64,6 +64,7 @@ Partial Public Class Frm_open
             ' matched.
             If TxtDocno.Text.Length = 0 Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                myConn.Close()
                 Exit Sub
             End If
 
@@ -96,7 +97,10 @@ Partial Public Class Frm_open
             SaveFileDialog.Filter = "Text file|*.txt"
             SaveFileDialog.Title = "Save file"
             SaveFileDialog.FilterIndex = 1
-            If SaveFileDialog.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            If SaveFileDialog.ShowDialog(Me) <> DialogResult.OK Then
+                myConn.Close()
+                Exit Sub
+            End If
             ' CreateText creates the chosen file, or overwrites it if it already exists.
             Using outFile As System.IO.StreamWriter = System.IO.File.CreateText(SaveFileDialog.FileName)
 
