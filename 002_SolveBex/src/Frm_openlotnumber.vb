@@ -32,10 +32,8 @@ Public Class Frm_openlotnumber
         ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
-            ' F2 goes straight to OKData. The empty and duplicate lot checks in BtnOk_Click are
-            ' not run on this path.
-            OKData()
-            Me.Close()
+            ' F2 runs the same empty and duplicate lot checks as the OK button before saving.
+            BtnOk_Click(BtnOk, EventArgs.Empty)
         ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then '69-12-02
@@ -554,6 +552,7 @@ Public Class Frm_openlotnumber
 
             If mDup > 0 Then mChk = True
 
+            myConn.Close()
             Return mChk '69-04-09
 
         Catch ex As Exception
