@@ -36,9 +36,8 @@ Public Class Frm_apaddlotnumber
             System.Windows.Forms.SendKeys.SendWait("+{Tab}")
         End If
         If e.KeyCode = Keys.F2 Then
-            ' F2 calls OKData directly, without the blank and duplicate checks that BtnOk makes.
-            Call OKData()
-            Me.Close()
+            ' F2 makes the same blank and duplicate checks as BtnOk before saving.
+            Call BtnOk_Click(BtnOk, EventArgs.Empty)
         End If
         If e.KeyCode = Keys.F9 Then
             Me.Close()
@@ -624,6 +623,8 @@ Public Class Frm_apaddlotnumber
         Dim mForm As New Frm_calcreduce
         mForm.Location = New Point(159, 101)
         mForm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Lotreducemoney"))
+        Dim mKeepA As String = myFormParameterStrA
+        Dim mKeepC As String = myFormParameterStrC
         myFormParameterStrC = "$"
         mForm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan")
         mForm.ShowDialog(Me)
@@ -632,6 +633,8 @@ Public Class Frm_apaddlotnumber
         If myFormParameterStrA.Length > 0 Then
             GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
         End If
+        myFormParameterStrA = mKeepA
+        myFormParameterStrC = mKeepC
         ' Focus is back in the grid, so key preview stays off.
         KeyPreview = False
     End Sub
