@@ -43,8 +43,7 @@ Public Class Frm_apreducelotnumber
         ElseIf e.KeyCode = Keys.Up Then
             System.Windows.Forms.SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
-            Call OKData()
-            Me.Close()
+            Call BtnOk_Click(BtnOk, EventArgs.Empty)
         End If
         If e.KeyCode = Keys.F9 Then
             Me.Close()
@@ -692,7 +691,10 @@ Public Class Frm_apreducelotnumber
         Dim Frmcalcreduce As New Frm_calcreduce
         Frmcalcreduce.Location = New Point(159, 101)
         Frmcalcreduce.Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
-        ' myFormParameterStrC is shared. OKData and BtnExit both overwrite this value.
+        ' myFormParameterStrA and myFormParameterStrC are also this form's return values, so they
+        ' are put back after the dialog.
+        Dim mKeepA As String = myFormParameterStrA
+        Dim mKeepC As String = myFormParameterStrC
         myFormParameterStrC = "$"
         ' The dialog gets the row's cost times quantity. For example, 12.50 × 4 = 50.
         Frmcalcreduce.TxtAmount.Value = CDec(GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan"))
@@ -700,6 +702,8 @@ Public Class Frm_apreducelotnumber
         ' The dialog returns the discount through myFormParameterStrA. An empty string leaves the
         ' cell unchanged, and non-numeric text makes CDec throw.
         If myFormParameterStrA.Length > 0 Then GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
+        myFormParameterStrA = mKeepA
+        myFormParameterStrC = mKeepC
         ' The form's key handling stays off after the dialog closes, since focus returns to the
         ' grid.
         KeyPreview = False
