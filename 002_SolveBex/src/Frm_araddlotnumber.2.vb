@@ -12,9 +12,8 @@ Partial Public Class Frm_araddlotnumber
         ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
-            ' F2 saves through OKData before closing, while F9 closes without saving.
-            OKData()
-            Me.Close()
+            ' F2 saves through the OK button's checks, while F9 closes without saving.
+            BtnOk_Click(BtnOk, EventArgs.Empty)
         ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then
