@@ -42,8 +42,7 @@ Public Class Frm_arreducelotnumber
         ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
-            OKData()
-            Me.Close()
+            BtnOk_Click(BtnOk, EventArgs.Empty)
         ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then
@@ -607,6 +606,8 @@ Public Class Frm_arreducelotnumber
         mCalcReduce.Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
         ' Frm_calcreduce reads this value. The discount it computes comes back in
         ' myFormParameterStrA, and an empty value leaves the cell unchanged.
+        Dim mKeepA As String = myFormParameterStrA
+        Dim mKeepC As String = myFormParameterStrC
         myFormParameterStrC = "$"
         ' The basis for the discount is the gross for this lot, Lotprice × Lotquan.
         mCalcReduce.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotprice") * GridView.GetFocusedRowCellValue("Lotquan")
@@ -616,6 +617,8 @@ Public Class Frm_arreducelotnumber
             ' True.
             GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
         End If
+        myFormParameterStrA = mKeepA
+        myFormParameterStrC = mKeepC
         ' The grid keeps focus after the dialog closes, so the form's key handling stays off.
         Me.KeyPreview = False
     End Sub
