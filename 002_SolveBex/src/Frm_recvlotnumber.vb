@@ -47,10 +47,8 @@ Public Class Frm_recvlotnumber
         ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
-            ' F2 calls OKData directly, so the blank and duplicate checks in BtnOk_Click do not
-            ' run on this path.
-            OKData()
-            Me.Close()
+            ' F2 runs the blank and duplicate checks in BtnOk_Click before saving.
+            BtnOk_Click(BtnOk, EventArgs.Empty)
         ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then
@@ -261,6 +259,7 @@ Public Class Frm_recvlotnumber
         Dim bolDup As Boolean = False
         Dim n As Integer
         If Trim(mLotno).Length = 0 Then Return bolDup
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -308,6 +307,7 @@ Public Class Frm_recvlotnumber
             End If
 
             If n > 0 Then bolDup = True
+            myConn.Close()
             Return bolDup
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -607,9 +607,9 @@ Public Class Frm_recvlotnumber
                 .DeleteRow(.FocusedRowHandle)
             End With
 
-            ' This is the row count, as in AddLotno; Calcamount later replaces it with the Lotquan
-            ' sum.
-            TxtQuan.Value = GridView.RowCount
+            ' The Lotquan summary is the quantity sum over all rows.
+            GridView.UpdateTotalSummary()
+            TxtQuan.Value = Lotquan.SummaryItem.SummaryValue
 
             mChkLoop = True
             myConn.Close()
@@ -731,17 +731,15 @@ Public Class Frm_recvlotnumber
                     Dim mStr As String
                     Dim mMM As String
                     ' Expiry is TxtDays plus the item's Expdate days, written as dd/MM/yyyy with
-                    ' zero padding, so day 5 and month 3 become "05/03/...". TxtDays is
-                    ' overwritten with the result, so each later lot adds the days to the previous
-                    ' expiry rather than to the starting date.
+                    ' zero padding, so day 5 and month 3 become "05/03/...". TxtDays is left as
+                    ' it is, so each lot adds the days to the same starting date.
                     Dim mMY As String = TxtDays.DateTime.ToString("dd\/MM\/yyyy").Split("/")(2)
                     Dim dtx As Date = CDate(TxtDays.DateTime.Day & "/" & TxtDays.DateTime.Month & "/" & mMY)
                     Dim mD As Date = CDate(dtx.ToString("dd/MM/yyyy"))
                     mD = DateAdd(DateInterval.Day, mExpdate, mD)
-                    TxtDays.DateTime = mD
-                    mStr = Trim(TxtDays.DateTime.Day)
-                    mMM = Trim(TxtDays.DateTime.Month)
-                    mMY = TxtDays.DateTime.ToString("dd\/MM\/yyyy").Split("/")(2)
+                    mStr = Trim(mD.Day)
+                    mMM = Trim(mD.Month)
+                    mMY = mD.ToString("dd\/MM\/yyyy").Split("/")(2)
                     If mStr.Length = 1 Then mStr = "0" & mStr
                     If mMM.Length = 1 Then mMM = "0" & mMM
                     Dim mXdate As String = mStr & "/" & mMM & "/" & mMY
@@ -790,9 +788,8 @@ Public Class Frm_recvlotnumber
 
             'recalcu sum qty amount TotalLotcost
             GridView.UpdateTotalSummary()
-            ' Lotno's footer is a Count, so this is the number of lots, not the sum of Lotquan.
-            ' For example, 3 rows of quantity 2 give 3 here but 6 after Calcamount.
-            TxtQuan.Value = Lotno.SummaryItem.SummaryValue
+            ' The Lotquan summary is the quantity sum over all rows.
+            TxtQuan.Value = Lotquan.SummaryItem.SummaryValue
             TxtTotallotamount.Value = Lotamountcost.SummaryItem.SummaryValue
 
             myConn.Close()
@@ -805,6 +802,7 @@ Public Class Frm_recvlotnumber
         Finally
             ' This runs on the early Exit Sub paths too, so the cell-change checks are re-enabled
             ' after a duplicate is rejected.
+            myConn.Close()
             mChkLoop = True
         End Try
 
@@ -901,8 +899,7 @@ Public Class Frm_recvlotnumber
 
             '///Calc total 
             GridView.UpdateTotalSummary()
-            ' Here TxtQuan is the sum of Lotquan, whereas AddLotno fills it with the lot count and
-            ' BtnAddItem with GridView.RowCount.
+            ' Here TxtQuan is the sum of Lotquan, as in AddLotno and BtnAddItem.
             TxtQuan.Value = Lotquan.SummaryItem.SummaryValue
             TxtTotallotamount.Value = Lotamountcost.SummaryItem.SummaryValue
             TxtTotallotlotreducemoney.Value = Lotreducemoney.SummaryItem.SummaryValue
@@ -919,16 +916,20 @@ Public Class Frm_recvlotnumber
         Dim calcre As New Frm_calcreduce
         calcre.Location = New Point(159, 101)
         calcre.Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
+        Dim mKeepA As String = myFormParameterStrA
+        Dim mKeepC As String = myFormParameterStrC
         myFormParameterStrC = "$"
         ' The dialog gets the gross amount before discount; quantity 3 at 12.50 gives 37.50.
         calcre.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan")
         calcre.ShowDialog(Me)
-        ' myFormParameterStrA is shared with this form's own return value. After this dialog it
-        ' holds the discount result until OKData or BtnExit sets it again. An empty result leaves
+        ' myFormParameterStrA is shared with this form's own return value, so it and
+        ' myFormParameterStrC are put back after the discount is read. An empty result leaves
         ' the discount unchanged.
         If myFormParameterStrA.Length > 0 Then
             GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
         End If
+        myFormParameterStrA = mKeepA
+        myFormParameterStrC = mKeepC
         ' The grid still has focus after the dialog, so key preview stays off as in
         ' GridView_GotFocus.
         Me.KeyPreview = False
