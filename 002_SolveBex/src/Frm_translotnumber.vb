@@ -33,10 +33,8 @@ Public Class Frm_translotnumber
         ElseIf e.KeyCode = Keys.Up Then
             System.Windows.Forms.SendKeys.SendWait("+{Tab}") 'SendKeys ขึ้นช่อง ก่อนหน้า
         ElseIf e.KeyCode = Keys.F2 Then
-            ' F2 goes straight to OKData. The blank and duplicate checks in BtnOk_Click are not
-            ' run on this path.
-            OKData()
-            Me.Close()
+            ' F2 runs the blank and duplicate checks in BtnOk_Click before saving.
+            BtnOk_Click(BtnOk, EventArgs.Empty)
         ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then
@@ -246,6 +244,7 @@ Public Class Frm_translotnumber
                 mCountrec = mCountrec + 1
             End If
             If mCountrec > 0 Then mFound = True
+            myConn.Close()
             Return mFound
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg + ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -465,12 +464,16 @@ Public Class Frm_translotnumber
         Dim mFrm As New Frm_calcreduce
         mFrm.Location = New Point(159, 101)
         mFrm.Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
+        Dim mKeepA As String = myFormParameterStrA
+        Dim mKeepC As String = myFormParameterStrC
         myFormParameterStrC = "$"
         mFrm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan")
         mFrm.ShowDialog(Me)
         If myFormParameterStrA.Length > 0 Then
             GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
         End If
+        myFormParameterStrA = mKeepA
+        myFormParameterStrC = mKeepC
         Me.KeyPreview = False
     End Sub
 
