@@ -14,10 +14,8 @@ Partial Public Class Frm_salelotnumber
         ElseIf e.KeyCode = Keys.Up Then
             System.Windows.Forms.SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then 'save
-            ' F2 saves and then closes the dialog in one step; the close runs whatever OKData
-            ' does.
-            OKData()
-            Me.Close()
+            ' F2 saves through the OK button's checks; OKData closes the dialog.
+            BtnOk_Click(BtnOk, EventArgs.Empty)
         ElseIf e.KeyCode = Keys.F9 Then 'exit
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then 'Language File
