@@ -118,6 +118,7 @@ Partial Public Class Frm_personcode
             FrmPopup.StartPosition = FormStartPosition.CenterScreen
         End If
         FrmPopup.ShowDialog(Me)
+        FrmPopup.Dispose()
 
         ' The search dialog returns the chosen code through the shared myFormParameterStrA. A
         ' blank value skips the lookup.
@@ -181,20 +182,19 @@ Partial Public Class Frm_personcode
                 ' Finding a record switches the title to Edit mode, so the next save goes to
                 ' EditData.
                 Me.Text = SetMode(mFormtext, "Edit")
-                ' A NULL in any of these text columns cannot be assigned to a String and throws,
-                ' which shows the error message instead of a partial record.
-                TxtPersoncode.Text = mySqldr.Item("Personcode")
-                TxtPersontitle.Text = mySqldr.Item("Persontitle")
-                TxtPersonname.Text = mySqldr.Item("Personname")
-                TxtPersonnickname.Text = mySqldr.Item("Personnickname")
-                TxtPersonaddr1.Text = mySqldr.Item("Personaddr1")
-                TxtPersonaddr2.Text = mySqldr.Item("Personaddr2")
-                TxtPersonlawaddr1.Text = mySqldr.Item("Personlawaddr1")
-                TxtPersonlawaddr2.Text = mySqldr.Item("Personlawaddr2")
-                TxtPersonmail.Text = mySqldr.Item("Personmail")
-                TxtPersonwebsite.Text = mySqldr.Item("Personwebsite")
-                TxtDepart.Text = mySqldr.Item("Depart")
-                TxtPositions.Text = mySqldr.Item("Positions")
+                ' A NULL in any of these text columns is shown as an empty text box.
+                TxtPersoncode.Text = mySqldr.Item("Personcode").ToString()
+                TxtPersontitle.Text = mySqldr.Item("Persontitle").ToString()
+                TxtPersonname.Text = mySqldr.Item("Personname").ToString()
+                TxtPersonnickname.Text = mySqldr.Item("Personnickname").ToString()
+                TxtPersonaddr1.Text = mySqldr.Item("Personaddr1").ToString()
+                TxtPersonaddr2.Text = mySqldr.Item("Personaddr2").ToString()
+                TxtPersonlawaddr1.Text = mySqldr.Item("Personlawaddr1").ToString()
+                TxtPersonlawaddr2.Text = mySqldr.Item("Personlawaddr2").ToString()
+                TxtPersonmail.Text = mySqldr.Item("Personmail").ToString()
+                TxtPersonwebsite.Text = mySqldr.Item("Personwebsite").ToString()
+                TxtDepart.Text = mySqldr.Item("Depart").ToString()
+                TxtPositions.Text = mySqldr.Item("Positions").ToString()
 
                 If IsDBNull(mySqldr.Item("Personpicture")) Then
                     Picture.Image = Nothing
@@ -240,9 +240,7 @@ Partial Public Class Frm_personcode
 
                 myAdapter.Fill(myDataSet1, "Personphone")
 
-                If myDataSet1.Tables("Personphone").Rows.Count > 0 Then
-                    GridControl.DataSource = myDataSet1.Tables("Personphone")
-                End If
+                GridControl.DataSource = myDataSet1.Tables("Personphone")
 
             End If
 
