@@ -337,7 +337,11 @@ Partial Public Class Frm_personcode
 
         mPathfile = OpenFileDialog.FileName
         ' An empty name means no file was chosen, and the picture is left as it was.
-        If mPathfile.Length > 0 Then Picture.Image = Image.FromFile(mPathfile)
+        If mPathfile.Length > 0 Then
+            Dim mOldImage As Image = Picture.Image
+            Picture.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(mPathfile)))
+            If mOldImage IsNot Nothing Then mOldImage.Dispose()
+        End If
     End Sub
 
     Private Sub BtnRundoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRundoc.Click
