@@ -153,7 +153,7 @@ Partial Public Class Frm_sale
             End If
             mySqldr.Close()
 
-            If (Remainold - mydt.Tables("Salelotno").Rows(i).Item("Lotquan")) = 0 Then
+            If (Remainold + mydt.Tables("Salelotno").Rows(i).Item("Lotquan")) = 0 Then
                 ' The sold quantity is added back, e.g. Lotremain 5 and Lotquan 3 are written as
                 ' 8.
                 mySql = "Update Stcard Set Lotremain=" & Remainold + mydt.Tables("Salelotno").Rows(i).Item("Lotquan") & " ,"
