@@ -20,7 +20,7 @@ Partial Public Class Frm_set
         J = 0
         I = 0
         myStr = "Select Count(Stcode) As CountSt From View_setSN "
-        myStr = myStr & " Where Docno='" & TxtDocno.Text & "' "
+        myStr = myStr & " Where Docno='" & QuoteSql(TxtDocno.Text) & "' "
         myCmd.CommandType = CommandType.Text
         myCmd.CommandText = myStr
         myCmd.Connection = myConn
@@ -37,7 +37,7 @@ Partial Public Class Frm_set
         ReDim mySNtype(I)
         ReDim mySN(I)
         myStr = "Select * From View_setSN "
-        myStr = myStr & " Where Docno='" & TxtDocno.Text & "' And SNtype='Y' "
+        myStr = myStr & " Where Docno='" & QuoteSql(TxtDocno.Text) & "' And SNtype='Y' "
         myCmd.CommandType = CommandType.Text
         myCmd.CommandText = myStr
         myCmd.Connection = myConn
@@ -65,7 +65,7 @@ Partial Public Class Frm_set
                     Maxtimes = mySqldr.Item("Maxtimes")
                 End If
                 mySqldr.Close()
-                myStr = "Update Stcard Set SNstatus='Y' Where Stcode='" & myPlace(I) & "' And Refdoc <> '" & TxtDocno.Text & "'  "
+                myStr = "Update Stcard Set SNstatus='Y' Where Stcode='" & myPlace(I) & "' And Refdoc <> '" & QuoteSql(TxtDocno.Text) & "'  "
                 myStr = myStr & " And Inseries='" & mySN(I) & "' And Days=" & SeekDate(Maxdays) & " And Times='" & Maxtimes & "'  "
                 myCmd.CommandType = CommandType.Text
                 myCmd.CommandText = myStr
@@ -84,7 +84,7 @@ Partial Public Class Frm_set
         J = 0
         I = 0
         myStr = "Select * From Setlotno "
-        myStr = myStr & "Where Docno='" & TxtDocno.Text & "' "
+        myStr = myStr & "Where Docno='" & QuoteSql(TxtDocno.Text) & "' "
         Select Case myDatabasetype
             Case 0
                 myAdapter = New OleDb.OleDbDataAdapter
@@ -116,7 +116,7 @@ Partial Public Class Frm_set
                 End If
             End If
             mySqldr.Close()
-            If myRemain - myology.Tables("Setlotno").Rows(I).Item("Lotquan") = 0 Then
+            If myRemain + myology.Tables("Setlotno").Rows(I).Item("Lotquan") = 0 Then
                 myStr = "Update Stcard Set Lotremain=" & myRemain + myology.Tables("Setlotno").Rows(I).Item("Lotquan") & " ,"
                 myStr = myStr & "SNstatus='N' "
                 myStr = myStr & " Where Stcode ='" & myology.Tables("Setlotno").Rows(I).Item("Stcode") & "' "
