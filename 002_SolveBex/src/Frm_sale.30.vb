@@ -228,6 +228,7 @@ Partial Public Class Frm_sale
         myStrSql = "Select View_stcode.*,Stdcost As Quan,Stdcost As Stquan, Locationmain As Locationcode,Stdcost As Productmoney "
         myStrSql += " From View_stcode Where Stcode='XXXXXBLANKXXXXX' "
 
+        myDsBarcode = New DataSet
         Try
             With myConn
                 If .State = ConnectionState.Open Then .Close()
