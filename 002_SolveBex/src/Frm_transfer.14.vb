@@ -119,6 +119,7 @@ Partial Public Class Frm_transfer
         End Select
 
         Dim mSqlstr As String = ""
+        myDsBarcode = New DataSet
         Try
 
             With myConn
