@@ -69,6 +69,7 @@ Partial Public Class Frm_set
         ' หา ditem ที่ตรงกับ item ใน grid แล้วเปลี่ยนข้อมูลให้ตรงกัน
         Dim srowitem As Integer
         Dim mCurrenitem As Integer = 0
+        Dim mMoved As New System.Collections.Generic.List(Of DataRow)
         srowitem = 0
         For srowitem = 0 To GridView.RowCount - 1
             mCurrenitem = GridView.GetRowCellValue(srowitem, GridView.Columns("Item"))
@@ -78,16 +79,18 @@ Partial Public Class Frm_set
             If GridView.GetRowCellValue(srowitem, GridView.Columns("SNtype")) = "Y" Then
                 If myDataset.Tables("mySN").Rows.Count > 0 Then
                     For Y = 0 To myDataset.Tables("mySN").Rows.Count - 1
-                        If myDataset.Tables("mySN").Rows(Y).Item("Item") = mCurrenitem Then
+                        If myDataset.Tables("mySN").Rows(Y).Item("Item") = mCurrenitem AndAlso Not mMoved.Contains(myDataset.Tables("mySN").Rows(Y)) Then
                             myDataset.Tables("mySN").Rows(Y).Item("Item") = srowitem + 1
+                            mMoved.Add(myDataset.Tables("mySN").Rows(Y))
                         End If
                     Next
                 End If
             ElseIf GridView.GetRowCellValue(srowitem, GridView.Columns("SNtype")) = "F" Then
                 If myDsStLot.Tables("Setlotno").Rows.Count > 0 Then
                     For X As Integer = 0 To myDsStLot.Tables("Setlotno").Rows.Count - 1
-                        If myDsStLot.Tables("Setlotno").Rows(X).Item("Item") = mCurrenitem Then
+                        If myDsStLot.Tables("Setlotno").Rows(X).Item("Item") = mCurrenitem AndAlso Not mMoved.Contains(myDsStLot.Tables("Setlotno").Rows(X)) Then
                             myDsStLot.Tables("Setlotno").Rows(X).Item("Item") = srowitem + 1
+                            mMoved.Add(myDsStLot.Tables("Setlotno").Rows(X))
                         End If
                     Next
                 End If
