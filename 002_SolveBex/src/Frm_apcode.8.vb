@@ -46,7 +46,7 @@ Partial Public Class Frm_apcode
             End With
 
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
-            mStr = "Select * From  Apcode Where Apcode='" & TxtApcode.Text & "'"
+            mStr = "Select * From  Apcode Where Apcode='" & QuoteText(TxtApcode.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mStr
@@ -60,6 +60,7 @@ Partial Public Class Frm_apcode
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mySqldr.Close()
                 myConn.Close()
+                Text = SetMode(mFormtext, "Add")
                 Exit Sub
             End If
 
@@ -71,19 +72,19 @@ Partial Public Class Frm_apcode
             End If
 
             mStr = "Update Apcode Set "
-            mStr = mStr & "Aptitle='" & TxtAptitle.Text & "', "
-            mStr = mStr & "Apname='" & TxtApname.Text & "', "
-            mStr = mStr & "Apcallname='" & TxtApcallname.Text & "', "
+            mStr = mStr & "Aptitle='" & QuoteText(TxtAptitle.Text) & "', "
+            mStr = mStr & "Apname='" & QuoteText(TxtApname.Text) & "', "
+            mStr = mStr & "Apcallname='" & QuoteText(TxtApcallname.Text) & "', "
             mStr = mStr & "Apgroupcode='" & GetApgroupcode() & "', "
-            mStr = mStr & "Apaddr1='" & TxtApaddr1.Text & "', "
-            mStr = mStr & "Apaddr2='" & TxtApaddr2.Text & "', "
+            mStr = mStr & "Apaddr1='" & QuoteText(TxtApaddr1.Text) & "', "
+            mStr = mStr & "Apaddr2='" & QuoteText(TxtApaddr2.Text) & "', "
 
-            mStr = mStr & "Apdocaddr1='" & TxtApdocaddr1.Text & "', "
-            mStr = mStr & "Apdocaddr2='" & TxtApdocaddr2.Text & "', "
+            mStr = mStr & "Apdocaddr1='" & QuoteText(TxtApdocaddr1.Text) & "', "
+            mStr = mStr & "Apdocaddr2='" & QuoteText(TxtApdocaddr2.Text) & "', "
 
-            mStr = mStr & "Apemail='" & TxtApemail.Text & "', "
-            mStr = mStr & "Apwebsite='" & TxtApwebsite.Text & "', "
-            mStr = mStr & "Apbirthday='" & TxtApbirthday.Text & "', "
+            mStr = mStr & "Apemail='" & QuoteText(TxtApemail.Text) & "', "
+            mStr = mStr & "Apwebsite='" & QuoteText(TxtApwebsite.Text) & "', "
+            mStr = mStr & "Apbirthday='" & QuoteText(TxtApbirthday.Text) & "', "
             '--------------------------Apsex,Aplevel------------------------------
             If ComboApsex.SelectedIndex = 0 Then           'N
                 mStr = mStr & "Apsex='N', "
@@ -110,14 +111,14 @@ Partial Public Class Frm_apcode
             mStr = mStr & "Apcreditmoney=" & Convert.ToString(TxtApcreditmoney.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
             mStr = mStr & "Apcreditday=" & Convert.ToString(TxtApcreditday.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
 
-            mStr = mStr & "Apcomments='" & TxtApcomments.Text & "',"
+            mStr = mStr & "Apcomments='" & QuoteText(TxtApcomments.Text) & "',"
 
-            mStr = mStr & "Latitude='" & TxtLatitude.Text & "', "
-            mStr = mStr & "Longitude='" & TxtLongitude.Text & "',"
-            mStr = mStr & "Aptaxid='" & TxtAptaxid.Text & "',"
-            mStr = mStr & "Apbranchcode='" & Trim(TxtApbranchcode.Text) & "',"
-            mStr = mStr & "Acccode='" & Trim(TxtAcccode.Text) & "' "
-            mStr = mStr & "Where Apcode='" & TxtApcode.Text & "' "
+            mStr = mStr & "Latitude='" & QuoteText(TxtLatitude.Text) & "', "
+            mStr = mStr & "Longitude='" & QuoteText(TxtLongitude.Text) & "',"
+            mStr = mStr & "Aptaxid='" & QuoteText(TxtAptaxid.Text) & "',"
+            mStr = mStr & "Apbranchcode='" & QuoteText(Trim(TxtApbranchcode.Text)) & "',"
+            mStr = mStr & "Acccode='" & QuoteText(Trim(TxtAcccode.Text)) & "' "
+            mStr = mStr & "Where Apcode='" & QuoteText(TxtApcode.Text) & "' "
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -155,7 +156,7 @@ Partial Public Class Frm_apcode
                 Case 1   '-- SQL
                     mStr = "Update Apcode Set "
                     mStr = mStr & "Appicture=@Appictures "
-                    mStr = mStr & "Where Apcode='" & TxtApcode.Text & "' "
+                    mStr = mStr & "Where Apcode='" & QuoteText(TxtApcode.Text) & "' "
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -198,7 +199,7 @@ Partial Public Class Frm_apcode
 
             '------------------------------ Delete Apphone
             mStr = "Delete From Apphone "
-            mStr = mStr & "Where Apcode='" & TxtApcode.Text & "'"
+            mStr = mStr & "Where Apcode='" & QuoteText(TxtApcode.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mStr
@@ -211,10 +212,10 @@ Partial Public Class Frm_apcode
             For K As Integer = 0 To GridView.RowCount - 1
                 If Trim(GridView.GetFocusedRowCellValue("Apphoneno")).Length > 0 Then
                     mStr = "Insert Into Apphone(Apcode,Apphonetype,Apphoneno,Apphoneext)"
-                    mStr = mStr & " Values ('" & TxtApcode.Text & "',"
+                    mStr = mStr & " Values ('" & QuoteText(TxtApcode.Text) & "',"
                     mStr = mStr & "'" & Mid(GridView.GetFocusedRowCellValue("Apphonetype"), 1, 1) & "',"
-                    mStr = mStr & "'" & GridView.GetFocusedRowCellValue("Apphoneno") & "',"
-                    mStr = mStr & "'" & GridView.GetFocusedRowCellValue("Apphoneext") & "')"
+                    mStr = mStr & "'" & QuoteText(GridView.GetFocusedRowCellValue("Apphoneno")) & "',"
+                    mStr = mStr & "'" & QuoteText(GridView.GetFocusedRowCellValue("Apphoneext")) & "')"
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -231,7 +232,7 @@ Partial Public Class Frm_apcode
 
             '------------------------------ Delete Apcontact
             mStr = "Delete From Apcontact "
-            mStr = mStr & "Where Apcode='" & TxtApcode.Text & "'"
+            mStr = mStr & "Where Apcode='" & QuoteText(TxtApcode.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mStr
@@ -245,13 +246,13 @@ Partial Public Class Frm_apcode
                 If Trim(GridViewContact.GetFocusedRowCellValue("Apcontactname")).Length > 0 Then
                     mStr = "Insert Into Apcontact(Apcode,Apcontacttitle,Apcontactname,Apcontactposition,Apcontacttel,"
                     mStr = mStr & "Apcontactmail,Apcontactbirthday)"
-                    mStr = mStr & "Values ('" & TxtApcode.Text & "',"
-                    mStr = mStr & "'" & GridViewContact.GetFocusedRowCellValue("Apcontacttitle") & "',"
-                    mStr = mStr & "'" & GridViewContact.GetFocusedRowCellValue("Apcontactname") & "',"
-                    mStr = mStr & "'" & GridViewContact.GetFocusedRowCellValue("Apcontactposition") & "',"
-                    mStr = mStr & "'" & GridViewContact.GetFocusedRowCellValue("Apcontacttel") & "',"
-                    mStr = mStr & "'" & GridViewContact.GetFocusedRowCellValue("Apcontactmail") & "',"
-                    mStr = mStr & "'" & GridViewContact.GetFocusedRowCellValue("Apcontactbirthday") & "')"
+                    mStr = mStr & "Values ('" & QuoteText(TxtApcode.Text) & "',"
+                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontacttitle")) & "',"
+                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontactname")) & "',"
+                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontactposition")) & "',"
+                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontacttel")) & "',"
+                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontactmail")) & "',"
+                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontactbirthday")) & "')"
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -269,7 +270,7 @@ Partial Public Class Frm_apcode
 
             '------------------------------ Delete Apdoclink
             mStr = "Delete From Apdoclink "
-            mStr = mStr & "Where Apcode='" & TxtApcode.Text & "'"
+            mStr = mStr & "Where Apcode='" & QuoteText(TxtApcode.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mStr
@@ -282,10 +283,10 @@ Partial Public Class Frm_apcode
             For K As Integer = 0 To GridViewApdoclink.RowCount - 1
                 If GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkpath").ToString.Length > 0 Then
                     mStr = "Insert Into Apdoclink(Apcode,Apdoclinkitem,Apdoclinkday,Apdoclinkdes,Apdoclinkpath)"
-                    mStr = mStr & " Values ('" & TxtApcode.Text & "',"
+                    mStr = mStr & " Values ('" & QuoteText(TxtApcode.Text) & "',"
                     mStr = mStr & "'" & K + 1 & "',"
                     mStr = mStr & "'" & CheckDate(GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkday")) & "',"
-                    mStr = mStr & "'" & GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkdes") & "',"
+                    mStr = mStr & "'" & QuoteText(GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkdes")) & "',"
                     '-- MySQL needs the backslashes doubled
                     If myDatabasetype = 2 Then
                         Dim s As String = Replace(CType(GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkpath"), String), "\", "\\")
@@ -330,11 +331,14 @@ Partial Public Class Frm_apcode
             End Try
 
         Finally
-            Text = SetMode(mFormtext, "Add")
             myConn.Close()
         End Try
 
     End Sub
 
+    Private Function QuoteText(ByVal value As Object) As String
+        ' A quote in the text is doubled so that it stays inside the SQL literal.
+        Return Replace("" & value, "'", "''")
+    End Function
 
 End Class
