@@ -56,13 +56,14 @@ Partial Public Class Frm_arcode
                 .Transaction = myTr
                 mySqldr = .ExecuteReader
             End With
-            ' Read is called before HasRows. If no row matches, nothing is changed, and the Exit
-            ' Sub still runs the Finally block, which resets the title and closes the connection.
+            ' Read is called before HasRows. If no row matches, nothing is changed and the form
+            ' returns to Add mode, since the code can only be added now.
             mySqldr.Read()
             If mySqldr.HasRows = False Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mySqldr.Close()
                 myConn.Close()
+                Text = SetMode(mFormtext, "Add")
                 Exit Sub
             End If
             mySqldr.Close()
@@ -449,9 +450,8 @@ Partial Public Class Frm_arcode
             Catch
             End Try
         Finally
-            ' The Finally block runs after success, failure and the not-found exit, so the form
-            ' always returns to Add mode.
-            Text = SetMode(mFormtext, "Add")
+            ' The form stays in Edit mode, so a code still on screen is updated again by the next
+            ' Save; ClearText returns it to Add mode.
             myConn.Close()
         End Try
     End Sub
