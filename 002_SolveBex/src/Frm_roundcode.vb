@@ -261,6 +261,7 @@ Public Class Frm_roundcode
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
 
             End If
@@ -577,6 +578,7 @@ Public Class Frm_roundcode
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mySqldr.Close()
                 myConn.Close()
+                Me.Text = SetMode(mFormtext, "Add")
                 Exit Sub
             Else
                 mySqldr.Close()
@@ -618,8 +620,6 @@ Public Class Frm_roundcode
 
             End Try
         Finally
-            ' As in AddData, the title is reset to Add mode even when the update fails.
-            Me.Text = SetMode(mFormtext, "Add")
             myConn.Close()
         End Try
 
@@ -896,6 +896,7 @@ Public Class Frm_roundcode
         End If
 
         FormSeek.ShowDialog(Me)
+        FormSeek.Dispose()
 
         ' A non-blank myFormParameterStrA after the dialog closes is taken as the chosen code.
         If Trim(myFormParameterStrA).Length > 0 Then
