@@ -107,6 +107,7 @@ Partial Public Class Frm_stcode
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mySqldr.Close()
                 myConn.Close()
+                Me.Text = SetMode(mFormtext, "Add")
                 Exit Sub
             End If
             mySqldr.Close()
@@ -281,11 +282,11 @@ Partial Public Class Frm_stcode
                         zPrice = 1
                     End If
                     msSQL = msSQL & "" & zPrice & ","
-                    msSQL = msSQL & "" & GridView.GetFocusedRowCellValue("PriceA") & ","
-                    msSQL = msSQL & "" & GridView.GetFocusedRowCellValue("PriceB") & ","
-                    msSQL = msSQL & "" & GridView.GetFocusedRowCellValue("PriceC") & ","
-                    msSQL = msSQL & "" & GridView.GetFocusedRowCellValue("PriceD") & ","
-                    msSQL = msSQL & "" & GridView.GetFocusedRowCellValue("PriceE") & ","
+                    msSQL = msSQL & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceA")) & ","
+                    msSQL = msSQL & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceB")) & ","
+                    msSQL = msSQL & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceC")) & ","
+                    msSQL = msSQL & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceD")) & ","
+                    msSQL = msSQL & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceE")) & ","
                     msSQL = msSQL & "" & SqlParam("Barcodeitem", GridView.GetFocusedRowCellValue("Barcodeitem")) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -349,7 +350,6 @@ Partial Public Class Frm_stcode
             Catch
             End Try
         Finally
-            Me.Text = SetMode(mFormtext, "Add")
             myConn.Close()
         End Try
 
