@@ -79,6 +79,7 @@ Partial Public Class Frm_usercode
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 mySqldr.Close()
                 myConn.Close()
+                Text = SetMode(mFormtext, "Add")
                 Exit Sub
             End If
             ' The reader must be closed before the next command runs on the same connection.
@@ -361,9 +362,6 @@ Partial Public Class Frm_usercode
 
 
         Finally
-            ' Finally also runs after the not-found exit, so the title returns to Add mode for
-            ' every exit inside the Try; the early exits above leave it unchanged.
-            Text = SetMode(mFormtext, "Add")
             myConn.Close()
         End Try
 
