@@ -223,7 +223,7 @@ Public Class Frm_stgroupcode
                 If mCandesign = "N" Then
                     ToolStripDesign.Enabled = False
                 End If
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
 
             myConn.Close()
@@ -723,6 +723,7 @@ Public Class Frm_stgroupcode
         If myFormSize = "ORG" Then SFrm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then SFrm.StartPosition = FormStartPosition.CenterScreen
         SFrm.ShowDialog(Me)
+        SFrm.Dispose()
         ' The lookup returns its choice in myFormParameterStrA; a blank value means nothing was
         ' chosen.
         If Trim(myFormParameterStrA).Length > 0 Then
