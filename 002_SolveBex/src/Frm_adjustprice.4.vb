@@ -139,6 +139,7 @@ Partial Public Class Frm_adjustprice
 
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
