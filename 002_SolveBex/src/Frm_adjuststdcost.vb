@@ -329,7 +329,7 @@ Public Class Frm_adjuststdcost
                     ToolStripSave.Enabled = False
                     BtnCalc.Visible = False
                 End If
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
