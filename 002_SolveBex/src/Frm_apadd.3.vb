@@ -230,6 +230,7 @@ Partial Public Class Frm_apadd
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
