@@ -254,6 +254,7 @@ Partial Public Class Frm_apcode
                 End If
                 If mCanopen = "N" Then 'do not allow open this form
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
