@@ -242,6 +242,7 @@ Public Class Frm_apgroupcode
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
@@ -709,6 +710,7 @@ Public Class Frm_apgroupcode
             SeekprogramFrm.StartPosition = FormStartPosition.CenterScreen
         End If
         SeekprogramFrm.ShowDialog(Me)
+        SeekprogramFrm.Dispose()
         ' A blank value means nothing is loaded and the current entry is left as it was.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowApgroupcode(myFormParameterStrA)
