@@ -109,6 +109,7 @@ Partial Public Class Frm_appay
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             myConn.Close()
