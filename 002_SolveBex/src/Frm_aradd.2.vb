@@ -282,6 +282,7 @@ Partial Public Class Frm_aradd
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
 
             End If
