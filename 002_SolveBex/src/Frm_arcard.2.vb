@@ -268,6 +268,7 @@ Partial Public Class Frm_arcard
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
 
             End If
