@@ -120,7 +120,7 @@ Partial Public Class Frm_calcinvoice
                 mCandesign = mySqldr.Item("Candesign").ToString.ToUpper
                 ' Save stays enabled if either add or edit is allowed.
                 If mCanadd = "N" And mCanedit = "N" Then ToolStripSave.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
