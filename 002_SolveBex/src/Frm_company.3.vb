@@ -73,6 +73,7 @@ Partial Public Class Frm_company
 
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
 
                 End If
 
