@@ -64,7 +64,7 @@ Partial Public Class Frm_docno
                 mCanadd = mySqldr.Item("Canadd").ToString.ToUpper
 
                 If mCanadd = "N" Then ToolStripSave.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
