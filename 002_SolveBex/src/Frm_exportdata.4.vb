@@ -59,7 +59,7 @@ Partial Public Class Frm_exportdata
                 ' Flags were upper-cased, so "n" also counts; any other value leaves saving
                 ' enabled.
                 If mCanadd = "N" And mCanedit = "N" Then ToolStripSave.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
 
