@@ -66,7 +66,7 @@ Partial Public Class Frm_holdtax
                 '====== Check can design
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
                 '==== check can open form
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
@@ -264,6 +264,7 @@ Partial Public Class Frm_holdtax
         If myFormSize = "FHD" Then frmSeek.StartPosition = FormStartPosition.CenterScreen
         ' Passing Me as owner keeps the search window modal over this form until it closes.
         frmSeek.ShowDialog(Me)
+        frmSeek.Dispose()
         ' This loads whatever myFormParameterStrA holds once the dialog closes, whether or not a
         ' document was picked. Ctrl+L also writes the form name into the same variable.
         ShowTax(myFormParameterStrA)
