@@ -136,6 +136,7 @@ Partial Public Class Frm_importdata
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
 
             End If
