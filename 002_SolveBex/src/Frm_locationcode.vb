@@ -213,7 +213,7 @@ Public Class Frm_locationcode
                     If mCandelete = "N" Then ToolStripDel.Enabled = False
                     If mCanprint = "N" Then ToolStripPrint.Enabled = False
                     If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                    If mCanopen = "N" Then myConn.Close()
+                    If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End With
 
@@ -784,6 +784,7 @@ Public Class Frm_locationcode
         End If
 
         demoForm.ShowDialog(Me)
+        demoForm.Dispose()
 
         ' Frm_seeklocationcode hands back the chosen code through myFormParameterStrA; blank or
         ' spaces means no selection.
