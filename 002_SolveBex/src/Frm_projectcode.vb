@@ -186,7 +186,7 @@ Public Class Frm_projectcode
                 If mCandelete = "N" Then ToolStripDel.Enabled = False
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
@@ -611,6 +611,7 @@ Public Class Frm_projectcode
         If myFormSize = "ORG" Then mSeekCode.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then mSeekCode.StartPosition = FormStartPosition.CenterScreen
         mSeekCode.ShowDialog(Me)
+        mSeekCode.Dispose()
         ' The seek dialog returns its choice in myFormParameterStrA. A blank value means there is
         ' nothing to load.
         If Trim(myFormParameterStrA).Length > 0 Then
