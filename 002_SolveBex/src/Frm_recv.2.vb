@@ -368,6 +368,7 @@ Partial Public Class Frm_recv
                 End If
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
 
             End If
