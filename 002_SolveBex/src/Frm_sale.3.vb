@@ -270,7 +270,7 @@ Partial Public Class Frm_sale
                 If mCandelete = "N" Then ToolStripDel.Enabled = False
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
             myCmd.Parameters.Clear()
@@ -436,6 +436,7 @@ Partial Public Class Frm_sale
             End If
             mChkrundoc = "N"
             mChkruntax = "N"
+            myConn.Close()
             SetTemp()
             SetTempSN()
             SetTempReduce()
