@@ -114,7 +114,7 @@ Public Class Frm_stockprocess
                 mCanopen = mySqldr.Item("Canopen").ToString.ToUpper
                 mCanadd = mySqldr.Item("Canadd").ToString.ToUpper
 
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 If mCanadd = "N" Then BtnCalc.Visible = False
             End If
             myConn.Close()
