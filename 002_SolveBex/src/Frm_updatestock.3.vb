@@ -153,6 +153,7 @@ Partial Public Class Frm_updatestock
 
                 If mCanopen = "N" Then
                     myConn.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
             ' Closing an already closed ADO.NET connection does nothing, so the double close after
