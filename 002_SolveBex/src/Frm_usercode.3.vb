@@ -144,7 +144,7 @@ Partial Public Class Frm_usercode
                 If mCandelete = "N" Then ToolStripDel.Enabled = False
                 If mCanprint = "N" Then ToolStripPrint.Enabled = False
                 If mCandesign = "N" Then ToolStripDesign.Enabled = False
-                If mCanopen = "N" Then myConn.Close()
+                If mCanopen = "N" Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
             myConn.Close()
         Catch ex As Exception
@@ -287,6 +287,7 @@ Partial Public Class Frm_usercode
         If myFormSize = "ORG" Then frm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The seek dialog returns the chosen code in myFormParameterStrA. A blank value means
         ' nothing is loaded.
         If Trim(myFormParameterStrA).Length > 0 Then ShowUsercode(myFormParameterStrA)
