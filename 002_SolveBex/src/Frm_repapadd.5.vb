@@ -441,6 +441,7 @@ Partial Public Class Frm_repapadd
                 MyFrm.StartPosition = FormStartPosition.CenterScreen
             End If
             MyFrm.ShowDialog(Me)
+            MyFrm.Dispose()
         Else
             Dim MyFrm As New Frm_seekapcode
             If myModule.myFormSize = "ORG" Then
@@ -450,6 +451,7 @@ Partial Public Class Frm_repapadd
                 MyFrm.StartPosition = FormStartPosition.CenterScreen
             End If
             MyFrm.ShowDialog(Me)
+            MyFrm.Dispose()
         End If
 
         ' The dialog returns its pick through myFormParameterStrA. A blank or whitespace-only
@@ -471,6 +473,7 @@ Partial Public Class Frm_repapadd
                 MyFrm.StartPosition = FormStartPosition.CenterScreen
             End If
             MyFrm.ShowDialog(Me)
+            MyFrm.Dispose()
         Else
             Dim MyFrm As New Frm_seekapcode
             If myModule.myFormSize = "ORG" Then
@@ -480,6 +483,7 @@ Partial Public Class Frm_repapadd
                 MyFrm.StartPosition = FormStartPosition.CenterScreen
             End If
             MyFrm.ShowDialog(Me)
+            MyFrm.Dispose()
         End If
         ' Same hand-back rule as the begin-code button, applied to the end box.
         If Trim(myModule.myFormParameterStrA).Length > 0 Then
