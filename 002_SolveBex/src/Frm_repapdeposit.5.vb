@@ -179,12 +179,14 @@ Partial Public Class Frm_repapdeposit
             If myFormSize = "ORG" Then frmx.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmx.StartPosition = FormStartPosition.CenterScreen
             frmx.ShowDialog(Me)
+            frmx.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim frmx As New Frm_seekusercode
             If myFormSize = "ORG" Then frmx.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmx.StartPosition = FormStartPosition.CenterScreen
             frmx.ShowDialog(Me)
+            frmx.Dispose()
         End If
 
 
@@ -193,12 +195,14 @@ Partial Public Class Frm_repapdeposit
             If myFormSize = "ORG" Then frmx.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmx.StartPosition = FormStartPosition.CenterScreen
             frmx.ShowDialog(Me)
+            frmx.Dispose()
         End If
         If RadioButton6.Checked = True Then
             Dim frmx As New Frm_seekusercode
             If myFormSize = "ORG" Then frmx.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmx.StartPosition = FormStartPosition.CenterScreen
             frmx.ShowDialog(Me)
+            frmx.Dispose()
         End If
         ' The lookup dialog returns its choice through myFormParameterStrA. A blank value leaves
         ' the current text unchanged.
@@ -213,12 +217,14 @@ Partial Public Class Frm_repapdeposit
             If myFormSize = "ORG" Then frmx.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmx.StartPosition = FormStartPosition.CenterScreen
             frmx.ShowDialog(Me)
+            frmx.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim frmx As New Frm_seekusercode
             If myFormSize = "ORG" Then frmx.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmx.StartPosition = FormStartPosition.CenterScreen
             frmx.ShowDialog(Me)
+            frmx.Dispose()
         End If
 
         If RadioButton5.Checked = True Then
@@ -226,12 +232,14 @@ Partial Public Class Frm_repapdeposit
             If myFormSize = "ORG" Then frmx.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmx.StartPosition = FormStartPosition.CenterScreen
             frmx.ShowDialog(Me)
+            frmx.Dispose()
         End If
         If RadioButton6.Checked = True Then
             Dim frmx As New Frm_seekusercode
             If myFormSize = "ORG" Then frmx.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frmx.StartPosition = FormStartPosition.CenterScreen
             frmx.ShowDialog(Me)
+            frmx.Dispose()
         End If
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend.Text = myFormParameterStrA
