@@ -380,11 +380,13 @@ Partial Public Class Frm_repapreduce
             If myModule.myFormSize = "ORG" Then p1.Location = New Point(myScreenX, myScreenY)
             If myModule.myFormSize = "FHD" Then p1.StartPosition = FormStartPosition.CenterScreen
             p1.ShowDialog(Me)
+            p1.Dispose()
         Else
             p2 = New Frm_seekapcode
             If myModule.myFormSize = "ORG" Then p2.Location = New Point(myScreenX, myScreenY)
             If myModule.myFormSize = "FHD" Then p2.StartPosition = FormStartPosition.CenterScreen
             p2.ShowDialog(Me)
+            p2.Dispose()
         End If
 
         ' The lookup hands its choice back through myFormParameterStrA. A blank value leaves the
@@ -404,11 +406,13 @@ Partial Public Class Frm_repapreduce
             If myModule.myFormSize = "ORG" Then p1.Location = New Point(myScreenX, myScreenY)
             If myModule.myFormSize = "FHD" Then p1.StartPosition = FormStartPosition.CenterScreen
             p1.ShowDialog(Me)
+            p1.Dispose()
         Else
             p2 = New Frm_seekapcode
             If myModule.myFormSize = "ORG" Then p2.Location = New Point(myScreenX, myScreenY)
             If myModule.myFormSize = "FHD" Then p2.StartPosition = FormStartPosition.CenterScreen
             p2.ShowDialog(Me)
+            p2.Dispose()
         End If
 
         ' A blank lookup result leaves the end code unchanged, the same as the begin-code button.
