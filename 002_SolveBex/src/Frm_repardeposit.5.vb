@@ -137,6 +137,7 @@ Partial Public Class Frm_repardeposit
                 frmSeekbegin.StartPosition = FormStartPosition.CenterScreen
             End If
             frmSeekbegin.ShowDialog(Me)
+            frmSeekbegin.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim frmSeekbegin As New Frm_seekusercode
@@ -147,6 +148,7 @@ Partial Public Class Frm_repardeposit
                 frmSeekbegin.StartPosition = FormStartPosition.CenterScreen
             End If
             frmSeekbegin.ShowDialog(Me)
+            frmSeekbegin.Dispose()
         End If
         If RadioButton5.Checked = True Then
             Dim frmSeekbegin As New Frm_seekarcode
@@ -157,6 +159,7 @@ Partial Public Class Frm_repardeposit
                 frmSeekbegin.StartPosition = FormStartPosition.CenterScreen
             End If
             frmSeekbegin.ShowDialog(Me)
+            frmSeekbegin.Dispose()
         End If
         If RadioButton6.Checked = True Then
             Dim frmSeekbegin As New Frm_seekusercode
@@ -167,6 +170,7 @@ Partial Public Class Frm_repardeposit
                 frmSeekbegin.StartPosition = FormStartPosition.CenterScreen
             End If
             frmSeekbegin.ShowDialog(Me)
+            frmSeekbegin.Dispose()
         End If
         ' The lookup dialogs return the chosen code through myFormParameterStrA; an empty value
         ' leaves the box unchanged.
@@ -185,6 +189,7 @@ Partial Public Class Frm_repardeposit
                 frmSeekbegin.StartPosition = FormStartPosition.CenterScreen
             End If
             frmSeekbegin.ShowDialog(Me)
+            frmSeekbegin.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim frmSeekbegin As New Frm_seekusercode
@@ -195,6 +200,7 @@ Partial Public Class Frm_repardeposit
                 frmSeekbegin.StartPosition = FormStartPosition.CenterScreen
             End If
             frmSeekbegin.ShowDialog(Me)
+            frmSeekbegin.Dispose()
         End If
         If RadioButton5.Checked = True Then
             Dim frmSeekbegin As New Frm_seekarcode
@@ -205,6 +211,7 @@ Partial Public Class Frm_repardeposit
                 frmSeekbegin.StartPosition = FormStartPosition.CenterScreen
             End If
             frmSeekbegin.ShowDialog(Me)
+            frmSeekbegin.Dispose()
         End If
         If RadioButton6.Checked = True Then
             Dim frmSeekbegin As New Frm_seekusercode
@@ -215,6 +222,7 @@ Partial Public Class Frm_repardeposit
                 frmSeekbegin.StartPosition = FormStartPosition.CenterScreen
             End If
             frmSeekbegin.ShowDialog(Me)
+            frmSeekbegin.Dispose()
         End If
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend.Text = myFormParameterStrA
