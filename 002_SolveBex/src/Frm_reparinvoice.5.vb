@@ -107,6 +107,7 @@ Partial Public Class Frm_reparinvoice
             Frm_Form.StartPosition = FormStartPosition.CenterScreen 'แสดง Frm กลางจอ
         End If
         Frm_Form.ShowDialog(Me)
+        Frm_Form.Dispose()
         ' A blank result, such as a cancelled pick, keeps the barcode already in the box.
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultibegin.Text = myFormParameterStrA
@@ -122,6 +123,7 @@ Partial Public Class Frm_reparinvoice
             Frm_Form.StartPosition = FormStartPosition.CenterScreen 'แสดง Frm กลางจอ
         End If
         Frm_Form.ShowDialog(Me)
+        Frm_Form.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend.Text = myFormParameterStrA
         End If
