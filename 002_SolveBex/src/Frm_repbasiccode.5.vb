@@ -367,6 +367,7 @@ Partial Public Class Frm_repbasiccode
             ' ShowDialog is modal with this form as owner, so the copy below runs only after the
             ' dialog has closed.
             MyFrmArcode.ShowDialog(Me)
+            MyFrmArcode.Dispose()
         End If
 
         If RadioButton6.Checked = True Or RadioButton7.Checked = True Or RadioButton8.Checked = True Then
@@ -374,6 +375,7 @@ Partial Public Class Frm_repbasiccode
             If myModule.myFormSize = "ORG" Then MyFrmApcode.Location = New Point(myModule.myScreenX, myModule.myScreenY)
             If myModule.myFormSize = "FHD" Then MyFrmApcode.StartPosition = FormStartPosition.CenterScreen
             MyFrmApcode.ShowDialog(Me)
+            MyFrmApcode.Dispose()
         End If
 
         If RadioButton12.Checked = True Then
@@ -381,6 +383,7 @@ Partial Public Class Frm_repbasiccode
             If myModule.myFormSize = "ORG" Then MyFrmStcode.Location = New Point(myModule.myScreenX, myModule.myScreenY)
             If myModule.myFormSize = "FHD" Then MyFrmStcode.StartPosition = FormStartPosition.CenterScreen
             MyFrmStcode.ShowDialog(Me)
+            MyFrmStcode.Dispose()
         End If
 
         ' The picked code comes back through the shared myModule.myFormParameterStrA. A blank or
@@ -401,6 +404,7 @@ Partial Public Class Frm_repbasiccode
             If myModule.myFormSize = "ORG" Then MyFrmArcode.Location = New Point(myModule.myScreenX, myModule.myScreenY)
             If myModule.myFormSize = "FHD" Then MyFrmArcode.StartPosition = FormStartPosition.CenterScreen
             MyFrmArcode.ShowDialog(Me)
+            MyFrmArcode.Dispose()
         End If
 
         If RadioButton6.Checked = True Or RadioButton7.Checked = True Or RadioButton8.Checked = True Then
@@ -408,6 +412,7 @@ Partial Public Class Frm_repbasiccode
             If myModule.myFormSize = "ORG" Then MyFrmApcode.Location = New Point(myModule.myScreenX, myModule.myScreenY)
             If myModule.myFormSize = "FHD" Then MyFrmApcode.StartPosition = FormStartPosition.CenterScreen
             MyFrmApcode.ShowDialog(Me)
+            MyFrmApcode.Dispose()
         End If
 
         If RadioButton12.Checked = True Then
@@ -415,6 +420,7 @@ Partial Public Class Frm_repbasiccode
             If myModule.myFormSize = "ORG" Then MyFrmStcode.Location = New Point(myModule.myScreenX, myModule.myScreenY)
             If myModule.myFormSize = "FHD" Then MyFrmStcode.StartPosition = FormStartPosition.CenterScreen
             MyFrmStcode.ShowDialog(Me)
+            MyFrmStcode.Dispose()
         End If
 
         ' Apart from the target box, this is the same rule as the begin lookup: only a non-blank
