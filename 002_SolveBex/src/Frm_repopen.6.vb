@@ -23,6 +23,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
 
         If RadioButton16.Checked = True Then
@@ -30,6 +31,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
 
         If RadioButton17.Checked = True Then
@@ -37,6 +39,7 @@ Partial Public Class Frm_repopen
             If myFormSize = "ORG" Then myForm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myForm.StartPosition = FormStartPosition.CenterScreen
             myForm.ShowDialog(Me)
+            myForm.Dispose()
         End If
 
         ' The dialog hands its pick back through myFormParameterStrA. A blank value leaves the
