@@ -389,6 +389,7 @@ Partial Public Class Frm_reprecv
             ' ShowDialog blocks until the lookup closes, so myFormParameterStrA is read only after
             ' the dialog is gone.
             SeekAPCode.ShowDialog(Me)
+            SeekAPCode.Dispose()
 
         End If
 
@@ -403,6 +404,7 @@ Partial Public Class Frm_reprecv
                 SeekSTCode.StartPosition = FormStartPosition.CenterScreen
             End If
             SeekSTCode.ShowDialog(Me)
+            SeekSTCode.Dispose()
 
         End If
 
@@ -431,6 +433,7 @@ Partial Public Class Frm_reprecv
                 SeekAPCode.StartPosition = FormStartPosition.CenterScreen
             End If
             SeekAPCode.ShowDialog(Me)
+            SeekAPCode.Dispose()
 
         End If
 
@@ -445,6 +448,7 @@ Partial Public Class Frm_reprecv
                 SeekSTCode.StartPosition = FormStartPosition.CenterScreen
             End If
             SeekSTCode.ShowDialog(Me)
+            SeekSTCode.Dispose()
 
         End If
 
