@@ -17,6 +17,7 @@ Partial Public Class Frm_reprecvother
                 myFrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myFrm.ShowDialog(Me)
+            myFrm.Dispose()
         End If
         If RadioButton16.Checked = True Then
             Dim myFrm As New Frm_seekopencode
@@ -27,6 +28,7 @@ Partial Public Class Frm_reprecvother
                 myFrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myFrm.ShowDialog(Me)
+            myFrm.Dispose()
         End If
         If RadioButton17.Checked = True Then
             Dim myFrm As New Frm_seekpersoncode
@@ -37,6 +39,7 @@ Partial Public Class Frm_reprecvother
                 myFrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myFrm.ShowDialog(Me)
+            myFrm.Dispose()
         End If
         ' The lookup dialog returns its choice through myFormParameterStrA. Only a non-blank value
         ' overwrites the code, so a blank one keeps the current text.
