@@ -14,6 +14,7 @@ Partial Public Class Frm_repsale
                 mySeek.StartPosition = FormStartPosition.CenterScreen
             End If
             mySeek.ShowDialog(Me)
+            mySeek.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim mySeek As New Frm_seekstcode
@@ -24,6 +25,7 @@ Partial Public Class Frm_repsale
                 mySeek.StartPosition = FormStartPosition.CenterScreen
             End If
             mySeek.ShowDialog(Me)
+            mySeek.Dispose()
         End If
 
         If RadioButton4.Checked = True Then
@@ -35,6 +37,7 @@ Partial Public Class Frm_repsale
                 mySeek.StartPosition = FormStartPosition.CenterScreen
             End If
             mySeek.ShowDialog(Me)
+            mySeek.Dispose()
         End If
         If RadioButton5.Checked = True Then
             Dim mySeek As New Frm_seekusercode
@@ -45,6 +48,7 @@ Partial Public Class Frm_repsale
                 mySeek.StartPosition = FormStartPosition.CenterScreen
             End If
             mySeek.ShowDialog(Me)
+            mySeek.Dispose()
         End If
 
         If RadioButton11.Checked = True Then
@@ -56,6 +60,7 @@ Partial Public Class Frm_repsale
                 mySeek.StartPosition = FormStartPosition.CenterScreen
             End If
             mySeek.ShowDialog(Me)
+            mySeek.Dispose()
         End If
         ' RadioButton13 and RadioButton20 both filter by customer code, so they open the same
         ' customer lookup.
@@ -68,6 +73,7 @@ Partial Public Class Frm_repsale
                 mySeek.StartPosition = FormStartPosition.CenterScreen
             End If
             mySeek.ShowDialog(Me)
+            mySeek.Dispose()
         End If
         If RadioButton16.Checked = True Then
             Dim mySeek As New Frm_seekusercode
@@ -78,6 +84,7 @@ Partial Public Class Frm_repsale
                 mySeek.StartPosition = FormStartPosition.CenterScreen
             End If
             mySeek.ShowDialog(Me)
+            mySeek.Dispose()
         End If
 
         ' Every seek dialog returns its pick through the shared myFormParameterStrA. A blank value
@@ -283,6 +290,7 @@ Partial Public Class Frm_repsale
                 mySeek.StartPosition = FormStartPosition.CenterScreen
             End If
             mySeek.ShowDialog(Me)
+            mySeek.Dispose()
         End If
 
         ' Only a non-blank pick overwrites the begin code, so a blank result keeps what the user
@@ -302,6 +310,7 @@ Partial Public Class Frm_repsale
                 mySeek.StartPosition = FormStartPosition.CenterScreen
             End If
             mySeek.ShowDialog(Me)
+            mySeek.Dispose()
         End If
 
         ' As with the begin code, only a non-blank pick replaces the end code.
