@@ -307,6 +307,7 @@ Partial Public Class Frm_repsalecash
                 frm.StartPosition = FormStartPosition.CenterScreen
             End If
             frm.ShowDialog(Me)
+            frm.Dispose()
         End If
         ' This check runs even when neither multi-code report is selected. The box is overwritten
         ' only when the shared parameter holds non-blank text, and a blank value keeps the current
