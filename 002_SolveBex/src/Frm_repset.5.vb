@@ -254,6 +254,7 @@ Partial Public Class Frm_repset
                 myfrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myfrm.ShowDialog(Me)
+            myfrm.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim myfrm As Frm_seekstcode
@@ -265,6 +266,7 @@ Partial Public Class Frm_repset
                 myfrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myfrm.ShowDialog(Me)
+            myfrm.Dispose()
         End If
         If RadioButton6.Checked = True Then
             Dim myfrm As Frm_seekprojectcode
@@ -276,6 +278,7 @@ Partial Public Class Frm_repset
                 myfrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myfrm.ShowDialog(Me)
+            myfrm.Dispose()
         End If
         If RadioButton7.Checked = True Then
             Dim myfrm As Frm_seekprojectcode
@@ -287,6 +290,7 @@ Partial Public Class Frm_repset
                 myfrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myfrm.ShowDialog(Me)
+            myfrm.Dispose()
         End If
         If RadioButton8.Checked = True Then
             Dim myfrm As Frm_seekstcode
@@ -298,6 +302,7 @@ Partial Public Class Frm_repset
                 myfrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myfrm.ShowDialog(Me)
+            myfrm.Dispose()
         End If
         ' The lookup result is read from the shared myFormParameterStrA. A blank value leaves the
         ' current code in the box. This check runs even when none of the listed modes is selected
@@ -319,6 +324,7 @@ Partial Public Class Frm_repset
                 myfrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myfrm.ShowDialog(Me)
+            myfrm.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim myfrm As Frm_seekstcode
@@ -330,6 +336,7 @@ Partial Public Class Frm_repset
                 myfrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myfrm.ShowDialog(Me)
+            myfrm.Dispose()
         End If
         If RadioButton6.Checked = True Then
             Dim myfrm As Frm_seekprojectcode
@@ -341,6 +348,7 @@ Partial Public Class Frm_repset
                 myfrm.StartPosition = FormStartPosition.CenterScreen
             End If
             myfrm.ShowDialog(Me)
+            myfrm.Dispose()
         End If
         ' BtnSeekEnd is shown only in modes 2, 3 and 6, so only those modes open a dialog here.
         If Trim(myFormParameterStrA).Length > 0 Then
