@@ -248,6 +248,7 @@ Partial Public Class Frm_reptransfer
                 FormSeek.StartPosition = FormStartPosition.CenterScreen
             End If
             FormSeek.ShowDialog(Me)
+            FormSeek.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim FormseekC As New Frm_seekpersoncode
@@ -258,6 +259,7 @@ Partial Public Class Frm_reptransfer
                 FormseekC.StartPosition = FormStartPosition.CenterScreen
             End If
             FormseekC.ShowDialog(Me)
+            FormseekC.Dispose()
         End If
         ' VB Trim returns "" for Nothing, so an unset parameter leaves the text box as it is. The
         ' picked code is read from the shared myFormParameterStrA after the dialog closes.
@@ -276,6 +278,7 @@ Partial Public Class Frm_reptransfer
                 FormSeek.StartPosition = FormStartPosition.CenterScreen
             End If
             FormSeek.ShowDialog(Me)
+            FormSeek.Dispose()
         End If
         If RadioButton3.Checked = True Then
             Dim FormseekC As New Frm_seekpersoncode
@@ -286,6 +289,7 @@ Partial Public Class Frm_reptransfer
                 FormseekC.StartPosition = FormStartPosition.CenterScreen
             End If
             FormseekC.ShowDialog(Me)
+            FormseekC.Dispose()
         End If
 
         ' The end code is taken from the same shared value as the begin code, so each dialog must
