@@ -10,8 +10,8 @@ Partial Public Class Frm_sale
     ''' A C B D and focus goes to handle 2, which is B.
     ''' </summary>
     Private Sub BtnMovedownrow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnMovedownrow.Click
-        ' mChkLoop stays False unless every step below succeeds, because it is set True only after
-        ' the grid has been rebound and refocused.
+        ' mChkLoop stays False while the grid is rebuilt. It is set True again after the grid has
+        ' been rebound and refocused, or after a failure.
         mChkLoop = False
         ' Value 0 selects OleDb, 1 SQL Server and 2 MySQL. Any other value leaves myConn and myCmd
         ' as they were before this click.
@@ -223,9 +223,10 @@ Partial Public Class Frm_sale
             ' Keeps focus on the moved line at its new position.
             GridView.FocusedRowHandle = J + 1
             mChkLoop = True
+            myConn.Close()
         Catch ex As Exception
-            ' Any failure is swallowed here, so the grid keeps its previous data source and
-            ' mChkLoop stays False.
+            ' Any failure is swallowed here, so the grid keeps its previous data source.
+            mChkLoop = True
             myConn.Close()
         End Try
     End Sub
