@@ -6,8 +6,8 @@ Partial Public Class Frm_sale
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Cleared first and set to True only after the grid has been rebound, so it stays False
-    ''' whenever the move throws part way through.
+    ''' Cleared first and set to True again after the grid has been rebound, or when the move
+    ''' throws part way through.
     ''' </summary>
     Private Sub BtnMoveuprow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMoveuprow.Click
         mChkLoop = False
@@ -215,12 +215,18 @@ Partial Public Class Frm_sale
             ' its previous data source.
             GridControl.DataSource = mDt1
             ' Puts the focus back on the moved line at its new index.
-            GridView.FocusedRowHandle = movefocusrow - 1
+            If movefocusrow > 0 Then
+                GridView.FocusedRowHandle = movefocusrow - 1
+            Else
+                GridView.FocusedRowHandle = movefocusrow
+            End If
             mChkLoop = True
-        Catch ex As Exception
-            ' On failure only the connection is closed. The grid and mChkLoop are left as set
-            ' above.
             myConn.Close()
+        Catch ex As Exception
+            ' On failure the grid is left as set above.
+            mChkLoop = True
+            myConn.Close()
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
