@@ -61,8 +61,8 @@ Partial Public Class Frm_recv
         Next
     End Sub
     Private Sub BtnInsertrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnInsertrow.Click
-        ' The flag stays False while the grid is rebuilt and becomes True only when the rebuild
-        ' finishes. After an exception it stays False.
+        ' The flag stays False while the grid is rebuilt and becomes True again when the rebuild
+        ' finishes or fails.
         mChkLoop = False
         ' 0 selects OleDb, 1 selects SQL Server and 2 selects MySQL. The same code picks the
         ' matching adapter for each query below.
@@ -263,7 +263,9 @@ Partial Public Class Frm_recv
         Catch ex As Exception
             ' On failure the connection is closed and the grid keeps whatever data source it had
             ' before.
+            mChkLoop = True
             myConn.Close()
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
 
