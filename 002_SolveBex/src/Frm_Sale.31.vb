@@ -75,8 +75,7 @@ Partial Public Class Frm_sale
         Next
     End Sub
     Private Sub BtnInsertrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnInsertrow.Click
-        ' Cleared first and set again only at the very end. A failure anywhere leaves it False,
-        ' which lets callers tell that the insert did not finish.
+        ' Cleared first and set again at the very end, or on a failure.
         mChkLoop = False
         Select Case myDatabasetype
             Case 0
@@ -282,9 +281,9 @@ Partial Public Class Frm_sale
             myConn.Close()
             mChkLoop = True
         Catch ex As Exception
-            ' Errors are not shown to the user. The only traces are the closed connection and
-            ' mChkLoop left False.
+            mChkLoop = True
             myConn.Close()
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
 
