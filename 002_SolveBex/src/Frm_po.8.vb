@@ -66,6 +66,17 @@ Partial Public Class Frm_po
 
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then '**ออกเลขที่เอกสารการทำรายการ
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    mSql = "Update Docno Set Podocrun=Podocrun Where BranchNo = " & If(myDatabasetype = 0, "?", "@BranchNo")
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mSql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .Parameters.AddWithValue("@BranchNo", myBranchNo)
+                        .ExecuteNonQuery()
+                        .Parameters.Clear()
+                    End With
                     mSql = "Select * From Docno Where BranchNo = '" & myBranchNo & "'"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -100,7 +111,7 @@ Partial Public Class Frm_po
                 End If
             End If
             'เพิ่มใบสั่งซื้อ
-            mSql = "Select * From  Pohead Where Docno='" & TxtDocno.Text & "'"
+            mSql = "Select * From  Pohead Where Docno='" & QuoteText(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
@@ -121,18 +132,18 @@ Partial Public Class Frm_po
             mSql = "Insert Into  Pohead (Docno,Refdoc,Days,Times,Apcode,Aptitle,Apname,Apaddr1,Apaddr2,Apemail,"
             mSql = mSql & " Aptel,Apfax,Buytype,Sendday,Taxtype,Taxrate,Totalamount,Totalreducepercent,Totalreducemoney,"
             mSql = mSql & " Refdeposit,Totaldeposit,Totalall,Totaltrade,Totaltax,Totalremain,Comments,Usercode,Aptaxid,Apbranchcode,BranchNo,Totalnovat)"
-            mSql = mSql & " Values( '" & TxtDocno.Text & "', "
-            mSql = mSql & "'" & TxtRefdoc.Text & "', "
+            mSql = mSql & " Values( '" & QuoteText(TxtDocno.Text) & "', "
+            mSql = mSql & "'" & QuoteText(TxtRefdoc.Text) & "', "
             mSql = mSql & "'" & CheckDate(TxtDays.DateTime) & "', "
-            mSql = mSql & "'" & TxtTimes.Text & "', "
-            mSql = mSql & "'" & TxtApcode.Text & "', "
-            mSql = mSql & "'" & TxtAptitle.Text & "', "
-            mSql = mSql & "'" & TxtApname.Text & "', "
-            mSql = mSql & "'" & TxtApaddr1.Text & "', "
-            mSql = mSql & "'" & TxtApaddr2.Text & "', "
-            mSql = mSql & "'" & TxtApemail.Text & "', "
-            mSql = mSql & "'" & TxtAptel.Text & "', "
-            mSql = mSql & "'" & TxtApfax.Text & "', "
+            mSql = mSql & "'" & QuoteText(TxtTimes.Text) & "', "
+            mSql = mSql & "'" & QuoteText(TxtApcode.Text) & "', "
+            mSql = mSql & "'" & QuoteText(TxtAptitle.Text) & "', "
+            mSql = mSql & "'" & QuoteText(TxtApname.Text) & "', "
+            mSql = mSql & "'" & QuoteText(TxtApaddr1.Text) & "', "
+            mSql = mSql & "'" & QuoteText(TxtApaddr2.Text) & "', "
+            mSql = mSql & "'" & QuoteText(TxtApemail.Text) & "', "
+            mSql = mSql & "'" & QuoteText(TxtAptel.Text) & "', "
+            mSql = mSql & "'" & QuoteText(TxtApfax.Text) & "', "
             If ComboBuytype.SelectedIndex = 0 Then
                 mSql = mSql & "'1',"
             ElseIf ComboBuytype.SelectedIndex = 1 Then
@@ -156,16 +167,16 @@ Partial Public Class Frm_po
             mSql = mSql & "" & TxtTotalamount.Value & ", "
             mSql = mSql & "" & TxtTotalreducepercent.Value & ", "
             mSql = mSql & "" & TxtTotalreducemoney.Value & ", "
-            mSql = mSql & "'" & TxtRefdeposit.Text & "', "
+            mSql = mSql & "'" & QuoteText(TxtRefdeposit.Text) & "', "
             mSql = mSql & "" & TxtTotaldeposit.Value & ", "
             mSql = mSql & "" & TxtTotalall.Value & ", "
             mSql = mSql & "" & TxtTotaltrade.Value & ", "
             mSql = mSql & "" & TxtTotaltax.Value & ", "
             mSql = mSql & "" & TxtTotalremain.Value & ", "
-            mSql = mSql & "'" & TxtComments.Text & "', "
+            mSql = mSql & "'" & QuoteText(TxtComments.Text) & "', "
             mSql = mSql & "'" & myUserCode & "',"
-            mSql = mSql & "'" & TxtAptaxid.Text & "',"
-            mSql = mSql & "'" & Trim(TxtApbranchcode.Text) & "',"
+            mSql = mSql & "'" & QuoteText(TxtAptaxid.Text) & "',"
+            mSql = mSql & "'" & QuoteText(Trim(TxtApbranchcode.Text)) & "',"
             mSql = mSql & "'" & myBranchNo & "',"
             mSql = mSql & "" & TxtTotalnovat.Value & ") "
             With myCmd
@@ -182,26 +193,26 @@ Partial Public Class Frm_po
                 If Trim(GridView.GetFocusedRowCellValue("Stcode")).Length > 0 Then
                     mSql = "Insert Into Podetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,Locationcode,Cuttype,Costtype,Stminus,SNtype,"
                     mSql = mSql & "Quan,Stquan,Cost,Sumcost,Reduceitempercent,Reduceitemmoney,Amount,Buyacc,Vatcalc)"
-                    mSql = mSql & " Values ('" & TxtDocno.Text & "',"
+                    mSql = mSql & " Values ('" & QuoteText(TxtDocno.Text) & "',"
                     mSql = mSql & "" & J + 1 & ","
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stgroupcode") & "',"
+                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stdes")) & "',"
+                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stgroupcode")) & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stitem") & "',"
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Usecount") & "',"
+                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Usecount")) & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stcut") & "',"
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Locationcode") & "',"
+                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationcode")) & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Costtype") & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stminus") & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("SNtype") & "',"
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
-                    mSql = mSql & "" & GridView.GetFocusedRowCellValue("Amount") & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                    mSql = mSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & ","
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Buyacc") & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Vatcalc") & "')"
 
@@ -246,4 +257,14 @@ Partial Public Class Frm_po
         End Try
     End Sub
 
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
+    End Function
+
+    Private Function QuoteText(ByVal value As Object) As String
+        ' A quote in the text is doubled so that it stays inside the SQL literal.
+        Return Replace("" & value, "'", "''")
+    End Function
 End Class
