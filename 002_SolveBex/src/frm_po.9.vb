@@ -71,7 +71,7 @@ Partial Public Class Frm_po
 
             'Part 1 Save data to pohead
             'Check Exit Docno in pohead
-            mySQL = "Select * From  Pohead Where Docno='" & TxtDocno.Text & "'"
+            mySQL = "Select * From  Pohead Where Docno='" & QuoteText(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySQL
@@ -89,17 +89,17 @@ Partial Public Class Frm_po
             mySqldr.Close()
 
             mySQL = "Update Pohead Set "
-            mySQL = mySQL & "Refdoc='" & TxtRefdoc.Text & "', "
+            mySQL = mySQL & "Refdoc='" & QuoteText(TxtRefdoc.Text) & "', "
             mySQL = mySQL & "Days='" & CheckDate(CDate(TxtDays.Text)) & "', "
-            mySQL = mySQL & "Times='" & TxtTimes.Text & "', "
-            mySQL = mySQL & "Apcode='" & TxtApcode.Text & "', "
-            mySQL = mySQL & "Aptitle='" & TxtAptitle.Text & "', "
-            mySQL = mySQL & "Apname='" & TxtApname.Text & "', "
-            mySQL = mySQL & "Apaddr1='" & TxtApaddr1.Text & "', "
-            mySQL = mySQL & "Apaddr2='" & TxtApaddr2.Text & "', "
-            mySQL = mySQL & "Apemail='" & TxtApemail.Text & "', "
-            mySQL = mySQL & "Aptel='" & TxtAptel.Text & "', "
-            mySQL = mySQL & "Apfax='" & TxtApfax.Text & "', "
+            mySQL = mySQL & "Times='" & QuoteText(TxtTimes.Text) & "', "
+            mySQL = mySQL & "Apcode='" & QuoteText(TxtApcode.Text) & "', "
+            mySQL = mySQL & "Aptitle='" & QuoteText(TxtAptitle.Text) & "', "
+            mySQL = mySQL & "Apname='" & QuoteText(TxtApname.Text) & "', "
+            mySQL = mySQL & "Apaddr1='" & QuoteText(TxtApaddr1.Text) & "', "
+            mySQL = mySQL & "Apaddr2='" & QuoteText(TxtApaddr2.Text) & "', "
+            mySQL = mySQL & "Apemail='" & QuoteText(TxtApemail.Text) & "', "
+            mySQL = mySQL & "Aptel='" & QuoteText(TxtAptel.Text) & "', "
+            mySQL = mySQL & "Apfax='" & QuoteText(TxtApfax.Text) & "', "
 
             If ComboBuytype.SelectedIndex = 0 Then
                 mySQL = mySQL & "Buytype='1', "
@@ -124,18 +124,18 @@ Partial Public Class Frm_po
             mySQL = mySQL & "Totalamount=" & TxtTotalamount.Value & ", "
             mySQL = mySQL & "Totalreducepercent=" & TxtTotalreducepercent.Value & ","
             mySQL = mySQL & "Totalreducemoney=" & TxtTotalreducemoney.Value & ", "
-            mySQL = mySQL & "Refdeposit='" & TxtRefdeposit.Text & "', "
+            mySQL = mySQL & "Refdeposit='" & QuoteText(TxtRefdeposit.Text) & "', "
             mySQL = mySQL & "Totaldeposit=" & TxtTotaldeposit.Value & ", "
             mySQL = mySQL & "Totalall=" & TxtTotalall.Value & ","
             mySQL = mySQL & "Totaltrade=" & TxtTotaltrade.Value & ","
             mySQL = mySQL & "Totaltax=" & TxtTotaltax.Value & ","
             mySQL = mySQL & "Totalremain=" & TxtTotalremain.Value & ", "
             mySQL = mySQL & "Totalnovat=" & TxtTotalnovat.Value & ","
-            mySQL = mySQL & "Comments='" & TxtComments.Text & "', "
+            mySQL = mySQL & "Comments='" & QuoteText(TxtComments.Text) & "', "
             mySQL = mySQL & "Usercode='" & myUserCode & "',"
-            mySQL = mySQL & "Aptaxid='" & TxtAptaxid.Text & "',"
-            mySQL = mySQL & "Apbranchcode='" & Trim(TxtApbranchcode.Text) & "' "
-            mySQL = mySQL & "Where Docno='" & TxtDocno.Text & "' "
+            mySQL = mySQL & "Aptaxid='" & QuoteText(TxtAptaxid.Text) & "',"
+            mySQL = mySQL & "Apbranchcode='" & QuoteText(Trim(TxtApbranchcode.Text)) & "' "
+            mySQL = mySQL & "Where Docno='" & QuoteText(TxtDocno.Text) & "' "
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -149,7 +149,7 @@ Partial Public Class Frm_po
             'Save Detail
             'Part 1 Del record in podetail
             mySQL = "Delete From Podetail "
-            mySQL = mySQL & "Where Docno='" & TxtDocno.Text & "' "
+            mySQL = mySQL & "Where Docno='" & QuoteText(TxtDocno.Text) & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySQL
@@ -164,26 +164,26 @@ Partial Public Class Frm_po
                 If Trim(GridView.GetFocusedRowCellValue("Stcode")).Length > 0 Then
                     mySQL = "Insert Into Podetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,Locationcode,Cuttype,Costtype,Stminus,SNtype,"
                     mySQL = mySQL & "Quan,Stquan,Cost,Sumcost,Reduceitempercent,Reduceitemmoney,Amount,Buyacc,Vatcalc)"
-                    mySQL = mySQL & " Values ('" & TxtDocno.Text & "',"
+                    mySQL = mySQL & " Values ('" & QuoteText(TxtDocno.Text) & "',"
                     mySQL = mySQL & "" & myGridrow + 1 & ","
-                    mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Stcode") & "'" & ","
-                    mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Stdes") & "'" & ","
-                    mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Stgroupcode") & "'" & ","
+                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "'" & ","
+                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stdes")) & "'" & ","
+                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stgroupcode")) & "'" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Stitem") & "'" & ","
-                    mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Usecount") & "'" & ","
+                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Usecount")) & "'" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Stcut") & "'" & ","
-                    mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Locationcode") & "'" & ","
+                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationcode")) & "'" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "'" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Costtype") & "'" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Stminus") & "'" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("SNtype") & "'" & ","
-                    mySQL = mySQL & "" & "" & GridView.GetFocusedRowCellValue("Quan") & "" & ","
-                    mySQL = mySQL & "" & "" & GridView.GetFocusedRowCellValue("Stquan") & "" & ","
-                    mySQL = mySQL & "" & "" & GridView.GetFocusedRowCellValue("Cost") & "" & ","
-                    mySQL = mySQL & "" & "" & GridView.GetFocusedRowCellValue("Sumcost") & "" & ","
-                    mySQL = mySQL & "" & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & "" & ","
-                    mySQL = mySQL & "" & "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & "" & ","
-                    mySQL = mySQL & "" & "" & GridView.GetFocusedRowCellValue("Amount") & "" & ","
+                    mySQL = mySQL & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & "" & ","
+                    mySQL = mySQL & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & "" & ","
+                    mySQL = mySQL & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & "" & ","
+                    mySQL = mySQL & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & "" & ","
+                    mySQL = mySQL & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & "" & ","
+                    mySQL = mySQL & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & "" & ","
+                    mySQL = mySQL & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & "" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Buyacc") & "'" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Vatcalc") & "'" & ")"
                     With myCmd
