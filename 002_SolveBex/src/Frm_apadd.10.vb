@@ -63,6 +63,16 @@ Partial Public Class Frm_apadd
                     myCmd.Parameters.Clear()
                     ' The counter is read and written back inside the transaction, so a rollback
                     ' also restores the run number.
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    Vdocument = "Update Docno Set Apadddocrun=Apadddocrun Where BranchNo = " & AddCmdParam(myBranchNo)
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = Vdocument
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    myCmd.Parameters.Clear()
                     Vdocument = "Select * From Docno Where BranchNo = " & AddCmdParam(myBranchNo)
                     With myCmd
                         .CommandType = CommandType.Text
@@ -707,7 +717,7 @@ Partial Public Class Frm_apadd
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                myFormParameterStrD = mySqldr.Item("Acccode")
+                If IsDBNull(mySqldr.Item("Acccode")) = False Then myFormParameterStrD = mySqldr.Item("Acccode")
             End If
             mySqldr.Close()
             myCmd.Parameters.Clear()
