@@ -203,29 +203,29 @@ Partial Public Class Frm_apadd
                     strs = "Insert Into Apadddetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,Locationcode,Cuttype,"
                     strs = strs & " Costtype,Stminus,SNtype,SNshow,Oldquan,Quan,Stquan,Cost,Oldsumcost,Sumcost,Reduceitempercent,Reduceitemmoney,Amount,Vatcalc)"
                     strs = strs & " Values ('" & EscSqlText(TxtDocno.Text) & "',"
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Item") & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Item")) & ","
                     strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Stcode")) & "',"
                     strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Stdes")) & "',"
                     strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Stgroupcode")) & "',"
 
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Stitem") & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Stitem")) & ","
                     strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Usecount")) & "',"
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Stcut") & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Stcut")) & ","
                     strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Locationcode")) & "',"
                     strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("Cuttype"), 1, 1)) & "',"
                     strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("Costtype"), 1, 1)) & "',"
                     strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("Stminus"), 1, 1)) & "',"
                     strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("SNtype"), 1, 1)) & "',"
                     strs = strs & "'" & EscSqlText(Mid(Me.GridView.GetFocusedRowCellValue("SNshow"), 1, 1)) & "',"
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Oldquan") & ","
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Quan") & ","
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Stquan") & ","
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Cost") & ","
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Oldsumcost") & ","
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Sumcost") & ","
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
-                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Amount") & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Oldquan")) & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Quan")) & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Stquan")) & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Cost")) & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Oldsumcost")) & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Amount")) & ","
                     strs = strs & "'" & EscSqlText(Me.GridView.GetFocusedRowCellValue("Vatcalc")) & "')"
                     mySqlTrans = myCmd
                     mySqlTrans.CommandType = CommandType.Text
@@ -282,8 +282,8 @@ Partial Public Class Frm_apadd
                                                 strs = strs & "'" & EscSqlText(myDataset.Tables("mySN").Rows.Item(k).Item("SN")) & "',"
                                                 strs = strs & "'" & "Y" & "',"
                                                 strs = strs & "" & "1" & ","
-                                                strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Cost") & ","
-                                                strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Cost") & ","
+                                                strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Cost")) & ","
+                                                strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Cost")) & ","
                                                 strs = strs & "''" & ","
                                                 strs = strs & "" & "0.0" & ","
                                                 strs = strs & "" & "0.0" & ","
@@ -334,7 +334,7 @@ Partial Public Class Frm_apadd
                                     strs = strs & "'" & ShowFormText(Me.Text) & "',"
                                     strs = strs & "''" & ","
                                     strs = strs & "''" & ","
-                                    strs = strs & "" & Me.GridView.GetFocusedRowCellValue("Stquan") & ","
+                                    strs = strs & "" & SqlNumber(Me.GridView.GetFocusedRowCellValue("Stquan")) & ","
                                     strs = strs & "" & mQuancostin & ","
                                     strs = strs & "" & mCostin & ","
                                     strs = strs & "''" & ","
@@ -607,7 +607,7 @@ Partial Public Class Frm_apadd
                 mTotaladd = 0
                 mTotalcredit = 0
 
-                strs = "Select * From Apcard Where Refdoc='" & TxtRecvdoc.Text & "'"
+                strs = "Select * From Apcard Where Refdoc='" & EscSqlText(TxtRecvdoc.Text) & "'"
                 mySqlTrans = myCmd
                 mySqlTrans.CommandType = CommandType.Text
                 mySqlTrans.CommandText = strs
@@ -631,7 +631,7 @@ Partial Public Class Frm_apadd
                 strs = "Update Apcard Set "
                 strs = strs & "Totaladd=" & mTotaladd & ","
                 strs = strs & "Totalcredit=" & mTotalcredit & " "
-                strs = strs & "Where Refdoc='" & TxtRecvdoc.Text & "' "
+                strs = strs & "Where Refdoc='" & EscSqlText(TxtRecvdoc.Text) & "' "
                 mySqlTrans = myCmd
                 mySqlTrans.CommandType = CommandType.Text
                 mySqlTrans.CommandText = strs
@@ -652,7 +652,7 @@ Partial Public Class Frm_apadd
             End Select
 
             myFormParameterStrD = ""
-            strs = "Select * From Apcode Where Apcode='" & TxtApcode.Text & "' "
+            strs = "Select * From Apcode Where Apcode='" & EscSqlText(TxtApcode.Text) & "' "
             mySqlTrans = myCmd
             mySqlTrans.CommandType = CommandType.Text
             mySqlTrans.CommandText = strs
@@ -663,7 +663,7 @@ Partial Public Class Frm_apadd
             mySqlTrans = Nothing
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                myFormParameterStrD = mySqldr.Item("Acccode")
+                If IsDBNull(mySqldr.Item("Acccode")) = False Then myFormParameterStrD = mySqldr.Item("Acccode")
             End If
             mySqldr.Close()
 
@@ -702,4 +702,9 @@ Partial Public Class Frm_apadd
 
 #End Region
 
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
+    End Function
 End Class
