@@ -62,6 +62,16 @@ Partial Public Class Frm_aradd
                 If mChkrundoc = "Y" Then
                     '------------------------------- Update running to table Docno------------------------------
                     myCmd.Parameters.Clear()
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    strsql = "Update Docno Set Aradddocrun=Aradddocrun Where BranchNo = " & AddSqlParam(myBranchNo)
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = strsql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    myCmd.Parameters.Clear()
                     strsql = "Select * From Docno Where BranchNo = " & AddSqlParam(myBranchNo)
                     With myCmd
                         .CommandType = CommandType.Text
@@ -194,30 +204,30 @@ Partial Public Class Frm_aradd
                     strsql &= " Values (" & AddSqlParam(TxtDocno.Text) & ","
                     ' Item links the line to its rows in mySN and Araddlotno, which are matched by
                     ' this same value below.
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Item") & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","
                     strsql &= "" & AddSqlParam(GridView.GetFocusedRowCellValue("Stcode")) & ","
                     strsql &= "" & AddSqlParam(GridView.GetFocusedRowCellValue("Stdes")) & ","
                     strsql &= "" & AddSqlParam(GridView.GetFocusedRowCellValue("Stgroupcode")) & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Stitem") & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Stitem")) & ","
                     strsql &= "" & AddSqlParam(GridView.GetFocusedRowCellValue("Usecount")) & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & ","
                     strsql &= "" & AddSqlParam(GridView.GetFocusedRowCellValue("Locationcode")) & ","
                     strsql &= "" & AddSqlParam(Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1)) & ","
                     strsql &= "" & AddSqlParam(Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1)) & ","
                     strsql &= "" & AddSqlParam(Mid(GridView.GetFocusedRowCellValue("Stminus"), 1, 1)) & ","
                     strsql &= "" & AddSqlParam(Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1)) & ","
                     strsql &= "" & AddSqlParam(Mid(GridView.GetFocusedRowCellValue("SNshow"), 1, 1)) & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Oldquan") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Price") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Oldsumprice") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Amount") & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Oldquan")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Price")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Oldsumprice")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumprice")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & ","
                     ' Every line is stored with Freestatus 'N' and Freelink 0, whatever the grid
                     ' holds.
                     strsql &= "'N',"
@@ -304,8 +314,8 @@ Partial Public Class Frm_aradd
                                                 strsql &= "" & AddSqlParam(myDataset.Tables("mySN").Rows(jSN).Item("SN")) & ","
                                                 strsql &= "" & myDataset.Tables("mySN").Rows(jSN).Item("Stcarditem") & ","
                                                 strsql &= "1.0,"
-                                                strsql &= "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                                                strsql &= "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                                                strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                                                strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
                                                 strsql &= "" & AddSqlParam(myUserCode) & ")"
                                                 With myCmd
                                                     .CommandType = CommandType.Text
@@ -379,7 +389,7 @@ Partial Public Class Frm_aradd
                                         strsql &= "0.0,"
                                         ' The outgoing quantity is Stquan, not Quan, and the cost
                                         ' per unit above is divided by the same value.
-                                        strsql &= "" & GridView.GetFocusedRowCellValue("Stquan") & ","
+                                        strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
                                         strsql &= "" & vCostqan & ","
                                         strsql &= "" & Re_diff & ","
                                         strsql &= "" & AddSqlParam(myUserCode) & ")"
@@ -734,7 +744,7 @@ Partial Public Class Frm_aradd
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                myFormParameterStrD = mySqldr.Item("Acccode")
+                If IsDBNull(mySqldr.Item("Acccode")) = False Then myFormParameterStrD = mySqldr.Item("Acccode")
             End If
             mySqldr.Close()
             '-------------------------------------------------------------------------------------------
@@ -784,5 +794,10 @@ Partial Public Class Frm_aradd
         ' the placeholders appear in the statement.
         If myDatabasetype = 0 Then Return "?"
         Return p.ParameterName
+    End Function
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
     End Function
 End Class
