@@ -776,7 +776,7 @@ Partial Public Class Frm_aradd
       End With
       mySqldr.Read()
       If mySqldr.HasRows = True Then
-        myFormParameterStrD = mySqldr.Item("Acccode")
+        If IsDBNull(mySqldr.Item("Acccode")) = False Then myFormParameterStrD = mySqldr.Item("Acccode")
       End If
       mySqldr.Close()
       myCmd.Parameters.Clear()
