@@ -96,6 +96,16 @@ Partial Public Class Frm_arreduce
             ' the number in the box before this step replaces it.
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    Sql = "Update Docno Set Arreducedocrun=Arreducedocrun Where BranchNo = " & SqlParam(myBranchNo)
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = Sql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    myCmd.Parameters.Clear()
                     Sql = "Select * From Docno Where BranchNo = '" & myBranchNo & "'"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -208,30 +218,30 @@ Partial Public Class Frm_arreduce
                     Sql = Sql & " Costtype,Stminus,SNtype,SNshow,Oldquan,Quan,Stquan,Price,Oldsumprice,Sumprice,Cost,Sumcost,"
                     Sql = Sql & " Reduceitempercent,Reduceitemmoney,Amount,Freestatus,Freelink,Vatcalc)"
                     Sql = Sql & " Values (" & SqlParam(TxtDocno.Text) & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Item") & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","
                     Sql = Sql & SqlParam(GridView.GetFocusedRowCellValue("Stcode")) & ","
                     Sql = Sql & SqlParam(GridView.GetFocusedRowCellValue("Stdes")) & ","
                     Sql = Sql & SqlParam(GridView.GetFocusedRowCellValue("Stgroupcode")) & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stitem")) & ","
                     Sql = Sql & SqlParam(GridView.GetFocusedRowCellValue("Usecount")) & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & ","
                     Sql = Sql & SqlParam(GridView.GetFocusedRowCellValue("Locationcode")) & ","
                     Sql = Sql & SqlParam(Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1)) & ","
                     Sql = Sql & SqlParam(Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1)) & ","
                     Sql = Sql & SqlParam(Mid(GridView.GetFocusedRowCellValue("Stminus"), 1, 1)) & ","
                     Sql = Sql & SqlParam(Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1)) & ","
                     Sql = Sql & SqlParam(Mid(GridView.GetFocusedRowCellValue("SNshow"), 1, 1)) & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Oldquan") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Price") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Oldsumprice") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
-                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Amount") & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Oldquan")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Price")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Oldsumprice")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumprice")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & ","
                     ' Lines saved here are always stored as not free ('N') with a Freelink of 0.
                     Sql = Sql & "'N',"
                     Sql = Sql & "0,"
@@ -276,8 +286,8 @@ Partial Public Class Frm_arreduce
                                                 Sql = Sql & SqlParam(myDataset.Tables("mySN").Rows(y).Item("SN")) & ","
                                                 Sql = Sql & "'Y',"
                                                 Sql = Sql & "1.0,"
-                                                Sql = Sql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                                                Sql = Sql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                                                Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                                                Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
                                                 Sql = Sql & "'',"
                                                 Sql = Sql & "0,"
                                                 Sql = Sql & "0.0,"
@@ -323,7 +333,7 @@ Partial Public Class Frm_arreduce
                                     Sql = Sql & "'" & ShowFormText(Me.Text) & "',"
                                     Sql = Sql & "'',"
                                     Sql = Sql & "'',"
-                                    Sql = Sql & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
+                                    Sql = Sql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
                                     Sql = Sql & "" & Cost & ","
                                     Sql = Sql & "" & Reducemoney & ","
                                     Sql = Sql & "'',"
@@ -640,7 +650,7 @@ Partial Public Class Frm_arreduce
             mySqldr.Read()
             ' The customer's account code is kept in myFormParameterStrD after this read.
             If mySqldr.HasRows = True Then
-                myFormParameterStrD = mySqldr.Item("Acccode")
+                If IsDBNull(mySqldr.Item("Acccode")) = False Then myFormParameterStrD = mySqldr.Item("Acccode")
             End If
             mySqldr.Close()
             AdditemFHD()
@@ -683,5 +693,10 @@ Partial Public Class Frm_arreduce
         Cmd.Parameters.Add(P)
         If myDatabasetype = 0 Then Return "?"
         Return P.ParameterName
+    End Function
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
     End Function
 End Class
