@@ -140,6 +140,16 @@ Partial Public Class Frm_recv
                     ' incremented counter in the same transaction. Example: Recvdocrun 41 writes
                     ' RunDigit(42) into the number and sets the counter to 42. If the branch has
                     ' no Docno row, the number typed by the user is kept unchanged.
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    Sql = "Update Docno Set Recvdocrun=Recvdocrun Where BranchNo = " & SqlText(myBranchNo)
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = Sql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    myCmd.Parameters.Clear()
                     Sql = "Select * From Docno Where BranchNo = " & SqlText(myBranchNo)
                     With myCmd
                         .CommandType = CommandType.Text
@@ -682,7 +692,7 @@ Partial Public Class Frm_recv
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                myFormParameterStrD = mySqldr.Item("Acccode")
+                If IsDBNull(mySqldr.Item("Acccode")) = False Then myFormParameterStrD = mySqldr.Item("Acccode")
             End If
             mySqldr.Close()
             myCmd.Parameters.Clear()
