@@ -28,6 +28,7 @@ Partial Public Class Frm_sale
         If Trim(mStcode).Length = 0 Then Exit Sub
         Dim mStr As String = ""
         Dim mCost As Decimal = 0
+        If myModule.myConn IsNot Nothing Then myModule.myConn.Close()
         Select Case myModule.myDatabasetype
             Case 0
                 myModule.myConn = New OleDb.OleDbConnection
@@ -184,6 +185,7 @@ Partial Public Class Frm_sale
         If Trim(mStcode).Length = 0 Then Exit Sub
         Dim mStr As String = ""
         Dim mCost As Decimal = 0
+        If myModule.myConn IsNot Nothing Then myModule.myConn.Close()
         Select Case myModule.myDatabasetype
             Case 0
                 myModule.myConn = New OleDb.OleDbConnection
