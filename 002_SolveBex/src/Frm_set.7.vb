@@ -35,6 +35,7 @@ Partial Public Class Frm_set
 
         ' 0 is OleDb, 1 is SQL Server and 2 is MySQL. Any other value keeps the previous myConn
         ' and myCmd.
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -212,6 +213,7 @@ Partial Public Class Frm_set
         Dim xSqlCmd As String = ""
         Dim xSetCost As Decimal = 0
 
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
