@@ -45,6 +45,7 @@ Partial Public Class Frm_updatestock
         mCost = 0
         ' The connection and command classes must match myDatabasetype. They are created fresh on
         ' each call.
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -183,6 +184,8 @@ Partial Public Class Frm_updatestock
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If myConn IsNot Nothing AndAlso myConn.State = ConnectionState.Open Then myConn.Close()
         End Try
     End Sub
     Private Sub BtnSearching_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSearching.Click
