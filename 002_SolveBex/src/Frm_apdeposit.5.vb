@@ -67,6 +67,17 @@ Partial Public Class Frm_apdeposit
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
                     ' ****************อ่าน  Running ตารางเลขที่เอกสาร ***************** 
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    mySql = "Update Docno Set Apdepositdocrun=Apdepositdocrun Where BranchNo = " & If(myDatabasetype = 0, "?", "@BranchNo")
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .Parameters.AddWithValue("@BranchNo", myBranchNo)
+                        .ExecuteNonQuery()
+                        .Parameters.Clear()
+                    End With
                     mySql = "Select * From Docno Where BranchNo = '" & myBranchNo & "'"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -158,7 +169,7 @@ Partial Public Class Frm_apdeposit
                     mySql = mySql & " Values ('" & SqlText(TxtDocno.Text) & "',"
                     mySql = mySql & "" & i + 1 & ","
                     mySql = mySql & "'" & SqlText(GridView.GetFocusedRowCellValue("Part")) & "',"
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Deposit") & ")"
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Deposit")) & ")"
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -288,4 +299,9 @@ Partial Public Class Frm_apdeposit
     End Function
 
 
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
+    End Function
 End Class
