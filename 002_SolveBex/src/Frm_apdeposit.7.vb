@@ -122,7 +122,7 @@ Partial Public Class Frm_apdeposit
                     mySql = mySql & " Values ('" & SqlText(TxtDocno.Text) & "',"
                     mySql = mySql & "" & myRow + 1 & ","
                     mySql = mySql & "'" & SqlText(GridView.GetFocusedRowCellValue("Part")) & "',"
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Deposit") & ")"
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Deposit")) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySql
