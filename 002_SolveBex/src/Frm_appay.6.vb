@@ -49,6 +49,17 @@ Partial Public Class Frm_appay
             End With
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    mySql = "Update Docno Set Appaydocrun=Appaydocrun Where BranchNo = " & If(myDatabasetype = 0, "?", "@BranchNo")
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .Parameters.AddWithValue("@BranchNo", myBranchNo)
+                        .ExecuteNonQuery()
+                        .Parameters.Clear()
+                    End With
                     mySql = "Select * From Docno Where BranchNo = '" & myBranchNo & "'"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -134,21 +145,21 @@ Partial Public Class Frm_appay
                     mySql = "Insert Into Appaydetail(Docno,Item,Refdoc,Podoc,Dateline,Totalmoney,Totalpayment,Totalcredit,Paymoney,"
                     mySql = mySql & " Reduceitempercent,Reduceitemmoney,Taxcostpercent,Taxcostmoney,Plusmoney,Netpay,Remainmoney)"
                     mySql = mySql & " Values ('" & SqlTextValue(TxtDocno.Text) & "',"
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Item") & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","
                     mySql = mySql & "'" & SqlTextValue(GridView.GetFocusedRowCellValue("Refdoc")) & "',"
                     mySql = mySql & "'" & SqlTextValue(GridView.GetFocusedRowCellValue("Podoc")) & "',"
                     mySql = mySql & "'" & CheckDate(GridView.GetFocusedRowCellValue("Dateline")) & "',"
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Totalmoney") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Totalpayment") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Totalcredit") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Paymoney") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Taxcostpercent") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Taxcostmoney") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Plusmoney") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Netpay") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Remainmoney") & ")"
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Totalmoney")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Totalpayment")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Totalcredit")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Paymoney")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Taxcostpercent")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Taxcostmoney")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Plusmoney")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Netpay")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Remainmoney")) & ")"
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -171,7 +182,7 @@ Partial Public Class Frm_appay
                         mTopaymoney = mySqldr.Item("Totalpayment")
                         mySqldr.Close()
                         mySql = "Update Apcard Set "
-                        mySql = mySql & "Totalcredit=" & GridView.GetFocusedRowCellValue("Remainmoney") & ","
+                        mySql = mySql & "Totalcredit=" & SqlNumber(GridView.GetFocusedRowCellValue("Remainmoney")) & ","
                         mySql = mySql & "Totalpayment=" & mTopaymoney + GridView.GetFocusedRowCellValue("Paymoney") & " "
                         mySql = mySql & " Where Refdoc ='" & SqlTextValue(GridView.GetFocusedRowCellValue("Refdoc")) & "' "
                         With myCmd
@@ -268,5 +279,10 @@ Partial Public Class Frm_appay
         Dim s As String = Convert.ToString(value)
         If myDatabasetype = 2 Then s = s.Replace("\", "\\")
         Return s.Replace("'", "''")
+    End Function
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
     End Function
 End Class
