@@ -135,6 +135,16 @@ Partial Public Class Frm_apreduce
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
                     myCmd.Parameters.Clear()
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    mySql = "Update Docno Set Apreducedocrun=Apreducedocrun Where BranchNo = " & SqlText(myCmd, myBranchNo)
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    myCmd.Parameters.Clear()
                     mySql = "Select * From Docno Where BranchNo = " & SqlText(myCmd, myBranchNo)
                     With myCmd
                         .CommandType = CommandType.Text
@@ -263,28 +273,28 @@ Partial Public Class Frm_apreduce
                     mySql = "Insert Into Apreducedetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,Locationcode,Cuttype,"
                     mySql = mySql & " Costtype,Stminus,SNtype,SNshow,Oldquan,Quan,Stquan,Cost,Oldsumcost,Sumcost,Reduceitempercent,Reduceitemmoney,Amount,Vatcalc)"
                     mySql = mySql & " Values (" & SqlText(myCmd, TxtDocno.Text) & ","                                   '1
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Item") & ","                                          '2
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","                                          '2
                     mySql = mySql & "" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & ","                '3
                     mySql = mySql & "" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Stdes")) & ","                 '4
                     mySql = mySql & "" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Stgroupcode")) & ","           '5
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Stitem") & ","                                          '6
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stitem")) & ","                                          '6
                     mySql = mySql & "" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Usecount")) & ","              '7
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Stcut") & ","                              '8
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & ","                              '8
                     mySql = mySql & "" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Locationcode")) & ","          '9
                     mySql = mySql & "" & SqlText(myCmd, Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1)) & ","  '10
                     mySql = mySql & "" & SqlText(myCmd, Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1)) & "," '11
                     mySql = mySql & "" & SqlText(myCmd, Mid(GridView.GetFocusedRowCellValue("Stminus"), 1, 1)) & ","  '12
                     mySql = mySql & "" & SqlText(myCmd, Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1)) & ","   '13
                     mySql = mySql & "" & SqlText(myCmd, Mid(GridView.GetFocusedRowCellValue("SNshow"), 1, 1)) & ","   '14
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Oldquan") & ","                                      '15
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Quan") & ","                                      '16
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Stquan") & ","                                      '17
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Cost") & ","                                 '18
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Oldsumcost") & ","                           '19
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","                              '20
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","                    '21
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","                      '22
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Amount") & ","                               '23
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Oldquan")) & ","                                      '15
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & ","                                      '16
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","                                      '17
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","                                 '18
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Oldsumcost")) & ","                           '19
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & ","                              '20
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","                    '21
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","                      '22
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & ","                               '23
                     mySql = mySql & "" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Vatcalc")) & ")"              '24
                     With myCmd
                         .CommandType = CommandType.Text
@@ -338,8 +348,8 @@ Partial Public Class Frm_apreduce
                                                 mySql = mySql & "" & SqlText(myCmd, myDataset.Tables("mySN").Rows(K1).Item("SN")) & ","
                                                 mySql = mySql & "" & (myDataset.Tables("mySN").Rows(K1).Item("Stcarditem")) & ","
                                                 mySql = mySql & "1,"
-                                                mySql = mySql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                                                mySql = mySql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                                                mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                                                mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
                                                 mySql = mySql & "" & SqlText(myCmd, myUserCode) & ","
                                                 mySql = mySql & "0)"
                                                 With myCmd
@@ -396,7 +406,7 @@ Partial Public Class Frm_apreduce
                                         mySql = mySql & "0.0,"
                                         mySql = mySql & "'',"
                                         mySql = mySql & "0,"
-                                        mySql = mySql & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
+                                        mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
                                         mySql = mySql & "" & mymovingcost & ","
                                         mySql = mySql & "" & myinsumcost & ","
                                         mySql = mySql & "" & SqlText(myCmd, myUserCode) & ","
@@ -762,5 +772,10 @@ Partial Public Class Frm_apreduce
             Return "?"
         End If
         Return prm.ParameterName
+    End Function
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
     End Function
 End Class
