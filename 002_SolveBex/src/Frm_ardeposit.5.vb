@@ -100,6 +100,18 @@ Partial Public Class Frm_ardeposit
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
                     Dim iRefno As Integer
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    mySQL = "Update Docno Set Ardepositdocrun=Ardepositdocrun Where BranchNo = " & If(myDatabasetype = 0, "?", "@BranchNo")
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySQL
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .Parameters.Clear()
+                        AddParamValue("@BranchNo", myBranchNo)
+                        .ExecuteNonQuery()
+                        .Parameters.Clear()
+                    End With
                     mySQL = "Select * From Docno Where BranchNo = '" & myBranchNo & "'"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -213,7 +225,7 @@ Partial Public Class Frm_ardeposit
                     mySQL = mySQL & " Values (@Docno,"
                     mySQL = mySQL & "" & mI + 1 & ","
                     mySQL = mySQL & "@Part,"
-                    mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Deposit") & ")"
+                    mySQL = mySQL & "" & SqlNumber(GridView.GetFocusedRowCellValue("Deposit")) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySQL
@@ -331,4 +343,9 @@ Partial Public Class Frm_ardeposit
 
     End Sub
 
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
+    End Function
 End Class
