@@ -144,7 +144,7 @@ Partial Public Class Frm_ardeposit
                     mySql &= " Values ('" & EscapeSqlText(TxtDocno.Text) & "',"
                     mySql &= "" & n + 1 & ","
                     mySql &= "'" & EscapeSqlText(GridView.GetFocusedRowCellValue("Part")) & "',"
-                    mySql &= "" & GridView.GetFocusedRowCellValue("Deposit") & ")"
+                    mySql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Deposit")) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySql
