@@ -64,6 +64,17 @@ Partial Public Class Frm_arpay
                 ' A number is drawn only when running numbers are on and mChkrundoc is "Y". It is
                 ' set back to "N" after a successful save.
                 If mChkrundoc = "Y" Then
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    strsql = "Update Docno Set Arpaydocrun=Arpaydocrun Where BranchNo = " & If(myDatabasetype = 0, "?", "@BranchNo")
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = strsql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .Parameters.AddWithValue("@BranchNo", myBranchNo)
+                        .ExecuteNonQuery()
+                        .Parameters.Clear()
+                    End With
                     strsql = "Select * From Docno " & _
                              "Where BranchNo = '" & myBranchNo & "'"
                     With myCmd
@@ -186,21 +197,21 @@ Partial Public Class Frm_arpay
                     strsql &= " Values (@Docno,"
                     ' Item and the money columns are placed into the SQL as literal values. Only
                     ' Docno, Refdoc and Taxdoc go through parameters.
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Item") & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","
                     strsql &= "@Refdoc,"
                     strsql &= "@Taxdoc,"
                     strsql &= "'" & CheckDate(GridView.GetFocusedRowCellValue("Dateline")) & "',"
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Totalmoney") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Totalpayment") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Totalcredit") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Paymoney") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Taxcostpercent") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Taxcostmoney") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Plusmoney") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Receivemoney") & ","
-                    strsql &= "" & GridView.GetFocusedRowCellValue("Remainmoney") & ")"
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Totalmoney")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Totalpayment")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Totalcredit")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Paymoney")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Taxcostpercent")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Taxcostmoney")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Plusmoney")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Receivemoney")) & ","
+                    strsql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Remainmoney")) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = strsql
@@ -238,7 +249,7 @@ Partial Public Class Frm_arpay
                         ' 1,250. Totalcredit is not computed here; it is overwritten with the grid
                         ' row's Remainmoney. An invoice with no Arcard row is left unchanged.
                         strsql = "Update Arcard Set "
-                        strsql &= "Totalcredit=" & GridView.GetFocusedRowCellValue("Remainmoney") & ","
+                        strsql &= "Totalcredit=" & SqlNumber(GridView.GetFocusedRowCellValue("Remainmoney")) & ","
                         strsql &= "Totalpayment=" & mTotalpayment + GridView.GetFocusedRowCellValue("Paymoney") & " "
                         strsql &= " Where Refdoc =@Refdoc "
                         With myCmd
@@ -361,4 +372,9 @@ Partial Public Class Frm_arpay
             myConn.Close()
         End Try
     End Sub
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
+    End Function
 End Class
