@@ -44,7 +44,7 @@ Partial Public Class Frm_arpay
             End With
 
             mySqlView = "Select * From View_cash "
-            mySqlView += "Where Refdoc='" & TxtDocno.Text & "' "
+            mySqlView += "Where Refdoc='" & EscapeSqlText(TxtDocno.Text) & "' "
 
             Select Case myDatabasetype
                 Case 0
@@ -117,7 +117,7 @@ Partial Public Class Frm_arpay
             End With
 
             mySql = "Delete From Arpaydetail "
-            mySql += "Where Docno='" & TxtDocno.Text & "'"
+            mySql += "Where Docno='" & EscapeSqlText(TxtDocno.Text) & "'"
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -134,22 +134,22 @@ Partial Public Class Frm_arpay
                     If Trim(GridView.GetFocusedRowCellValue("Refdoc")).Length > 0 And GridView.GetFocusedRowCellValue("Paymoney") <> 0 Then
                         mySql = "Insert Into Arpaydetail(Docno,Item,Refdoc,Taxdoc,Dateline,Totalmoney,Totalpayment,Totalcredit,Paymoney,"
                         mySql += " Reduceitempercent,Reduceitemmoney,Taxcostpercent,Taxcostmoney,Plusmoney,Receivemoney,Remainmoney)"
-                        mySql += " Values ('" & TxtDocno.Text & "',"
-                        mySql += "" & GridView.GetFocusedRowCellValue("Item") & ","
+                        mySql += " Values ('" & EscapeSqlText(TxtDocno.Text) & "',"
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","
                         mySql += "'" & GridView.GetFocusedRowCellValue("Refdoc") & "',"
                         mySql += "'" & GridView.GetFocusedRowCellValue("Taxdoc") & "',"
                         mySql += "'" & CheckDate(GridView.GetFocusedRowCellValue("Dateline")) & "',"
-                        mySql += "" & GridView.GetFocusedRowCellValue("Totalmoney") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Totalpayment") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Totalcredit") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Paymoney") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Reduceitemmoney") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Taxcostpercent") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Taxcostmoney") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Plusmoney") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Receivemoney") & ","
-                        mySql += "" & GridView.GetFocusedRowCellValue("Remainmoney") & ")"
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Totalmoney")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Totalpayment")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Totalcredit")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Paymoney")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Taxcostpercent")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Taxcostmoney")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Plusmoney")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Receivemoney")) & ","
+                        mySql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Remainmoney")) & ")"
 
                         With myCmd
                             .CommandType = CommandType.Text
@@ -224,7 +224,7 @@ Partial Public Class Frm_arpay
             End With
 
             mySql = "Delete From Cashhead "
-            mySql += "Where Refdoc='" & TxtDocno.Text & "'"
+            mySql += "Where Refdoc='" & EscapeSqlText(TxtDocno.Text) & "'"
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -235,7 +235,7 @@ Partial Public Class Frm_arpay
             End With
 
             mySql = "Delete From Cashdetail "
-            mySql += "Where Refdoc='" & TxtDocno.Text & "'"
+            mySql += "Where Refdoc='" & EscapeSqlText(TxtDocno.Text) & "'"
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -254,7 +254,7 @@ Partial Public Class Frm_arpay
                         mySql += " Comments,Personcode,Personname,Usercode,BranchNo) "
                         mySql += "Values ('" & Me.Name & "',"
                         mySql += "'" & ShowFormText(Me.Text) & "',"
-                        mySql += "'" & TxtDocno.Text & "',"
+                        mySql += "'" & EscapeSqlText(TxtDocno.Text) & "',"
                         mySql += "'1',"
                         mySql += "'" & CheckDate(TxtDays.DateTime) & "',"
                         mySql += "'" & myRoundcode & "',"
@@ -277,7 +277,7 @@ Partial Public Class Frm_arpay
 
                     mySql = "Insert Into Cashdetail (Srcdoc,Refdoc,Item,Paytype,Part,Accnumber,Accdays,Cashmoney,Acccode)"
                     mySql += "Values ('" & Me.Name & "',"
-                    mySql += "'" & TxtDocno.Text & "',"
+                    mySql += "'" & EscapeSqlText(TxtDocno.Text) & "',"
                     mySql += "" & myDsCash.Tables("View_cash").Rows(n).Item("Item") & ","
                     mySql += "'" & myDsCash.Tables("View_cash").Rows(n).Item("Paytype") & "',"
                     mySql += "'" & myDsCash.Tables("View_cash").Rows(n).Item("Part") & "',"
