@@ -130,7 +130,7 @@ Partial Public Class Frm_promotionfree
                     ' 'X'.
                     strSql &= "'" & SqlText(Mid(GridView.GetFocusedRowCellValue("Procalc"), 1, 1)) & "',"
                     ' Numeric cells are written without quotes.
-                    strSql &= "" & GridView.GetFocusedRowCellValue("Provalue") & ","
+                    strSql &= "" & SqlNumber(GridView.GetFocusedRowCellValue("Provalue")) & ","
                     strSql &= "'" & SqlText(Mid(GridView.GetFocusedRowCellValue("Profreeby"), 1, 1)) & "')"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -170,18 +170,18 @@ Partial Public Class Frm_promotionfree
                     strSql &= "'" & SqlText(GridViewStcode.GetFocusedRowCellValue("Stcode")) & "',"
                     strSql &= "'" & SqlText(GridViewStcode.GetFocusedRowCellValue("Stdes")) & "',"
                     strSql &= "'" & SqlText(GridViewStcode.GetFocusedRowCellValue("Stgroupcode")) & "',"
-                    strSql &= "" & GridViewStcode.GetFocusedRowCellValue("Stitem") & ","
+                    strSql &= "" & SqlNumber(GridViewStcode.GetFocusedRowCellValue("Stitem")) & ","
                     strSql &= "'" & SqlText(GridViewStcode.GetFocusedRowCellValue("Usecount")) & "',"
-                    strSql &= "" & GridViewStcode.GetFocusedRowCellValue("Stcut") & ","
+                    strSql &= "" & SqlNumber(GridViewStcode.GetFocusedRowCellValue("Stcut")) & ","
                     strSql &= "'" & SqlText(GridViewStcode.GetFocusedRowCellValue("Locationcode")) & "',"
                     strSql &= "'" & SqlText(Mid(GridViewStcode.GetFocusedRowCellValue("Cuttype"), 1, 1)) & "',"
                     strSql &= "'" & SqlText(Mid(GridViewStcode.GetFocusedRowCellValue("Costtype"), 1, 1)) & "',"
                     strSql &= "'" & SqlText(Mid(GridViewStcode.GetFocusedRowCellValue("Stminus"), 1, 1)) & "',"
                     strSql &= "'" & SqlText(Mid(GridViewStcode.GetFocusedRowCellValue("SNtype"), 1, 1)) & "',"
-                    strSql &= "" & GridViewStcode.GetFocusedRowCellValue("Quan") & ","
-                    strSql &= "" & GridViewStcode.GetFocusedRowCellValue("Stquan") & ","
-                    strSql &= "" & GridViewStcode.GetFocusedRowCellValue("Cost") & ","
-                    strSql &= "" & GridViewStcode.GetFocusedRowCellValue("Sumcost") & ")"
+                    strSql &= "" & SqlNumber(GridViewStcode.GetFocusedRowCellValue("Quan")) & ","
+                    strSql &= "" & SqlNumber(GridViewStcode.GetFocusedRowCellValue("Stquan")) & ","
+                    strSql &= "" & SqlNumber(GridViewStcode.GetFocusedRowCellValue("Cost")) & ","
+                    strSql &= "" & SqlNumber(GridViewStcode.GetFocusedRowCellValue("Sumcost")) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = strSql
@@ -244,4 +244,9 @@ Partial Public Class Frm_promotionfree
 
     End Sub
 
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
+    End Function
 End Class
