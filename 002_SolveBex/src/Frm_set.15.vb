@@ -118,7 +118,7 @@ Partial Public Class Frm_set
             End With
 
 
-            strSql = "Select * From  Sethead Where Docno='" & TxtDocno.Text & "' "
+            strSql = "Select * From  Sethead Where Docno='" & QuoteSql(TxtDocno.Text) & "' "
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -153,28 +153,28 @@ Partial Public Class Frm_set
 
             strSql = "Update Sethead Set "
             strSql += "Days='" & CheckDate(TxtDays.DateTime) & "',"
-            strSql += "Times='" & TxtTimes.Text & "',"
-            strSql += "Projectcode='" & TxtProjectcode.Text & "',"
-            strSql += "Projectdes='" & TxtProjectdes.Text & "',"
-            strSql += "Setcode='" & TxtSetcode.Text & "',"
-            strSql += "Setdes='" & TxtSetdes.Text & "',"
-            strSql += "Setgroupcode='" & TxtSetgroupcode.Text & "',"
+            strSql += "Times='" & QuoteSql(TxtTimes.Text) & "',"
+            strSql += "Projectcode='" & QuoteSql(TxtProjectcode.Text) & "',"
+            strSql += "Projectdes='" & QuoteSql(TxtProjectdes.Text) & "',"
+            strSql += "Setcode='" & QuoteSql(TxtSetcode.Text) & "',"
+            strSql += "Setdes='" & QuoteSql(TxtSetdes.Text) & "',"
+            strSql += "Setgroupcode='" & QuoteSql(TxtSetgroupcode.Text) & "',"
             strSql += "Setitem=" & TxtSetitem.Value & ","
-            strSql += "Setusecount='" & TxtSetusecount.Text & "',"
+            strSql += "Setusecount='" & QuoteSql(TxtSetusecount.Text) & "',"
             strSql += "Setcut=" & TxtSetcut.Value & ","
             strSql += "Setlocationcode='" & GetLocation(ComboSetLocationcode.Text) & "',"
             strSql += "Setcuttype='" & Mid(ComboSetcuttype.Text, 1, 1) & "',"
             strSql += "Setcosttype='" & Mid(ComboSetcosttype.Text, 1, 1) & "',"
             strSql += "Setminus='" & Mid(ComboSetminus.Text, 1, 1) & "',"
             strSql += "SetSNtype='" & Mid(ComboSetSNtype.Text, 1, 1) & "',"
-            strSql += "SetSN='" & TxtSetSN.Text & "',"
+            strSql += "SetSN='" & QuoteSql(TxtSetSN.Text) & "',"
             strSql += "Setinputquan=" & TxtSetinputquan.Value & ","
             strSql += "Setquan=" & TxtSetquan.Value & ","
             strSql += "Setcost=" & TxtSetcost.Value & ","
             strSql += "Totalsetcost=" & TxtTotalsetcost.Value & ","
-            strSql += "Comments='" & TxtComments.Text & "',"
+            strSql += "Comments='" & QuoteSql(TxtComments.Text) & "',"
             strSql += "Usercode='" & myUserCode & "' "
-            strSql += " Where Docno ='" & TxtDocno.Text & "' "
+            strSql += " Where Docno ='" & QuoteSql(TxtDocno.Text) & "' "
 
 
             With myCmd
@@ -195,7 +195,7 @@ Partial Public Class Frm_set
             '(Begin) Delete Setdetail 
 
             strSql = "Delete From Setdetail "
-            strSql += "Where Docno='" & TxtDocno.Text & "' "
+            strSql += "Where Docno='" & QuoteSql(TxtDocno.Text) & "' "
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -209,7 +209,7 @@ Partial Public Class Frm_set
             '(Begin) Delete Stcard 
 
             strSql = "Delete From Stcard "
-            strSql += "Where Refdoc='" & TxtDocno.Text & "'" & " And Srcdoc='" & Name & "' "
+            strSql += "Where Refdoc='" & QuoteSql(TxtDocno.Text) & "'" & " And Srcdoc='" & Name & "' "
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -223,7 +223,7 @@ Partial Public Class Frm_set
             '(Begin) Delete SetLotno
 
             strSql = "Delete From Setlotno "
-            strSql += "Where Docno='" & TxtDocno.Text & "' "
+            strSql += "Where Docno='" & QuoteSql(TxtDocno.Text) & "' "
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -268,7 +268,7 @@ Partial Public Class Frm_set
             strSql += "'" & CheckDate(TxtDays.DateTime) & "',"
             strSql += "'" & TxtTimes.Text & "',"
             strSql += "'" & Name & "',"
-            strSql += "'" & TxtDocno.Text & "',"
+            strSql += "'" & QuoteSql(TxtDocno.Text) & "',"
             strSql += "'" & ShowFormText(Text) & "',"
             strSql += "'" & TxtSetSN.Text & "',"
             strSql += "'Y',"
@@ -300,24 +300,24 @@ Partial Public Class Frm_set
 
                     strSql = "Insert Into Setdetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,Locationcode,Cuttype,"
                     strSql += "Costtype,Stminus,SNtype,SNshow,Quan,Stquan,Cost,Sumcost)"
-                    strSql += " Values ('" & TxtDocno.Text & "',"
-                    strSql += "" & GridView.GetFocusedRowCellValue("Item") & ","
-                    strSql += "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                    strSql += "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
-                    strSql += "'" & GridView.GetFocusedRowCellValue("Stgroupcode") & "',"
-                    strSql += "" & GridView.GetFocusedRowCellValue("Stitem") & ","
-                    strSql += "'" & GridView.GetFocusedRowCellValue("Usecount") & "',"
-                    strSql += "" & GridView.GetFocusedRowCellValue("Stcut") & ","
-                    strSql += "'" & GridView.GetFocusedRowCellValue("Locationcode") & "',"
+                    strSql += " Values ('" & QuoteSql(TxtDocno.Text) & "',"
+                    strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Item")) & ","
+                    strSql += "'" & QuoteSql(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                    strSql += "'" & QuoteSql(GridView.GetFocusedRowCellValue("Stdes")) & "',"
+                    strSql += "'" & QuoteSql(GridView.GetFocusedRowCellValue("Stgroupcode")) & "',"
+                    strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Stitem")) & ","
+                    strSql += "'" & QuoteSql(GridView.GetFocusedRowCellValue("Usecount")) & "',"
+                    strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & ","
+                    strSql += "'" & QuoteSql(GridView.GetFocusedRowCellValue("Locationcode")) & "',"
                     strSql += "'" & Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1) & "',"
                     strSql += "'" & Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1) & "',"
                     strSql += "'" & Mid(GridView.GetFocusedRowCellValue("Stminus"), 1, 1) & "',"
                     strSql += "'" & Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1) & "',"
                     strSql += "'" & Mid(GridView.GetFocusedRowCellValue("SNshow"), 1, 1) & "',"
-                    strSql += "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                    strSql += "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                    strSql += "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                    strSql += "" & GridView.GetFocusedRowCellValue("Sumcost") & ")"
+                    strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & ","
+                    strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                    strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                    strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & ")"
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -363,7 +363,7 @@ Partial Public Class Frm_set
                                             strSql += "'" & CheckDate(TxtDays.DateTime) & "',"
                                             strSql += "'" & TxtTimes.Text & "',"
                                             strSql += "'" & Name & "',"
-                                            strSql += "'" & TxtDocno.Text & "',"
+                                            strSql += "'" & QuoteSql(TxtDocno.Text) & "',"
                                             strSql += "'" & ShowFormText(Text) & "',"
                                             strSql += "'',"
                                             strSql += "'',"
@@ -373,8 +373,8 @@ Partial Public Class Frm_set
                                             strSql += "'" & myDataset.Tables("mySN").Rows(L).Item("SN") & "',"
                                             strSql += "" & myDataset.Tables("mySN").Rows(L).Item("Stcarditem") & ","
                                             strSql += "1,"
-                                            strSql += "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                                            strSql += "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                                            strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                                            strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
                                             strSql += "'" & myUserCode & "',"
                                             strSql += "0.0)"
 
@@ -422,7 +422,7 @@ Partial Public Class Frm_set
                                 strSql += "'" & CheckDate(TxtDays.DateTime) & "',"
                                 strSql += "'" & TxtTimes.Text & "',"
                                 strSql += "'" & Name & "',"
-                                strSql += "'" & TxtDocno.Text & "',"
+                                strSql += "'" & QuoteSql(TxtDocno.Text) & "',"
                                 strSql += "'" & ShowFormText(Text) & "',"
                                 strSql += "'',"
                                 strSql += "'',"
@@ -431,7 +431,7 @@ Partial Public Class Frm_set
                                 strSql += "0.0,"
                                 strSql += "'',"
                                 strSql += "0,"
-                                strSql += "" & GridView.GetFocusedRowCellValue("Stquan") & ","
+                                strSql += "" & SqlNumber(GridView.GetFocusedRowCellValue("Stquan")) & ","
                                 strSql += "" & mLastcost & ","
                                 strSql += "" & mCountitem & ","
                                 strSql += "'" & myUserCode & "',"
@@ -522,7 +522,7 @@ Partial Public Class Frm_set
                                             strSql += "'" & CheckDate(TxtDays.DateTime) & "',"
                                             strSql += "'" & TxtTimes.Text & "',"
                                             strSql += "'" & Name & "',"
-                                            strSql += "'" & TxtDocno.Text & "',"
+                                            strSql += "'" & QuoteSql(TxtDocno.Text) & "',"
                                             strSql += "'" & ShowFormText(Text) & "',"
                                             strSql += "'',"
                                             strSql += "'',"
@@ -578,7 +578,7 @@ Partial Public Class Frm_set
                                             End If
 
                                             strSql = "Insert Into Setlotno(Docno,Item,Stcode,Lotno,Lotlocation,Lotquan,Lotcost,Lotsumcost) "
-                                            strSql += " Values (" & "'" & TxtDocno.Text & "',"
+                                            strSql += " Values (" & "'" & QuoteSql(TxtDocno.Text) & "',"
                                             strSql += "" & myDsStLot.Tables("Setlotno").Rows(L).Item("Item") & ","
                                             strSql += "'" & myDsStLot.Tables("Setlotno").Rows(L).Item("Stcode") & "',"
                                             strSql += "'" & myDsStLot.Tables("Setlotno").Rows(L).Item("Lotno") & "',"
@@ -609,7 +609,7 @@ Partial Public Class Frm_set
             Next
 
             strSql = "Delete From SetSN "
-            strSql += "Where Docno='" & TxtDocno.Text & "'"
+            strSql += "Where Docno='" & QuoteSql(TxtDocno.Text) & "'"
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -622,7 +622,7 @@ Partial Public Class Frm_set
             For I = 0 To myDataset.Tables("mySN").Rows.Count - 1
                 If Trim(myDataset.Tables("mySN").Rows(I).Item("SN")).Length > 0 Then
                     strSql = "Insert Into SetSN(Docno,Item,SN,SNLocation,Stcarditem)"
-                    strSql += " Values ('" & TxtDocno.Text & "',"
+                    strSql += " Values ('" & QuoteSql(TxtDocno.Text) & "',"
                     strSql += "" & myDataset.Tables("mySN").Rows(I).Item("Item") & ","
                     strSql += "'" & myDataset.Tables("mySN").Rows(I).Item("SN") & "',"
                     strSql += "'" & myDataset.Tables("mySN").Rows(I).Item("SNLocation") & "',"
@@ -679,4 +679,9 @@ Partial Public Class Frm_set
     End Sub
 #End Region
 
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
+    End Function
 End Class
