@@ -346,11 +346,11 @@ Partial Public Class Frm_stcode
                         XStdcost = 1
                     End If
                     StrSql = StrSql & "" & XStdcost & ","
-                    StrSql = StrSql & "" & GridView.GetFocusedRowCellValue("PriceA") & ","
-                    StrSql = StrSql & "" & GridView.GetFocusedRowCellValue("PriceB") & ","
-                    StrSql = StrSql & "" & GridView.GetFocusedRowCellValue("PriceC") & ","
-                    StrSql = StrSql & "" & GridView.GetFocusedRowCellValue("PriceD") & ","
-                    StrSql = StrSql & "" & GridView.GetFocusedRowCellValue("PriceE") & ","
+                    StrSql = StrSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceA")) & ","
+                    StrSql = StrSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceB")) & ","
+                    StrSql = StrSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceC")) & ","
+                    StrSql = StrSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceD")) & ","
+                    StrSql = StrSql & "" & SqlNumber(GridView.GetFocusedRowCellValue("PriceE")) & ","
                     StrSql = StrSql & "'" & EscapeSqlText(GridView.GetFocusedRowCellValue("Barcodeitem")) & "')"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -443,4 +443,9 @@ Partial Public Class Frm_stcode
         Return Replace(s, "'", "''")
     End Function
 
+    Private Function SqlNumber(ByVal value As Object) As String
+        ' An empty numeric cell is saved as 0, the column's default.
+        If ("" & value).Length = 0 Then Return "0"
+        Return "" & value
+    End Function
 End Class
