@@ -141,21 +141,21 @@ Partial Public Class Frm_appay
                         strSql = "Insert Into Appaydetail(Docno,Item,Refdoc,Podoc,Dateline,Totalmoney,Totalpayment,Totalcredit,Paymoney,"
                         strSql &= " Reduceitempercent,Reduceitemmoney,Taxcostpercent,Taxcostmoney,Plusmoney,Netpay,Remainmoney)"
                         strSql = strSql & " Values ('" & SqlTextValue(TxtDocno.Text) & "',"
-                        strSql &= "" & .GetFocusedRowCellValue("Item") & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Item")) & ","
                         strSql &= "'" & SqlTextValue(.GetFocusedRowCellValue("Refdoc")) & "',"
                         strSql &= "'" & SqlTextValue(.GetFocusedRowCellValue("Podoc")) & "',"
                         strSql &= "'" & CheckDate(CType(.GetFocusedRowCellValue("Dateline"), Date)) & "',"
-                        strSql &= "" & .GetFocusedRowCellValue("Totalmoney") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Totalpayment") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Totalcredit") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Paymoney") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Reduceitempercent") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Reduceitemmoney") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Taxcostpercent") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Taxcostmoney") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Plusmoney") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Netpay") & ","
-                        strSql &= "" & .GetFocusedRowCellValue("Remainmoney") & ")"
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Totalmoney")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Totalpayment")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Totalcredit")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Paymoney")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Reduceitemmoney")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Taxcostpercent")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Taxcostmoney")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Plusmoney")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Netpay")) & ","
+                        strSql &= "" & SqlNumber(.GetFocusedRowCellValue("Remainmoney")) & ")"
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = strSql
@@ -182,7 +182,7 @@ Partial Public Class Frm_appay
                             mySqldr.Close()
 
                             strSql = "Update Apcard Set "
-                            strSql = strSql & "Totalcredit=" & .GetFocusedRowCellValue("Remainmoney") & ","
+                            strSql = strSql & "Totalcredit=" & SqlNumber(.GetFocusedRowCellValue("Remainmoney")) & ","
                             strSql = strSql & "Totalpayment=" & Paymoney + .GetFocusedRowCellValue("Paymoney") & " "
                             strSql = strSql & " Where Refdoc ='" & SqlTextValue(.GetFocusedRowCellValue("Refdoc")) & "' "
                             With myCmd
