@@ -218,6 +218,7 @@ Partial Public Class Frm_main
                 Dim Frm As New Frm_language
                 Frm.Location = New Point(129, 101)
                 Frm.ShowDialog()
+                Frm.Dispose()
     End Sub
 
     Private Sub ShowSnForm()

@@ -102,6 +102,7 @@ Partial Public Class Frm_receivecashmoney
                 Dim FrmOther As New Frm_language
                 FrmOther.Location = New Point(129, 101)
                 FrmOther.ShowDialog()
+                FrmOther.Dispose()
             End If
         End If
     End Sub

@@ -328,6 +328,7 @@ Partial Public Class Frm_receiveother
             .Location = New Point(129, 101)
          End With
          p.ShowDialog()
+         p.Dispose()
       End If
    End Sub
 

@@ -284,6 +284,7 @@ Public Class Frm_seekdata
                 Dim myForm As New Frm_language
                 myForm.Location = New Point(129, 101)
                 myForm.ShowDialog()
+                myForm.Dispose()
 
             End If
         End If

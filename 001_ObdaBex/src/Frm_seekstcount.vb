@@ -309,6 +309,7 @@ Public Class Frm_seekstcount
                 Dim myform As New Frm_language
                 myform.Location = New System.Drawing.Point(129, 101)
                 myform.ShowDialog()
+                myform.Dispose()
                 myFormParameterStrA = ""
             End If
         End If

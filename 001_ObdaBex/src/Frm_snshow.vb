@@ -221,6 +221,7 @@ Public Class Frm_snshow
             Dim myform As New Frm_language
             myform.Location = New Point(129, 101)
             myform.ShowDialog()
+            myform.Dispose()
             myFormParameterStrA = ""
 
         End If
