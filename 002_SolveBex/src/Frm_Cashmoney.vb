@@ -62,6 +62,7 @@ Public Class Frm_cashmoney
                     _Frm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 _Frm.ShowDialog()
+                _Frm.Dispose()
             End If
         Else
             Exit Sub

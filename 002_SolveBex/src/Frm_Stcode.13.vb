@@ -305,6 +305,7 @@ Partial Public Class Frm_stcode
                 Dim myForm7 As New Frm_language
                 myForm7.Location = New Point(myScreenX, myScreenY)
                 myForm7.ShowDialog()
+                myForm7.Dispose()
             End If
         End If
     End Sub

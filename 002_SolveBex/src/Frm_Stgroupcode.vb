@@ -274,6 +274,7 @@ Public Class Frm_stgroupcode
                 If myFormSize = "ORG" Then FrmLanguage.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then FrmLanguage.StartPosition = FormStartPosition.CenterScreen
                 FrmLanguage.ShowDialog()
+                FrmLanguage.Dispose()
             End If
         End If
     End Sub

@@ -231,6 +231,7 @@ Partial Public Class Frm_adjustprice
                     frmLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 frmLanguage.ShowDialog()
+                frmLanguage.Dispose()
             End If
         End If
     End Sub

@@ -370,6 +370,7 @@ Public Class Frm_adjuststdcost
                         myfrm.StartPosition = FormStartPosition.CenterScreen
                     End If
                     myfrm.ShowDialog()
+                    myfrm.Dispose()
                 End If
             End If
         End If
@@ -722,6 +723,7 @@ Public Class Frm_adjuststdcost
                 Dim myfrm As New Frm_language
                 myfrm.Location = New Point(myScreenX, myScreenY)
                 myfrm.ShowDialog()
+                myfrm.Dispose()
             End If
         End If
     End Sub

@@ -275,6 +275,7 @@ Partial Public Class Frm_apadd
                 If myFormSize = "ORG" Then f.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then f.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

@@ -142,6 +142,7 @@ Partial Public Class Frm_apadd
                     Frm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 Frm.ShowDialog()
+                Frm.Dispose()
             End If
 
         End If

@@ -50,6 +50,7 @@ Public Class Frm_apaddlotnumber
                 Dim f As New Frm_language
                 f.Location = New Point(myScreenX, myScreenY)
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

@@ -320,6 +320,7 @@ Partial Public Class Frm_apcard
                     vFrm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 vFrm.ShowDialog()
+                vFrm.Dispose()
             End If
         End If
     End Sub

@@ -319,6 +319,7 @@ Partial Public Class Frm_apcard
                     frm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub

@@ -303,6 +303,7 @@ Partial Public Class Frm_apcode
                     myLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myLanguage.ShowDialog()
+                myLanguage.Dispose()
             End If
         End If
     End Sub

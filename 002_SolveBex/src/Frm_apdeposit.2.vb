@@ -313,6 +313,7 @@ Partial Public Class Frm_apdeposit
                         openForm2.StartPosition = FormStartPosition.CenterScreen
                     End If
                     openForm2.ShowDialog()
+                    openForm2.Dispose()
                 End If
             End If
         End If

@@ -223,6 +223,7 @@ Partial Class Frm_apdeposit
                 Dim obj As New Frm_language
                 obj.Location = New Point(myScreenX, myScreenY)
                 obj.ShowDialog()
+                obj.Dispose()
             End If
         End If
     End Sub

@@ -296,6 +296,7 @@ Public Class Frm_apgroupcode
                     myLanguagefrom.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myLanguagefrom.ShowDialog()
+                myLanguagefrom.Dispose()
             End If
         End If
     End Sub

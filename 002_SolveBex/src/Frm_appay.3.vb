@@ -152,6 +152,7 @@ Partial Public Class Frm_appay
                 If myFormSize = "ORG" Then myFrmLng.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then myFrmLng.StartPosition = FormStartPosition.CenterScreen
                 myFrmLng.ShowDialog()
+                myFrmLng.Dispose()
             End If
         End If
     End Sub

@@ -163,6 +163,7 @@ Partial Public Class Frm_appay
                     vFrm_language.StartPosition = FormStartPosition.CenterScreen
                 End If
                 vFrm_language.ShowDialog()
+                vFrm_language.Dispose()
             End If
         End If
     End Sub

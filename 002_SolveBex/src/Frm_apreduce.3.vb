@@ -276,6 +276,7 @@ Partial Public Class Frm_apreduce
             If myFormSize = "ORG" Then mFormlanguage.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then mFormlanguage.StartPosition = FormStartPosition.CenterScreen
             mFormlanguage.ShowDialog()
+            mFormlanguage.Dispose()
         End If
     End Sub
     Private Sub Frm_apreduce_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress

@@ -120,6 +120,7 @@ Partial Public Class Frm_apreduce
                 If myFormSize = "ORG" Then cf_langugae.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then cf_langugae.StartPosition = FormStartPosition.CenterScreen
                 cf_langugae.ShowDialog()
+                cf_langugae.Dispose()
             End If
         End If
     End Sub

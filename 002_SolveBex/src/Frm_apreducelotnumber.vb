@@ -56,6 +56,7 @@ Public Class Frm_apreducelotnumber
                 Dim IFM_language As New Frm_language
                 IFM_language.Location = New Point(myScreenX, myScreenY)
                 IFM_language.ShowDialog()
+                IFM_language.Dispose()
             End If
         End If
     End Sub

@@ -328,6 +328,7 @@ Partial Public Class Frm_aradd
                     myForm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myForm.ShowDialog()
+                myForm.Dispose()
             End If
         End If
     End Sub

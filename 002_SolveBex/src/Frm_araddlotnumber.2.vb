@@ -25,6 +25,7 @@ Partial Public Class Frm_araddlotnumber
                 Dim myFrm As New Frm_language
                 myFrm.Location = New Point(myScreenX, myScreenY)
                 myFrm.ShowDialog()
+                myFrm.Dispose()
             End If
         End If
     End Sub

@@ -320,6 +320,7 @@ Partial Public Class Frm_arcard
                     dlg.StartPosition = FormStartPosition.CenterScreen
                 End If
                 dlg.ShowDialog()
+                dlg.Dispose()
             End If
         End If
     End Sub

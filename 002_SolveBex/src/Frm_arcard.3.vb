@@ -158,6 +158,7 @@ Partial Public Class Frm_arcard
                 If myFormSize = "ORG" Then form.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then form.StartPosition = FormStartPosition.CenterScreen
                 form.ShowDialog()
+                form.Dispose()
             End If
         End If
     End Sub

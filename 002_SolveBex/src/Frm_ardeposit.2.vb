@@ -308,6 +308,7 @@ Partial Public Class Frm_ardeposit
                     F_Language.StartPosition = FormStartPosition.CenterScreen
                 End If
                 F_Language.ShowDialog()
+                F_Language.Dispose()
             End If
         End If
     End Sub

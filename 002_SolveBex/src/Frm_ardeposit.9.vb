@@ -166,6 +166,7 @@ Partial Public Class Frm_ardeposit
                 If myFormSize = "ORG" Then Frm.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then Frm.StartPosition = FormStartPosition.CenterScreen
                 Frm.ShowDialog()
+                Frm.Dispose()
             End If
         End If
     End Sub

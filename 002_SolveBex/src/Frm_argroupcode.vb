@@ -244,6 +244,7 @@ Public Class Frm_argroupcode
                     fLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 fLanguage.ShowDialog()
+                fLanguage.Dispose()
             End If
         End If
     End Sub

@@ -307,6 +307,7 @@ Partial Public Class Frm_arinvoice
                             If myFormSize = "ORG" Then newFrmLanguage.Location = New System.Drawing.Point(myScreenX, myScreenY)
                             If myFormSize = "FHD" Then newFrmLanguage.StartPosition = FormStartPosition.CenterScreen
                             newFrmLanguage.ShowDialog()
+                            newFrmLanguage.Dispose()
                         End If
                     End If
                 End If

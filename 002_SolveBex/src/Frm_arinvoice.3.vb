@@ -197,6 +197,7 @@ Partial Public Class Frm_arinvoice
                 End If
 
                 myForm.ShowDialog()
+                myForm.Dispose()
             End If
 
         End If

@@ -180,6 +180,7 @@ Partial Public Class Frm_arpay
                     FrmLang.StartPosition = FormStartPosition.CenterScreen
                 End If
                 FrmLang.ShowDialog()
+                FrmLang.Dispose()
             End If
         End If
     End Sub

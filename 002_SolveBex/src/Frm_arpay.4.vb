@@ -167,6 +167,7 @@ Partial Public Class Frm_arpay
                     mfrm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 mfrm.ShowDialog()
+                mfrm.Dispose()
             End If
 
         End If

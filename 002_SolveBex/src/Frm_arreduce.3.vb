@@ -337,6 +337,7 @@ Partial Public Class Frm_arreduce
                     If myFormSize = "ORG" Then x.Location = New Point(myScreenX, myScreenY)
                     If myFormSize = "FHD" Then x.StartPosition = FormStartPosition.CenterScreen
                     x.ShowDialog()
+                    x.Dispose()
                 End If
             End If
         End If

@@ -138,6 +138,7 @@ Partial Public Class Frm_arreduce
                 If myFormSize = "ORG" Then NewForm.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then NewForm.StartPosition = FormStartPosition.CenterScreen
                 NewForm.ShowDialog()
+                NewForm.Dispose()
             End If
         End If
     End Sub

@@ -51,6 +51,7 @@ Public Class Frm_arreducelotnumber
                 mForm = New Frm_language
                 mForm.Location = New System.Drawing.Point(myScreenX, myScreenY)
                 mForm.ShowDialog()
+                mForm.Dispose()
             End If
         End If
     End Sub

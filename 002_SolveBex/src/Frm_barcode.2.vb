@@ -253,6 +253,7 @@ Partial Public Class Frm_barcode
                         mfrmLang.StartPosition = FormStartPosition.CenterScreen
                     End If
                     mfrmLang.ShowDialog()
+                    mfrmLang.Dispose()
                 End If
             End If
         End If

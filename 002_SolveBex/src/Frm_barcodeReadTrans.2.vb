@@ -147,6 +147,7 @@ Partial Public Class Frm_barcodereadtrans
                 Dim mfrm_language As New Frm_language
                 mfrm_language.Location = New Point(myScreenX, myScreenY)
                 mfrm_language.ShowDialog()
+                mfrm_language.Dispose()
             End If
         End If
     End Sub

@@ -129,6 +129,7 @@ Public Class Frm_barcoderead
                 If myFormSize = "ORG" Then objform.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then objform.StartPosition = FormStartPosition.CenterScreen
                 objform.ShowDialog()
+                objform.Dispose()
             End If
         End If
     End Sub

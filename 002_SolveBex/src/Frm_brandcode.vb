@@ -296,6 +296,7 @@ Public Class Frm_brandcode
                     frm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub

@@ -173,6 +173,7 @@ Partial Public Class Frm_calcinvoice
                         myLanguage.StartPosition = FormStartPosition.CenterScreen
                     End If
                     myLanguage.ShowDialog()
+                    myLanguage.Dispose()
                 End If
             End If
         End If

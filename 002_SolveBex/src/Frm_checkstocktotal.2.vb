@@ -108,6 +108,7 @@ Partial Public Class Frm_checkstocktotal
                 End If
 
                 mFrm_language.ShowDialog()
+                mFrm_language.Dispose()
             End If
         End If
     End Sub

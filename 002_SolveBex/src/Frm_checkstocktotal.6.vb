@@ -31,6 +31,7 @@ Partial Public Class Frm_checkstocktotal
                     f.StartPosition = FormStartPosition.CenterScreen
                 End If
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

@@ -326,6 +326,7 @@ Public Class Frm_classcode
                     f.StartPosition = FormStartPosition.CenterScreen
                 End If
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

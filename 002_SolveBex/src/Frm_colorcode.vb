@@ -301,6 +301,7 @@ Public Class Frm_colorcode
                         f.StartPosition = FormStartPosition.CenterScreen
                     End If
                     f.ShowDialog()
+                    f.Dispose()
                 End If
             End If
         End If

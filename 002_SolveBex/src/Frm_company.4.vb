@@ -152,6 +152,7 @@ Partial Public Class Frm_company
                 myLocate = New Point(myScreenX, myScreenY)
                 myChangeLanguage.Location = myLocate
                 myChangeLanguage.ShowDialog()
+                myChangeLanguage.Dispose()
             End If
         End If
     End Sub

@@ -32,6 +32,7 @@ Partial Public Class Frm_docno
                     _Frm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 _Frm.ShowDialog()
+                _Frm.Dispose()
             End If
 
         End If

@@ -36,6 +36,7 @@ Partial Public Class Frm_exportdata
                     If myFormSize = "ORG" Then Lang.Location = New Point(myScreenX, myScreenY)
                     If myFormSize = "FHD" Then Lang.StartPosition = FormStartPosition.CenterScreen
                     Lang.ShowDialog()
+                    Lang.Dispose()
                 End If
 
             End If

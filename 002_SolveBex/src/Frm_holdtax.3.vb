@@ -108,6 +108,7 @@ Partial Public Class Frm_holdtax
                 If myFormSize = "ORG" Then frmChildLanguage.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then frmChildLanguage.StartPosition = FormStartPosition.CenterScreen
                 frmChildLanguage.ShowDialog()
+                frmChildLanguage.Dispose()
             End If
         End If
     End Sub

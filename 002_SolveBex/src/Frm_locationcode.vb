@@ -297,6 +297,7 @@ Public Class Frm_locationcode
                 demoForm.StartPosition = FormStartPosition.CenterScreen
             End If
             demoForm.ShowDialog()
+            demoForm.Dispose()
 
             Exit Sub
 

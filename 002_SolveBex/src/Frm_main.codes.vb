@@ -37,6 +37,7 @@ Partial Public Class Frm_main
                 Dim Frm_language_1 As New Frm_language
                 Frm_language_1.Location = New System.Drawing.Point(myScreenX, myScreenY)
                 Frm_language_1.ShowDialog()
+                Frm_language_1.Dispose()
             End If
         End If
 

@@ -120,6 +120,7 @@ Partial Public Class Frm_open
 
                 If myFormSize = "FHD" Then f.StartPosition = FormStartPosition.CenterScreen
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

@@ -367,6 +367,7 @@ Partial Public Class Frm_open
                 End If
 
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

@@ -255,6 +255,7 @@ Public Class Frm_opencode
                     myFrm_language.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myFrm_language.ShowDialog()
+                myFrm_language.Dispose()
             End If
         End If
 

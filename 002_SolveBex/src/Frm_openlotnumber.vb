@@ -44,6 +44,7 @@ Public Class Frm_openlotnumber
                 Dim objlanguage As New Frm_language
                 objlanguage.Location = New Point(myScreenX, myScreenY)
                 objlanguage.ShowDialog()
+                objlanguage.Dispose()
             End If
         End If
     End Sub

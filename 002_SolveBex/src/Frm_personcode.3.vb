@@ -56,6 +56,7 @@ Partial Public Class Frm_personcode
                     FormLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 FormLanguage.ShowDialog()
+                FormLanguage.Dispose()
             End If
         End If
 

@@ -338,6 +338,7 @@ Partial Public Class Frm_po
                     mFrmChildLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 mFrmChildLanguage.ShowDialog()
+                mFrmChildLanguage.Dispose()
             End If
         End If
     End Sub

@@ -294,6 +294,7 @@ Partial Public Class Frm_po
                     myLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myLanguage.ShowDialog()
+                myLanguage.Dispose()
             End If
         End If
     End Sub

@@ -124,6 +124,7 @@ Partial Public Class Frm_presale
                 'FHD
                 If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub

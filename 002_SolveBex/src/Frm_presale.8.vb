@@ -233,6 +233,7 @@ Partial Public Class Frm_presale
                     mFrm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 mFrm.ShowDialog()
+                mFrm.Dispose()
             End If
         End If
     End Sub

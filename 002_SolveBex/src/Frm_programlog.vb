@@ -147,6 +147,7 @@ Public Class Frm_programlog
                 If myFormSize = "ORG" Then F.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then F.StartPosition = FormStartPosition.CenterScreen
                 F.ShowDialog()
+                F.Dispose()
             End If
         End If
     End Sub

@@ -237,6 +237,7 @@ Public Class Frm_projectcode
                         mLanguage.StartPosition = FormStartPosition.CenterScreen
                     End If
                     mLanguage.ShowDialog()
+                    mLanguage.Dispose()
                 End If
             End If
         End If

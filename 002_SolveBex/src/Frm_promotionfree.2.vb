@@ -221,6 +221,7 @@ Partial Public Class Frm_promotionfree
                 Dim CallLanguage As New Frm_language
                 CallLanguage.Location = New Point(myScreenX, myScreenY)
                 CallLanguage.ShowDialog()
+                CallLanguage.Dispose()
             End If
         End If
     End Sub

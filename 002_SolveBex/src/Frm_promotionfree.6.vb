@@ -223,6 +223,7 @@ Partial Public Class Frm_promotionfree
                 Dim FM_L As New Frm_language
                 FM_L.Location = New Point(myScreenX, myScreenY)
                 FM_L.ShowDialog()
+                FM_L.Dispose()
             End If
         End If
     End Sub

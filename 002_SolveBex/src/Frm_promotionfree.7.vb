@@ -194,6 +194,7 @@ Partial Public Class Frm_promotionfree
                 mPoint = New Point(myScreenX, myScreenY)
                 f.Location = mPoint
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

@@ -280,6 +280,7 @@ Partial Public Class Frm_promotionreduce
                     myfrm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myfrm.ShowDialog()
+                myfrm.Dispose()
             End If
         End If
     End Sub

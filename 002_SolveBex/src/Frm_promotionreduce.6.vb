@@ -233,6 +233,7 @@ Partial Public Class Frm_promotionreduce
                 f = New Frm_language
                 f.Location = New Point(myScreenX, myScreenY)
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

@@ -428,6 +428,7 @@ Partial Public Class Frm_recv
                     F.StartPosition = FormStartPosition.CenterScreen
                 End If
                 F.ShowDialog()
+                F.Dispose()
             End If
         End If
     End Sub

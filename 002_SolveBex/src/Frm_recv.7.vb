@@ -243,6 +243,7 @@ Partial Public Class Frm_recv
                     If myFormSize = "ORG" Then F_Frm_language.Location = New Point(myScreenX, myScreenY)
                     If myFormSize = "FHD" Then F_Frm_language.StartPosition = FormStartPosition.CenterScreen
                     F_Frm_language.ShowDialog()
+                    F_Frm_language.Dispose()
                 End If
             End If
         End If

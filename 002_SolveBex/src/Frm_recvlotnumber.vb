@@ -57,6 +57,7 @@ Public Class Frm_recvlotnumber
                 Dim language As New Frm_language
                 language.Location = New Point(myScreenX, myScreenY)
                 language.ShowDialog()
+                language.Dispose()
             End If
         End If
     End Sub

@@ -117,6 +117,7 @@ Partial Public Class Frm_recvother
                     myfm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myfm.ShowDialog()
+                myfm.Dispose()
             End If
         End If
     End Sub

@@ -164,6 +164,7 @@ Partial Public Class Frm_recvother
                     mySelectwidth.StartPosition = FormStartPosition.CenterScreen
                 End If
                 mySelectwidth.ShowDialog()
+                mySelectwidth.Dispose()
             End If
         End If
     End Sub

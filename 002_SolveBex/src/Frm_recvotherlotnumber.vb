@@ -47,6 +47,7 @@ Public Class Frm_recvotherlotnumber
                 Dim FormLanguage As New Frm_language
                 FormLanguage.Location = New Point(myScreenX, myScreenY)
                 FormLanguage.ShowDialog()
+                FormLanguage.Dispose()
             End If
         End If
 

@@ -212,6 +212,7 @@ Partial Public Class Frm_repapadd
                 If myFormSize = "ORG" Then frm.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub

@@ -257,6 +257,7 @@ Partial Public Class Frm_repapcard
                     End If
 
                     myLanguageForm.ShowDialog()
+                    myLanguageForm.Dispose()
                 End If
             End If
         End If

@@ -215,6 +215,7 @@ Partial Public Class Frm_repapdeposit
                     form4.StartPosition = FormStartPosition.CenterScreen
                 End If
                 form4.ShowDialog()
+                form4.Dispose()
             End If
         End If
     End Sub

@@ -221,6 +221,7 @@ Partial Public Class Frm_repapreduce
                     frm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub

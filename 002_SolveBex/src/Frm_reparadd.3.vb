@@ -250,6 +250,7 @@ Partial Public Class Frm_reparadd
                     frmLang.StartPosition = FormStartPosition.CenterScreen
                 End If
                 frmLang.ShowDialog()
+                frmLang.Dispose()
 
             End If
 

@@ -262,6 +262,7 @@ Partial Public Class Frm_reparcard
                     objForm_language.StartPosition = FormStartPosition.CenterScreen
                 End If
                 objForm_language.ShowDialog()
+                objForm_language.Dispose()
             End If
 
         End If

@@ -104,6 +104,7 @@ Partial Public Class Frm_reparinvoice
                 If myFormSize = "ORG" Then mLang.Location = New System.Drawing.Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then mLang.StartPosition = FormStartPosition.CenterScreen
                 mLang.ShowDialog()
+                mLang.Dispose()
             End If
         End If
     End Sub

@@ -192,6 +192,7 @@ Partial Public Class Frm_reparreduce
                     If myFormSize = "ORG" Then myLanguage.Location = New System.Drawing.Point(myScreenX, myScreenY)
                     If myFormSize = "FHD" Then myLanguage.StartPosition = FormStartPosition.CenterScreen
                     myLanguage.ShowDialog()
+                    myLanguage.Dispose()
                 End If
             End If
         End If

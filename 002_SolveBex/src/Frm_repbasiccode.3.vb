@@ -31,6 +31,7 @@ Partial Public Class Frm_repbasiccode
                     FrmObj.StartPosition = FormStartPosition.CenterScreen
                 End If
                 FrmObj.ShowDialog()
+                FrmObj.Dispose()
             End If
         End If
     End Sub

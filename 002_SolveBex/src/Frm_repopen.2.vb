@@ -223,6 +223,7 @@ Partial Public Class Frm_repopen
                     mLang.StartPosition = FormStartPosition.CenterScreen
                 End If
                 mLang.ShowDialog()
+                mLang.Dispose()
             End If
         End If
     End Sub

@@ -419,6 +419,7 @@ Partial Public Class Frm_reppo
                     obj.StartPosition = FormStartPosition.CenterScreen
                 End If
                 obj.ShowDialog()
+                obj.Dispose()
             End If
         End If
     End Sub

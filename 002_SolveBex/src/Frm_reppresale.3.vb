@@ -122,6 +122,7 @@ Partial Public Class Frm_reppresale
                 If myFormSize = "ORG" Then NewForm.Location = New System.Drawing.Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then NewForm.StartPosition = FormStartPosition.CenterScreen
                 NewForm.ShowDialog()
+                NewForm.Dispose()
             End If
         End If
     End Sub

@@ -434,6 +434,7 @@ Partial Public Class Frm_reprecv
                     newFrm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 newFrm.ShowDialog()
+                newFrm.Dispose()
             End If
         End If
     End Sub

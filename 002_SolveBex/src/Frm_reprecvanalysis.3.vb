@@ -175,6 +175,7 @@ Partial Public Class Frm_reprecvanalysis
                 If myFormSize = "ORG" Then ofrmlng.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then ofrmlng.StartPosition = FormStartPosition.CenterScreen
                 ofrmlng.ShowDialog()
+                ofrmlng.Dispose()
             End If
         End If
 

@@ -314,6 +314,7 @@ Partial Public Class Frm_reprecvdetail
                 Dim f As New Frm_language
                 f.Location = New Point(myScreenX, myScreenY)
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

@@ -214,6 +214,7 @@ Partial Public Class Frm_reprecvother
                     frm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub

@@ -381,6 +381,7 @@ Partial Public Class Frm_repsale
                         f.StartPosition = FormStartPosition.CenterScreen
                     End If
                     f.ShowDialog()
+                    f.Dispose()
                 End If
             End If
         End If

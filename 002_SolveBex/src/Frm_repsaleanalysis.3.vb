@@ -321,6 +321,7 @@ Partial Public Class Frm_repsaleanalysis
                 If myFormSize = "ORG" Then Frm_language.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then Frm_language.StartPosition = FormStartPosition.CenterScreen
                 Frm_language.ShowDialog()
+                Frm_language.Dispose()
             End If
         End If
     End Sub

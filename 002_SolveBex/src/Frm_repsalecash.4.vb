@@ -96,6 +96,7 @@ Partial Public Class Frm_repsalecash
                 If myFormSize = "ORG" Then cFrm_language.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then cFrm_language.StartPosition = FormStartPosition.CenterScreen
                 cFrm_language.ShowDialog()
+                cFrm_language.Dispose()
             End If
         End If
     End Sub

@@ -237,6 +237,7 @@ Partial Public Class Frm_repsaledetail
                 dFrmLanguage = New Frm_language
                 dFrmLanguage.Location = New Point(myScreenX, myScreenY)
                 dFrmLanguage.ShowDialog()
+                dFrmLanguage.Dispose()
 
             End If
 

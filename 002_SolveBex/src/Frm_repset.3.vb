@@ -406,6 +406,7 @@ Partial Public Class Frm_repset
                     fLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 fLanguage.ShowDialog()
+                fLanguage.Dispose()
             End If
         End If
     End Sub

@@ -129,6 +129,7 @@ Partial Public Class Frm_repstcode
                     FrmLang.StartPosition = FormStartPosition.CenterScreen
                 End If
                 FrmLang.ShowDialog()
+                FrmLang.Dispose()
 
             End If
 

@@ -160,6 +160,7 @@ Partial Public Class Frm_repstcodeanalysis
             If myFormSize = "ORG" Then frm.Location = New System.Drawing.Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 

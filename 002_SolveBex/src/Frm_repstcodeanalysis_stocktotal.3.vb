@@ -182,6 +182,7 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                 myLanguage.StartPosition = FormStartPosition.CenterScreen
             End If
             myLanguage.ShowDialog()
+            myLanguage.Dispose()
         End If
     End Sub
 

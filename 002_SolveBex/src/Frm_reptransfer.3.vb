@@ -426,6 +426,7 @@ Partial Public Class Frm_reptransfer
                                 Dialog.StartPosition = FormStartPosition.CenterScreen
                             End If
                             Dialog.ShowDialog()
+                            Dialog.Dispose()
                         End If
                     End If
                 End If

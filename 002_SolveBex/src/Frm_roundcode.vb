@@ -391,6 +391,7 @@ Public Class Frm_roundcode
                 End If
 
                 FormLanguage.ShowDialog()
+                FormLanguage.Dispose()
             End If
         End If
 

@@ -322,6 +322,7 @@ Partial Public Class Frm_sale
                         Frm_language.StartPosition = FormStartPosition.CenterScreen
                     End If
                     Frm_language.ShowDialog()
+                    Frm_language.Dispose()
                 End If
             End If
         End If

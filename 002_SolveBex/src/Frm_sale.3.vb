@@ -329,6 +329,7 @@ Partial Public Class Frm_sale
                     DialogLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 DialogLanguage.ShowDialog()
+                DialogLanguage.Dispose()
             End If
         End If
     End Sub

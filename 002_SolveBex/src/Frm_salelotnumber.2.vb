@@ -27,6 +27,7 @@ Partial Public Class Frm_salelotnumber
                 cFrmLanguage = New Frm_language
                 cFrmLanguage.Location = New System.Drawing.Point(myModule.myScreenX, myModule.myScreenY)
                 cFrmLanguage.ShowDialog()
+                cFrmLanguage.Dispose()
             End If
         End If
 

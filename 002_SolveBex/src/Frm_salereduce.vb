@@ -61,6 +61,7 @@ Public Class Frm_salereduce
                 Dim VarLanguage As New Frm_language
                 VarLanguage.Location = New Point(myScreenX, myScreenY)
                 VarLanguage.ShowDialog()
+                VarLanguage.Dispose()
             End If
         End If
 

@@ -153,6 +153,7 @@ Public Class Frm_seekaccsubcode
                     F.StartPosition = FormStartPosition.CenterScreen
                 End If
                 F.ShowDialog()
+                F.Dispose()
                 myFormParameterStrA = ""
             End If
         End If

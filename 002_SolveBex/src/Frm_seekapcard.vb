@@ -210,6 +210,7 @@ Public Class Frm_seekapcard
                     Frm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 Frm.ShowDialog()
+                Frm.Dispose()
 
             End If
         End If

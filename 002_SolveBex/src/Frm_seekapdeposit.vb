@@ -206,6 +206,7 @@ Public Class Frm_seekapdeposit
                 If myFormSize = "ORG" Then form.Location = New System.Drawing.Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then form.StartPosition = FormStartPosition.CenterScreen
                 form.ShowDialog()
+                form.Dispose()
             End If
         End If
 

@@ -209,6 +209,7 @@ Public Class Frm_seekarcard
                     F.StartPosition = FormStartPosition.CenterScreen
                 End If
                 F.ShowDialog()
+                F.Dispose()
             End If
         End If
     End Sub

@@ -162,6 +162,7 @@ Public Class Frm_seekarcode
                     F.StartPosition = FormStartPosition.CenterScreen
                 End If
                 F.ShowDialog()
+                F.Dispose()
             End If
         End If
     End Sub

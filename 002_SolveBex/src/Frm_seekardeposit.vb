@@ -223,6 +223,7 @@ Public Class Frm_seekardeposit
                     LanguageFrm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 LanguageFrm.ShowDialog()
+                LanguageFrm.Dispose()
             End If
         End If
     End Sub

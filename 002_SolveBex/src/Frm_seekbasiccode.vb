@@ -163,6 +163,7 @@ Public MustInherit Class Frm_seekbasiccode
             If myFormSize = "ORG" Then MyFrm.Location = New System.Drawing.Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then MyFrm.StartPosition = FormStartPosition.CenterScreen
             MyFrm.ShowDialog()
+            MyFrm.Dispose()
             Exit Sub
         End If
     End Sub

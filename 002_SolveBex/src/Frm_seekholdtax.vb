@@ -83,6 +83,7 @@ Public Class Frm_seekholdtax
                 If myFormSize = "ORG" Then mSubForm.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then mSubForm.StartPosition = FormStartPosition.CenterScreen
                 mSubForm.ShowDialog()
+                mSubForm.Dispose()
             End If
         End If
     End Sub

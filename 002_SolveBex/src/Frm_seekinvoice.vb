@@ -288,6 +288,7 @@ Public Class Frm_seekinvoice
 
                 form_language.Location = New Point(myScreenX, myScreenY)
                 form_language.ShowDialog()
+                form_language.Dispose()
             End If
         End If
     End Sub

@@ -244,6 +244,7 @@ Public Class Frm_seekpo
                     frm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub

@@ -110,6 +110,7 @@ Public Class Frm_seekpocondition
                     f.StartPosition = FormStartPosition.CenterScreen
                 End If
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

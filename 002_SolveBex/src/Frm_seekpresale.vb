@@ -184,6 +184,7 @@ Public Class Frm_seekpresale
             If myFormSize = "ORG" Then myLanguagedialog.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myLanguagedialog.StartPosition = FormStartPosition.CenterScreen
             myLanguagedialog.ShowDialog()
+            myLanguagedialog.Dispose()
         End If
     End Sub
 

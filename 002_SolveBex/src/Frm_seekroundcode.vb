@@ -147,6 +147,7 @@ Public Class Frm_seekroundcode
             If myFormSize = "ORG" Then MyFrm.Location = New System.Drawing.Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then MyFrm.StartPosition = FormStartPosition.CenterScreen
             MyFrm.ShowDialog()
+            MyFrm.Dispose()
             Exit Sub
         End If
     End Sub

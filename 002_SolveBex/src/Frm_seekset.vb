@@ -221,6 +221,7 @@ Public Class Frm_seekset
                 If myFormSize = "ORG" Then M.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then M.StartPosition = FormStartPosition.CenterScreen
                 M.ShowDialog()
+                M.Dispose()
             End If
         End If
     End Sub

@@ -32,6 +32,7 @@ Partial Public Class Frm_seekstcard
                     myfrmLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myfrmLanguage.ShowDialog()
+                myfrmLanguage.Dispose()
             End If
         End If
     End Sub

@@ -514,6 +514,7 @@ Public Class Frm_seekstcode
             If myFormSize = "ORG" Then MyFrm.Location = New System.Drawing.Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then MyFrm.StartPosition = FormStartPosition.CenterScreen
             MyFrm.ShowDialog()
+            MyFrm.Dispose()
             Exit Sub
         End If
 

@@ -183,6 +183,7 @@ Public Class Frm_seekstlocation
             If myFormSize = "ORG" Then MyFrm.Location = New System.Drawing.Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then MyFrm.StartPosition = FormStartPosition.CenterScreen
             MyFrm.ShowDialog()
+            MyFrm.Dispose()
             myFormParameterStrA = ""
             Exit Sub
         End If

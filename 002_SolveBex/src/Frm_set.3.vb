@@ -221,6 +221,7 @@ Partial Public Class Frm_set
                 If myFormSize = "ORG" Then frm_language.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then frm_language.StartPosition = FormStartPosition.CenterScreen
                 frm_language.ShowDialog()
+                frm_language.Dispose()
             End If
         End If
     End Sub

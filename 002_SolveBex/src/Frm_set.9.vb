@@ -213,6 +213,7 @@ Partial Public Class Frm_set
                     myForm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myForm.ShowDialog()
+                myForm.Dispose()
             End If
 
         End If

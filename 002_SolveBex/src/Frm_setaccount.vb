@@ -268,6 +268,7 @@ Public Class Frm_setaccount
                     myform.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myform.ShowDialog()
+                myform.Dispose()
             End If
         End If
     End Sub

@@ -48,6 +48,7 @@ Public Class Frm_setlotnumber
                 Dim mfrm As New Frm_language
                 mfrm.Location = New Point(myScreenX, myScreenY)
                 mfrm.ShowDialog()
+                mfrm.Dispose()
             End If
         End If
         'End Call

@@ -306,6 +306,7 @@ Partial Public Class Frm_showanalysis
                 Dim frm As New Frm_language
                 frm.Location = New System.Drawing.Point(myScreenX, myScreenY)
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub

@@ -319,6 +319,7 @@ Partial Public Class Frm_showanalysis_stocktotal
                 Dim frmChild As New Frm_language
                 frmChild.Location = New Point(myScreenX, myScreenY)
                 frmChild.ShowDialog()
+                frmChild.Dispose()
             End If
         End If
     End Sub

@@ -151,6 +151,7 @@ Public Class Frm_snshowtrans
                 myLanguage = New Frm_language
                 myLanguage.Location = New System.Drawing.Point(129, 101)
                 myLanguage.ShowDialog()
+                myLanguage.Dispose()
             End If
         End If
     End Sub

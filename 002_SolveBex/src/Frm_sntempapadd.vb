@@ -53,6 +53,7 @@ Public Class Frm_sntempapadd
                 frmLan = New Frm_language
                 frmLan.Location = New Point(myScreenX, myScreenY)
                 frmLan.ShowDialog()
+                frmLan.Dispose()
             End If
         End If
     End Sub

@@ -57,6 +57,7 @@ Public Class Frm_sntempapreduce
                 Dim f As New Frm_language
                 f.Location = New System.Drawing.Point(myScreenX, myScreenY)
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

@@ -49,6 +49,7 @@ Public Class Frm_sntemparadd
                 f = New Frm_language
                 f.Location = New Point(myScreenX, myScreenY)
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

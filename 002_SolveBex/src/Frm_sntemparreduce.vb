@@ -68,6 +68,7 @@ Public Class Frm_sntemparreduce
                 Dim ShowLang As New Frm_language
                 ShowLang.Location = New System.Drawing.Point(myScreenX, myScreenY)
                 ShowLang.ShowDialog()
+                ShowLang.Dispose()
             End If
         End If
     End Sub

@@ -51,6 +51,7 @@ Public Class Frm_sntempopen
                 Dim F = New Frm_language
                 F.Location = New Point(myScreenX, myScreenY)
                 F.ShowDialog()
+                F.Dispose()
             End If
         End If
     End Sub

@@ -44,6 +44,7 @@ Public Class Frm_sntemprecv
                 Dim myFrmLanguage As New Frm_language
                 myFrmLanguage.Location = New Point(myScreenX, myScreenY)
                 myFrmLanguage.ShowDialog()
+                myFrmLanguage.Dispose()
             End If
         End If
     End Sub

@@ -36,6 +36,7 @@ Public Class Frm_sntemprecvother
                 Dim frm As New Frm_language
                 frm.Location = New Point(myScreenX, myScreenY)
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         End If
     End Sub

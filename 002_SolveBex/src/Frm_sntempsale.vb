@@ -47,6 +47,7 @@ Public Class Frm_sntempsale
                     Dim frm As New Frm_language
                     frm.Location = New Point(myScreenX, myScreenY)
                     frm.ShowDialog()
+                    frm.Dispose()
                 End If
             End If
         End If

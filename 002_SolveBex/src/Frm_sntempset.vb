@@ -60,6 +60,7 @@ Public Class Frm_sntempset
                 Dim FrmLanguage As New Frm_language
                 FrmLanguage.Location = New Point(myScreenX, myScreenY)
                 FrmLanguage.ShowDialog()
+                FrmLanguage.Dispose()
             End If
         End If
     End Sub

@@ -40,6 +40,7 @@ Partial Public Class Frm_stcode
                 Dim mFrmlanguage As New Frm_language
                 mFrmlanguage.Location = New Point(myScreenX, myScreenY)
                 mFrmlanguage.ShowDialog()
+                mFrmlanguage.Dispose()
             End If
         End If
     End Sub
@@ -84,6 +85,7 @@ Partial Public Class Frm_stcode
                 Dim mFrmlanguage As New Frm_language
                 mFrmlanguage.Location = New Point(myScreenX, myScreenY)
                 mFrmlanguage.ShowDialog()
+                mFrmlanguage.Dispose()
             End If
         End If
     End Sub

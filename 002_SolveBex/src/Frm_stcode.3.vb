@@ -128,6 +128,7 @@ Partial Public Class Frm_stcode
             If myFormSize = "ORG" Then objFrm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then objFrm.StartPosition = FormStartPosition.CenterScreen
             objFrm.ShowDialog()
+            objFrm.Dispose()
         End If
     End Sub
 

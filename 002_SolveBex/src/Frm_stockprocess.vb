@@ -206,6 +206,7 @@ Public Class Frm_stockprocess
             If myFormSize = "FHD" Then mLanguage.StartPosition = FormStartPosition.CenterScreen
 
             mLanguage.ShowDialog()
+            mLanguage.Dispose()
         End If
     End Sub
 

@@ -275,6 +275,7 @@ Partial Public Class Frm_transfer
                     fLanguage.StartPosition = FormStartPosition.CenterScreen
                 End If
                 fLanguage.ShowDialog()
+                fLanguage.Dispose()
             End If
         End If
     End Sub

@@ -166,6 +166,7 @@ Partial Public Class Frm_transfer
                         .StartPosition = FormStartPosition.CenterScreen
                     End If
                     .ShowDialog()
+                    .Dispose()
                 End With
             End If
         End If

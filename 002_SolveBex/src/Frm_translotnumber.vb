@@ -43,6 +43,7 @@ Public Class Frm_translotnumber
                 Dim f As New Frm_language
                 f.Location = New Point(myScreenX, myScreenY)
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

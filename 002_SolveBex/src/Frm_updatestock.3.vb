@@ -210,6 +210,7 @@ Partial Public Class Frm_updatestock
                     f.StartPosition = FormStartPosition.CenterScreen
                 End If
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub

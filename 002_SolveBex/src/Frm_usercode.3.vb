@@ -255,6 +255,7 @@ Partial Public Class Frm_usercode
                 If myFormSize = "ORG" Then mPopup.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then mPopup.StartPosition = FormStartPosition.CenterScreen
                 mPopup.ShowDialog()
+                mPopup.Dispose()
             End If
         End If
     End Sub

@@ -292,6 +292,7 @@ Partial Public Class Frm_aradd
                 If myFormSize = "ORG" Then mPopupform.Location = New Point(myScreenX, myScreenY)
                 If myFormSize = "FHD" Then mPopupform.StartPosition = FormStartPosition.CenterScreen
                 mPopupform.ShowDialog()
+                mPopupform.Dispose()
             End If
         End If
     End Sub

@@ -265,6 +265,7 @@ Partial Public Class Frm_repcashmoney
                     myForm.StartPosition = FormStartPosition.CenterScreen
                 End If
                 myForm.ShowDialog()
+                myForm.Dispose()
             End If
         End If
     End Sub
