@@ -143,6 +143,7 @@ Partial Public Class Frm_main
 
         Dim path As New Frm_seekdata
         path.ShowDialog(Me)
+        path.Dispose()
         TxtInputdata.Focus()
 
         Dim mkey As String = ""
