@@ -236,6 +236,7 @@ Partial Public Class Frm_apadd
             Frm.StartPosition = FormStartPosition.CenterScreen
         End If
         Frm.ShowDialog(Me)
+        Frm.Dispose()
         ' The seek dialog passes the chosen document back through myFormParameterStrA. A blank
         ' value means nothing was picked.
         If Trim(myFormParameterStrA).Length > 0 Then
