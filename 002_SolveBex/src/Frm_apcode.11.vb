@@ -153,6 +153,7 @@ Partial Public Class Frm_apcode
         End If
 
         ObjForm.ShowDialog(Me)
+        ObjForm.Dispose()
 
         ' The seek form returns the chosen code through myFormParameterStrA, and an empty or blank
         ' value means nothing was chosen.
@@ -225,7 +226,9 @@ Partial Public Class Frm_apcode
                         AutosizeImage(mPathfile, Picture, System.Windows.Forms.PictureBoxSizeMode.CenterImage)
 
                     Else
-                        Picture.Image = System.Drawing.Image.FromFile(mPathfile)
+                        Dim mOldImage As System.Drawing.Image = Picture.Image
+                        Picture.Image = System.Drawing.Image.FromStream(New MemoryStream(mImagebyte))
+                        If mOldImage IsNot Nothing Then mOldImage.Dispose()
 
                         If Trim(mPathfile).Length > 0 Then
                             ' mByte holds the file's bytes exactly as read, not bytes re-encoded
@@ -235,8 +238,9 @@ Partial Public Class Frm_apcode
                     End If
 
                 Else
-                    ' Image.FromFile keeps the file open until the image is disposed.
-                    Picture.Image = System.Drawing.Image.FromFile(mPathfile)
+                    Dim mOldImage As System.Drawing.Image = Picture.Image
+                    Picture.Image = System.Drawing.Image.FromStream(New MemoryStream(mImagebyte))
+                    If mOldImage IsNot Nothing Then mOldImage.Dispose()
 
                     If Trim(mPathfile).Length > 0 Then
                         mByte = File.ReadAllBytes(mPathfile)
