@@ -257,6 +257,7 @@ Partial Public Class Frm_apdeposit
             mFrmSeek.StartPosition = FormStartPosition.CenterScreen
         End If
         mFrmSeek.ShowDialog(Me)
+        mFrmSeek.Dispose()
 
         ' The seek dialog hands back the chosen document in myFormParameterStrA. A blank value
         ' skips reloading.
