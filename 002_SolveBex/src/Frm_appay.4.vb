@@ -240,6 +240,7 @@ Partial Public Class Frm_appay
             vFrm_seekappay.StartPosition = FormStartPosition.CenterScreen
         End If
         vFrm_seekappay.ShowDialog(Me)
+        vFrm_seekappay.Dispose()
         ' The seek form returns the chosen document number in myFormParameterStrA; an empty value
         ' means nothing was picked.
         If (Trim(myFormParameterStrA).Length > 0) Then
