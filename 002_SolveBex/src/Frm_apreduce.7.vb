@@ -196,6 +196,7 @@ Partial Public Class Frm_apreduce
         If myFormSize = "ORG" Then cf.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then cf.StartPosition = FormStartPosition.CenterScreen
         cf.ShowDialog(Me)
+        cf.Dispose()
         ' A non-blank myFormParameterStrA after the dialog is loaded as a document.
         If Trim(myFormParameterStrA).Length > 0 Then ShowApreduce(myFormParameterStrA)
     End Sub
