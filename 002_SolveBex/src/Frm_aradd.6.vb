@@ -82,6 +82,7 @@ Partial Public Class Frm_aradd
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' A blank value leaves the form unchanged, including one that is all spaces.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowAradd(myFormParameterStrA)
