@@ -216,6 +216,7 @@ Partial Public Class Frm_arcode
         End If
 
         ObjForm.ShowDialog(Me)
+        ObjForm.Dispose()
 
         ' The seek form returns the chosen code through myFormParameterStrA, and an empty or blank
         ' value means nothing was chosen.
@@ -288,7 +289,7 @@ Partial Public Class Frm_arcode
                         AutosizeImage(mPathfile, Picture, System.Windows.Forms.PictureBoxSizeMode.CenterImage)
 
                     Else
-                        ReplacePicture(System.Drawing.Image.FromFile(mPathfile))
+                        ReplacePicture(System.Drawing.Image.FromStream(New MemoryStream(mImagebyte)))
 
                         If Trim(mPathfile).Length > 0 Then
                             ' mByte holds the file's bytes exactly as read, not bytes re-encoded
@@ -298,8 +299,7 @@ Partial Public Class Frm_arcode
                     End If
 
                 Else
-                    ' Image.FromFile keeps the file open until the image is disposed.
-                    ReplacePicture(System.Drawing.Image.FromFile(mPathfile))
+                    ReplacePicture(System.Drawing.Image.FromStream(New MemoryStream(mImagebyte)))
 
                     If Trim(mPathfile).Length > 0 Then
                         mByte = File.ReadAllBytes(mPathfile)
