@@ -249,6 +249,7 @@ Partial Public Class Frm_ardeposit
             myFrm.StartPosition = FormStartPosition.CenterScreen
         End If
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' A blank or whitespace-only value after the dialog closes means no deposit is loaded.
         If (Trim(myFormParameterStrA).Length > 0) Then
             ShowArdeposit(myFormParameterStrA)
