@@ -625,6 +625,7 @@ Public Class Frm_argroupcode
             fSearch.StartPosition = FormStartPosition.CenterScreen
         End If
         fSearch.ShowDialog(Me)
+        fSearch.Dispose()
         ' Only a non-blank myFormParameterStrA after the search dialog closes is looked up.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowArgroupcode(myFormParameterStrA)
