@@ -93,6 +93,7 @@ Partial Public Class Frm_arinvoice
         ' The dialog hands back its choice through myFormParameterStrA. A blank value means
         ' nothing is loaded.
         FormSeek.ShowDialog(Me)
+        FormSeek.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowArinvoice(myFormParameterStrA)
         End If
