@@ -252,6 +252,7 @@ Partial Public Class Frm_arpay
             mfrm.StartPosition = FormStartPosition.CenterScreen
         End If
         mfrm.ShowDialog(Me)
+        mfrm.Dispose()
         ' The seek form returns the chosen document number through myFormParameterStrA. A blank
         ' value loads nothing.
         If Trim(myFormParameterStrA).Length > 0 Then
