@@ -215,6 +215,7 @@ Partial Public Class Frm_arreduce
         If myFormSize = "ORG" Then NewForm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then NewForm.StartPosition = FormStartPosition.CenterScreen
         NewForm.ShowDialog(Me)
+        NewForm.Dispose()
         ' The seek form passes the chosen document number back in this shared field. Only a
         ' non-blank value is loaded.
         If Microsoft.VisualBasic.Trim(myFormParameterStrA).Length > 0 Then
