@@ -707,6 +707,7 @@ Public Class Frm_brandcode
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The seek form hands back its choice through myFormParameterStrA. A blank value skips the
         ' lookup.
         If Trim(myModule.myFormParameterStrA).Length > 0 Then
