@@ -746,6 +746,7 @@ Public Class Frm_classcode
             f.StartPosition = FormStartPosition.CenterScreen
         End If
         f.ShowDialog(Me)
+        f.Dispose()
         ' The seek dialog hands back the chosen code through myFormParameterStrA. An empty value
         ' loads nothing.
         If Trim(myFormParameterStrA).Length > 0 Then
