@@ -717,6 +717,7 @@ Public Class Frm_colorcode
             frmseek.StartPosition = FormStartPosition.CenterScreen
         End If
         frmseek.ShowDialog(Me)
+        frmseek.Dispose()
         ' The chosen code comes back through the shared myFormParameterStrA. Any non-empty value
         ' there is looked up.
         If Trim(myFormParameterStrA).Length > 0 Then
