@@ -313,6 +313,7 @@ Public Class Frm_permission
         If myFormSize = "ORG" Then frm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog(Me)
+        frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then ShowPermission(myFormParameterStrA)
     End Sub
 
