@@ -314,6 +314,7 @@ Partial Public Class Frm_presale
             mFrm.StartPosition = FormStartPosition.CenterScreen
         End If
         mFrm.ShowDialog(Me)
+        mFrm.Dispose()
         ' The seek form hands back the chosen document number in myFormParameterStrA. An empty
         ' value loads nothing.
         If Trim(myFormParameterStrA).Length > 0 Then
