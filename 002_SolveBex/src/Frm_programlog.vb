@@ -117,6 +117,7 @@ Public Class Frm_programlog
         If myFormSize = "ORG" Then frm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog(Me)
+        frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtUsercode.Text = myFormParameterStrA
             TxtUsername.Text = myFormParameterStrB
