@@ -242,6 +242,7 @@ Partial Public Class Frm_promotionreduce
         If myModule.myFormSize = "ORG" Then myFrm.Location = New Point(myScreenX, myScreenY)
         If myModule.myFormSize = "FHD" Then myFrm.StartPosition = FormStartPosition.CenterScreen
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' A blank value from the search dialog leaves the current record unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowPromotioncode(myFormParameterStrA)
