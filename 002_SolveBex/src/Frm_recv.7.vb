@@ -322,6 +322,7 @@ Partial Public Class Frm_recv
         If myFormSize = "ORG" Then F_seekrecv.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then F_seekrecv.StartPosition = FormStartPosition.CenterScreen
         F_seekrecv.ShowDialog(Me)
+        F_seekrecv.Dispose()
         ' A receipt is loaded only when the seek form leaves a non-empty value in
         ' myFormParameterStrA.
         If Trim(myFormParameterStrA).Length > 0 Then Call ShowRecv(myFormParameterStrA)
