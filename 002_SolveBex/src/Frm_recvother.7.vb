@@ -187,6 +187,7 @@ Partial Public Class Frm_recvother
         End If
 
         MyChildForm.ShowDialog(Me)
+        MyChildForm.Dispose()
 
         ' The seek dialog hands back the chosen document number in myFormParameterStrA. An empty
         ' or blank value means nothing was chosen and the form is left as it was.
