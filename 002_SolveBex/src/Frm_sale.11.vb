@@ -90,6 +90,7 @@ Partial Public Class Frm_sale
             myFrm.StartPosition = FormStartPosition.CenterScreen
         End If
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
 
         ' A blank shared parameter after the dialog closes means no sale was chosen.
         If Trim(myFormParameterStrA).Length > 0 Then
