@@ -296,6 +296,7 @@ Partial Public Class Frm_set
             myForm.StartPosition = FormStartPosition.CenterScreen
         End If
         myForm.ShowDialog(Me)
+        myForm.Dispose()
         ' An empty or blank value means nothing was chosen in the seek form.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowSet(myFormParameterStrA)
