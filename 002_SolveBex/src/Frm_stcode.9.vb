@@ -238,6 +238,7 @@ Partial Public Class Frm_stcode
             myForm.StartPosition = FormStartPosition.CenterScreen
         End If
         myForm.ShowDialog(Me)
+        myForm.Dispose()
         ' The code is read after the dialog closes. If it is blank, nothing is reloaded.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowStcode(myFormParameterStrA)
