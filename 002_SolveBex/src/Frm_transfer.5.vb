@@ -243,6 +243,7 @@ Partial Public Class Frm_transfer
                 .StartPosition = FormStartPosition.CenterScreen
             End If
             .ShowDialog(Me)
+            .Dispose()
         End With
         ' A non-blank myFormParameterStrA after the dialog closes is taken as the document number
         ' to load.
