@@ -53,21 +53,21 @@ Partial Public Class Frm_usercode
             mySqldr.Read()
             If mySqldr.HasRows = True Then
                 Me.Text = SetMode(mFormtext, "Edit")
-                TxtUsercode.Text = mySqldr.Item("Usercode")
-                TxtUsertitle.Text = mySqldr.Item("Usertitle")
-                TxtUsername.Text = mySqldr.Item("Username")
-                TxtUsernickname.Text = mySqldr.Item("Usernickname")
-                TxtUseraddr1.Text = mySqldr.Item("Useraddr1")
-                TxtUseraddr2.Text = mySqldr.Item("Useraddr2")
-                TxtUsertel.Text = mySqldr.Item("Usertel")
-                TxtUserfax.Text = mySqldr.Item("Userfax")
-                TxtUsermail.Text = mySqldr.Item("Usermail")
-                TxtUserwebsite.Text = mySqldr.Item("Userwebsite")
-                TxtDepart.Text = mySqldr.Item("Depart")
+                TxtUsercode.Text = mySqldr.Item("Usercode").ToString()
+                TxtUsertitle.Text = mySqldr.Item("Usertitle").ToString()
+                TxtUsername.Text = mySqldr.Item("Username").ToString()
+                TxtUsernickname.Text = mySqldr.Item("Usernickname").ToString()
+                TxtUseraddr1.Text = mySqldr.Item("Useraddr1").ToString()
+                TxtUseraddr2.Text = mySqldr.Item("Useraddr2").ToString()
+                TxtUsertel.Text = mySqldr.Item("Usertel").ToString()
+                TxtUserfax.Text = mySqldr.Item("Userfax").ToString()
+                TxtUsermail.Text = mySqldr.Item("Usermail").ToString()
+                TxtUserwebsite.Text = mySqldr.Item("Userwebsite").ToString()
+                TxtDepart.Text = mySqldr.Item("Depart").ToString()
                 Dim mPasswords As String = ""
                 If Trim(mySqldr.Item("Passwords")).Length > 0 Then mPasswords = ShowDecode(mySqldr.Item("Passwords"), myKey)
                 TxtPasswords.Text = mPasswords
-                TxtPositions.Text = mySqldr.Item("Positions")
+                TxtPositions.Text = mySqldr.Item("Positions").ToString()
                 If IsDBNull(mySqldr.Item("Userpicture")) Then
                     Picture.Image = Nothing
                 Else
@@ -85,8 +85,9 @@ Partial Public Class Frm_usercode
                 ElseIf mySqldr.Item("Prguser") = "N" Then
                     ComboPrguser.SelectedIndex = 1
                 End If
-                mySqldr.Close()
             End If
+            mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
