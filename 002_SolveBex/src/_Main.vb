@@ -310,6 +310,7 @@ Partial Public Class Frm_promotionfree
         ' The seek dialog passes back the chosen code in myFormParameterStrA. A blank value means
         ' nothing was picked, so no lookup runs.
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         'check for seek criteria
         If Trim(myFormParameterStrA).Length > 0 Then ShowPromotioncode(myFormParameterStrA)
     End Sub
