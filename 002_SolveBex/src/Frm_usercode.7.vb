@@ -293,8 +293,11 @@ Partial Public Class Frm_usercode
         If OpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         mPathfile = OpenFileDialog.FileName
-        ' Image.FromFile keeps the file locked while the image is in use.
-        If mPathfile.Length > 0 Then Picture.Image = Image.FromFile(mPathfile)
+        If mPathfile.Length > 0 Then
+            Dim mOldImage As Image = Picture.Image
+            Picture.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(mPathfile)))
+            If mOldImage IsNot Nothing Then mOldImage.Dispose()
+        End If
     End Sub
 
     Private Sub BtnRemovePicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRemovePicture.Click
