@@ -329,14 +329,18 @@ Partial Public Class Frm_stcode
                     If MessageBox.Show(mmsgmod, "Message", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                         AutosizeImage(mPathfile, Picture, PictureBoxSizeMode.CenterImage)
                     Else
-                        Picture.Image = Image.FromFile(mPathfile)
+                        Dim mOldImage As Image = Picture.Image
+                        Picture.Image = Image.FromStream(New MemoryStream(BitStpBytes))
+                        If mOldImage IsNot Nothing Then mOldImage.Dispose()
                         If Trim(mPathfile).Length > 0 Then
                             ' mByte keeps the raw file bytes of the picture as loaded.
                             mByte = File.ReadAllBytes(mPathfile)
                         End If
                     End If
                 Else
-                    Picture.Image = Image.FromFile(mPathfile)
+                    Dim mOldImage As Image = Picture.Image
+                    Picture.Image = Image.FromStream(New MemoryStream(BitStpBytes))
+                    If mOldImage IsNot Nothing Then mOldImage.Dispose()
                     If Trim(mPathfile).Length > 0 Then
                         mByte = File.ReadAllBytes(mPathfile)
                     End If
