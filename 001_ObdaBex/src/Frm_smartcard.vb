@@ -848,11 +848,15 @@ Public Class Frm_smartcard
                     If MessageBox.Show(mAlert, "Message", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = DialogResult.OK Then
                         Call AutosizeImage(mPathfile, Picture, PictureBoxSizeMode.CenterImage)
                     Else
-                        Picture.Image = Image.FromFile(mPathfile)
+                        Dim mOldImage As Image = Picture.Image
+                        Picture.Image = Image.FromStream(New MemoryStream(mPicture))
+                        If mOldImage IsNot Nothing Then mOldImage.Dispose()
                         If Trim(mPathfile).Length > 0 Then mByte = File.ReadAllBytes(mPathfile)
                     End If
                 Else
-                    Picture.Image = Image.FromFile(mPathfile)
+                    Dim mOldImage As Image = Picture.Image
+                    Picture.Image = Image.FromStream(New MemoryStream(mPicture))
+                    If mOldImage IsNot Nothing Then mOldImage.Dispose()
                     If Trim(mPathfile).Length > 0 Then mByte = File.ReadAllBytes(mPathfile)
                 End If
             End If
