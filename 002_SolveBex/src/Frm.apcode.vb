@@ -48,21 +48,21 @@ Partial Public Class Frm_apcode
             Dim vGroupCode As String = ""
             If mySqldr.HasRows = True Then
                 Text = SetMode(mFormtext, "Edit")
-                TxtApcode.Text = mySqldr("Apcode")
-                TxtAptitle.Text = mySqldr("Aptitle")
-                TxtApname.Text = mySqldr("Apname")
-                TxtApcallname.Text = mySqldr("Apcallname")
+                TxtApcode.Text = mySqldr("Apcode").ToString()
+                TxtAptitle.Text = mySqldr("Aptitle").ToString()
+                TxtApname.Text = mySqldr("Apname").ToString()
+                TxtApcallname.Text = mySqldr("Apcallname").ToString()
                 vGroupCode = mySqldr("Apgroupcode")
-                TxtApaddr1.Text = mySqldr("Apaddr1")
-                TxtApaddr2.Text = mySqldr("Apaddr2")
-                TxtApdocaddr1.Text = mySqldr("Apdocaddr1")
-                TxtApdocaddr2.Text = mySqldr("Apdocaddr2")
-                TxtApemail.Text = mySqldr("Apemail")
-                TxtApwebsite.Text = mySqldr("Apwebsite")
-                TxtApbirthday.Text = mySqldr("Apbirthday")
-                TxtAptaxid.Text = mySqldr("Aptaxid")
-                TxtApbranchcode.Text = mySqldr("Apbranchcode")
-                TxtAcccode.Text = mySqldr("Acccode")
+                TxtApaddr1.Text = mySqldr("Apaddr1").ToString()
+                TxtApaddr2.Text = mySqldr("Apaddr2").ToString()
+                TxtApdocaddr1.Text = mySqldr("Apdocaddr1").ToString()
+                TxtApdocaddr2.Text = mySqldr("Apdocaddr2").ToString()
+                TxtApemail.Text = mySqldr("Apemail").ToString()
+                TxtApwebsite.Text = mySqldr("Apwebsite").ToString()
+                TxtApbirthday.Text = mySqldr("Apbirthday").ToString()
+                TxtAptaxid.Text = mySqldr("Aptaxid").ToString()
+                TxtApbranchcode.Text = mySqldr("Apbranchcode").ToString()
+                TxtAcccode.Text = mySqldr("Acccode").ToString()
                 ' Combo item order must stay N, M, F; any other stored value leaves the current
                 ' selection unchanged.
                 If mySqldr("Apsex") = "N" Then
@@ -88,9 +88,9 @@ Partial Public Class Frm_apcode
                 End If
                 TxtApcreditmoney.Value = mySqldr("Apcreditmoney")
                 TxtApcreditday.Value = mySqldr("Apcreditday")
-                TxtApcomments.Text = mySqldr("Apcomments")
-                TxtLatitude.Text = mySqldr("Latitude")
-                TxtLongitude.Text = mySqldr("Longitude")
+                TxtApcomments.Text = mySqldr("Apcomments").ToString()
+                TxtLatitude.Text = mySqldr("Latitude").ToString()
+                TxtLongitude.Text = mySqldr("Longitude").ToString()
                 If Not IsDBNull(mySqldr("Appicture")) Then
                     mImmages = mySqldr("Appicture")
                     mBitConvert = mySqldr("Appicture")
