@@ -84,8 +84,8 @@ Partial Public Class Frm_stcode
             ' The form switches to Edit mode only when a row is found.
             If mySqldr.HasRows = True Then
                 Text = SetMode(mFormtext, "Edit")
-                TxtStcode.Text = mySqldr.Item("Stcode")
-                TxtStdes.Text = mySqldr.Item("Stdes")
+                TxtStcode.Text = mySqldr.Item("Stcode").ToString()
+                TxtStdes.Text = mySqldr.Item("Stdes").ToString()
                 Stgroupcode = mySqldr.Item("Stgroupcode")
                 TxtMinquan.Value = mySqldr.Item("Minquan")
                 TxtMaxquan.Value = mySqldr.Item("Maxquan")
@@ -98,14 +98,14 @@ Partial Public Class Frm_stcode
                 ' Costtype is stored starting at 1, so 1 selects index 0 and 3 selects index 2.
                 ComboCosttype.SelectedIndex = mySqldr.Item("Costtype") - 1
                 TxtStdcost.Value = mySqldr.Item("Stdcost")
-                TxtStcount.Text = mySqldr.Item("Stcount")
+                TxtStcount.Text = mySqldr.Item("Stcount").ToString()
                 Locationcode = mySqldr.Item("Locationmain")
                 TxtExpdate.Value = mySqldr.Item("Expdate")
                 Brandcode = mySqldr.Item("Brandcode")
                 Colorcode = mySqldr.Item("Colorcode")
                 Classcode = mySqldr.Item("Classcode")
-                TxtStmodel.Text = mySqldr.Item("Stmodel")
-                TxtStsize.Text = mySqldr.Item("Stsize")
+                TxtStmodel.Text = mySqldr.Item("Stmodel").ToString()
+                TxtStsize.Text = mySqldr.Item("Stsize").ToString()
                 ' "N" selects 0, "F" selects 2 through the test below, and any other value selects
                 ' 1.
                 If mySqldr.Item("SNtype") = "N" Then
@@ -128,10 +128,10 @@ Partial Public Class Frm_stcode
                 End If
 
                 ComboStminus.Text = mySqldr.Item("Stminus")
-                TxtStcomments.Text = mySqldr.Item("Stcomments")
+                TxtStcomments.Text = mySqldr.Item("Stcomments").ToString()
                 LbStdayprocessdata.Text = mySqldr.Item("Stdayprocess")
-                TxtSaleacc.Text = mySqldr.Item("Saleacc")
-                TxtBuyacc.Text = mySqldr.Item("Buyacc")
+                TxtSaleacc.Text = mySqldr.Item("Saleacc").ToString()
+                TxtBuyacc.Text = mySqldr.Item("Buyacc").ToString()
 
                 ' "N" checks the box; any other value clears it.
                 If mySqldr.Item("Vatcalc") = "N" Then
