@@ -52,21 +52,19 @@ Partial Public Class Frm_arcode
             Dim mArgroupcode As String = ""
             If mySqldr.HasRows = True Then
                 Text = SetMode(mFormtext, "Edit")
-                ' These assignments convert column values implicitly. A NULL in any of these
-                ' columns raises an error that jumps to the Catch block, leaving the form partly
-                ' filled.
-                TxtArcode.Text = mySqldr.Item("Arcode")
-                TxtArtitle.Text = mySqldr.Item("Artitle")
-                TxtArname.Text = mySqldr.Item("Arname")
-                TxtArcallname.Text = mySqldr.Item("Arcallname")
+                ' A NULL in any of these text columns is shown as an empty text box.
+                TxtArcode.Text = mySqldr.Item("Arcode").ToString()
+                TxtArtitle.Text = mySqldr.Item("Artitle").ToString()
+                TxtArname.Text = mySqldr.Item("Arname").ToString()
+                TxtArcallname.Text = mySqldr.Item("Arcallname").ToString()
                 mArgroupcode = mySqldr.Item("Argroupcode")
-                TxtAraddr1.Text = mySqldr.Item("Araddr1")
-                TxtAraddr2.Text = mySqldr.Item("Araddr2")
-                TxtArdocaddr1.Text = mySqldr.Item("Ardocaddr1")
-                TxtArdocaddr2.Text = mySqldr.Item("Ardocaddr2")
-                TxtAremail.Text = mySqldr.Item("Aremail")
-                TxtArwebsite.Text = mySqldr.Item("Arwebsite")
-                TxtArbirthday.Text = mySqldr.Item("Arbirthday")
+                TxtAraddr1.Text = mySqldr.Item("Araddr1").ToString()
+                TxtAraddr2.Text = mySqldr.Item("Araddr2").ToString()
+                TxtArdocaddr1.Text = mySqldr.Item("Ardocaddr1").ToString()
+                TxtArdocaddr2.Text = mySqldr.Item("Ardocaddr2").ToString()
+                TxtAremail.Text = mySqldr.Item("Aremail").ToString()
+                TxtArwebsite.Text = mySqldr.Item("Arwebsite").ToString()
+                TxtArbirthday.Text = mySqldr.Item("Arbirthday").ToString()
 
                 ' Each stored letter maps to a fixed combo position, so the order of the combo
                 ' items must match these indexes. An unrecognised letter leaves the previous
@@ -116,13 +114,13 @@ Partial Public Class Frm_arcode
 
                 TxtArcreditmoney.Value = mySqldr.Item("Arcreditmoney")
                 TxtArcreditday.Value = mySqldr.Item("Arcreditday")
-                TxtArcomments.Text = mySqldr.Item("Arcomments")
-                TxtLatitude.Text = mySqldr.Item("Latitude")
-                TxtLongitude.Text = mySqldr.Item("Longitude")
-                TxtArtaxid.Text = mySqldr.Item("Artaxid")
+                TxtArcomments.Text = mySqldr.Item("Arcomments").ToString()
+                TxtLatitude.Text = mySqldr.Item("Latitude").ToString()
+                TxtLongitude.Text = mySqldr.Item("Longitude").ToString()
+                TxtArtaxid.Text = mySqldr.Item("Artaxid").ToString()
 
-                TxtArbranchcode.Text = mySqldr.Item("Arbranchcode")
-                TxtAcccode.Text = mySqldr.Item("Acccode")
+                TxtArbranchcode.Text = mySqldr.Item("Arbranchcode").ToString()
+                TxtAcccode.Text = mySqldr.Item("Acccode").ToString()
 
                 ' The picture is cleared when the column is NULL, so an earlier customer's image
                 ' does not stay on screen.
@@ -177,11 +175,7 @@ Partial Public Class Frm_arcode
 
             mDs = New DataSet
             myAdapter.Fill(mDs, "Arphone")
-            ' The phone grid is only rebound when rows exist. With none, it keeps the rows it
-            ' showed before. The document-link grid below behaves the same way.
-            If mDs.Tables("Arphone").Rows.Count > 0 Then
-                Me.GridControl.DataSource = mDs.Tables("Arphone")
-            End If
+            Me.GridControl.DataSource = mDs.Tables("Arphone")
 
             mString = "Select * From Arcontact Where Arcode= @Arcode"
             Select Case myDatabasetype
@@ -218,9 +212,7 @@ Partial Public Class Frm_arcode
 
             mDs = New DataSet
             myAdapter.Fill(mDs, "Ardoclink")
-            If mDs.Tables("Ardoclink").Rows.Count > 0 Then
-                Me.GridControlArdoclink.DataSource = mDs.Tables("Ardoclink")
-            End If
+            Me.GridControlArdoclink.DataSource = mDs.Tables("Ardoclink")
 
 
             mString = "Select * From Armember Where Arcode=@Arcode"
