@@ -59,7 +59,7 @@ Partial Public Class Frm_transfer
 
                 If mySqldr.HasRows = True Then
                     TxtPersoncode.Text = mySqldr.Item("Personcode")
-                    TxtPersonname.Text = mySqldr.Item("Personname")
+                    TxtPersonname.Text = mySqldr.Item("Personname").ToString
                 Else
                     TxtPersoncode.Text = myUserCode
                     TxtPersonname.Text = myUserName
@@ -73,6 +73,7 @@ Partial Public Class Frm_transfer
 
             TxtComments.Text = ""
 
+            myConn.Close()
             SetTemp()
             TxtDocno.Focus()
 
