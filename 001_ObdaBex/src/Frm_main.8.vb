@@ -133,9 +133,9 @@ Partial Public Class Frm_main
 
                 If _Have = True Then
                     StrSql = "Update Stocktotal Set "
-                    StrSql = StrSql & "Totalquan = " & _mQuan & ","
-                    StrSql = StrSql & "Cost = " & mCost & ","
-                    StrSql = StrSql & "Sumcost = " & _mTotalcost & " "
+                    StrSql = StrSql & "Totalquan = " & _mQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "Sumcost = " & _mTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     StrSql = StrSql & "Where Stcode = '" & mStcode & "' "
                     With myCmd
                         .CommandType = CommandType.Text
@@ -147,9 +147,9 @@ Partial Public Class Frm_main
                 Else
                     StrSql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                     StrSql = StrSql & " Values ('" & mStcode & "',"
-                    StrSql = StrSql & "" & _mQuan & ","
-                    StrSql = StrSql & "" & mCost & ","
-                    StrSql = StrSql & "" & _mTotalcost & ")"
+                    StrSql = StrSql & "" & _mQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "" & _mTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = StrSql
@@ -212,9 +212,9 @@ Partial Public Class Frm_main
 
                 If _Have = True Then
                     StrSql = "Update Stocktotal Set "
-                    StrSql = StrSql & "Totalquan = " & _mQuan & ","
-                    StrSql = StrSql & "Cost = " & mCost & ","
-                    StrSql = StrSql & "Sumcost = " & _mQuan * mCost & " "
+                    StrSql = StrSql & "Totalquan = " & _mQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "Sumcost = " & (_mQuan * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     StrSql = StrSql & "Where Stcode = '" & mStcode & "' "
                     With myCmd
                         .CommandType = CommandType.Text
@@ -226,9 +226,9 @@ Partial Public Class Frm_main
                 Else
                     StrSql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                     StrSql = StrSql & " Values ('" & mStcode & "',"
-                    StrSql = StrSql & "" & _mQuan & ","
-                    StrSql = StrSql & "" & mCost & ","
-                    StrSql = StrSql & "" & _mQuan * mCost & ")"
+                    StrSql = StrSql & "" & _mQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "" & (_mQuan * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = StrSql
@@ -327,9 +327,9 @@ Partial Public Class Frm_main
 
                 If _Have = True Then
                     StrSql = "Update Stocktotal Set "
-                    StrSql = StrSql & "Totalquan = " & _mQuan & ","
-                    StrSql = StrSql & "Cost = " & mCost & ","
-                    StrSql = StrSql & "Sumcost = " & _mTotalcost & " "
+                    StrSql = StrSql & "Totalquan = " & _mQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "Sumcost = " & _mTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     StrSql = StrSql & "Where Stcode = '" & mStcode & "' "
                     With myCmd
                         .CommandType = CommandType.Text
@@ -341,9 +341,9 @@ Partial Public Class Frm_main
                 Else
                     StrSql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                     StrSql = StrSql & " Values ('" & mStcode & "',"
-                    StrSql = StrSql & "" & _mQuan & ","
-                    StrSql = StrSql & "" & mCost & ","
-                    StrSql = StrSql & "" & _mTotalcost & ")"
+                    StrSql = StrSql & "" & _mQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    StrSql = StrSql & "" & _mTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = StrSql
