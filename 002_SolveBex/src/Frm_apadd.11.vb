@@ -213,9 +213,9 @@ Partial Public Class Frm_apadd
                         Else
                             mCmd = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mCmd = mCmd & " Values (" & ParamMark(0) & ","
-                            mCmd = mCmd & "" & mQua1 & ","
-                            mCmd = mCmd & "" & mCost & ","
-                            mCmd = mCmd & "" & mTrancost & ")"
+                            mCmd = mCmd & "" & mQua1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "" & mTrancost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             SetCommandParameters(myCmd, myDs.Tables("Apadddetail").Rows(i).Item("Stcode"))
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -280,9 +280,9 @@ Partial Public Class Frm_apadd
 
                         If mStocktotalExist = True Then
                             mCmd = "Update Stocktotal Set "
-                            mCmd = mCmd & "Totalquan = " & mQua1 & ","
-                            mCmd = mCmd & "Cost = " & mCost & ","
-                            mCmd = mCmd & "Sumcost = " & (mQua1 * mCost) & " "
+                            mCmd = mCmd & "Totalquan = " & mQua1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "Sumcost = " & (mQua1 * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mCmd = mCmd & "Where Stcode = " & ParamMark(0) & " "
                             SetCommandParameters(myCmd, myDs.Tables("Apadddetail").Rows(i).Item("Stcode"))
                             With myCmd
@@ -296,9 +296,9 @@ Partial Public Class Frm_apadd
                         Else
                             mCmd = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mCmd = mCmd & " Values (" & ParamMark(0) & ","
-                            mCmd = mCmd & "" & mQua1 & ","
-                            mCmd = mCmd & "" & mCost & ","
-                            mCmd = mCmd & "" & (mQua1 * mCost) & ")"
+                            mCmd = mCmd & "" & mQua1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "" & (mQua1 * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             SetCommandParameters(myCmd, myDs.Tables("Apadddetail").Rows(i).Item("Stcode"))
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -407,9 +407,9 @@ Partial Public Class Frm_apadd
 
                         If mStocktotalExist = True Then
                             mCmd = "Update Stocktotal Set "
-                            mCmd = mCmd & "Totalquan = " & mQua1 & ","
-                            mCmd = mCmd & "Cost = " & mCost & ","
-                            mCmd = mCmd & "Sumcost = " & (mQua1 * mCost) & " "
+                            mCmd = mCmd & "Totalquan = " & mQua1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "Sumcost = " & (mQua1 * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mCmd = mCmd & "Where Stcode = " & ParamMark(0) & " "
                             SetCommandParameters(myCmd, myDs.Tables("Apadddetail").Rows(i).Item("Stcode"))
                             With myCmd
@@ -423,9 +423,9 @@ Partial Public Class Frm_apadd
                         Else
                             mCmd = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mCmd = mCmd & " Values (" & ParamMark(0) & ","
-                            mCmd = mCmd & "" & mQua1 & ","
-                            mCmd = mCmd & "" & mCost & ","
-                            mCmd = mCmd & "" & (mQua1 * mCost) & ")"
+                            mCmd = mCmd & "" & mQua1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mCmd = mCmd & "" & (mQua1 * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             SetCommandParameters(myCmd, myDs.Tables("Apadddetail").Rows(i).Item("Stcode"))
                             With myCmd
                                 .CommandType = CommandType.Text
