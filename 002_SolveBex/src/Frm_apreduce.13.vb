@@ -209,9 +209,9 @@ Partial Public Class Frm_apreduce
                         Else
                             mSQL = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mSQL = mSQL & " Values (" & SqlPrm("Stcode") & ","
-                            mSQL = mSQL & "" & mStPrice & ","
-                            mSQL = mSQL & "" & mArcost & ","
-                            mSQL = mSQL & "" & mStSum & ")"
+                            mSQL = mSQL & "" & mStPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSQL = mSQL & "" & mArcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSQL = mSQL & "" & mStSum.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             mycmd3 = myCmd
                             With mycmd3
                                 .CommandType = CommandType.Text
@@ -285,11 +285,11 @@ Partial Public Class Frm_apreduce
                             End If
                             If mN = True Then
                                 mSQL = "Update Stocktotal Set "
-                                mSQL = mSQL & "Totalquan = " & mStPrice & ","
-                                mSQL = mSQL & "Cost = " & mArcost & ","
+                                mSQL = mSQL & "Totalquan = " & mStPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mSQL = mSQL & "Cost = " & mArcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                 ' The value written here is quantity times mArcost, not mStSum.
                                 ' For Costtype "4" the value from Sumcost is not used.
-                                mSQL = mSQL & "Sumcost = " & mStPrice * mArcost & " "
+                                mSQL = mSQL & "Sumcost = " & (mStPrice * mArcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 mSQL = mSQL & "Where Stcode = " & SqlPrm("Stcode") & " "
                                 mycmd2 = myCmd
                                 With mycmd2
@@ -305,9 +305,9 @@ Partial Public Class Frm_apreduce
                             Else
                                 mSQL = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                                 mSQL = mSQL & " Values (" & SqlPrm("Stcode") & ","
-                                mSQL = mSQL & "" & mStPrice & ","
-                                mSQL = mSQL & "" & mArcost & ","
-                                mSQL = mSQL & "" & mStPrice * mArcost & ")"
+                                mSQL = mSQL & "" & mStPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mSQL = mSQL & "" & mArcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mSQL = mSQL & "" & (mStPrice * mArcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 mycmd3 = myCmd
                                 With mycmd3
                                     .CommandType = CommandType.Text
@@ -429,9 +429,9 @@ Partial Public Class Frm_apreduce
                                 End If
                                 If mN = True Then
                                     mSQL = "Update Stocktotal Set "
-                                    mSQL = mSQL & "Totalquan = " & mStPrice & ","
-                                    mSQL = mSQL & "Cost = " & mArcost & ","
-                                    mSQL = mSQL & "Sumcost = " & mStPrice * mArcost & " "
+                                    mSQL = mSQL & "Totalquan = " & mStPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mSQL = mSQL & "Cost = " & mArcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mSQL = mSQL & "Sumcost = " & (mStPrice * mArcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                     mSQL = mSQL & "Where Stcode = " & SqlPrm("Stcode") & " "
                                     mycmd2 = myCmd
                                     With mycmd2
@@ -447,9 +447,9 @@ Partial Public Class Frm_apreduce
                                 Else
                                     mSQL = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                                     mSQL = mSQL & " Values (" & SqlPrm("Stcode") & ","
-                                    mSQL = mSQL & "" & mStPrice & ","
-                                    mSQL = mSQL & "" & mArcost & ","
-                                    mSQL = mSQL & "" & mStPrice * mArcost & ")"
+                                    mSQL = mSQL & "" & mStPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mSQL = mSQL & "" & mArcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mSQL = mSQL & "" & (mStPrice * mArcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                     mycmd3 = myCmd
                                     With mycmd3
                                         .CommandType = CommandType.Text
@@ -568,6 +568,7 @@ Partial Public Class Frm_apreduce
             Next i
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             Throw
         End Try
         ' Leaves the shared myCmd without this method's parameters so its next user starts empty.
