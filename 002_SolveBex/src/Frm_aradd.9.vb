@@ -138,9 +138,9 @@ Partial Public Class Frm_aradd
                     If Myds.Tables("Aradddetail").Rows(Myrow)("SNType") = "N" Then
                         If mUppDate = True Then
                             mySql = "Update Stocktotal Set "
-                            mySql = mySql & "Totalquan = " & mNewStockqty & ","
-                            mySql = mySql & "Cost = " & mCost & ","
-                            mySql = mySql & "Sumcost = " & myTotalcost & " "
+                            mySql = mySql & "Totalquan = " & mNewStockqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "Sumcost = " & myTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mySql = mySql & "Where Stcode = '" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "' "
 
                             With myModule.myCmd
@@ -153,9 +153,9 @@ Partial Public Class Frm_aradd
                         Else
                             mySql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mySql = mySql & " Values ('" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "',"
-                            mySql = mySql & "" & mNewStockqty & ","
-                            mySql = mySql & "" & mCost & ","
-                            mySql = mySql & "" & myTotalcost & ")"
+                            mySql = mySql & "" & mNewStockqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "" & myTotalcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                             With myModule.myCmd
                                 .CommandType = CommandType.Text
@@ -208,9 +208,9 @@ Partial Public Class Frm_aradd
                             End If
                             If mUppDate = True Then
                                 mySql = "Update Stocktotal Set "
-                                mySql = mySql & "Totalquan = " & mNewStockqty & ","
-                                mySql = mySql & "Cost = " & mCost & ","
-                                mySql = mySql & "Sumcost = " & (mNewStockqty * mCost) & " "
+                                mySql = mySql & "Totalquan = " & mNewStockqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mySql = mySql & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mySql = mySql & "Sumcost = " & (mNewStockqty * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 mySql = mySql & "Where Stcode = '" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "' "
 
                                 With myModule.myCmd
@@ -223,9 +223,9 @@ Partial Public Class Frm_aradd
                             Else
                                 mySql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                                 mySql = mySql & " Values ('" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "',"
-                                mySql = mySql & "" & mNewStockqty & ","
-                                mySql = mySql & "" & mCost & ","
-                                mySql = mySql & "" & (mNewStockqty * mCost) & ")"
+                                mySql = mySql & "" & mNewStockqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mySql = mySql & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mySql = mySql & "" & (mNewStockqty * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 With myModule.myCmd
                                     .CommandType = CommandType.Text
                                     .CommandText = mySql
@@ -314,9 +314,9 @@ Partial Public Class Frm_aradd
                                 End If
                                 If mUppDate = True Then
                                     mySql = "Update Stocktotal Set "
-                                    mySql = mySql & "Totalquan = " & mNewStockqty & ","
-                                    mySql = mySql & "Cost = " & mCost & ","
-                                    mySql = mySql & "Sumcost = " & (mNewStockqty * mCost) & " "
+                                    mySql = mySql & "Totalquan = " & mNewStockqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mySql = mySql & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mySql = mySql & "Sumcost = " & (mNewStockqty * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                     mySql = mySql & "Where Stcode = '" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "' "
 
                                     With myModule.myCmd
@@ -329,9 +329,9 @@ Partial Public Class Frm_aradd
                                 Else
                                     mySql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                                     mySql = mySql & " Values ('" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "',"
-                                    mySql = mySql & "" & mNewStockqty & ","
-                                    mySql = mySql & "" & mCost & ","
-                                    mySql = mySql & "" & (mNewStockqty * mCost) & ")"
+                                    mySql = mySql & "" & mNewStockqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mySql = mySql & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mySql = mySql & "" & (mNewStockqty * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                                     With myModule.myCmd
                                         .CommandType = CommandType.Text
@@ -422,6 +422,7 @@ Partial Public Class Frm_aradd
             Next Myrow
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If myModule.mySqldr IsNot Nothing AndAlso Not myModule.mySqldr.IsClosed Then myModule.mySqldr.Close()
             Throw
         End Try
     End Sub
