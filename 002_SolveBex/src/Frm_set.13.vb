@@ -104,7 +104,7 @@ Partial Public Class Frm_set
             If mAvgFlag = True Then
                 mSql = "Update Stocktotal Set "
                 If mChk = "CUT" Then
-                    mSql = mSql & "Totalquan = " & mTotalquan + TxtSetquan.Value & ","
+                    mSql = mSql & "Totalquan = " & (mTotalquan + TxtSetquan.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     ' A resulting quantity of zero stores zero cost and Sumcost instead of
                     ' dividing by zero.
                     If mTotalquan + TxtSetquan.Value = 0 Then
@@ -145,9 +145,9 @@ Partial Public Class Frm_set
                 ' unit cost and total cost as they stand, whatever mChk is.
                 mSql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                 mSql = mSql & " Values ('" & QuoteSql(TxtSetcode.Text) & "',"
-                mSql = mSql & "" & TxtSetquan.Value & ","
-                mSql = mSql & "" & TxtSetcost.Value & ","
-                mSql = mSql & "" & TxtTotalsetcost.Value & ")"
+                mSql = mSql & "" & TxtSetquan.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mSql = mSql & "" & TxtSetcost.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mSql = mSql & "" & TxtTotalsetcost.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                 ' Command สำหรับ Insert.
                 myCmd.CommandType = CommandType.Text
@@ -293,9 +293,9 @@ Partial Public Class Frm_set
                     If dt.Tables("Setdetail").Rows(mCount).Item("SNType") = "N" Then
                         If mUpdateFlag = True Then
                             mSql = "Update Stocktotal Set "
-                            mSql = mSql & "Totalquan = " & mNewqty & ","
-                            mSql = mSql & "Cost = " & mNewcost & ","
-                            mSql = mSql & "Sumcost = " & mSumcost & " "
+                            mSql = mSql & "Totalquan = " & mNewqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSql = mSql & "Cost = " & mNewcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSql = mSql & "Sumcost = " & mSumcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mSql = mSql & "Where Stcode = '" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "' "
 
                             ' Command สำหรับUpdate
@@ -308,9 +308,9 @@ Partial Public Class Frm_set
 
                             mSql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mSql = mSql & " Values ('" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "',"
-                            mSql = mSql & "" & mNewqty & ","
-                            mSql = mSql & "" & mNewcost & ","
-                            mSql = mSql & "" & mSumcost & ")"
+                            mSql = mSql & "" & mNewqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSql = mSql & "" & mNewcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mSql = mSql & "" & mSumcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             ' Command สำหรับInsert.
                             myCmd.CommandType = CommandType.Text
                             myCmd.CommandText = mSql
@@ -371,11 +371,11 @@ Partial Public Class Frm_set
                             End If
                             If mUpdateFlag = True Then
                                 mSql = "Update Stocktotal Set "
-                                mSql = mSql & "Totalquan = " & mNewqty & ","
-                                mSql = mSql & "Cost = " & mNewcost & ","
+                                mSql = mSql & "Totalquan = " & mNewqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mSql = mSql & "Cost = " & mNewcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                 ' Sumcost is not accumulated. It is always rebuilt as quantity
                                 ' times unit cost.
-                                mSql = mSql & "Sumcost = " & mNewqty * mNewcost & " "
+                                mSql = mSql & "Sumcost = " & (mNewqty * mNewcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 mSql = mSql & "Where Stcode = '" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "' "
                                 ' Command สำหรับUpdate
                                 myCmd.CommandType = CommandType.Text
@@ -387,9 +387,9 @@ Partial Public Class Frm_set
 
                                 mSql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                                 mSql = mSql & " Values ('" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "',"
-                                mSql = mSql & "" & mNewqty & ","
-                                mSql = mSql & "" & mNewcost & ","
-                                mSql = mSql & "" & mNewqty * mNewcost & ")"
+                                mSql = mSql & "" & mNewqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mSql = mSql & "" & mNewcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                mSql = mSql & "" & (mNewqty * mNewcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                                 ' Command สำหรับInsert.
                                 myCmd.CommandType = CommandType.Text
@@ -484,9 +484,9 @@ Partial Public Class Frm_set
                                 End If
                                 If mUpdateFlag = True Then
                                     mSql = "Update Stocktotal Set "
-                                    mSql = mSql & "Totalquan = " & mNewqty & ","
-                                    mSql = mSql & "Cost = " & mNewcost & ","
-                                    mSql = mSql & "Sumcost = " & mNewqty * mNewcost & " "
+                                    mSql = mSql & "Totalquan = " & mNewqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mSql = mSql & "Cost = " & mNewcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mSql = mSql & "Sumcost = " & (mNewqty * mNewcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                     mSql = mSql & "Where Stcode = '" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "' "
                                     ' Command สำหรับUpdate
                                     myCmd.CommandType = CommandType.Text
@@ -498,9 +498,9 @@ Partial Public Class Frm_set
 
                                     mSql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                                     mSql = mSql & " Values ('" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "',"
-                                    mSql = mSql & "" & mNewqty & ","
-                                    mSql = mSql & "" & mNewcost & ","
-                                    mSql = mSql & "" & mNewqty * mNewcost & ")"
+                                    mSql = mSql & "" & mNewqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mSql = mSql & "" & mNewcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                    mSql = mSql & "" & (mNewqty * mNewcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                                     ' Command สำหรับInsert.
                                     myCmd.CommandType = CommandType.Text
@@ -596,6 +596,7 @@ Partial Public Class Frm_set
             Next
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             Throw
         End Try
 
