@@ -193,9 +193,9 @@ Partial Public Class Frm_arreduce
                     If myDS1.Tables("Arreducedetail").Rows(I)("SNType") = "N" Then
                         If mUpdate = True Then
                             mySql = "Update Stocktotal Set "
-                            mySql = mySql & "Totalquan = " & mRec & ","
-                            mySql = mySql & "Cost = " & mCost & ","
-                            mySql = mySql & "Sumcost = " & mySumcost & " "
+                            mySql = mySql & "Totalquan = " & mRec.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "Sumcost = " & mySumcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mySql = mySql & "Where Stcode = " & SqlParam(0) & " "
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -209,9 +209,9 @@ Partial Public Class Frm_arreduce
                         Else
                             mySql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mySql = mySql & " Values (" & SqlParam(0) & ","
-                            mySql = mySql & "" & mRec & ","
-                            mySql = mySql & "" & mCost & ","
-                            mySql = mySql & "" & mySumcost & ")"
+                            mySql = mySql & "" & mRec.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "" & mySumcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mySql
@@ -275,12 +275,12 @@ Partial Public Class Frm_arreduce
 
                         If mUpdate = True Then
                             mySql = "Update Stocktotal Set "
-                            mySql = mySql & "Totalquan = " & mRec & ","
-                            mySql = mySql & "Cost = " & mCost & ","
+                            mySql = mySql & "Totalquan = " & mRec.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                             ' Sumcost is rebuilt here as mRec * mCost rather than taken from
                             ' mySumcost. For Costtype 4 this uses the rounded average, so a sum of
                             ' 1000 over 3 units gives Cost 333.33 and Sumcost 999.99.
-                            mySql = mySql & "Sumcost = " & mRec * mCost & " "
+                            mySql = mySql & "Sumcost = " & (mRec * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mySql = mySql & "Where Stcode = " & SqlParam(0) & " "
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -294,9 +294,9 @@ Partial Public Class Frm_arreduce
                         Else
                             mySql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mySql = mySql & " Values (" & SqlParam(0) & ","
-                            mySql = mySql & "" & mRec & ","
-                            mySql = mySql & "" & mCost & ","
-                            mySql = mySql & "" & mRec * mCost & ")"
+                            mySql = mySql & "" & mRec.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "" & (mRec * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mySql
@@ -405,9 +405,9 @@ Partial Public Class Frm_arreduce
 
                         If mUpdate = True Then
                             mySql = "Update Stocktotal Set "
-                            mySql = mySql & "Totalquan = " & mRec & ","
-                            mySql = mySql & "Cost = " & mCost & ","
-                            mySql = mySql & "Sumcost = " & mRec * mCost & " "
+                            mySql = mySql & "Totalquan = " & mRec.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "Cost = " & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "Sumcost = " & (mRec * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mySql = mySql & "Where Stcode = " & SqlParam(0) & " "
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -421,9 +421,9 @@ Partial Public Class Frm_arreduce
                         Else
                             mySql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                             mySql = mySql & " Values (" & SqlParam(0) & ","
-                            mySql = mySql & "" & mRec & ","
-                            mySql = mySql & "" & mCost & ","
-                            mySql = mySql & "" & mRec * mCost & ")"
+                            mySql = mySql & "" & mRec.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "" & mCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                            mySql = mySql & "" & (mRec * mCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mySql
@@ -529,6 +529,7 @@ Partial Public Class Frm_arreduce
 
         Catch ex As Exception
             ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             Throw
         End Try
 
