@@ -146,7 +146,7 @@ Partial Public Class Frm_main
                         NStockTotalquan = NStockTotalquan + GridView.GetFocusedRowCellValue("Stquan")
 
                         myCmd.Parameters.Clear()
-                        xsql = "Update Stocktotal Set Totalquan = " & NStockTotalquan & ",Sumcost = " & NStockTotalquan * NStockTotalcost & " "
+                        xsql = "Update Stocktotal Set Totalquan = " & NStockTotalquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Sumcost = " & (NStockTotalquan * NStockTotalcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                         xsql &= " Where Stcode =" & AddCmdParam(myCmd, Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                         With myCmd
                             .CommandType = CommandType.Text
@@ -260,7 +260,7 @@ Partial Public Class Frm_main
                                 myCmd.Parameters.Clear()
                                 ' As with plain items, Sumcost is rebuilt from unit Cost. Example:
                                 ' Totalquan 4, Cost 12 gives Totalquan 5 and Sumcost 60.
-                                xsql = "Update Stocktotal Set Totalquan = " & MTotalquan & ",Sumcost = " & MTotalquan * MCost & " "
+                                xsql = "Update Stocktotal Set Totalquan = " & MTotalquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Sumcost = " & (MTotalquan * MCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 xsql &= " Where Stcode =" & AddCmdParam(myCmd, Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                                 With myCmd
                                     .CommandType = CommandType.Text
@@ -388,7 +388,7 @@ Partial Public Class Frm_main
                                 MTotalquan = MTotalquan + dsStcardlot.Tables("Salelotno").Rows(m_RowCount).Item("Lotquan")
 
                                 myCmd.Parameters.Clear()
-                                xsql = "Update Stocktotal Set Totalquan = " & MTotalquan & ",Sumcost = " & MCost & " "
+                                xsql = "Update Stocktotal Set Totalquan = " & MTotalquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Sumcost = " & MCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 xsql &= " Where Stcode =" & AddCmdParam(myCmd, Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                                 With myCmd
                                     .CommandType = CommandType.Text
