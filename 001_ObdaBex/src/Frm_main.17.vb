@@ -121,7 +121,7 @@ Partial Public Class Frm_main
                         lrou = lrou + Me.GridView.GetFocusedRowCellValue("Stquan")
                         ' Sumcost is rebuilt as new quantity times unit Cost. Example: Totalquan
                         ' 10, Cost 2.5 and Stquan 3 give Totalquan 13 and Sumcost 32.5.
-                        sql = "Update Stocktotal Set Totalquan = " & lrou & ",Sumcost = " & lrou * lcost & " "
+                        sql = "Update Stocktotal Set Totalquan = " & lrou.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Sumcost = " & (lrou * lcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                         sql = sql & " Where Stcode =" & DeleteAllParam(0) & " "
                         BindDeleteAllParams(myCmd, Me.GridView.GetFocusedRowCellValue("Stcode"))
                         With myCmd
@@ -238,7 +238,7 @@ Partial Public Class Frm_main
                             ' Cost 8 becomes 6 with Sumcost 48.
                             LLQuan = LLQuan + 1
                             ' update stock total quan + cost
-                            sql = "Update Stocktotal Set Totalquan = " & LLQuan & ",Sumcost = " & LLQuan * xcost & " "
+                            sql = "Update Stocktotal Set Totalquan = " & LLQuan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Sumcost = " & (LLQuan * xcost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             sql = sql & " Where Stcode =" & DeleteAllParam(0) & " "
                             BindDeleteAllParams(myCmd, Me.GridView.GetFocusedRowCellValue("Stcode"))
                             With myCmd
@@ -387,7 +387,7 @@ Partial Public Class Frm_main
                             lsumcost = lsumcost + rsSN.Tables("Salelotno").Rows(j).Item("Lotsumcost")
                             lquan = lquan + rsSN.Tables("Salelotno").Rows(j).Item("Lotquan")
                             ' update stock total quan + cost
-                            sql = "Update Stocktotal Set Totalquan = " & lquan & ",Sumcost = " & lsumcost & " "
+                            sql = "Update Stocktotal Set Totalquan = " & lquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Sumcost = " & lsumcost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             sql = sql & " Where Stcode =" & DeleteAllParam(0) & " "
                             BindDeleteAllParams(myCmd, Me.GridView.GetFocusedRowCellValue("Stcode"))
                             With myCmd
