@@ -128,7 +128,7 @@ Partial Public Class Frm_main
                     ' Sumcost is recomputed from the new quantity times the stored unit cost. With
                     ' 10 on hand, 2 returned and Cost 5, the result is Totalquan 12 and Sumcost
                     ' 60.
-                    StrSql = "Update Stocktotal Set Totalquan = " & myTotalquan & ",Sumcost = " & myTotalquan * myCost & " "
+                    StrSql = "Update Stocktotal Set Totalquan = " & myTotalquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Sumcost = " & (myTotalquan * myCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     StrSql = StrSql & " Where Stcode =" & AddSqlParam(myCommand, Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
 
                     With myModule.myCmd
@@ -259,7 +259,7 @@ Partial Public Class Frm_main
                         myTotalquan = myTotalquan + 1
 
                         myCommand.Parameters.Clear()
-                        StrSql = "Update Stocktotal Set Totalquan = " & myTotalquan & ",Sumcost = " & myTotalquan * myCost & " "
+                        StrSql = "Update Stocktotal Set Totalquan = " & myTotalquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Sumcost = " & (myTotalquan * myCost).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                         StrSql = StrSql & " Where Stcode =" & AddSqlParam(myCommand, Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
 
                         With myModule.myCmd
@@ -424,7 +424,7 @@ Partial Public Class Frm_main
                         myTotalquan = myTotalquan + myDs.Tables("Salelotno").Rows(I).Item("Lotquan")
 
                         myCommand.Parameters.Clear()
-                        StrSql = "Update Stocktotal Set Totalquan = " & myTotalquan & ",Sumcost = " & myTotalCost & " "
+                        StrSql = "Update Stocktotal Set Totalquan = " & myTotalquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Sumcost = " & myTotalCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                         StrSql = StrSql & " Where Stcode =" & AddSqlParam(myCommand, Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
 
                         With myModule.myCmd
