@@ -236,14 +236,9 @@ Partial Public Class Frm_transfer
             Next i
 
         Catch ex As Exception
-            ' The error is shown and not rethrown, so the caller carries on, and rows already
-            ' updated in this call stay pending in myTr.
-            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Try
-                Exit Sub
-            Catch
-
-            End Try
+            ' The error is passed up: the caller shows it and rolls myTr back instead of committing.
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            Throw
         End Try
 
     End Sub
