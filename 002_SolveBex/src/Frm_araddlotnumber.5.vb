@@ -124,6 +124,8 @@ Partial Public Class Frm_araddlotnumber
         Dim FrmAddr As New Frm_calcreduce With {.Location = New Point(159, 101)}
 
         FrmAddr.Calc.Text = CStr(GridView.GetFocusedRowCellValue("Lotreducemoney"))
+        Dim mKeepA As String = myFormParameterStrA
+        Dim mKeepC As String = myFormParameterStrC
         myFormParameterStrC = "$"
         ' The discount dialog starts from the line's gross amount, price times quantity.
         FrmAddr.TxtAmount.Value = CDec(GridView.GetFocusedRowCellValue("Lotprice") * GridView.GetFocusedRowCellValue("Lotquan"))
@@ -132,6 +134,8 @@ Partial Public Class Frm_araddlotnumber
         If myFormParameterStrA.Length > 0 Then
             GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
         End If
+        myFormParameterStrA = mKeepA
+        myFormParameterStrC = mKeepC
         Me.KeyPreview = False
     End Sub
 
