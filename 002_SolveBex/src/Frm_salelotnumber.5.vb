@@ -107,6 +107,8 @@ Partial Public Class Frm_salelotnumber
 #Disable Warning BC42016 ' การแปลงโดยนัยจาก "Object" เป็น "String"
             .Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
 #Enable Warning BC42016 ' การแปลงโดยนัยจาก "Object" เป็น "String"
+            Dim mKeepA As String = myFormParameterStrA
+            Dim mKeepC As String = myFormParameterStrC
             myFormParameterStrC = "$"
 #Disable Warning BC42016 ' การแปลงโดยนัยจาก "Object" เป็น "Decimal"
             ' The calculator receives the gross amount before discount.
@@ -118,6 +120,8 @@ Partial Public Class Frm_salelotnumber
             If myFormParameterStrA.Length > 0 Then
                 GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
             End If
+            myFormParameterStrA = mKeepA
+            myFormParameterStrC = mKeepC
             Me.KeyPreview = False
         End With
 
