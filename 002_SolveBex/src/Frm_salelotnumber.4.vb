@@ -68,6 +68,7 @@ Partial Public Class Frm_salelotnumber
             End Select
             ds = New DataSet
             myAdapter.Fill(ds, "Stcard")
+            myConn.Close()
             mNum = 0
             If (ds.Tables("Stcard").Rows.Count > 0) Then
                 mNum = mNum + 1
