@@ -48,7 +48,7 @@ Partial Public Class Frm_transfer
                 .ConnectionString = myStrConn
                 .Open()
             End With
-            mySQL = "Select * From  Transferhead Where Docno='" & TxtDocno.Text & "' "
+            mySQL = "Select * From  Transferhead Where Docno='" & QuoteText(TxtDocno.Text) & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySQL
@@ -68,13 +68,13 @@ Partial Public Class Frm_transfer
             UpdateStockLocation(TxtDocno.Text, "RECALL", myTr)
             mySQL = "Update Transferhead Set "
             mySQL &= "Days='" & CheckDate(TxtDays.DateTime) & "',"
-            mySQL &= "Times='" & TxtTimes.Text & "',"
-            mySQL = mySQL & "Refdoc='" & TxtRefdoc.Text & "',"
-            mySQL = mySQL & "Personcode='" & TxtPersoncode.Text & "',"
-            mySQL = mySQL & "Personname='" & TxtPersonname.Text & "',"
-            mySQL = mySQL & "Comments='" & TxtComments.Text & "',"
+            mySQL &= "Times='" & QuoteText(TxtTimes.Text) & "',"
+            mySQL = mySQL & "Refdoc='" & QuoteText(TxtRefdoc.Text) & "',"
+            mySQL = mySQL & "Personcode='" & QuoteText(TxtPersoncode.Text) & "',"
+            mySQL = mySQL & "Personname='" & QuoteText(TxtPersonname.Text) & "',"
+            mySQL = mySQL & "Comments='" & QuoteText(TxtComments.Text) & "',"
             mySQL = mySQL & "Usercode='" & myUserCode & "' "
-            mySQL = mySQL & " Where Docno ='" & TxtDocno.Text & "' "
+            mySQL = mySQL & " Where Docno ='" & QuoteText(TxtDocno.Text) & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySQL
@@ -85,7 +85,7 @@ Partial Public Class Frm_transfer
             RecalcStcardSN(myTr)
             RecalcStcardLot(myTr)
             mySQL = "Delete From Transferdetail "
-            mySQL = mySQL & "Where Docno='" & TxtDocno.Text & "'"
+            mySQL = mySQL & "Where Docno='" & QuoteText(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySQL
@@ -94,7 +94,7 @@ Partial Public Class Frm_transfer
                 .ExecuteNonQuery()
             End With
             mySQL = "Delete From Stcard "
-            mySQL = mySQL & "Where Refdoc='" & TxtDocno.Text & "' And Srcdoc='" & Me.Name & "' "
+            mySQL = mySQL & "Where Refdoc='" & QuoteText(TxtDocno.Text) & "' And Srcdoc='" & Me.Name & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySQL
@@ -112,13 +112,13 @@ Partial Public Class Frm_transfer
                     End If
                     mySQL = "Insert Into Transferdetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,"
                     mySQL = mySQL & " Stminus,Cuttype,Costtype,Stdcost,SNtype,SN,Quan,Stquan,Locationsrc,Locationdes,Refstcarditem)"
-                    mySQL = mySQL & " Values ('" & TxtDocno.Text & "',"
+                    mySQL = mySQL & " Values ('" & QuoteText(TxtDocno.Text) & "',"
                     mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Item") & ","
-                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
-                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Stgroupcode") & "',"
+                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stdes")) & "',"
+                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stgroupcode")) & "',"
                     mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
-                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Usecount") & "',"
+                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Usecount")) & "',"
                     mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
                     mySQL = mySQL & "'" & Mid(GridView.GetFocusedRowCellValue("Stminus"), 1, 1) & "',"
                     mySQL = mySQL & "'" & Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1) & "',"
@@ -128,8 +128,8 @@ Partial Public Class Frm_transfer
                     mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
                     mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Quan") & ","
                     mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Locationsrc") & "',"
-                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Locationdes") & "',"
+                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationsrc")) & "',"
+                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationdes")) & "',"
                     mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Refstcarditem") & ")"
                     With myCmd
                         .CommandType = CommandType.Text
@@ -176,7 +176,7 @@ Partial Public Class Frm_transfer
                                     mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                     mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                     mySQL = mySQL & "'" & Me.Name & "',"
-                                    mySQL = mySQL & "'" & TxtDocno.Text & "',"
+                                    mySQL = mySQL & "'" & QuoteText(TxtDocno.Text) & "',"
                                     mySQL = mySQL & "'" & ShowFormText(Me.Text) & "',"
                                     mySQL = mySQL & "" & "''" & ","
                                     mySQL = mySQL & "" & "''" & ","
@@ -218,7 +218,7 @@ Partial Public Class Frm_transfer
                                     mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                     mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                     mySQL = mySQL & "'" & Me.Name & "',"
-                                    mySQL = mySQL & "'" & TxtDocno.Text & "',"
+                                    mySQL = mySQL & "'" & QuoteText(TxtDocno.Text) & "',"
                                     mySQL = mySQL & "'" & ShowFormText(Me.Text) & "',"
                                     mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
                                     mySQL = mySQL & "" & "'Y'" & ","
@@ -262,7 +262,7 @@ Partial Public Class Frm_transfer
                                         mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                         mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                         mySQL = mySQL & "'" & Me.Name & "',"
-                                        mySQL = mySQL & "'" & TxtDocno.Text & "',"
+                                        mySQL = mySQL & "'" & QuoteText(TxtDocno.Text) & "',"
                                         mySQL = mySQL & "'" & ShowFormText(Me.Text) & "',"
                                         mySQL = mySQL & "" & "''" & ","
                                         mySQL = mySQL & "" & "''" & ","
@@ -304,7 +304,7 @@ Partial Public Class Frm_transfer
                                         mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                         mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                         mySQL = mySQL & "'" & Me.Name & "',"
-                                        mySQL = mySQL & "'" & TxtDocno.Text & "',"
+                                        mySQL = mySQL & "'" & QuoteText(TxtDocno.Text) & "',"
                                         mySQL = mySQL & "'" & ShowFormText(Me.Text) & "',"
                                         mySQL = mySQL & "" & "''" & ","
                                         mySQL = mySQL & "" & "''" & ","
@@ -370,7 +370,7 @@ Partial Public Class Frm_transfer
                                             mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                             mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                             mySQL = mySQL & "'" & Me.Name & "',"
-                                            mySQL = mySQL & "'" & TxtDocno.Text & "',"
+                                            mySQL = mySQL & "'" & QuoteText(TxtDocno.Text) & "',"
                                             mySQL = mySQL & "'" & ShowFormText(Me.Text) & "',"
                                             mySQL = mySQL & "" & "''" & ","
                                             mySQL = mySQL & "" & "''" & ","
@@ -437,7 +437,7 @@ Partial Public Class Frm_transfer
                                             mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                             mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                             mySQL = mySQL & "'" & Me.Name & "',"
-                                            mySQL = mySQL & "'" & TxtDocno.Text & "',"
+                                            mySQL = mySQL & "'" & QuoteText(TxtDocno.Text) & "',"
                                             mySQL = mySQL & "'" & ShowFormText(Me.Text) & "',"
                                             mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
                                             mySQL = mySQL & "" & "'Y'" & ","
@@ -494,5 +494,9 @@ Partial Public Class Frm_transfer
             myConn.Close()
         End Try
     End Sub
+
+    Private Function QuoteText(ByVal mValue As Object) As String
+        Return Replace(Convert.ToString(mValue), "'", "''")
+    End Function
 
 End Class
