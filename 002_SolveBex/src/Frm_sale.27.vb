@@ -38,8 +38,8 @@ Partial Public Class Frm_sale
         Dim mMark As String
         ' An empty document number returns before any connection is opened.
         If SeekDoc.Length = 0 Then Exit Sub
-        ' Stays False if the load is cancelled or fails, and becomes True only after a complete
-        ' load.
+        ' Stays False if the load fails, and becomes True again whenever the routine returns
+        ' without an error.
         mChkLoop = False
         Select Case myDatabasetype
             Case 0
@@ -83,6 +83,8 @@ Partial Public Class Frm_sale
                 ' document.
                 If MessageBox.Show(mWarningMsg13, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                     mySqldr.Close()
+                    myConn.Close()
+                    mChkLoop = True
                     Exit Sub
                 End If
             End If
