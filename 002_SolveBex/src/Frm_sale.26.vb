@@ -94,6 +94,7 @@ Partial Public Class Frm_sale
             If mySqldr.HasRows = True Then
                 If MessageBox.Show(mWarningMsg13, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     mySqldr.Close()
+                    myConn.Close()
                     Exit Sub
                 End If
             End If
