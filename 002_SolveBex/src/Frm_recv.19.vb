@@ -251,6 +251,7 @@ Partial Public Class Frm_recv
             If mySqldr.HasRows = True Then
                 If MessageBox.Show(mWarningMsg11, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                     mySqldr.Close()
+                    myConn.Close()
                     Exit Sub
                 End If
             End If
