@@ -207,6 +207,8 @@ Partial Public Class Frm_po
                             GridView.SetFocusedRowCellValue(GridView.Columns("Amount"), 0.0)
                             GridView.SetFocusedRowCellValue(GridView.Columns("Buyacc"), "")
                             GridView.SetFocusedRowCellValue(GridView.Columns("Vatcalc"), "Y")
+                            CalcAmount()
+                            CalcTax()
                             GridView.Focus()
                             Me.KeyPreview = True
                             Exit Sub
