@@ -203,6 +203,16 @@ Partial Public Class Frm_main
                 LabelTimes.Text = Timenow()
 
                 myCmd.Parameters.Clear()
+                ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                mySql = "Update Docno Set Saledocrun=Saledocrun Where BranchNo = " & SqlText(myBranchNo)
+                With myCmd
+                    .CommandType = CommandType.Text
+                    .CommandText = mySql
+                    .Connection = myConn
+                    .Transaction = myTr
+                    .ExecuteNonQuery()
+                End With
+                myCmd.Parameters.Clear()
                 mySql = "Select * From Docno Where BranchNo=" & SqlText(myBranchNo) & " "
                 With myCmd
                     .CommandType = CommandType.Text
