@@ -64,6 +64,16 @@ Partial Public Class Frm_receivecashmoney
             '//-- Update Running Document no --> Docno
             If Trim(LabelTaxdoc.Text).Length = 0 Then
                 myCmd.Parameters.Clear()
+                ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                vSql = "Update Docno Set Tempdocrun=Tempdocrun, Taxslipdocrun=Taxslipdocrun Where BranchNo = " & AddParam("BranchNo", myBranchNo)
+                With myCmd
+                    .CommandType = CommandType.Text
+                    .CommandText = vSql
+                    .Connection = myConn
+                    .Transaction = myTr
+                    .ExecuteNonQuery()
+                End With
+                myCmd.Parameters.Clear()
                 vSql = "Select * From Docno Where BranchNo = " & AddParam("BranchNo", myBranchNo)
                 With myCmd
                     .CommandType = CommandType.Text
