@@ -46,6 +46,16 @@ Partial Public Class Frm_receiveother
             If Trim(LabelTaxdoc.Text).Length = 0 Then
                 'Get Docno.
                 myCmd.Parameters.Clear()
+                ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                mSql = "Update Docno Set Tempdocrun=Tempdocrun, Taxslipdocrun=Taxslipdocrun Where BranchNo = " & AddSqlParameter("BranchNo", myBranchNo)
+                With myCmd
+                    .CommandType = CommandType.Text
+                    .CommandText = mSql
+                    .Connection = myConn
+                    .Transaction = myTr
+                    .ExecuteNonQuery()
+                End With
+                myCmd.Parameters.Clear()
                 mSql = "Select * From Docno Where BranchNo = " & AddSqlParameter("BranchNo", myBranchNo) & " "
                 With myCmd
                     .CommandType = CommandType.Text
