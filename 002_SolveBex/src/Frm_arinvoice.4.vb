@@ -77,6 +77,17 @@ Partial Public Class Frm_arinvoice
             ' failed save rolls the increment back and the number is not used up.
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    Str = "Update Docno Set Arinvoicedocrun=Arinvoicedocrun Where BranchNo = " & If(myDatabasetype = 0, "?", "@BranchNo")
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = Str
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .Parameters.AddWithValue("@BranchNo", myBranchNo)
+                        .ExecuteNonQuery()
+                        .Parameters.Clear()
+                    End With
                     Str = "Select * From Docno Where BranchNo = '" & SqlText(myBranchNo) & "'"
                     With myCmd
                         .CommandType = CommandType.Text
