@@ -165,6 +165,15 @@ Partial Public Class Frm_calcinvoice
                         ' The counter is read and incremented inside the transaction, so a
                         ' rollback also undoes the increment. For example, a stored run of 41
                         ' gives a number built from 42 and stores 42.
+                        ' Locks the Docno rows first, so only one run at a time reads and bumps the run.
+                        mySQL = "Update Docno Set Arinvoicedocrun=Arinvoicedocrun"
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = mySQL
+                            .Connection = myConn
+                            .Transaction = myTr
+                            .ExecuteNonQuery()
+                        End With
                         mySQL = "Select * From Docno"
                         With myCmd
                             .CommandType = CommandType.Text
