@@ -71,6 +71,16 @@ Partial Public Class Frm_holdtax
                 ' Docno is saved as it is.
                 If myRunDoc = "Y" Then
                     If mChkrundoc = "Y" Then
+                        ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                        mySql = "Update Docno Set Holdtaxdocrun=Holdtaxdocrun Where BranchNo = " & AddTextParameter(myCmd, myBranchNo)
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = mySql
+                            .Connection = myConn
+                            .Transaction = myTr
+                            .ExecuteNonQuery()
+                        End With
+                        myCmd.Parameters.Clear()
                         mySql = "Select * From Docno Where BranchNo = '" & myBranchNo & "' "
                         With myCmd
                             .CommandType = CommandType.Text
