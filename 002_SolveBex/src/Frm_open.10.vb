@@ -115,6 +115,16 @@ Partial Public Class Frm_open
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
                     myCmd.Parameters.Clear()
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    mystrsql = "Update Docno Set Opendocrun=Opendocrun Where BranchNo = " & AddCmdParam(CStr(myBranchNo))
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mystrsql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    myCmd.Parameters.Clear()
                     mystrsql = "Select * From Docno Where BranchNo = " & AddCmdParam(CStr(myBranchNo))
                     With myCmd
                         .CommandType = CommandType.Text
