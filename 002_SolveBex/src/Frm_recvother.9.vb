@@ -66,6 +66,17 @@ Partial Public Class Frm_recvother
 
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    mySql = "Update Docno Set Recvotherdocrun=Recvotherdocrun Where BranchNo = " & If(myDatabasetype = 0, "?", "@BranchNo")
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .Parameters.AddWithValue("@BranchNo", myBranchNo)
+                        .ExecuteNonQuery()
+                        .Parameters.Clear()
+                    End With
                     mySql = "Select * From Docno Where BranchNo = '" & myBranchNo & "'"
                     With myCmd
                         .CommandType = CommandType.Text
