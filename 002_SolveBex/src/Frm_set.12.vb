@@ -181,6 +181,16 @@ Partial Public Class Frm_set
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
                     myCmd.Parameters.Clear()
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    mySqlstr = "Update Docno Set Setdocrun=Setdocrun Where BranchNo = " & AddParam(myBranchNo)
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mySqlstr
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    myCmd.Parameters.Clear()
                     mySqlstr = "Select * From Docno Where BranchNo = " & AddParam(myBranchNo)
                     With myCmd
                         .CommandType = CommandType.Text
