@@ -129,6 +129,16 @@ Partial Public Class Frm_transfer
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
                     myCmd.Parameters.Clear()
+                    ' Locks the branch row first, so only one save at a time reads and bumps the run.
+                    sqlStr = "Update Docno Set Transferdocrun=Transferdocrun Where BranchNo = " & AddParam(myBranchNo)
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = sqlStr
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                    myCmd.Parameters.Clear()
                     sqlStr = "Select * From Docno Where BranchNo = " & AddParam(myBranchNo)
                     With myCmd
                         .CommandType = CommandType.Text
