@@ -200,15 +200,19 @@ Public Class CodesTests
 
     <Fact>
     Public Sub Person_is_edited()
-        Db.Exec("Insert Into Personcode (Personcode, Personname, BranchNo) Values ('T-P3', 'Old', '00')")
+        Db.Exec("Insert Into Personcode (Personcode, Personname, BranchNo) Values ('T-P3', 'Old', '00'), ('T-P6', 'Malee', '00')")
+        Db.Exec("Insert Into Personphone (Personcode, Personphonetype, Personphoneno) Values ('T-P6', 'M', '0899999999')")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_personcode)()
+        ' T-P3 has no phones: the phones of the person shown before it are not shown or saved with it.
+        Ui.Invoke(f, "ShowPersoncode", "T-P6")
         Ui.Invoke(f, "ShowPersoncode", "T-P3")
         Ctl(f, "TxtPersonname").Text = "New"
         Ctl(f, "TxtPositions").Text = "Cashier"
         Ui.Invoke(f, "SaveData")
         Assert.Equal("New", Db.Scalar("Select Personname From Personcode Where Personcode='T-P3'"))
         Assert.Equal("Cashier", Db.Scalar("Select Positions From Personcode Where Personcode='T-P3'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Personphone Where Personcode='T-P3'"))
     End Sub
 
     <Fact>

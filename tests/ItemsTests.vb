@@ -269,6 +269,16 @@ Public Class ItemsTests
     End Sub
 
     <Fact>
+    Public Sub Free_goods_promotion_closes_for_a_user_denied_opening_it()
+        Db.Exec("Delete From Permission Where Usercode='TI-U1'")
+        Db.Exec("Insert Into Permission (Usercode, Formname, Canopen) Values ('TI-U1', 'Frm_promotionfree', 'N')")
+        M.myUserCode = "TI-U1"
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_promotionfree)()
+        Assert.True(Ui.WaitFor(Function() f.IsDisposed, 2000))
+    End Sub
+
+    <Fact>
     Public Sub Free_goods_promotion_is_found_typed_and_through_the_seek_form()
         AddPromotion("TI-PF2", "Free goods two", "F3")
         Ui.Answer(Function(w)
@@ -300,6 +310,8 @@ Public Class ItemsTests
         Ui.Invoke(f, "SaveData")
         Assert.Equal("New promotion", Db.Scalar("Select Promotiondes From Promotionhead Where Promotioncode='TI-PF3'"))
         Assert.Equal(2D, CDec(Db.Scalar("Select Quan From Profreedetail Where Promotioncode='TI-PF3'")))
+        ' The type read back from the record is saved again, not the one a new promotion starts with.
+        Assert.Equal("F3", Db.Scalar("Select Protype From Promotionhead Where Promotioncode='TI-PF3'"))
     End Sub
 
     <Fact>

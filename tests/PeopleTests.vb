@@ -76,13 +76,17 @@ Public Class PeopleTests
 
     <Fact>
     Public Sub Customer_is_edited()
-        Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR3', 'Old name')")
+        Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR3', 'Old name'), ('T-AR6', 'Somchai')")
+        Db.Exec("Insert Into Arphone (Arcode, Arphonetype, Arphoneno) Values ('T-AR6', 'M', '0899999999')")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_arcode)()
+        ' T-AR3 has no phones: the phones of the customer shown before it are not shown or saved with it.
+        Ui.Invoke(f, "ShowArcode", "T-AR6")
         Ui.Invoke(f, "ShowArcode", "T-AR3")
         Ctl(f, "TxtArname").Text = "New name"
         Ui.Invoke(f, "SaveData")
         Assert.Equal("New name", Db.Scalar("Select Arname From Arcode Where Arcode='T-AR3'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Arphone Where Arcode='T-AR3'"))
     End Sub
 
     <Fact>

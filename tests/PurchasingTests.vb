@@ -83,6 +83,33 @@ Public Class PurchasingTests
     End Sub
 
     <Fact>
+    Public Sub Purchase_order_line_with_its_discount_cleared_is_saved()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_po)()
+        Ctl(f, "TxtDocno").Text = "T-PO20"
+        Ctl(f, "TxtApcode").Text = "T-AP1"
+        Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        AddLine(f, "BtnAdditem_Click", "T-ST1", 5, 10)
+        Ctl(f, "GridView").SetFocusedRowCellValue(Ctl(f, "GridView").Columns("Reduceitemmoney"), DBNull.Value)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(1L, Db.Scalar("Select Count(*) From Podetail Where Docno='T-PO20' And Reduceitemmoney=0"))
+    End Sub
+
+    ' An apostrophe in a new purchase order's comment broke its insert, so nothing was saved.
+    <Fact>
+    Public Sub Purchase_order_with_an_apostrophe_in_its_comment_is_saved()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_po)()
+        Ctl(f, "TxtDocno").Text = "T-PO21"
+        Ctl(f, "TxtApcode").Text = "T-AP1"
+        Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "TxtComments").Text = "Tom's"
+        AddLine(f, "BtnAdditem_Click", "T-ST1", 5, 10)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("Tom's", CStr(Db.Scalar("Select Comments From Pohead Where Docno='T-PO21'")))
+    End Sub
+
+    <Fact>
     Public Sub Receipt_from_an_order_moves_stock_and_the_supplier_balance()
         Ui.Answer()
         MakePo("T-PO2").Close()
@@ -340,6 +367,36 @@ Public Class PurchasingTests
     End Sub
 
     <Fact>
+    Public Sub Cancelled_receipt_keeps_its_supplier_card_while_a_fraction_is_owed()
+        Ui.Answer()
+        MakeReceipt("12")
+        Db.Exec("Update Apcard Set Totalcredit=Totalmoney-0.4 Where Refdoc='T-RR12'")
+        Dim f = Open(Of SolveBex.Frm_recv)()
+        Ctl(f, "TxtDocno").Text = "T-RR12"
+        Ui.Invoke(f, "TxtDocno_Leave", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "ToolStripDel_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Recvhead Where Docno='T-RR12' And Buystatus<>'C'"))
+        Assert.Equal(1L, Db.Scalar("Select Count(*) From Apcard Where Refdoc='T-RR12'"))
+    End Sub
+
+    <Fact>
+    Public Sub Barcode_reader_opened_on_a_receipt_with_lines_keeps_them()
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_barcoderead" Then Return False
+                      w.Close()
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_recv)()
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 5, 10)
+        ' A "-" line stays as typed; the reader finds no barcode for it.
+        AddLine(f, "BtnAddItem_Click", "-", 1, 0)
+        AddLine(f, "BtnAddItem_Click", "T-ST2", 3, 20)
+        Ui.Invoke(f, "BtnBarcode_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal("T-ST1 - T-ST2", String.Join(" ", Enumerable.Range(0, g.RowCount).Select(Function(i) g.GetRowCellValue(i, "Stcode"))))
+    End Sub
+
+    <Fact>
     Public Sub Purchase_order_is_found_edited_printed_and_cancelled()
         Ui.Answer()
         MakePo("T-PO10").Close()
@@ -365,6 +422,20 @@ Public Class PurchasingTests
         FindEditPrintCancel(Of SolveBex.Frm_recvother)("BtnSeek_Click", "Frm_seekrecvother", "T-RO10", Sub(f) FirstLineQuan(f, 6),
                                                        "Select Sum(Instock) From Stcard Where Refdoc=@p0 And Stcode='T-ST1'", 6, "Select Count(*) From Recvotherhead Where Docno=@p0")
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc='T-RO10'"))
+    End Sub
+
+    ' An apostrophe in the comment of an edited other receipt broke its update; the edit rolled back.
+    <Fact>
+    Public Sub Other_receipt_edit_keeps_a_comment_with_an_apostrophe()
+        Ui.Answer()
+        MakeOtherReceipt("T-RO11")
+        Dim f = Open(Of SolveBex.Frm_recvother)()
+        Ctl(f, "TxtDocno").Text = "T-RO11"
+        Ui.Invoke(f, "TxtDocno_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "TxtComments").Text = "Tom's"
+        Ui.Invoke(f, "SaveData")
+        f.Close()
+        Assert.Equal("Tom's", CStr(Db.Scalar("Select Comments From Recvotherhead Where Docno='T-RO11'")))
     End Sub
 
     <Fact>
@@ -596,6 +667,33 @@ Public Class PurchasingTests
             g.FocusedRowHandle = i
             Ui.Invoke(f, "RpSN_ButtonClick", Nothing, Nothing)
         Next
+    End Sub
+
+    ' A lot row added after another lot's quantity was set made the total the row count (2, not 3 + 1),
+    ' so the receipt line's unit cost came out as 30 over 2.
+    <Fact>
+    Public Sub Other_receipt_lot_total_keeps_a_set_quantity_when_a_row_is_added()
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_recvotherlotnumber" Then Return False
+                      Dim lg = Ctl(w, "GridView")
+                      Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+                      lg.SetFocusedRowCellValue(lg.Columns("Lotno"), "T-LOT40")
+                      lg.SetFocusedRowCellValue(lg.Columns("Lotquan"), 3D)
+                      lg.SetFocusedRowCellValue(lg.Columns("Lotcost"), 10D)
+                      Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+                      lg.FocusedRowHandle = lg.RowCount - 1
+                      lg.SetFocusedRowCellValue(lg.Columns("Lotno"), "T-LOT41")
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f As Form = Open(Of SolveBex.Frm_recvother)()
+        Dim g = Ctl(f, "GridView")
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        g.FocusedRowHandle = g.RowCount - 1
+        g.SetFocusedRowCellValue(g.Columns("Stcode"), "T-LT1")
+        Assert.Equal(4D, CDec(g.GetFocusedRowCellValue("Quan")))
+        Assert.Equal(7.5D, CDec(g.GetFocusedRowCellValue("Cost"))) ' 30 over 4
+        f.Close()
     End Sub
 
     <Fact>

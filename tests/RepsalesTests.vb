@@ -194,6 +194,57 @@ Partial Public Class RepsalesTests
         HeadsByCustomer(Of SolveBex.Frm_reparreduce)("Arreducehead")
     End Sub
 
+    ' The serial-number report (RadioButton9) of debit (Aradd) or credit (Arreduce) notes of January
+    ' 2001, after the notes RS-N... are written with their lines and serial numbers: its rows of RS-N...
+    Private Function SerialRows(Of T As {Form, New})(kind As String, heads As String, lines As String, serials As String) As DataRow()
+        For Each part In {"head", "detail", "SN"}
+            Db.Exec("Delete From " & kind & part & " Where Docno Like 'RS-N%'")
+        Next
+        Db.Exec("Insert Into " & kind & "head (Docno, Arcode, Days, Saledoc, BranchNo) Values " & heads)
+        Db.Exec("Insert Into " & kind & "detail (Docno, Item, Stcode, Stdes, SNtype, Quan, Amount) Values " & lines)
+        Db.Exec("Insert Into " & kind & "SN (Docno, Item, SN) Values " & serials)
+        AnswerReports()
+        Dim f = Open(Of T)()
+        SetDays(f, #1/1/2001#, #1/31/2001#)
+        Return Rows(Print(f, "RadioButton9"), "View_" & kind.ToLower()).Where(Function(x) CStr(x("Docno")).StartsWith("RS-N")).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Debit_notes_by_serial_number_count_each_line_once()
+        ' Item RS-I5 on two notes whose serial numbers interleave (RS-N1: SN1, SN3; RS-N2: SN2).
+        Dim lines = SerialRows(Of SolveBex.Frm_reparadd)("Aradd", "('RS-N1', 'RS-A1', '2001-01-10', '', '00'), ('RS-N2', 'RS-A1', '2001-01-11', '', '00')",
+                                                         "('RS-N1', 1, 'RS-I5', 'Item five', 'Y', 2, 200), ('RS-N2', 1, 'RS-I5', 'Item five', 'Y', 1, 50)",
+                                                         "('RS-N1', 1, 'RS-SN1'), ('RS-N2', 1, 'RS-SN2'), ('RS-N1', 1, 'RS-SN3')")
+        Assert.Equal(3, lines.Length)
+        Assert.Equal(250D, lines.Sum(Function(x) CDec(x("Amount"))))
+    End Sub
+
+    <Fact>
+    Public Sub Credit_notes_by_serial_number_show_each_item_its_own_sale()
+        ' Credit note RS-N1 of sale RS-S1 takes back one serial of each of its two items.
+        WriteSales()
+        Dim lines = SerialRows(Of SolveBex.Frm_reparreduce)("Arreduce", "('RS-N1', 'RS-A1', '2001-01-12', 'RS-S1', '00')",
+                                                            "('RS-N1', 1, 'RS-I1', 'Item one', 'Y', 1, 30), ('RS-N1', 2, 'RS-I2', 'Item two', 'Y', 1, 40)",
+                                                            "('RS-N1', 1, 'RS-SN1'), ('RS-N1', 2, 'RS-SN2')")
+        Assert.Equal({"RS-I1", "RS-I2"}, lines.Select(Function(x) CStr(x("Stcode"))).ToArray())
+        Assert.Equal({60D, 40D}, lines.Select(Function(x) CDec(x("OldSumprice"))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Report_form_closes_for_a_user_denied_its_opening()
+        Db.Exec("Delete From Permission Where Usercode='001' And Formname='Frm_reparcard'")
+        Db.Exec("Insert Into Permission (Usercode, Formname, Canopen) Values ('001', 'Frm_reparcard', 'N')")
+        Try
+            Ui.Answer()
+            Dim f = Open(Of SolveBex.Frm_reparcard)()
+            Application.DoEvents()
+            Assert.True(f.IsDisposed)
+            Assert.Empty(Ui.Messages)
+        Finally
+            Db.Exec("Delete From Permission Where Usercode='001' And Formname='Frm_reparcard'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Deposits_by_customer_are_reported()
         HeadsByCustomer(Of SolveBex.Frm_repardeposit)("Ardeposithead")

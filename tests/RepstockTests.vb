@@ -177,6 +177,20 @@ Partial Public Class RepstockTests
     End Sub
 
     <Fact>
+    Public Sub Other_receipts_of_a_year_are_charted_by_type()
+        Db.Exec("Delete From Recvotherhead Where Docno Like 'RS-%'")
+        Db.Exec("Insert Into Recvotherhead (Docno, Days, Opencode, Totalall, BranchNo) Values ('RS-O1', '1998-02-01', 'RS-C1', 100, '00'), ('RS-O2', '1998-03-01', 'RS-C1', 50, '00'), ('RS-O3', '1998-04-01', 'RS-C2', 30, '00')")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_reprecvother)()
+        Ctl(f, "TxtSaleyear").Text = "2541"
+        Ui.Invoke(f, "BtnGenSaleyear_Click", Nothing, EventArgs.Empty)
+        Assert.Empty(Ui.Messages)
+        Dim chart = CType(Ctl(f, "ChartYearSummarybytype"), DevExpress.XtraCharts.ChartControl)
+        Assert.Equal("RS-C1", chart.Series(0).Points(0).Argument)
+        Assert.Equal(150.0, chart.Series(0).Points(0).Values(0))
+    End Sub
+
+    <Fact>
     Public Sub Set_documents_by_set_code_are_reported()
         Db.Exec("Delete From Sethead Where Docno Like 'RS-%'")
         Db.Exec("Insert Into Sethead (Docno, Days, Setcode, Setquan, BranchNo) Values ('RS-S1', '2001-01-10', 'RS-K1', 2, '00'), ('RS-S2', '2001-01-12', 'RS-K9', 1, '00'), ('RS-S3', '2001-02-10', 'RS-K1', 1, '00')")
@@ -215,6 +229,10 @@ Partial Public Class RepstockTests
         Assert.Equal(0D, CDec(months(1)("Totalalls")))
         Assert.Equal(250D, CDec(months(2)("Totalalls")))
         Assert.Contains("Item one", CStr(r("Showcondition")))
+        ' The same year typed in the Gregorian calendar.
+        Ctl(f, "TxtYear").Text = "2001"
+        Ui.Invoke(f, "PrintData", "P")
+        Assert.Equal(250D, CDec(StiReport.LastReport.DataSources.Tables("Recvhead").Rows(0)("Totalalls")))
         ' An item that doesn't exist.
         StiReport.LastReport = Nothing
         Ctl(f, "TxtStcode").Text = "RS-Z1"
@@ -309,6 +327,19 @@ Partial Public Class RepstockTests
     End Sub
 
     <Fact>
+    Public Sub Negative_stock_is_written_out_in_units_under_one_minus_sign()
+        AddItems()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_repstcode)()
+        Dim g = Open(Of SolveBex.Frm_repstcode_stocktotal)()
+        ' RS-I1 counts in box (4) and pc (1): 9 short is 2 boxes and 1 piece, 3 short is 3 pieces.
+        For Each show As Func(Of Decimal, String) In {Function(q) f.ShowStremain("RS-I1", q), Function(q) g.ShowStremain("RS-I1", q)}
+            Assert.Equal("-2 box 1 pc", show(-9))
+            Assert.Matches("^- ?3 pc$", show(-3))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Stock_totals_above_the_order_point_are_reported()
         AddItems()
         Db.Exec("Insert Into Stocktotal (Stcode, Totalquan, Cost, Sumcost) Values ('RS-I1', 12, 5, 60), ('RS-I2', 5, 3, 15), ('RS-I9', 20, 1, 20)")
@@ -372,6 +403,35 @@ Partial Public Class RepstockTests
     End Sub
 
     <Fact>
+    Public Sub Stock_statistics_count_a_movement_of_the_processed_day_once()
+        AddItems()
+        Ui.Answer()
+        Dim keep = M.myStdayprocess
+        M.myStdayprocess = Date.Today
+        Try
+            For Each f As Form In {Open(Of SolveBex.Frm_repstcodeanalysis)(), Open(Of SolveBex.Frm_repstcodeanalysis_stocktotal)()}
+                Db.Exec("Delete From Stcoderemain Where Stcode Like 'RS-%'")
+                Db.Exec("Delete From Stcard Where Stcode Like 'RS-%'")
+                Dim total = Function()
+                                For Each box In {"TxtTotalremain", "TxtTotalcost", "TxtAveragecost"}
+                                    Ctl(f, box).Text = "0"
+                                Next
+                                Ui.Invoke(f, "StatisticalData")
+                                Return CDec(Ctl(f, "TxtTotalremain").Text)
+                            End Function
+                Dim before = total()
+                ' The stock process of today left 12 on hand, the 10 received today included.
+                Db.Exec("Insert Into Stcoderemain (Stcode, Locationcode, Stremain, Stremaincost, Stremainsumcost) Values ('RS-I1', '', 12, 10, 120)")
+                Db.Exec("Insert Into Stcard (Days, Stcode, Refdoc, Instock, Outstock, Insumcost, Outsumcost) Values (" & M.SeekDate(Date.Today) & ", 'RS-I1', 'RS-D1', 10, 0, 100, 0)")
+                Assert.Equal(12D, total() - before)
+                Assert.Empty(Ui.Messages)
+            Next
+        Finally
+            M.myStdayprocess = keep
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Stock_totals_are_priced_for_profit()
         AddItems()
         Db.Exec("Insert Into Stocktotal (Stcode, Totalquan, Cost, Sumcost) Values ('RS-I1', 10, 4, 40)")
@@ -392,6 +452,21 @@ Partial Public Class RepstockTests
         Assert.Equal(0D, CDec(rows(1)("Quan")))
         Assert.Equal(0D, CDec(rows(1)("Profit")))
         NothingFound(f, "TxtStcodebegin", "TxtStcodeend")
+    End Sub
+
+    ' A user whose permission row denies opening a report: the form closes as it opens.
+    <Fact>
+    Public Sub A_report_form_closes_for_a_user_who_may_not_open_it()
+        Db.Exec("Delete From Permission Where Usercode = '001' And Formname = 'Frm_reprecv'")
+        Db.Exec("Insert Into Permission (Usercode, Formname, Canopen) Values ('001', 'Frm_reprecv', 'N')")
+        Try
+            Ui.Answer()
+            Dim f = Open(Of SolveBex.Frm_reprecv)()
+            Assert.True(Ui.WaitFor(Function() f.IsDisposed, 5000))
+            Assert.Empty(Ui.Messages)
+        Finally
+            Db.Exec("Delete From Permission Where Usercode = '001' And Formname = 'Frm_reprecv'")
+        End Try
     End Sub
 
     <Fact>

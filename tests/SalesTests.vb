@@ -111,6 +111,32 @@ Public Class SalesTests
         Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV1'")), CDec(Db.Scalar("Select Sum(Cashmoney) From Cashdetail Where Refdoc='T-IV1'")))
     End Sub
 
+    <Fact>
+    Public Sub Sale_line_edited_after_moving_the_last_line_down_is_recalculated()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 1, 20)
+        Ui.Invoke(f, "BtnMovedownrow_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        g.SetFocusedRowCellValue(g.Columns("Quan"), 3D)
+        Assert.Equal(60D, CDec(g.GetFocusedRowCellValue("Amount")))
+    End Sub
+
+    <Fact>
+    Public Sub Sale_line_with_its_discount_cleared_is_saved()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = "T-IV9"
+        Ctl(f, "TxtTaxdoc").Text = "T-IV9"
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "ComboSaletype").SelectedIndex = 1
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 2, 20)
+        Ctl(f, "GridView").SetFocusedRowCellValue(Ctl(f, "GridView").Columns("Reduceitemmoney"), DBNull.Value)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(1L, Db.Scalar("Select Count(*) From Saledetail Where Docno='T-IV9' And Reduceitemmoney=0"))
+    End Sub
+
     ' A sale T-IVn of two lines for customer T-AR1 (saletype 0 cash, 1 credit), saved through Frm_sale.
     Private Function MakeSale(docno As String, saletype As Integer) As SolveBex.Frm_sale
         Dim f = Open(Of SolveBex.Frm_sale)()
@@ -160,6 +186,42 @@ Public Class SalesTests
         Ui.Invoke(f, "SaveData")
         Assert.Equal("T-QT1", Db.Scalar("Select Refdoc From Salehead Where Docno='T-IV3'"))
         Assert.Equal(4D, CDec(Db.Scalar("Select Quan From Saledetail Where Docno='T-IV3' And Stcode='T-ST1'")))
+    End Sub
+
+    <Fact>
+    Public Sub Credit_due_date_follows_after_a_used_quotation_is_refused()
+        Db.Exec("Insert Into Salehead (Docno, Refdoc) Values ('T-IV3', 'T-QT1')")
+        Ui.Answer(Function(w)
+                      If w.GetType().Name <> "MessageBoxForm" Then Return False
+                      w.DialogResult = DialogResult.No
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ctl(f, "TxtRefdoc").Text = "T-QT1"
+        Ui.Invoke(f, "TxtRefdoc_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "ComboSaletype").SelectedIndex = 1
+        Assert.Equal(CDate(Ctl(f, "TxtDays").DateTime).AddDays(30), CDate(Ctl(f, "TxtDateline").DateTime))
+    End Sub
+
+    <Fact>
+    Public Sub Quotation_line_with_its_discount_cleared_is_saved()
+        Ui.Answer()
+        Dim q = Open(Of SolveBex.Frm_presale)()
+        Ctl(q, "TxtDocno").Text = "T-QT3"
+        Ctl(q, "TxtArcode").Text = "T-AR1"
+        AddLine(q, "BtnAddItem_Click", "T-ST1", 4, 20)
+        Ctl(q, "GridView").SetFocusedRowCellValue(Ctl(q, "GridView").Columns("Reduceitemmoney"), DBNull.Value)
+        Ui.Invoke(q, "SaveData")
+        Assert.Equal(1L, Db.Scalar("Select Count(*) From Presaledetail Where Docno='T-QT3' And Reduceitemmoney=0"))
+    End Sub
+
+    <Fact>
+    Public Sub Quotation_takes_the_running_promotion_not_a_member_one()
+        Db.Exec("Insert Into Promotionhead (Promotioncode, Promotiondes, Promotionexp, Proformember, Protype) Values ('T-PM1', 'Members', 'N', 'Y', 'R1')")
+        Db.Exec("Insert Into Promotionhead (Promotioncode, Promotiondes, Promotionexp, Proformember, Probeginday, Proendday, Protype) Values ('T-PR2', 'Everyone', 'Y', 'N', @p0, @p0, 'R1')", Date.Today)
+        Ui.Answer()
+        Assert.Equal("T-PR2", Ctl(Open(Of SolveBex.Frm_presale)(), "TxtPromotioncode").Text)
     End Sub
 
     ' A deposit of 500 from customer T-AR1, saved through Frm_ardeposit.

@@ -161,6 +161,7 @@ Public Class StockTests
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Opendetail Where Docno=@p0", docno))
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc=@p0", docno))
         Assert.Equal(6D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='LOT1' And Instock>0")))
+        Assert.Equal("Y", Db.Scalar("Select SNstatus From Stcard Where Stcode='T-F' And Inseries='LOT1' And Instock>0"))
         Assert.Equal("Y", Db.Scalar("Select SNstatus From Stcard Where Stcode='T-S' And Inseries='SN2' And Instock>0"))
     End Sub
 
