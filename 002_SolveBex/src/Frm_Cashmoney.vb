@@ -560,6 +560,7 @@ Public Class Frm_cashmoney
         Dim _Frm_seekpersoncode As New Frm_seekpersoncode
         _Frm_seekpersoncode.Location = New Point(myScreenX, myScreenY)
         _Frm_seekpersoncode.ShowDialog(Me)
+        _Frm_seekpersoncode.Dispose()
         ' An empty value means nothing was picked in the lookup.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowPersoncode(myFormParameterStrA)
@@ -676,6 +677,7 @@ Public Class Frm_cashmoney
         Dim _frm As New Frm_seekaccsubcode
         _frm.Location = New Point(myScreenX, myScreenY)
         _frm.ShowDialog(Me)
+        _frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             GridView.SetFocusedRowCellValue(GridView.Columns("Acccode"), myFormParameterStrA)
         End If

@@ -895,6 +895,7 @@ Public Class Frm_stgroupcode
             If myFormSize = "ORG" Then SFrm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then SFrm.StartPosition = FormStartPosition.CenterScreen
             SFrm.ShowDialog(Me)
+            SFrm.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 TxtSaleacc.Text = myFormParameterStrA
             End If
@@ -913,6 +914,7 @@ Public Class Frm_stgroupcode
             If myFormSize = "ORG" Then SFrm.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then SFrm.StartPosition = FormStartPosition.CenterScreen
             SFrm.ShowDialog(Me)
+            SFrm.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 TxtBuyacc.Text = myFormParameterStrA
             End If

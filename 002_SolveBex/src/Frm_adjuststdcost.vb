@@ -495,6 +495,7 @@ Public Class Frm_adjuststdcost
             myfrm.StartPosition = FormStartPosition.CenterScreen
         End If
         myfrm.ShowDialog(Me)
+        myfrm.Dispose()
         ' An empty result means nothing was chosen, and the code box is left as it was.
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtStcodebegin.Text = myFormParameterStrA
@@ -511,6 +512,7 @@ Public Class Frm_adjuststdcost
             myfrm.StartPosition = FormStartPosition.CenterScreen
         End If
         myfrm.ShowDialog(Me)
+        myfrm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtStcodeend.Text = myFormParameterStrA
             Call ShowStcode("N", "A")

@@ -278,6 +278,7 @@ Partial Public Class Frm_apadd
         SubForm.TxtStdes.Text = CType(GridView.GetFocusedRowCellValue("Stdes"), String)
 
         SubForm.ShowDialog(Me)
+        SubForm.Dispose()
 
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowStcount(myFormParameterStrA)

@@ -24,6 +24,7 @@ Partial Public Class Frm_apadd
         FormSeek.TxtUsecount.Text = GridView.GetFocusedRowCellValue("Usecount")
         FormSeek.mStcut = GridView.GetFocusedRowCellValue("Stcut")
         FormSeek.ShowDialog(Me)
+        FormSeek.Dispose()
         ' The dialog returns the chosen code through myFormParameterStrA, which is read only after
         ' ShowDialog returns. A blank result leaves the line unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -232,6 +232,7 @@ Partial Public Class Frm_apadd
             vFrm.StartPosition = FormStartPosition.CenterScreen
         End If
         vFrm.ShowDialog(Me)
+        vFrm.Dispose()
         ' The dialog hands back the chosen stock code in myFormParameterStrA. A blank or
         ' whitespace-only value means no item was picked, and then no line is added.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -179,6 +179,7 @@ Partial Public Class Frm_apadd
         End Select
 
         frmSeek_recv.ShowDialog(Me)
+        frmSeek_recv.Dispose()
         ' The dialog returns its choice through myFormParameterStrA. A blank or whitespace-only
         ' value means nothing was picked.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -333,6 +333,7 @@ Partial Public Class Frm_apcard
             mform.StartPosition = FormStartPosition.CenterScreen
         End If
         mform.ShowDialog(Me)
+        mform.Dispose()
         ' The lookup returns its results through the shared strings: A is the supplier code and B
         ' is the show option.
         If Trim(myFormParameterStrA).Length > 0 Then

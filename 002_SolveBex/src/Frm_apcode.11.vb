@@ -475,6 +475,7 @@ Partial Public Class Frm_apcode
                 F.StartPosition = FormStartPosition.CenterScreen
             End If
             F.ShowDialog(Me)
+            F.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 TxtAcccode.Text = myFormParameterStrA
             End If

@@ -239,6 +239,7 @@ Partial Class Frm_apdeposit
             obj.StartPosition = FormStartPosition.CenterScreen
         End If
         obj.ShowDialog(Me)
+        obj.Dispose()
         ' The chosen supplier code comes back through the shared myFormParameterStrA. A blank
         ' value means nothing was picked and the fields stay unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then

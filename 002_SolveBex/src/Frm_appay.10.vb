@@ -300,6 +300,7 @@ Partial Public Class Frm_appay
         If myFormSize = "ORG" Then myFrm.Location = New System.Drawing.Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then myFrm.StartPosition = FormStartPosition.CenterScreen
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' A blank or whitespace-only value from the lookup form is treated as no selection.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowApcode(myFormParameterStrA)

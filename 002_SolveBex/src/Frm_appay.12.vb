@@ -80,6 +80,7 @@ Partial Public Class Frm_appay
         If myFormSize = "ORG" Then uFrm_seekrecv.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then uFrm_seekrecv.StartPosition = FormStartPosition.CenterScreen
         uFrm_seekrecv.ShowDialog(Me)
+        uFrm_seekrecv.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowRecv(myFormParameterStrA)
         End If

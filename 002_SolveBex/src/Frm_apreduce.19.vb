@@ -347,6 +347,7 @@ Partial Public Class Frm_apreduce
         FindForm.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
         FindForm.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         FindForm.ShowDialog(Me)
+        FindForm.Dispose()
         ' A blank or whitespace-only result leaves the row unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowStcount(myFormParameterStrA)

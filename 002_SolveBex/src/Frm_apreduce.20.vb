@@ -110,6 +110,7 @@ Partial Public Class Frm_apreduce
                 .TxtUsecount.Text = GridView.GetFocusedRowCellValue("Usecount")
                 .mStcut = GridView.GetFocusedRowCellValue("Stcut")
                 .ShowDialog(Me)
+                .Dispose()
                 ' The lookup dialog hands back its choice through myFormParameterStrA. A blank
                 ' value leaves the cell as it is.
                 If Trim(myFormParameterStrA).Length > 0 Then

@@ -130,6 +130,7 @@ Partial Public Class Frm_aradd
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The search form returns its choice in myFormParameterStrA. A blank value loads nothing.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowSale(myFormParameterStrA)

@@ -314,6 +314,7 @@ Partial Public Class Frm_arcard
         If myFormSize = "ORG" Then f.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then f.StartPosition = FormStartPosition.CenterScreen
         f.ShowDialog(Me)
+        f.Dispose()
         ' The seek dialog returns its choice through the shared parameters. Nothing is loaded when
         ' A is blank.
         If Trim(myFormParameterStrA).Length > 0 Then

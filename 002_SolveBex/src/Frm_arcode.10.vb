@@ -578,6 +578,7 @@ Partial Public Class Frm_arcode
         End If
 
         ObjForm.ShowDialog(Me)
+        ObjForm.Dispose()
 
         ' The promotion seek form returns the code in myFormParameterStrA and the description in
         ' myFormParameterStrB.

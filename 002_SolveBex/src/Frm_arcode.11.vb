@@ -23,6 +23,7 @@ Partial Public Class Frm_arcode
                 F.StartPosition = FormStartPosition.CenterScreen
             End If
             F.ShowDialog(Me)
+            F.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 TxtAcccode.Text = myFormParameterStrA
             End If

@@ -176,6 +176,7 @@ Partial Public Class Frm_ardeposit
         If myFormSize = "ORG" Then SeekArcode.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then SeekArcode.StartPosition = FormStartPosition.CenterScreen
         SeekArcode.ShowDialog(Me)
+        SeekArcode.Dispose()
         ' The seek form returns the chosen code in myFormParameterStrA. A blank or whitespace-only
         ' result loads nothing.
         If Trim(myFormParameterStrA).Length > 0 Then Call ShowArcode(myFormParameterStrA)

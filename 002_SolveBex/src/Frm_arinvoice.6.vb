@@ -282,6 +282,7 @@ Partial Public Class Frm_arinvoice
             mySeekArcard.StartPosition = FormStartPosition.CenterScreen
         End If
         mySeekArcard.ShowDialog(Me)
+        mySeekArcard.Dispose()
         ' The chosen code comes back through myFormParameterStrA. A blank or whitespace value is
         ' treated as nothing chosen.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -210,6 +210,7 @@ Partial Public Class Frm_arinvoice
       SeekForm.TxtArname.Text = TxtArname.Text
       ' ShowDialog blocks, so ShowCard runs only after the picker has closed.
       SeekForm.ShowDialog(Me)
+      SeekForm.Dispose()
 
       'แสดงข้อมูลใบแจ้งหนี้
       ShowCard()

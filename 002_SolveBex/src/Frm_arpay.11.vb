@@ -319,6 +319,7 @@ Partial Public Class Frm_arpay
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The dialog returns its selection through myFormParameterStrA. A blank or whitespace-only
         ' value means nothing was chosen.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -95,6 +95,7 @@ Partial Public Class Frm_arpay
         If myFormSize = "ORG" Then uFrm_seeksale.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then uFrm_seeksale.StartPosition = FormStartPosition.CenterScreen
         uFrm_seeksale.ShowDialog(Me)
+        uFrm_seeksale.Dispose()
         ' A sale is loaded only when myFormParameterStrA is non-blank after the dialog closes.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowSale(myFormParameterStrA)
@@ -230,6 +231,7 @@ Partial Public Class Frm_arpay
         If myFormSize = "ORG" Then uFrm_seekarinvoice.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then uFrm_seekarinvoice.StartPosition = FormStartPosition.CenterScreen
         uFrm_seekarinvoice.ShowDialog(Me)
+        uFrm_seekarinvoice.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowRefarinvoice(myFormParameterStrA)
         End If

@@ -336,6 +336,7 @@ Partial Public Class Frm_barcode
         Dim mFrm As New Frm_seekstcode
         mFrm.Location = New Point(myScreenX, myScreenY)
         mFrm.ShowDialog(Me)
+        mFrm.Dispose()
         ' The seek dialog returns its choice in the shared myFormParameterStrA. A blank value
         ' leaves the text box unchanged, whatever the variable held before.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -347,6 +348,7 @@ Partial Public Class Frm_barcode
         Dim mFrm As New Frm_seekstcode
         mFrm.Location = New Point(myScreenX, myScreenY)
         mFrm.ShowDialog(Me)
+        mFrm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtBarcodeend.Text = myFormParameterStrA
         End If

@@ -307,6 +307,7 @@ Partial Public Class Frm_barcode
             myfrm.StartPosition = FormStartPosition.CenterScreen
         End If
         myfrm.ShowDialog(Me)
+        myfrm.Dispose()
         ' Read only after the modal dialog has closed. Trim turns Nothing into "", so Nothing and
         ' blank values both skip ShowStcode.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -106,6 +106,7 @@ Partial Public Class Frm_barcode
         myForm.TxtStcode.Text = CStr(GridView.GetFocusedRowCellValue("Stcode"))
         myForm.TxtStdes.Text = CStr(GridView.GetFocusedRowCellValue("Stdes"))
         myForm.ShowDialog(Me)
+        myForm.Dispose()
         ' A blank or whitespace-only value leaves the row unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
             Call ShowStcount(myFormParameterStrA)

@@ -12,6 +12,7 @@ Partial Public Class Frm_calcinvoice
         If myFormSize = "ORG" Then wSeekcard.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then wSeekcard.StartPosition = FormStartPosition.CenterScreen
         wSeekcard.ShowDialog(Me)
+        wSeekcard.Dispose()
         ' Text between the first and second "=" of myFormParameterStrD becomes the condition
         ' label, so that string must contain an "=".
         Dim wTitle() As String = Split(myFormParameterStrD, "=")

@@ -45,6 +45,7 @@ Partial Public Class Frm_checkstocktotal
             f.StartPosition = FormStartPosition.CenterScreen
         End If
         f.ShowDialog(Me)
+        f.Dispose()
         ' The seek form returns its pick through the shared myFormParameterStrA. A blank value
         ' leaves the begin code unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -62,6 +63,7 @@ Partial Public Class Frm_checkstocktotal
             f.StartPosition = FormStartPosition.CenterScreen
         End If
         f.ShowDialog(Me)
+        f.Dispose()
         ' A blank value from the seek form leaves the end code unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend.Text = myFormParameterStrA

@@ -93,6 +93,7 @@ Partial Public Class Frm_holdtax
         ' The dialog is modal, so myFormParameterStrA is read only after the user closes it. An
         ' empty value leaves the form unchanged.
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ShowAp(myFormParameterStrA)
     End Sub
 

@@ -341,6 +341,7 @@ Partial Public Class Frm_open
         If myFormSize = "ORG" Then myfrm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then myfrm.StartPosition = FormStartPosition.CenterScreen
         myfrm.ShowDialog(Me)
+        myfrm.Dispose()
         ' The chosen code comes back through myFormParameterStrA. A blank value means nothing was
         ' picked, and the field is left as it was.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -257,6 +257,7 @@ Partial Public Class Frm_open
         RndInstance.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
 
         RndInstance.ShowDialog(Me)
+        RndInstance.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ' The unit is applied and the costs are recalculated first; Stitem is then written
             ' again with cell-change handling off, so that this write does not trigger another
@@ -281,6 +282,7 @@ Partial Public Class Frm_open
         RndInstance.mStcut = GridView.GetFocusedRowCellValue("Stcut") ' ใช้เช็คจำนวนแบ่ง
 
         RndInstance.ShowDialog(Me)
+        RndInstance.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             Call ShowLocationcode(myFormParameterStrA)
 

@@ -90,6 +90,7 @@ Partial Public Class Frm_open
         End If
 
         FormSeek.ShowDialog(Me)
+        FormSeek.Dispose()
         ' The seek dialog's choice is read from myFormParameterStrA after it closes. A blank or
         ' whitespace value means nothing was picked, and the form keeps its current value.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -160,6 +161,7 @@ Partial Public Class Frm_open
         End If
 
         FormSeek.ShowDialog(Me)
+        FormSeek.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             Call ShowOpencode(myFormParameterStrA)
         End If

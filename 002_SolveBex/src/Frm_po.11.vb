@@ -53,6 +53,7 @@ Partial Public Class Frm_po
             F.StartPosition = FormStartPosition.CenterScreen
         End If
         F.ShowDialog(Me)
+        F.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             mySeekcode = myFormParameterStrA
             ShowApdeposit(mySeekcode)

@@ -233,6 +233,7 @@ Partial Public Class Frm_po
         If myFormSize = "ORG" Then po_cond_form.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then po_cond_form.StartPosition = FormStartPosition.CenterScreen
         po_cond_form.ShowDialog(Me)
+        po_cond_form.Dispose()
         ShowPocondition()
 
         mChkLoop = False

@@ -221,6 +221,7 @@ Partial Public Class Frm_po
         If myFormSize = "ORG" Then myFrm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then myFrm.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ShowApcode(myFormParameterStrA)
     End Sub
 

@@ -209,6 +209,7 @@ Partial Public Class Frm_po
             objF.StartPosition = FormStartPosition.CenterScreen
         End If
         objF.ShowDialog(Me)
+        objF.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
 
             ' A non-empty second value from the lookup takes precedence over the first.

@@ -14,6 +14,7 @@ Partial Public Class Frm_po
         FrmStcode.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
         FrmStcode.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         FrmStcode.ShowDialog(Me)
+        FrmStcode.Dispose()
 
         ' A blank result from the dialog leaves the focused line untouched.
         If Trim(myFormParameterStrA).Length > 0 Then

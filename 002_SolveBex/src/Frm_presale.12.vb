@@ -263,6 +263,7 @@ Partial Public Class Frm_presale
             dialog.StartPosition = FormStartPosition.CenterScreen
         End If
         dialog.ShowDialog(Me)
+        dialog.Dispose()
         ' The lookup dialog returns its choice through myFormParameterStrA. A blank or whitespace
         ' value means nothing was chosen, and the current customer is kept.
         If Trim(myFormParameterStrA).Length > 0 Then

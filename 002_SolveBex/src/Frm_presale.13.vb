@@ -192,6 +192,7 @@ Partial Public Class Frm_presale
         frm1.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
         frm1.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         frm1.ShowDialog(Me)
+        frm1.Dispose()
 
         ' A blank or whitespace-only value leaves the focused row unchanged.
         If Trim(myFormParameterStrA).Length() > 0 Then

@@ -124,6 +124,7 @@ Partial Public Class Frm_presale
         f.TxtUsecount.Text = GridView.GetFocusedRowCellValue("Usecount")
         f.mStcut = GridView.GetFocusedRowCellValue("Stcut")
         f.ShowDialog(Me)
+        f.Dispose()
         ' The dialog hands back its choice through the shared myFormParameterStrA. Blank means
         ' nothing was picked.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -243,6 +244,7 @@ Partial Public Class Frm_presale
             f.StartPosition = FormStartPosition.CenterScreen
         End If
         f.ShowDialog(Me)
+        f.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowArdeposit(myFormParameterStrA)
         End If

@@ -80,6 +80,7 @@ Partial Public Class Frm_presale
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' A result of only spaces counts as blank and clears the promotion code.
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtPromotioncode.Text = myFormParameterStrA
@@ -98,6 +99,7 @@ Partial Public Class Frm_presale
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' A blank result keeps the current person code, while the promotion dialog clears its
         ' field.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -231,6 +231,7 @@ Partial Public Class Frm_presale
         End If
 
         frmSubFrm.ShowDialog(Me)
+        frmSubFrm.Dispose()
 
         ' The lookup returns its choice through the shared myFormParameterStrA and
         ' myFormParameterStrB. A blank A leaves the line unchanged. A non-blank B takes precedence

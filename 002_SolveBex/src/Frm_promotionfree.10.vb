@@ -92,6 +92,7 @@ Partial Public Class Frm_promotionfree
         frm.TxtUsecount.Text = GridViewStcode.GetFocusedRowCellValue("Usecount")
         frm.mStcut = GridViewStcode.GetFocusedRowCellValue("Stcut")
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' A blank or whitespace-only result leaves the row's location unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowLocationcode(myFormParameterStrA)

@@ -235,6 +235,7 @@ Partial Public Class Frm_promotionfree
             Dim FM As New Frm_seekstgroupcode
             FM.Location = New Point(myScreenX, myScreenY)
             FM.ShowDialog(Me)
+            FM.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 Call ShowStgroupcode(myFormParameterStrA)
             End If
@@ -242,6 +243,7 @@ Partial Public Class Frm_promotionfree
             Dim FM As New Frm_seekstcode
             FM.Location = New Point(myScreenX, myScreenY)
             FM.ShowDialog(Me)
+            FM.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 Call ShowStcode(myFormParameterStrA)
             End If

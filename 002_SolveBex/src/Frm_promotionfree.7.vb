@@ -209,6 +209,7 @@ Partial Public Class Frm_promotionfree
         mPoint = New Point(myScreenX, myScreenY)
         f.Location = mPoint
         f.ShowDialog(Me)
+        f.Dispose()
         ' The search popup hands back its selection in the same shared field, and a blank value
         ' means nothing was picked.
         If Trim(myFormParameterStrA).Length > 0 Then Call ShowStcodeDetail(myFormParameterStrA)

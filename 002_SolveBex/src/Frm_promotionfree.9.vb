@@ -295,6 +295,7 @@ Partial Public Class Frm_promotionfree
         mFrm.TxtStcode.Text = GridViewStcode.GetFocusedRowCellValue("Stcode")
         mFrm.TxtStdes.Text = GridViewStcode.GetFocusedRowCellValue("Stdes")
         mFrm.ShowDialog(Me)
+        mFrm.Dispose()
         ' The lookup form returns its choice through myFormParameterStrA. An empty value means
         ' nothing was picked and the row is left as it was.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -246,6 +246,7 @@ Partial Public Class Frm_promotionreduce
             f = New Frm_seekstgroupcode
             f.Location = New Point(myScreenX, myScreenY)
             f.ShowDialog(Me)
+            f.Dispose()
             ' The seek form hands back its choice in myFormParameterStrA; a blank value skips the
             ' lookup.
             If Trim(myFormParameterStrA).Length > 0 Then
@@ -257,6 +258,7 @@ Partial Public Class Frm_promotionreduce
             f = New Frm_seekstcode
             f.Location = New Point(myScreenX, myScreenY)
             f.ShowDialog(Me)
+            f.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 ShowStcode(myFormParameterStrA)
             End If

@@ -235,6 +235,7 @@ Partial Public Class Frm_recv
         If myFormSize = "FHD" Then myFormSeekapcode.StartPosition = FormStartPosition.CenterScreen
 
         myFormSeekapcode.ShowDialog(Me)
+        myFormSeekapcode.Dispose()
         ' The lookup returns its choice through myFormParameterStrA. A blank or whitespace-only
         ' value skips the display.
         If Trim(myFormParameterStrA).Length > 0 Then ShowApcode(myFormParameterStrA)

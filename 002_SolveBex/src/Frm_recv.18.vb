@@ -206,6 +206,7 @@ Partial Public Class Frm_recv
         FrmSeek.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
         FrmSeek.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         FrmSeek.ShowDialog(Me)
+        FrmSeek.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ' ShowStcount runs with the chosen count before the Stitem cell is updated.
             ShowStcount(myFormParameterStrA)

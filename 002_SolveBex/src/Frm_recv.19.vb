@@ -113,6 +113,7 @@ Partial Public Class Frm_recv
             mForm.TxtUsecount.Text = GridView.GetFocusedRowCellValue("Usecount")
             mForm.mStcut = GridView.GetFocusedRowCellValue("Stcut")
             mForm.ShowDialog(Me)
+            mForm.Dispose()
             ' The lookup dialog returns its pick through myFormParameterStrA. An empty value means
             ' nothing was chosen.
             If Trim(myFormParameterStrA).Length > 0 Then ShowLocationcode(myFormParameterStrA)
@@ -205,6 +206,7 @@ Partial Public Class Frm_recv
         If myFormSize = "ORG" Then mForm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then mForm.StartPosition = FormStartPosition.CenterScreen
         mForm.ShowDialog(Me)
+        mForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then ShowApdeposit(myFormParameterStrA)
     End Sub
 
@@ -297,6 +299,7 @@ Partial Public Class Frm_recv
         If myFormSize = "ORG" Then mForm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then mForm.StartPosition = FormStartPosition.CenterScreen
         mForm.ShowDialog(Me)
+        mForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then ShowPo(myFormParameterStrA)
     End Sub
 

@@ -335,6 +335,7 @@ Partial Public Class Frm_recv
 
         ' The lookup window is modal, so the shared parameters are read only after it closes.
         formSeekStcode.ShowDialog(Me)
+        formSeekStcode.Dispose()
 
         ' The lookup returns its choice in myFormParameterStrA. A non-blank myFormParameterStrB
         ' takes precedence over it.

@@ -147,6 +147,7 @@ Partial Public Class Frm_recvother
         If myFormSize = "ORG" Then FormSeek.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then FormSeek.StartPosition = FormStartPosition.CenterScreen
         FormSeek.ShowDialog(Me)
+        FormSeek.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowPersoncode(myFormParameterStrA)
         End If
@@ -274,6 +275,7 @@ Partial Public Class Frm_recvother
         FormSeek.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
         FormSeek.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         FormSeek.ShowDialog(Me)
+        FormSeek.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ' ShowStcount runs before Stitem is written to the row.
             Call ShowStcount(myFormParameterStrA)

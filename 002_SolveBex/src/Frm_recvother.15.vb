@@ -107,6 +107,7 @@ Partial Public Class Frm_recvother
             myStForm.TxtUsecount.Text = GridView.GetFocusedRowCellValue("Usecount")
             myStForm.mStcut = GridView.GetFocusedRowCellValue("Stcut")
             myStForm.ShowDialog(Me)
+            myStForm.Dispose()
             ' The chosen code comes back through the shared myFormParameterStrA. A blank or
             ' spaces-only value means nothing was picked.
             If Trim(myFormParameterStrA).Length > 0 Then ShowLocationcode(myFormParameterStrA)
@@ -203,6 +204,7 @@ Partial Public Class Frm_recvother
             mSeekForm.StartPosition = FormStartPosition.CenterScreen
         End If
         mSeekForm.ShowDialog(Me)
+        mSeekForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then ShowProjectcode(myFormParameterStrA)
     End Sub
 
@@ -273,6 +275,7 @@ Partial Public Class Frm_recvother
             mSeekForm.StartPosition = FormStartPosition.CenterScreen
         End If
         mSeekForm.ShowDialog(Me)
+        mSeekForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then ShowOpencode(myFormParameterStrA)
     End Sub
 End Class

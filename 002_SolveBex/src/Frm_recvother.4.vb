@@ -124,6 +124,7 @@ Partial Public Class Frm_recvother
             Fsk.StartPosition = FormStartPosition.CenterScreen
         End If
         Fsk.ShowDialog(Me)
+        Fsk.Dispose()
         ' The lookup returns its choice through the shared parameters. A non-empty StrB takes
         ' precedence over StrA.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -294,6 +294,7 @@ Partial Public Class Frm_sale
         nForm.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
         nForm.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         nForm.ShowDialog(Me)
+        nForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ' The chosen count is shown first, then stored in Stitem while mChkLoop is False.
             ShowStcount(myFormParameterStrA)

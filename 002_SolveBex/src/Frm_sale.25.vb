@@ -144,6 +144,7 @@ Partial Public Class Frm_sale
       msgFrms.TxtUsecount.Text = GridView.GetFocusedRowCellValue("Usecount")
       msgFrms.mStcut = GridView.GetFocusedRowCellValue("Stcut")
       msgFrms.ShowDialog(Me)
+      msgFrms.Dispose()
       ' A blank result leaves the location unchanged.
       If Trim(myFormParameterStrA).Length > 0 Then
          ShowLocationcode(myFormParameterStrA)

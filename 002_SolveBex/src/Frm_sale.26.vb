@@ -39,6 +39,7 @@ Partial Public Class Frm_sale
             nextForm.StartPosition = FormStartPosition.CenterScreen
         End If
         nextForm.ShowDialog(Me)
+        nextForm.Dispose()
         ' The dialog passes back its choice through myFormParameterStrA, and a blank value means
         ' nothing was picked.
         If Trim(myModule.myFormParameterStrA).Length > 0 Then
@@ -143,6 +144,7 @@ Partial Public Class Frm_sale
             nextForm.StartPosition = FormStartPosition.CenterScreen
         End If
         nextForm.ShowDialog(Me)
+        nextForm.Dispose()
         If Trim(myModule.myFormParameterStrA).Length > 0 Then
             ShowRefdoc(myFormParameterStrA)
         End If

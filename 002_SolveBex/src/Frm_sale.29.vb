@@ -9,6 +9,7 @@ Partial Public Class Frm_sale
         If myFormSize = "ORG" Then myFrm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then myFrm.StartPosition = FormStartPosition.CenterScreen
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' The lookup dialog hands back its choice through myFormParameterStrA. A blank choice
         ' clears the code.
         If Trim(myFormParameterStrA).Length > 0 Then TxtPromotioncode.Text = myFormParameterStrA Else TxtPromotioncode.Text = ""
@@ -19,6 +20,7 @@ Partial Public Class Frm_sale
         If myFormSize = "ORG" Then myFrm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then myFrm.StartPosition = FormStartPosition.CenterScreen
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' Unlike the promotion lookup, a blank choice here keeps the existing person code.
         If Trim(myFormParameterStrA).Length > 0 Then TxtPersoncode.Text = myFormParameterStrA
     End Sub

@@ -317,6 +317,7 @@ Partial Public Class Frm_sale
         End If
 
         frm.ShowDialog(Me)
+        frm.Dispose()
 
         ' The dialog returns its choice through myFormParameterStrA and myFormParameterStrB. A
         ' non-blank B takes precedence over A.

@@ -462,6 +462,7 @@ Public Class Frm_seekpocondition
         Dim f As New Frm_seekstcode
         f.Location = New Point(myScreenX, myScreenY)
         f.ShowDialog(Me)
+        f.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultibegin.Text = myFormParameterStrA
         End If
@@ -471,6 +472,7 @@ Public Class Frm_seekpocondition
         Dim f As New Frm_seekstcode
         f.Location = New Point(myScreenX, myScreenY)
         f.ShowDialog(Me)
+        f.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend.Text = myFormParameterStrA
         End If

@@ -361,6 +361,7 @@ Partial Public Class Frm_set
         End If
 
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' The lookup form returns its choice in myFormParameterStrA. A blank or whitespace value
         ' skips the lookup.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -283,6 +283,7 @@ Partial Public Class Frm_set
         Frm.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
         Frm.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         Frm.ShowDialog(Me)
+        Frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ' The chosen count is shown first and then written into the row's Stitem column, with
             ' mChkLoop cleared during the write.

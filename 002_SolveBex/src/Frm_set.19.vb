@@ -125,6 +125,7 @@ Partial Public Class Frm_set
         frm.TxtUsecount.Text = GridView.GetFocusedRowCellValue("Usecount")
         frm.mStcut = GridView.GetFocusedRowCellValue("Stcut")
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' A blank shared parameter after the dialog leaves the location unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowLocationcode(myFormParameterStrA)
@@ -203,6 +204,7 @@ Partial Public Class Frm_set
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowProjectcode(myFormParameterStrA)
         End If

@@ -125,6 +125,7 @@ Partial Public Class Frm_set
         If myFormSize = "ORG" Then BarBut.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then BarBut.StartPosition = FormStartPosition.CenterScreen
         BarBut.ShowDialog(Me)
+        BarBut.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ' A non-blank B overrides A. Both are cleared only after a code was picked, so a
             ' cancelled lookup leaves B set.

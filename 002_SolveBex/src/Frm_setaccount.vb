@@ -461,6 +461,7 @@ Public Class Frm_setaccount
             myform.StartPosition = FormStartPosition.CenterScreen
         End If
         myform.ShowDialog(Me)
+        myform.Dispose()
         ' A blank result keeps the current text.
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtSaletaxacc.Text = myFormParameterStrA
@@ -478,6 +479,7 @@ Public Class Frm_setaccount
             myform.StartPosition = FormStartPosition.CenterScreen
         End If
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtBuytaxacc.Text = myFormParameterStrA
         End If
@@ -494,6 +496,7 @@ Public Class Frm_setaccount
             myform.StartPosition = FormStartPosition.CenterScreen
         End If
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtSaleacc.Text = myFormParameterStrA
         End If
@@ -510,6 +513,7 @@ Public Class Frm_setaccount
             myform.StartPosition = FormStartPosition.CenterScreen
         End If
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtBuyacc.Text = myFormParameterStrA
         End If
@@ -526,6 +530,7 @@ Public Class Frm_setaccount
             myform.StartPosition = FormStartPosition.CenterScreen
         End If
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtCashacc.Text = myFormParameterStrA
         End If
@@ -542,6 +547,7 @@ Public Class Frm_setaccount
             myform.StartPosition = FormStartPosition.CenterScreen
         End If
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtPurchasediscountacc.Text = myFormParameterStrA
         End If
@@ -558,6 +564,7 @@ Public Class Frm_setaccount
             myform.StartPosition = FormStartPosition.CenterScreen
         End If
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtSalediscountacc.Text = myFormParameterStrA
         End If
@@ -574,6 +581,7 @@ Public Class Frm_setaccount
             myform.StartPosition = FormStartPosition.CenterScreen
         End If
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtSalereturnacc.Text = myFormParameterStrA
         End If
@@ -590,6 +598,7 @@ Public Class Frm_setaccount
             myform.StartPosition = FormStartPosition.CenterScreen
         End If
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtPurchasereturnacc.Text = myFormParameterStrA
         End If
@@ -721,6 +730,7 @@ Public Class Frm_setaccount
         ' is.
         myform.Location = New Point(myScreenX, myScreenY)
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtArholdtaxacc.Text = myFormParameterStrA
         End If
@@ -732,6 +742,7 @@ Public Class Frm_setaccount
         Dim myform As Frm_seekaccsubcode = New Frm_seekaccsubcode
         myform.Location = New Point(myScreenX, myScreenY)
         myform.ShowDialog(Me)
+        myform.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtApholdtaxacc.Text = myFormParameterStrA
         End If

@@ -265,6 +265,7 @@ Partial Public Class Frm_showanalysis
         Dim frmsp As New Frm_seekstcode
         frmsp.Location = New System.Drawing.Point(myScreenX, myScreenY)
         frmsp.ShowDialog(Me)
+        frmsp.Dispose()
 
         ' The lookup form returns its choice through myFormParameterStrA. A blank value leaves the
         ' current code unchanged.
@@ -277,6 +278,7 @@ Partial Public Class Frm_showanalysis
         Dim frmsp As New Frm_seekstcode
         frmsp.Location = New System.Drawing.Point(myScreenX, myScreenY)
         frmsp.ShowDialog(Me)
+        frmsp.Dispose()
 
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtEndcode.Text = myFormParameterStrA
@@ -332,6 +334,7 @@ Partial Public Class Frm_showanalysis
         Dim frm As New Frm_seekarcode
         frm.Location = New System.Drawing.Point(myScreenX, myScreenY)
         frm.ShowDialog(Me)
+        frm.Dispose()
 
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowArcode(myFormParameterStrA)

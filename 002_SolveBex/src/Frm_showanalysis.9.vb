@@ -223,6 +223,7 @@ Partial Public Class Frm_showanalysis
         Dim fnew As New Frm_seekstcode
         fnew.Location = New Point(myScreenX, myScreenY)
         fnew.ShowDialog(Me)
+        fnew.Dispose()
         ' The seek form returns its choice through myFormParameterStrA. A blank result leaves the
         ' current code unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -234,6 +235,7 @@ Partial Public Class Frm_showanalysis
         Dim fnew As New Frm_seekstcode
         fnew.Location = New Point(myScreenX, myScreenY)
         fnew.ShowDialog(Me)
+        fnew.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend.Text = myFormParameterStrA
         End If

@@ -259,6 +259,7 @@ Partial Public Class Frm_showanalysis_stocktotal
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The lookup dialog returns its pick through myFormParameterStrA. A blank value leaves the
         ' text box unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -276,6 +277,7 @@ Partial Public Class Frm_showanalysis_stocktotal
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtEndcode.Text = myFormParameterStrA
         End If
@@ -352,6 +354,7 @@ Partial Public Class Frm_showanalysis_stocktotal
             frm.StartPosition = FormStartPosition.CenterScreen
         End If
         frm.ShowDialog(Me)
+        frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowArcode(myFormParameterStrA)
         End If

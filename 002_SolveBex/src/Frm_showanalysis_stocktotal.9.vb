@@ -18,6 +18,7 @@ Partial Public Class Frm_showanalysis_stocktotal
         If myFormSize = "ORG" Then frm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The seek dialog passes its pick back through myFormParameterStrA. A blank value leaves
         ' the current text as it is.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -31,6 +32,7 @@ Partial Public Class Frm_showanalysis_stocktotal
         If myFormSize = "ORG" Then frm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog(Me)
+        frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend.Text = myFormParameterStrA
         End If

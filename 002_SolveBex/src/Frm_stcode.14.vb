@@ -117,6 +117,7 @@ Partial Public Class Frm_stcode
             Dim mFrmSeekAccsubcode As New Frm_seekaccsubcode
             mFrmSeekAccsubcode.Location = New Point(myScreenX, myScreenY)
             mFrmSeekAccsubcode.ShowDialog(Me)
+            mFrmSeekAccsubcode.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 TxtSaleacc.Text = myFormParameterStrA
             End If
@@ -132,6 +133,7 @@ Partial Public Class Frm_stcode
             Dim mFrmSeekAccsubcode As New Frm_seekaccsubcode
             mFrmSeekAccsubcode.Location = New Point(myScreenX, myScreenY)
             mFrmSeekAccsubcode.ShowDialog(Me)
+            mFrmSeekAccsubcode.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 TxtBuyacc.Text = myFormParameterStrA
             End If

@@ -340,6 +340,7 @@ Partial Public Class Frm_transfer
         End If
 
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
 
         ' A blank value leaves the person fields unchanged.
         If Trim(myModule.myFormParameterStrA).Length > 0 Then

@@ -129,6 +129,7 @@ Partial Public Class Frm_transfer
         ' 2024.
         Frm.LbYears.Text = DateByDoc1.Split("/"c)(2)
         Frm.ShowDialog(Me)
+        Frm.Dispose()
         ' A non-empty code from the stock search is added to the grid with the four extra values
         ' the dialog returned.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -196,6 +197,7 @@ Partial Public Class Frm_transfer
         ' LbYears keep the dialog's own defaults.
         Frm.TxtDays.DateTime = TxtDays.DateTime
         Frm.ShowDialog(Me)
+        Frm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowStcode(myFormParameterStrA, myFormParameterStrB, myFormParameterStrC, myFormParameterStrD, myFormParameterStrE)
         End If

@@ -11,6 +11,7 @@ Partial Public Class Frm_transfer
         Frm.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
         Frm.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         Frm.ShowDialog(Me)
+        Frm.Dispose()
         ' myFormParameterStrA is read after the dialog closes. Trim turns Nothing into an empty
         ' string, so a blank or missing value leaves the row untouched.
         If Trim(myFormParameterStrA).Length > 0 Then

@@ -365,6 +365,7 @@ Partial Public Class Frm_updatestock
             f.StartPosition = FormStartPosition.CenterScreen
         End If
         f.ShowDialog(Me)
+        f.Dispose()
         ' The picked code comes back through the shared parameter. A blank or whitespace-only
         ' result leaves the box unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -381,6 +382,7 @@ Partial Public Class Frm_updatestock
             f.StartPosition = FormStartPosition.CenterScreen
         End If
         f.ShowDialog(Me)
+        f.Dispose()
         ' A blank or whitespace-only result leaves the end code unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
             Me.TxtStend.Text = myFormParameterStrA

@@ -140,6 +140,7 @@ Partial Public Class Frm_updatestock
         Dim seek As New Frm_seekstcode
         seek.Location = New Point(myScreenX, myScreenY)
         seek.ShowDialog(Me)
+        seek.Dispose()
         ' A blank or whitespace-only value means no stock code was picked.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowStcode(myFormParameterStrA)

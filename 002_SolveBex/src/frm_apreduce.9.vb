@@ -10,6 +10,7 @@ Partial Public Class Frm_apreduce
         If myFormSize = "ORG" Then f.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then f.StartPosition = FormStartPosition.CenterScreen
         f.ShowDialog(Me)
+        f.Dispose()
         ' Loads only when myFormParameterStrA is non-blank after the dialog closes; spaces alone
         ' count as blank.
         If Trim(myFormParameterStrA).Length > 0 Then ShowRecv(myFormParameterStrA)

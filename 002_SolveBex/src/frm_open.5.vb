@@ -129,6 +129,7 @@ L20:
         If myFormSize = "ORG" Then frm.Location = New Point(myScreenX, myScreenY)
         If myFormSize = "FHD" Then frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The lookup form returns its choice in myFormParameterStrA. When myFormParameterStrB is
         ' non-blank, it takes precedence.
         If Trim(myFormParameterStrA).Length > 0 Then
