@@ -106,6 +106,10 @@ Partial Public Class Frm_sale
             Return mBL
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then
+                mySqldr.Close()
+            End If
+            myConn.Close()
         End Try
     End Function
 
