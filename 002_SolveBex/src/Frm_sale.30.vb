@@ -266,8 +266,7 @@ Partial Public Class Frm_sale
     Private Sub BtnSmartCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSmartCard.Click
         Try
             ' If the tax ID box already equals the last ID in id.txt, the reader is not started
-            ' again. When id.txt is absent, OpenText throws, the message is shown and the reader
-            ' is not started.
+            ' again. When id.txt is absent, no last ID is found and the reader is started.
             If Trim(TxtArtaxid.Text).Length > 0 Then
                 If Trim(TxtArtaxid.Text) = CheckLastNantionIDText() Then
                     Exit Sub
@@ -291,7 +290,11 @@ Partial Public Class Frm_sale
     Private Sub TimerSmartcard_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerSmartcard.Tick
         ' The timer is disabled first, so each click reads id.txt once.
         TimerSmartcard.Enabled = False
-        ReadTextNationID()
+        Try
+            ReadTextNationID()
+        Catch Ex As Exception
+            MessageBox.Show(mErrorMsg & Ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
 
     Private Sub ReadTextNationID()
@@ -332,6 +335,7 @@ Partial Public Class Frm_sale
         Dim myReturn As String = ""
 
         Dim FileName As String = Application.StartupPath() & "\id.txt"
+        If Not File.Exists(FileName) Then Return ""
 
         Using CustomersDetails As StreamReader = File.OpenText(FileName)
             Dim InputRecord As String = CustomersDetails.ReadLine()
