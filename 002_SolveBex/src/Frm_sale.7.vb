@@ -206,8 +206,8 @@ Partial Public Class Frm_sale
                 Dim mSumcut As Decimal = mySqldr.Item("Stcut")
                 Dim mSumprice, mSumCost As Decimal
                 mSumCost = 0.0
-                ' This is computed from the entered quantity, before any scale recalculation of
-                ' the quantity below.
+                ' This is computed from the entered quantity; a scale barcode recomputes it
+                ' below from the weighed quantity.
                 mSumCost = mySqldr.Item("Stcut") * mQuanstock
                 mSumprice = mySqldr.Item("PriceA")
                 ' The reader must be closed before myCmd runs again on the same connection, since
@@ -256,6 +256,7 @@ Partial Public Class Frm_sale
                     mPromotionprice = (mQuanstock * mNormalPrice) - AmtDig1
                     GridView.SetFocusedRowCellValue(GridView.Columns("Quan"), mQuanstock)
                     GridView.SetFocusedRowCellValue(GridView.Columns("Stquan"), mQuanstock * mSumcut)
+                    mSumCost = mSumcut * mQuanstock
 
                     GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitempercent"), 0.0)
                     GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitemmoney"), mPromotionprice)
