@@ -173,6 +173,8 @@ Partial Public Class Frm_sale
             ' Any failure, such as a database error or a grid value that cannot be converted, is
             ' shown to the user and leaves the Cost cell unchanged.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If myModule.myConn IsNot Nothing Then myModule.myConn.Close()
         End Try
     End Sub
 
@@ -258,6 +260,8 @@ Partial Public Class Frm_sale
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If myModule.myConn IsNot Nothing Then myModule.myConn.Close()
         End Try
     End Sub
 #End Region
