@@ -159,6 +159,7 @@ Partial Public Class Frm_salelotnumber
                                         ' restored and Lotremain stays as fetched.
                                         If ds.Tables("Salelotno").Rows(i).Item("Lotno") = myDsSaleLot.Tables("Salelotno").Rows(L).Item("Lotno") Then
                                             ds.Tables("Salelotno").Rows(i).Item("Lotquan") = myDsSaleLot.Tables("Salelotno").Rows(L).Item("Lotquan")
+                                            mChk = True
                                         End If
 
                                     End If
