@@ -113,10 +113,10 @@ Public Class Frm_seekarcard
             If Mid(ComboShow.Text, 1, 1) = "2" Then
                 mySql = "Select Arcode,Arname,Sum(Totalcredit) As Remainall From View_arcard Where Status = 'X' " & _
                " And Arname Like " & mySeekParam & " "
-                ' This filter runs before grouping. It drops zero rows only, so a customer whose
-                ' rows are 500 and -500 is still listed, with a Remainall of 0.
+                ' This filter runs before grouping and drops zero rows only. The Having clause then
+                ' drops a customer whose rows add up to 0, such as 500 and -500.
                 mySql = mySql & "And Totalcredit <> 0 "
-                mySql = mySql & "Group By Arcode,Arname Order By Arcode,Arname"
+                mySql = mySql & "Group By Arcode,Arname Having Sum(Totalcredit) <> 0 Order By Arcode,Arname"
             End If
             If Mid(ComboShow.Text, 1, 1) = "3" Then
                 mySql = "Select Arcode,Arname,Sum(Totalcredit) As Remainall From View_arcard Where Status = 'C' " & _
@@ -134,7 +134,7 @@ Public Class Frm_seekarcard
                 mySql = "Select Arcode,Arname,Sum(Totalcredit) As Remainall From View_arcard Where Status = 'X' " & _
                " And Arcode Like " & mySeekParam & " "
                 mySql = mySql & "And Totalcredit <> 0 "
-                mySql = mySql & "Group By Arcode,Arname Order By Arcode,Arname"
+                mySql = mySql & "Group By Arcode,Arname Having Sum(Totalcredit) <> 0 Order By Arcode,Arname"
             End If
             If Mid(ComboShow.Text, 1, 1) = "3" Then
                 mySql = "Select Arcode,Arname,Sum(Totalcredit) As Remainall From View_arcard Where Status = 'C' " & _
@@ -210,6 +210,7 @@ Public Class Frm_seekarcard
                 End If
                 F.ShowDialog()
                 F.Dispose()
+                myFormParameterStrA = ""
             End If
         End If
     End Sub
