@@ -100,6 +100,7 @@ Public Class Frm_seekcalcarcard
             If myFormSize = "FHD" Then sFrm.StartPosition = FormStartPosition.CenterScreen
 
             sFrm.ShowDialog()
+            myFormParameterStrA = ""
             sFrm.Dispose()
 
         End If
