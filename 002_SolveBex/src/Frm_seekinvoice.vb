@@ -411,6 +411,7 @@ Public Class Frm_seekinvoice
             End Select
             myDataset = New DataSet
             myAdapter.Fill(myDataset, "Arcard")
+            myConn.Close()
 
             ' Only the columns listed below are copied; other columns of each new row keep their
             ' defaults. Rows are added to myDataset in memory only and nothing is written back to
