@@ -145,14 +145,14 @@ Partial Public Class Frm_seekstcard
                     mySQL = " SELECT   Stcodemain.Stcode,Stcodemain.Stdes,Stcodecount.Stcut,Stcodecount.Barcodeitem,Stcodecount.Stitem,"
 
                     mySQL = mySQL & " Stcodecount.Usecount,Stcodemain.Cuttype,Sum(Stcard.Instock) As Instocks, "
-                    mySQL = mySQL & " Sum(Stcard.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
+                    mySQL = mySQL & " Sum(Stcard.Outstock) AS Outstocks,Max(Stcoderemain.Stremain) As Stremains, "
                     ' Stdcost*0 only creates numeric Remain and Remainall columns in the result
                     ' table. The loop below overwrites them for every row.
                     mySQL = mySQL & " Sum(Stcodemain.Stdcost*0) As Remain,Sum(Stcodemain.Stdcost*0) As Remainall "
 
                     mySQL = mySQL & " FROM  (((Stcodemain LEFT OUTER JOIN "
                     mySQL = mySQL & " Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
-                    mySQL = mySQL & " Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode) LEFT OUTER JOIN "
+                    mySQL = mySQL & " (Select Stcode,Sum(Stremain) As Stremain From Stcoderemain Group By Stcode) As Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode) LEFT OUTER JOIN "
                     mySQL = mySQL & " Stcodecount ON Stcodemain.Stcode = Stcodecount.Stcode)"
 
                     ' Filtering on Stcard columns drops items that have no card row, even though
@@ -242,12 +242,12 @@ Partial Public Class Frm_seekstcard
                     mySQL = " SELECT   Stcodemain.Stcode,Stcodemain.Costtype,Stcodecount.Barcodeitem,Stcodemain.Stdes,Stcodecount.Stitem,"
 
                     mySQL = mySQL & " Stcodecount.Usecount,Stcodecount.Stcut,Stcodemain.Cuttype,Sum(Stcard.Instock) As Instocks, "
-                    mySQL = mySQL & " Sum(Stcard.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
+                    mySQL = mySQL & " Sum(Stcard.Outstock) AS Outstocks,Max(Stcoderemain.Stremain) As Stremains, "
                     mySQL = mySQL & " Sum(Stcodemain.Stdcost*0) As Remain,Sum(Stcodemain.Stdcost*0) As Remainall,Sum(Lotremain) As Lotremains "
 
                     mySQL = mySQL & " FROM  (((Stcodemain LEFT OUTER JOIN "
                     mySQL = mySQL & " Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
-                    mySQL = mySQL & " Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode) LEFT OUTER JOIN "
+                    mySQL = mySQL & " (Select Stcode,Sum(Stremain) As Stremain From Stcoderemain Group By Stcode) As Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode) LEFT OUTER JOIN "
                     mySQL = mySQL & " Stcodecount ON Stcodemain.Stcode = Stcodecount.Stcode)  "
 
                     If RadioButton1.Checked = True Then     'Desciption
