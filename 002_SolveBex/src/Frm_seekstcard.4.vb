@@ -33,6 +33,7 @@ Partial Public Class Frm_seekstcard
                 End If
                 myfrmLanguage.ShowDialog()
                 myfrmLanguage.Dispose()
+                myFormParameterStrA = ""
             End If
         End If
     End Sub
@@ -155,15 +156,14 @@ Partial Public Class Frm_seekstcard
                 End If
                 '--- Check Stremain Minus
                 strSql = "Select   Locationcode.Locationcode,Locationcode.Locationdes,Sum(Stcard.Outstock * 0) As Quan,Locationcode.Locationcode As Chkconf, "
-                strSql = strSql & " Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) As Outstocks,Sum(Stcoderemain.Stremain) As Stremains "
-                strSql = strSql & " From ((Locationcode LEFT OUTER JOIN "
-                strSql = strSql & " Stcard ON Locationcode.Locationcode = Stcard.Locationcode) LEFT OUTER JOIN "
-                strSql = strSql & " Stcoderemain ON Locationcode.Locationcode = Stcoderemain.Locationcode) "
+                strSql = strSql & " Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) As Outstocks,(Select Sum(Stcoderemain.Stremain) From Stcoderemain Where Stcoderemain.Locationcode = Locationcode.Locationcode And Stcoderemain.Stcode = Stcard.Stcode) As Stremains "
+                strSql = strSql & " From (Locationcode LEFT OUTER JOIN "
+                strSql = strSql & " Stcard ON Locationcode.Locationcode = Stcard.Locationcode) "
                 ' These conditions filter on Stcard, so a location with no Stcard rows for this
                 ' item returns no row, and the stock check below is then skipped.
                 strSql = strSql & " Where Stcard.Stcode = @Stcode "
                 strSql = strSql & " And Stcard.Locationcode = @Locationcode "
-                strSql = strSql & " Group by Locationcode.Locationcode,Locationcode.Locationdes "
+                strSql = strSql & " Group by Locationcode.Locationcode,Locationcode.Locationdes,Stcard.Stcode "
 
                 '--- Set Adapter
                 Select Case myDatabasetype
@@ -223,8 +223,17 @@ Partial Public Class Frm_seekstcard
                 End If
                 Me.Close()
             ElseIf mySNtype = "Y" Then
-                ' The return parameters are set before the serials are checked. No source location
-                ' is passed for serial items, because each serial row carries its own.
+                For Row As Integer = 0 To GridViewSN.RowCount - 1
+                    If GridViewSN.GetRowCellValue(Row, GridViewSN.Columns("Chkconf")) = "Y" Then
+                        If GridViewSN.GetRowCellValue(Row, GridViewSN.Columns("Locationcode")) = GetLocationcode() Then
+                            MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            GridViewSN.FocusedRowHandle = Row
+                            Exit Sub
+                        End If
+                    End If
+                Next
+                ' The return parameters are set after the ticked serials are checked. No source
+                ' location is passed for serial items, because each serial row carries its own.
                 If GridViewSN.RowCount > 0 Then
                     myFormParameterStrA = GridView.GetFocusedRowCellValue("Stcode")
                     myFormParameterStrB = ""
@@ -233,16 +242,11 @@ Partial Public Class Frm_seekstcard
                     myFormParameterStrE = GridView.GetFocusedRowCellValue("Stitem")
                 End If
                 Sumrows = 0
-                ' Only serials ticked with Chkconf "Y" are added to mySN. The loop stops at the
-                ' first ticked serial already at the target location and focuses that row. Rows
-                ' added before it stay in mySN.
+                ' Only serials ticked with Chkconf "Y" are added to mySN. A ticked serial already
+                ' at the target location is rejected above, before any row is added, and that
+                ' row is focused.
                 For Row As Integer = Sumrows To GridViewSN.RowCount - 1
                     If GridViewSN.GetRowCellValue(Row, GridViewSN.Columns("Chkconf")) = "Y" Then
-                        If GridViewSN.GetRowCellValue(Row, GridViewSN.Columns("Locationcode")) = GetLocationcode() Then
-                            MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                            GridViewSN.FocusedRowHandle = Row
-                            Exit Sub
-                        End If
                         mynewRow = myDataset.Tables("mySN").NewRow
                         mynewRow("Item") = GridViewSN.GetRowCellValue(Row, GridViewSN.Columns("Stcarditem"))
                         mynewRow("SN") = GridViewSN.GetRowCellValue(Row, GridViewSN.Columns("Inseries"))
@@ -311,6 +315,9 @@ Partial Public Class Frm_seekstcard
         Catch ex As Exception
             ' mErrorMsg is a prefix, and the exception text follows it directly.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            myConn.Close()
+        Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             myConn.Close()
         End Try
     End Sub
