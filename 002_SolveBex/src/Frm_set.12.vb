@@ -167,7 +167,7 @@ Partial Public Class Frm_set
                 mySqldr = .ExecuteReader
             End With
             mySqldr.Read()
-            If mySqldr.HasRows = True Then
+            If mySqldr.HasRows = True AndAlso Trim(TxtSetSN.Text).Length > 0 Then
                 MessageBox.Show(mWarningMsg18 & " Lot: " & TxtSetSN.Text, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 TxtSetSN.Focus()
                 Exit Sub
