@@ -66,6 +66,7 @@ Partial Public Class Frm_set
                 x = True
             End If
             mySqldr.Close()
+            myConn.Close()
             Return x
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message,
