@@ -117,8 +117,9 @@ Partial Public Class Frm_set
         End Try
     End Sub
     Private Sub RpLocationcode_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpLocationcode.ButtonClick
-        ' The location picker opens only when the row already holds a location code.
-        If GridView.GetFocusedRowCellValue("Locationcode") = "" Then Exit Sub
+        ' The location picker opens only when the row holds an item code without serial or lot:
+        ' serial and lot rows keep a blank location, their stock is taken by serial or lot.
+        If GridView.GetFocusedRowCellValue("Stcode") = "" Or GridView.GetFocusedRowCellValue("SNtype") <> "N" Then Exit Sub
         Dim frm As New Frm_seekstlocation
         frm.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
         frm.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
