@@ -194,6 +194,9 @@ Partial Public Class Frm_set
         Catch ex As Exception
             ' mErrorMsg is prefixed to the error text, and failures are only shown, not rethrown.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Sub
     ''' <summary>
@@ -305,6 +308,8 @@ Partial Public Class Frm_set
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
 
     End Sub
