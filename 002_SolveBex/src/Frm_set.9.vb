@@ -70,15 +70,14 @@ Partial Public Class Frm_set
                 .Connection = myConn
                 mySqldr = .ExecuteReader
             End With
-            mySqldr.Read()
             mQuan = 0
             ' With no Stocklocation row, stock counts as 0, so any positive requested quantity
             ' triggers the warning.
-            If mySqldr.HasRows = True Then
+            Do While mySqldr.Read()
                 If Not IsDBNull(mySqldr.Item("Quan")) Then
-                    mQuan = mySqldr.Item("Quan")
+                    mQuan = mQuan + CDec(mySqldr.Item("Quan"))
                 End If
-            End If
+            Loop
             mySqldr.Close()
 
 
