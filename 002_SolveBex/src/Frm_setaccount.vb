@@ -738,7 +738,7 @@ Public Class Frm_setaccount
 
     Private Sub BtnSeekAcccode11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekAcccode11.Click
         If myLinkaccount = "0" Or myAccStrConn = "N" Then Exit Sub
-        myFormParameterStrB = "4"
+        myFormParameterStrB = "2"
         Dim myform As Frm_seekaccsubcode = New Frm_seekaccsubcode
         myform.Location = New Point(myScreenX, myScreenY)
         myform.ShowDialog(Me)
