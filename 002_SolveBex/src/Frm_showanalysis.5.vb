@@ -56,13 +56,13 @@ Partial Public Class Frm_showanalysis
             Dim mCodeParam As String = If(myDatabasetype = 0, "?", "@Stcode")
             Dim mLocationParam As String = If(myDatabasetype = 0, "?", "@Locationcode")
             mySqlStr = " SELECT   Stcodemain.Stcode,Stcodemain.Stbarcode,Stcodemain.Stdes,Stcodemain.Stcount,Stcodemain.Costtype,Stcodemain.Stdcost,"
-            mySqlStr = mySqlStr & " Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
+            mySqlStr = mySqlStr & " Max(Stcardsum.Instocks) As Instocks, Max(Stcardsum.Outstocks) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
             ' These three columns are always zero here; they exist only so the DataTable has
             ' writable Remainquan, Cost and Amount columns to fill per row. Wrapping them in Sum
             ' keeps them out of the Group By.
             mySqlStr = mySqlStr & " Sum(Stcodemain.Stdcost*0) As Remainquan,Sum(Stcodemain.Stdcost*0) As Cost,Sum(Stcodemain.Stdcost*0) As Amount  "
             mySqlStr = mySqlStr & " FROM  ((Stcodemain LEFT OUTER JOIN "
-            mySqlStr = mySqlStr & " Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
+            mySqlStr = mySqlStr & " (Select Stcode, Sum(Instock) As Instocks, Sum(Outstock) As Outstocks From Stcard Group By Stcode) As Stcardsum ON Stcodemain.Stcode = Stcardsum.Stcode) LEFT OUTER JOIN "
             mySqlStr = mySqlStr & " Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode) "
             mySqlStr = mySqlStr & " Where Stcodemain.Cuttype='Y' "
 
@@ -141,33 +141,33 @@ Partial Public Class Frm_showanalysis
                     If Not IsDBNull(mySqldr.Item("Insumcosts")) Then SumInsumcosts = mySqldr.Item("Insumcosts")
                 End If
                 mySqldr.close()
+                SumRemaincosts = 0
+                SumRemainsumcosts = 0
+                mySqlStr = "Select Sum(Stremain) As ChkStremain,Sum(Stremaincost) As ChkStremaincost,Sum(Stremainsumcost) As ChkStremainsumcost "
+                mySqlStr = mySqlStr & "From Stcoderemain Where Stcode =" & mCodeParam & " "
+                If myWorkBranch = "Y" Then mySqlStr = mySqlStr & " And Locationcode = " & mLocationParam & " "
+                With myCmd
+                    .CommandType = CommandType.Text
+                    .CommandText = mySqlStr
+                    .Connection = myConn
+                    .Parameters.Clear()
+                    .Parameters.AddWithValue("@Stcode", mydataset.Tables("Stcodemain").Rows(I).Item("Stcode"))
+                    If myWorkBranch = "Y" Then .Parameters.AddWithValue("@Locationcode", myLocationcode)
+                    mySqldr = .ExecuteReader
+                End With
+                mySqldr.Read()
+                If mySqldr.HasRows = True Then
+                    If Not IsDBNull(mySqldr.Item("ChkStremain")) Then SumRemain = mySqldr.Item("ChkStremain")
+                    If Not IsDBNull(mySqldr.Item("ChkStremaincost")) Then SumRemaincosts = mySqldr.Item("ChkStremaincost")
+                    If Not IsDBNull(mySqldr.Item("ChkStremainsumcost")) Then SumRemainsumcosts = mySqldr.Item("ChkStremainsumcost")
+                End If
+                mySqldr.close()
                 ' Costtype "1" takes the standard cost, "2" computes an average cost, and "3"
                 ' values the stock at 0.
                 If mydataset.Tables("Stcodemain").Rows(I).Item("Costtype") = "1" Then
                     Costofremain = mydataset.Tables("Stcodemain").Rows(I).Item("Stdcost")
                     mydataset.Tables("Stcodemain").Rows(I).Item("Cost") = Costofremain
                 ElseIf mydataset.Tables("Stcodemain").Rows(I).Item("Costtype") = "2" Then
-                    SumRemaincosts = 0
-                    SumRemainsumcosts = 0
-                    mySqlStr = "Select Sum(Stremain) As ChkStremain,Sum(Stremaincost) As ChkStremaincost,Sum(Stremainsumcost) As ChkStremainsumcost "
-                    mySqlStr = mySqlStr & "From Stcoderemain Where Stcode =" & mCodeParam & " "
-                    If myWorkBranch = "Y" Then mySqlStr = mySqlStr & " And Locationcode = " & mLocationParam & " "
-                    With myCmd
-                        .CommandType = CommandType.Text
-                        .CommandText = mySqlStr
-                        .Connection = myConn
-                        .Parameters.Clear()
-                        .Parameters.AddWithValue("@Stcode", mydataset.Tables("Stcodemain").Rows(I).Item("Stcode"))
-                        If myWorkBranch = "Y" Then .Parameters.AddWithValue("@Locationcode", myLocationcode)
-                        mySqldr = .ExecuteReader
-                    End With
-                    mySqldr.Read()
-                    If mySqldr.HasRows = True Then
-                        If Not IsDBNull(mySqldr.Item("ChkStremain")) Then SumRemain = mySqldr.Item("ChkStremain")
-                        If Not IsDBNull(mySqldr.Item("ChkStremaincost")) Then SumRemaincosts = mySqldr.Item("ChkStremaincost")
-                        If Not IsDBNull(mySqldr.Item("ChkStremainsumcost")) Then SumRemainsumcosts = mySqldr.Item("ChkStremainsumcost")
-                    End If
-                    mySqldr.close()
                     ' Average cost is the combined value of the remaining balance and the incoming
                     ' stock, divided by their combined quantity. For example, a remain of 10
                     ' valued at 100 plus 30 in valued at 360 gives 460 / 40 = 11.50.
@@ -241,7 +241,7 @@ Partial Public Class Frm_showanalysis
                 ' The Access branch orders by an aggregate expression rather than the SumQuan
                 ' alias used by the other databases.
                 If myDatabasetype = 0 Then
-                    mySqlStr = mySqlStr & "Order By Sum(Quan)  Desc "
+                    mySqlStr = mySqlStr & "Order By Sum(Stquan)  Desc "
                 Else
                     mySqlStr = mySqlStr & "Order By SumQuan Desc "
                 End If
