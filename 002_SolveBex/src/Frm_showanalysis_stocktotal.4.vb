@@ -482,13 +482,11 @@ Partial Public Class Frm_showanalysis_stocktotal
                     ' Index 0 lists items below their minimum; any other index lists items above
                     ' their maximum. Items with a minimum or maximum of 0 are never listed.
                     If ComboType.SelectedIndex = 0 Then
-                        ' The IIF tests Stocktotal for NULL but returns the location quantity. An
-                        ' item with no Stocktotal row compares as 0. An item with a Stocktotal row
-                        ' but no row at this location compares against NULL, so the test is not
-                        ' true and the item is left out.
-                        mSql &= " And Stcodemain.Minquan > 0 And Stcodemain.Minquan > IIF(Stocktotal.Totalquan IS NULL, 0, StockLocation.Quan) "
+                        ' The IIF tests the location quantity for NULL and returns it. An item
+                        ' with no row at this location compares as 0.
+                        mSql &= " And Stcodemain.Minquan > 0 And Stcodemain.Minquan > IIF(StockLocation.Quan IS NULL, 0, StockLocation.Quan) "
                     Else
-                        mSql &= " And Stcodemain.Maxquan > 0 And Stcodemain.Maxquan < IIF(Stocktotal.Totalquan IS NULL, 0, StockLocation.Quan)  "
+                        mSql &= " And Stcodemain.Maxquan > 0 And Stcodemain.Maxquan < IIF(StockLocation.Quan IS NULL, 0, StockLocation.Quan)  "
                     End If
                     mSql &= " Order By Stcodemain.Stcode "
                 Else
