@@ -164,7 +164,7 @@ Partial Public Class Frm_showanalysis_stocktotal
                 Else
                     '        '--กรณี Actrual cost ไม่คำนวณ
 
-                    mtotal = mydataset.Tables("Stcodemain").Rows(i)("Total")
+                    If mydataset.Tables("Stcodemain").Columns.Contains("Total") AndAlso Not IsDBNull(mydataset.Tables("Stcodemain").Rows(i)("Total")) Then mtotal = mydataset.Tables("Stcodemain").Rows(i)("Total")
                     ' Costtype 4 takes the stored total as the amount instead of multiplying
                     ' quantity by cost.
                     mydataset.Tables("Stcodemain").Rows(i)("Amount") = Math.Round(mtotal, 2)
@@ -236,7 +236,7 @@ Partial Public Class Frm_showanalysis_stocktotal
             ' alias in ORDER BY.
             If Mid(ComboTop.Text, 1, 1) = "1" Then
                 If myDatabasetype = 0 Then
-                    strSQL += "Order By Sum(Quan)  Desc "
+                    strSQL += "Order By Sum(Stquan)  Desc "
                 Else
                     strSQL += "Order By SumQuan Desc "
                 End If
