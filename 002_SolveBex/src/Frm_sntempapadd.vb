@@ -266,6 +266,7 @@ Public Class Frm_sntempapadd
     ''' True when Stcard already has this serial for this stock code.
     ''' </summary>
     Public Function ChkDupSN(ByVal mStcode As String, ByVal mSN As String)
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDb.OleDbConnection
@@ -314,10 +315,12 @@ Public Class Frm_sntempapadd
             If mCount > 0 Then
                 mChkDup = True
             End If
+            myConn.Close()
             Return mChkDup
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
+            Return True
         End Try
     End Function
 
@@ -370,6 +373,12 @@ Public Class Frm_sntempapadd
             GridView.MoveFirst()
 
             Dim I As Integer, J As Integer
+            ' A serial of this item that no grid row holds any more was edited away, so its mySN row goes.
+            For J = myDataset.Tables("mySN").Rows.Count - 1 To 0 Step -1
+                If myDataset.Tables("mySN").Rows(J)("Item") = TxtItem.Value And Not SNInGrid(myDataset.Tables("mySN").Rows(J)("SN") & "") Then
+                    myDataset.Tables("mySN").Rows.RemoveAt(J)
+                End If
+            Next J
             Dim mRow As DataRow
             Dim mCountSN As Integer = 0
             ' Existing mySN rows are matched on SN alone and get their location updated. An SN not
@@ -413,6 +422,13 @@ Public Class Frm_sntempapadd
             myConn.Close()
         End Try
     End Sub
+
+    Private Function SNInGrid(ByVal mSN As String) As Boolean
+        For K As Integer = 0 To GridView.RowCount - 1
+            If GridView.GetRowCellValue(K, "SN") & "" = mSN Then Return True
+        Next K
+        Return False
+    End Function
 
     ''' <summary>
     ''' Turns a location entry shown in the grid back into its bare code before it is stored in
@@ -569,7 +585,7 @@ Public Class Frm_sntempapadd
             ' number. A start equal to the end adds nothing, and so does an end below the start.
             Dim mNum As Integer = TxtNumend.Value - TxtNumbegin.Value
             Dim mZero As String = ""
-            If mNum = 0 Then Exit Sub
+            If mNum = 0 Then mChkLoop = True : myConn.Close() : Exit Sub
 
             Dim I As Integer
             For I = 1 To mNum + 1
@@ -626,6 +642,7 @@ Public Class Frm_sntempapadd
     Private Sub GridView_CellValueChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridView.CellValueChanged
         Dim mSqlC As String
         Try
+            If mChkLoop = False Then Exit Sub
             ' Reuses whatever connection and command objects the last operation created. It does
             ' not build new ones.
             With myConn
@@ -635,7 +652,6 @@ Public Class Frm_sntempapadd
             End With
 
             mSqlC = ""
-            If mChkLoop = False Then Exit Sub
             If e.Column.Name = "SN" Then
                 If e.Value <> "" Then
                     ' Stcard rows whose Refdoc equals TxtRefdoc or whose Srcdoc equals TxtSrcdoc
@@ -661,12 +677,15 @@ Public Class Frm_sntempapadd
                 ' Uses the value as it was entered, even if the cell was just cleared above. A
                 ' match elsewhere in the grid deletes the whole row.
                 If ChkDupGrid(e.Value) = True Then
+                    GridView.FocusedRowHandle = e.RowHandle
                     MessageBox.Show(GridView.GetFocusedRowCellValue("SN") & " " & mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     GridView.DeleteRow(GridView.FocusedRowHandle)
+                    myConn.Close()
                     Exit Sub
                 End If
 
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -750,6 +769,7 @@ Public Class Frm_sntempapadd
                 MessageBox.Show(GridView.GetFocusedRowCellValue("SN") & " " & mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 GridView.DeleteRow(GridView.FocusedRowHandle)
                 TxtBarcode.Text = ""
+                mChkLoop = True
                 Exit Sub
             End If
 
@@ -757,6 +777,7 @@ Public Class Frm_sntempapadd
                 MessageBox.Show(GridView.GetFocusedRowCellValue("SN") & " " & mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 GridView.DeleteRow(GridView.FocusedRowHandle)
                 TxtBarcode.Text = ""
+                mChkLoop = True
                 Exit Sub
             End If
             ' The Count summary on SN is only current after UpdateTotalSummary, so this call must
