@@ -279,8 +279,8 @@ Public Class Frm_sntempapreduce
                         myDataset.Tables("mySN").Rows(j)("Chktype") = "N"
                     End If
                 Next
-                GridView.MoveNext()
             End If
+            GridView.MoveNext()
         Next
         ' The ticked count is handed back as a string in the shared parameter. Closing with F9 or
         ' the exit button leaves mySN and this parameter untouched.
