@@ -278,7 +278,8 @@ Public Class Frm_sntemparreduce
 
     ''' <summary>
     ''' Makes three passes over the grid, each walking rows by moving the focus. First, unticked
-    ''' serials are removed from mySN and the grid. Next, ticked serials missing from mySN are
+    ''' serials are removed from mySN and the grid, and this item's serials no longer in the grid
+    ''' are removed from mySN. Next, ticked serials missing from mySN are
     ''' added. Last, ticked rows are counted and returned in myFormParameterStrA.
     ''' </summary>
     Private Sub OKData()
@@ -306,12 +307,17 @@ Public Class Frm_sntemparreduce
             ' per iteration.
             GridView.MoveFirst()
             For J As Integer = 0 To GridView.RowCount - 1
+                Dim mDeleted As Boolean = False
                 If GridView.GetFocusedRowCellValue("Chktype") = "N" Then
                     For I As Integer = 0 To myDataset.Tables("mySN").Rows.Count - 1
                         Dim mSN As String = GridView.GetFocusedRowCellValue("SN")
                         If myDataset.Tables("mySN").Rows(I).Item("Item") = TxtItem.Value And myDataset.Tables("mySN").Rows(I).Item("SN") = mSN Then
                             myDataset.Tables("mySN").Rows(I).Delete()
-                            GridView.DeleteRow(J)
+                            Dim mHandle As Integer = GridView.FocusedRowHandle
+                            GridView.DeleteRow(mHandle)
+                            ' The next row now has this handle.
+                            GridView.FocusedRowHandle = mHandle
+                            mDeleted = True
                             ' Delete only marks a row loaded from the database as Deleted, and
                             ' reading its Item then throws. AcceptChanges removes it from Rows
                             ' before the next comparison. Exit For stops at the first match
@@ -321,8 +327,16 @@ Public Class Frm_sntemparreduce
                         End If
                     Next
                 End If
-                GridView.MoveNext()
+                If Not mDeleted Then
+                    GridView.MoveNext()
+                End If
             Next
+            For I As Integer = myDataset.Tables("mySN").Rows.Count - 1 To 0 Step -1
+                If myDataset.Tables("mySN").Rows(I).Item("Item") = TxtItem.Value AndAlso Not GridHasSN(myDataset.Tables("mySN").Rows(I).Item("SN")) Then
+                    myDataset.Tables("mySN").Rows(I).Delete()
+                End If
+            Next
+            myDataset.Tables("mySN").AcceptChanges()
             Dim mChkdup As Integer = 0
             GridView.MoveFirst()
             For J As Integer = 0 To GridView.RowCount - 1
@@ -377,6 +391,15 @@ Public Class Frm_sntemparreduce
             Exit Sub
         End Try
     End Sub
+
+    Private Function GridHasSN(ByVal mSN As Object) As Boolean
+        For J As Integer = 0 To GridView.RowCount - 1
+            If "" & GridView.GetRowCellValue(J, "SN") = "" & mSN Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
 
     Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         Me.Close()
