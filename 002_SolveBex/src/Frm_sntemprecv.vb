@@ -34,8 +34,7 @@ Public Class Frm_sntemprecv
         ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
-            OKData()
-            Me.Close()
+            BtnOk_Click(BtnOk, EventArgs.Empty)
         ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then
@@ -218,6 +217,7 @@ Public Class Frm_sntemprecv
                     i = i + 1
                 End If
             Next
+            ds.Tables("RecvSN").AcceptChanges()
             GridControl.DataSource = ds.Tables("RecvSN")
             ' The shown count is returned through myFormParameterStrA as well.
             TxtQuan.Value = i
@@ -238,6 +238,7 @@ Public Class Frm_sntemprecv
         ' A blank SN returns False without touching the database.
         If Trim(mSN).Length = 0 Then Return mChk
 
+        If myConn IsNot Nothing Then myConn.Close()
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDbConnection
@@ -280,10 +281,12 @@ Public Class Frm_sntemprecv
             RecCnt = 0
             If ds.Tables("Stcard").Rows.Count > 0 Then RecCnt += 1
             If RecCnt > 0 Then mChk = True
+            myConn.Close()
             Return mChk
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
+            Return True
         End Try
     End Function
     ''' <summary>
@@ -380,10 +383,20 @@ Public Class Frm_sntemprecv
                 .ConnectionString = myStrConn
                 .Open()
             End With
+            ' The row still in edit is ended, so an edited serial shows as Modified below.
+            GridView.UpdateCurrentRow()
             GridView.MoveFirst()
             Dim mChkNewdata As Integer = 0
             For i As Integer = 0 To GridView.RowCount - 1
                 If Trim(GridView.GetFocusedRowCellValue("SN")).Length > 0 Then
+                    Dim mDrEdit As DataRow = GridView.GetFocusedDataRow()
+                    If mDrEdit IsNot Nothing AndAlso mDrEdit.RowState = DataRowState.Modified Then
+                        For j As Integer = 0 To myDsRecvSN.Tables("mySN").Rows.Count - 1
+                            If myDsRecvSN.Tables("mySN").Rows(j)("Item") = TxtItem.Value And myDsRecvSN.Tables("mySN").Rows(j)("SN") = mDrEdit("SN", DataRowVersion.Original) Then
+                                myDsRecvSN.Tables("mySN").Rows(j)("SN") = mDrEdit("SN")
+                            End If
+                        Next
+                    End If
                     If myDsRecvSN.Tables("mySN").Rows.Count > 0 Then
                         For j As Integer = 0 To myDsRecvSN.Tables("mySN").Rows.Count - 1
                             ' Matching is by SN alone across every item in mySN. Every row with
@@ -617,7 +630,10 @@ Public Class Frm_sntemprecv
 
             ' When begin equals end, no row is added. When end is below begin, the loop below
             ' makes no passes.
-            If mRecCntQty = 0 Then Exit Sub
+            If mRecCntQty = 0 Then
+                myConn.Close()
+                Exit Sub
+            End If
             For i As Integer = 1 To mRecCntQty + 1
                 ' Rows are generated only while the begin number's text is no longer than the end
                 ' number's.
@@ -754,6 +770,7 @@ Public Class Frm_sntemprecv
                 MessageBox.Show(GridView.GetFocusedRowCellValue("SN") & " " & mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 GridView.DeleteRow(GridView.FocusedRowHandle)
                 TxtBarcode.Text = ""
+                myConn.Close()
                 Exit Sub
             End If
 
@@ -761,6 +778,7 @@ Public Class Frm_sntemprecv
                 MessageBox.Show(GridView.GetFocusedRowCellValue("SN") & " " & mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 GridView.DeleteRow(GridView.FocusedRowHandle)
                 TxtBarcode.Text = ""
+                myConn.Close()
                 Exit Sub
             End If
 
