@@ -26,8 +26,7 @@ Public Class Frm_sntemprecvother
         ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
-            Call OKData()
-            Me.Close()
+            Call BtnOk_Click(BtnOk, EventArgs.Empty)
         ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
         ElseIf (e.Control And e.KeyCode = Keys.L) Then
@@ -203,6 +202,7 @@ Public Class Frm_sntemprecvother
                     ii = ii + 1
                 End If
             Next
+            ds.Tables("RecvSN").AcceptChanges()
             GridControl.DataSource = ds.Tables("RecvSN")
 
             TxtQuan.Value = ii
@@ -218,15 +218,16 @@ Public Class Frm_sntemprecvother
         Dim mStrCommand As String = ""
         Dim mResult As Boolean = False
         Dim mRowItem As Integer
+        Dim mConn As IDbConnection = Nothing
         If Trim(mSN).Length = 0 Then Return mResult
         Select Case myDatabasetype
-            Case 0 : myConn = New OleDb.OleDbConnection : myCmd = New OleDb.OleDbCommand
-            Case 1 : myConn = New SqlClient.SqlConnection : myCmd = New SqlClient.SqlCommand
-            Case 2 : myConn = New MySql.Data.MySqlClient.MySqlConnection : myCmd = New MySql.Data.MySqlClient.MySqlCommand
+            Case 0 : mConn = New OleDb.OleDbConnection : myCmd = New OleDb.OleDbCommand
+            Case 1 : mConn = New SqlClient.SqlConnection : myCmd = New SqlClient.SqlCommand
+            Case 2 : mConn = New MySql.Data.MySqlClient.MySqlConnection : myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
 
         Try
-            With myConn
+            With mConn
                 If .State = ConnectionState.Open Then .Close()
                 .ConnectionString = myStrConn
                 .Open()
@@ -237,9 +238,9 @@ Public Class Frm_sntemprecvother
             mStrCommand = "Select * From Stcard Where Stcode=" & SqlParam("Stcode") & " And Inseries =" & SqlParam("Inseries") & " And Refdoc <> " & _
                            SqlParam("Refdoc") & " "
             Select Case myDatabasetype
-                Case 0 : myAdapter = New OleDb.OleDbDataAdapter : myAdapter.SelectCommand = New OleDb.OleDbCommand(mStrCommand, myConn)
-                Case 1 : myAdapter = New SqlClient.SqlDataAdapter : myAdapter.SelectCommand = New SqlClient.SqlCommand(mStrCommand, myConn)
-                Case 2 : myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter : myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mStrCommand, myConn)
+                Case 0 : myAdapter = New OleDb.OleDbDataAdapter : myAdapter.SelectCommand = New OleDb.OleDbCommand(mStrCommand, mConn)
+                Case 1 : myAdapter = New SqlClient.SqlDataAdapter : myAdapter.SelectCommand = New SqlClient.SqlCommand(mStrCommand, mConn)
+                Case 2 : myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter : myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mStrCommand, mConn)
             End Select
             Call AddSqlParam(myAdapter.SelectCommand, "Stcode", mStcode)
             Call AddSqlParam(myAdapter.SelectCommand, "Inseries", mSN)
@@ -252,10 +253,12 @@ Public Class Frm_sntemprecvother
             mRowItem = 0
             If ds.Tables("Stcard").Rows.Count > 0 Then mRowItem = mRowItem + 1
             If mRowItem > 0 Then mResult = True
+            mConn.Close()
             Return mResult
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
-            myConn.Close()
+            mConn.Close()
+            Return True
         End Try
     End Function
     Public Function ChkDupGrid(ByVal mSN As String)
@@ -339,11 +342,21 @@ Public Class Frm_sntemprecvother
                 .Open()
             End With
 
+            ' The row still in edit is ended, so an edited serial shows as Modified below.
+            Me.GridView.UpdateCurrentRow()
             Me.GridView.MoveFirst()
             mLastItem = 0
             For i As Integer = 0 To Me.GridView.RowCount - 1
                 ' Rows with a blank SN are skipped, not saved.
                 If Len(Trim(Me.GridView.GetFocusedRowCellValue("SN"))) > 0 Then
+                    Dim mDrEdit As DataRow = Me.GridView.GetFocusedDataRow()
+                    If mDrEdit IsNot Nothing AndAlso mDrEdit.RowState = DataRowState.Modified Then
+                        For ii As Integer = 0 To myDsRecvOtherSN.Tables("mySN").Rows.Count - 1
+                            If myDsRecvOtherSN.Tables("mySN").Rows(ii)("Item") = TxtItem.Value And myDsRecvOtherSN.Tables("mySN").Rows(ii)("SN") = mDrEdit("SN", DataRowVersion.Original) Then
+                                myDsRecvOtherSN.Tables("mySN").Rows(ii)("SN") = mDrEdit("SN")
+                            End If
+                        Next
+                    End If
                     If myDsRecvOtherSN.Tables("mySN").Rows.Count > 0 Then
                         For ii As Integer = 0 To myDsRecvOtherSN.Tables("mySN").Rows.Count - 1
                             ' The match is on SN alone, whatever the Item. An existing serial only
@@ -570,6 +583,7 @@ Public Class Frm_sntemprecvother
             mIntSub = CInt(TxtNumend.Value - TxtNumbegin.Value) '--- Number for begin loop.
             mZeroNo = ""
             If mIntSub = 0 Then
+                myConn.Close()
                 Exit Sub
             End If
             For i As Integer = 1 To mIntSub + 1
@@ -704,12 +718,14 @@ Public Class Frm_sntemprecvother
                 MessageBox.Show(Me.GridView.GetFocusedRowCellValue("SN") & " " & mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 Me.GridView.DeleteRow(Me.GridView.FocusedRowHandle)
                 TxtBarcode.Text = ""
+                myConn.Close()
                 Exit Sub
             End If
             If ChkDupGrid(Me.GridView.GetFocusedRowCellValue("SN")) = True Then
                 MessageBox.Show(Me.GridView.GetFocusedRowCellValue("SN") & " " & mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 Me.GridView.DeleteRow(Me.GridView.FocusedRowHandle)
                 TxtBarcode.Text = ""
+                myConn.Close()
                 Exit Sub
             End If
             ' The summary is refreshed first so the Count on the SN column includes the row just
