@@ -223,10 +223,14 @@ Public Class Frm_stockprocess
             MessageBox.Show(mWarningMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
+        Dim mStdayprocess As Date = TxtStdayprocess.DateTime
         CalcStockremain()
+        If myStdayprocess <> TxtProcesstoday.DateTime Then Exit Sub
 
         UpdateStremaincost()
+        TxtStdayprocess.DateTime = mStdayprocess
         UpdateStcardForSN()
+        TxtStdayprocess.DateTime = myStdayprocess
 
         SaveLog()
         MessageBox.Show("Process Complete !", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -293,6 +297,7 @@ Public Class Frm_stockprocess
         Dim mStdcost As Decimal = 0
         Dim mSNtype As String = ""
         Dim i As Integer = 0
+        Dim mTrans As IDbTransaction = Nothing
         '-----------------------------
         ProgressBar.Value = 0
         GridView.MoveFirst()
@@ -303,6 +308,8 @@ Public Class Frm_stockprocess
                 .ConnectionString = myStrConn
                 .Open()
             End With
+            mTrans = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
+            myCmd.Transaction = mTrans
             For i = 0 To GridView.RowCount - 1
                 'ข้อมูลสินค้า
                 mStcode = GridView.GetFocusedRowCellValue("Stcode")
@@ -490,9 +497,9 @@ Public Class Frm_stockprocess
                         mSql = "Insert into Stcoderemain(Stcode,Locationcode,Stremain,Stremaincost,Stremainsumcost) "
                         mSql = mSql & "Values (" & DbParam("Stcode") & ","
                         mSql = mSql & DbParam("Locationcode") & ","
-                        mSql = mSql & "" & mStremain & ","
-                        mSql = mSql & "" & mStremaincost & ","
-                        mSql = mSql & "" & mStremainsumcost & ")"
+                        mSql = mSql & DbParam("Stremain") & ","
+                        mSql = mSql & DbParam("Stremaincost") & ","
+                        mSql = mSql & DbParam("Stremainsumcost") & ")"
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mSql
@@ -500,17 +507,21 @@ Public Class Frm_stockprocess
                             .Parameters.Clear()
                             AddDbParam(myCmd, "Stcode", mStcode)
                             AddDbParam(myCmd, "Locationcode", mLocationcode)
+                            AddDbParam(myCmd, "Stremain", mStremain)
+                            AddDbParam(myCmd, "Stremaincost", mStremaincost)
+                            AddDbParam(myCmd, "Stremainsumcost", mStremainsumcost)
                             .ExecuteNonQuery()
                         End With
                         '******************************************
                         mSql = "Update Stcoderemain Set "
-                        mSql = mSql & "Stremaincost=" & mStremaincost & " "
+                        mSql = mSql & "Stremaincost=" & DbParam("Stremaincost") & " "
                         mSql = mSql & "Where Stcode=" & DbParam("Stcode") & " "
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mSql
                             .Connection = myConn
                             .Parameters.Clear()
+                            AddDbParam(myCmd, "Stremaincost", mStremaincost)
                             AddDbParam(myCmd, "Stcode", mStcode)
                             .ExecuteNonQuery()
                         End With
@@ -565,12 +576,19 @@ Public Class Frm_stockprocess
                 .ExecuteNonQuery()
             End With
             '----------------------
+            mTrans.Commit()
             myStdayprocess = TxtProcesstoday.DateTime
             TxtStdayprocess.DateTime = TxtProcesstoday.DateTime
 
             LabelStdayprocess.Text = TxtStdayprocess.Text
             myConn.Close()
         Catch ex As Exception
+            If mTrans IsNot Nothing Then
+                Try
+                    mTrans.Rollback()
+                Catch
+                End Try
+            End If
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             myConn.Close()
@@ -621,13 +639,14 @@ Public Class Frm_stockprocess
                 mStremainsumcost = mDataset.Tables("Stcoderemain").Rows(i).Item("Stremain") * mDataset.Tables("Stcoderemain").Rows(i).Item("Stremaincost")
 
                 mSql = "Update Stcoderemain Set "
-                mSql = mSql & "Stremainsumcost=" & mStremainsumcost & " "
+                mSql = mSql & "Stremainsumcost=" & DbParam("Stremainsumcost") & " "
                 mSql = mSql & "Where Stcode=" & DbParam("Stcode") & " And Locationcode=" & DbParam("Locationcode")
                 With myCmd
                     .CommandType = CommandType.Text
                     .CommandText = mSql
                     .Connection = myConn
                     .Parameters.Clear()
+                    AddDbParam(myCmd, "Stremainsumcost", mStremainsumcost)
                     AddDbParam(myCmd, "Stcode", mDataset.Tables("Stcoderemain").Rows(i).Item("Stcode").ToString)
                     AddDbParam(myCmd, "Locationcode", mDataset.Tables("Stcoderemain").Rows(i).Item("Locationcode").ToString)
                     .ExecuteNonQuery()
