@@ -323,8 +323,8 @@ Partial Public Class Frm_transfer
     End Sub
 
     Private Sub TxtPersoncode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
-        If Trim(TxtRefdoc.Text).Length > 0 Then
-            ShowPerson(TxtRefdoc.Text)
+        If Trim(TxtPersoncode.Text).Length > 0 Then
+            ShowPerson(TxtPersoncode.Text)
         End If
     End Sub
 
