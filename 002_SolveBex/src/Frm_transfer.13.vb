@@ -134,7 +134,7 @@ Partial Public Class Frm_transfer
                 mStcode = GridView.GetRowCellValue(i, GridView.Columns("Stcode"))
                 mRowStitem = GridView.GetRowCellValue(i, GridView.Columns("Stitem"))
                 mLocationSrc = GridView.GetRowCellValue(i, GridView.Columns("Locationsrc"))
-                If mStcode = SeekCode And mLocationSrc = mLocation.Split(" ")(0) Then
+                If mStcode = SeekCode And ("" & mLocationSrc).Split(" ")(0) = mLocation.Split(" ")(0) Then
                     mStock = mStock + GridView.GetRowCellValue(i, GridView.Columns("Stquan"))
                 End If
                 mItem = i
@@ -152,6 +152,7 @@ Partial Public Class Frm_transfer
                         ' existing row.
                         GridView.DeleteRow(GridView.FocusedRowHandle)
                         GridView.FocusedRowHandle = mItem
+                        myConn.Close()
                         Exit Sub
                     End If
                 End If
@@ -270,6 +271,7 @@ Partial Public Class Frm_transfer
                         ' The same card item is already in the grid, so the entry stops at once.
                         If mAcode = GridView.GetRowCellValue(myRow, "Stcode") And Trim(mLocation.Split("=")(2)) = GridView.GetRowCellValue(myRow, "Refstcarditem") Then
                             System.Windows.Forms.MessageBox.Show(mWarningMsg9, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            myConn.Close()
                             Exit Sub
                         End If
                     Next
@@ -302,6 +304,7 @@ Partial Public Class Frm_transfer
                         GridView.DeleteRow(GridView.FocusedRowHandle)
                     Else
                         System.Windows.Forms.MessageBox.Show(mWarningMsg7, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        myConn.Close()
                         Exit Sub
                     End If
                 End If
