@@ -239,8 +239,8 @@ Partial Public Class Frm_transfer
                 ' Stquan is written without clearing mChkLoop; the event this raises is for
                 ' Stquan, which the Quan column check above ignores.
                 GridView.SetFocusedRowCellValue(GridView.Columns("Stquan"), mQuan)
-                ' The connection is opened before CheckQuanInStock runs. Any exception leaves the
-                ' sub with no message, and Stquan has already been updated by then.
+                ' The connection is opened before CheckQuanInStock runs. Any exception shows a
+                ' message and leaves the sub, and Stquan has already been updated by then.
                 Try
                     With myConn
                         If (.State = ConnectionState.Open) Then .Close()
@@ -250,6 +250,7 @@ Partial Public Class Frm_transfer
                     '==================== เช็คสินค้าคงเหลือในคลัง ตามตำแหน่งให้ตรวจสอบเมื่อบันทึก
                     CheckQuanInStock(mQuan)
                 Catch ex As Exception
+                    MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit Sub
                 End Try
             End If
