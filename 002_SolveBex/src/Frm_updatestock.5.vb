@@ -212,6 +212,7 @@ Partial Public Class Frm_updatestock
                         GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), 0.0)
                         GridView.SetFocusedRowCellValue(GridView.Columns("Stcut"), 0.0)
                         GridView.Focus()
+                        myModule.myConn.Close()
                         Exit Sub
                     End If
                 End If
