@@ -68,6 +68,9 @@ Partial Public Class Frm_updatestock
             ' 121, 122 and 123.
             Dim MaxStcarditem As Integer = 0
             strSql = "Select Max(Stcarditem) As MaxStcarditem From Stcard "
+            ' The maximum is read under a lock held until commit, so another save waits for it.
+            If myDatabasetype = 1 Then strSql = strSql & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then strSql = strSql & "For Update "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
