@@ -93,7 +93,9 @@ Public Class Frm_webcam
             ImgFilenm = IO.Path.Combine(Application.StartupPath, "Picture", "IMG" & YearV & MonthV & DayV & HourV & MinuteV & SecondV & ".jpg")
             VideoGrabber.CaptureFrameTo(VidGrab.TFrameCaptureDest.fc_JpegFile, ImgFilenm)
             ' If no file was written, FromFile throws and the catch clears the path.
+            Dim oldImg As Image = Picture.Image
             Picture.Image = Image.FromFile(ImgFilenm)
+            If oldImg IsNot Nothing Then oldImg.Dispose()
             myFormParameterStrA = ImgFilenm
             Picture.Visible = True
         Catch ex As Exception
