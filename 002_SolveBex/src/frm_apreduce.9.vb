@@ -16,7 +16,7 @@ Partial Public Class Frm_apreduce
         If Trim(myFormParameterStrA).Length > 0 Then ShowRecv(myFormParameterStrA)
     End Sub
     Private Sub TxtRecvcode_Leave(sender As Object, e As EventArgs) Handles TxtRecvdoc.Leave
-        If TxtDocno.Text.Length > 0 Then ShowRecv(TxtRecvdoc.Text)
+        If TxtRecvdoc.Text.Length > 0 Then ShowRecv(TxtRecvdoc.Text)
     End Sub
 
 End Class
