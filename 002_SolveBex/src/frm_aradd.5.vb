@@ -36,8 +36,8 @@ Partial Public Class Frm_aradd
             mySqldr.Read()
             mStremain = 0
             If mySqldr.HasRows = True Then
-                mStremain = mySqldr.Item("Stremain")
-                mStminus = mySqldr.Item("Stminus")
+                If Not IsDBNull(mySqldr.Item("Stremain")) Then mStremain = mySqldr.Item("Stremain")
+                If Not IsDBNull(mySqldr.Item("Stminus")) Then mStminus = mySqldr.Item("Stminus")
             End If
             mySqldr.Close()
             '*** หายอดจำนวนสินค้าคงเหลือ  ณ ที่เก็บนั้น
@@ -96,8 +96,11 @@ Partial Public Class Frm_aradd
                 End If
             End If
             myConn.Close()
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            myConn.Close()
         End Try
     End Sub
     ''' <summary>
