@@ -56,20 +56,20 @@ Partial Public Class Frm_ardeposit
                 If .HasRows = True Then
                     Me.Text = SetMode(mFormtext, "Edit")
                     TxtDocno.Text = .Item("Docno")
-                    ' A null column in the header row raises an exception here, and the Catch
+                    ' A null date or total in the header row raises an exception here, and the Catch
                     ' reports it with the remaining fields left unfilled.
                     TxtDays.DateTime = .Item("Days")
-                    TxtTimes.Text = .Item("Times")
-                    TxtArcode.Text = .Item("Arcode")
-                    TxtArtitle.Text = .Item("Artitle")
-                    TxtArname.Text = .Item("Arname")
-                    TxtAraddr1.Text = .Item("Araddr1")
-                    TxtAraddr2.Text = .Item("Araddr2")
-                    TxtAremail.Text = .Item("Aremail")
-                    TxtArtel.Text = .Item("Artel")
-                    TxtArfax.Text = .Item("Arfax")
+                    TxtTimes.Text = .Item("Times").ToString()
+                    TxtArcode.Text = .Item("Arcode").ToString()
+                    TxtArtitle.Text = .Item("Artitle").ToString()
+                    TxtArname.Text = .Item("Arname").ToString()
+                    TxtAraddr1.Text = .Item("Araddr1").ToString()
+                    TxtAraddr2.Text = .Item("Araddr2").ToString()
+                    TxtAremail.Text = .Item("Aremail").ToString()
+                    TxtArtel.Text = .Item("Artel").ToString()
+                    TxtArfax.Text = .Item("Arfax").ToString()
                     TxtTotaldeposit.Value = .Item("Totaldeposit")
-                    TxtComments.Text = .Item("Comments")
+                    TxtComments.Text = .Item("Comments").ToString()
                     ' The reader must be closed before the adapters below use the same connection,
                     ' since only one open reader per connection is allowed.
                     .Close()
