@@ -819,6 +819,13 @@ Partial Public Class Frm_importdata
                                     mWriteFile.Close()
                                 End Using
                             End If
+
+                            ProgressBar.Value = ProgressBar.Maximum
+                            myTr.commit()
+                            Me.Cursor = Cursors.Default
+                            mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
                         End If
                     Catch ex As Exception
                         ' A failed customer row is logged as AR ERR with its code and name.
@@ -888,6 +895,13 @@ Partial Public Class Frm_importdata
                                     mWriteFile.Close()
                                 End Using
                             End If
+
+                            ProgressBar.Value = ProgressBar.Maximum
+                            myTr.commit()
+                            Me.Cursor = Cursors.Default
+                            If mySqldr IsNot Nothing Then mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
                         End If
                     Catch ex As Exception
                         ' Contact failures are logged under type AC with the contact name as
@@ -974,6 +988,13 @@ Partial Public Class Frm_importdata
                                     mWriteFile.Close()
                                 End Using
                             End If
+
+                            ProgressBar.Value = ProgressBar.Maximum
+                            myTr.commit()
+                            Me.Cursor = Cursors.Default
+                            If mySqldr IsNot Nothing Then mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
                         End If
                     Catch ex As Exception
                         Dim myRow1 As DataRow = mLogDS.Tables("Errorlogs").NewRow
@@ -1112,6 +1133,13 @@ Partial Public Class Frm_importdata
                                     mWriteFile.Close()
                                 End Using
                             End If
+
+                            ProgressBar.Value = ProgressBar.Maximum
+                            myTr.commit()
+                            Me.Cursor = Cursors.Default
+                            mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
                         End If
                     Catch ex As Exception
                         ' Member failures use type AM with the fixed detail "Member", the same as
@@ -1169,6 +1197,13 @@ Partial Public Class Frm_importdata
                                     mWriteFile.Close()
                                 End Using
                             End If
+
+                            ProgressBar.Value = ProgressBar.Maximum
+                            myTr.commit()
+                            Me.Cursor = Cursors.Default
+                            If mySqldr IsNot Nothing Then mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
                         End If
                     Catch ex As Exception
                         ' Phone failures are logged under type AT with the phone number as detail.
@@ -1310,6 +1345,13 @@ Partial Public Class Frm_importdata
                                     mWriteFile.Close()
                                 End Using
                             End If
+
+                            ProgressBar.Value = ProgressBar.Maximum
+                            myTr.commit()
+                            Me.Cursor = Cursors.Default
+                            mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
                         End If
                     Catch ex As Exception
                         ' A failed supplier row is logged as AP ERR with its code and name.
@@ -1378,6 +1420,13 @@ Partial Public Class Frm_importdata
                                     mWriteFile.Close()
                                 End Using
                             End If
+
+                            ProgressBar.Value = ProgressBar.Maximum
+                            myTr.commit()
+                            Me.Cursor = Cursors.Default
+                            If mySqldr IsNot Nothing Then mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
                         End If
                     Catch ex As Exception
                         ' Supplier contact failures use type APC with the contact name as detail.
@@ -1464,6 +1513,13 @@ Partial Public Class Frm_importdata
                                     mWriteFile.Close()
                                 End Using
                             End If
+
+                            ProgressBar.Value = ProgressBar.Maximum
+                            myTr.commit()
+                            Me.Cursor = Cursors.Default
+                            If mySqldr IsNot Nothing Then mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
                         End If
                     Catch ex As Exception
                         Dim myRow1 As DataRow = mLogDS.Tables("Errorlogs").NewRow
@@ -1516,6 +1572,13 @@ Partial Public Class Frm_importdata
                                     mWriteFile.Close()
                                 End Using
                             End If
+
+                            ProgressBar.Value = ProgressBar.Maximum
+                            myTr.commit()
+                            Me.Cursor = Cursors.Default
+                            If mySqldr IsNot Nothing Then mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
                         End If
                     Catch ex As Exception
                         Dim myRow1 As DataRow = mLogDS.Tables("Errorlogs").NewRow
