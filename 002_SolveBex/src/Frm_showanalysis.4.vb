@@ -251,7 +251,7 @@ Partial Public Class Frm_showanalysis
                 Dim myStprevdate As Date = DateAdd(DateInterval.Day, 1, myStdayprocess)
 
                 myRepfile = " SELECT   Stcodemain.Stcode,Stcodemain.Stbarcode,Stcodemain.Stdes,Stcodemain.Stcount,Stcodemain.Costtype,Stcodemain.Stdcost,"
-                myRepfile = myRepfile & " Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
+                myRepfile = myRepfile & " Max(Stcard.Instock) As Instocks, Max(Stcard.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
                 ' These zero-valued sums create the Remainquan, Cost and Amount columns in the
                 ' filled table so the loop below can write into them. They are named only to shape
                 ' the table.
@@ -260,7 +260,7 @@ Partial Public Class Frm_showanalysis
                 ' Remainquan, Cost and Amount are recomputed per item from the separate queries in
                 ' the loop.
                 myRepfile = myRepfile & " FROM  ((Stcodemain LEFT OUTER JOIN "
-                myRepfile = myRepfile & " Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
+                myRepfile = myRepfile & " (Select Stcode, Sum(Instock) As Instock, Sum(Outstock) As Outstock From Stcard Group By Stcode) As Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
                 myRepfile = myRepfile & " Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode) "
                 myRepfile = myRepfile & " Where  Stcodemain.Cuttype='Y' "
                 ' Code range rule: with both boxes filled, a Between range is used. With one box
@@ -321,6 +321,7 @@ Partial Public Class Frm_showanalysis
                     myAllcost = 0
                     myCost = 0
 
+                    If Not IsDBNull(myDs1.Tables("Stcodemain").Rows(ID).Item("Stremains")) Then myStremain1 = myDs1.Tables("Stcodemain").Rows(ID).Item("Stremains")
                     myRepfile = "Select Sum(Instock) As Instocks, Sum(Incost) As Incosts, Sum(Insumcost) As Insumcosts,Sum(Outstock) As Outstocks "
                     myRepfile = myRepfile & " From Stcard Where Stcode ='" & myDs1.Tables("Stcodemain").Rows(ID).Item("Stcode") & "' "
                     myRepfile = myRepfile & " And Days Between " & SeekDate(myStprevdate) & " And " & SeekDate(TxtStprocessday.DateTime) & " "
@@ -560,12 +561,12 @@ Partial Public Class Frm_showanalysis
 
                 Dim myStprevdate As Date = DateAdd(DateInterval.Day, 1, myStdayprocess)
 
-                myRepfile = " SELECT   Stcodemain.Stcode,Stcodemain.Stdes,Stcodemain.Minquan,Stcodemain.Maxquan,Stcodemain.Costtype,Sum(Stcard.Insumcost) As Insumcosts,"
-                myRepfile = myRepfile & " Stcodemain.Stdcost, Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
+                myRepfile = " SELECT   Stcodemain.Stcode,Stcodemain.Stdes,Stcodemain.Minquan,Stcodemain.Maxquan,Stcodemain.Costtype,Max(Stcard.Insumcost) As Insumcosts,"
+                myRepfile = myRepfile & " Stcodemain.Stdcost, Max(Stcard.Instock) As Instocks, Max(Stcard.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
                 myRepfile = myRepfile & " Sum(Stcodemain.Stdcost*0) As Cost,Sum(Stcodemain.Stdcost*0) As Sumcost,  "
                 myRepfile = myRepfile & " Sum(Stcoderemain.Stremainsumcost) As Stremainsumcosts,Sum(Stcodemain.Stdcost*0) As Remainquan  "
                 myRepfile = myRepfile & " FROM  ((Stcodemain LEFT OUTER JOIN "
-                myRepfile = myRepfile & " Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
+                myRepfile = myRepfile & " (Select Stcode, Sum(Instock) As Instock, Sum(Outstock) As Outstock, Sum(Insumcost) As Insumcost From Stcard Where Days >= " & SeekDate(myStprevdate) & " Group By Stcode) As Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
                 myRepfile = myRepfile & " Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode) "
                 ' This gives the WHERE clause a first condition, so each optional filter below can
                 ' begin with And.
