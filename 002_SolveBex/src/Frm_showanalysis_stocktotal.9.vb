@@ -161,7 +161,7 @@ Partial Public Class Frm_showanalysis_stocktotal
             ' and the cost loop work the same for both queries.
             If myWorkBranch = "Y" Then
                 mySelectQuery = "Select  Stcodemain.Stcode,Stcodemain.Stdes,Stcodemain.Stdcost,Stcodemain.Minquan,Stcodemain.Maxquan, "
-                mySelectQuery = mySelectQuery & " Stcodemain.Costtype,StockLocation.Quan As Remainquan, Stocktotal.Cost,Stocktotal.Sumcost "
+                mySelectQuery = mySelectQuery & " Stcodemain.Costtype,Stocklocation.Quan As Remainquan, Stocktotal.Cost,Stocktotal.Sumcost "
                 mySelectQuery = mySelectQuery & " From ((Stcodemain LEFT JOIN  Stocktotal ON Stcodemain.Stcode = Stocktotal.Stcode) "
                 ' In branch mode the location code is the first parameter. The code range and
                 ' group values follow in the order they appear in the text.
@@ -182,14 +182,14 @@ Partial Public Class Frm_showanalysis_stocktotal
                 End If
                 ' Index 0 lists items below their minimum, and any other index lists items above
                 ' their maximum. The "> 0" test drops items with no limit set. Items with no
-                ' Stocktotal row count as quantity 0, so in low mode they show whenever a minimum
+                ' Stocklocation row count as quantity 0, so in low mode they show whenever a minimum
                 ' is set.
                 If ComboType.SelectedIndex = 0 Then
                     mySelectQuery = mySelectQuery & " And Stcodemain.Minquan > 0 And Stcodemain.Minquan > " & _
-                                                  "CASE WHEN Stocktotal.Totalquan IS NULL THEN 0 ELSE StockLocation.Quan END "
+                                                  "CASE WHEN Stocklocation.Quan IS NULL THEN 0 ELSE Stocklocation.Quan END "
                 Else
                     mySelectQuery = mySelectQuery & " And Stcodemain.Maxquan > 0 And Stcodemain.Maxquan < " & _
-                                                  "CASE WHEN Stocktotal.Totalquan IS NULL THEN 0 ELSE StockLocation.Quan END "
+                                                  "CASE WHEN Stocklocation.Quan IS NULL THEN 0 ELSE Stocklocation.Quan END "
                 End If
                 mySelectQuery = mySelectQuery & " Order By Stcodemain.Stcode "
             Else
