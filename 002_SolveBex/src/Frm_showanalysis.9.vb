@@ -45,14 +45,14 @@ Partial Public Class Frm_showanalysis
 
             Dim StartdayStock As Date = DateAdd(DateInterval.Day, 1, myStdayprocess)
 
-            mSql = " SELECT   Stcodemain.Stcode,Stcodemain.Stdes,Stcodemain.Minquan,Stcodemain.Maxquan,Stcodemain.Costtype,Sum(Stcard.Insumcost) As Insumcosts, "
-            mSql &= " Stcodemain.Stdcost, Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
+            mSql = " SELECT   Stcodemain.Stcode,Stcodemain.Stdes,Stcodemain.Minquan,Stcodemain.Maxquan,Stcodemain.Costtype,Max(Stcardsum.Insumcost) As Insumcosts, "
+            mSql &= " Stcodemain.Stdcost, Max(Stcardsum.Instock) As Instocks, Max(Stcardsum.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
             ' These zero sums only create the Cost, Sumcost and Remainquan columns in the filled
             ' schema. The loop below fills their real values.
             mSql &= " Sum(Stcodemain.Stdcost*0) As Cost,Sum(Stcodemain.Stdcost*0) As Sumcost,  "
             mSql &= " Sum(Stcoderemain.Stremainsumcost) As Stremainsumcosts,Sum(Stcodemain.Stdcost*0) As Remainquan  "
             mSql &= " FROM  ((Stcodemain LEFT OUTER JOIN "
-            mSql &= " Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
+            mSql &= " (SELECT Stcard.Stcode, Sum(Stcard.Insumcost) As Insumcost, Sum(Stcard.Instock) As Instock, Sum(Stcard.Outstock) As Outstock FROM Stcard WHERE Stcard.Days >= " & SeekDate(StartdayStock) & " GROUP BY Stcard.Stcode) AS Stcardsum ON Stcodemain.Stcode = Stcardsum.Stcode) LEFT OUTER JOIN "
             mSql &= " Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode) "
             ' This always-true condition lets every later filter start with "And".
             mSql &= " Where  Stcodemain.Stcode<>'' "
