@@ -315,36 +315,43 @@ Partial Public Class Frm_stcode
         Dim mmsgmod As String
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|BitStp files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
+        Dim mOldPathfile As String = mPathfile
         If OpenFileDialog.ShowDialog() = DialogResult.OK Then
             mPathfile = OpenFileDialog.FileName
             If mPathfile.Length > 0 Then
-                BitStpBytes = File.ReadAllBytes(mPathfile)
-                ' Files over 153600 bytes (150 KB) trigger an offer to resize. Cancelling loads
-                ' the file at full size.
-                If BitStpBytes.Length > 153600 Then
-                    mmsgmod = "Picture file is too big click ok for resize image ?"
-                    If myLanguage = "TH" Then
-                        mmsgmod = "แฟ้มรูปภาพมีขนาดใหญ่ ต้องการให้โปรแกรมลดขนาดโดยอัตโนมัติ ?"
-                    End If
-                    If MessageBox.Show(mmsgmod, "Message", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
-                        AutosizeImage(mPathfile, Picture, PictureBoxSizeMode.CenterImage)
+                Try
+                    BitStpBytes = File.ReadAllBytes(mPathfile)
+                    ' Files over 153600 bytes (150 KB) trigger an offer to resize. Cancelling loads
+                    ' the file at full size.
+                    If BitStpBytes.Length > 153600 Then
+                        mmsgmod = "Picture file is too big click ok for resize image ?"
+                        If myLanguage = "TH" Then
+                            mmsgmod = "แฟ้มรูปภาพมีขนาดใหญ่ ต้องการให้โปรแกรมลดขนาดโดยอัตโนมัติ ?"
+                        End If
+                        If MessageBox.Show(mmsgmod, "Message", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
+                            AutosizeImage(mPathfile, Picture, PictureBoxSizeMode.CenterImage)
+                        Else
+                            Dim mOldImage As Image = Picture.Image
+                            Picture.Image = Image.FromStream(New MemoryStream(BitStpBytes))
+                            If mOldImage IsNot Nothing Then mOldImage.Dispose()
+                            If Trim(mPathfile).Length > 0 Then
+                                ' mByte keeps the raw file bytes of the picture as loaded.
+                                mByte = File.ReadAllBytes(mPathfile)
+                            End If
+                        End If
                     Else
                         Dim mOldImage As Image = Picture.Image
                         Picture.Image = Image.FromStream(New MemoryStream(BitStpBytes))
                         If mOldImage IsNot Nothing Then mOldImage.Dispose()
                         If Trim(mPathfile).Length > 0 Then
-                            ' mByte keeps the raw file bytes of the picture as loaded.
                             mByte = File.ReadAllBytes(mPathfile)
                         End If
                     End If
-                Else
-                    Dim mOldImage As Image = Picture.Image
-                    Picture.Image = Image.FromStream(New MemoryStream(BitStpBytes))
-                    If mOldImage IsNot Nothing Then mOldImage.Dispose()
-                    If Trim(mPathfile).Length > 0 Then
-                        mByte = File.ReadAllBytes(mPathfile)
-                    End If
-                End If
+                Catch ex As Exception
+                    ' A file that is not a picture leaves the picture and its file as they were.
+                    mPathfile = mOldPathfile
+                    MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                End Try
             End If
         End If
         ' The file name is cleared so the next dialog does not start with the previous selection.
