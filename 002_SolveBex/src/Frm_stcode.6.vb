@@ -446,6 +446,7 @@ Partial Public Class Frm_stcode
     Private Function SqlNumber(ByVal value As Object) As String
         ' An empty numeric cell is saved as 0, the column's default.
         If ("" & value).Length = 0 Then Return "0"
-        Return "" & value
+        ' A decimal is written with a dot whatever the machine's locale, as SQL reads it.
+        Return Convert.ToString(value, System.Globalization.CultureInfo.InvariantCulture)
     End Function
 End Class
