@@ -205,25 +205,39 @@ Partial Public Class Frm_apcode
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|BitStp files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
 
+        Dim mOldPathfile As String = mPathfile
         If OpenFileDialog.ShowDialog() = DialogResult.OK Then
             mPathfile = OpenFileDialog.FileName
 
             If mPathfile.Length > 0 Then
-                mImagebyte = File.ReadAllBytes(mPathfile)
+                Try
+                    mImagebyte = File.ReadAllBytes(mPathfile)
 
-                ' 153600 bytes is 150 KB (150 x 1024). Larger files prompt for an automatic
-                ' resize, and Cancel keeps the file at full size.
-                If mImagebyte.Length > 153600 Then
+                    ' 153600 bytes is 150 KB (150 x 1024). Larger files prompt for an automatic
+                    ' resize, and Cancel keeps the file at full size.
+                    If mImagebyte.Length > 153600 Then
 
-                    mPicCaption = "Picture file is too big click ok for resize image ?"
+                        mPicCaption = "Picture file is too big click ok for resize image ?"
 
-                    If myLanguage = "TH" Then
-                        mPicCaption = "แฟ้มรูปภาพมีขนาดใหญ่ ต้องการให้โปรแกรมลดขนาดโดยอัตโนมัติ ?"
-                    End If
+                        If myLanguage = "TH" Then
+                            mPicCaption = "แฟ้มรูปภาพมีขนาดใหญ่ ต้องการให้โปรแกรมลดขนาดโดยอัตโนมัติ ?"
+                        End If
 
-                    If MessageBox.Show(mPicCaption, "Message", MessageBoxButtons.OKCancel,
-                        MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then
-                        AutosizeImage(mPathfile, Picture, System.Windows.Forms.PictureBoxSizeMode.CenterImage)
+                        If MessageBox.Show(mPicCaption, "Message", MessageBoxButtons.OKCancel,
+                            MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then
+                            AutosizeImage(mPathfile, Picture, System.Windows.Forms.PictureBoxSizeMode.CenterImage)
+
+                        Else
+                            Dim mOldImage As System.Drawing.Image = Picture.Image
+                            Picture.Image = System.Drawing.Image.FromStream(New MemoryStream(mImagebyte))
+                            If mOldImage IsNot Nothing Then mOldImage.Dispose()
+
+                            If Trim(mPathfile).Length > 0 Then
+                                ' mByte holds the file's bytes exactly as read, not bytes re-encoded
+                                ' from Picture.Image.
+                                mByte = File.ReadAllBytes(mPathfile)
+                            End If
+                        End If
 
                     Else
                         Dim mOldImage As System.Drawing.Image = Picture.Image
@@ -231,23 +245,16 @@ Partial Public Class Frm_apcode
                         If mOldImage IsNot Nothing Then mOldImage.Dispose()
 
                         If Trim(mPathfile).Length > 0 Then
-                            ' mByte holds the file's bytes exactly as read, not bytes re-encoded
-                            ' from Picture.Image.
                             mByte = File.ReadAllBytes(mPathfile)
                         End If
+
                     End If
 
-                Else
-                    Dim mOldImage As System.Drawing.Image = Picture.Image
-                    Picture.Image = System.Drawing.Image.FromStream(New MemoryStream(mImagebyte))
-                    If mOldImage IsNot Nothing Then mOldImage.Dispose()
-
-                    If Trim(mPathfile).Length > 0 Then
-                        mByte = File.ReadAllBytes(mPathfile)
-                    End If
-
-                End If
-
+                Catch ex As Exception
+                    ' A file that is not a picture leaves the picture and its file as they were.
+                    mPathfile = mOldPathfile
+                    MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                End Try
             End If
 
         End If
