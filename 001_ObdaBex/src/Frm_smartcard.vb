@@ -837,28 +837,35 @@ Public Class Frm_smartcard
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|BitStp files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
 
+        Dim mOldPathfile As String = mPathfile
         If OpenFileDialog.ShowDialog() = DialogResult.OK Then
             mPathfile = OpenFileDialog.FileName
             If mPathfile.Length > 0 Then
-                mPicture = File.ReadAllBytes(mPathfile)
-                ' 153600 bytes is 150 × 1024. Larger files offer an automatic resize.
-                If mPicture.Length > 153600 Then
-                    mAlert = "Picture file is too big click ok for resize image ?"
-                    If myLanguage = "TH" Then mAlert = "แฟ้มรูปภาพมีขนาดใหญ่ ต้องการให้โปรแกรมลดขนาดโดยอัตโนมัติ ?"
-                    If MessageBox.Show(mAlert, "Message", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = DialogResult.OK Then
-                        Call AutosizeImage(mPathfile, Picture, PictureBoxSizeMode.CenterImage)
+                Try
+                    mPicture = File.ReadAllBytes(mPathfile)
+                    ' 153600 bytes is 150 × 1024. Larger files offer an automatic resize.
+                    If mPicture.Length > 153600 Then
+                        mAlert = "Picture file is too big click ok for resize image ?"
+                        If myLanguage = "TH" Then mAlert = "แฟ้มรูปภาพมีขนาดใหญ่ ต้องการให้โปรแกรมลดขนาดโดยอัตโนมัติ ?"
+                        If MessageBox.Show(mAlert, "Message", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = DialogResult.OK Then
+                            Call AutosizeImage(mPathfile, Picture, PictureBoxSizeMode.CenterImage)
+                        Else
+                            Dim mOldImage As Image = Picture.Image
+                            Picture.Image = Image.FromStream(New MemoryStream(mPicture))
+                            If mOldImage IsNot Nothing Then mOldImage.Dispose()
+                            If Trim(mPathfile).Length > 0 Then mByte = File.ReadAllBytes(mPathfile)
+                        End If
                     Else
                         Dim mOldImage As Image = Picture.Image
                         Picture.Image = Image.FromStream(New MemoryStream(mPicture))
                         If mOldImage IsNot Nothing Then mOldImage.Dispose()
                         If Trim(mPathfile).Length > 0 Then mByte = File.ReadAllBytes(mPathfile)
                     End If
-                Else
-                    Dim mOldImage As Image = Picture.Image
-                    Picture.Image = Image.FromStream(New MemoryStream(mPicture))
-                    If mOldImage IsNot Nothing Then mOldImage.Dispose()
-                    If Trim(mPathfile).Length > 0 Then mByte = File.ReadAllBytes(mPathfile)
-                End If
+                Catch ex As Exception
+                    ' A file that is not a picture leaves the picture and its file as they were.
+                    mPathfile = mOldPathfile
+                    MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End Try
             End If
         End If
         OpenFileDialog.FileName = ""
@@ -962,10 +969,14 @@ Public Class Frm_smartcard
     Private Sub TimerSmartcard_Tick(sender As Object, e As System.EventArgs) Handles TimerSmartcard.Tick
         ' The timer is stopped first, so each button press reads the card output only once.
         TimerSmartcard.Enabled = False
-        Call ReadTextNationID()
-        If Trim(TxtArtaxid.Text).Length > 0 Then
-            Call OpenImageNationIDFile()
-        End If
+        Try
+            Call ReadTextNationID()
+            If Trim(TxtArtaxid.Text).Length > 0 Then
+                Call OpenImageNationIDFile()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
     Private Sub ReadTextNationID()
         Dim mStr As String
@@ -1037,6 +1048,7 @@ Public Class Frm_smartcard
         Dim mParameter() As String
         Dim mTaxid As String = ""
         mStr = Application.StartupPath & "\Id.txt"
+        If Not System.IO.File.Exists(mStr) Then Return ""
         Using MyReader As System.IO.StreamReader = System.IO.File.OpenText(mStr)
             mInputStr = MyReader.ReadLine()
             mParameter = Split(mInputStr, ",")
