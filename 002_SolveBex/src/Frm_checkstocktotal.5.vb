@@ -22,7 +22,7 @@ Partial Public Class Frm_checkstocktotal
     ''' built. The exception rolls back the whole batch.
     ''' </summary>
     Private Function SqlNumber(ByVal value As Object) As String
-        Return Convert.ToString(Convert.ToDecimal(value))
+        Return Convert.ToString(Convert.ToDecimal(value), System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Private Sub EditData()
@@ -77,6 +77,9 @@ Partial Public Class Frm_checkstocktotal
                 ' maximum is 41, the number is 42. On an empty table Max returns NULL and the
                 ' number stays 0.
                 mySQL = "Select Max(Stcarditem) As MaxStcarditem From Stcard "
+                ' The maximum is read under a lock held until commit, so another save waits for it.
+                If myDatabasetype = 1 Then mySQL = mySQL & "With (Updlock, Holdlock) "
+                If myDatabasetype = 2 Then mySQL = mySQL & "For Update "
                 With myCmd
                     .CommandType = CommandType.Text
                     .CommandText = mySQL
@@ -181,7 +184,7 @@ Partial Public Class Frm_checkstocktotal
                         mySQL = mySQL & "" & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Cost"))) & ","
                         ' Sumcost for a new total row is calculated in .NET. For example, Cost
                         ' 2.50 and Totaldiff 4 give 10.00.
-                        mySQL = mySQL & "" & GridView.GetRowCellValue(il, GridView.Columns("Cost")) * GridView.GetRowCellValue(il, GridView.Columns("Totaldiff")) & ")"
+                        mySQL = mySQL & "" & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Cost")) * GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & ")"
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mySQL
@@ -232,13 +235,13 @@ Partial Public Class Frm_checkstocktotal
                         mySQL = mySQL & "'',"
                         mySQL = mySQL & "0,"
                         mySQL = mySQL & "" & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & ","
-                        mySQL = mySQL & "" & myCost & ","
+                        mySQL = mySQL & "" & SqlNumber(myCost) & ","
                         ' For example, Totaldiff 4 at cost 2.50 gives an Outsumcost of 10.00.
-                        mySQL = mySQL & "" & GridView.GetRowCellValue(il, GridView.Columns("Totaldiff")) * myCost & ","
+                        mySQL = mySQL & "" & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff")) * myCost) & ","
                     Else
                         mySQL = mySQL & "" & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff"))) & ","
-                        mySQL = mySQL & "" & myCost & ","
-                        mySQL = mySQL & "" & GridView.GetRowCellValue(il, GridView.Columns("Totaldiff")) * myCost & ","
+                        mySQL = mySQL & "" & SqlNumber(myCost) & ","
+                        mySQL = mySQL & "" & SqlNumber(GridView.GetRowCellValue(il, GridView.Columns("Totaldiff")) * myCost) & ","
                         mySQL = mySQL & "'',"
                         mySQL = mySQL & "0,"
                         mySQL = mySQL & "0.0,"
