@@ -112,10 +112,10 @@ Public Class Frm_seekapcard
             End If
             If Mid(ComboShow.Text, 1, 1) = "2" Then
                 sql = "Select Apcode,Apname,Sum(Totalcredit) As Remainall From View_apcard Where Status = 'X'  And Apname Like " & mSeekParam & " "
-                ' This filter applies to each card row before the Sum, so a supplier whose
-                ' non-zero rows net to zero still appears with a balance of 0.
+                ' This filter applies to each card row before the Sum. The Having clause then
+                ' drops a supplier whose non-zero rows net to zero.
                 sql &= "And Totalcredit <> 0 "
-                sql &= "Group By Apcode,Apname Order By Apcode,Apname"
+                sql &= "Group By Apcode,Apname Having Sum(Totalcredit) <> 0 Order By Apcode,Apname"
             End If
             If Mid(ComboShow.Text, 1, 1) = "3" Then
                 sql = "Select Apcode,Apname,Sum(Totalcredit) As Remainall From View_apcard Where Status = 'C'  And Apname Like " & mSeekParam & " "
@@ -130,7 +130,7 @@ Public Class Frm_seekapcard
             If Mid(ComboShow.Text, 1, 1) = "2" Then
                 sql = "Select Apcode,Apname,Sum(Totalcredit) As Remainall From View_apcard Where Status = 'X'  And Apcode Like " & mSeekParam & " "
                 sql &= "And Totalcredit <> 0 "
-                sql &= "Group By Apcode,Apname Order By Apcode,Apname"
+                sql &= "Group By Apcode,Apname Having Sum(Totalcredit) <> 0 Order By Apcode,Apname"
             End If
             If Mid(ComboShow.Text, 1, 1) = "3" Then
                 sql = "Select Apcode,Apname,Sum(Totalcredit) As Remainall From View_apcard Where Status = 'C'  And Apcode Like " & mSeekParam & " "
@@ -211,6 +211,7 @@ Public Class Frm_seekapcard
                 End If
                 Frm.ShowDialog()
                 Frm.Dispose()
+                myFormParameterStrA = ""
 
             End If
         End If
