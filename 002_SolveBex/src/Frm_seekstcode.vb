@@ -198,7 +198,6 @@ Public Class Frm_seekstcode
                 Strsql = Strsql & " From ((stcodemain  LEFT OUTER JOIN Stcard ON stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
                 Strsql = Strsql & " Stcodecount ON stcodemain.Stcode = Stcodecount.Stcode) "
                 Strsql = Strsql & " LEFT OUTER JOIN  (Select Stcode, SUM(stcoderemain.Stremain) As Stremains From Stcoderemain "
-                Strsql = Strsql & " Where Stcoderemain.Stcode Like '%" & SqlValue(TxtSeek.Text) & "%' "
                 Strsql = Strsql & " Group by stcoderemain.Stcode) Stcoderemain on Stcoderemain.Stcode = stcodemain.Stcode "
                 Strsql = Strsql & " Where (Stcodemain.Stcode Like '%" & SqlValue(TxtSeek.Text) & "%' "
                 Strsql = Strsql & " Or Stcodemain.Stbarcode Like '%" & SqlValue(TxtSeek.Text) & "%')  And Stcodecount.Stitem =1  "
@@ -503,7 +502,7 @@ Public Class Frm_seekstcode
             Me.Close()
         End If
         ' Ctrl+L writes this form's name into myFormParameterStrA, the same slot that returns the
-        ' chosen code. After it, the caller sees the form name unless a row is double-clicked.
+        ' chosen code, and clears it again once the language dialog closes.
         ' Nothing happens when myVersion is "SS".
         If e.Control = True And e.KeyCode = Keys.L Then
             If myVersion = "SS" Then
@@ -515,6 +514,7 @@ Public Class Frm_seekstcode
             If myFormSize = "FHD" Then MyFrm.StartPosition = FormStartPosition.CenterScreen
             MyFrm.ShowDialog()
             MyFrm.Dispose()
+            myFormParameterStrA = ""
             Exit Sub
         End If
 
