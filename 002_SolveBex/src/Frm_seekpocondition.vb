@@ -294,9 +294,9 @@ Public Class Frm_seekpocondition
 
                 '*** คำนวณยอดยกมา ***
                 mySql = "Select Stcard.Stcode,Sum(Stcard.Insumcost) As Insumcosts, Sum(Stcard.Instock) As Instocks, "
-                mySql = mySql & " Sum(Stcard.Outstock) AS Outstocks,Sum(Stcoderemain.Stremain) As Stremains, "
-                mySql = mySql & " Sum(Stcoderemain.Stremainsumcost) As Stremainsumcosts"
-                mySql = mySql & " FROM  (Stcard LEFT OUTER JOIN Stcoderemain ON Stcard.Stcode = Stcoderemain.Stcode) "
+                mySql = mySql & " Sum(Stcard.Outstock) AS Outstocks,(Select Sum(Stcoderemain.Stremain) From Stcoderemain Where Stcoderemain.Stcode = Stcard.Stcode) As Stremains, "
+                mySql = mySql & " (Select Sum(Stcoderemain.Stremainsumcost) From Stcoderemain Where Stcoderemain.Stcode = Stcard.Stcode) As Stremainsumcosts"
+                mySql = mySql & " FROM  Stcard "
                 mySql = mySql & " Where Stcard.Stcode = '" & SqlText(CStr(mydataset1.Tables("Stcodemain").Rows(i)("Stcode"))) & "' "
                 ' With myWorkBranch "Y", movements are summed for the current location only. The
                 ' Locationmain column later carries that location instead of the item's own main
@@ -716,6 +716,7 @@ Public Class Frm_seekpocondition
             Next
             ' The form closes only when every row copied without error. On an error the message is
             ' shown and the form stays open.
+            myConn.Close()
             Me.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
