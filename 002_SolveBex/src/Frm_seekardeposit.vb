@@ -224,6 +224,7 @@ Public Class Frm_seekardeposit
                 End If
                 LanguageFrm.ShowDialog()
                 LanguageFrm.Dispose()
+                myFormParameterStrA = ""
             End If
         End If
     End Sub
