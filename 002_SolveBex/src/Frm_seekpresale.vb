@@ -177,14 +177,15 @@ Public Class Frm_seekpresale
         If e.Control And e.KeyCode = Keys.L Then
             ' The "SS" version does not open the language dialog.
             If myVersion = "SS" Then Exit Sub
-            ' This reuses the shared return value to hand the form name to Frm_language. After
-            ' Ctrl+L it holds this form's name until a row is double-clicked.
+            ' This reuses the shared return value to hand the form name to Frm_language. It is
+            ' cleared again once the dialog closes.
             myFormParameterStrA = Me.Name
             Dim myLanguagedialog = New Frm_language
             If myFormSize = "ORG" Then myLanguagedialog.Location = New Point(myScreenX, myScreenY)
             If myFormSize = "FHD" Then myLanguagedialog.StartPosition = FormStartPosition.CenterScreen
             myLanguagedialog.ShowDialog()
             myLanguagedialog.Dispose()
+            myFormParameterStrA = ""
         End If
     End Sub
 
