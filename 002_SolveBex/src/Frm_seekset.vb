@@ -222,6 +222,7 @@ Public Class Frm_seekset
                 If myFormSize = "FHD" Then M.StartPosition = FormStartPosition.CenterScreen
                 M.ShowDialog()
                 M.Dispose()
+                myFormParameterStrA = ""
             End If
         End If
     End Sub
