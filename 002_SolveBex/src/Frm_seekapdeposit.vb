@@ -207,6 +207,7 @@ Public Class Frm_seekapdeposit
                 If myFormSize = "FHD" Then form.StartPosition = FormStartPosition.CenterScreen
                 form.ShowDialog()
                 form.Dispose()
+                myFormParameterStrA = ""
             End If
         End If
 
