@@ -163,6 +163,7 @@ Public Class Frm_seekarcode
                 End If
                 F.ShowDialog()
                 F.Dispose()
+                myFormParameterStrA = ""
             End If
         End If
     End Sub
