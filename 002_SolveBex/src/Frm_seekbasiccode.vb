@@ -164,6 +164,7 @@ Public MustInherit Class Frm_seekbasiccode
             If myFormSize = "FHD" Then MyFrm.StartPosition = FormStartPosition.CenterScreen
             MyFrm.ShowDialog()
             MyFrm.Dispose()
+            myFormParameterStrA = ""
             Exit Sub
         End If
     End Sub
