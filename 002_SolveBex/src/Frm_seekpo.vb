@@ -245,6 +245,7 @@ Public Class Frm_seekpo
                 End If
                 frm.ShowDialog()
                 frm.Dispose()
+                myFormParameterStrA = ""
             End If
         End If
     End Sub
