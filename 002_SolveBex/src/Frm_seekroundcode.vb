@@ -148,6 +148,7 @@ Public Class Frm_seekroundcode
             If myFormSize = "FHD" Then MyFrm.StartPosition = FormStartPosition.CenterScreen
             MyFrm.ShowDialog()
             MyFrm.Dispose()
+            myFormParameterStrA = ""
             Exit Sub
         End If
     End Sub
