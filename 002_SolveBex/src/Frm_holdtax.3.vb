@@ -267,7 +267,7 @@ Partial Public Class Frm_holdtax
         frmSeek.ShowDialog(Me)
         frmSeek.Dispose()
         ' This loads whatever myFormParameterStrA holds once the dialog closes, whether or not a
-        ' document was picked. Ctrl+L also writes the form name into the same variable.
+        ' document was picked.
         ShowTax(myFormParameterStrA)
     End Sub
 

@@ -84,6 +84,7 @@ Public Class Frm_seekholdtax
                 If myFormSize = "FHD" Then mSubForm.StartPosition = FormStartPosition.CenterScreen
                 mSubForm.ShowDialog()
                 mSubForm.Dispose()
+                myModule.myFormParameterStrA = ""
             End If
         End If
     End Sub
