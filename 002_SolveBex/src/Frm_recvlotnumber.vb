@@ -53,11 +53,13 @@ Public Class Frm_recvlotnumber
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then
             If myVersion <> "SS" Then
+                Dim mKeepA As String = myFormParameterStrA
                 myFormParameterStrA = Me.Name
                 Dim language As New Frm_language
                 language.Location = New Point(myScreenX, myScreenY)
                 language.ShowDialog()
                 language.Dispose()
+                myFormParameterStrA = mKeepA
             End If
         End If
     End Sub
@@ -760,7 +762,8 @@ Public Class Frm_recvlotnumber
                 'check keyin same lotno
                 b = GridView.FocusedRowHandle
                 ' The duplicate scans move focus row by row. b remembers the focused row, so when
-                ' a duplicate is found focus returns there and that row's Lotno is cleared.
+                ' a duplicate is found focus returns there. A lot typed twice is cleared there,
+                ' a lot already on the stock card in the row that holds it.
                 GridView.MoveFirst()
                 For n As Integer = 0 To GridView.RowCount - 1
                     If ChkDupGrid(GridView.GetFocusedRowCellValue("Lotno")) = True Then
@@ -778,9 +781,10 @@ Public Class Frm_recvlotnumber
                 For n As Integer = 0 To GridView.RowCount - 1
                     If ChkDupLotno(TxtStcode.Text, GridView.GetFocusedRowCellValue("Lotno")) = True Then
                         bolkey = True
+                        Dim FoundRow As Integer = GridView.FocusedRowHandle
                         MessageBox.Show(GridView.GetFocusedRowCellValue("Lotno") & " " & mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         GridView.FocusedRowHandle = b
-                        GridView.SetFocusedRowCellValue(GridView.Columns("Lotno"), "")
+                        GridView.SetRowCellValue(FoundRow, GridView.Columns("Lotno"), "")
                         Exit Sub
                     End If
                     GridView.MoveNext()
@@ -843,13 +847,15 @@ Public Class Frm_recvlotnumber
                 For n As Integer = 0 To GridView.RowCount - 1
                     If ChkDupLotno(TxtStcode.Text, GridView.GetFocusedRowCellValue("Lotno")) = True Then
                         bolkey = True
+                        Dim FoundRow As Integer = GridView.FocusedRowHandle
                         MessageBox.Show(GridView.GetFocusedRowCellValue("Lotno") & " " & mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         GridView.FocusedRowHandle = b
-                        GridView.SetFocusedRowCellValue(GridView.Columns("Lotno"), "")
+                        GridView.SetRowCellValue(FoundRow, GridView.Columns("Lotno"), "")
                         Exit Sub
                     End If
                     GridView.MoveNext()
                 Next n
+                GridView.FocusedRowHandle = b
             End If
 
             If e.Column.Name = "Lotquan" Then
@@ -916,13 +922,14 @@ Public Class Frm_recvlotnumber
     Private Sub RpLotreducemoney_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpLotreducemoney.ButtonClick
         Dim calcre As New Frm_calcreduce
         calcre.Location = New Point(159, 101)
-        calcre.Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
+        calcre.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Lotreducemoney"))
         Dim mKeepA As String = myFormParameterStrA
         Dim mKeepC As String = myFormParameterStrC
         myFormParameterStrC = "$"
         ' The dialog gets the gross amount before discount; quantity 3 at 12.50 gives 37.50.
         calcre.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan")
         calcre.ShowDialog(Me)
+        calcre.Dispose()
         ' myFormParameterStrA is shared with this form's own return value, so it and
         ' myFormParameterStrC are put back after the discount is read. An empty result leaves
         ' the discount unchanged.
