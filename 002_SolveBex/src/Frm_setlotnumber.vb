@@ -44,11 +44,13 @@ Public Class Frm_setlotnumber
         'Call Language
         If e.Control And e.KeyCode = Keys.L Then
             If myVersion <> "SS" Then
+                Dim mKeepA As String = myFormParameterStrA
                 myFormParameterStrA = Me.Name
                 Dim mfrm As New Frm_language
                 mfrm.Location = New Point(myScreenX, myScreenY)
                 mfrm.ShowDialog()
                 mfrm.Dispose()
+                myFormParameterStrA = mKeepA
             End If
         End If
         'End Call
@@ -255,6 +257,7 @@ Public Class Frm_setlotnumber
                                     Else
                                         If ds.Tables("Setlotno").Rows(ir)("Lotno") = myDsStLot.Tables("Setlotno").Rows(i)("Lotno") Then
                                             ds.Tables("Setlotno").Rows(ir)("Lotquan") = myDsStLot.Tables("Setlotno").Rows(i)("Lotquan")
+                                            ChkDupLotno = True
                                         End If
                                     End If
                                 Next
@@ -812,6 +815,7 @@ Public Class Frm_setlotnumber
                     End If
                     GridView.MoveNext()
                 Next
+                GridView.FocusedRowHandle = RowIndex
             End If
 
             If e.Column.Name = "Lotquan" Then Call Calcamount()
