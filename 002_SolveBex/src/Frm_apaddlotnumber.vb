@@ -46,11 +46,13 @@ Public Class Frm_apaddlotnumber
         ' myVersion is "SS".
         If e.Control And e.KeyCode = Keys.L Then
             If myVersion <> "SS" Then
+                Dim mKeepA As String = myFormParameterStrA
                 myFormParameterStrA = Me.Name
                 Dim f As New Frm_language
                 f.Location = New Point(myScreenX, myScreenY)
                 f.ShowDialog()
                 f.Dispose()
+                myFormParameterStrA = mKeepA
             End If
         End If
     End Sub
@@ -629,6 +631,7 @@ Public Class Frm_apaddlotnumber
         myFormParameterStrC = "$"
         mForm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan")
         mForm.ShowDialog(Me)
+        mForm.Dispose()
         ' An empty result leaves the discount unchanged. Writing the cell triggers
         ' CellValueChanged, which recalculates the row.
         If myFormParameterStrA.Length > 0 Then
