@@ -50,13 +50,15 @@ Public Class Frm_apreducelotnumber
         End If
         If e.Control And e.KeyCode = Keys.L Then
             If myVersion <> "SS" Then
-                ' myFormParameterStrA is reused here to pass the form name, which replaces the
-                ' quantity set in Load.
+                ' myFormParameterStrA is reused here to pass the form name; the quantity set in
+                ' Load is put back once the dialog closes.
+                Dim mKeepA As String = myFormParameterStrA
                 myFormParameterStrA = Me.Name
                 Dim IFM_language As New Frm_language
                 IFM_language.Location = New Point(myScreenX, myScreenY)
                 IFM_language.ShowDialog()
                 IFM_language.Dispose()
+                myFormParameterStrA = mKeepA
             End If
         End If
     End Sub
@@ -691,7 +693,7 @@ Public Class Frm_apreducelotnumber
     Private Sub RpLotreducemoney_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpLotreducemoney.ButtonClick
         Dim Frmcalcreduce As New Frm_calcreduce
         Frmcalcreduce.Location = New Point(159, 101)
-        Frmcalcreduce.Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
+        Frmcalcreduce.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Lotreducemoney"))
         ' myFormParameterStrA and myFormParameterStrC are also this form's return values, so they
         ' are put back after the dialog.
         Dim mKeepA As String = myFormParameterStrA
@@ -700,6 +702,7 @@ Public Class Frm_apreducelotnumber
         ' The dialog gets the row's cost times quantity. For example, 12.50 × 4 = 50.
         Frmcalcreduce.TxtAmount.Value = CDec(GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan"))
         Frmcalcreduce.ShowDialog(Me)
+        Frmcalcreduce.Dispose()
         ' The dialog returns the discount through myFormParameterStrA. An empty string leaves the
         ' cell unchanged, and non-numeric text makes CDec throw.
         If myFormParameterStrA.Length > 0 Then GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
