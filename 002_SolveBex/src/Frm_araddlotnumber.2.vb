@@ -19,13 +19,15 @@ Partial Public Class Frm_araddlotnumber
         ElseIf e.Control And e.KeyCode = Keys.L Then
             ' The language dialog is not offered when myVersion is "SS".
             If myVersion <> "SS" Then
-                ' This overwrites the quantity that Load put in myFormParameterStrA with the form
-                ' name.
+                ' The form name takes the place of the quantity that Load put in myFormParameterStrA
+                ' until the dialog closes.
+                Dim mKeepA As String = myFormParameterStrA
                 myFormParameterStrA = Me.Name
                 Dim myFrm As New Frm_language
                 myFrm.Location = New Point(myScreenX, myScreenY)
                 myFrm.ShowDialog()
                 myFrm.Dispose()
+                myFormParameterStrA = mKeepA
             End If
         End If
     End Sub
