@@ -47,11 +47,13 @@ Public Class Frm_arreducelotnumber
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then
             If myVersion <> "SS" Then
+                Dim mKeepA As String = myFormParameterStrA
                 myFormParameterStrA = Me.Name
                 mForm = New Frm_language
                 mForm.Location = New System.Drawing.Point(myScreenX, myScreenY)
                 mForm.ShowDialog()
                 mForm.Dispose()
+                myFormParameterStrA = mKeepA
             End If
         End If
     End Sub
@@ -604,7 +606,7 @@ Public Class Frm_arreducelotnumber
     Private Sub RpLotreducemoney_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpLotreducemoney.ButtonClick
         Dim mCalcReduce As New Frm_calcreduce
         mCalcReduce.Location = New Point(159, 101)
-        mCalcReduce.Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
+        mCalcReduce.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Lotreducemoney"))
         ' Frm_calcreduce reads this value. The discount it computes comes back in
         ' myFormParameterStrA, and an empty value leaves the cell unchanged.
         Dim mKeepA As String = myFormParameterStrA
@@ -613,6 +615,7 @@ Public Class Frm_arreducelotnumber
         ' The basis for the discount is the gross for this lot, Lotprice × Lotquan.
         mCalcReduce.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotprice") * GridView.GetFocusedRowCellValue("Lotquan")
         mCalcReduce.ShowDialog(Me)
+        mCalcReduce.Dispose()
         If myFormParameterStrA.Length > 0 Then
             ' Setting the cell raises CellValueChanged, which runs Calcamount when mChkLoop is
             ' True.
