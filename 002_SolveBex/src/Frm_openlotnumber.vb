@@ -40,11 +40,13 @@ Public Class Frm_openlotnumber
             ' Ctrl+L opens the language editor for this form, except in the "SS" version. The form
             ' name is passed through myFormParameterStrA.
             If myModule.myVersion <> "SS" Then '69-12-26
+                Dim mKeepA As String = myFormParameterStrA
                 myFormParameterStrA = Me.Name '69-12-25
                 Dim objlanguage As New Frm_language
                 objlanguage.Location = New Point(myScreenX, myScreenY)
                 objlanguage.ShowDialog()
                 objlanguage.Dispose()
+                myFormParameterStrA = mKeepA
             End If
         End If
     End Sub
@@ -267,6 +269,7 @@ Public Class Frm_openlotnumber
                                     Else
                                         If ds.Tables("Openlotno").Rows(j).Item("Lotno") = myModule.myDsOpenLot.Tables("Openlotno").Rows(i).Item("Lotno") Then
                                             ds.Tables("Openlotno").Rows(j).Item("Lotquan") = myModule.myDsOpenLot.Tables("Openlotno").Rows(i).Item("Lotquan")
+                                            mChklotno = True
                                         End If
                                     End If
                                 Next
