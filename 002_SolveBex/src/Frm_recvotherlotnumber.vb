@@ -43,11 +43,13 @@ Public Class Frm_recvotherlotnumber
             Me.Close()
         ElseIf e.Control = True And e.KeyCode = Keys.L Then
             If myVersion <> "SS" Then
+                Dim mKeepA As String = myFormParameterStrA
                 myFormParameterStrA = Name
                 Dim FormLanguage As New Frm_language
                 FormLanguage.Location = New Point(myScreenX, myScreenY)
                 FormLanguage.ShowDialog()
                 FormLanguage.Dispose()
+                myFormParameterStrA = mKeepA
             End If
         End If
 
@@ -963,6 +965,7 @@ Public Class Frm_recvotherlotnumber
                     End If
                     GridView.MoveNext()
                 Next
+                GridView.FocusedRowHandle = mCurrent
             End If
 
             If e.Column.Name = "Lotquan" Then
@@ -1019,7 +1022,7 @@ Public Class Frm_recvotherlotnumber
     Private Sub RpLotreducemoney_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpLotreducemoney.ButtonClick
         Dim data As Frm_calcreduce = New Frm_calcreduce()
         data.Location = New Point(159, 101)
-        data.Calc.Text = Me.GridView.GetFocusedRowCellValue("Lotreducemoney")
+        data.Calc.Text = Convert.ToString(Me.GridView.GetFocusedRowCellValue("Lotreducemoney"))
         Dim mKeepA As String = myFormParameterStrA
         Dim mKeepC As String = myFormParameterStrC
         ' myFormParameterStrA and myFormParameterStrC are also this form's return values. OKData
@@ -1029,6 +1032,7 @@ Public Class Frm_recvotherlotnumber
         ' The discount dialog works on the gross amount, cost times quantity, before any discount.
         data.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan")
         data.ShowDialog(Me)
+        data.Dispose()
 
         If myFormParameterStrA.Length > 0 Then
             ' Writing the discount with mChkLoop True raises CellValueChanged, which runs
