@@ -22,12 +22,14 @@ Partial Public Class Frm_salelotnumber
             ' The translation editor is never opened when myVersion is "SS"; otherwise this form's
             ' name is handed to it through the shared parameter.
             If myModule.myVersion <> "SS" Then
+                Dim mKeepA As String = myModule.myFormParameterStrA
                 myModule.myFormParameterStrA = MyBase.Name
                 Dim cFrmLanguage As Frm_language
                 cFrmLanguage = New Frm_language
                 cFrmLanguage.Location = New System.Drawing.Point(myModule.myScreenX, myModule.myScreenY)
                 cFrmLanguage.ShowDialog()
                 cFrmLanguage.Dispose()
+                myModule.myFormParameterStrA = mKeepA
             End If
         End If
 
