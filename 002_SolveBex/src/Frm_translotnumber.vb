@@ -39,11 +39,13 @@ Public Class Frm_translotnumber
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.L Then
             If Not myVersion = "SS" Then
+                Dim mKeepA As String = myFormParameterStrA
                 myFormParameterStrA = Me.Name
                 Dim f As New Frm_language
                 f.Location = New Point(myScreenX, myScreenY)
                 f.ShowDialog()
                 f.Dispose()
+                myFormParameterStrA = mKeepA
             End If
         End If
     End Sub
@@ -200,7 +202,8 @@ Public Class Frm_translotnumber
     End Sub
     ''' <summary>
     ''' Returns True when any Stcard row of this stock code already uses mLotno, in any location. A
-    ''' blank lot number returns False without querying.
+    ''' blank lot number returns False without querying; a failed lookup returns True, so the lot is
+    ''' not taken unchecked.
     ''' </summary>
     Function ChkDupLotno(ByVal mStcode As String, ByVal mLotno As String)
         Dim mSql As String = ""
@@ -250,10 +253,11 @@ Public Class Frm_translotnumber
         Catch ex As Exception
             MessageBox.Show(mNotFoundMsg + ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
+            Return True
         End Try
     End Function
     ''' <summary>
-    ''' Compares against the Lotno column and reports a duplicate only when two or more rows match.
+    ''' Compares against the Lotnotrans column and reports a duplicate only when two or more rows match.
     ''' A single match does not count.
     ''' </summary>
     Function ChkDupGrid(ByVal mLotno As String)
@@ -262,7 +266,7 @@ Public Class Frm_translotnumber
         If Trim(mLotno).Length = 0 Then Return mFound
         mRowcount = 0
         For i = 0 To GridView.RowCount - 1
-            If GridView.GetRowCellValue(i, GridView.Columns("Lotno")) = mLotno Then
+            If GridView.GetRowCellValue(i, GridView.Columns("Lotnotrans")) = mLotno Then
                 mRowcount = mRowcount + 1
             End If
         Next
@@ -413,6 +417,7 @@ Public Class Frm_translotnumber
                     Else
                         ' Stops at the first lot without enough stock, and the form stays open.
                         MessageBox.Show(GridView.GetRowCellValue(i, GridView.Columns("Lotno")) & " " & mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        myConn.Close()
                         Exit Sub
                     End If
                 End If
@@ -464,12 +469,13 @@ Public Class Frm_translotnumber
     Private Sub RpLotreducemoney_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpLotreducemoney.ButtonClick
         Dim mFrm As New Frm_calcreduce
         mFrm.Location = New Point(159, 101)
-        mFrm.Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
+        mFrm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Lotreducemoney"))
         Dim mKeepA As String = myFormParameterStrA
         Dim mKeepC As String = myFormParameterStrC
         myFormParameterStrC = "$"
         mFrm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Lotcost") * GridView.GetFocusedRowCellValue("Lotquan")
         mFrm.ShowDialog(Me)
+        mFrm.Dispose()
         If myFormParameterStrA.Length > 0 Then
             GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
         End If
