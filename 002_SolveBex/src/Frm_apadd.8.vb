@@ -188,7 +188,7 @@ Partial Public Class Frm_apadd
     End Sub
 
     Private Sub TxtRecvcode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtRecvdoc.Leave
-        If TxtDocno.Text.Length > 0 Then
+        If TxtRecvdoc.Text.Length > 0 Then
             ShowRecv(TxtRecvdoc.Text)
         End If
     End Sub
