@@ -137,10 +137,10 @@ Partial Public Class Frm_apreduce
             myAdapter.SelectCommand.CommandText = mSql
             mDataset = New DataSet
             myAdapter.Fill(mDataset, "Recvdetail")
-            myInstocks = 0
-            myOutstocks = 0
             ' This stock check runs on the open connection before the transaction begins.
             For i = 0 To mDataset.Tables("Recvdetail").Rows.Count - 1
+                myInstocks = 0
+                myOutstocks = 0
 
                 myCmd.Parameters.Clear()
                 mSql = "Select Sum(Instock) As Instocks,Sum(Outstock) As Outstocks From Stcard Where Stcode=" & AddSqlParam(myCmd, mDataset.Tables("Recvdetail").Rows(i).Item("Stcode")) & " And Locationcode=" & AddSqlParam(myCmd, mDataset.Tables("Recvdetail").Rows(i).Item("Locationcode")) & " "
@@ -628,10 +628,10 @@ Partial Public Class Frm_apreduce
                                                         ' lot's receipt row.
                                                         If myChkstremain - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") = 0 Then
                                                             myCmd.Parameters.Clear()
-                                                            mSql = "Update Stcard Set Lotremain=" & myChkstremain - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") & " ,"
-                                                            mSql = mSql & " Instock=" & mLotInstock - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") & ","
-                                                            mSql = mSql & " Incost=" & Math.Round(mLotIncostnew, 2) & ","
-                                                            mSql = mSql & " Insumcost=" & myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotamountcost") & ","
+                                                            mSql = "Update Stcard Set Lotremain=" & AddSqlParam(myCmd, myChkstremain - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan")) & " ,"
+                                                            mSql = mSql & " Instock=" & AddSqlParam(myCmd, mLotInstock - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan")) & ","
+                                                            mSql = mSql & " Incost=" & AddSqlParam(myCmd, Math.Round(mLotIncostnew, 2)) & ","
+                                                            mSql = mSql & " Insumcost=" & AddSqlParam(myCmd, myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotamountcost")) & ","
                                                             mSql = mSql & " SNstatus='N' "
                                                             mSql = mSql & " Where Stcode =" & AddSqlParam(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                             mSql = mSql & " And Inseries =" & AddSqlParam(myCmd, myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotno")) & " "
@@ -644,10 +644,10 @@ Partial Public Class Frm_apreduce
                                                             End With
                                                         Else
                                                             myCmd.Parameters.Clear()
-                                                            mSql = "Update Stcard Set Lotremain=" & myChkstremain - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") & ", "
-                                                            mSql = mSql & " Instock=" & mLotInstock - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan") & ","
-                                                            mSql = mSql & " Incost=" & Math.Round(mLotIncostnew, 2) & ","
-                                                            mSql = mSql & " Insumcost=" & myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotamountcost") & ","
+                                                            mSql = "Update Stcard Set Lotremain=" & AddSqlParam(myCmd, myChkstremain - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan")) & ", "
+                                                            mSql = mSql & " Instock=" & AddSqlParam(myCmd, mLotInstock - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotquan")) & ","
+                                                            mSql = mSql & " Incost=" & AddSqlParam(myCmd, Math.Round(mLotIncostnew, 2)) & ","
+                                                            mSql = mSql & " Insumcost=" & AddSqlParam(myCmd, myRemainsumcost - myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotamountcost")) & ","
                                                             mSql = mSql & " SNstatus='Y' "
                                                             mSql = mSql & "  Where Stcode =" & AddSqlParam(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                             mSql = mSql & " And Inseries =" & AddSqlParam(myCmd, myDsApLot.Tables("Apreducelotno").Rows(i).Item("Lotno")) & " "
