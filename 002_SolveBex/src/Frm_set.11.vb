@@ -55,6 +55,7 @@ Partial Public Class Frm_set
                 mstrSN = "N"
             End If
             mySqldr.Close()
+            myConn.Close()
             FuncChkSN = mstrSN
 
         Catch ex As Exception
