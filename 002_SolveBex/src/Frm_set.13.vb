@@ -114,19 +114,19 @@ Partial Public Class Frm_set
                         ' Average cost after assembling. Example: 10 on hand with Sumcost 500,
                         ' plus 5 sets costing 250 in total, gives Totalquan 15, Cost 750 / 15 = 50
                         ' and Sumcost 750.
-                        mSql = mSql & "Cost = " & (TxtTotalsetcost.Value + mTotalcost) / (mTotalquan + TxtSetquan.Value) & ","
-                        mSql = mSql & "Sumcost = " & mTotalcost + TxtTotalsetcost.Value & " "
+                        mSql = mSql & "Cost = " & CDec((TxtTotalsetcost.Value + mTotalcost) / (mTotalquan + TxtSetquan.Value)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mSql = mSql & "Sumcost = " & CDec(mTotalcost + TxtTotalsetcost.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     End If
                 Else
-                    mSql = mSql & "Totalquan = " & mTotalquan - TxtSetquan.Value & ","
+                    mSql = mSql & "Totalquan = " & CDec(mTotalquan - TxtSetquan.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     If mTotalquan - TxtSetquan.Value = 0 Then
                         mSql = mSql & "Cost = " & 0 & ","
                         mSql = mSql & "Sumcost = " & 0 & " "
                     Else
                         ' Reversal of the same example: 15 with Sumcost 750, minus 5 and 250,
                         ' gives 10 at 500 / 10 = 50.
-                        mSql = mSql & "Cost = " & (mTotalcost - TxtTotalsetcost.Value) / (mTotalquan - TxtSetquan.Value) & ","
-                        mSql = mSql & "Sumcost = " & mTotalcost - TxtTotalsetcost.Value & " "
+                        mSql = mSql & "Cost = " & CDec((mTotalcost - TxtTotalsetcost.Value) / (mTotalquan - TxtSetquan.Value)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                        mSql = mSql & "Sumcost = " & CDec(mTotalcost - TxtTotalsetcost.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                     End If
                 End If
                 ' Stocktotal holds one row per Stcode, while Stocklocation is keyed by Stcode and
@@ -142,12 +142,18 @@ Partial Public Class Frm_set
             Else
 
                 ' With no Stocktotal row yet, the set item is inserted with the form's quantity,
-                ' unit cost and total cost as they stand, whatever mChk is.
+                ' unit cost and total cost, with quantity and total cost negated unless mChk is "CUT".
                 mSql = "Insert Into Stocktotal(Stcode,Totalquan,Cost,Sumcost)"
                 mSql = mSql & " Values ('" & QuoteSql(TxtSetcode.Text) & "',"
-                mSql = mSql & "" & TxtSetquan.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                mSql = mSql & "" & TxtSetcost.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                mSql = mSql & "" & TxtTotalsetcost.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
+                If mChk = "CUT" Then
+                    mSql = mSql & "" & TxtSetquan.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    mSql = mSql & "" & TxtSetcost.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    mSql = mSql & "" & TxtTotalsetcost.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
+                Else
+                    mSql = mSql & "" & (0 - TxtSetquan.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    mSql = mSql & "" & TxtSetcost.Value.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    mSql = mSql & "" & (0 - TxtTotalsetcost.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
+                End If
 
                 ' Command สำหรับ Insert.
                 myCmd.CommandType = CommandType.Text
@@ -162,9 +168,9 @@ Partial Public Class Frm_set
             If mLocFlag = True Then
                 mSql = "Update Stocklocation "
                 If mChk = "CUT" Then
-                    mSql = mSql & "Set Quan = " & mTotallocation + TxtSetquan.Value & " "
+                    mSql = mSql & "Set Quan = " & CDec(mTotallocation + TxtSetquan.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                 Else
-                    mSql = mSql & "Set Quan = " & mTotallocation - TxtSetquan.Value & " "
+                    mSql = mSql & "Set Quan = " & CDec(mTotallocation - TxtSetquan.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                 End If
                 mSql = mSql & "Where Stcode = '" & QuoteSql(TxtSetcode.Text) & "' And "
                 ' The same location string read above must be used here, or the update will miss
@@ -185,9 +191,9 @@ Partial Public Class Frm_set
                 mSql = mSql & " Values ('" & QuoteSql(TxtSetcode.Text) & "',"
                 mSql = mSql & "'" & QuoteSql(GetLocation(ComboSetLocationcode.Text)) & "',"
                 If mChk = "CUT" Then
-                    mSql = mSql & "" & mTotallocation + TxtSetquan.Value & ")"
+                    mSql = mSql & "" & CDec(mTotallocation + TxtSetquan.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 Else
-                    mSql = mSql & "" & mTotallocation - TxtSetquan.Value & ")"
+                    mSql = mSql & "" & CDec(mTotallocation - TxtSetquan.Value).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 End If
 
                 ' Command สำหรับ Insert.
@@ -326,9 +332,9 @@ Partial Public Class Frm_set
                             If mChk = "CUT" Then
                                 ' Location stock for "N" rows moves by Stquan, the same column
                                 ' used for Totalquan in the Costtype blocks.
-                                mSql = mSql & "Set Quan = " & mOldqty - dt.Tables("Setdetail").Rows(mCount).Item("Stquan") & " "
+                                mSql = mSql & "Set Quan = " & CDec(mOldqty - dt.Tables("Setdetail").Rows(mCount).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             Else
-                                mSql = mSql & "Set Quan = " & mOldqty + dt.Tables("Setdetail").Rows(mCount).Item("Stquan") & " "
+                                mSql = mSql & "Set Quan = " & CDec(mOldqty + dt.Tables("Setdetail").Rows(mCount).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             End If
                             mSql = mSql & "Where Stcode = '" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "' And "
                             mSql = mSql & "Locationcode = '" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Locationcode")) & "' "
@@ -343,9 +349,9 @@ Partial Public Class Frm_set
                             mSql = mSql & " Values ('" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "',"
                             mSql = mSql & "'" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Locationcode")) & "',"
                             If mChk = "CUT" Then
-                                mSql = mSql & "" & mOldqty - dt.Tables("Setdetail").Rows(mCount).Item("Stquan") & ")"
+                                mSql = mSql & "" & CDec(mOldqty - dt.Tables("Setdetail").Rows(mCount).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             Else
-                                mSql = mSql & "" & mOldqty + dt.Tables("Setdetail").Rows(mCount).Item("Stquan") & ")"
+                                mSql = mSql & "" & CDec(mOldqty + dt.Tables("Setdetail").Rows(mCount).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             End If
                             ' Command สำหรับInsert.
                             myCmd.CommandType = CommandType.Text
@@ -440,9 +446,9 @@ Partial Public Class Frm_set
                                 If mStlocationFlag = True Then
                                     mSql = "Update Stocklocation "
                                     If mChk = "CUT" Then
-                                        mSql = mSql & "Set Quan = " & mOldqty - dt1.Tables("SetSN").Rows(mInc).Item("QTY") & " "
+                                        mSql = mSql & "Set Quan = " & CDec(mOldqty - dt1.Tables("SetSN").Rows(mInc).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                     Else
-                                        mSql = mSql & "Set Quan = " & mOldqty + dt1.Tables("SetSN").Rows(mInc).Item("QTY") & " "
+                                        mSql = mSql & "Set Quan = " & CDec(mOldqty + dt1.Tables("SetSN").Rows(mInc).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                     End If
                                     mSql = mSql & "Where Stcode = '" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "' And "
                                     mSql = mSql & "Locationcode = '" & QuoteSql(dt1.Tables("SetSN").Rows(mInc).Item("SNLocation")) & "' "
@@ -458,9 +464,9 @@ Partial Public Class Frm_set
                                     mSql = mSql & " Values ('" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "',"
                                     mSql = mSql & "'" & QuoteSql(dt1.Tables("SetSN").Rows(mInc).Item("SNLocation")) & "',"
                                     If mChk = "CUT" Then
-                                        mSql = mSql & "" & mOldqty - dt1.Tables("SetSN").Rows(mInc).Item("QTY") & ")"
+                                        mSql = mSql & "" & CDec(mOldqty - dt1.Tables("SetSN").Rows(mInc).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                     Else
-                                        mSql = mSql & "" & mOldqty + dt1.Tables("SetSN").Rows(mInc).Item("QTY") & ")"
+                                        mSql = mSql & "" & CDec(mOldqty + dt1.Tables("SetSN").Rows(mInc).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                     End If
                                     ' Command สำหรับInsert.
                                     myCmd.CommandType = CommandType.Text
@@ -556,9 +562,9 @@ Partial Public Class Frm_set
                                     If mStlocationFlag = True Then
                                         mSql = "Update Stocklocation "
                                         If mChk = "CUT" Then
-                                            mSql = mSql & "Set Quan = " & mOldqty - dt1.Tables("Setlotno").Rows(mInc).Item("QTY") & " "
+                                            mSql = mSql & "Set Quan = " & CDec(mOldqty - dt1.Tables("Setlotno").Rows(mInc).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                         Else
-                                            mSql = mSql & "Set Quan = " & mOldqty + dt1.Tables("Setlotno").Rows(mInc).Item("QTY") & " "
+                                            mSql = mSql & "Set Quan = " & CDec(mOldqty + dt1.Tables("Setlotno").Rows(mInc).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                         End If
                                         mSql = mSql & "Where Stcode = '" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "' And "
                                         mSql = mSql & "Locationcode = '" & QuoteSql(dt1.Tables("Setlotno").Rows(mInc).Item("Lotlocation")) & "' "
@@ -574,9 +580,9 @@ Partial Public Class Frm_set
                                         mSql = mSql & " Values ('" & QuoteSql(dt.Tables("Setdetail").Rows(mCount).Item("Stcode")) & "',"
                                         mSql = mSql & "'" & QuoteSql(dt1.Tables("Setlotno").Rows(mInc).Item("Lotlocation")) & "',"
                                         If mChk = "CUT" Then
-                                            mSql = mSql & "" & mOldqty - dt1.Tables("Setlotno").Rows(mInc).Item("QTY") & ") "
+                                            mSql = mSql & "" & CDec(mOldqty - dt1.Tables("Setlotno").Rows(mInc).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ") "
                                         Else
-                                            mSql = mSql & "" & mOldqty + dt1.Tables("Setlotno").Rows(mInc).Item("QTY") & ") "
+                                            mSql = mSql & "" & CDec(mOldqty + dt1.Tables("Setlotno").Rows(mInc).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ") "
                                         End If
                                         ' Command สำหรับInsert.
                                         myCmd.CommandType = CommandType.Text
