@@ -54,6 +54,7 @@ Partial Public Class Frm_set
             If mySNtype(I) = "Y" Then
                 myStr = "Select Max(Days) As Maxdays, Max(Times) As Maxtimes From Stcard  Where Stcode='" & myPlace(I) & "' "
                 myStr = myStr & " And Inseries='" & mySN(I) & "' "
+                myStr = myStr & " And Days=(Select Max(Days) From Stcard Where Stcode='" & QuoteSql(myPlace(I)) & "' And Inseries='" & QuoteSql(mySN(I)) & "') "
                 myCmd.CommandType = CommandType.Text
                 myCmd.CommandText = myStr
                 myCmd.Connection = myConn
@@ -117,7 +118,7 @@ Partial Public Class Frm_set
             End If
             mySqldr.Close()
             If myRemain + myology.Tables("Setlotno").Rows(I).Item("Lotquan") = 0 Then
-                myStr = "Update Stcard Set Lotremain=" & myRemain + myology.Tables("Setlotno").Rows(I).Item("Lotquan") & " ,"
+                myStr = "Update Stcard Set Lotremain=" & CDec(myRemain + myology.Tables("Setlotno").Rows(I).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                 myStr = myStr & "SNstatus='N' "
                 myStr = myStr & " Where Stcode ='" & myology.Tables("Setlotno").Rows(I).Item("Stcode") & "' "
                 myStr = myStr & " And Inseries ='" & myology.Tables("Setlotno").Rows(I).Item("Lotno") & "' "
@@ -127,7 +128,7 @@ Partial Public Class Frm_set
                 myCmd.Transaction = myTr
                 myCmd.ExecuteNonQuery()
             Else
-                myStr = "Update Stcard Set Lotremain=" & myRemain + myology.Tables("Setlotno").Rows(I).Item("Lotquan") & ", "
+                myStr = "Update Stcard Set Lotremain=" & CDec(myRemain + myology.Tables("Setlotno").Rows(I).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 myStr = myStr & "SNstatus='Y' "
                 myStr = myStr & "  Where Stcode ='" & myology.Tables("Setlotno").Rows(I).Item("Stcode") & "' "
                 myStr = myStr & " And Inseries ='" & myology.Tables("Setlotno").Rows(I).Item("Lotno") & "' "
