@@ -162,7 +162,7 @@ Partial Public Class Frm_set
             strSql += "Setitem=" & TxtSetitem.Value & ","
             strSql += "Setusecount='" & QuoteSql(TxtSetusecount.Text) & "',"
             strSql += "Setcut=" & TxtSetcut.Value & ","
-            strSql += "Setlocationcode='" & GetLocation(ComboSetLocationcode.Text) & "',"
+            strSql += "Setlocationcode='" & QuoteSql(GetLocation(ComboSetLocationcode.Text)) & "',"
             strSql += "Setcuttype='" & Mid(ComboSetcuttype.Text, 1, 1) & "',"
             strSql += "Setcosttype='" & Mid(ComboSetcosttype.Text, 1, 1) & "',"
             strSql += "Setminus='" & Mid(ComboSetminus.Text, 1, 1) & "',"
@@ -263,14 +263,14 @@ Partial Public Class Frm_set
             strSql = "Insert Into Stcard(Stcarditem,Stcode,Locationcode,Days,Times,Srcdoc,Refdoc,Part,Inseries,SNstatus,Instock,"
             strSql += " Incost,Insumcost,Outseries,Refstcarditem,Outstock,Outcost,Outsumcost,Usercode,Lotremain)"
             strSql += " Values (" & K & ","
-            strSql += "'" & TxtSetcode.Text & "',"
-            strSql += "'" & GetLocation(ComboSetLocationcode.Text) & "',"
+            strSql += "'" & QuoteSql(TxtSetcode.Text) & "',"
+            strSql += "'" & QuoteSql(GetLocation(ComboSetLocationcode.Text)) & "',"
             strSql += "'" & CheckDate(TxtDays.DateTime) & "',"
-            strSql += "'" & TxtTimes.Text & "',"
+            strSql += "'" & QuoteSql(TxtTimes.Text) & "',"
             strSql += "'" & Name & "',"
             strSql += "'" & QuoteSql(TxtDocno.Text) & "',"
             strSql += "'" & ShowFormText(Text) & "',"
-            strSql += "'" & TxtSetSN.Text & "',"
+            strSql += "'" & QuoteSql(TxtSetSN.Text) & "',"
             strSql += "'Y',"
             strSql += "" & TxtSetinputquan.Value & ","
             strSql += "" & TxtSetcost.Value & ","
@@ -548,7 +548,7 @@ Partial Public Class Frm_set
                                             '(End) Insert Stcard
 
                                             If mLotremain - myDsStLot.Tables("Setlotno").Rows(L).Item("Lotquan") = 0 Then
-                                                strSql = "Update Stcard Set Lotremain=" & mLotremain - myDsStLot.Tables("Setlotno").Rows(L).Item("Lotquan") & " ,"
+                                                strSql = "Update Stcard Set Lotremain=" & CDec(mLotremain - myDsStLot.Tables("Setlotno").Rows(L).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                                                 strSql += "SNstatus='N' "
                                                 strSql += " Where Stcode ='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
                                                 strSql += " And Inseries ='" & myDsStLot.Tables("Setlotno").Rows(L).Item("Lotno") & "' "
@@ -562,7 +562,7 @@ Partial Public Class Frm_set
                                                 End With
                                             Else
 
-                                                strSql = "Update Stcard Set Lotremain=" & mLotremain - myDsStLot.Tables("Setlotno").Rows(L).Item("Lotquan") & ", "
+                                                strSql = "Update Stcard Set Lotremain=" & CDec(mLotremain - myDsStLot.Tables("Setlotno").Rows(L).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                                                 strSql += "SNstatus='Y' "
                                                 strSql += "  Where Stcode ='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
                                                 strSql += " And Inseries ='" & myDsStLot.Tables("Setlotno").Rows(L).Item("Lotno") & "' "
