@@ -146,12 +146,14 @@ Public Class Frm_snshowtrans
         Dim myLanguage As Frm_language
         If e.Control And e.KeyCode = Keys.L Then
             If myVersion <> "SS" Then
-                ' This overwrites myFormParameterStrA with the form name.
+                ' myFormParameterStrA holds the form name while the editor is open, and is emptied
+                ' again after, so the caller gets no serial from it.
                 myFormParameterStrA = "Frm_snshowtrans"
                 myLanguage = New Frm_language
                 myLanguage.Location = New System.Drawing.Point(129, 101)
                 myLanguage.ShowDialog()
                 myLanguage.Dispose()
+                myFormParameterStrA = ""
             End If
         End If
     End Sub
