@@ -208,6 +208,7 @@ Partial Public Class Frm_set
             Frm.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
             Frm.TxtItem.Value = CDec(CStr(GridView.GetFocusedRowCellValue("Item")))
             Frm.ShowDialog(Me)
+            Frm.Dispose()
             ' An empty result means the dialog made no change. Otherwise the value must be
             ' numeric, because CDec converts it into the row quantity.
             If Trim(myFormParameterStrA).Length > 0 Then
@@ -246,6 +247,7 @@ Partial Public Class Frm_set
             Frm.LbRefdoc.Text = TxtDocno.Text
             Frm.LbChkMode.Text = ChkMode(Text)
             Frm.ShowDialog(Me)
+            Frm.Dispose()
             ' myFormParameterStrA carries the lot quantity and myFormParameterStrB the total lot
             ' cost. A zero quantity leaves the row unchanged.
             If CDec(myFormParameterStrA) > 0 Then
