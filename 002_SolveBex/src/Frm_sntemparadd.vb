@@ -216,6 +216,7 @@ Public Class Frm_sntemparadd
             ' With no serials held for this line, the warehouse list is filled again before any
             ' stock search.
             If ds.Tables("AraddSN").Rows.Count = 0 Then
+                myConn.Close()
                 SetLocationcodeCard()
             End If
             TxtQuan.Value = mNo
@@ -681,7 +682,13 @@ Public Class Frm_sntemparadd
                         myDataset.Tables("mySN").Rows.RemoveAt(mSNIndex)
                     End If
                 End If
-                TxtQuan.Value = GridView.RowCount
+                Dim mCount As Integer = 0
+                For RowIndex = 0 To GridView.RowCount - 1
+                    If GridView.GetRowCellValue(RowIndex, "Chktype") = "Y" Then
+                        mCount = mCount + 1
+                    End If
+                Next
+                TxtQuan.Value = mCount
             End If
         End If
     End Sub
