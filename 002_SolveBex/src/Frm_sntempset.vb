@@ -229,6 +229,7 @@ Public Class Frm_sntempset
             ' With nothing chosen yet, the location list is loaded again. Its SelectedIndexChanged
             ' then fills the grid with the stock list in place of the empty result.
             If ds.Tables("SetSN").Rows.Count = 0 Then
+                myConn.Close()
                 SetLocationcodeCard()
             End If
             TxtQuan.Value = j
@@ -700,9 +701,12 @@ Public Class Frm_sntempset
                         myDataset.Tables("mySN").Rows.RemoveAt(j)
                     End If
                 End If
-                ' TxtQuan is set to the number of grid rows here, not the number of ticked rows.
-                ' BtnRefreshCount and OKData count ticks.
-                TxtQuan.Value = GridView.RowCount
+                ' TxtQuan is set to the number of ticked rows, as BtnRefreshCount and OKData count.
+                Dim md As Integer = 0
+                For i = 0 To GridView.RowCount - 1
+                    If GridView.GetRowCellValue(i, "Chktype") = "Y" Then md = md + 1
+                Next
+                TxtQuan.Value = md
             End If
         End If
     End Sub
