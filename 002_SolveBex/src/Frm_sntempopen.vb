@@ -210,7 +210,7 @@ Public Class Frm_sntempopen
                 End If
             Next
             Me.GridControl.DataSource = ds.Tables("OpenSN")
-            If ds.Tables("OpenSN").Rows.Count = 0 Then Call SetLocationcodeCard()
+            If ds.Tables("OpenSN").Rows.Count = 0 Then myConn.Close() : Call SetLocationcodeCard()
             ' When no serial matches the item, the count is 0.
             TxtQuan.Value = mChk
             myFormParameterStrA = mChk
@@ -698,9 +698,12 @@ Public Class Frm_sntempopen
                         myDsOpenSN.Tables("mySN").Rows.RemoveAt(mRow)
                     End If
                 End If
-                ' This sets TxtQuan to the grid row count, not the ticked count. OKData recomputes
-                ' the ticked count.
-                TxtQuan.Value = GridView.RowCount
+                ' TxtQuan is set to the ticked count, as OKData counts.
+                Dim mTicked As Integer = 0
+                For mFocusedRowHandle = 0 To GridView.RowCount - 1
+                    If GridView.GetRowCellValue(mFocusedRowHandle, "Chktype") = "Y" Then mTicked = mTicked + 1
+                Next
+                TxtQuan.Value = mTicked
             End If
         End If
     End Sub
