@@ -257,6 +257,7 @@ Public Class Frm_sntempsale
                 ' When there are no earlier picks for this line, this reloads the combo. Through
                 ' SelectedIndexChanged, that rebinds the grid to the stock serials in place of the
                 ' empty table.
+                myConn.Close()
                 SetLocationcodeCard()
             End If
             TxtQuan.Value = mmRow
@@ -537,6 +538,9 @@ Public Class Frm_sntempsale
     End Sub
 
     Private Sub ComboLocationSeek_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboLocationSeek.SelectedIndexChanged
+        If mChkfoundAR = True Then
+            Exit Sub
+        End If
         If TxtStcode.Text.Length > 0 Then
             SeekStcardSN(TxtStcode.Text)
         End If
