@@ -135,9 +135,9 @@ Partial Public Class Frm_transfer
                         zSql = "Update Stocklocation "
 
                         If mChk = "CUT" Then
-                            zSql = zSql & "Set Quan = " & zQuan - dsBLST.Tables("Transferdetail").Rows(i)("Stquan") & " "
+                            zSql = zSql & "Set Quan = " & NumberText(zQuan - dsBLST.Tables("Transferdetail").Rows(i)("Stquan")) & " "
                         Else
-                            zSql = zSql & "Set Quan = " & zQuan + dsBLST.Tables("Transferdetail").Rows(i)("Stquan") & " "
+                            zSql = zSql & "Set Quan = " & NumberText(zQuan + dsBLST.Tables("Transferdetail").Rows(i)("Stquan")) & " "
                         End If
 
                         zSql = zSql & "Where Stcode = " & LocationParamMarker("Stcode") & " And "
@@ -161,9 +161,9 @@ Partial Public Class Frm_transfer
                         zSql = zSql & " Values (" & LocationParamMarker("Stcode") & ","
                         zSql = zSql & "" & LocationParamMarker("Locationcode") & ","
                         If mChk = "CUT" Then
-                            zSql = zSql & "" & zQuan - dsBLST.Tables("Transferdetail").Rows(i)("Stquan") & ")"
+                            zSql = zSql & "" & NumberText(zQuan - dsBLST.Tables("Transferdetail").Rows(i)("Stquan")) & ")"
                         Else
-                            zSql = zSql & "" & zQuan + dsBLST.Tables("Transferdetail").Rows(i)("Stquan") & ")"
+                            zSql = zSql & "" & NumberText(zQuan + dsBLST.Tables("Transferdetail").Rows(i)("Stquan")) & ")"
 
                         End If
 
@@ -186,9 +186,9 @@ Partial Public Class Frm_transfer
                         zSql = "Update Stocklocation "
 
                         If mChk = "CUT" Then
-                            zSql = zSql & "Set Quan = " & zstQuan + dsBLST.Tables("Transferdetail").Rows(i)("Stquan") & " "
+                            zSql = zSql & "Set Quan = " & NumberText(zstQuan + dsBLST.Tables("Transferdetail").Rows(i)("Stquan")) & " "
                         Else
-                            zSql = zSql & "Set Quan = " & zstQuan - dsBLST.Tables("Transferdetail").Rows(i)("Stquan") & " "
+                            zSql = zSql & "Set Quan = " & NumberText(zstQuan - dsBLST.Tables("Transferdetail").Rows(i)("Stquan")) & " "
                         End If
 
                         zSql = zSql & "Where Stcode = " & LocationParamMarker("Stcode") & " And "
@@ -212,9 +212,9 @@ Partial Public Class Frm_transfer
                         zSql = zSql & " Values (" & LocationParamMarker("Stcode") & ","
                         zSql = zSql & "" & LocationParamMarker("Locationcode") & ","
                         If mChk = "CUT" Then
-                            zSql = zSql & "" & zstQuan + dsBLST.Tables("Transferdetail").Rows(i)("Stquan") & ")"
+                            zSql = zSql & "" & NumberText(zstQuan + dsBLST.Tables("Transferdetail").Rows(i)("Stquan")) & ")"
                         Else
-                            zSql = zSql & "" & zstQuan - dsBLST.Tables("Transferdetail").Rows(i)("Stquan") & ")"
+                            zSql = zSql & "" & NumberText(zstQuan - dsBLST.Tables("Transferdetail").Rows(i)("Stquan")) & ")"
 
                         End If
 
