@@ -119,15 +119,15 @@ Partial Public Class Frm_transfer
                     mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stgroupcode")) & "',"
                     mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
                     mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Usecount")) & "',"
-                    mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                    mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stcut")) & ","
                     mySQL = mySQL & "'" & Mid(GridView.GetFocusedRowCellValue("Stminus"), 1, 1) & "',"
                     mySQL = mySQL & "'" & Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1) & "',"
                     mySQL = mySQL & "'" & Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1) & "',"
-                    mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") & ","
+                    mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost")) & ","
                     mySQL = mySQL & "'" & Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1) & "',"
-                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
-                    mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                    mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
+                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("SN")) & "',"
+                    mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Quan")) & ","
+                    mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stquan")) & ","
                     mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationsrc")) & "',"
                     mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationdes")) & "',"
                     mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Refstcarditem") & ")"
@@ -159,8 +159,8 @@ Partial Public Class Frm_transfer
                                         If Not IsDBNull(mySqldr.Item("Maxitem")) Then Maxitem = mySqldr.Item("Maxitem")
                                     End If
                                     mySqldr.Close()
-                                    mySQL = "Update Stcard Set SNstatus='N' Where Stcode ='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
-                                    mySQL = mySQL & " And Inseries ='" & GridView.GetFocusedRowCellValue("SN") & "' "
+                                    mySQL = "Update Stcard Set SNstatus='N' Where Stcode ='" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "' "
+                                    mySQL = mySQL & " And Inseries ='" & QuoteText(GridView.GetFocusedRowCellValue("SN")) & "' "
                                     With myCmd
                                         .CommandType = CommandType.Text
                                         .CommandText = mySQL
@@ -171,8 +171,8 @@ Partial Public Class Frm_transfer
                                     mySQL = "Insert Into Stcard(Stcarditem,Stcode,Locationcode,Days,Times,Srcdoc,Refdoc,Part,Inseries,SNstatus,Instock,"
                                     mySQL = mySQL & " Incost,Insumcost,Outseries,Refstcarditem,Outstock,Outcost,Outsumcost,Usercode,Lotremain)"
                                     mySQL = mySQL & " Values (" & Maxitem + 1 & ","
-                                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Locationsrc") & "',"
+                                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationsrc")) & "',"
                                     mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                     mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                     mySQL = mySQL & "'" & Me.Name & "',"
@@ -183,11 +183,11 @@ Partial Public Class Frm_transfer
                                     mySQL = mySQL & "" & "0.0" & ","
                                     mySQL = mySQL & "" & "0.0" & ","
                                     mySQL = mySQL & "" & "0.0" & ","
-                                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
+                                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("SN")) & "',"
                                     mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Item") & ","
                                     mySQL = mySQL & "" & "1.0" & ","
-                                    mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") & ","
-                                    mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") & ","
+                                    mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost")) & ","
+                                    mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost")) & ","
                                     mySQL = mySQL & "'" & myUserCode & "',"
                                     mySQL = mySQL & "" & "0.0" & ")"
                                     With myCmd
@@ -213,18 +213,18 @@ Partial Public Class Frm_transfer
                                     mySQL = "Insert Into Stcard(Stcarditem,Stcode,Locationcode,Days,Times,Srcdoc,Refdoc,Part,Inseries,SNstatus,Instock,"
                                     mySQL = mySQL & " Incost,Insumcost,Outseries,Refstcarditem,Outstock,Outcost,Outsumcost,Usercode,Lotremain)"
                                     mySQL = mySQL & " Values (" & Maxitem + 1 & ","
-                                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Locationdes") & "',"
+                                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationdes")) & "',"
                                     mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                     mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                     mySQL = mySQL & "'" & Me.Name & "',"
                                     mySQL = mySQL & "'" & QuoteText(TxtDocno.Text) & "',"
                                     mySQL = mySQL & "'" & ShowFormText(Me.Text) & "',"
-                                    mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
+                                    mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("SN")) & "',"
                                     mySQL = mySQL & "" & "'Y'" & ","
                                     mySQL = mySQL & "" & "1.0" & ","
-                                    mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") & ","
-                                    mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") & ","
+                                    mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost")) & ","
+                                    mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost")) & ","
                                     mySQL = mySQL & "" & "''" & ","
                                     mySQL = mySQL & "" & "0.0" & ","
                                     mySQL = mySQL & "" & "0.0" & ","
@@ -257,8 +257,8 @@ Partial Public Class Frm_transfer
                                         mySQL = "Insert Into Stcard(Stcarditem,Stcode,Locationcode,Days,Times,Srcdoc,Refdoc,Part,Inseries,SNstatus,Instock,"
                                         mySQL = mySQL & " Incost,Insumcost,Outseries,Refstcarditem,Outstock,Outcost,Outsumcost,Usercode,Lotremain)"
                                         mySQL = mySQL & " Values (" & Maxitem + 1 & ","
-                                        mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                                        mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Locationsrc") & "',"
+                                        mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                                        mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationsrc")) & "',"
                                         mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                         mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                         mySQL = mySQL & "'" & Me.Name & "',"
@@ -271,9 +271,9 @@ Partial Public Class Frm_transfer
                                         mySQL = mySQL & "" & "0.0" & ","
                                         mySQL = mySQL & "" & "''" & ","
                                         mySQL = mySQL & "" & "0.0" & ","
-                                        mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                                        mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") & ","
-                                        mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") * GridView.GetFocusedRowCellValue("Stquan") & ","
+                                        mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                                        mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost")) & ","
+                                        mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost") * GridView.GetFocusedRowCellValue("Stquan")) & ","
                                         mySQL = mySQL & "'" & myUserCode & "',"
                                         mySQL = mySQL & "" & "0.0" & ")"
                                         With myCmd
@@ -299,8 +299,8 @@ Partial Public Class Frm_transfer
                                         mySQL = "Insert Into Stcard(Stcarditem,Stcode,Locationcode,Days,Times,Srcdoc,Refdoc,Part,Inseries,SNstatus,Instock,"
                                         mySQL = mySQL & " Incost,Insumcost,Outseries,Refstcarditem,Outstock,Outcost,Outsumcost,Usercode,Lotremain)"
                                         mySQL = mySQL & " Values (" & Maxitem + 1 & ","
-                                        mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                                        mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Locationdes") & "',"
+                                        mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                                        mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationdes")) & "',"
                                         mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                         mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                         mySQL = mySQL & "'" & Me.Name & "',"
@@ -308,9 +308,9 @@ Partial Public Class Frm_transfer
                                         mySQL = mySQL & "'" & ShowFormText(Me.Text) & "',"
                                         mySQL = mySQL & "" & "''" & ","
                                         mySQL = mySQL & "" & "''" & ","
-                                        mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                                        mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") & ","
-                                        mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") * GridView.GetFocusedRowCellValue("Stquan") & ","
+                                        mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                                        mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost")) & ","
+                                        mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost") * GridView.GetFocusedRowCellValue("Stquan")) & ","
                                         mySQL = mySQL & "'" & "" & "',"
                                         mySQL = mySQL & "" & "0.0" & ","
                                         mySQL = mySQL & "" & "0.0" & ","
@@ -343,7 +343,7 @@ Partial Public Class Frm_transfer
                                             Lotremain = 0
                                             LotNumber = ""
                                             mySQL = "Select * From Stcard  "
-                                            mySQL = mySQL & "  Where Stcode ='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
+                                            mySQL = mySQL & "  Where Stcode ='" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "' "
                                             mySQL = mySQL & " And Stcarditem =" & GridView.GetFocusedRowCellValue("Refstcarditem") & " "
                                             With myCmd
                                                 .CommandType = CommandType.Text
@@ -365,8 +365,8 @@ Partial Public Class Frm_transfer
                                             mySQL = "Insert Into Stcard(Stcarditem,Stcode,Locationcode,Days,Times,Srcdoc,Refdoc,Part,Inseries,SNstatus,Instock,"
                                             mySQL = mySQL & " Incost,Insumcost,Outseries,Refstcarditem,Outstock,Outcost,Outsumcost,Usercode,Lotremain)"
                                             mySQL = mySQL & " Values (" & Maxitem + 1 & ","
-                                            mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                                            mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Locationsrc") & "',"
+                                            mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                                            mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationsrc")) & "',"
                                             mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                             mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                             mySQL = mySQL & "'" & Me.Name & "',"
@@ -377,11 +377,11 @@ Partial Public Class Frm_transfer
                                             mySQL = mySQL & "" & "0.0" & ","
                                             mySQL = mySQL & "" & "0.0" & ","
                                             mySQL = mySQL & "" & "0.0" & ","
-                                            mySQL = mySQL & "'" & LotNumber & "',"
+                                            mySQL = mySQL & "'" & QuoteText(LotNumber) & "',"
                                             mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Refstcarditem") & ","
-                                            mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                                            mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") & ","
-                                            mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") * GridView.GetFocusedRowCellValue("Stquan") & ","
+                                            mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                                            mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost")) & ","
+                                            mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost") * GridView.GetFocusedRowCellValue("Stquan")) & ","
                                             mySQL = mySQL & "'" & myUserCode & "',"
                                             mySQL = mySQL & "" & "0.0" & ")"
                                             With myCmd
@@ -392,9 +392,9 @@ Partial Public Class Frm_transfer
                                                 .ExecuteNonQuery()
                                             End With
                                             If Lotremain - GridView.GetFocusedRowCellValue("Stquan") = 0 Then
-                                                mySQL = "Update Stcard Set Lotremain=" & Lotremain - GridView.GetFocusedRowCellValue("Stquan") & " ,"
+                                                mySQL = "Update Stcard Set Lotremain=" & NumberText(Lotremain - GridView.GetFocusedRowCellValue("Stquan")) & " ,"
                                                 mySQL = mySQL & "SNstatus='N' "
-                                                mySQL = mySQL & " Where Stcode ='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
+                                                mySQL = mySQL & " Where Stcode ='" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "' "
                                                 mySQL = mySQL & " And Stcarditem =" & GridView.GetFocusedRowCellValue("Refstcarditem") & " "
                                                 With myCmd
                                                     .CommandType = CommandType.Text
@@ -404,9 +404,9 @@ Partial Public Class Frm_transfer
                                                     .ExecuteNonQuery()
                                                 End With
                                             Else
-                                                mySQL = "Update Stcard Set Lotremain=" & Lotremain - GridView.GetFocusedRowCellValue("Stquan") & ", "
+                                                mySQL = "Update Stcard Set Lotremain=" & NumberText(Lotremain - GridView.GetFocusedRowCellValue("Stquan")) & ", "
                                                 mySQL = mySQL & "SNstatus='Y' "
-                                                mySQL = mySQL & "  Where Stcode ='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
+                                                mySQL = mySQL & "  Where Stcode ='" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "' "
                                                 mySQL = mySQL & " And Stcarditem =" & GridView.GetFocusedRowCellValue("Refstcarditem") & " "
                                                 With myCmd
                                                     .CommandType = CommandType.Text
@@ -432,25 +432,25 @@ Partial Public Class Frm_transfer
                                             mySQL = "Insert Into Stcard(Stcarditem,Stcode,Locationcode,Days,Times,Srcdoc,Refdoc,Part,Inseries,SNstatus,Instock,"
                                             mySQL = mySQL & " Incost,Insumcost,Outseries,Refstcarditem,Outstock,Outcost,Outsumcost,Usercode,Lotremain)"
                                             mySQL = mySQL & " Values (" & Maxitem + 1 & ","
-                                            mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                                            mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("Locationdes") & "',"
+                                            mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                                            mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationdes")) & "',"
                                             mySQL = mySQL & "'" & CheckDate(TxtDays.DateTime) & "',"
                                             mySQL = mySQL & "'" & TxtTimes.Text & "',"
                                             mySQL = mySQL & "'" & Me.Name & "',"
                                             mySQL = mySQL & "'" & QuoteText(TxtDocno.Text) & "',"
                                             mySQL = mySQL & "'" & ShowFormText(Me.Text) & "',"
-                                            mySQL = mySQL & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
+                                            mySQL = mySQL & "'" & QuoteText(GridView.GetFocusedRowCellValue("SN")) & "',"
                                             mySQL = mySQL & "" & "'Y'" & ","
-                                            mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stquan") & ","
-                                            mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") & ","
-                                            mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stdcost") * GridView.GetFocusedRowCellValue("Stquan") & ","
+                                            mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stquan")) & ","
+                                            mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost")) & ","
+                                            mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stdcost") * GridView.GetFocusedRowCellValue("Stquan")) & ","
                                             mySQL = mySQL & "'" & "" & "',"
                                             mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Refstcarditem") & ","
                                             mySQL = mySQL & "" & "0.0" & ","
                                             mySQL = mySQL & "" & "0.0" & ","
                                             mySQL = mySQL & "" & "0.0" & ","
                                             mySQL = mySQL & "'" & myUserCode & "',"
-                                            mySQL = mySQL & "" & GridView.GetFocusedRowCellValue("Stquan") & ")"
+                                            mySQL = mySQL & "" & NumberText(GridView.GetFocusedRowCellValue("Stquan")) & ")"
                                             With myCmd
                                                 .CommandType = CommandType.Text
                                                 .CommandText = mySQL
@@ -497,6 +497,10 @@ Partial Public Class Frm_transfer
 
     Private Function QuoteText(ByVal mValue As Object) As String
         Return Replace(Convert.ToString(mValue), "'", "''")
+    End Function
+
+    Private Function NumberText(ByVal mValue As Object) As String
+        Return CDec(mValue).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
 End Class
