@@ -206,9 +206,9 @@ Partial Public Class Frm_open
                             If mChk = "CUT" Then
                                 ' The location moves by Stquan, the same amount added to or taken
                                 ' from Totalquan above.
-                                mSQL = mSQL & "Set Quan = " & mStockQty - mDs.Tables("Opendetail").Rows(I)("Stquan") & " "
+                                mSQL = mSQL & "Set Quan = " & AddSqlParam(myCmd, mStockQty - mDs.Tables("Opendetail").Rows(I)("Stquan")) & " "
                             Else
-                                mSQL = mSQL & "Set Quan = " & mStockQty + mDs.Tables("Opendetail").Rows(I)("Stquan") & " "
+                                mSQL = mSQL & "Set Quan = " & AddSqlParam(myCmd, mStockQty + mDs.Tables("Opendetail").Rows(I)("Stquan")) & " "
                             End If
                             mSQL = mSQL & "Where Stcode = " & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & " And "
                             mSQL = mSQL & "Locationcode = " & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Locationcode")) & " "
@@ -225,9 +225,9 @@ Partial Public Class Frm_open
                             mSQL = mSQL & " Values (" & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & ","
                             mSQL = mSQL & "" & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Locationcode")) & ","
                             If mChk = "CUT" Then
-                                mSQL = mSQL & "" & mStockQty - mDs.Tables("Opendetail").Rows(I)("Stquan") & ")"
+                                mSQL = mSQL & "" & AddSqlParam(myCmd, mStockQty - mDs.Tables("Opendetail").Rows(I)("Stquan")) & ")"
                             Else
-                                mSQL = mSQL & "" & mStockQty + mDs.Tables("Opendetail").Rows(I)("Stquan") & ")"
+                                mSQL = mSQL & "" & AddSqlParam(myCmd, mStockQty + mDs.Tables("Opendetail").Rows(I)("Stquan")) & ")"
                             End If
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -325,9 +325,9 @@ Partial Public Class Frm_open
                                 If mChk = "CUT" Then
                                     ' The location moves by the serial count at that location,
                                     ' while Totalquan moved by Quan as a whole.
-                                    mSQL = mSQL & "Set Quan = " & mStockQty - mDsSN.Tables("OpenSN").Rows(J)("QTY") & " "
+                                    mSQL = mSQL & "Set Quan = " & AddSqlParam(myCmd, mStockQty - mDsSN.Tables("OpenSN").Rows(J)("QTY")) & " "
                                 Else
-                                    mSQL = mSQL & "Set Quan = " & mStockQty + mDsSN.Tables("OpenSN").Rows(J)("QTY") & " "
+                                    mSQL = mSQL & "Set Quan = " & AddSqlParam(myCmd, mStockQty + mDsSN.Tables("OpenSN").Rows(J)("QTY")) & " "
                                 End If
                                 mSQL = mSQL & "Where Stcode = " & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & " And "
                                 mSQL = mSQL & "Locationcode = " & AddSqlParam(myCmd, mDsSN.Tables("OpenSN").Rows(J)("SNLocation")) & " "
@@ -344,9 +344,9 @@ Partial Public Class Frm_open
                                 mSQL = mSQL & " Values (" & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & ","
                                 mSQL = mSQL & "" & AddSqlParam(myCmd, mDsSN.Tables("OpenSN").Rows(J)("SNLocation")) & ","
                                 If mChk = "CUT" Then
-                                    mSQL = mSQL & "" & mStockQty - mDsSN.Tables("OpenSN").Rows(J)("QTY") & ")"
+                                    mSQL = mSQL & "" & AddSqlParam(myCmd, mStockQty - mDsSN.Tables("OpenSN").Rows(J)("QTY")) & ")"
                                 Else
-                                    mSQL = mSQL & "" & mStockQty + mDsSN.Tables("OpenSN").Rows(J)("QTY") & ")"
+                                    mSQL = mSQL & "" & AddSqlParam(myCmd, mStockQty + mDsSN.Tables("OpenSN").Rows(J)("QTY")) & ")"
                                 End If
                                 With myCmd
                                     .CommandType = CommandType.Text
@@ -451,9 +451,9 @@ Partial Public Class Frm_open
                                 If mChk = "CUT" Then
                                     ' The location moves by the summed lot quantity at that
                                     ' location, while Totalquan moved by Quan as a whole.
-                                    mSQL = mSQL & "Set Quan = " & mStockQty - mDsLot.Tables("Openlotno").Rows(J)("QTY") & " "
+                                    mSQL = mSQL & "Set Quan = " & AddSqlParam(myCmd, mStockQty - mDsLot.Tables("Openlotno").Rows(J)("QTY")) & " "
                                 Else
-                                    mSQL = mSQL & "Set Quan = " & mStockQty + mDsLot.Tables("Openlotno").Rows(J)("QTY") & " "
+                                    mSQL = mSQL & "Set Quan = " & AddSqlParam(myCmd, mStockQty + mDsLot.Tables("Openlotno").Rows(J)("QTY")) & " "
                                 End If
                                 mSQL = mSQL & "Where Stcode = " & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & " And "
                                 mSQL = mSQL & "Locationcode = " & AddSqlParam(myCmd, mDsLot.Tables("Openlotno").Rows(J)("Lotlocation")) & " "
@@ -470,9 +470,9 @@ Partial Public Class Frm_open
                                 mSQL = mSQL & " Values (" & AddSqlParam(myCmd, mDs.Tables("Opendetail").Rows(I)("Stcode")) & ","
                                 mSQL = mSQL & "" & AddSqlParam(myCmd, mDsLot.Tables("Openlotno").Rows(J)("Lotlocation")) & ","
                                 If mChk = "CUT" Then
-                                    mSQL = mSQL & "" & mStockQty - mDsLot.Tables("Openlotno").Rows(J)("QTY") & ") "
+                                    mSQL = mSQL & "" & AddSqlParam(myCmd, mStockQty - mDsLot.Tables("Openlotno").Rows(J)("QTY")) & ") "
                                 Else
-                                    mSQL = mSQL & "" & mStockQty + mDsLot.Tables("Openlotno").Rows(J)("QTY") & ") "
+                                    mSQL = mSQL & "" & AddSqlParam(myCmd, mStockQty + mDsLot.Tables("Openlotno").Rows(J)("QTY")) & ") "
                                 End If
                                 With myCmd
                                     .CommandType = CommandType.Text
