@@ -198,7 +198,7 @@ Partial Public Class Frm_recvother
                         If blHaveStockLocation = True Then
                             ' The new location quantity is the existing quantity plus the line's
                             ' Stquan.
-                            s = "Update Stocklocation Set Quan = " & mQuan1 + myData.Tables("Recvotherdetail").Rows(i)("Stquan") & " "
+                            s = "Update Stocklocation Set Quan = " & CDec(mQuan1 + myData.Tables("Recvotherdetail").Rows(i)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             s = s & "Where Stcode = '" & QuoteStockText(myData.Tables("Recvotherdetail").Rows(i)("Stcode")) & "' And "
                             s = s + "Locationcode = '" & QuoteStockText(myData.Tables("Recvotherdetail").Rows(i)("Locationcode")) & "' "
 
@@ -214,7 +214,7 @@ Partial Public Class Frm_recvother
                             s = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                             s = s & " Values ('" & QuoteStockText(myData.Tables("Recvotherdetail").Rows(i)("Stcode")) & "',"
                             s = s & "'" & QuoteStockText(myData.Tables("Recvotherdetail").Rows(i)("Locationcode")) & "',"
-                            s = s & "" & mQuan1 + myData.Tables("Recvotherdetail").Rows(i)("Stquan") & ")"
+                            s = s & "" & CDec(mQuan1 + myData.Tables("Recvotherdetail").Rows(i)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -276,7 +276,7 @@ Partial Public Class Frm_recvother
                             mySqldr.Close()
 
                             If blHaveStockLocation = True Then
-                                s = "Update Stocklocation Set Quan = " & mQuan1 + SNData.Tables("RecvotherSN").Rows(j)("QTY") & " "
+                                s = "Update Stocklocation Set Quan = " & CDec(mQuan1 + SNData.Tables("RecvotherSN").Rows(j)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 s = s & "Where Stcode = '" & QuoteStockText(myData.Tables("Recvotherdetail").Rows(i)("Stcode")) & "' And "
                                 s = s + "Locationcode = '" & QuoteStockText(SNData.Tables("RecvotherSN").Rows(j)("SNLocation")) & "' "
 
@@ -294,7 +294,7 @@ Partial Public Class Frm_recvother
                                 s = s & "'" & QuoteStockText(SNData.Tables("RecvotherSN").Rows(j)("SNLocation")) & "',"
                                 ' In this branch mQuan1 is 0, so the inserted quantity is the
                                 ' serial count alone.
-                                s = s & "" & SNData.Tables("RecvotherSN").Rows(j)("QTY") & ")"
+                                s = s & "" & CDec(SNData.Tables("RecvotherSN").Rows(j)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                                 With myCmd
                                     .CommandType = CommandType.Text
@@ -356,7 +356,7 @@ Partial Public Class Frm_recvother
                             mySqldr.Close()
 
                             If blHaveStockLocation = True Then
-                                s = "Update Stocklocation Set Quan = " & mQuan1 + LotData.Tables("Recvotherlotno").Rows(j)("QTY") & " "
+                                s = "Update Stocklocation Set Quan = " & CDec(mQuan1 + LotData.Tables("Recvotherlotno").Rows(j)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 s = s & "Where Stcode = '" & QuoteStockText(myData.Tables("Recvotherdetail").Rows(i)("Stcode")) & "' And "
                                 s = s + "Locationcode = '" & QuoteStockText(LotData.Tables("Recvotherlotno").Rows(j)("Lotlocation")) & "' "
 
@@ -374,7 +374,7 @@ Partial Public Class Frm_recvother
                                 s = s & "'" & QuoteStockText(LotData.Tables("Recvotherlotno").Rows(j)("Lotlocation")) & "',"
                                 ' In this branch mQuan1 is 0, so the inserted quantity is the lot
                                 ' sum alone.
-                                s = s & "" & LotData.Tables("Recvotherlotno").Rows(j)("QTY") & ")"
+                                s = s & "" & CDec(LotData.Tables("Recvotherlotno").Rows(j)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                                 With myCmd
                                     .CommandType = CommandType.Text
