@@ -158,7 +158,7 @@ Partial Public Class Frm_recvother
 
                     If myDS.Tables("Recvotherdetail").Rows(j).Item("SNType") = "N" Then
                         If myLocationAllowDeduct = True Then
-                            mysql = "Update Stocklocation Set Quan = " & myquanloc - myDS.Tables("Recvotherdetail").Rows(j).Item("Stquan") & " "
+                            mysql = "Update Stocklocation Set Quan = " & CDec(myquanloc - myDS.Tables("Recvotherdetail").Rows(j).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mysql = mysql & "Where Stcode = '" & myDS.Tables("Recvotherdetail").Rows(j).Item("Stcode") & "' And "
                             mysql = mysql & "Locationcode = '" & myDS.Tables("Recvotherdetail").Rows(j).Item("Locationcode") & "' "
                             With myCmd
@@ -172,7 +172,7 @@ Partial Public Class Frm_recvother
                             mysql = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                             mysql = mysql & " Values ('" & myDS.Tables("Recvotherdetail").Rows(j).Item("Stcode") & "',"
                             mysql = mysql & "'" & myDS.Tables("Recvotherdetail").Rows(j).Item("Locationcode") & "',"
-                            mysql = mysql & "" & myquanloc - myDS.Tables("Recvotherdetail").Rows(j).Item("Stquan") & ")"
+                            mysql = mysql & "" & CDec(myquanloc - myDS.Tables("Recvotherdetail").Rows(j).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mysql
@@ -221,7 +221,7 @@ Partial Public Class Frm_recvother
                             End If
                             mySqldr.Close()
                             If myLocationAllowDeduct = True Then
-                                mysql = "Update Stocklocation Set Quan = " & myquanloc - myDSserial.Tables("RecvSN").Rows(k).Item("QTY") & " "
+                                mysql = "Update Stocklocation Set Quan = " & CDec(myquanloc - myDSserial.Tables("RecvSN").Rows(k).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 mysql = mysql & "Where Stcode = '" & myDS.Tables("Recvotherdetail").Rows(j).Item("Stcode") & "' And "
                                 mysql = mysql & "Locationcode = '" & myDSserial.Tables("RecvSN").Rows(k).Item("SNLocation") & "' "
                                 With myCmd
@@ -235,7 +235,7 @@ Partial Public Class Frm_recvother
                                 mysql = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                                 mysql = mysql & " Values ('" & myDS.Tables("Recvotherdetail").Rows(j).Item("Stcode") & "',"
                                 mysql = mysql & "'" & myDSserial.Tables("RecvSN").Rows(k).Item("SNLocation") & "',"
-                                mysql = mysql & "" & myquanloc - myDSserial.Tables("RecvSN").Rows(k).Item("QTY") & ")"
+                                mysql = mysql & "" & CDec(myquanloc - myDSserial.Tables("RecvSN").Rows(k).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 With myCmd
                                     .CommandType = CommandType.Text
                                     .CommandText = mysql
@@ -286,7 +286,7 @@ Partial Public Class Frm_recvother
                             End If
                             mySqldr.Close()
                             If myLocationAllowDeduct = True Then
-                                mysql = "Update Stocklocation Set Quan = " & myquanloc - myDSlot.Tables("Recvotherlotno").Rows(k).Item("QTY") & " "
+                                mysql = "Update Stocklocation Set Quan = " & CDec(myquanloc - myDSlot.Tables("Recvotherlotno").Rows(k).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 mysql = mysql & "Where Stcode = '" & myDS.Tables("Recvotherdetail").Rows(j).Item("Stcode") & "' And "
                                 mysql = mysql & "Locationcode = '" & myDSlot.Tables("Recvotherlotno").Rows(k).Item("Lotlocation") & "' "
                                 With myCmd
@@ -300,7 +300,7 @@ Partial Public Class Frm_recvother
                                 mysql = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                                 mysql = mysql & " Values ('" & myDS.Tables("Recvotherdetail").Rows(j).Item("Stcode") & "',"
                                 mysql = mysql & "'" & myDSlot.Tables("Recvotherlotno").Rows(k).Item("Lotlocation") & "',"
-                                mysql = mysql & "" & myquanloc - myDSlot.Tables("Recvotherlotno").Rows(k).Item("QTY") & ")"
+                                mysql = mysql & "" & CDec(myquanloc - myDSlot.Tables("Recvotherlotno").Rows(k).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 With myCmd
                                     .CommandType = CommandType.Text
                                     .CommandText = mysql
