@@ -136,7 +136,7 @@ Partial Public Class Frm_transfer
             mySqldr.Close()
 
             'Stcard
-            mySql = "Update Stcard Set Lotremain=" & myTotal + myDs.Tables("Transferdetail").Rows(myCount).Item("Stquan") & ", "
+            mySql = "Update Stcard Set Lotremain=" & NumberText(myTotal + myDs.Tables("Transferdetail").Rows(myCount).Item("Stquan")) & ", "
             mySql = mySql & "SNstatus='Y' "
             mySql = mySql & " Where Stcode =" & "'" & SqlQuote(myDs.Tables("Transferdetail").Rows(myCount).Item("Stcode")) & "' "
             mySql = mySql & " And Stcarditem=" & myDs.Tables("Transferdetail").Rows(myCount).Item("Refstcarditem") & " "
