@@ -155,7 +155,7 @@ Partial Public Class Frm_open
             ' example, a remainder of -5 and a quantity of 5 write Lotremain 0 with 'N'. A
             ' remainder of 3 and a quantity of 5 write 8 with 'Y'.
             If myLotremain + ds.Tables("Openlotno").Rows(i)("Lotquan") = 0 Then
-                myS = "Update Stcard Set Lotremain=" & myLotremain + ds.Tables("Openlotno").Rows(i)("Lotquan") & " ,"
+                myS = "Update Stcard Set Lotremain=" & CDec(myLotremain + ds.Tables("Openlotno").Rows(i)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                 myS = myS & "SNstatus='N' "
                 myS = myS & " Where Stcode ='" & Replace(ds.Tables("Openlotno").Rows(i)("Stcode").ToString, "'", "''") & "' "
                 myS = myS & " And Inseries ='" & Replace(ds.Tables("Openlotno").Rows(i)("Lotno").ToString, "'", "''") & "' "
@@ -167,7 +167,7 @@ Partial Public Class Frm_open
                     .ExecuteNonQuery()
                 End With
             Else
-                myS = "Update Stcard Set Lotremain=" & myLotremain + ds.Tables("Openlotno").Rows(i)("Lotquan") & ", "
+                myS = "Update Stcard Set Lotremain=" & CDec(myLotremain + ds.Tables("Openlotno").Rows(i)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 myS = myS & "SNstatus='Y' "
                 myS = myS & "  Where Stcode ='" & Replace(ds.Tables("Openlotno").Rows(i)("Stcode").ToString, "'", "''") & "' "
                 myS = myS & " And Inseries ='" & Replace(ds.Tables("Openlotno").Rows(i)("Lotno").ToString, "'", "''") & "' "
