@@ -735,7 +735,7 @@ Partial Public Class Frm_sale
                                                     ' and 'N'.
                                                     If Myremain - myDsSaleLot.Tables("Salelotno").Rows(j).Item("Lotquan") = 0 Then
                                                         myCmd.Parameters.Clear()
-                                                        StrTemp = "Update Stcard Set Lotremain=" & Myremain - myDsSaleLot.Tables("Salelotno").Rows(j).Item("Lotquan") & " ,"
+                                                        StrTemp = "Update Stcard Set Lotremain=" & CDec(Myremain - myDsSaleLot.Tables("Salelotno").Rows(j).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                                                         StrTemp = StrTemp & "SNstatus='N' "
                                                         StrTemp = StrTemp & " Where Stcode =" & SqlParam(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                         StrTemp = StrTemp & " And Inseries =" & SqlParam(myCmd, myDsSaleLot.Tables("Salelotno").Rows(j).Item("Lotno")) & " "
@@ -748,7 +748,7 @@ Partial Public Class Frm_sale
                                                         End With
                                                     Else
                                                         myCmd.Parameters.Clear()
-                                                        StrTemp = "Update Stcard Set Lotremain=" & Myremain - myDsSaleLot.Tables("Salelotno").Rows(j).Item("Lotquan") & ", "
+                                                        StrTemp = "Update Stcard Set Lotremain=" & CDec(Myremain - myDsSaleLot.Tables("Salelotno").Rows(j).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                                                         StrTemp = StrTemp & "SNstatus='Y' "
                                                         StrTemp = StrTemp & "  Where Stcode =" & SqlParam(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
 
@@ -990,7 +990,7 @@ Partial Public Class Frm_sale
             mySqldr.Close()
             Memberscore = 0
             myCmd.Parameters.Clear()
-            StrTemp = "Select * From Armember Where Arcode =" & SqlParam(myCmd, TxtArcode.Text) & " "
+            StrTemp = "Select * From Armember Where Arcode =" & SqlParam(myCmd, Arcode) & " "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = StrTemp
@@ -1008,7 +1008,7 @@ Partial Public Class Frm_sale
             myCmd.Parameters.Clear()
             StrTemp = "Update Armember Set "
             StrTemp = StrTemp & "Memberscore=Memberscore+(" & Reducerates & ") "
-            StrTemp = StrTemp & " Where Arcode =" & SqlParam(myCmd, TxtArcode.Text) & " "
+            StrTemp = StrTemp & " Where Arcode =" & SqlParam(myCmd, Arcode) & " "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = StrTemp
@@ -1045,8 +1045,8 @@ Partial Public Class Frm_sale
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                ' This read runs on myTr, so it sees the score already raised by the update
-                ' above.
+                ' This read runs on myTr, so for an unchanged customer it sees the score
+                ' already raised by the update above.
                 Memberscore = mySqldr.Item("Memberscore") - Reducerates
             End If
             mySqldr.Close()
