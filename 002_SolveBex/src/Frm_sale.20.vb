@@ -156,7 +156,7 @@ Partial Public Class Frm_sale
             If (Remainold + mydt.Tables("Salelotno").Rows(i).Item("Lotquan")) = 0 Then
                 ' The sold quantity is added back, e.g. Lotremain 5 and Lotquan 3 are written as
                 ' 8.
-                mySql = "Update Stcard Set Lotremain=" & Remainold + mydt.Tables("Salelotno").Rows(i).Item("Lotquan") & " ,"
+                mySql = "Update Stcard Set Lotremain=" & CDec(Remainold + mydt.Tables("Salelotno").Rows(i).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                 mySql = mySql & "SNstatus='N' "
                 mySql = mySql & " Where Stcode ='" & SqlText(mydt.Tables("Salelotno").Rows(i).Item("Stcode")) & "' "
                 mySql = mySql & " And Inseries ='" & SqlText(mydt.Tables("Salelotno").Rows(i).Item("Lotno")) & "' "
@@ -168,7 +168,7 @@ Partial Public Class Frm_sale
                     .ExecuteNonQuery()
                 End With
             Else
-                mySql = "Update Stcard Set Lotremain=" & Remainold + mydt.Tables("Salelotno").Rows(i).Item("Lotquan") & ", "
+                mySql = "Update Stcard Set Lotremain=" & CDec(Remainold + mydt.Tables("Salelotno").Rows(i).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 mySql = mySql & "SNstatus='Y' "
                 mySql = mySql & "  Where Stcode ='" & SqlText(mydt.Tables("Salelotno").Rows(i).Item("Stcode")) & "' "
                 mySql = mySql & " And Inseries ='" & SqlText(mydt.Tables("Salelotno").Rows(i).Item("Lotno")) & "' "
