@@ -216,7 +216,7 @@ Partial Public Class Frm_sale
                 .Connection = myConn
                 .Transaction = myTr
                 .Parameters.Clear()
-                .Parameters.AddWithValue("@Arcode", TxtArcode.Text)
+                .Parameters.AddWithValue("@Arcode", mArcode)
                 mySqldr = .ExecuteReader
             End With
             mySqldr.Read()
@@ -234,7 +234,7 @@ Partial Public Class Frm_sale
                 .Connection = myConn
                 .Transaction = myTr
                 .Parameters.Clear()
-                .Parameters.AddWithValue("@Arcode", TxtArcode.Text)
+                .Parameters.AddWithValue("@Arcode", mArcode)
                 .ExecuteNonQuery()
             End With
 
