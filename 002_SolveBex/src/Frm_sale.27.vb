@@ -142,9 +142,8 @@ Partial Public Class Frm_sale
                 MArcode = mySqldr.Item("Arcode")
                 ' The reader must be closed before the next command runs on the same connection.
                 mySqldr.Close()
-                ' Tests the sale-type combo as currently selected. The loaded sale type is applied
-                ' to the combo only after this block.
-                If ComboSaletype.SelectedIndex = 1 Then
+                ' Tests the loaded sale type, which is applied to the combo only after this block.
+                If CInt(MSaletype) = 1 Then
                     mCommand = "Select * From Arcode Where Arcode=" & mMark
                     With myCmd
                         .CommandType = CommandType.Text
