@@ -762,7 +762,7 @@ Partial Public Class Frm_sale
                                                     ' 'N'.
                                                     If remainmoney - myDsSaleLot.Tables("Salelotno").Rows(db1)("Lotquan") = 0 Then
                                                         myCmd.Parameters.Clear()
-                                                        myStrsql = "Update Stcard Set Lotremain=" & remainmoney - myDsSaleLot.Tables("Salelotno").Rows(db1)("Lotquan") & " ,"
+                                                        myStrsql = "Update Stcard Set Lotremain=" & CDec(remainmoney - myDsSaleLot.Tables("Salelotno").Rows(db1)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                                                         myStrsql = myStrsql & "SNstatus='N' "
                                                         myStrsql = myStrsql & " Where Stcode =" & SqlParam(GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                         myStrsql = myStrsql & " And Inseries =" & SqlParam(myDsSaleLot.Tables("Salelotno").Rows(db1)("Lotno")) & " "
@@ -777,7 +777,7 @@ Partial Public Class Frm_sale
 
                                                     Else
                                                         myCmd.Parameters.Clear()
-                                                        myStrsql = "Update Stcard Set Lotremain=" & remainmoney - myDsSaleLot.Tables("Salelotno").Rows(db1)("Lotquan") & ", "
+                                                        myStrsql = "Update Stcard Set Lotremain=" & CDec(remainmoney - myDsSaleLot.Tables("Salelotno").Rows(db1)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                                                         myStrsql = myStrsql & "SNstatus='Y' "
                                                         myStrsql = myStrsql & "  Where Stcode =" & SqlParam(GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                         myStrsql = myStrsql & " And Inseries =" & SqlParam(myDsSaleLot.Tables("Salelotno").Rows(db1)("Lotno")) & " "
