@@ -12,7 +12,7 @@ Partial Public Class Frm_salelotnumber
         Select Case e.Column.Name
             Case "Lotno"
                 ' Both scans move the focus row by row, so the edited row is saved here and
-                ' restored before its lot number is cleared.
+                ' restored afterwards.
                 ColView = GridView.FocusedRowHandle
                 GridView.MoveFirst()
                 For i As Integer = 0 To GridView.RowCount - 1
@@ -46,6 +46,7 @@ Partial Public Class Frm_salelotnumber
                     End If
                     GridView.MoveNext()
                 Next
+                GridView.FocusedRowHandle = ColView
             Case "Lotquan" : Call Calcamount()
             Case "Lotprice" : Call Calcamount()
             Case "Lotreducemoney" : Call Calcamount()
@@ -105,7 +106,7 @@ Partial Public Class Frm_salelotnumber
         With formnew
             .Location = New Point(159, 101)
 #Disable Warning BC42016 ' การแปลงโดยนัยจาก "Object" เป็น "String"
-            .Calc.Text = GridView.GetFocusedRowCellValue("Lotreducemoney")
+            .Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Lotreducemoney"))
 #Enable Warning BC42016 ' การแปลงโดยนัยจาก "Object" เป็น "String"
             Dim mKeepA As String = myFormParameterStrA
             Dim mKeepC As String = myFormParameterStrC
@@ -124,6 +125,7 @@ Partial Public Class Frm_salelotnumber
             myFormParameterStrC = mKeepC
             Me.KeyPreview = False
         End With
+        formnew.Dispose()
 
 
     End Sub
