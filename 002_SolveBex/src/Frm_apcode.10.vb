@@ -200,6 +200,7 @@ Partial Public Class Frm_apcode
     Private Function CheckLastNantionIDText() As String
         Dim s As String = ""
         Dim mPathfileFrom As String = Application.StartupPath & "\id.txt"
+        If Not File.Exists(mPathfileFrom) Then Return s
         Dim FILE_NAME As StreamReader = File.OpenText(mPathfileFrom)
         Dim rdTxt, ss As String
         Using FILE_NAME
