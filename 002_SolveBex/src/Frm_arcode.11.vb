@@ -103,11 +103,15 @@ Partial Public Class Frm_arcode
     Private Sub TimerSmartcard_Tick(sender As System.Object, e As System.EventArgs) Handles TimerSmartcard.Tick
         ' Disabled first so each button press reads the card only once.
         TimerSmartcard.Enabled = False
-        ReadTextNationID()
-        ' The photo file name is built from the tax ID, so there is nothing to open without one.
-        If Trim(TxtArtaxid.Text).Length > 0 Then
-            OpenImageNationIDFile()
-        End If
+        Try
+            ReadTextNationID()
+            ' The photo file name is built from the tax ID, so there is nothing to open without one.
+            If Trim(TxtArtaxid.Text).Length > 0 Then
+                OpenImageNationIDFile()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
     ''' <summary>
     ''' Reads the first line of id.txt written by the card reader program. Field 0 is the tax ID, 1
