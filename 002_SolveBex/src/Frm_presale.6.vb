@@ -172,7 +172,8 @@ Partial Public Class Frm_presale
                 mcut = mySqldr("Stcut")
 
                 Dim mTotalcost As Decimal = 0
-                ' Cost quantity is taken from mQuanstock before any scale recalculation below.
+                ' Cost quantity is taken from mQuanstock; a scale barcode recomputes it below from
+                ' the weighed quantity.
                 mTotalcost = mySqldr("Stcut") * mQuanstock
                 Dim mTotalprice As Decimal
 
@@ -225,6 +226,7 @@ Partial Public Class Frm_presale
                     mReduce = (mQuanstock * mPrice) - intPriceWeight
                     GridView.SetFocusedRowCellValue(GridView.Columns("Quan"), mQuanstock)
                     GridView.SetFocusedRowCellValue(GridView.Columns("Stquan"), mQuanstock * mcut)
+                    mTotalcost = mQuanstock * mcut
                     GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitempercent"), 0.0)
                     GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitemmoney"), mReduce)
 
