@@ -211,12 +211,13 @@ Partial Public Class Frm_sale
          msgFrms.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
          myFormParameterStrC = "%"
       Else
-         msgFrms.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+         msgFrms.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
          myFormParameterStrC = "$"
       End If
       ' The dialog's base amount is Price times Quan, e.g. 25 × 4 = 100.
       msgFrms.TxtAmount.Value = GridView.GetFocusedRowCellValue("Price") * GridView.GetFocusedRowCellValue("Quan")
       msgFrms.ShowDialog(Me)
+      msgFrms.Dispose()
       mChkLoop = False
       If myFormParameterStrC = "%" Then
          ' Blank results become "0" so that CDec does not throw.
