@@ -186,13 +186,14 @@ Partial Public Class Frm_presale
             f.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
             myFormParameterStrC = "%"
         Else
-            f.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+            f.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
             myFormParameterStrC = "$"
         End If
         ' The line gross is the base for a percent discount; for example, Price 50 and Quan 4 give
         ' 200.
         f.TxtAmount.Value = GridView.GetFocusedRowCellValue("Price") * GridView.GetFocusedRowCellValue("Quan")
         f.ShowDialog(Me)
+        f.Dispose()
         ' The dialog returns money in StrA and percent in StrB. Both are written together so they
         ' stay consistent.
         If myFormParameterStrA.Length > 0 Then
