@@ -26,12 +26,13 @@ Partial Public Class Frm_po
             F.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
             myFormParameterStrC = "%"
         Else
-            F.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+            F.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
             myFormParameterStrC = "$"
         End If
         ' The percent is based on the gross line value before any discount.
         F.TxtAmount.Value = GridView.GetFocusedRowCellValue("Cost") * GridView.GetFocusedRowCellValue("Quan")
         F.ShowDialog(Me)
+        F.Dispose()
         ' An empty result leaves the row unchanged. Otherwise both discount columns are written
         ' together.
         If myFormParameterStrA.Length > 0 Then
