@@ -171,12 +171,13 @@ Partial Public Class Frm_recv
             mForm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
             myFormParameterStrC = "%"
         Else
-            mForm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+            mForm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
             myFormParameterStrC = "$"
         End If
         ' The discount base is line cost times quantity, e.g. 25 × 4 = 100.
         mForm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Cost") * GridView.GetFocusedRowCellValue("Quan")
         mForm.ShowDialog(Me)
+        mForm.Dispose()
         ' The dialog returns the money discount in StrA and the percent in StrB. Both are written
         ' so the two row cells stay consistent.
         If myFormParameterStrA.Length > 0 Then
