@@ -176,13 +176,14 @@ Partial Public Class Frm_recvother
             mCalcForm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
             myFormParameterStrC = "%"
         Else
-            mCalcForm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+            mCalcForm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
             myFormParameterStrC = "$"
         End If
         ' The discount base is the line's gross value. For example, Cost 2.50 and Quan 4 give
         ' 10.00.
         mCalcForm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Cost") * GridView.GetFocusedRowCellValue("Quan")
         mCalcForm.ShowDialog(Me)
+        mCalcForm.Dispose()
         ' The dialog returns money in myFormParameterStrA and percent in myFormParameterStrB. Both
         ' are written together so the two columns agree. An empty myFormParameterStrA leaves both
         ' untouched.
