@@ -123,13 +123,14 @@ Partial Public Class Frm_araddlotnumber
     Private Sub RpLotreducemoney_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpLotreducemoney.ButtonClick
         Dim FrmAddr As New Frm_calcreduce With {.Location = New Point(159, 101)}
 
-        FrmAddr.Calc.Text = CStr(GridView.GetFocusedRowCellValue("Lotreducemoney"))
+        FrmAddr.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Lotreducemoney"))
         Dim mKeepA As String = myFormParameterStrA
         Dim mKeepC As String = myFormParameterStrC
         myFormParameterStrC = "$"
         ' The discount dialog starts from the line's gross amount, price times quantity.
         FrmAddr.TxtAmount.Value = CDec(GridView.GetFocusedRowCellValue("Lotprice") * GridView.GetFocusedRowCellValue("Lotquan"))
         FrmAddr.ShowDialog(Me)
+        FrmAddr.Dispose()
         ' Only a non-empty result from the dialog is written back as the discount.
         If myFormParameterStrA.Length > 0 Then
             GridView.SetFocusedRowCellValue(GridView.Columns("Lotreducemoney"), CDec(myFormParameterStrA))
