@@ -25,7 +25,7 @@ Public Class Frm_calcreduce
         myFormParameterStrC = ""
         myFormParameterStrD = ""
 
-        If CDec(Calc.Text) = 0 Then
+        If Calc.Text.Length = 0 OrElse CDec(Calc.Text) = 0 Then
             Calc.Clear()
             Calc.Text = 0
         End If
