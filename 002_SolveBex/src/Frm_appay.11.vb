@@ -248,11 +248,12 @@ Partial Public Class Frm_appay
             mFrm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
             myFormParameterStrC = "%"
         Else
-            mFrm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+            mFrm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
             myFormParameterStrC = "$"
         End If
         mFrm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Totalcredit")
         mFrm.ShowDialog(Me)
+        mFrm.Dispose()
         ' The row is only updated when the dialog leaves a money value in myFormParameterStrA.
         ' That value and the percentage in myFormParameterStrB are both written back.
         If myFormParameterStrA.Length > 0 Then
@@ -271,11 +272,12 @@ Partial Public Class Frm_appay
             mFrm.Calc.Text = GridView.GetFocusedRowCellValue("Taxcostpercent")
             myFormParameterStrC = "%"
         Else
-            mFrm.Calc.Text = GridView.GetFocusedRowCellValue("Taxcostmoney")
+            mFrm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Taxcostmoney"))
             myFormParameterStrC = "$"
         End If
         mFrm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Totalcredit")
         mFrm.ShowDialog(Me)
+        mFrm.Dispose()
         If myFormParameterStrA.Length > 0 Then
             GridView.SetFocusedRowCellValue(GridView.Columns("Taxcostmoney"), CDec(myFormParameterStrA))
             GridView.SetFocusedRowCellValue(GridView.Columns("Taxcostpercent"), CDec(myFormParameterStrB))
