@@ -236,12 +236,13 @@ Partial Public Class Frm_arpay
             frm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
             myFormParameterStrC = "%"
         Else
-            frm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+            frm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
             myFormParameterStrC = "$"
         End If
 
         frm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Totalcredit")
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' The dialog returns the money in myFormParameterStrA and the percent in
         ' myFormParameterStrB. An empty myFormParameterStrA leaves the row unchanged.
         If myFormParameterStrA.Length > 0 Then
@@ -260,12 +261,13 @@ Partial Public Class Frm_arpay
             frm.Calc.Text = GridView.GetFocusedRowCellValue("Taxcostpercent")
             myFormParameterStrC = "%"
         Else
-            frm.Calc.Text = GridView.GetFocusedRowCellValue("Taxcostmoney")
+            frm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Taxcostmoney"))
             myFormParameterStrC = "$"
         End If
 
         frm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Totalcredit")
         frm.ShowDialog(Me)
+        frm.Dispose()
         If myFormParameterStrA.Length > 0 Then
             GridView.SetFocusedRowCellValue(GridView.Columns("Taxcostmoney"), CDec(myFormParameterStrA))
             GridView.SetFocusedRowCellValue(GridView.Columns("Taxcostpercent"), CDec(myFormParameterStrB))
