@@ -181,7 +181,7 @@ Partial Public Class Frm_apreduce
                 .Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
                 myFormParameterStrC = "%"
             Else
-                .Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+                .Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
                 myFormParameterStrC = "$"
             End If
             ' The discount base is Cost times Quan, for example Cost 50 and Quan 4 give 200.
@@ -196,6 +196,7 @@ Partial Public Class Frm_apreduce
             Me.KeyPreview = False
 
         End With
+        myfrm.Dispose()
     End Sub
 
     Private Sub ComboTaxtype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
