@@ -98,12 +98,13 @@ Partial Public Class Frm_arreduce
             myFrm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
             myFormParameterStrC = "%"
         Else
-            myFrm.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+            myFrm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
             myFormParameterStrC = "$"
         End If
         ' The discount base uses Oldquan, not Quan. For example, Price 120 × Oldquan 2 gives 240.
         myFrm.TxtAmount.Value = GridView.GetFocusedRowCellValue("Price") * GridView.GetFocusedRowCellValue("Oldquan")
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' On return StrA holds the money discount and StrB the percent. Both columns are written
         ' together so they stay consistent.
         If myFormParameterStrA.Length > 0 Then
