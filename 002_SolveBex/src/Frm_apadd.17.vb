@@ -180,12 +180,13 @@ Partial Public Class Frm_apadd
         If GridView.GetFocusedRowCellValue("Reduceitempercent") > 0 Then
             FormSearch.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitempercent")
             myFormParameterStrC = "%"
-        Else : FormSearch.Calc.Text = GridView.GetFocusedRowCellValue("Reduceitemmoney")
+        Else : FormSearch.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
             myFormParameterStrC = "$"
         End If
         ' The discount base is cost times quantity, e.g. 120 × 3 = 360.
         FormSearch.TxtAmount.Value = GridView.GetFocusedRowCellValue("Cost") * GridView.GetFocusedRowCellValue("Quan")
         FormSearch.ShowDialog(Me)
+        FormSearch.Dispose()
         ' The screen returns the money amount in myFormParameterStrA and the percent in
         ' myFormParameterStrB. Both are written back so the two discount columns stay consistent.
         If myFormParameterStrA.Length > 0 Then
