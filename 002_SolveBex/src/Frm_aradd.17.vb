@@ -174,12 +174,13 @@ Partial Public Class Frm_aradd
             myfrm.Calc.Text = CStr(GridView.GetFocusedRowCellValue("Reduceitempercent"))
             myFormParameterStrC = "%"
         Else
-            myfrm.Calc.Text = CStr(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
+            myfrm.Calc.Text = Convert.ToString(GridView.GetFocusedRowCellValue("Reduceitemmoney"))
             myFormParameterStrC = "$"
         End If
         ' The calculator gets the line value before discount: price 50 times quantity 4 gives 200.
         myfrm.TxtAmount.Value = CDec(GridView.GetFocusedRowCellValue("Price") * GridView.GetFocusedRowCellValue("Quan"))
         myfrm.ShowDialog(Me)
+        myfrm.Dispose()
         ' An empty result means nothing was returned. Otherwise StrA holds the discount money and
         ' StrB holds the percentage, and both are written.
         If myFormParameterStrA.Length > 0 Then
