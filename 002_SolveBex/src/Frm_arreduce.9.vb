@@ -445,7 +445,7 @@ Partial Public Class Frm_arreduce
                                                 ' negative one, sets it to 'Y'. Example: -2 + 2 = 0
                                                 ' sets 'N', and 3 + 2 = 5 sets 'Y'.
                                                 If Lotremain + myDsArLot.Tables("Arreducelotno").Rows(j).Item("Lotquan") = 0 Then
-                                                    Sql = "Update Stcard Set Lotremain=" & Lotremain + myDsArLot.Tables("Arreducelotno").Rows(j).Item("Lotquan") & " ,"
+                                                    Sql = "Update Stcard Set Lotremain=" & CDec(Lotremain + myDsArLot.Tables("Arreducelotno").Rows(j).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                                                     Sql = Sql & "SNstatus='N' "
                                                     Sql = Sql & " Where Stcode =" & SqlParam(GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                     Sql = Sql & " And Inseries =" & SqlParam(myDsArLot.Tables("Arreducelotno").Rows(j).Item("Lotno")) & " "
@@ -458,7 +458,7 @@ Partial Public Class Frm_arreduce
                                                         .Parameters.Clear()
                                                     End With
                                                 Else
-                                                    Sql = "Update Stcard Set Lotremain=" & Lotremain + myDsArLot.Tables("Arreducelotno").Rows(j).Item("Lotquan") & ", "
+                                                    Sql = "Update Stcard Set Lotremain=" & CDec(Lotremain + myDsArLot.Tables("Arreducelotno").Rows(j).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                                                     Sql = Sql & "SNstatus='Y' "
                                                     Sql = Sql & "  Where Stcode =" & SqlParam(GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                     Sql = Sql & " And Inseries =" & SqlParam(myDsArLot.Tables("Arreducelotno").Rows(j).Item("Lotno")) & " "
