@@ -391,7 +391,7 @@ Partial Public Class Frm_arreduce
                                                         End If
                                                         mySqldr.Close()
                                                         If myLotremain + myDsArLot.Tables("Arreducelotno").Rows(myJ)("Lotquan") = 0 Then
-                                                            mySql = "Update Stcard Set Lotremain=" & myLotremain + myDsArLot.Tables("Arreducelotno").Rows(myJ)("Lotquan") & " ,"
+                                                            mySql = "Update Stcard Set Lotremain=" & CDec(myLotremain + myDsArLot.Tables("Arreducelotno").Rows(myJ)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                                                             mySql = mySql + "SNstatus='N' "
                                                             mySql = mySql + " Where Stcode ='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
                                                             mySql = mySql + " And Inseries ='" & myDsArLot.Tables("Arreducelotno").Rows(myJ)("Lotno") & "' "
@@ -403,7 +403,7 @@ Partial Public Class Frm_arreduce
                                                                 .ExecuteNonQuery()
                                                             End With
                                                         Else
-                                                            mySql = "Update Stcard Set Lotremain=" & myLotremain + myDsArLot.Tables("Arreducelotno").Rows(myJ)("Lotquan") & ", "
+                                                            mySql = "Update Stcard Set Lotremain=" & CDec(myLotremain + myDsArLot.Tables("Arreducelotno").Rows(myJ)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                                                             mySql = mySql + "SNstatus='Y' "
                                                             mySql = mySql + "  Where Stcode ='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
                                                             mySql = mySql + " And Inseries ='" & myDsArLot.Tables("Arreducelotno").Rows(myJ)("Lotno") & "' "
