@@ -74,7 +74,7 @@ Partial Public Class Frm_arreduce
             ' the lot 'N'. Lotremain 8 and Lotquan 3 gives 5 and marks it 'Y'. A missing row with
             ' Lotquan 3 gives -3 and 'Y'.
             If myDoubleram - myDs.Tables("Arreducelotno").Rows(i).Item("Lotquan") = 0 Then
-                mySql = "Update Stcard Set Lotremain=" & myDoubleram - myDs.Tables("Arreducelotno").Rows(i).Item("Lotquan") & " ,"
+                mySql = "Update Stcard Set Lotremain=" & CDec(myDoubleram - myDs.Tables("Arreducelotno").Rows(i).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                 mySql = mySql & "SNstatus='N' "
                 mySql = mySql & " Where Stcode =" & SqlParamName("Stcode") & " "
                 mySql = mySql & " And Inseries =" & SqlParamName("Lotno") & " "
@@ -86,7 +86,7 @@ Partial Public Class Frm_arreduce
                     .ExecuteNonQuery()
                 End With
             Else
-                mySql = "Update Stcard Set Lotremain=" & myDoubleram - myDs.Tables("Arreducelotno").Rows(i).Item("Lotquan") & ", "
+                mySql = "Update Stcard Set Lotremain=" & CDec(myDoubleram - myDs.Tables("Arreducelotno").Rows(i).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 mySql = mySql & "SNstatus='Y' "
                 mySql = mySql & "  Where Stcode =" & SqlParamName("Stcode") & " "
                 mySql = mySql & " And Inseries =" & SqlParamName("Lotno") & " "
