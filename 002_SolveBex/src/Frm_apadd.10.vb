@@ -492,10 +492,10 @@ Partial Public Class Frm_apadd
                                                         ' Stcard row matching this Stcode and Lotno.
                                                         If Lotremain + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") = 0 Then
                                                             myCmd.Parameters.Clear()
-                                                            Vdocument = "Update Stcard Set Lotremain=" & Lotremain + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") & " ,"
-                                                            Vdocument = Vdocument & " Instock=" & Vinstock + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") & ","
-                                                            Vdocument = Vdocument & " Incost=" & Math.Round(Lotcost, 2) & ","
-                                                            Vdocument = Vdocument & " Insumcost=" & Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotamountcost") & ","
+                                                            Vdocument = "Update Stcard Set Lotremain=" & AddCmdParam(Lotremain + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan")) & " ,"
+                                                            Vdocument = Vdocument & " Instock=" & AddCmdParam(Vinstock + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan")) & ","
+                                                            Vdocument = Vdocument & " Incost=" & AddCmdParam(Math.Round(Lotcost, 2)) & ","
+                                                            Vdocument = Vdocument & " Insumcost=" & AddCmdParam(Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotamountcost")) & ","
                                                             Vdocument = Vdocument & " SNstatus='N' "
                                                             Vdocument = Vdocument & " Where Stcode =" & AddCmdParam(Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                                                             Vdocument = Vdocument & " And Inseries =" & AddCmdParam(Convert.ToString(myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotno"))) & " "
@@ -508,10 +508,10 @@ Partial Public Class Frm_apadd
                                                             End With
                                                         Else
                                                             myCmd.Parameters.Clear()
-                                                            Vdocument = "Update Stcard Set Lotremain=" & Lotremain + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") & ", "
-                                                            Vdocument = Vdocument & " Instock=" & Vinstock + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan") & ","
-                                                            Vdocument = Vdocument & " Incost=" & Math.Round(Lotcost, 2) & ","
-                                                            Vdocument = Vdocument & " Insumcost=" & Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotamountcost") & ","
+                                                            Vdocument = "Update Stcard Set Lotremain=" & AddCmdParam(Lotremain + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan")) & ", "
+                                                            Vdocument = Vdocument & " Instock=" & AddCmdParam(Vinstock + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotquan")) & ","
+                                                            Vdocument = Vdocument & " Incost=" & AddCmdParam(Math.Round(Lotcost, 2)) & ","
+                                                            Vdocument = Vdocument & " Insumcost=" & AddCmdParam(Vinsumcost + myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotamountcost")) & ","
                                                             Vdocument = Vdocument & " SNstatus='Y' "
                                                             Vdocument = Vdocument & "  Where Stcode =" & AddCmdParam(Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                                                             Vdocument = Vdocument & " And Inseries =" & AddCmdParam(Convert.ToString(myDsApLot.Tables("Apaddlotno").Rows(J).Item("Lotno"))) & " "
