@@ -439,10 +439,10 @@ Partial Public Class Frm_apadd
                                                     mLotCostIn = (mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost")) / (mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan"))
                                                 End If
                                                 If mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") = 0 Then
-                                                    strs = "Update Stcard Set Lotremain=" & mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") & " ,"
-                                                    strs = strs & " Instock=" & mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") & ","
-                                                    strs = strs & " Incost=" & Math.Round(mLotCostIn, 2) & ","
-                                                    strs = strs & " Insumcost=" & mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost") & ","
+                                                    strs = "Update Stcard Set Lotremain=" & CDec(mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
+                                                    strs = strs & " Instock=" & CDec(mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                    strs = strs & " Incost=" & CDec(Math.Round(mLotCostIn, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                    strs = strs & " Insumcost=" & CDec(mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                     strs = strs & " SNstatus='N' "
                                                     strs = strs & " Where Stcode ='" & Me.GridView.GetFocusedRowCellValue("Stcode") & "' "
                                                     strs = strs & " And Inseries ='" & EscSqlText(myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno")) & "' "
@@ -456,10 +456,10 @@ Partial Public Class Frm_apadd
                                                 Else
 
 
-                                                    strs = "Update Stcard Set Lotremain=" & mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") & ", "
-                                                    strs = strs & " Instock=" & mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") & ","
-                                                    strs = strs & " Incost=" & Math.Round(mLotCostIn, 2) & ","
-                                                    strs = strs & " Insumcost=" & mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost") & ","
+                                                    strs = "Update Stcard Set Lotremain=" & CDec(mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+                                                    strs = strs & " Instock=" & CDec(mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                    strs = strs & " Incost=" & CDec(Math.Round(mLotCostIn, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                    strs = strs & " Insumcost=" & CDec(mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                     strs = strs & " SNstatus='Y' "
                                                     strs = strs & "  Where Stcode ='" & Me.GridView.GetFocusedRowCellValue("Stcode") & "' "
                                                     strs = strs & " And Inseries ='" & EscSqlText(myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotno")) & "' "
