@@ -94,10 +94,10 @@ Partial Public Class Frm_apadd
             ' A lot whose remainder drops exactly to zero is marked SNstatus 'N'. Any other
             ' result, including a negative one, is marked 'Y'.
             If myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan") = 0 Then
-                strSqlx = "Update Stcard Set Lotremain=" & (myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")) & ","
-                strSqlx += " Instock=" & (myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")) & ","
-                strSqlx += " Incost=" & Math.Round(myStincostx, 2) & ","
-                strSqlx += " Insumcost=" & (myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotamountcost")) & ","
+                strSqlx = "Update Stcard Set Lotremain=" & CDec(myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                strSqlx += " Instock=" & CDec(myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                strSqlx += " Incost=" & CDec(Math.Round(myStincostx, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                strSqlx += " Insumcost=" & CDec(myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 strSqlx += " SNstatus='N' "
                 strSqlx += " Where Stcode =" & ParamMark("Stcode") & " "
                 strSqlx += " And Inseries =" & ParamMark("Lotno") & " "
@@ -113,10 +113,10 @@ Partial Public Class Frm_apadd
                     .Parameters.Clear()
                 End With
             Else
-                strSqlx = "Update Stcard Set Lotremain=" & (myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")) & ", "
-                strSqlx += " Instock=" & (myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")) & ","
-                strSqlx += " Incost=" & Math.Round(myStincostx, 2) & ","
-                strSqlx += " Insumcost=" & (myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotamountcost")) & ","
+                strSqlx = "Update Stcard Set Lotremain=" & CDec(myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+                strSqlx += " Instock=" & CDec(myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                strSqlx += " Incost=" & CDec(Math.Round(myStincostx, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                strSqlx += " Insumcost=" & CDec(myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 strSqlx += " SNstatus='Y' "
                 strSqlx += "  Where Stcode =" & ParamMark("Stcode") & " "
                 strSqlx += " And Inseries =" & ParamMark("Lotno") & " "
