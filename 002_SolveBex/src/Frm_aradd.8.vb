@@ -520,7 +520,7 @@ Partial Public Class Frm_aradd
                                                                 ' The lot is used up exactly, so its remainder
                                                                 ' becomes 0 and SNstatus becomes 'N'. For example,
                                                                 ' Lotremain 5 with Lotquan 5 gives 0.
-                                                                strsql = "Update Stcard Set Lotremain=" & vlordremain - myDsArLot.Tables("Araddlotno").Rows(jLot).Item("Lotquan") & " ,"
+                                                                strsql = "Update Stcard Set Lotremain=" & CDec(vlordremain - myDsArLot.Tables("Araddlotno").Rows(jLot).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                                                                 strsql &= "SNstatus='N' "
                                                                 strsql &= " Where Stcode =" & AddSqlParam(GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                                 strsql &= " And Inseries =" & AddSqlParam(myDsArLot.Tables("Araddlotno").Rows(jLot).Item("Lotno")) & " "
@@ -539,7 +539,7 @@ Partial Public Class Frm_aradd
                                                                 myCmd.Parameters.Clear()
                                                                 ' Some of the lot remains, so SNstatus stays 'Y'.
                                                                 ' For example, Lotremain 5 with Lotquan 2 leaves 3.
-                                                                strsql = "Update Stcard Set Lotremain=" & vlordremain - myDsArLot.Tables("Araddlotno").Rows(jLot).Item("Lotquan") & ", "
+                                                                strsql = "Update Stcard Set Lotremain=" & CDec(vlordremain - myDsArLot.Tables("Araddlotno").Rows(jLot).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                                                                 strsql &= "SNstatus='Y' "
                                                                 strsql &= "  Where Stcode =" & AddSqlParam(GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                                 strsql &= " And Inseries =" & AddSqlParam(myDsArLot.Tables("Araddlotno").Rows(jLot).Item("Lotno")) & " "
