@@ -523,7 +523,7 @@ Partial Public Class Frm_aradd
                             ' update does not touch it.
                             If mLotRemain - myDsArLot.Tables("Araddlotno").Rows(S).Item("Lotquan") = 0 Then
                               myCmd.Parameters.Clear()
-                              mySql = "Update Stcard Set Lotremain=" & mLotRemain - myDsArLot.Tables("Araddlotno").Rows(S).Item("Lotquan") & " ,"
+                              mySql = "Update Stcard Set Lotremain=" & AddSqlParam(myCmd, "Lotremain", mLotRemain - myDsArLot.Tables("Araddlotno").Rows(S).Item("Lotquan")) & " ,"
                               mySql = mySql & "SNstatus='N' "
                               mySql = mySql & " Where Stcode =" & AddSqlParam(myCmd, "Stcode", Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                               mySql = mySql & " And Inseries =" & AddSqlParam(myCmd, "Inseries", Convert.ToString(myDsArLot.Tables("Araddlotno").Rows(S).Item("Lotno"))) & " "
@@ -536,7 +536,7 @@ Partial Public Class Frm_aradd
                               End With
                             Else
                               myCmd.Parameters.Clear()
-                              mySql = "Update Stcard Set Lotremain=" & mLotRemain - myDsArLot.Tables("Araddlotno").Rows(S).Item("Lotquan") & ", "
+                              mySql = "Update Stcard Set Lotremain=" & AddSqlParam(myCmd, "Lotremain", mLotRemain - myDsArLot.Tables("Araddlotno").Rows(S).Item("Lotquan")) & ", "
                               mySql = mySql & "SNstatus='Y' "
                               mySql = mySql & "  Where Stcode =" & AddSqlParam(myCmd, "Stcode", Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                               mySql = mySql & " And Inseries =" & AddSqlParam(myCmd, "Inseries", Convert.ToString(myDsArLot.Tables("Araddlotno").Rows(S).Item("Lotno"))) & " "
