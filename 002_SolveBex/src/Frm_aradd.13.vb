@@ -136,7 +136,7 @@ Partial Public Class Frm_aradd
             ' For example, Lotremain 5 plus Lotquan -5 gives 0 and status 'N'. Lotremain 2 plus
             ' Lotquan 3 gives 5 and status 'Y'.
             If myOldCount + myDs.Tables("Araddlotno").Rows(myRowLot).Item("Lotquan") <= 0 Then
-                SQL = "Update Stcard Set Lotremain=" & myOldCount + myDs.Tables("Araddlotno").Rows(myRowLot).Item("Lotquan") & " ,"
+                SQL = "Update Stcard Set Lotremain=" & CDec(myOldCount + myDs.Tables("Araddlotno").Rows(myRowLot).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                 SQL = SQL & "SNstatus='N' " ' มีค่าเท่ากับ N เพราะว่า มีค่าเป็น 0
                 SQL = SQL & " Where Stcode ='" & Replace(myDs.Tables("Araddlotno").Rows(myRowLot).Item("Stcode").ToString, "'", "''") & "' "
                 SQL = SQL & " And Inseries ='" & Replace(myDs.Tables("Araddlotno").Rows(myRowLot).Item("Lotno").ToString, "'", "''") & "' "
@@ -149,7 +149,7 @@ Partial Public Class Frm_aradd
                     .ExecuteNonQuery()
                 End With
             Else
-                SQL = "Update Stcard Set Lotremain=" & myOldCount + myDs.Tables("Araddlotno").Rows(myRowLot).Item("Lotquan") & ", "
+                SQL = "Update Stcard Set Lotremain=" & CDec(myOldCount + myDs.Tables("Araddlotno").Rows(myRowLot).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 SQL = SQL & "SNstatus='Y' "
                 SQL = SQL & "  Where Stcode ='" & Replace(myDs.Tables("Araddlotno").Rows(myRowLot).Item("Stcode").ToString, "'", "''") & "' "
                 SQL = SQL & " And Inseries ='" & Replace(myDs.Tables("Araddlotno").Rows(myRowLot).Item("Lotno").ToString, "'", "''") & "' "
