@@ -523,10 +523,10 @@ Partial Public Class Frm_apreduce
                                                         End If
                                                         If myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan") = 0 Then
                                                             myCmd.Parameters.Clear()
-                                                            mySql = "Update Stcard Set Lotremain=" & myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan") & " ,"
-                                                            mySql = mySql & " Instock=" & mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan") & ","
-                                                            mySql = mySql & " Incost=" & Math.Round(myincost, 2) & ","
-                                                            mySql = mySql & " Insumcost=" & myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost") & ","
+                                                            mySql = "Update Stcard Set Lotremain=" & CDec(myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
+                                                            mySql = mySql & " Instock=" & CDec(mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                            mySql = mySql & " Incost=" & CDec(Math.Round(myincost, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                            mySql = mySql & " Insumcost=" & CDec(myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                             mySql = mySql & " SNstatus='N' "
                                                             mySql = mySql & " Where Stcode =" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                             mySql = mySql & " And Inseries =" & SqlText(myCmd, myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotno")) & " "
@@ -540,10 +540,10 @@ Partial Public Class Frm_apreduce
                                                         Else
                                                             '13/3/2014
                                                             myCmd.Parameters.Clear()
-                                                            mySql = "Update Stcard Set Lotremain=" & myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan") & ", "
-                                                            mySql = mySql & " Instock=" & (mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")) & ","
-                                                            mySql = mySql & " Incost=" & Math.Round(myincost, 2) & ","
-                                                            mySql = mySql & " Insumcost=" & myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost") & ","
+                                                            mySql = "Update Stcard Set Lotremain=" & CDec(myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+                                                            mySql = mySql & " Instock=" & CDec(mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                            mySql = mySql & " Incost=" & CDec(Math.Round(myincost, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                            mySql = mySql & " Insumcost=" & CDec(myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                             mySql = mySql & " SNstatus='Y' "
                                                             mySql = mySql & "  Where Stcode =" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
                                                             mySql = mySql & " And Inseries =" & SqlText(myCmd, myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotno")) & " "
