@@ -66,10 +66,10 @@ Partial Public Class Frm_apreduce
             ' When the lot's remaining quantity comes to exactly zero, the lot gets SNstatus 'N'.
             ' Any other result gets 'Y'.
             If (Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) = 0 Then
-                mystr = "Update Stcard Set Lotremain=" & (Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) & ","
-                mystr = mystr & " Instock=" & (Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) & ","
-                mystr = mystr & " Incost=" & Math.Round(Aveitem, 2) & ","
-                mystr = mystr & " Insumcost=" & (Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotamountcost")) & ","
+                mystr = "Update Stcard Set Lotremain=" & CDec(Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mystr = mystr & " Instock=" & CDec(Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mystr = mystr & " Incost=" & CDec(Math.Round(Aveitem, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mystr = mystr & " Insumcost=" & CDec(Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 mystr = mystr & " SNstatus='N' "
                 mystr = mystr & " Where Stcode ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Stcode") & "", "'", "''") & "' "
                 mystr = mystr & " And Inseries ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Lotno") & "", "'", "''") & "' "
@@ -81,10 +81,10 @@ Partial Public Class Frm_apreduce
                     .ExecuteNonQuery()
                 End With
             Else
-                mystr = "Update Stcard Set Lotremain=" & (Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) & ", "
-                mystr = mystr & " Instock=" & (Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) & ","
-                mystr = mystr & " Incost=" & Math.Round(Aveitem, 2) & ","
-                mystr = mystr & " Insumcost=" & (Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotamountcost")) & ","
+                mystr = "Update Stcard Set Lotremain=" & CDec(Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+                mystr = mystr & " Instock=" & CDec(Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mystr = mystr & " Incost=" & CDec(Math.Round(Aveitem, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mystr = mystr & " Insumcost=" & CDec(Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 mystr = mystr & " SNstatus='Y' "
                 mystr = mystr & "  Where Stcode ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Stcode") & "", "'", "''") & "' "
                 mystr = mystr & " And Inseries ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Lotno") & "", "'", "''") & "' "
