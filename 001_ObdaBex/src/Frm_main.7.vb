@@ -705,7 +705,7 @@ Partial Public Class Frm_main
                             ' Lowers the remaining quantity on every card carrying this lot
                             ' number: a Lotremain of 10 with a Lotquan of 3 becomes 7. It must
                             ' follow the read above inside the same transaction.
-                            mySql = "Update Stcard Set Lotremain = " & mSNRemain - myDsLotno.Tables("Salelotno").Rows(xValue).Item("Lotquan") & " Where Inseries = " & SqlText(myDsLotno.Tables("Salelotno").Rows(xValue).Item("Lotno")) & " "
+                            mySql = "Update Stcard Set Lotremain = " & CDec(mSNRemain - myDsLotno.Tables("Salelotno").Rows(xValue).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where Inseries = " & SqlText(myDsLotno.Tables("Salelotno").Rows(xValue).Item("Lotno")) & " "
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mySql
