@@ -381,7 +381,7 @@ Partial Public Class Frm_main
                     myQuan = myTotalremain + myDs.Tables("Salelotno").Rows(I).Item("Lotquan")
 
                     myCommand.Parameters.Clear()
-                    StrSql = "Update Stcard Set Lotremain = " & myQuan & " "
+                    StrSql = "Update Stcard Set Lotremain = " & AddSqlParam(myCommand, myQuan) & " "
                     StrSql = StrSql & " Where Stcode =" & AddSqlParam(myCommand, Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " And Locationcode=" & AddSqlParam(myCommand, myLocationCode) & " And Inseries = " & AddSqlParam(myCommand, myLotno)
                     With myModule.myCmd
                         .CommandType = CommandType.Text
