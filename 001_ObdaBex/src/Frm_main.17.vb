@@ -348,7 +348,7 @@ Partial Public Class Frm_main
                         End With
                         ' Example: Lotremain 6 with a sold Lotquan of 4 becomes 10.
                         lotquan = lotremain + rsSN.Tables("Salelotno").Rows(j).Item("Lotquan")
-                        sql = "Update Stcard Set Lotremain = " & lotquan & " "
+                        sql = "Update Stcard Set Lotremain = " & lotquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                         sql = sql & " Where Stcode =" & DeleteAllParam(0) & " And Locationcode=" & DeleteAllParam(1) & " And Inseries = " & DeleteAllParam(2)
                         BindDeleteAllParams(myCmd, Me.GridView.GetFocusedRowCellValue("Stcode"), lotlocation, lotno)
                         With myCmd
