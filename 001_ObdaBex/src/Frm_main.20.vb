@@ -351,7 +351,7 @@ Partial Public Class Frm_main
                             ' row counts as 0, and the UPDATE then matches nothing.
                             Minquan = xStcardremain + dsStcardlot.Tables("Salelotno").Rows(m_RowCount).Item("Lotquan")
                             myCmd.Parameters.Clear()
-                            xsql = "Update Stcard Set Lotremain = " & Minquan & " "
+                            xsql = "Update Stcard Set Lotremain = " & AddCmdParam(myCmd, Minquan) & " "
                             xsql &= " Where Stcode =" & AddCmdParam(myCmd, Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " And Locationcode=" & AddCmdParam(myCmd, xStocklocation) & " And Inseries = " & AddCmdParam(myCmd, xInseries)
                             With myCmd
                                 .CommandType = CommandType.Text
