@@ -169,9 +169,9 @@ Partial Public Class Frm_aradd
                         If myItemIn = True Then
                             mySql = "Update Stocklocation "
                             If mChk = "CUT" Then
-                                mySql = mySql & "Set Quan = " & myStockqty - Myds.Tables("Aradddetail").Rows(Myrow)("Stquan") & " "
+                                mySql = mySql & "Set Quan = " & CDec(myStockqty - Myds.Tables("Aradddetail").Rows(Myrow)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             Else
-                                mySql = mySql & "Set Quan = " & myStockqty + Myds.Tables("Aradddetail").Rows(Myrow)("Stquan") & " "
+                                mySql = mySql & "Set Quan = " & CDec(myStockqty + Myds.Tables("Aradddetail").Rows(Myrow)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             End If
                             mySql = mySql & "Where Stcode = '" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "' And "
                             mySql = mySql & "Locationcode = '" & Myds.Tables("Aradddetail").Rows(Myrow)("Locationcode") & "' "
@@ -187,9 +187,9 @@ Partial Public Class Frm_aradd
                             mySql = mySql & " Values ('" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "',"
                             mySql = mySql & "'" & Myds.Tables("Aradddetail").Rows(Myrow)("Locationcode") & "',"
                             If mChk = "CUT" Then
-                                mySql = mySql & "" & myStockqty - Myds.Tables("Aradddetail").Rows(Myrow)("Stquan") & ")"
+                                mySql = mySql & "" & CDec(myStockqty - Myds.Tables("Aradddetail").Rows(Myrow)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             Else
-                                mySql = mySql & "" & myStockqty + Myds.Tables("Aradddetail").Rows(Myrow)("Stquan") & ")"
+                                mySql = mySql & "" & CDec(myStockqty + Myds.Tables("Aradddetail").Rows(Myrow)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             End If
                             With myModule.myCmd
                                 .CommandType = CommandType.Text
@@ -271,9 +271,9 @@ Partial Public Class Frm_aradd
                                 If myItemIn = True Then
                                     mySql = "Update Stocklocation "
                                     If mChk = "CUT" Then
-                                        mySql = mySql & "Set Quan = " & myStockqty - Myds1.Tables("AraddSN").Rows(Myrow1)("QTY") & " "
+                                        mySql = mySql & "Set Quan = " & CDec(myStockqty - Myds1.Tables("AraddSN").Rows(Myrow1)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                     Else
-                                        mySql = mySql & "Set Quan = " & myStockqty + Myds1.Tables("AraddSN").Rows(Myrow1)("QTY") & " "
+                                        mySql = mySql & "Set Quan = " & CDec(myStockqty + Myds1.Tables("AraddSN").Rows(Myrow1)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                     End If
 
                                     mySql = mySql & "Where Stcode = '" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "' And "
@@ -291,9 +291,9 @@ Partial Public Class Frm_aradd
                                     mySql = mySql & " Values ('" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "',"
                                     mySql = mySql & "'" & Myds1.Tables("AraddSN").Rows(Myrow1)("SNLocation") & "',"
                                     If mChk = "CUT" Then
-                                        mySql = mySql & "" & myStockqty - Myds1.Tables("AraddSN").Rows(Myrow1)("QTY") & ")"
+                                        mySql = mySql & "" & CDec(myStockqty - Myds1.Tables("AraddSN").Rows(Myrow1)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                     Else
-                                        mySql = mySql & "" & myStockqty + Myds1.Tables("AraddSN").Rows(Myrow1)("QTY") & ")"
+                                        mySql = mySql & "" & CDec(myStockqty + Myds1.Tables("AraddSN").Rows(Myrow1)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                     End If
                                     With myModule.myCmd
                                         .CommandType = CommandType.Text
@@ -383,9 +383,9 @@ Partial Public Class Frm_aradd
                                     If myItemIn = True Then
                                         mySql = "Update Stocklocation "
                                         If mChk = "CUT" Then
-                                            mySql = mySql & "Set Quan = " & myStockqty - Myds2.Tables("Araddlotno").Rows(Myrow2)("QTY") & " "
+                                            mySql = mySql & "Set Quan = " & CDec(myStockqty - Myds2.Tables("Araddlotno").Rows(Myrow2)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                         Else
-                                            mySql = mySql & "Set Quan = " & myStockqty + Myds2.Tables("Araddlotno").Rows(Myrow2)("QTY") & " "
+                                            mySql = mySql & "Set Quan = " & CDec(myStockqty + Myds2.Tables("Araddlotno").Rows(Myrow2)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                         End If
                                         mySql = mySql & "Where Stcode = '" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "' And "
                                         mySql = mySql & "Locationcode = '" & Myds2.Tables("Araddlotno").Rows(Myrow2)("Lotlocation") & "' "
@@ -402,9 +402,9 @@ Partial Public Class Frm_aradd
                                         mySql = mySql & " Values ('" & Myds.Tables("Aradddetail").Rows(Myrow)("Stcode") & "',"
                                         mySql = mySql & "'" & Myds2.Tables("Araddlotno").Rows(Myrow2)("Lotlocation") & "',"
                                         If mChk = "CUT" Then
-                                            mySql = mySql & "" & myStockqty - Myds2.Tables("Araddlotno").Rows(Myrow2)("QTY") & ")"
+                                            mySql = mySql & "" & CDec(myStockqty - Myds2.Tables("Araddlotno").Rows(Myrow2)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                         Else
-                                            mySql = mySql & "" & myStockqty + Myds2.Tables("Araddlotno").Rows(Myrow2)("QTY") & ")"
+                                            mySql = mySql & "" & CDec(myStockqty + Myds2.Tables("Araddlotno").Rows(Myrow2)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                         End If
                                         With myModule.myCmd
                                             .CommandType = CommandType.Text
