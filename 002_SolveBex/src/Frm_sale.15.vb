@@ -170,9 +170,9 @@ Partial Public Class Frm_sale
                         If iFound = True Then
                             mSelect = "Update Stocklocation "
                             If mChk = "CUT" Then
-                                mSelect = mSelect & "Set Quan = " & mLocationTotal - ds.Tables("Saledetail").Rows(I).Item("Stquan") & " "
+                                mSelect = mSelect & "Set Quan = " & CDec(mLocationTotal - ds.Tables("Saledetail").Rows(I).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             Else
-                                mSelect = mSelect & "Set Quan = " & mLocationTotal + ds.Tables("Saledetail").Rows(I).Item("Stquan") & " "
+                                mSelect = mSelect & "Set Quan = " & CDec(mLocationTotal + ds.Tables("Saledetail").Rows(I).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             End If
                             mSelect = mSelect & "Where Stcode = '" & ds.Tables("Saledetail").Rows(I).Item("Stcode") & "' And "
                             mSelect = mSelect & "Locationcode = '" & ds.Tables("Saledetail").Rows(I).Item("Locationcode") & "' "
@@ -188,9 +188,9 @@ Partial Public Class Frm_sale
                             mSelect = mSelect & " Values ('" & ds.Tables("Saledetail").Rows(I).Item("Stcode") & "',"
                             mSelect = mSelect & "'" & ds.Tables("Saledetail").Rows(I).Item("Locationcode") & "',"
                             If mChk = "CUT" Then
-                                mSelect = mSelect & "" & mLocationTotal - (ds.Tables("Saledetail").Rows(I).Item("Stquan")) & ")"
+                                mSelect = mSelect & "" & CDec(mLocationTotal - (ds.Tables("Saledetail").Rows(I).Item("Stquan"))).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             Else
-                                mSelect = mSelect & "" & mLocationTotal + ds.Tables("Saledetail").Rows(I).Item("Stquan") & ")"
+                                mSelect = mSelect & "" & CDec(mLocationTotal + ds.Tables("Saledetail").Rows(I).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             End If
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -277,9 +277,9 @@ Partial Public Class Frm_sale
                             If iFound = True Then
                                 mSelect = "Update Stocklocation "
                                 If mChk = "CUT" Then
-                                    mSelect = mSelect & "Set Quan = " & mLocationTotal - ds1.Tables("SaleSN").Rows(J).Item("QTY") & " "
+                                    mSelect = mSelect & "Set Quan = " & CDec(mLocationTotal - ds1.Tables("SaleSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 Else
-                                    mSelect = mSelect & "Set Quan = " & mLocationTotal + ds1.Tables("SaleSN").Rows(J).Item("QTY") & " "
+                                    mSelect = mSelect & "Set Quan = " & CDec(mLocationTotal + ds1.Tables("SaleSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 End If
 
                                 mSelect = mSelect & "Where Stcode = '" & ds.Tables("Saledetail").Rows(I).Item("Stcode") & "' And "
@@ -296,9 +296,9 @@ Partial Public Class Frm_sale
                                 mSelect = mSelect & " Values ('" & ds.Tables("Saledetail").Rows(I).Item("Stcode") & "',"
                                 mSelect = mSelect & "'" & ds1.Tables("SaleSN").Rows(J).Item("SNLocation") & "',"
                                 If mChk = "CUT" Then
-                                    mSelect = mSelect & "" & mLocationTotal - ds1.Tables("SaleSN").Rows(J).Item("QTY") & ")"
+                                    mSelect = mSelect & "" & CDec(mLocationTotal - ds1.Tables("SaleSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 Else
-                                    mSelect = mSelect & "" & mLocationTotal + ds1.Tables("SaleSN").Rows(J).Item("QTY") & ")"
+                                    mSelect = mSelect & "" & CDec(mLocationTotal + ds1.Tables("SaleSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 End If
                                 With myCmd
                                     .CommandType = CommandType.Text
@@ -392,9 +392,9 @@ Partial Public Class Frm_sale
                             If iFound = True Then
                                 mSelect = "Update Stocklocation "
                                 If mChk = "CUT" Then
-                                    mSelect = mSelect & "Set Quan = " & mLocationTotal - ds1.Tables("Salelotno").Rows(K).Item("QTY") & " "
+                                    mSelect = mSelect & "Set Quan = " & CDec(mLocationTotal - ds1.Tables("Salelotno").Rows(K).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 Else
-                                    mSelect = mSelect & "Set Quan = " & mLocationTotal + ds1.Tables("Salelotno").Rows(K).Item("QTY") & " "
+                                    mSelect = mSelect & "Set Quan = " & CDec(mLocationTotal + ds1.Tables("Salelotno").Rows(K).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 End If
 
                                 mSelect = mSelect & "Where Stcode = '" & ds.Tables("Saledetail").Rows(I).Item("Stcode") & "' And "
@@ -411,9 +411,9 @@ Partial Public Class Frm_sale
                                 mSelect = mSelect & " Values ('" & ds.Tables("Saledetail").Rows(I).Item("Stcode") & "',"
                                 mSelect = mSelect & "'" & ds1.Tables("Salelotno").Rows(K).Item("Lotlocation") & "',"
                                 If mChk = "CUT" Then
-                                    mSelect = mSelect & "" & mLocationTotal - ds1.Tables("Salelotno").Rows(K).Item("QTY") & ")"
+                                    mSelect = mSelect & "" & CDec(mLocationTotal - ds1.Tables("Salelotno").Rows(K).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 Else
-                                    mSelect = mSelect & "" & mLocationTotal + ds1.Tables("Salelotno").Rows(K).Item("QTY") & ")"
+                                    mSelect = mSelect & "" & CDec(mLocationTotal + ds1.Tables("Salelotno").Rows(K).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 End If
                                 With myCmd
                                     .CommandType = CommandType.Text
