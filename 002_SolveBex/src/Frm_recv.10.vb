@@ -181,7 +181,7 @@ Partial Public Class Frm_recv
                     If mDs.Tables("Recvdetail").Rows(i).Item("SNType") = "N" Then
                         'Save StockLocation
                         If mIsStockLocation = True Then
-                            mSQL = "Update Stocklocation Set Quan = " & mLocationQuan + mDs.Tables("Recvdetail").Rows(i).Item("Stquan") & " "
+                            mSQL = "Update Stocklocation Set Quan = " & CDec(mLocationQuan + mDs.Tables("Recvdetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mSQL = mSQL & "Where Stcode = '" & mDs.Tables("Recvdetail").Rows(i).Item("Stcode") & "' And "
                             mSQL = mSQL & "Locationcode = '" & mDs.Tables("Recvdetail").Rows(i).Item("Locationcode") & "' "
 
@@ -196,7 +196,7 @@ Partial Public Class Frm_recv
                             mSQL = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                             mSQL = mSQL & " Values ('" & mDs.Tables("Recvdetail").Rows(i).Item("Stcode") & "',"
                             mSQL = mSQL & "'" & mDs.Tables("Recvdetail").Rows(i).Item("Locationcode") & "',"
-                            mSQL = mSQL & "" & mLocationQuan + mDs.Tables("Recvdetail").Rows(i).Item("Stquan") & ")"
+                            mSQL = mSQL & "" & CDec(mLocationQuan + mDs.Tables("Recvdetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mSQL
@@ -255,7 +255,7 @@ Partial Public Class Frm_recv
                             mySqldr.Close()
 
                             If mIsStockLocation = True Then
-                                mSQL = "Update Stocklocation Set Quan = " & mLocationQuan + mDs1.Tables("RecvSN").Rows(m).Item("QTY") & " "
+                                mSQL = "Update Stocklocation Set Quan = " & CDec(mLocationQuan + mDs1.Tables("RecvSN").Rows(m).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 mSQL = mSQL & "Where Stcode = '" & mDs.Tables("Recvdetail").Rows(i).Item("Stcode") & "' And "
                                 mSQL = mSQL & "Locationcode = '" & mDs1.Tables("RecvSN").Rows(m).Item("SNLocation") & "' "
                                 With myCmd
@@ -269,7 +269,7 @@ Partial Public Class Frm_recv
                                 mSQL = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                                 mSQL = mSQL & " Values ('" & mDs.Tables("Recvdetail").Rows(i).Item("Stcode") & "',"
                                 mSQL = mSQL & "'" & mDs1.Tables("RecvSN").Rows(m).Item("SNLocation") & "',"
-                                mSQL = mSQL & "" & mDs1.Tables("RecvSN").Rows(m).Item("QTY") & ")"
+                                mSQL = mSQL & "" & CDec(mDs1.Tables("RecvSN").Rows(m).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 With myCmd
                                     .CommandType = CommandType.Text
                                     .CommandText = mSQL
@@ -331,7 +331,7 @@ Partial Public Class Frm_recv
                             mySqldr.Close()
 
                             If mIsStockLocation = True Then
-                                mSQL = "Update Stocklocation Set Quan = " & mLocationQuan + mDs1.Tables("Recvlotno").Rows(m).Item("QTY") & " "
+                                mSQL = "Update Stocklocation Set Quan = " & CDec(mLocationQuan + mDs1.Tables("Recvlotno").Rows(m).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 mSQL = mSQL & "Where Stcode = '" & mDs.Tables("Recvdetail").Rows(i).Item("Stcode") & "' And "
                                 mSQL = mSQL & "Locationcode = '" & mDs1.Tables("Recvlotno").Rows(m).Item("Lotlocation") & "' "
                                 With myCmd
@@ -345,7 +345,7 @@ Partial Public Class Frm_recv
                                 mSQL = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                                 mSQL = mSQL & " Values ('" & mDs.Tables("Recvdetail").Rows(i).Item("Stcode") & "',"
                                 mSQL = mSQL & "'" & mDs1.Tables("Recvlotno").Rows(m).Item("Lotlocation") & "',"
-                                mSQL = mSQL & "" & mDs1.Tables("Recvlotno").Rows(m).Item("QTY") & ")"
+                                mSQL = mSQL & "" & CDec(mDs1.Tables("Recvlotno").Rows(m).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 With myCmd
                                     .CommandType = CommandType.Text
                                     .CommandText = mSQL
