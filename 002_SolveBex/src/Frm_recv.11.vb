@@ -153,7 +153,7 @@ Partial Public Class Frm_recv
 
                     If myDs.Tables("Recvdetail").Rows(I).Item("SNType") = "N" Then     'no serial
                         If bolStocklocation = True Then
-                            mCmd = "Update Stocklocation Set Quan = " & mQty - myDs.Tables("Recvdetail").Rows(I).Item("Stquan") & " "
+                            mCmd = "Update Stocklocation Set Quan = " & CDec(mQty - myDs.Tables("Recvdetail").Rows(I).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             mCmd = mCmd & "Where Stcode = '" & myDs.Tables("Recvdetail").Rows(I).Item("Stcode") & "' And "
                             mCmd = mCmd & "Locationcode = '" & myDs.Tables("Recvdetail").Rows(I).Item("Locationcode") & "' "
                             With myCmd
@@ -167,7 +167,7 @@ Partial Public Class Frm_recv
                             mCmd = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                             mCmd = mCmd & " Values ('" & myDs.Tables("Recvdetail").Rows(I).Item("Stcode") & "',"
                             mCmd = mCmd & "'" & myDs.Tables("Recvdetail").Rows(I).Item("Locationcode") & "',"
-                            mCmd = mCmd & "" & mQty - myDs.Tables("Recvdetail").Rows(I).Item("Stquan") & ")"
+                            mCmd = mCmd & "" & CDec(mQty - myDs.Tables("Recvdetail").Rows(I).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mCmd
@@ -215,7 +215,7 @@ Partial Public Class Frm_recv
                             End If
                             mySqldr.Close()
                             If bolStocklocation = True Then
-                                mCmd = "Update Stocklocation Set Quan = " & mQty - myDs4.Tables("RecvSN").Rows(J).Item("QTY") & " "
+                                mCmd = "Update Stocklocation Set Quan = " & CDec(mQty - myDs4.Tables("RecvSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 mCmd = mCmd & "Where Stcode = '" & myDs.Tables("Recvdetail").Rows(I).Item("Stcode") & "' And "
                                 mCmd = mCmd & "Locationcode = '" & myDs4.Tables("RecvSN").Rows(J).Item("SNLocation") & "' "
                                 With myCmd
@@ -229,7 +229,7 @@ Partial Public Class Frm_recv
                                 mCmd = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                                 mCmd = mCmd & " Values ('" & myDs.Tables("Recvdetail").Rows(I).Item("Stcode") & "',"
                                 mCmd = mCmd & "'" & myDs4.Tables("RecvSN").Rows(J).Item("SNLocation") & "',"
-                                mCmd = mCmd & "" & mQty - myDs4.Tables("RecvSN").Rows(J).Item("QTY") & ")"
+                                mCmd = mCmd & "" & CDec(mQty - myDs4.Tables("RecvSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 With myCmd
                                     .CommandType = CommandType.Text
                                     .CommandText = mCmd
@@ -280,7 +280,7 @@ Partial Public Class Frm_recv
                             End If
                             mySqldr.Close()
                             If bolStocklocation = True Then
-                                mCmd = "Update Stocklocation Set Quan = " & mQty - myDs2.Tables("Recvlotno").Rows(K).Item("QTY") & " "
+                                mCmd = "Update Stocklocation Set Quan = " & CDec(mQty - myDs2.Tables("Recvlotno").Rows(K).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 mCmd = mCmd & "Where Stcode = '" & myDs.Tables("Recvdetail").Rows(I).Item("Stcode") & "' And "
                                 mCmd = mCmd & "Locationcode = '" & myDs2.Tables("Recvlotno").Rows(K).Item("Lotlocation") & "' "
                                 With myCmd
@@ -294,7 +294,7 @@ Partial Public Class Frm_recv
                                 mCmd = "Insert Into Stocklocation(Stcode,Locationcode,Quan)"
                                 mCmd = mCmd & " Values ('" & myDs.Tables("Recvdetail").Rows(I).Item("Stcode") & "',"
                                 mCmd = mCmd & "'" & myDs2.Tables("Recvlotno").Rows(K).Item("Lotlocation") & "',"
-                                mCmd = mCmd & "" & mQty - myDs2.Tables("Recvlotno").Rows(K).Item("QTY") & ")"
+                                mCmd = mCmd & "" & CDec(mQty - myDs2.Tables("Recvlotno").Rows(K).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 With myCmd
                                     .CommandType = CommandType.Text
                                     .CommandText = mCmd
