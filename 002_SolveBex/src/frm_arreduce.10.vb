@@ -229,9 +229,9 @@ Partial Public Class Frm_arreduce
                             If mChk = "CUT" Then
                                 ' The new location quantity is computed here and written as a
                                 ' literal, while Stcode and Locationcode go in as parameters.
-                                mySql = mySql & "Set Quan = " & mQuan - myDS1.Tables("Arreducedetail").Rows(I)("Stquan") & " "
+                                mySql = mySql & "Set Quan = " & CDec(mQuan - myDS1.Tables("Arreducedetail").Rows(I)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             Else
-                                mySql = mySql & "Set Quan = " & mQuan + myDS1.Tables("Arreducedetail").Rows(I)("Stquan") & " "
+                                mySql = mySql & "Set Quan = " & CDec(mQuan + myDS1.Tables("Arreducedetail").Rows(I)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             End If
                             mySql = mySql & "Where Stcode = " & SqlParam(0) & " And "
                             mySql = mySql & "Locationcode = " & SqlParam(1) & " "
@@ -249,9 +249,9 @@ Partial Public Class Frm_arreduce
                             mySql = mySql & " Values (" & SqlParam(0) & ","
                             mySql = mySql & SqlParam(1) & ","
                             If mChk = "CUT" Then
-                                mySql = mySql & "" & mQuan - myDS1.Tables("Arreducedetail").Rows(I)("Stquan") & ")"
+                                mySql = mySql & "" & CDec(mQuan - myDS1.Tables("Arreducedetail").Rows(I)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             Else
-                                mySql = mySql & "" & mQuan + myDS1.Tables("Arreducedetail").Rows(I)("Stquan") & ")"
+                                mySql = mySql & "" & CDec(mQuan + myDS1.Tables("Arreducedetail").Rows(I)("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             End If
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -357,9 +357,9 @@ Partial Public Class Frm_arreduce
                             If mFoundStocklocation = True Then
                                 mySql = "Update Stocklocation "
                                 If mChk = "CUT" Then
-                                    mySql = mySql & "Set Quan = " & mQuan - myDS9.Tables("ArreduceSN").Rows(K)("QTY") & " "
+                                    mySql = mySql & "Set Quan = " & CDec(mQuan - myDS9.Tables("ArreduceSN").Rows(K)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 Else
-                                    mySql = mySql & "Set Quan = " & mQuan + myDS9.Tables("ArreduceSN").Rows(K)("QTY") & " "
+                                    mySql = mySql & "Set Quan = " & CDec(mQuan + myDS9.Tables("ArreduceSN").Rows(K)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 End If
                                 mySql = mySql & "Where Stcode = " & SqlParam(0) & " And "
                                 mySql = mySql & "Locationcode = " & SqlParam(1) & " "
@@ -377,9 +377,9 @@ Partial Public Class Frm_arreduce
                                 mySql = mySql & " Values (" & SqlParam(0) & ","
                                 mySql = mySql & SqlParam(1) & ","
                                 If mChk = "CUT" Then
-                                    mySql = mySql & "" & mQuan - myDS9.Tables("ArreduceSN").Rows(K)("QTY") & ")"
+                                    mySql = mySql & "" & CDec(mQuan - myDS9.Tables("ArreduceSN").Rows(K)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 Else
-                                    mySql = mySql & "" & mQuan + myDS9.Tables("ArreduceSN").Rows(K)("QTY") & ")"
+                                    mySql = mySql & "" & CDec(mQuan + myDS9.Tables("ArreduceSN").Rows(K)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 End If
                                 With myCmd
                                     .CommandType = CommandType.Text
@@ -485,9 +485,9 @@ Partial Public Class Frm_arreduce
                             If mFoundStocklocation = True Then
                                 mySql = "Update Stocklocation "
                                 If mChk = "CUT" Then
-                                    mySql = mySql & "Set Quan = " & mQuan - myDS10.Tables("Arreducelotno").Rows(K)("QTY") & " "
+                                    mySql = mySql & "Set Quan = " & CDec(mQuan - myDS10.Tables("Arreducelotno").Rows(K)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 Else
-                                    mySql = mySql & "Set Quan = " & mQuan + myDS10.Tables("Arreducelotno").Rows(K)("QTY") & " "
+                                    mySql = mySql & "Set Quan = " & CDec(mQuan + myDS10.Tables("Arreducelotno").Rows(K)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 End If
                                 mySql = mySql & "Where Stcode = " & SqlParam(0) & " And "
                                 mySql = mySql & "Locationcode = " & SqlParam(1) & " "
@@ -505,9 +505,9 @@ Partial Public Class Frm_arreduce
                                 mySql = mySql & " Values (" & SqlParam(0) & ","
                                 mySql = mySql & SqlParam(1) & ","
                                 If mChk = "CUT" Then
-                                    mySql = mySql & "" & mQuan - myDS10.Tables("Arreducelotno").Rows(K)("QTY") & ")"
+                                    mySql = mySql & "" & CDec(mQuan - myDS10.Tables("Arreducelotno").Rows(K)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 Else
-                                    mySql = mySql & "" & mQuan + myDS10.Tables("Arreducelotno").Rows(K)("QTY") & ")"
+                                    mySql = mySql & "" & CDec(mQuan + myDS10.Tables("Arreducelotno").Rows(K)("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 End If
                                 With myCmd
                                     .CommandType = CommandType.Text
