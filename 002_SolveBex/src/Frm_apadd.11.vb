@@ -232,9 +232,9 @@ Partial Public Class Frm_apadd
                             If mChk = "CUT" Then
                                 ' The new location quantity is the stored quantity plus or minus
                                 ' Stquan.
-                                mCmd = mCmd & "Set Quan = " & (mQua - myDs.Tables("Apadddetail").Rows(i).Item("Stquan")) & " "
+                                mCmd = mCmd & "Set Quan = " & CDec(mQua - myDs.Tables("Apadddetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             Else
-                                mCmd = mCmd & "Set Quan = " & (mQua + myDs.Tables("Apadddetail").Rows(i).Item("Stquan")) & " "
+                                mCmd = mCmd & "Set Quan = " & CDec(mQua + myDs.Tables("Apadddetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             End If
                             mCmd = mCmd & "Where Stcode = " & ParamMark(0) & " And "
                             mCmd = mCmd & "Locationcode = " & ParamMark(1) & " "
@@ -254,9 +254,9 @@ Partial Public Class Frm_apadd
                             mCmd = mCmd & " Values (" & ParamMark(0) & ","
                             mCmd = mCmd & "" & ParamMark(1) & ","
                             If mChk = "CUT" Then
-                                mCmd = mCmd & "" & (mQua - myDs.Tables("Apadddetail").Rows(i).Item("Stquan")) & ")"
+                                mCmd = mCmd & "" & CDec(mQua - myDs.Tables("Apadddetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             Else
-                                mCmd = mCmd & "" & (mQua + myDs.Tables("Apadddetail").Rows(i).Item("Stquan")) & ")"
+                                mCmd = mCmd & "" & CDec(mQua + myDs.Tables("Apadddetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             End If
                             SetCommandParameters(myCmd, myDs.Tables("Apadddetail").Rows(i).Item("Stcode"), myDs.Tables("Apadddetail").Rows(i).Item("Locationcode"))
                             With myCmd
@@ -361,9 +361,9 @@ Partial Public Class Frm_apadd
                             If mLocationStockExist = True Then
                                 mCmd = "Update Stocklocation "
                                 If mChk = "CUT" Then
-                                    mCmd = mCmd & "Set Quan = " & (mQua - myDs1.Tables("ApaddSN").Rows(J).Item("QTY")) & " "
+                                    mCmd = mCmd & "Set Quan = " & CDec(mQua - myDs1.Tables("ApaddSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 Else
-                                    mCmd = mCmd & "Set Quan = " & (mQua + myDs1.Tables("ApaddSN").Rows(J).Item("QTY")) & " "
+                                    mCmd = mCmd & "Set Quan = " & CDec(mQua + myDs1.Tables("ApaddSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 End If
                                 mCmd = mCmd & "Where Stcode = " & ParamMark(0) & " And "
                                 mCmd = mCmd & "Locationcode = " & ParamMark(1) & " "
@@ -381,9 +381,9 @@ Partial Public Class Frm_apadd
                                 mCmd = mCmd & " Values (" & ParamMark(0) & ","
                                 mCmd = mCmd & "" & ParamMark(1) & ","
                                 If mChk = "CUT" Then
-                                    mCmd = mCmd & "" & (mQua - myDs1.Tables("ApaddSN").Rows(J).Item("QTY")) & ")"
+                                    mCmd = mCmd & "" & CDec(mQua - myDs1.Tables("ApaddSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 Else
-                                    mCmd = mCmd & "" & (mQua + myDs1.Tables("ApaddSN").Rows(J).Item("QTY")) & ")"
+                                    mCmd = mCmd & "" & CDec(mQua + myDs1.Tables("ApaddSN").Rows(J).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 End If
                                 SetCommandParameters(myCmd, myDs.Tables("Apadddetail").Rows(i).Item("Stcode"), myDs1.Tables("ApaddSN").Rows(J).Item("SNLocation"))
                                 With myCmd
@@ -489,9 +489,9 @@ Partial Public Class Frm_apadd
                             If mLocationStockExist = True Then
                                 mCmd = "Update Stocklocation "
                                 If mChk = "CUT" Then
-                                    mCmd = mCmd & "Set Quan = " & (mQua - myDs2.Tables("Apaddlotno").Rows(k).Item("QTY")) & " "
+                                    mCmd = mCmd & "Set Quan = " & CDec(mQua - myDs2.Tables("Apaddlotno").Rows(k).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 Else
-                                    mCmd = mCmd & "Set Quan = " & (mQua + myDs2.Tables("Apaddlotno").Rows(k).Item("QTY")) & " "
+                                    mCmd = mCmd & "Set Quan = " & CDec(mQua + myDs2.Tables("Apaddlotno").Rows(k).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                 End If
                                 mCmd = mCmd & "Where Stcode = " & ParamMark(0) & " And "
                                 mCmd = mCmd & "Locationcode = " & ParamMark(1) & " "
@@ -509,9 +509,9 @@ Partial Public Class Frm_apadd
                                 mCmd = mCmd & " Values (" & ParamMark(0) & ","
                                 mCmd = mCmd & "" & ParamMark(1) & ","
                                 If mChk = "CUT" Then
-                                    mCmd = mCmd & "" & (mQua - myDs2.Tables("Apaddlotno").Rows(k).Item("QTY")) & ")"
+                                    mCmd = mCmd & "" & CDec(mQua - myDs2.Tables("Apaddlotno").Rows(k).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 Else
-                                    mCmd = mCmd & "" & (mQua + myDs2.Tables("Apaddlotno").Rows(k).Item("QTY")) & ")"
+                                    mCmd = mCmd & "" & CDec(mQua + myDs2.Tables("Apaddlotno").Rows(k).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                 End If
                                 SetCommandParameters(myCmd, myDs.Tables("Apadddetail").Rows(i).Item("Stcode"), myDs2.Tables("Apaddlotno").Rows(k).Item("Lotlocation"))
                                 With myCmd
