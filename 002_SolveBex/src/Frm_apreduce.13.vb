@@ -231,9 +231,9 @@ Partial Public Class Frm_apreduce
                             ' minus Stquan.
                             mSQL = "Update Stocklocation "
                             If mChk = "CUT" Then
-                                mSQL = mSQL & "Set Quan = " & mStQty - myDs.Tables("Apreducedetail").Rows(i).Item("Stquan") & " "
+                                mSQL = mSQL & "Set Quan = " & CDec(mStQty - myDs.Tables("Apreducedetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             Else
-                                mSQL = mSQL & "Set Quan = " & mStQty + myDs.Tables("Apreducedetail").Rows(i).Item("Stquan") & " "
+                                mSQL = mSQL & "Set Quan = " & CDec(mStQty + myDs.Tables("Apreducedetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                             End If
                             mSQL = mSQL & "Where Stcode = " & SqlPrm("Stcode") & " And "
                             mSQL = mSQL & "Locationcode = " & SqlPrm("Locationcode") & " "
@@ -256,9 +256,9 @@ Partial Public Class Frm_apreduce
                             mSQL = mSQL & " Values (" & SqlPrm("Stcode") & ","
                             mSQL = mSQL & "" & SqlPrm("Locationcode") & ","
                             If mChk = "CUT" Then
-                                mSQL = mSQL & "" & mStQty - myDs.Tables("Apreducedetail").Rows(i).Item("Stquan") & ")"
+                                mSQL = mSQL & "" & CDec(mStQty - myDs.Tables("Apreducedetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             Else
-                                mSQL = mSQL & "" & mStQty + myDs.Tables("Apreducedetail").Rows(i).Item("Stquan") & ")"
+                                mSQL = mSQL & "" & CDec(mStQty + myDs.Tables("Apreducedetail").Rows(i).Item("Stquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                             End If
                             mycmd7 = myCmd
                             With mycmd7
@@ -374,9 +374,9 @@ Partial Public Class Frm_apreduce
                                     If mChk = "CUT" Then
                                         ' Example: 5 at the location and 2 serials cut from it
                                         ' leaves 3.
-                                        mSQL = mSQL & "Set Quan = " & mStQty - mDs.Tables("ApreduceSN").Rows(ii).Item("QTY") & " "
+                                        mSQL = mSQL & "Set Quan = " & CDec(mStQty - mDs.Tables("ApreduceSN").Rows(ii).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                     Else
-                                        mSQL = mSQL & "Set Quan = " & mStQty + mDs.Tables("ApreduceSN").Rows(ii).Item("QTY") & " "
+                                        mSQL = mSQL & "Set Quan = " & CDec(mStQty + mDs.Tables("ApreduceSN").Rows(ii).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                     End If
                                     mSQL = mSQL & "Where Stcode = " & SqlPrm("Stcode") & " And "
                                     mSQL = mSQL & "Locationcode = " & SqlPrm("Locationcode") & " "
@@ -398,9 +398,9 @@ Partial Public Class Frm_apreduce
                                     mSQL = mSQL & " Values (" & SqlPrm("Stcode") & ","
                                     mSQL = mSQL & "" & SqlPrm("Locationcode") & ","
                                     If mChk = "CUT" Then
-                                        mSQL = mSQL & "" & mStQty - mDs.Tables("ApreduceSN").Rows(ii).Item("QTY") & ")"
+                                        mSQL = mSQL & "" & CDec(mStQty - mDs.Tables("ApreduceSN").Rows(ii).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                     Else
-                                        mSQL = mSQL & "" & mStQty + mDs.Tables("ApreduceSN").Rows(ii).Item("QTY") & ")"
+                                        mSQL = mSQL & "" & CDec(mStQty + mDs.Tables("ApreduceSN").Rows(ii).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                     End If
                                     mycmd7 = myCmd
                                     With mycmd7
@@ -519,9 +519,9 @@ Partial Public Class Frm_apreduce
                                     If mStLot = True Then
                                         mSQL = "Update Stocklocation "
                                         If mChk = "CUT" Then
-                                            mSQL = mSQL & "Set Quan = " & mStQty - mDsLot.Tables("Apreducelotno").Rows(ii).Item("QTY") & " "
+                                            mSQL = mSQL & "Set Quan = " & CDec(mStQty - mDsLot.Tables("Apreducelotno").Rows(ii).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                         Else
-                                            mSQL = mSQL & "Set Quan = " & mStQty + mDsLot.Tables("Apreducelotno").Rows(ii).Item("QTY") & " "
+                                            mSQL = mSQL & "Set Quan = " & CDec(mStQty + mDsLot.Tables("Apreducelotno").Rows(ii).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                                         End If
                                         mSQL = mSQL & "Where Stcode = " & SqlPrm("Stcode") & " And "
                                         mSQL = mSQL & "Locationcode = " & SqlPrm("Locationcode") & " "
@@ -542,9 +542,9 @@ Partial Public Class Frm_apreduce
                                         mSQL = mSQL & " Values (" & SqlPrm("Stcode") & ","
                                         mSQL = mSQL & "" & SqlPrm("Locationcode") & ","
                                         If mChk = "CUT" Then
-                                            mSQL = mSQL & "" & mStQty - mDsLot.Tables("Apreducelotno").Rows(ii).Item("QTY") & ")"
+                                            mSQL = mSQL & "" & CDec(mStQty - mDsLot.Tables("Apreducelotno").Rows(ii).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                         Else
-                                            mSQL = mSQL & "" & mStQty + mDsLot.Tables("Apreducelotno").Rows(ii).Item("QTY") & ")"
+                                            mSQL = mSQL & "" & CDec(mStQty + mDsLot.Tables("Apreducelotno").Rows(ii).Item("QTY")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                                         End If
                                         mycmd7 = myCmd
                                         With mycmd7
