@@ -161,6 +161,40 @@ Public Class ItemsTests
         Assert.Equal(120D, CDec(Db.Scalar("Select PriceA From Stcodecount Where Stcode='TI-ST9' And Stitem=2")))
     End Sub
 
+    ' A file that is not a picture, picked through the picture's "All files" filter: the screen
+    ' tells the error and keeps no picture, and the item is saved without one.
+    <Fact>
+    Public Sub Item_picture_file_that_is_not_an_image_is_refused()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "TI-notapicture.txt")
+        IO.File.WriteAllText(path, "not a picture")
+        AddItem("TI-ST5", "No picture")
+        Ui.Answer(Function(w)
+                      Dim owner = FieldOf(w, "owner")
+                      If TypeOf owner IsNot FileDialog Then Return False
+                      CType(FieldOf(owner, "fileNameComboBox"), Control).Text = path
+                      CType(FieldOf(owner, "openSaveButton"), Button).PerformClick()
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_stcode)()
+        Ctl(f, "TxtStcode").Text = "TI-ST5"
+        Ui.Invoke(f, "TxtStcode_Leave", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "BtnOpenFile_Click", Nothing, EventArgs.Empty)
+        Assert.StartsWith(CStr(Ui.Member(f, "mErrorMsg")), Ui.LastMessage)
+        Assert.Null(Ctl(f, "Picture").Image)
+        Ui.Invoke(f, "SaveData")
+        Assert.True(IsDBNull(Db.Scalar("Select Stpicture From Stcodemain Where Stcode='TI-ST5'")))
+    End Sub
+
+    Private Shared Function FieldOf(o As Object, name As String) As Object
+        Dim t = o.GetType()
+        Do While t IsNot Nothing
+            Dim fi = t.GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+            If fi IsNot Nothing Then Return fi.GetValue(o)
+            t = t.BaseType
+        Loop
+        Return Nothing
+    End Function
+
     <Fact>
     Public Sub Item_is_deleted()
         AddItem("TI-ST4", "Gone")
@@ -439,6 +473,120 @@ Public Class ItemsTests
         Assert.Equal("N", Db.Scalar("Select SNstatus From Stcard Where Stcode='TI-KITB' And Inseries='SN-1'"))
         Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Stcode='TI-KIT' And Refdoc='TI-SET1'")))
         Assert.Equal({"Frm_setlotnumber", "Frm_sntempset"}, seen.ToArray())
+    End Sub
+
+    ' A set's lot window (Frm_setlotnumber) closed from its window after its captions were edited
+    ' (Ctrl+L): the set's line takes no form name for its quantity.
+    <Fact>
+    Public Sub Set_lot_window_closed_after_Ctrl_L_leaves_the_line()
+        AddItem("TI-KIT", "Gift set")
+        AddItem("TI-KITA", "Lot part")
+        Db.Exec("Update Stcodemain Set SNtype='F' Where Stcode='TI-KITA'")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'TI-RC1', 'TI-KITA', 'TI-L1', 10, 5, 50, 'LOT-1', 10, 'Y', 1)")
+        Dim seen As New List(Of String)
+        Ui.Answer(Function(w)
+                      If w.GetType().Name = "MessageBoxForm" Then Return False
+                      seen.Add(w.Name)
+                      If w.GetType().Name = "Frm_language" Then
+                          w.Close()
+                          Return True
+                      End If
+                      If w.Name = "Frm_setlotnumber" Then
+                          Ui.Invoke(w, "Frm_setlotnumber_KeyDown", w, New KeyEventArgs(Keys.Control Or Keys.L))
+                          w.Close()
+                          Return True
+                      End If
+                      Return False
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_set)()
+        Ctl(f, "TxtDocno").Text = "TI-SET2"
+        Ctl(f, "TxtSetcode").Text = "TI-KIT"
+        Ui.Invoke(f, "TxtSetcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "TxtSetinputquan").Value = 1D
+        Dim grid = Ctl(f, "GridView")
+        grid.FocusedRowHandle = 0
+        grid.SetRowCellValue(0, "Stcode", "TI-KITA")
+        Assert.Equal({"Frm_setlotnumber", "Frm_language"}, seen.ToArray())
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("TI-KITA", CStr(grid.GetRowCellValue(0, "Stcode")))
+    End Sub
+
+    <Fact>
+    Public Sub Set_of_plain_parts_is_built_a_second_time()
+        AddItem("TI-KIT2", "Plain set")
+        AddItem("TI-KIT2A", "Plain part")
+        Ui.Answer()
+        For Each docno In {"TI-SET2", "TI-SET3"}
+            Dim f = Open(Of SolveBex.Frm_set)()
+            Ctl(f, "TxtDocno").Text = docno
+            Ctl(f, "TxtSetcode").Text = "TI-KIT2"
+            Ui.Invoke(f, "TxtSetcode_Leave", Nothing, EventArgs.Empty)
+            Ctl(f, "TxtSetinputquan").Value = 1D
+            Dim grid = Ctl(f, "GridView")
+            grid.FocusedRowHandle = 0
+            grid.SetRowCellValue(0, "Stcode", "TI-KIT2A")
+            Ui.Invoke(f, "SaveData")
+            f.Close()
+        Next
+        ' A set without serial or lot has a blank lot number: each build is a document of its own.
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Sethead Where Setcode='TI-KIT2'"))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Stcode='TI-KIT2'")))
+    End Sub
+
+    <Fact>
+    Public Sub Deleted_set_gives_back_a_serial_that_came_in_again()
+        AddItem("TI-KIT3", "Serial set")
+        AddItem("TI-KIT3A", "Serial part")
+        Db.Exec("Update Stcodemain Set SNtype='Y' Where Stcode='TI-KIT3A'")
+        ' SN-7 came in late on the 1st and went out; it came back early on the 2nd.
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '17:00:00', 'Frm_recv', 'TI-RC7', 'TI-KIT3A', 'TI-L1', 1, 20, 20, 'SN-7', 0, 'N', 1)")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-02', '08:00:00', 'Frm_recv', 'TI-RC8', 'TI-KIT3A', 'TI-L1', 1, 20, 20, 'SN-7', 0, 'Y', 2)")
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_sntempset" Then Return False
+                      Ui.Invoke(w, "BtnSeek_Click", Nothing, EventArgs.Empty)
+                      Ctl(w, "GridView").SetRowCellValue(0, "Chktype", "Y")
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_set)()
+        Ctl(f, "TxtDocno").Text = "TI-SET7"
+        Ctl(f, "TxtSetcode").Text = "TI-KIT3"
+        Ui.Invoke(f, "TxtSetcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "TxtSetinputquan").Value = 1D
+        Dim grid = Ctl(f, "GridView")
+        grid.FocusedRowHandle = 0
+        grid.SetRowCellValue(0, "Stcode", "TI-KIT3A")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("N", Db.Scalar("Select SNstatus From Stcard Where Refdoc='TI-RC8'"))
+        Ui.Invoke(f, "ShowSet", "TI-SET7")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Sethead Where Docno='TI-SET7'"))
+        ' The serial is free again on its newest card line.
+        Assert.Equal("Y", Db.Scalar("Select SNstatus From Stcard Where Refdoc='TI-RC8'"))
+    End Sub
+
+    <Fact>
+    Public Sub Set_with_a_quote_in_its_lot_number_is_edited()
+        AddItem("TI-KIT4", "Lot set")
+        AddItem("TI-KIT4A", "Plain part")
+        Db.Exec("Update Stcodemain Set SNtype='F' Where Stcode='TI-KIT4'")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_set)()
+        Ctl(f, "TxtDocno").Text = "TI-SET8"
+        Ctl(f, "TxtSetcode").Text = "TI-KIT4"
+        Ui.Invoke(f, "TxtSetcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "TxtSetSN").Text = "O'HARA-1"
+        Ctl(f, "TxtSetinputquan").Value = 1D
+        Dim grid = Ctl(f, "GridView")
+        grid.FocusedRowHandle = 0
+        grid.SetRowCellValue(0, "Stcode", "TI-KIT4A")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("O'HARA-1", Db.Scalar("Select SetSN From Sethead Where Docno='TI-SET8'"))
+        Ui.Invoke(f, "ShowSet", "TI-SET8")
+        Ctl(f, "TxtComments").Text = "edited"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("edited", Db.Scalar("Select Comments From Sethead Where Docno='TI-SET8'"))
+        Assert.Equal(1D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Stcode='TI-KIT4' And Inseries='O''HARA-1'")))
     End Sub
 
     <Fact>

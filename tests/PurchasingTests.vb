@@ -218,6 +218,22 @@ Public Class PurchasingTests
         Assert.Equal(5D, CDec(Db.Scalar("Select Stquan From Apreducedetail Where Docno='T-CN2' And Stcode='T-ST1'")))
     End Sub
 
+    <Fact>
+    Public Sub Note_loads_its_receipt_before_the_note_number_is_typed()
+        Ui.Answer()
+        MakeReceipt("50")
+        ' Leaving the receipt box of a new note whose number is still blank brings in the receipt's lines.
+        Dim a = Open(Of SolveBex.Frm_apadd)()
+        Ctl(a, "TxtRecvdoc").Text = "T-RR50"
+        Ui.Invoke(a, "TxtRecvcode_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal(2, Ctl(a, "GridView").RowCount)
+        a.Close()
+        Dim r = Open(Of SolveBex.Frm_apreduce)()
+        Ctl(r, "TxtRecvdoc").Text = "T-RR50"
+        Ui.Invoke(r, "TxtRecvcode_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal(2, Ctl(r, "GridView").RowCount)
+    End Sub
+
     ' Answers Frm_cashmoney: 100 in cash, the rest by cheque, then OK.
     Private Shared Function CashAndCheque(w As Form) As Boolean
         If w.Name <> "Frm_cashmoney" Then Return False
@@ -790,6 +806,43 @@ Public Class PurchasingTests
         Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
     End Sub
 
+    ' Frm_seekapcard's "2 = open balances only" leaves out a supplier whose card rows add up to 0.
+    <Fact>
+    Public Sub Supplier_card_search_for_open_balances_leaves_out_a_settled_supplier()
+        Ui.Answer()
+        Db.Exec("Insert Into Apcode (Apcode, Aptitle, Apname) Values ('T-AP2', 'Co.', 'Supplier Two')")
+        Db.Exec("Insert Into Apcard (Apcode, Refdoc, Totalmoney, Totalcredit, Status) Values " &
+                "('T-AP1', 'T-RR42', 60, 60, 'X'), ('T-AP2', 'T-RR43', 500, 500, 'X'), ('T-AP2', 'T-CN43', -500, -500, 'X')")
+        Dim f = Open(Of SolveBex.Frm_seekapcard)()
+        Ctl(f, "RadioButton2").Checked = True
+        Ctl(f, "ComboShow").SelectedIndex = 1
+        Ctl(f, "TxtSeek").Text = "T-AP"
+        Ui.Invoke(f, "BtnSeek_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal({"T-AP1"}, Enumerable.Range(0, g.RowCount).Select(Function(i) CStr(g.GetRowCellValue(i, "Apcode"))).ToArray())
+        Assert.Empty(Ui.Messages)
+    End Sub
+
+    ' The purchase order's item list by condition (Frm_seekpocondition): T-PC1 with two receipts on
+    ' the stock card (10 and 5) and 3 carried forward counts the carried-forward stock once.
+    <Fact>
+    Public Sub Order_items_by_condition_count_the_carried_forward_stock_once()
+        Ui.Answer()
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values ('T-PC1', 'Item T-PC1', '', 'Y', '1', 10, 'pc', 'T-L1', 'N', 'Y', 'Y')")
+        Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA) Values ('T-PC1', 1, 'pc', 1, 20)")
+        Db.Exec("Insert Into Stcard (Stcarditem, Stcode, Locationcode, Days, Srcdoc, Refdoc, Instock, Incost, Insumcost) Values (90101, 'T-PC1', 'T-L1', '2026-01-01', 'Frm_recv', 'T-RR44', 10, 10, 100), (90102, 'T-PC1', 'T-L1', '2026-01-02', 'Frm_recv', 'T-RR45', 5, 10, 50)")
+        Db.Exec("Delete From Stcoderemain Where Stcode='T-PC1'")
+        Db.Exec("Insert Into Stcoderemain (Stcode, Locationcode, Stremain, Stremainsumcost) Values ('T-PC1', 'T-L1', 3, 30)")
+        Dim f = Open(Of SolveBex.Frm_seekpocondition)()
+        Ctl(f, "TxtMultibegin").Text = "T-PC1"
+        CType(Ctl(f, "ComboType"), ComboBox).SelectedIndex = 1
+        Ui.Invoke(f, "SeekData")
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal(1, CInt(g.RowCount))
+        Assert.Equal(18D, CDec(g.GetRowCellValue(0, "Remainquan")))
+        Assert.Empty(Ui.Messages)
+    End Sub
+
     ' A debit note's serial dialog: a serial typed twice into its grid, each followed by a Tab. The
     ' form deletes the duplicate row from its CellValueChanged while the grid still ends the edit.
     <Fact>
@@ -806,4 +859,70 @@ Public Class PurchasingTests
         Assert.Equal({"T-SN-1 " & CStr(Ui.Member(f, "mWarningMsg2"))}, Ui.Messages.ToArray())
         Assert.Equal(1, Ctl(f, "GridView").RowCount)
     End Sub
+
+    ' The same dialog, three rows: a serial typed again into the middle row goes, not the last row.
+    <Fact>
+    Public Sub Duplicate_serial_typed_into_a_middle_row_of_the_debit_note_dialog_removes_that_row()
+        Ui.Answer()
+        Open(Of SolveBex.Frm_apadd)()
+        Dim f = Open(Of SolveBex.Frm_sntempapadd)()
+        For i = 0 To 2
+            Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Next
+        Ui.TypeAndTab(f, 0, "SN", "T-SN-1")
+        Ui.TypeAndTab(f, 2, "SN", "T-SN-3")
+        Ui.TypeAndTab(f, 1, "SN", "T-SN-1")
+        Application.DoEvents()
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal({"T-SN-1", "T-SN-3"}, Enumerable.Range(0, g.RowCount).Select(Function(i) CStr(g.GetRowCellValue(i, "SN"))).ToArray())
+    End Sub
+
+    ' The same dialog over a serial the debit note's line already holds: edited, then OK, it is
+    ' replaced in the note's serials (mySN), not kept beside the new one.
+    <Fact>
+    Public Sub Serial_edited_in_the_debit_note_dialog_replaces_the_old_one()
+        Ui.Answer()
+        Open(Of SolveBex.Frm_apadd)()
+        Dim sn = M.myDataset.Tables("mySN")
+        Dim r = sn.NewRow()
+        r("Item") = 1
+        r("SN") = "T-SN-OLD"
+        r("SNLocation") = "T-L1"
+        sn.Rows.Add(r)
+        Dim f As New SolveBex.Frm_sntempapadd
+        Ctl(f, "TxtItem").Value = 1D
+        f.Show()
+        Application.DoEvents()
+        Ui.TypeAndTab(f, 0, "SN", "T-SN-NEW")
+        Ui.Invoke(f, "BtnOk_Click", Nothing, EventArgs.Empty)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+        Assert.Equal({"T-SN-NEW"}, sn.Rows.Cast(Of DataRow)().Where(Function(x) CInt(x("Item")) = 1).Select(Function(x) CStr(x("SN"))).ToArray())
+    End Sub
+
+    ' The same over the receipt's and the other receipt's serial dialogs.
+    <Fact>
+    Public Sub Serial_edited_in_the_receipt_serial_dialogs_replaces_the_old_one()
+        Ui.Answer()
+        Open(Of SolveBex.Frm_recv)()
+        Assert.Equal({"T-SN-NEW"}, EditSerial(New SolveBex.Frm_sntemprecv, M.myDsRecvSN.Tables("mySN")))
+        Open(Of SolveBex.Frm_recvother)()
+        Assert.Equal({"T-SN-NEW"}, EditSerial(New SolveBex.Frm_sntemprecvother, M.myDsRecvOtherSN.Tables("mySN")))
+    End Sub
+
+    ' Serial T-SN-OLD of line 1 in sn, the dialog f opened over it, the serial typed over with
+    ' T-SN-NEW, then OK: line 1's serials in sn.
+    Private Shared Function EditSerial(f As Form, sn As DataTable) As String()
+        Dim r = sn.NewRow()
+        r("Item") = 1
+        r("SN") = "T-SN-OLD"
+        r("SNLocation") = "T-L1"
+        sn.Rows.Add(r)
+        Ctl(f, "TxtItem").Value = 1D
+        f.Show()
+        Application.DoEvents()
+        Ui.TypeAndTab(f, 0, "SN", "T-SN-NEW")
+        Ui.Invoke(f, "BtnOk_Click", Nothing, EventArgs.Empty)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+        Return sn.Rows.Cast(Of DataRow)().Where(Function(x) CInt(x("Item")) = 1).Select(Function(x) CStr(x("SN"))).ToArray()
+    End Function
 End Class

@@ -482,4 +482,98 @@ Partial Public Class RepsalesTests
         Assert.Empty(Ui.Messages)
         main.Dispose()
     End Sub
+
+    ' Item AN-I1 (standard cost 2, minimum 20) held 5 at each of two locations when the stock was
+    ' processed on 31 January 2001; 4 came in before that day, then 8 in and 3 out after it.
+    Private Shared Sub WriteStock()
+        For Each t In {"Stcodemain", "Stcard", "Stcoderemain", "Stocktotal", "Stocklocation"}
+            Db.Exec("Delete From " & t & " Where Stcode Like 'AN-%'")
+        Next
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stcount, Costtype, Stdcost, Minquan, Maxquan, Cuttype) Values ('AN-I1', 'Analysed item', 'pc', '1', 2, 20, 100, 'Y')")
+        Db.Exec("Insert Into Stcoderemain (Stcode, Locationcode, Stremain, Stremaincost, Stremainsumcost) Values ('AN-I1', 'AN-L1', 5, 2, 10), ('AN-I1', 'AN-L2', 5, 2, 10)")
+        Db.Exec("Insert Into Stcard (Days, Stcode, Refdoc, Instock, Outstock, Insumcost, Outsumcost) Values ('2001-01-20', 'AN-I1', 'AN-D1', 4, 0, 8, 0), " &
+                "('2001-02-05', 'AN-I1', 'AN-D2', 8, 0, 16, 0), ('2001-02-10', 'AN-I1', 'AN-D3', 0, 3, 0, 6)")
+    End Sub
+
+    Private Shared Function GridRows(f As Form, grid As String) As DataRow()
+        Return CType(CType(Ctl(f, grid), DevExpress.XtraGrid.GridControl).DataSource, DataTable).Rows.Cast(Of DataRow)().ToArray()
+    End Function
+
+    ' The stock on hand is the processed stock (10) plus the movements after the process day
+    ' (8 in, 3 out): 15, below the minimum of 20.
+    <Fact>
+    Public Sub Analysis_screen_counts_stock_on_hand_from_the_processed_stock()
+        WriteStock()
+        AnswerReports()
+        Dim keep = M.myStdayprocess
+        M.myStdayprocess = #1/31/2001#
+        Try
+            Dim f = Open(Of SolveBex.Frm_showanalysis)()
+            Ctl(f, "TxtBegincode").Text = "AN-I1"
+            Ctl(f, "TxtEndcode").Text = "AN-I1"
+            Ctl(f, "TxtStprocessday").DateTime = #2/28/2001#
+            Ui.Invoke(f, "GenStremain")
+            Dim card = GridRows(f, "GridControlStcard")
+            Assert.Equal(10D, CDec(card(0)("Stremains")))
+            Assert.Equal(12D, CDec(card(0)("Instocks")))
+            Assert.Equal(15D, CDec(card(0)("Remainquan")))
+            Assert.Equal(30D, CDec(card(0)("Amount")))
+            Ctl(f, "TxtMultibegin").Text = "AN-I1"
+            Ctl(f, "TxtMultiend").Text = "AN-I1"
+            Ctl(f, "ComboType").SelectedIndex = 0
+            Ui.Invoke(f, "GenStlowstock")
+            Dim low = GridRows(f, "GridControlStlowhigh")
+            Assert.Equal({"AN-I1"}, low.Select(Function(x) CStr(x("Stcode"))).ToArray())
+            Assert.Equal(10D, CDec(low(0)("Stremains")))
+            Assert.Equal(8D, CDec(low(0)("Instocks")))
+            Assert.Equal(15D, CDec(low(0)("Remainquan")))
+            ' The printed lists count alike.
+            For Each page In {2, 4}
+                CType(Ctl(f, "TabControl"), TabControl).SelectedIndex = page
+                StiReport.LastReport = Nothing
+                Ui.Invoke(f, "PrintData", "P")
+                DisposeViewers()
+                Dim printed = Rows(StiReport.LastReport, "Stcodemain")
+                Assert.Equal({"AN-I1"}, printed.Select(Function(x) CStr(x("Stcode"))).ToArray())
+                Assert.Equal(10D, CDec(printed(0)("Stremains")))
+                Assert.Equal(If(page = 2, 12D, 8D), CDec(printed(0)("Instocks")))
+                Assert.Equal(15D, CDec(printed(0)("Remainquan")))
+            Next
+            Assert.Empty(Ui.Messages)
+        Finally
+            M.myStdayprocess = keep
+        End Try
+    End Sub
+
+    ' Working at location AN-L1: the stock of an item of actual cost (Costtype 4) is listed there,
+    ' valued at 0 as the printed list values it.
+    <Fact>
+    Public Sub Analysis_screen_with_stock_totals_lists_stock_at_a_location_for_actual_cost_items()
+        WriteStock()
+        Db.Exec("Update Stcodemain Set Costtype = '4' Where Stcode = 'AN-I1'")
+        Db.Exec("Insert Into Stocktotal (Stcode, Totalquan, Cost, Sumcost) Values ('AN-I1', 10, 2, 20)")
+        Db.Exec("Insert Into Stocklocation (Stcode, Locationcode, Quan) Values ('AN-I1', 'AN-L1', 10)")
+        M.myWorkBranch = "Y"
+        M.myLocationcode = "AN-L1"
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_showanalysis_stocktotal)()
+        Ctl(f, "TxtBegincode").Text = "AN-I1"
+        Ctl(f, "TxtEndcode").Text = "AN-I1"
+        Ui.Invoke(f, "GenStremain")
+        Assert.Empty(Ui.Messages)
+        Dim card = GridRows(f, "GridControlStcard")
+        Assert.Equal({"AN-I1"}, card.Select(Function(x) CStr(x("Stcode"))).ToArray())
+        Assert.Equal(10D, CDec(card(0)("Remainquan")))
+        Assert.Equal(0D, CDec(card(0)("Amount")))
+        ' Below its minimum at a location where it has no row at all: it counts as 0 there.
+        M.myLocationcode = "AN-L2"
+        Ctl(f, "TxtMultibegin").Text = "AN-I1"
+        Ctl(f, "TxtMultiend").Text = "AN-I1"
+        Ctl(f, "ComboType").SelectedIndex = 0
+        Ui.Invoke(f, "GenStlowstock")
+        Assert.Empty(Ui.Messages)
+        Dim low = GridRows(f, "GridControlStlowhigh")
+        Assert.Equal({"AN-I1"}, low.Select(Function(x) CStr(x("Stcode"))).ToArray())
+        Assert.Equal(0D, CDec(low(0)("Remainquan")))
+    End Sub
 End Class

@@ -205,6 +205,20 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Credit_quotation_loaded_into_a_cash_sale_screen_gets_the_customer_due_date()
+        Ui.Answer()
+        MakeQuotation("T-QT4").Close()
+        Db.Exec("Update Presalehead Set Saletype='2', Dateline=Days Where Docno='T-QT4'")
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "ComboSaletype").SelectedIndex = 0
+        Ctl(f, "TxtDocno").Text = "T-IV14"
+        Ctl(f, "TxtRefdoc").Text = "T-QT4"
+        Ui.Invoke(f, "TxtRefdoc_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal(1, Ctl(f, "ComboSaletype").SelectedIndex)
+        Assert.Equal(CDate(Ctl(f, "TxtDays").DateTime).AddDays(30), CDate(Ctl(f, "TxtDateline").DateTime))
+    End Sub
+
+    <Fact>
     Public Sub Quotation_line_with_its_discount_cleared_is_saved()
         Ui.Answer()
         Dim q = Open(Of SolveBex.Frm_presale)()
@@ -286,6 +300,35 @@ Public Class SalesTests
         Dim newall = CDec(Db.Scalar("Select Newall From Arreducehead Where Docno='T-CN9'"))
         Assert.True(newall > 0)
         Assert.Equal(5D + newall, CDec(Db.Scalar("Select Totalreduce From Arcard Where Refdoc='T-IV32'")))
+    End Sub
+
+    ' A credit note's serial dialog over three serials of its line: two side by side unticked, then
+    ' OK, both leave the note's serials (mySN) and the count is the one still ticked.
+    <Fact>
+    Public Sub Credit_note_serial_dialog_drops_two_adjacent_unticked_serials()
+        Ui.Answer()
+        Open(Of SolveBex.Frm_arreduce)()
+        Dim sn = M.myDataset.Tables("mySN")
+        For Each s In {"T-SN-A", "T-SN-B", "T-SN-C"}
+            Dim r = sn.NewRow()
+            r("Item") = 1
+            r("SN") = s
+            r("SNLocation") = "T-L1"
+            sn.Rows.Add(r)
+        Next
+        Dim f As New SolveBex.Frm_sntemparreduce
+        Ctl(f, "TxtItem").Value = 1D
+        f.Show()
+        Application.DoEvents()
+        Dim g = Ctl(f, "GridView")
+        For i = 0 To 1
+            g.FocusedRowHandle = i
+            g.SetFocusedRowCellValue(g.Columns("Chktype"), "N")
+        Next
+        Ui.Invoke(f, "BtnOk_Click", Nothing, EventArgs.Empty)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+        Assert.Equal({"T-SN-C"}, sn.Rows.Cast(Of DataRow)().Where(Function(x) CInt(x("Item")) = 1).Select(Function(x) CStr(x("SN"))).ToArray())
+        Assert.Equal("1", CStr(M.myFormParameterStrA))
     End Sub
 
     ' A billing invoice T-BLn over the credit sales given, picked through Frm_seekinvoice.
@@ -381,6 +424,49 @@ Public Class SalesTests
         Assert.True(Ctl(f, "GridView").RowCount >= 1)
     End Sub
 
+    ' Frm_seekarcard closed from its window after its captions were edited (Ctrl+L) picks nothing:
+    ' the customer card on screen stays as it is.
+    <Fact>
+    Public Sub Customer_search_closed_after_Ctrl_L_leaves_the_card()
+        Ui.Answer()
+        MakeSale("T-IV12", 1).Close()
+        Dim f = Open(Of SolveBex.Frm_arcard)()
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Dim rows = CInt(Ctl(f, "GridView").RowCount)
+        Assert.True(rows >= 1)
+        Ui.Answer(Function(w)
+                      If w.GetType().Name = "Frm_language" Then
+                          w.Close()
+                          Return True
+                      End If
+                      If w.Name <> "Frm_seekarcard" Then Return False
+                      Ui.Invoke(w, "Frm_seekarcard_KeyDown", w, New KeyEventArgs(Keys.Control Or Keys.L))
+                      w.Close()
+                      Return True
+                  End Function)
+        Ui.Invoke(f, "BtnSeekArcode_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(rows, CInt(Ctl(f, "GridView").RowCount))
+        Assert.Empty(Ui.Messages)
+    End Sub
+
+    ' Frm_seekarcard's "2 = open balances only" leaves out a customer whose card rows add up to 0.
+    <Fact>
+    Public Sub Customer_card_search_for_open_balances_leaves_out_a_settled_customer()
+        Ui.Answer()
+        Db.Exec("Insert Into Arcode (Arcode, Artitle, Arname) Values ('T-AR2', 'Co.', 'Customer Two')")
+        Db.Exec("Insert Into Arcard (Arcode, Refdoc, Days, Totalmoney, Totalpayment, Totalcredit, Status) Values " &
+                "('T-AR1', 'T-IV40', '2001-01-10', 60, 0, 60, 'X'), ('T-AR2', 'T-IV41', '2001-01-10', 500, 0, 500, 'X'), ('T-AR2', 'T-RD41', '2001-01-11', -500, 0, -500, 'X')")
+        Dim f = Open(Of SolveBex.Frm_seekarcard)()
+        Ctl(f, "RadioButton2").Checked = True
+        Ctl(f, "ComboShow").SelectedIndex = 1
+        Ctl(f, "TxtSeek").Text = "T-AR"
+        Ui.Invoke(f, "SeekData")
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal({"T-AR1"}, Enumerable.Range(0, g.RowCount).Select(Function(i) CStr(g.GetRowCellValue(i, "Arcode"))).ToArray())
+        Assert.Empty(Ui.Messages)
+    End Sub
+
     ' The sale's card button starts the ID card reader beside the program (its card: SmartCard.txt);
     ' its timer reads id.txt and finds the customer by the card's tax ID.
     <Fact>
@@ -459,6 +545,93 @@ Public Class SalesTests
         Assert.Equal("C", Db.Scalar("Select Salestatus From Salehead Where Docno='T-IV11'"))
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Refdoc='T-IV11'"))
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Arcard Where Refdoc='T-IV11'"))
+    End Sub
+
+    ' Sale T-IVn of T-AR1 that redeemed 50 member points (T-AR1 has 50 left, member T-AR2 has 100),
+    ' shown for editing with its customer box changed to T-AR2.
+    Private Function SaleWithRedeemedPointsMovedToAnotherMember(docno As String) As SolveBex.Frm_sale
+        Ui.Answer()
+        MakeSale(docno, 1).Close()
+        Db.Exec("Insert Into Arcode (Arcode, Artitle, Arname, Araddr1, Araddr2, Artaxid, Arbranchcode, Arcreditmoney, Arcreditday) Values ('T-AR2', 'Co.', 'Customer Two', 'Road 2', 'City', '1234567890124', '00000', 100000, 30)")
+        Db.Exec("Delete From Armember Where Arcode Like 'T-%'")
+        Db.Exec("Insert Into Armember (Arcode, Memberscore) Values ('T-AR1', 50), ('T-AR2', 100)")
+        Db.Exec("Insert Into Salereduce (Docno, Item, Reducetype, Refreduce, Amountmoney, Reducerate, Reducemoney, Remainmoney) Values (@p0, 1, '3', '', 0, 50, 0, 0)", docno)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ui.Invoke(f, "ShowSale", docno)
+        ' The user leaves the document number box for the customer box (its Leave shows the sale again).
+        Ctl(f, "TxtArcode").Focus()
+        Ctl(f, "TxtArcode").Text = "T-AR2"
+        Ui.Invoke(f, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Edited_sale_moved_to_another_member_gives_the_redeemed_points_back_to_the_first()
+        Dim f = SaleWithRedeemedPointsMovedToAnotherMember("T-IV15")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("T-AR2", Db.Scalar("Select Arcode From Salehead Where Docno='T-IV15'"))
+        Assert.Equal(100D, CDec(Db.Scalar("Select Memberscore From Armember Where Arcode='T-AR1'")))
+        Assert.Equal(50D, CDec(Db.Scalar("Select Memberscore From Armember Where Arcode='T-AR2'")))
+        Db.Exec("Delete From Armember Where Arcode Like 'T-%'")
+    End Sub
+
+    <Fact>
+    Public Sub Deleted_sale_gives_the_redeemed_points_back_to_its_own_member()
+        Dim f = SaleWithRedeemedPointsMovedToAnotherMember("T-IV16")
+        Ui.Invoke(f, "DeleteData")
+        Assert.Equal("C", Db.Scalar("Select Salestatus From Salehead Where Docno='T-IV16'"))
+        Assert.Equal(100D, CDec(Db.Scalar("Select Memberscore From Armember Where Arcode='T-AR1'")))
+        Assert.Equal(100D, CDec(Db.Scalar("Select Memberscore From Armember Where Arcode='T-AR2'")))
+        Db.Exec("Delete From Armember Where Arcode Like 'T-%'")
+    End Sub
+
+    <Fact>
+    Public Sub Lot_picked_while_editing_a_sale_is_listed_once_when_its_window_opens_again()
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values ('T-LOT', 'T-LOT', '', 'Y', '1', 10, 'pc', 'T-L1', 'F', 'Y', 'Y')")
+        Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, Barcodeitem) Values ('T-LOT', 1, 'pc', 1, 20, 'T-LOT')")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RR1', 'T-LOT', 'T-L1', 10, 5, 50, 'LOT-1', 10, 'Y', 9001)")
+        Ui.Answer()
+        Ui.NoLanguageFile("Frm_salelotnumber")
+        MakeSale("T-IV17", 1).Close()
+        Dim rows As New List(Of Integer)
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_salelotnumber" Then Return False
+                      Dim lg = Ctl(w, "GridView")
+                      ' Opened again: the lots in stock are listed anew, as its refresh button does.
+                      If rows.Count > 0 Then Ui.Invoke(w, "ShowLotno", "Y")
+                      rows.Add(lg.RowCount)
+                      lg.SetRowCellValue(0, "Lotquan", 3)
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      ' A lot listed twice is refused as a duplicate and the window stays open.
+                      If w.Visible Then w.Close()
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ui.Invoke(f, "ShowSale", "T-IV17")
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        g.FocusedRowHandle = g.RowCount - 1
+        g.SetFocusedRowCellValue(g.Columns("Stcode"), "T-LOT")
+        Ui.Invoke(f, "ShowSalelot")
+        Assert.Equal({1, 1}, rows.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Discount_calculator_opens_on_a_line_whose_discount_was_cleared()
+        Dim opened = False
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_calcreduce" Then Return False
+                      opened = True
+                      w.Close()
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 2, 20)
+        Dim g = Ctl(f, "GridView")
+        g.SetFocusedRowCellValue(g.Columns("Reduceitemmoney"), DBNull.Value)
+        Ui.Invoke(f, "RpReduceitemmoney_ButtonClick", Nothing, Nothing)
+        Assert.True(opened)
+        Assert.Equal(40D, CDec(g.GetFocusedRowCellValue("Amount")))
     End Sub
 
     <Fact>
@@ -621,6 +794,27 @@ Public Class SalesTests
         Assert.Equal(7D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-LOT' And Inseries='LOT-1'")))
         Assert.Equal("N", Db.Scalar("Select SNstatus From Stcard Where Stcode='T-SN' And Inseries='SN-1'"))
         Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV19'")), CDec(Db.Scalar("Select Totalcredit From Arcard Where Refdoc='T-IV19'")))
+    End Sub
+
+    ' A sale's serial dialog once the sale has a credit note: the stock's serials are not listed to
+    ' pick, at its opening (no serial picked yet) nor on a refresh of its location list.
+    <Fact>
+    Public Sub Sale_serial_dialog_lists_no_stock_serials_once_the_sale_has_a_credit_note()
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values ('T-SN', 'T-SN', '', 'Y', '1', 10, 'pc', 'T-L1', 'Y', 'Y', 'Y')")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RR1', 'T-SN', 'T-L1', 1, 20, 20, 'SN-1', 0, 'Y', 9002)")
+        Db.Exec("Insert Into Arreducehead (Arcode, Docno, Saledoc) Values ('T-AR1', 'T-CN7', 'T-IV40')")
+        Ui.Answer()
+        Open(Of SolveBex.Frm_sale)() ' the sale, whose serial table (mySN) the dialog reads
+        Dim f As New SolveBex.Frm_sntempsale
+        Ctl(f, "TxtDocno").Text = "T-IV40"
+        Ctl(f, "TxtStcode").Text = "T-SN"
+        Ctl(f, "TxtItem").Value = 1D
+        f.Show()
+        Application.DoEvents()
+        Assert.Equal(0, Ctl(f, "GridView").RowCount)
+        Ui.Invoke(f, "BtnRefreshLocationseek_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(0, Ctl(f, "GridView").RowCount)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
     End Sub
 
     <Fact>

@@ -253,6 +253,35 @@ Public Class SettingsTests
         End Try
     End Sub
 
+    ' 53 customers that are there already: each is logged as a duplicate, and past the limit of
+    ' logged entries the import warns once and stops.
+    <Fact>
+    Public Sub Import_stops_once_past_its_error_limit()
+        Db.Exec("Delete From Arcode Where Arcode Like 'T-IMP%'")
+        For n = 1 To 53
+            Db.Exec("Insert Into Arcode (Arcode, Arname) Values (@p0, @p1)", "T-IMP" & n.ToString("00"), "Customer " & n)
+        Next
+        Try
+            Ui.Answer()
+            Dim im = Open(Of SolveBex.Frm_importdata)()
+            Ctl(im, "ChbAr").Checked = True
+            Dim rows = CType(CType(Ctl(im, "GridControlArcode"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+            For n = 1 To 53
+                Dim r = rows.NewRow()
+                r("Arcode") = "T-IMP" & n.ToString("00")
+                r("Arname") = "Customer " & n
+                rows.Rows.Add(r)
+            Next
+            Ctl(im, "TxtSelectcode").Text = "customers.xlsx"
+            Ui.Invoke(im, "AddData")
+            Dim limit = CStr(Ui.Member(im, "mErrorMsg2"))
+            Assert.Equal(1, Ui.Messages.Where(Function(m) m = limit).Count())
+            Assert.Equal(limit, Ui.LastMessage)
+        Finally
+            Db.Exec("Delete From Arcode Where Arcode Like 'T-IMP%'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Language_is_switched()
         Ui.Answer(Function(w)

@@ -233,6 +233,31 @@ Public Class StockTests
         Assert.Equal(100D, CDec(Db.Scalar("Select Sumcost From Stocktotal Where Stcode='T-N'")))
     End Sub
 
+    ' The same count where a comma is the decimal separator: the difference (6.0000, read back from
+    ' the database) is written into the stock SQL, and the save goes through.
+    <Fact>
+    Public Sub Stock_totals_are_checked_and_saved_where_a_comma_is_the_decimal_separator()
+        Db.Exec("Insert Into Stocktotal (Stcode, Totalquan, Cost, Sumcost) Values ('T-N', 4, 10, 40)")
+        Db.Exec("Insert Into Stocklocation (Stcode, Locationcode, Quan) Values ('T-N', 'T-L1', 4)")
+        Ui.Answer()
+        Ui.NoLanguageFile("Frm_checkstocktotal")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim f = Open(Of SolveBex.Frm_checkstocktotal)()
+            Ctl(f, "TxtMultibegin").Text = "T-N"
+            Ctl(f, "TxtMultiend").Text = "T-N"
+            Ui.Invoke(f, "BtnLoad_Click", Nothing, EventArgs.Empty)
+            Assert.True(Ctl(f, "GridView").RowCount >= 1, String.Join(" | ", Ui.Messages))
+            Ui.Invoke(f, "SaveData")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal(10D, CDec(Db.Scalar("Select Totalquan From Stocktotal Where Stcode='T-N'")))
+        Assert.Equal(100D, CDec(Db.Scalar("Select Sumcost From Stocktotal Where Stcode='T-N'")))
+        Assert.Equal(10D, CDec(Db.Scalar("Select Quan From Stocklocation Where Stcode='T-N' And Locationcode='T-L1'")))
+    End Sub
+
     <Fact>
     Public Sub Stock_day_process_runs_up_to_a_date()
         Ui.Answer()
@@ -242,6 +267,23 @@ Public Class StockTests
         Assert.Equal("Process Complete !", Ui.LastMessage)
         Assert.Equal(10D, CDec(Db.Scalar("Select Sum(Stremain) From Stcoderemain Where Stcode='T-N'")))
         Assert.Equal(New Date(2026, 2, 1), CDate(Db.Scalar("Select Stdayprocess From Company Where BranchNo='00'")))
+    End Sub
+
+    ' A serial sold after the last process (its receipt marked out and its sale line) is cleared
+    ' from the stock card by the process, for the whole period since the last process day.
+    <Fact>
+    Public Sub Stock_day_process_clears_the_serials_sold_since_the_last_process()
+        Db.Exec("Update Stcard Set SNstatus='N' Where Stcode='T-S' And Inseries='SN2'")
+        Db.Exec("Insert Into Stcard (Stcarditem, Stcode, Locationcode, Days, Times, Srcdoc, Refdoc, Part, Outseries, Refstcarditem, Outstock, Outcost, Outsumcost, Usercode) " &
+                "Values (2000, 'T-S', 'T-L1', '2026-01-05', '09:00', 'Frm_sale', 'T-OUT', 'T', 'SN2', @p0, 1, 10, 10, '001')",
+                Db.Scalar("Select Stcarditem From Stcard Where Stcode='T-S' And Inseries='SN2'"))
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_stockprocess)()
+        Ctl(f, "TxtProcesstoday").DateTime = New Date(2026, 2, 1)
+        Ui.Invoke(f, "BtnCalc_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("Process Complete !", Ui.LastMessage)
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Stcard Where Stcode='T-S' And (Inseries='SN2' Or Outseries='SN2')"))
+        Assert.Equal(2L, Db.Scalar("Select Count(*) From Stcard Where Stcode='T-S' And SNstatus='Y'"))
     End Sub
 
     ' The item picker a transfer line opens (Frm_seekstcard): the item found by its code, then 2 of
@@ -254,11 +296,11 @@ Public Class StockTests
         Ui.Invoke(w, "SeekData")
         Select Case code
             Case "T-N"
-                Ctl(w, "TxtQuan").Value = 2D
+                Ctl(w, "TxtQuan").Value = mQuan
             Case "T-S"
                 Dim g = Ctl(w, "GridViewSN")
                 For i = 0 To g.RowCount - 1
-                    If {"SN1", "SN3"}.Contains(CStr(g.GetRowCellValue(i, "Inseries"))) Then g.SetRowCellValue(i, "Chkconf", "Y")
+                    If mSerials.Contains(CStr(g.GetRowCellValue(i, "Inseries"))) Then g.SetRowCellValue(i, "Chkconf", "Y")
                 Next
             Case "T-F"
                 Dim g = Ctl(w, "GridViewLot")
@@ -274,6 +316,8 @@ Public Class StockTests
         Return True
     End Function
     Private mPick As String
+    Private mQuan As Decimal = 2D
+    Private mSerials As String() = {"SN1", "SN3"}
 
     ' A transfer T-TR1 from T-L1 to T-L2 with a plain line, two serials and a lot, saved through the form.
     Private Function NewTransfer() As SolveBex.Frm_transfer
@@ -292,6 +336,44 @@ Public Class StockTests
     Private Shared Function Stock(stcode As String, location As String) As Decimal
         Return CDec(Db.Scalar("Select Coalesce(Sum(Instock-Outstock),0) From Stcard Where Stcode=@p0 And Locationcode=@p1", stcode, location))
     End Function
+
+    ' Frm_seekstcard's code search with the stock calculation: T-N's two card rows (10 and 5 in T-L1)
+    ' and its two carried-forward rows (3 in T-L1, 2 in T-L2) are each counted once.
+    <Fact>
+    Public Sub Transfer_item_search_counts_each_card_and_carried_forward_row_once()
+        AddIn("T-N", "", 5, 1100)
+        Db.Exec("Insert Into Stcoderemain (Stcode, Locationcode, Stremain) Values ('T-N', 'T-L1', 3), ('T-N', 'T-L2', 2)")
+        Ui.Answer()
+        Dim w = Open(Of SolveBex.Frm_seekstcard)()
+        Ctl(w, "ChkCalcstock").Checked = True
+        Ctl(w, "RadioButton2").Checked = True
+        Ctl(w, "TxtSeek").Text = "T-N"
+        Ui.Invoke(w, "SeekData")
+        Dim g = Ctl(w, "GridView")
+        Assert.Equal(1, CInt(g.RowCount))
+        Assert.Equal(5D, CDec(g.GetRowCellValue(0, "Stremains")))
+        Assert.Equal(15D, CDec(g.GetRowCellValue(0, "Remain")))
+        Assert.Equal(20D, CDec(g.GetRowCellValue(0, "Remainall")))
+        Assert.Empty(Ui.Messages)
+    End Sub
+
+    ' A transfer of 15 of T-N from T-L1, where it has 10: another item's carried-forward stock in
+    ' T-L1 does not count, so the picker refuses the quantity and returns nothing.
+    <Fact>
+    Public Sub Transfer_picker_refuses_more_than_the_items_own_stock_at_the_source()
+        Db.Exec("Insert Into Stcoderemain (Stcode, Locationcode, Stremain) Values ('T-F', 'T-L1', 100)")
+        Ui.Answer()
+        Dim w = Open(Of SolveBex.Frm_seekstcard)()
+        Ctl(w, "RadioButton2").Checked = True
+        Ctl(w, "TxtSeek").Text = "T-N"
+        Ui.Invoke(w, "SeekData")
+        Ctl(w, "TxtQuan").Value = 15D
+        Dim combo = CType(Ctl(w, "ComboLocationmain"), ComboBox)
+        combo.SelectedIndex = combo.Items.IndexOf("T-L2 = Second store")
+        Ui.Invoke(w, "SaveData", "T-N")
+        Assert.Equal({CStr(Ui.Member(w, "mWarningMsg2"))}, Ui.Messages.ToArray())
+        Assert.Equal("", M.myFormParameterStrA)
+    End Sub
 
     <Fact>
     Public Sub Transfer_between_two_locations_with_lots_and_serials_moves_stock()
@@ -364,6 +446,114 @@ Public Class StockTests
         Assert.Equal(3D, Stock("T-S", "T-L1"))
         Assert.Equal(6D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='LOT1' And Instock>0")))
         Assert.Equal(3L, Db.Scalar("Select Count(*) From Stcard Where Stcode='T-S' And SNstatus='Y' And Locationcode='T-L1'"))
+    End Sub
+
+    ' A transfer T-TR2 of one item (mPick) from T-L1 to T-L2, saved through the form.
+    Private Function NewTransferOf(stcode As String) As SolveBex.Frm_transfer
+        Ui.Answer(AddressOf TransferPicker)
+        Dim f = Open(Of SolveBex.Frm_transfer)()
+        Ctl(f, "TxtDocno").Text = "T-TR2"
+        mPick = stcode
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(1L, Db.Scalar("Select Count(*) From Transferdetail Where Docno='T-TR2'"))
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Transfer_of_a_serial_number_with_an_apostrophe_is_edited()
+        AddIn("T-S", "SN'4", 1, 1100)
+        mSerials = {"SN'4"}
+        Dim f = NewTransferOf("T-S")
+        Ui.Answer()
+        Ui.Invoke(f, "ShowTransfer", "T-TR2")
+        Ctl(f, "TxtComments").Text = "edited"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("edited", Db.Scalar("Select Comments From Transferhead Where Docno='T-TR2'"))
+        Assert.Equal("T-L2", Db.Scalar("Select Locationcode From Stcard Where Stcode='T-S' And Inseries='SN''4' And SNstatus='Y'"))
+        Assert.Equal(1D, Stock("T-S", "T-L2"))
+    End Sub
+
+    <Fact>
+    Public Sub Transfer_of_a_fractional_quantity_keeps_the_location_totals_where_a_comma_is_the_decimal_separator()
+        M.myCalcStockTotal = "Y"
+        Db.Exec("Insert Into Stocklocation (Stcode, Locationcode, Quan) Values ('T-N', 'T-L1', 10)")
+        mQuan = 1.5D
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim f = NewTransferOf("T-N")
+            ' Edited as it stands: the location totals are put back and moved again.
+            Ui.Invoke(f, "ShowTransfer", "T-TR2")
+            Ctl(f, "TxtComments").Text = "edited"
+            Ui.Invoke(f, "SaveData")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal("edited", Db.Scalar("Select Comments From Transferhead Where Docno='T-TR2'"))
+        Assert.Equal(1.5D, CDec(Db.Scalar("Select Quan From Transferdetail Where Docno='T-TR2'")))
+        Assert.Equal(8.5D, CDec(Db.Scalar("Select Quan From Stocklocation Where Stcode='T-N' And Locationcode='T-L1'")))
+        Assert.Equal(1.5D, CDec(Db.Scalar("Select Quan From Stocklocation Where Stcode='T-N' And Locationcode='T-L2'")))
+    End Sub
+
+    <Fact>
+    Public Sub Transfer_of_a_lot_is_edited_where_a_comma_is_the_decimal_separator()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim f = NewTransferOf("T-F")
+            Ui.Invoke(f, "ShowTransfer", "T-TR2")
+            Ctl(f, "TxtComments").Text = "edited"
+            Ui.Invoke(f, "SaveData")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal("edited", Db.Scalar("Select Comments From Transferhead Where Docno='T-TR2'"))
+        Assert.Equal(4D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='LOT1' And Instock>0")))
+        Assert.Equal(2D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='T-LOTB' And Locationcode='T-L2'")))
+    End Sub
+
+    ' A line whose source was then picked in the grid ("T-L1 = Main store") still counts against the
+    ' stock when the item is entered again: 8 and 8 more of the 10 in T-L1 is refused.
+    <Fact>
+    Public Sub Transfer_refuses_more_than_the_stock_after_a_source_picked_in_the_grid()
+        Db.Exec("Update Stcodemain Set Stminus='N' Where Stcode='T-N'")
+        mQuan = 8D
+        mPick = "T-N"
+        Ui.Answer(AddressOf TransferPicker)
+        Dim f = Open(Of SolveBex.Frm_transfer)()
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal(1, CInt(g.RowCount))
+        g.SetRowCellValue(0, "Locationsrc", "T-L1 = Main store")
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(CStr(Ui.Member(f, "mWarningMsg3")) & " (T-L1)", Ui.LastMessage)
+        Assert.True(CInt(g.RowCount) < 2)
+    End Sub
+
+    ' The lot window of a scanned transfer line (Frm_translotnumber): one new lot number typed on
+    ' two rows is refused, and no lots are handed back.
+    <Fact>
+    Public Sub Transfer_lot_window_refuses_one_new_lot_number_on_two_rows()
+        Ui.Answer()
+        M.myDsStLot = New DataSet
+        Ui.NoLanguageFile("Frm_translotnumber")
+        Dim f As New SolveBex.Frm_translotnumber
+        Ctl(f, "TxtStcode").Text = "T-F"
+        Ctl(f, "LbLocation").Text = "T-L1"
+        Ctl(f, "LbLotno").Text = ""
+        f.Show()
+        Application.DoEvents()
+        Dim g = Ctl(f, "GridView")
+        Assert.Equal(2, CInt(g.RowCount))
+        For i = 0 To 1
+            g.SetRowCellValue(i, "Lotnotrans", "T-LOTC")
+            g.SetRowCellValue(i, "Lotquantrans", 1D)
+        Next
+        Ui.Invoke(f, "BtnOk_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("T-LOTC " & CStr(Ui.Member(f, "mWarningMsg2")), Ui.LastMessage)
+        Assert.Equal(0, M.myDsStLot.Tables.Count)
+        Assert.True(f.Visible)
     End Sub
 
     ' All the text a window shows (its controls and the cells of its grids).
