@@ -1,4 +1,0 @@
-Partial Class Frm_company
-    Inherits System.Windows.Forms.Form
-
-End Class
