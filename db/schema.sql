@@ -575,7 +575,7 @@ FROM SetSN INNER JOIN Setdetail ON SetSN.Docno = Setdetail.Docno AND SetSN.Item 
 -- end: items
 
 -- part: purchasing
--- Purchasing and payables (issue 7): orders, receipts, other receipts, deposits,
+-- Purchasing and payables: orders, receipts, other receipts, deposits,
 -- debit/credit notes, payments, supplier card, withholding tax, payment lines of a document.
 CREATE TABLE IF NOT EXISTS Pohead (
   Docno VARCHAR(50) NOT NULL DEFAULT '',
@@ -1175,7 +1175,7 @@ CREATE VIEW IF NOT EXISTS HoldTax AS SELECT * FROM Holdtax;
 -- end: purchasing
 
 -- part: sales
--- Sales and receivables (issue 8). Columns from the forms' own SQL (INSERT/UPDATE/WHERE).
+-- Sales and receivables. Columns from the forms' own SQL (INSERT/UPDATE/WHERE).
 CREATE TABLE IF NOT EXISTS Presalehead (
   Arcode VARCHAR(50) NOT NULL DEFAULT '',
   Docno VARCHAR(50) NOT NULL DEFAULT '',

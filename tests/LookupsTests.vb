@@ -1,6 +1,6 @@
 Imports M = ObdaBex.myModule
 
-' Issue 14: the till's lookups and side screens, each opened from its button or key on the sale
+' The till's lookups and side screens, each opened from its button or key on the sale
 ' screen (Frm_main's own handlers) and worked through its own controls, against BEX_DB (seed: the
 ' lookups section of db/schema.sql).
 Public Class LookupsTests
@@ -264,7 +264,7 @@ Public Class LookupsTests
         End Try
     End Sub
 
-    ' Issue 26: F2 saves and F9 closes for the form alone; the grid doesn't also take the F2 and
+    ' F2 saves and F9 closes for the form alone; the grid doesn't also take the F2 and
     ' start an edit under the message box, whose editing control then keeps F2 and F9 from the form.
     <Fact>
     Public Sub F2_in_the_caption_editor_saves_and_the_editor_still_takes_an_edit_a_save_and_F9()

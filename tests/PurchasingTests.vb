@@ -1,6 +1,6 @@
 Imports M = SolveBex.myModule
 
-' Purchasing and payables (issue 7): orders, receipts, other receipts, deposits, debit and credit
+' Purchasing and payables: orders, receipts, other receipts, deposits, debit and credit
 ' notes, payments, the supplier card and withholding tax, driven through the forms' own code
 ' against the database named by BEX_DB.
 Public Class PurchasingTests

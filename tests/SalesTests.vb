@@ -1,6 +1,6 @@
 Imports M = SolveBex.myModule
 
-' Sales and receivables (issue 8): quotations, sales, deposits, debit and credit notes, billing
+' Sales and receivables: quotations, sales, deposits, debit and credit notes, billing
 ' invoices, receipts, the customer card and the PromptPay QR, driven through the forms' own code
 ' against the database named by BEX_DB.
 Public Class SalesTests

@@ -1,6 +1,6 @@
 Imports SolveBex
 
-' Issue 2: the back office starts, connects with the shipped settings and lets the shipped user in.
+' The back office starts, connects with the shipped settings and lets the shipped user in.
 Public Class SolveStartTests
     <Fact>
     Public Sub StartConnectsAndShippedUserLogsIn()

@@ -1,4 +1,4 @@
-' Stands in for DevExpress XtraGrid (members the purchasing forms call; issue 7).
+' Stands in for DevExpress XtraGrid (members the purchasing forms call).
 Namespace DevExpress.XtraGrid
     Partial Public Class GridColumnSummaryItem
         ' Frm_sntemprecv's designer: a count summary with no display format.
