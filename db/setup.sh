@@ -14,7 +14,7 @@ GRANT ALL PRIVILEGES ON \`$DB\`.* TO 'bex'@'127.0.0.1';
 FLUSH PRIVILEGES;
 SQL
 mysql -uroot "$DB" < "$HERE/schema.sql"
-# The accounting program's database (<db>_acc) that the accounting link reads: settings part.
+# The accounting program's database (<db>_acc) that the accounting link reads.
 mysql -uroot <<SQL
 CREATE DATABASE IF NOT EXISTS \`${DB}_acc\` CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
 GRANT ALL PRIVILEGES ON \`${DB}_acc\`.* TO 'bex'@'localhost';

@@ -304,7 +304,7 @@ Public Class CodesTests
 
     <Fact>
     Public Sub Branches_are_added_with_their_store_and_another_with_its_company_numbering_and_admin()
-        ' Branch 00's store is location 00, which other parts' rows may use: its description is
+        ' Branch 00's store is location 00, which other tests' rows may use: its description is
         ' put back afterwards.
         Dim oldDes = Db.Scalar("Select Locationdes From Locationcode Where Locationcode='00'")
         Db.Exec("Delete From Branchcode Where BranchNo In ('00', '07')")

@@ -385,7 +385,7 @@ Partial Public Class RepsalesTests
         NothingFound(f)
     End Sub
 
-    ' Sales of 1991 (Buddhist Era 2534), a year no other part writes: customer RS-A7 buys in March
+    ' Sales of 1991 (Buddhist Era 2534), a year no other test writes: customer RS-A7 buys in March
     ' (two bills), RS-A8 in May; items RS-I7 and RS-I8.
     Private Shared Sub WriteYear()
         Db.Exec("Delete From Salehead Where Docno Like 'RS-Y%'")

@@ -896,7 +896,7 @@ Public Class SalesTests
                   End Function)
         Dim f = Open(Of SolveBex.Frm_calcinvoice)()
         Ui.Invoke(f, "BtnAddcard_Click", Nothing, EventArgs.Empty)
-        ' Other parts' customers with open credit are taken off the list through the form's remove button.
+        ' Other tests' customers with open credit are taken off the list through the form's remove button.
         Dim g = Ctl(f, "GridView")
         For i = g.RowCount - 1 To 0 Step -1
             If CStr(g.GetRowCellValue(i, "Arcode")) <> "T-AR1" Then

@@ -1,5 +1,5 @@
 ' Stands in for VidGrab.VideoGrabber (Datastead's video capture control), which the program uses in
-' Frm_webcam only: written by the people part. A device stand-in: it offers one camera, "Camera
+' Frm_webcam only. A device stand-in: it offers one camera, "Camera
 ' stand-in", whose preview is a grey frame with the time, and CaptureFrameTo writes that frame as the
 ' JPEG file the form asks for. The designer's settings are plain properties that keep their value.
 Imports System.Drawing
