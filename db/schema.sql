@@ -1948,7 +1948,7 @@ CREATE OR REPLACE VIEW View_openSN AS SELECT s.*, d.Stcode, d.Stdes, d.SNtype, d
 CREATE OR REPLACE VIEW View_transfer AS SELECT h.*, d.Item, d.Stcode, d.Stdes, d.Stgroupcode, d.Stitem, d.Usecount, d.Stcut, d.Stminus, d.Cuttype, d.Costtype, d.Stdcost, d.SNtype, d.SN, d.Quan, d.Stquan, d.Locationsrc, d.Locationdes, d.Refstcarditem FROM Transferhead h JOIN Transferdetail d ON h.Docno=d.Docno;
 -- The stock card with the item's master columns.
 CREATE OR REPLACE VIEW View_stcard AS SELECT c.*, m.Stbarcode, m.Stdes, m.Stgroupcode, m.Stcount, m.Cuttype, m.Costtype, m.Stdcost, m.SNtype, m.Stminus, m.Locationmain FROM Stcard c JOIN Stcodemain m ON c.Stcode=m.Stcode;
--- Frm_open.4 (SetTempSN) spells the table openSN: with case-sensitive table names this view lets
+-- Frm_open's SetTempSN spells the table openSN: with case-sensitive table names this view lets
 -- it reach the one table (with lower_case_table_names=1 it is only a note).
 CREATE VIEW IF NOT EXISTS openSN AS SELECT * FROM OpenSN;
 ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Opendocref VARCHAR(20) NOT NULL DEFAULT 'OP', ADD COLUMN IF NOT EXISTS Opendocrun INT NOT NULL DEFAULT 0;

@@ -124,7 +124,7 @@ Public Class SettingsTests
         End Try
     End Sub
 
-    ' Seek's dialog cancelled: the box keeps its report file (Frm_company.5).
+    ' Seek's dialog cancelled: the box keeps its report file.
     <Fact>
     Public Sub Cancelled_report_file_choice_keeps_the_file()
         Ui.Answer(Function(w)
@@ -157,7 +157,7 @@ Public Class SettingsTests
         End Try
     End Sub
 
-    ' The lite edition hides nine rows; the three left move up to the top rows (Frm_docno.2).
+    ' The lite edition hides nine rows; the three left move up to the top rows.
     <Fact>
     Public Sub Lite_edition_shows_its_document_rows_at_the_top()
         Dim before = M.myEdition
