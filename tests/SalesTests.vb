@@ -328,7 +328,7 @@ Public Class SalesTests
         Ui.Invoke(f, "BtnOk_Click", Nothing, EventArgs.Empty)
         Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
         Assert.Equal({"T-SN-C"}, sn.Rows.Cast(Of DataRow)().Where(Function(x) CInt(x("Item")) = 1).Select(Function(x) CStr(x("SN"))).ToArray())
-        Assert.Equal("1", CStr(M.myFormParameterStrA))
+        Assert.Equal("1", M.myFormParameterStrA)
     End Sub
 
     ' A billing invoice T-BLn over the credit sales given, picked through Frm_seekinvoice.

@@ -114,9 +114,9 @@ Public Class SettingsTests
             mOpened.Add(login)
             Ui.Invoke(login, "SetCompany")
             Assert.Equal("T-Settings Company", M.myCompanyName)
-            Assert.Equal(10D, CDec(M.myTaxrate))
-            Assert.Equal("6", CStr(M.myRunDigit))
-            Assert.Equal("2", CStr(M.mySetTax))
+            Assert.Equal(10D, M.myTaxrate)
+            Assert.Equal("6", M.myRunDigit)
+            Assert.Equal("2", M.mySetTax)
         Finally
             Dim v = CStr(before).Split("|"c)
             Db.Exec("Update Company Set Companyname=@p0, Taxrate=@p1, Runningdigit=@p2, Settax=@p3 Where BranchNo='00'", v(0), v(1), v(2), v(3))
