@@ -35,8 +35,7 @@ Public Module Ui
             If mGuarded.Add(f) Then NoFinalizer(f)
             If Not f.Modal OrElse f.IsDisposed OrElse Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
-                Dim text = CStr(Field(f, "msgbox_text"))
-                Messages.Add(text)
+                Messages.Add(CStr(Field(f, "msgbox_text")))
                 If mHandler IsNot Nothing AndAlso mHandler(f) Then Continue For
                 Dim buttons = CType(Field(f, "msgbox_buttons"), MessageBoxButtons)
                 f.DialogResult = If(buttons = MessageBoxButtons.YesNo OrElse buttons = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK)
