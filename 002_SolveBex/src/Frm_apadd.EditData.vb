@@ -441,7 +441,7 @@ Partial Public Class Frm_apadd
                                                 If mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan") = 0 Then
                                                     strs = "Update Stcard Set Lotremain=" & CDec(mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                                                     strs = strs & " Instock=" & CDec(mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                                                    strs = strs & " Incost=" & CDec(Math.Round(mLotCostIn, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                    strs = strs & " Incost=" & Math.Round(mLotCostIn, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                     strs = strs & " Insumcost=" & CDec(mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                     strs = strs & " SNstatus='N' "
                                                     strs = strs & " Where Stcode ='" & Me.GridView.GetFocusedRowCellValue("Stcode") & "' "
@@ -458,7 +458,7 @@ Partial Public Class Frm_apadd
 
                                                     strs = "Update Stcard Set Lotremain=" & CDec(mMasterCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                                                     strs = strs & " Instock=" & CDec(mStock + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                                                    strs = strs & " Incost=" & CDec(Math.Round(mLotCostIn, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                    strs = strs & " Incost=" & Math.Round(mLotCostIn, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                     strs = strs & " Insumcost=" & CDec(mMasterSumCost + myDsApLot.Tables("Apaddlotno").Rows.Item(k).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                     strs = strs & " SNstatus='Y' "
                                                     strs = strs & "  Where Stcode ='" & Me.GridView.GetFocusedRowCellValue("Stcode") & "' "

@@ -96,7 +96,7 @@ Partial Public Class Frm_apadd
             If myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan") = 0 Then
                 strSqlx = "Update Stcard Set Lotremain=" & CDec(myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 strSqlx += " Instock=" & CDec(myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                strSqlx += " Incost=" & CDec(Math.Round(myStincostx, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                strSqlx += " Incost=" & Math.Round(myStincostx, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 strSqlx += " Insumcost=" & CDec(myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 strSqlx += " SNstatus='N' "
                 strSqlx += " Where Stcode =" & ParamMark("Stcode") & " "
@@ -115,7 +115,7 @@ Partial Public Class Frm_apadd
             Else
                 strSqlx = "Update Stcard Set Lotremain=" & CDec(myStlotremainx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 strSqlx += " Instock=" & CDec(myStinstockx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                strSqlx += " Incost=" & CDec(Math.Round(myStincostx, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                strSqlx += " Incost=" & Math.Round(myStincostx, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 strSqlx += " Insumcost=" & CDec(myStinsumcostx - Mydatasetstcardx.Tables("Apaddlotno").Rows(rowLotIndex).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 strSqlx += " SNstatus='Y' "
                 strSqlx += "  Where Stcode =" & ParamMark("Stcode") & " "

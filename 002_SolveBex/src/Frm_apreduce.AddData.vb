@@ -525,7 +525,7 @@ Partial Public Class Frm_apreduce
                                                             myCmd.Parameters.Clear()
                                                             mySql = "Update Stcard Set Lotremain=" & CDec(myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " ,"
                                                             mySql = mySql & " Instock=" & CDec(mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                                                            mySql = mySql & " Incost=" & CDec(Math.Round(myincost, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                            mySql = mySql & " Incost=" & Math.Round(myincost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                             mySql = mySql & " Insumcost=" & CDec(myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                             mySql = mySql & " SNstatus='N' "
                                                             mySql = mySql & " Where Stcode =" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "
@@ -542,7 +542,7 @@ Partial Public Class Frm_apreduce
                                                             myCmd.Parameters.Clear()
                                                             mySql = "Update Stcard Set Lotremain=" & CDec(myoutstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                                                             mySql = mySql & " Instock=" & CDec(mylotinstock - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                                                            mySql = mySql & " Incost=" & CDec(Math.Round(myincost, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                                                            mySql = mySql & " Incost=" & Math.Round(myincost, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                             mySql = mySql & " Insumcost=" & CDec(myinsumcost - myDsApLot.Tables("Apreducelotno").Rows(myFIFO).Item("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                                                             mySql = mySql & " SNstatus='Y' "
                                                             mySql = mySql & "  Where Stcode =" & SqlText(myCmd, GridView.GetFocusedRowCellValue("Stcode")) & " "

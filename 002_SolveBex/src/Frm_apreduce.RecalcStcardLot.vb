@@ -68,7 +68,7 @@ Partial Public Class Frm_apreduce
             If (Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")) = 0 Then
                 mystr = "Update Stcard Set Lotremain=" & CDec(Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 mystr = mystr & " Instock=" & CDec(Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                mystr = mystr & " Incost=" & CDec(Math.Round(Aveitem, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mystr = mystr & " Incost=" & Math.Round(Aveitem, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 mystr = mystr & " Insumcost=" & CDec(Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 mystr = mystr & " SNstatus='N' "
                 mystr = mystr & " Where Stcode ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Stcode") & "", "'", "''") & "' "
@@ -83,7 +83,7 @@ Partial Public Class Frm_apreduce
             Else
                 mystr = "Update Stcard Set Lotremain=" & CDec(Lotremain + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 mystr = mystr & " Instock=" & CDec(Instock + mydt.Tables("Apreducelotno").Rows(I)("Lotquan")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
-                mystr = mystr & " Incost=" & CDec(Math.Round(Aveitem, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                mystr = mystr & " Incost=" & Math.Round(Aveitem, 2).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 mystr = mystr & " Insumcost=" & CDec(Totalremain + mydt.Tables("Apreducelotno").Rows(I)("Lotamountcost")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 mystr = mystr & " SNstatus='Y' "
                 mystr = mystr & "  Where Stcode ='" & Replace(mydt.Tables("Apreducelotno").Rows(I)("Stcode") & "", "'", "''") & "' "

@@ -116,7 +116,7 @@ Partial Public Class Frm_open
                 If mChkrundoc = "Y" Then
                     myCmd.Parameters.Clear()
                     ' Locks the branch row first, so only one save at a time reads and bumps the run.
-                    mystrsql = "Update Docno Set Opendocrun=Opendocrun Where BranchNo = " & AddCmdParam(CStr(myBranchNo))
+                    mystrsql = "Update Docno Set Opendocrun=Opendocrun Where BranchNo = " & AddCmdParam(myBranchNo)
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mystrsql
