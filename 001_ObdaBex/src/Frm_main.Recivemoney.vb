@@ -2,8 +2,7 @@ Imports ObdaBex.myModule
 Partial Public Class Frm_main
     Inherits System.Windows.Forms.Form
 
-    ' Recivemoney opens the payment forms; its body is in Frm_main.payment.vb, which joins the
-    ' build with them. Until then F2 and BtnRecivemoney do nothing.
+    ' Recivemoney opens the payment forms; its body is in Frm_main.payment.vb.
     Partial Private Sub Recivemoney()
     End Sub
 End Class

@@ -1,4 +1,4 @@
-' Frm_apcode's handlers that the form's designer wires but no file held (BtnSeek ... RpApdoclinkpath),
+' Frm_apcode's handlers that the form's designer wires (BtnSeek ... RpApdoclinkpath),
 ' with PrintData and Seekmap, which its KeyDown and toolbar call: the same handlers as Frm_arcode's
 ' (Frm_arcode.10.vb, Frm_arcode.11.vb), over the supplier's tables Apcode, Apphone, Apcontact, Apdoclink.
 Imports System.IO

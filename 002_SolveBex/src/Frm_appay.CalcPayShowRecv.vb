@@ -4,8 +4,8 @@ Imports System.Data.OleDb
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraEditors
 
-' Handlers the designer wires but the pieces did not hold, and ShowRecv that
-' GridView_CellValueChanged calls; written after Frm_arpay's controls of the same names.
+' Handlers the designer wires, and ShowRecv that GridView_CellValueChanged calls; written
+' after Frm_arpay's controls of the same names.
 Partial Public Class Frm_appay
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-' The discount / tax calculator of a document line (../shared/gaps/solvebex.md 1c), shared by
+' The discount / tax calculator of a document line, shared by
 ' SolveBex and ObdaBex (one source, 002_SolveBex/src/Frm_calcreduce.vb): the till's
 ' Frm_calcreducetotal without its point/coupon path.
 ' Before: Calc.Text = start value, TxtAmount.Value = base amount, myFormParameterStrC = "%" or "$".
