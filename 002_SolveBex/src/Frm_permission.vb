@@ -1,10 +1,9 @@
-' Permissions (../shared/gaps/solvebex.md 1d; Frm_main ToolsBtnPermit): edits table Permission, one
+' Permissions (Frm_main ToolsBtnPermit): edits table Permission, one
 ' row per user and form (Usercode, Formname = the form's Name, Canopen, Canadd, Canedit, Candelete,
 ' Canprint, Candesign: "Y"/"N"), which OpenPermission (Canopen, menu gate) and each form's
 ' CleckPermission (the mCan* flags) read. The grid lists every form of the program with the
 ' user's rows over the default "Y", each right a check box (True = "Y"); Save writes the user's
-' rows again. Written in the style of the
-' code screens (Frm_usercode): F2 save, F4 clear, F9 exit, Ctrl+L language.
+' rows again. As on the code screens (Frm_usercode): F2 save, F4 clear, F9 exit, Ctrl+L language.
 Imports System.IO
 Public Class Frm_permission
     Dim mCanopen As String = "Y"

@@ -4,7 +4,7 @@ Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' The handlers of Frm_personcode's phone grid, seek panel, copy and webcam buttons, and Rundoc,
-''' written after the same buttons of Frm_arcode.
+''' like the same buttons of Frm_arcode.
 ''' </summary>
 Partial Public Class Frm_personcode
     Inherits System.Windows.Forms.Form

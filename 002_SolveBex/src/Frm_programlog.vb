@@ -1,4 +1,4 @@
-' Program log (../shared/gaps/solvebex.md 1d; Frm_main ToolsBtnProgramlog): lists the Programlog rows
+' Program log (Frm_main ToolsBtnProgramlog): lists the Programlog rows
 ' that SaveLog* write (login "A", add "A", edit "E", delete/cancel "D", print "P", design "S"), for a
 ' range of days and, when a user code is typed, for that user only. Frm_login clears rows older than
 ' myLogclear days. F7 seek, F4 clear, F9 exit, Ctrl+L language.

@@ -11,8 +11,7 @@ Partial Public Class Frm_repsale
     ''' in the designer. Each mode stops early when its permission flag (mCanprint or mCandesign)
     ''' is "N". The first tab's choices (1 to 21) summarise the sales heads and lines of the days
     ''' TxtBeginday to TxtEndday; the second tab's (22, 23) list them by customer group or by
-    ''' delivery day between TxtBeginday2 and TxtEndday2. (Written for the build from its callers,
-    ''' the choices' captions and the models Frm_repapadd.PrintData and Frm_repsaledetail.PrintData.)
+    ''' delivery day between TxtBeginday2 and TxtEndday2.
     ''' </summary>
     Private Sub PrintData(ByVal mChkprintdata As String)
         If mChkprintdata = "P" Then

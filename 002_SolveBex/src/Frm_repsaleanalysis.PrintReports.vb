@@ -13,8 +13,7 @@ Partial Public Class Frm_repsaleanalysis
     ''' above 2500 is Buddhist Era); 8 to 10 rank customers and salesmen over the year; 12 and 13
     ''' list the lines sold below or above the item's price A between the days; 14 and 15 rank the
     ''' items of a month by quantity or value (ComboTop); 17 gives the customers' last purchase and
-    ''' 18 the items not sold for TxtTop days. (Written for the build from its callers, the
-    ''' choices' captions and the model Frm_repapadd.PrintData.)
+    ''' 18 the items not sold for TxtTop days.
     ''' </summary>
     Private Sub PrintData(ByVal mChkprintdata As String)
         If mChkprintdata = "P" Then

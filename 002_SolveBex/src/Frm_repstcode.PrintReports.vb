@@ -9,8 +9,8 @@ Partial Public Class Frm_repstcode
     ''' <summary>
     ''' Shows the report of the checked choice when mChkprintdata is "P"; any other value opens it
     ''' in the designer. Each mode stops early when its permission flag (mCanprint or mCandesign)
-    ''' is "N". (Written for the build from its callers and the model Frm_repapadd.PrintData; the
-    ''' stock on hand at "ณ วันที่" is the stock card up to that day plus the opening balances.)
+    ''' is "N". The stock on hand at "ณ วันที่" is the stock card up to that day plus the opening
+    ''' balances.
     ''' </summary>
     Private Sub PrintData(ByVal mChkprintdata As String)
         If mChkprintdata = "P" Then
@@ -222,7 +222,7 @@ Partial Public Class Frm_repstcode
     End Function
 
     ' The refresh buttons beside the brand, class, colour and location lists reload their list
-    ' (as BtnRefresh reloads the group list); their handlers were missing.
+    ' (as BtnRefresh reloads the group list).
     Private Sub BtnRefreshBrand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefreshBrand.Click
         Call SetBrandcode()
     End Sub

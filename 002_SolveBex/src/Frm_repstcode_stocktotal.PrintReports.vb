@@ -9,8 +9,8 @@ Partial Public Class Frm_repstcode_stocktotal
     ''' <summary>
     ''' Shows the report of the checked choice when mChkprintdata is "P"; any other value opens it
     ''' in the designer. Each mode stops early when its permission flag (mCanprint or mCandesign)
-    ''' is "N". (Written for the build from its callers and the model Frm_repapadd.PrintData; the
-    ''' stock on hand is the running stock total, Stocktotal, as myCalcStockTotal chooses.)
+    ''' is "N". The stock on hand is the running stock total, Stocktotal, as myCalcStockTotal
+    ''' chooses.
     ''' </summary>
     Private Sub PrintData(ByVal mChkprintdata As String)
         If mChkprintdata = "P" Then
@@ -220,7 +220,7 @@ Partial Public Class Frm_repstcode_stocktotal
     End Function
 
     ' The refresh buttons beside the brand, class, colour and location lists reload their list
-    ' (as BtnRefresh reloads the group list); their handlers were missing.
+    ' (as BtnRefresh reloads the group list).
     Private Sub BtnRefreshBrand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefreshBrand.Click
         Call SetBrandcode()
     End Sub

@@ -1,4 +1,4 @@
-' Account code picker (../shared/gaps/solvebex.md 1a): reads table Acccode of the accounting
+' Account code picker: reads table Acccode of the accounting
 ' database (myAccStrConn, set by Frm_main.ConnectAccountDB; callers open it only when
 ' myLinkaccount <> "0" and myAccStrConn <> "N"). Before: myFormParameterStrB = account category
 ' (1 asset, 2 liability, 4 income, 5 expense), matched against Acccode.Accgroup as the posting code

@@ -1,4 +1,4 @@
-' Supplier picker (../shared/gaps/solvebex.md 1a): Frm_seekarcode over table Apcode. Double-click
+' Supplier picker: Frm_seekarcode over table Apcode. Double-click
 ' returns myFormParameterStrA = Apcode (callers: ShowApcode(A) or a range box), B = Apname.
 Public Class Frm_seekapcode
     Inherits Frm_seekarcode

@@ -1,5 +1,4 @@
-' Customer picker (../shared/gaps/solvebex.md 1a), written by the sales part because the people part
-' had not started: a copy of Frm_seekarcard over table Arcode. Double-click returns
+' Customer picker: a copy of Frm_seekarcard over table Arcode. Double-click returns
 ' myFormParameterStrA = Arcode (callers: ShowArcode(A) or a range box), B = Arname.
 Imports System.Data.SqlClient
 Imports System.Data.OleDb

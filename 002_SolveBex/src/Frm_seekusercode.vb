@@ -1,4 +1,4 @@
-' User picker (../shared/gaps/solvebex.md 1a): Frm_seekarcode over table Usercode. Double-click
+' User picker: Frm_seekarcode over table Usercode. Double-click
 ' returns myFormParameterStrA = Usercode (callers: Frm_usercode ShowUsercode(A), report range boxes), B = Username.
 Public Class Frm_seekusercode
     Inherits Frm_seekarcode

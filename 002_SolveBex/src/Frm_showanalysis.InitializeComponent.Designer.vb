@@ -3,10 +3,9 @@ Partial Class Frm_showanalysis
 
     'Required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.
-    '(Written for the build: the first commit declares these controls but holds no body that
-    'creates them. The tabs, grids and charts are laid out as Formsizemode's ORG sizes have them,
+    'The tabs, grids and charts are laid out as Formsizemode's ORG sizes have them,
     'each grid column bound to the field its tab's code fills, the tabs in the order of
-    'TabControl_Selected and PrintData.)
+    'TabControl_Selected and PrintData.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()

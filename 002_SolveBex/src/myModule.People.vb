@@ -1,5 +1,5 @@
 ''' <summary>
-''' Members of myModule that the people forms need (part "people").
+''' Members of myModule that the people forms need.
 ''' </summary>
 Partial Public Module myModule
     ' The name under which Frm_apcode (Frm.apcode.vb) and 20-odd other files compare myDatabasetype

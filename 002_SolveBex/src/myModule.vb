@@ -1,7 +1,7 @@
 Imports System.IO
 
-' The back office's own values and helpers (the start's part; other parts add theirs as Partial Module
-' myModule); those both programs use are in myModule.shared.vb.
+' The back office's own values and helpers (other parts add theirs as Partial Module myModule);
+' those both programs use are in myModule.shared.vb.
 Partial Public Module myModule
 
     ' Database types --------------------------------------------------------------------------
