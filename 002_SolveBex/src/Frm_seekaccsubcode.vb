@@ -159,7 +159,7 @@ Public Class Frm_seekaccsubcode
         End If
     End Sub
     Private Sub Frm_seekaccsubcode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
     End Sub

@@ -167,7 +167,7 @@ Public Class Frm_seekarcode
         End If
     End Sub
     Private Sub Frm_seekarcode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
         End If
     End Sub
