@@ -1,6 +1,6 @@
 ' The PromptPay QR checksum (EMVCo: CRC-16/CCITT, polynomial &H1021, start value &HFFFF),
-' called by Frm_Sale.34.vb GenQRCode and Frm_promptpay.vb; ObdaBex compiles this same file
-' (Frm_receivecashmoney.9.vb). Callers: New CRC16CCITT(CRC16CCITT.InitialCRCValue.NonZero1),
+' called by Frm_sale.QRCodeSeekSale.vb GenQRCode and Frm_promptpay.vb; ObdaBex compiles this same file
+' (Frm_receivecashmoney.MemberscoreQRCode.vb). Callers: New CRC16CCITT(CRC16CCITT.InitialCRCValue.NonZero1),
 ' Format(.ComputeCheckSum(bytes), "X4"): the QR takes four hex digits.
 Public Class CRC16CCITT
     Public Enum InitialCRCValue

@@ -1,6 +1,6 @@
 ' Frm_apcode's handlers that the form's designer wires (BtnSeek ... RpApdoclinkpath),
 ' with PrintData and Seekmap, which its KeyDown and toolbar call: the same handlers as Frm_arcode's
-' (Frm_arcode.10.vb, Frm_arcode.11.vb), over the supplier's tables Apcode, Apphone, Apcontact, Apdoclink.
+' (Frm_arcode.PrintContactDoclink.vb, Frm_arcode.SmartCardSeekArcode.vb), over the supplier's tables Apcode, Apphone, Apcontact, Apdoclink.
 Imports System.IO
 
 Partial Public Class Frm_apcode

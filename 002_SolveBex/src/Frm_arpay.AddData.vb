@@ -346,7 +346,7 @@ Partial Public Class Frm_arpay
             myTr.Commit()
             myConn.Close()
             ' LinkToAccount runs after Commit and after the connection is closed, so it is outside
-            ' the transaction. It shows and rolls back its own errors (Frm_arpay.7), so the saved
+            ' the transaction. It shows and rolls back its own errors (Frm_arpay.LinkToAccount), so the saved
             ' receipt still goes on to clear the form and reset the flag.
             LinkToAccount()
             GridView.MoveFirst()

@@ -8,7 +8,7 @@ Imports DevExpress.XtraGrid
 Partial Public Class Frm_arreduce
     Inherits System.Windows.Forms.Form
 
-    ' Named apart from Frm_arreduce.9's SqlParam(Value As Object), which a String argument would otherwise miss.
+    ' Named apart from Frm_arreduce.AddData's SqlParam(Value As Object), which a String argument would otherwise miss.
     Private Function SqlParamName(ByVal name As String) As String
         ' Type 0 uses OleDb, where "?" placeholders bind by position, so parameters must be added
         ' in the order the placeholders appear.

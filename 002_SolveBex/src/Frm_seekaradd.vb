@@ -1,4 +1,4 @@
-' Document picker for debit notes (Araddhead); caller: Frm_aradd.6:
+' Document picker for debit notes (Araddhead); caller: Frm_aradd.Rundoc:
 ' Frm_seekardeposit with another table; double-click returns the Docno in myFormParameterStrA.
 Public Class Frm_seekaradd
     Inherits Frm_seekardeposit

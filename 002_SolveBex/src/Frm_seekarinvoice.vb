@@ -1,4 +1,4 @@
-' Document picker for billing invoices (Arinvoicehead, dated Docday); callers: Frm_arinvoice.8, Frm_arpay.13:
+' Document picker for billing invoices (Arinvoicehead, dated Docday); callers: Frm_arinvoice.ShowArinvoice, Frm_arpay.CalcPayRefdoc:
 ' Frm_seekardeposit with another table; double-click returns the Docno in myFormParameterStrA.
 Public Class Frm_seekarinvoice
     Inherits Frm_seekardeposit

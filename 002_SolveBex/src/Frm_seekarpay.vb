@@ -1,4 +1,4 @@
-' Document picker for receipts (Arpayhead); caller: Frm_arpay.4:
+' Document picker for receipts (Arpayhead); caller: Frm_arpay.CalcMoneyRundoc:
 ' Frm_seekardeposit with another table; double-click returns the Docno in myFormParameterStrA.
 Public Class Frm_seekarpay
     Inherits Frm_seekardeposit

@@ -1,4 +1,4 @@
-' Document picker for credit notes (Arreducehead); caller: Frm_arreduce.6:
+' Document picker for credit notes (Arreducehead); caller: Frm_arreduce.CalcTaxRundoc:
 ' Frm_seekardeposit with another table; double-click returns the Docno in myFormParameterStrA.
 Public Class Frm_seekarreduce
     Inherits Frm_seekardeposit

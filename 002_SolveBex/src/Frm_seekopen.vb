@@ -1,4 +1,4 @@
-' Document picker for issue documents (Openhead); caller: Frm_open.9 (BtnSeek):
+' Document picker for issue documents (Openhead); caller: Frm_open.RundocShowSave (BtnSeek):
 ' Frm_seekardeposit with another table; double-click returns the Docno in myFormParameterStrA.
 Public Class Frm_seekopen
     Inherits Frm_seekardeposit

@@ -1,4 +1,4 @@
-' Document picker for sales (Salehead); callers: Frm_sale.11, Frm_aradd.15, Frm_arreduce.16, Frm_arpay.13, Frm_reparcard.5:
+' Document picker for sales (Salehead); callers: Frm_sale.Rundoc, Frm_aradd.PrintDataRefdoc, Frm_arreduce.PrintRefdoc, Frm_arpay.CalcPayRefdoc, Frm_reparcard.ReportOptions:
 ' Frm_seekardeposit with another table; double-click returns the Docno in myFormParameterStrA.
 Public Class Frm_seeksale
     Inherits Frm_seekardeposit

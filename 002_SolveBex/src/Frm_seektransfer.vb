@@ -1,4 +1,4 @@
-' Document picker for transfer documents (Transferhead); caller: Frm_transfer.5 (BtnSeek):
+' Document picker for transfer documents (Transferhead); caller: Frm_transfer.CheckQuanRundoc (BtnSeek):
 ' Frm_seekardeposit with another table; double-click returns the Docno in myFormParameterStrA.
 Public Class Frm_seektransfer
     Inherits Frm_seekardeposit
