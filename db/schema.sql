@@ -1,4 +1,4 @@
--- The MariaDB schema shared by 001_ObdaBex and 002_SolveBex (database type 2).
+-- The MariaDB schema shared by ObdaBex and SolveBex (database type 2).
 -- Each part keeps its tables in its own section below.
 
 -- part: start
@@ -1999,7 +1999,7 @@ ALTER TABLE Docno ADD COLUMN IF NOT EXISTS Setdocref VARCHAR(20) NOT NULL DEFAUL
 -- end: settings
 
 -- part: obda-start
--- The till (001_ObdaBex): the tables a sale reads and writes, columns from Frm_main/Frm_login SQL.
+-- The till (ObdaBex): the tables a sale reads and writes, columns from Frm_main/Frm_login SQL.
 -- Each table is created if absent, then every column the till uses is added if missing, so
 -- definitions in the SolveBex sections above stay as they are.
 CREATE TABLE IF NOT EXISTS Company (Companyname VARCHAR(255) NOT NULL DEFAULT '');

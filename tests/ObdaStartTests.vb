@@ -1,6 +1,6 @@
 Imports M = ObdaBex.myModule
 
-' The till (001_ObdaBex) starts and lets the shipped user in, and a sale is made on its
+' The till (ObdaBex) starts and lets the shipped user in, and a sale is made on its
 ' main screen through Frm_main's own code (the input box's Enter, F3/F4/F5, its buttons) against
 ' the database named by BEX_DB. Each sale line is written at once, as the code does.
 Public Class ObdaStartTests

@@ -1,6 +1,6 @@
 Imports M = ObdaBex.myModule
 
-' The till's payment (001_ObdaBex): a scanned sale is paid in Frm_receivecashmoney (cash,
+' The till's payment (ObdaBex): a scanned sale is paid in Frm_receivecashmoney (cash,
 ' card, cheque, transfer, other through Frm_receivedes), discounted (Frm_calcreduce,
 ' Frm_calcreducetotal), paid with points (Frm_point), shown as a PromptPay QR (Frm_promptpay),
 ' printed and closed, through the forms' own code against the database named by BEX_DB.

@@ -1,5 +1,5 @@
 ' The till's own values and helpers (the start's part); those both programs use are in
-' 002_SolveBex/src/myModule.shared.vb, linked into this project.
+' SolveBex/src/myModule.shared.vb, linked into this project.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text

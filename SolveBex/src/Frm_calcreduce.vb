@@ -1,5 +1,5 @@
 ' The discount / tax calculator of a document line, shared by
-' SolveBex and ObdaBex (one source, 002_SolveBex/src/Frm_calcreduce.vb): the till's
+' SolveBex and ObdaBex (one source, SolveBex/src/Frm_calcreduce.vb): the till's
 ' Frm_calcreducetotal without its point/coupon path.
 ' Before: Calc.Text = start value, TxtAmount.Value = base amount, myFormParameterStrC = "%" or "$".
 ' After: A = money, B = percent, C = the button taken ("%" or "$"); A = "" means cancelled.

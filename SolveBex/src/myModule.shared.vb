@@ -1,4 +1,4 @@
-' The module members that both programs use, compiled into each (001_ObdaBex links this file):
+' The module members that both programs use, compiled into each (ObdaBex links this file):
 ' the shared values, the password cipher, dates and running numbers, open forms, the form mode
 ' of a title and the program log.
 Partial Public Module myModule
