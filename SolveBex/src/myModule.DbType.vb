@@ -1,8 +1,5 @@
-''' <summary>
-''' Members of myModule that the people forms need.
-''' </summary>
 Partial Public Module myModule
-    ' The name under which Frm_apcode (Frm.apcode.vb) and 20-odd other files compare myDatabasetype
+    ' The name under which Frm_apcode and 20-odd other files compare myDatabasetype
     ' (DbType.OLDB, DBType.SQL, DBtype.MySql, DbType.SqlServer ...): declared here it stands before
     ' the imported System.Data.DbType, whose members no file of the program uses.
     Public Enum DbType

@@ -1,4 +1,4 @@
-' Module members of the sales part: the amount in words that the documents' reports
+' The amount in words that the documents' reports
 ' take in their "Thaibaht"/"Engbaht" fields.
 Partial Public Module myModule
 
