@@ -4,7 +4,7 @@ Imports System.Globalization
 Partial Public Class Frm_main
     Inherits System.Windows.Forms.Form
 
-    ' These open forms of the lookups part; their bodies are in Frm_main.lookups.vb.
+    ' These open the lookup forms; their bodies are in Frm_main.lookups.vb.
     Partial Private Sub ShowLanguageForm()
     End Sub
     Partial Private Sub ShowSnForm()

@@ -1,4 +1,4 @@
-' The till's own values and helpers (the start's part); those both programs use are in
+' The till's own values and helpers; those both programs use are in
 ' SolveBex/src/myModule.shared.vb, linked into this project.
 Imports System.Globalization
 Imports System.IO
