@@ -222,6 +222,20 @@ Public Class PaymentTests
         Assert.Equal("11.00", CStr(Ctl("LabelTotalall").Text))
     End Sub
 
+    <Fact>
+    Public Sub A_bill_discount_set_back_to_zero_is_saved()
+        Scan("A001")
+        Scan("A002")
+        Dim doc = Docno
+        Dialog("BtnReduceall_Click", GetType(ObdaBex.Frm_calcreducetotal), Sub(f) Click(f, "BtnReducemoney", "2"))
+        Assert.Equal(2D, Head(doc, "Totalreducemoney"))
+        Dim said = Dialog("BtnReduceall_Click", GetType(ObdaBex.Frm_calcreducetotal), Sub(f) Click(f, "BtnReducemoney", "0"))
+        Assert.Empty(said)
+        Assert.Equal("13.00", CStr(Ctl("LabelTotalall").Text))
+        Assert.Equal(0D, Head(doc, "Totalreducemoney"))
+        Assert.Equal(13D, Head(doc, "Totalall"))
+    End Sub
+
     ' The member customer of the payment seed, with 100 points and one point a 10.00 of sale.
     Private Function Member() As Decimal
         Db.Exec("Update Armember Set Memberscore=100 Where Arcode='AR00001'")

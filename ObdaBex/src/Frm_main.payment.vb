@@ -61,15 +61,12 @@ Partial Public Class Frm_main
             LabelTotalreducemoney.Text = Format(CDec(myFormParameterStrA), "#,###,###,###.00")
             LabelTotalreducepercent.Text = Format(CDec(myFormParameterStrB), "#,###,###,###.00")
 
-            ' A zero money discount only recalculates the screen totals and returns before the
-            ' UPDATE, so the Salehead row keeps whatever totals it had stored before.
             If CDec(LabelTotalreducemoney.Text) = 0 Then
                 ' Format with "#,###,###,###.00" turns zero into ".00", so the label is reset to
                 ' "0.00" for display.
                 LabelTotalreducemoney.Text = "0.00"
                 CalcPromotion(LabelPromotioncode.Text)
                 CalcTax()
-                Exit Sub
             End If
 
             ' Recalculation runs before the UPDATE, which reads every total from the labels.
