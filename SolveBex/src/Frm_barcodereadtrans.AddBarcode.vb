@@ -92,12 +92,13 @@ Partial Public Class Frm_barcodereadtrans
 
             ' This gets the stock balance of the scanned code at the source location. Sum(Outstock
             ' * 0) only supplies a zero Quan column. The Where on Stcard columns drops items with
-            ' no card entry at that location, so those return no row.
+            ' no card entry at that location, so those return no row. The carried-forward remain is
+            ' that location's own, one row per card row, so Max reads it once.
             mySql = "Select   Stcodemain.Stcode,Stcodemain.Stdes,Sum(Stcard.Outstock * 0) As Quan," & _
-                  " Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) As Outstocks,Sum(Stcoderemain.Stremain) As Stremains " & _
+                  " Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) As Outstocks,Max(Stcoderemain.Stremain) As Stremains " & _
                   " From (((Stcodemain LEFT OUTER JOIN " & _
                   " Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN " & _
-                  " Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode)  LEFT OUTER JOIN " & _
+                  " (Select Stcode,Locationcode,Sum(Stremain) As Stremain From Stcoderemain Group By Stcode,Locationcode) As Stcoderemain ON Stcard.Stcode = Stcoderemain.Stcode And Stcard.Locationcode = Stcoderemain.Locationcode)  LEFT OUTER JOIN " & _
                   " Stcodecount ON Stcodemain.Stcode = Stcodecount.Stcode)" & _
                   " Where (Stcard.Stcode='" & EscapeSqlText(TxtBarcode.Text) & "' Or Stcodecount.Barcodeitem='" & EscapeSqlText(TxtBarcode.Text) & "') "
             mySql = mySql & " And Stcard.Locationcode='" & EscapeSqlText(GetLocationmain()) & "' "
@@ -395,8 +396,8 @@ Partial Public Class Frm_barcodereadtrans
                                                         MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                                         TxtBarcode.Text = "" : Exit Sub
                                                     End If
-                                                    If mDsStcode.Tables("Stcodemain").Rows(0)("Stcode") = GridView.GetRowCellValue(i, "Stcode") And _
-                                                        myDsStLot.Tables("Trans").Rows(i)("Stcarditem") = GridView.GetRowCellValue(i, "Refstcarditem") Then
+                                                    If mDsStcode.Tables("Stcodemain").Rows(0)("Stcode") = GridView.GetRowCellValue(ii, "Stcode") And _
+                                                        myDsStLot.Tables("Trans").Rows(i)("Stcarditem") = GridView.GetRowCellValue(ii, "Refstcarditem") Then
                                                         MessageBox.Show(mWarningMsg5, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                                         Exit Sub
                                                     End If
@@ -455,8 +456,8 @@ Partial Public Class Frm_barcodereadtrans
                                                         MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                                         TxtBarcode.Text = "" : Exit Sub
                                                     End If
-                                                    If mDsStcode.Tables("Stcodemain").Rows(0)("Stcode") = GridView.GetRowCellValue(i, "Stcode") And _
-                                                        myDsStLot.Tables("Trans").Rows(i)("Stcarditem") = GridView.GetRowCellValue(i, "Refstcarditem") Then
+                                                    If mDsStcode.Tables("Stcodemain").Rows(0)("Stcode") = GridView.GetRowCellValue(ii, "Stcode") And _
+                                                        myDsStLot.Tables("Trans").Rows(i)("Stcarditem") = GridView.GetRowCellValue(ii, "Refstcarditem") Then
                                                         MessageBox.Show(mWarningMsg5, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                                         Exit Sub
                                                     End If
