@@ -45,10 +45,12 @@ Partial Public Class Frm_transfer
             End If
 
             mStsel1 = "Select   Stcodemain.Stcode,Stcodemain.SNtype,Stcodemain.Stdes,Stcodemain.Stminus,Sum(Stcard.Outstock * 0) As Quan,Stcodecount.Stcut,"
-            mStsel1 = mStsel1 & " Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) As Outstocks,Sum(Stcoderemain.Stremain) As Stremains "
+            ' The carried-forward remain is the source location's own, one row per card row, so Max
+            ' reads it once and the card sums are not repeated per remain row.
+            mStsel1 = mStsel1 & " Sum(Stcard.Instock) As Instocks, Sum(Stcard.Outstock) As Outstocks,Max(Stcoderemain.Stremain) As Stremains "
             mStsel1 = mStsel1 & " From (((Stcodemain LEFT OUTER JOIN "
             mStsel1 = mStsel1 & " Stcard ON Stcodemain.Stcode = Stcard.Stcode) LEFT OUTER JOIN "
-            mStsel1 = mStsel1 & " Stcoderemain ON Stcodemain.Stcode = Stcoderemain.Stcode)  LEFT OUTER JOIN "
+            mStsel1 = mStsel1 & " (Select Stcode,Locationcode,Sum(Stremain) As Stremain From Stcoderemain Group By Stcode,Locationcode) As Stcoderemain ON Stcard.Stcode = Stcoderemain.Stcode And Stcard.Locationcode = Stcoderemain.Locationcode)  LEFT OUTER JOIN "
             mStsel1 = mStsel1 & " Stcodecount ON Stcodemain.Stcode = Stcodecount.Stcode)"
             ' The same code is matched against either the stock code or the barcode. It is bound
             ' twice because positional placeholders each need their own parameter.
@@ -101,10 +103,11 @@ Partial Public Class Frm_transfer
             Mremain = 0
             Mstocksum = 0
             Mstremain = 0
-            Mstcut = 0
+            Mstcut = 1
 
-            ' With no result row, the defaults stay in place: "N" serial type, "N" Stminus and
-            ' zero quantities.
+            ' With no result row, the defaults stay in place: "N" serial type, "N" Stminus, zero
+            ' stock and one base unit per unit, so the check below refuses a quantity as it does
+            ' for a row with no stock.
             If myStdataset.Tables("Locationcode").Rows.Count > 0 Then
                 Mstcut = myStdataset.Tables("Locationcode").Rows(0)("Stcut")
                 mStminus = myStdataset.Tables("Locationcode").Rows(0)("Stminus")
