@@ -531,6 +531,82 @@ Public Class StockTests
         Assert.True(CInt(g.RowCount) < 2)
     End Sub
 
+    ' An item entered for a source where it has no stock card rows (T-N in T-L2) is refused as
+    ' one with no stock left there is, not added with no quantity.
+    <Fact>
+    Public Sub Transfer_refuses_an_item_from_a_location_where_it_has_no_stock_card_rows()
+        Db.Exec("Update Stcodemain Set Stminus='N' Where Stcode='T-N'")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_transfer)()
+        Ui.Invoke(f, "ShowStcode", "T-N", "T-L2", "T-L1", 2D, 1)
+        Assert.Equal(CStr(Ui.Member(f, "mWarningMsg3")) & " (T-L2)", Ui.LastMessage)
+        Assert.Equal(0, CInt(Ctl(f, "GridView").RowCount))
+    End Sub
+
+    ' T-N may not go below zero and has 10 on its card and 3 carried forward in T-L1 (13), and 2
+    ' carried forward in T-L2, which don't count for T-L1.
+    Private Sub CarriedForwardInBothLocations()
+        Db.Exec("Update Stcodemain Set Stminus='N' Where Stcode='T-N'")
+        Db.Exec("Insert Into Stcoderemain (Stcode, Locationcode, Stremain) Values ('T-N', 'T-L1', 3), ('T-N', 'T-L2', 2)")
+        Ui.Answer()
+    End Sub
+
+    <Fact>
+    Public Sub Transfer_refuses_8_and_8_more_of_13_at_the_source()
+        CarriedForwardInBothLocations()
+        Dim f = Open(Of SolveBex.Frm_transfer)()
+        Ui.Invoke(f, "ShowStcode", "T-N", "T-L1", "T-L2", 8D, 1)
+        Ui.Invoke(f, "ShowStcode", "T-N", "T-L1", "T-L2", 8D, 1)
+        Assert.Equal({CStr(Ui.Member(f, "mWarningMsg3")) & " (T-L1)"}, Ui.Messages.ToArray())
+        Assert.True(CInt(Ctl(f, "GridView").RowCount) < 2)
+    End Sub
+
+    ' The scanned transfer window (Frm_barcodereadtrans) from T-L1 to T-L2.
+    Private Function ScanWindow() As SolveBex.Frm_barcodereadtrans
+        Dim f = Open(Of SolveBex.Frm_barcodereadtrans)()
+        CType(Ctl(f, "ComboLocationmain"), ComboBox).SelectedItem = "T-L1 = Main store"
+        CType(Ctl(f, "ComboLocationtrans"), ComboBox).SelectedItem = "T-L2 = Second store"
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Scanned_transfer_refuses_14_of_13_at_the_source()
+        CarriedForwardInBothLocations()
+        Dim f = ScanWindow()
+        Ctl(f, "TxtQuan").Value = 14D
+        Ctl(f, "TxtBarcode").Text = "T-N"
+        Ui.Invoke(f, "AddBarcode")
+        Assert.Equal(CStr(Ui.Member(f, "mWarningMsg1")) & " (T-L1)", Ui.LastMessage)
+        Assert.Equal(0, M.myDsBarcode.Tables("View_stcode").Rows.Count)
+    End Sub
+
+    ' Scanned: a plain line, then LOT1 of T-F as a new lot, then LOT1 again as another new lot:
+    ' its card entry is on the grid already (second line), so the last scan is refused.
+    <Fact>
+    Public Sub Scanned_transfer_refuses_a_lot_card_entry_already_on_a_later_line()
+        Dim lot = 0
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_translotnumber" Then Return False
+                      lot += 1
+                      Dim g = Ctl(w, "GridView")
+                      For i = 0 To g.RowCount - 1
+                          If CStr(g.GetRowCellValue(i, "Lotno")) = "LOT1" Then
+                              g.SetRowCellValue(i, "Lotnotrans", "T-LOT" & lot)
+                              g.SetRowCellValue(i, "Lotquantrans", 1D)
+                          End If
+                      Next
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = ScanWindow()
+        For Each code In {"T-N", "T-F", "T-F"}
+            Ctl(f, "TxtBarcode").Text = code
+            Ui.Invoke(f, "AddBarcode")
+        Next
+        Assert.Equal(CStr(Ui.Member(f, "mWarningMsg5")), Ui.LastMessage)
+        Assert.Equal(2, M.myDsBarcode.Tables("View_stcode").Rows.Count)
+    End Sub
+
     ' The lot window of a scanned transfer line (Frm_translotnumber): one new lot number typed on
     ' two rows is refused, and no lots are handed back.
     <Fact>
