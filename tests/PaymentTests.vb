@@ -515,6 +515,38 @@ Public Class PaymentTests
         Assert.Equal("", CStr(Ctl("LabelDocno").Text))
     End Sub
 
+    ' Another till closing a credit sale at the same time holds its new Arcard row a moment
+    ' before it commits: this close waits for it and numbers its own row after it.
+    <Fact>
+    Public Sub Two_tills_closing_credit_sales_at_once_number_their_ledger_rows_apart()
+        Ui.Invoke(Till, "ToolsBtnSaletype_Click", Nothing, EventArgs.Empty)
+        Member()
+        Scan("A001")
+        Dim doc = Docno
+        Dim other = CInt(Db.Scalar("Select Coalesce(Max(Item), 0) + 1 From Arcard"))
+        Using conn As New MySql.Data.MySqlClient.MySqlConnection(Db.ConnectionString)
+            conn.Open()
+            Dim tr = conn.BeginTransaction()
+            Call New MySql.Data.MySqlClient.MySqlCommand("Insert Into Arcard (Arcode, Item, Refdoc) Values ('AR00001', " & other & ", 'Other till')", conn, tr).ExecuteNonQuery()
+            Dim commit As Threading.Tasks.Task = Nothing
+            Ui.Answer(Function(f)
+                          If f.GetType() IsNot GetType(ObdaBex.Frm_receiveother) Then Return False
+                          commit = Threading.Tasks.Task.Run(Sub()
+                                                                Threading.Thread.Sleep(1500)
+                                                                tr.Commit()
+                                                            End Sub)
+                          Key(f, Keys.F12)
+                          If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                          Return True
+                      End Function)
+            Press(Keys.F2)
+            Ui.Answer()
+            commit.Wait()
+        End Using
+        Db.Exec("Delete From Arcard Where Refdoc='Other till'")
+        Assert.Equal(other + 1, CInt(Db.Scalar("Select Item From Arcard Where Refdoc=@p0", doc)))
+    End Sub
+
     ' With a counter for each branch, a sale without tax takes its number from its own branch's
     ' temporary document counter and leaves the other branch's as it was.
     <Fact>

@@ -77,12 +77,13 @@ Partial Public Class Frm_receiveother
             myCmd.Parameters.Clear()
             mStr = "Select Max(Item) As Maxitem " & _
                    "From Arcard "
+            ' The maximum is read under a lock held until commit, so another till's close waits for it.
+            If myDatabasetype = 1 Then mStr = mStr & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then mStr = mStr & "For Update "
             With myCmd
                .CommandType = CommandType.Text
                .CommandText = mStr
                .Connection = myConn
-               ' The maximum is read inside the transaction so the insert that follows works from
-               ' the same view.
                .Transaction = myTr
                mySqldr = .ExecuteReader
             End With
