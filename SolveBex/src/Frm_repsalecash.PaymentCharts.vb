@@ -77,13 +77,13 @@ Partial Public Class Frm_repsalecash
             DaysInMonth = Date.DaysInMonth(LoYear, 12)
             HiStartdate = Date.ParseExact(DaysInMonth.ToString & "/" & 12.ToString("00") & "/" & LoYear.ToString, "dd/MM/yyyy", CultureInfo.InvariantCulture)
 
-            xSql = "Select Count(Cashmoney) As Countpaytype From View_cash "
+            xSql = "Select Paytype,Count(Cashmoney) As Countpaytype From View_cash "
             xSql = xSql & " Where Transday Between " & SeekDate(LoStartdate.Date) & " And " & SeekDate(HiStartdate.Date) & " "
             ' OleDb binds parameters by position through "?", so the name passed to AddWithValue
             ' only matters for the SqlClient and MySQL providers.
             xSql = xSql & " And Srcdoc ='Frm_sale' And BranchNo=" & If(myDatabasetype = 0, "?", "@BranchNo") & " "
-            ' Rows come back in Paytype order with no Paytype column; row i is later drawn on
-            ' series i with label XID(i), so the label order must follow that sort.
+            ' One row per Paytype present; each row is later drawn on the series of its
+            ' Paytype's label in XID.
             xSql = xSql & " Group by Paytype "
             xSql = xSql & " Order by Paytype "
 
@@ -125,13 +125,16 @@ Partial Public Class Frm_repsalecash
                 series.Points.Add(seriesPoint)
             Next
 
-            ' Only the first Rows.Count series get a value; any remaining series keep the empty
-            ' point set above.
+            ' Paytype 1 is cash, 2 credit card, 3 (cheque) and 4 transfer, 5 other, as the income
+            ' chart of Frm_repcashmoney counts them; a cheque adds to the transfer point. A type
+            ' without sales keeps the empty point set above.
             For Icount = 0 To DS.Tables("Cashdetail").Rows.Count - 1
-                ChartQuanpayment.Series(Icount).Points.Clear()
-                ChartQuanpayment.Series(Icount).ArgumentScaleType = ScaleType.Qualitative
-                ChartQuanpayment.Series(Icount).ValueScaleType = ScaleType.Numerical
-                ChartQuanpayment.Series(Icount).Points.Add(New SeriesPoint(XID(Icount), {CDbl(DS.Tables("Cashdetail").Rows(Icount)("Countpaytype"))}))
+                i = {0, 1, 2, 2, 3}(CInt(DS.Tables("Cashdetail").Rows(Icount)("Paytype")) - 1)
+                Dim xValue As Double = CDbl(DS.Tables("Cashdetail").Rows(Icount)("Countpaytype")) + ChartQuanpayment.Series(i).Points(0).Values.Sum()
+                ChartQuanpayment.Series(i).Points.Clear()
+                ChartQuanpayment.Series(i).ArgumentScaleType = ScaleType.Qualitative
+                ChartQuanpayment.Series(i).ValueScaleType = ScaleType.Numerical
+                ChartQuanpayment.Series(i).Points.Add(New SeriesPoint(XID(i), {xValue}))
             Next
             myConn.Close()
 
@@ -211,12 +214,11 @@ Partial Public Class Frm_repsalecash
             DaysInMonth = Date.DaysInMonth(LoYear, 12)
             HiStartdate = Date.ParseExact(DaysInMonth.ToString & "/" & 12.ToString("00") & "/" & LoYear.ToString, "dd/MM/yyyy", CultureInfo.InvariantCulture)
 
-            xSql = "Select SUM(Cashmoney) As Totalpaytype From View_cash "
+            xSql = "Select Paytype,SUM(Cashmoney) As Totalpaytype From View_cash "
             xSql = xSql & " Where Transday Between " & SeekDate(LoStartdate.Date) & " And " & SeekDate(HiStartdate.Date) & " "
             ' OleDb binds "?" by position; the other providers match the "@BranchNo" name.
             xSql = xSql & " And Srcdoc ='Frm_sale' And BranchNo=" & If(myDatabasetype = 0, "?", "@BranchNo") & " "
-            ' Row order follows Paytype and is mapped by index onto the series and XID labels
-            ' below.
+            ' Each row is mapped by its Paytype onto the series and XID labels below.
             xSql = xSql & " Group by Paytype "
             xSql = xSql & " Order by Paytype "
 
@@ -258,12 +260,15 @@ Partial Public Class Frm_repsalecash
                 series.Points.Add(seriesPoint)
             Next
 
+            ' The series of each Paytype as in GenChartQuanpayment: a cheque adds to the transfers.
             For Icount = 0 To DS.Tables("Cashdetail").Rows.Count - 1
-                ChartTotalpayment.Series(Icount).Points.Clear()
-                ChartTotalpayment.Series(Icount).ArgumentScaleType = ScaleType.Qualitative
-                ChartTotalpayment.Series(Icount).ValueScaleType = ScaleType.Numerical
+                i = {0, 1, 2, 2, 3}(CInt(DS.Tables("Cashdetail").Rows(Icount)("Paytype")) - 1)
                 ' CDbl throws on a NULL sum; any such error goes to the warning box in the Catch.
-                ChartTotalpayment.Series(Icount).Points.Add(New SeriesPoint(XID(Icount), {CDbl(DS.Tables("Cashdetail").Rows(Icount)("Totalpaytype"))}))
+                Dim xValue As Double = CDbl(DS.Tables("Cashdetail").Rows(Icount)("Totalpaytype")) + ChartTotalpayment.Series(i).Points(0).Values.Sum()
+                ChartTotalpayment.Series(i).Points.Clear()
+                ChartTotalpayment.Series(i).ArgumentScaleType = ScaleType.Qualitative
+                ChartTotalpayment.Series(i).ValueScaleType = ScaleType.Numerical
+                ChartTotalpayment.Series(i).Points.Add(New SeriesPoint(XID(i), {xValue}))
             Next
             myConn.Close()
 
