@@ -367,12 +367,14 @@ Partial Public Class Frm_repstcodeanalysis
                     mInsumcost = 0
                     mAvgcost = 0
                     ' A blank year matches year 0. A year above 2500 is reduced by 543 before it
-                    ' is compared with Year(Days), so 2560 is matched as 2017. The same conversion
-                    ' appears in reports 3 and 4.
+                    ' is compared with Year(Days), so 2560 is matched as 2017; a lower year is
+                    ' taken as it is. The same conversion appears in reports 3 and 4.
                     If Trim(TxtYear.Text) = "" Then
                         mYearProcess = 0
                     ElseIf CDbl(TxtYear.Text) > 2500 Then
                         mYearProcess = CInt(TxtYear.Text) - 543
+                    Else
+                        mYearProcess = CInt(TxtYear.Text)
                     End If
 
                     mSql = "Select  Sum(Instock) As Insumstock,Sum(Insumcost) As Insumcost From Stcard Where Stcode = '" & SqlText(mydataset.Tables("Stcodemain").Rows(i).Item("Stcode")) & "' "
@@ -506,6 +508,8 @@ Partial Public Class Frm_repstcodeanalysis
                         mYearProcess = 0
                     ElseIf CDbl(TxtYear.Text) > 2500 Then
                         mYearProcess = CInt(TxtYear.Text) - 543
+                    Else
+                        mYearProcess = CInt(TxtYear.Text)
                     End If
 
                     ' Issue totals for the month. mInsumcost is reused here to hold the issue
@@ -637,6 +641,8 @@ Partial Public Class Frm_repstcodeanalysis
                         mYearProcess = 0
                     ElseIf CDbl(TxtYear.Text) > 2500 Then
                         mYearProcess = CInt(TxtYear.Text) - 543
+                    Else
+                        mYearProcess = CInt(TxtYear.Text)
                     End If
 
                     ' Any Stcard row in the month counts as movement, whatever its Instock or
