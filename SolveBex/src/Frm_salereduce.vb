@@ -353,6 +353,7 @@ Public Class Frm_salereduce
                             GridView.SetFocusedRowCellValue(GridView.Columns("Reducerate"), 0.0)
                             GridView.SetFocusedRowCellValue(GridView.Columns("Reducemoney"), 0.0)
                             GridView.SetFocusedRowCellValue(GridView.Columns("Remainmoney"), GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Amountmoney")))
+                            CalcReduce()
                             Return
                         End If
                         ' Points become money and are rounded to a whole amount. For example, 250
@@ -458,8 +459,11 @@ Public Class Frm_salereduce
                         MessageBox.Show(mWarningMsg1, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         reduceValue = 0
                         GridView.SetRowCellValue(Index, GridView.Columns("Reducerate"), 0.0)
-                        ' Rows after this one and the footer total are left as they were. Finally
-                        ' still turns the guard back on.
+                        GridView.SetRowCellValue(Index, GridView.Columns("Reducemoney"), 0.0)
+                        GridView.SetRowCellValue(Index, GridView.Columns("Remainmoney"), amountValue)
+                        CalcReduce()
+                        ' Rows after this one are left as they were. Finally still turns the
+                        ' guard back on.
                         Return
                     End If
                     reduceValue = Math.Round((GridView.GetRowCellValue(Index, GridView.Columns("Reducerate")) * myPointmoney) / myPointchg, 0)
