@@ -259,16 +259,15 @@ Partial Public Class Frm_showanalysis
             End Select
             Dim dsFility As New DataSet()
             myAdapter.Fill(dsFility, "Saletimedata")
-            ' When the range has no hourly rows, both charts keep whatever points they showed
-            ' before.
+            ' Both charts are cleared first, so a range without hourly rows shows no points.
+            ChartSaleDay.Series(0).Points.Clear()
+            ChartSaleDay.Series(1).Points.Clear()
             If dsFility.Tables("Saletimedata").Rows.Count > 0 Then
                 Dim Saletime As String
                 Dim Quan As Decimal
                 Dim Amount As Decimal
                 ' Series 0 charts quantity and series 1 charts amount, both against the same hour
                 ' labels.
-                ChartSaleDay.Series(0).Points.Clear()
-                ChartSaleDay.Series(1).Points.Clear()
                 With dsFility.Tables("Saletimedata")
                     For i = 0 To dsFility.Tables("Saletimedata").Rows.Count - 1
                         Saletime = CStr(.Rows(i).Item("Saletime"))
