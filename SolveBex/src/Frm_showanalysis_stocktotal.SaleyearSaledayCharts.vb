@@ -301,11 +301,10 @@ Partial Public Class Frm_showanalysis_stocktotal
             MyDataset = New DataSet
             myAdapter.Fill(MyDataset, "Saletimedata")
 
-            ' The chart points are cleared and redrawn only when the hourly query returns rows.
+            ' The chart points are cleared, and redrawn when the hourly query returns rows.
+            ChartSaleDay.Series(0).Points.Clear()
+            ChartSaleDay.Series(1).Points.Clear()
             If MyDataset.Tables("Saletimedata").Rows.Count > 0 Then
-
-                ChartSaleDay.Series(0).Points.Clear()
-                ChartSaleDay.Series(1).Points.Clear()
 
                 For i = 0 To MyDataset.Tables("Saletimedata").Rows.Count - 1
                     Day1 = CStr(MyDataset.Tables("Saletimedata").Rows(i).Item("Saletime"))
