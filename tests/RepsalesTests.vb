@@ -334,6 +334,32 @@ Partial Public Class RepsalesTests
         NothingFound(f)
     End Sub
 
+    ' Sales of 1993 (Buddhist Era 2536) paid in cash (two), by cheque and by transfer, none by card:
+    ' each type is charted under its own label, a cheque with the transfers.
+    <Fact>
+    Public Sub Payments_of_a_year_are_charted_under_their_own_payment_types()
+        Db.Exec("Delete From Cashhead Where Refdoc Like 'RS-C%'")
+        Db.Exec("Delete From Cashdetail Where Refdoc Like 'RS-C%'")
+        Db.Exec("Insert Into Cashhead (Srcdoc, Refdoc, Transday, BranchNo) Values ('Frm_sale', 'RS-C1', '1993-02-01', '00'), ('Frm_sale', 'RS-C2', '1993-03-01', '00')")
+        Db.Exec("Insert Into Cashdetail (Srcdoc, Refdoc, Item, Paytype, Cashmoney) Values ('Frm_sale', 'RS-C1', 1, '1', 100), ('Frm_sale', 'RS-C1', 2, '4', 30), " &
+                "('Frm_sale', 'RS-C2', 1, '1', 50), ('Frm_sale', 'RS-C2', 2, '3', 20)")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_repsalecash)()
+        Ctl(f, "TxtSaleyear").Text = "2536"
+        Ui.Invoke(f, "BtnGenSaleyear_Click", Nothing, EventArgs.Empty)
+        Assert.Empty(Ui.Messages)
+        Dim counts = CType(Ctl(f, "ChartQuanpayment"), DevExpress.XtraCharts.ChartControl).Series
+        Dim totals = CType(Ctl(f, "ChartTotalpayment"), DevExpress.XtraCharts.ChartControl).Series
+        ' Cash, credit card, transfer and other.
+        Assert.Equal({2.0}, counts(0).Points(0).Values)
+        Assert.Empty(counts(1).Points(0).Values)
+        Assert.Equal({2.0}, counts(2).Points(0).Values)
+        Assert.Empty(counts(3).Points(0).Values)
+        Assert.Equal({150.0}, totals(0).Points(0).Values)
+        Assert.Empty(totals(1).Points(0).Values)
+        Assert.Equal({50.0}, totals(2).Points(0).Values)
+    End Sub
+
     <Fact>
     Public Sub Cash_of_a_salesman_is_summed_by_day_and_payment_type()
         WriteCash()
@@ -448,8 +474,17 @@ Partial Public Class RepsalesTests
         Dim days = Rows(StiReport.LastReport, "Salehead")
         Assert.Equal({200D, 100D}, days.Select(Function(x) CDec(x("ShowTotalall"))).ToArray())
         Assert.Empty(Ui.Messages)
+        ' The days' sales by hour on the chart (quantity and amount), then days without sales.
+        Ui.Invoke(f, "BtnGenSaleday_Click", Nothing, EventArgs.Empty)
+        Dim hours = CType(Ctl(f, "ChartSaleDay"), DevExpress.XtraCharts.ChartControl).Series
+        Assert.Equal({"09", "15"}, hours(0).Points.Select(Function(p) p.Argument).ToArray())
+        Assert.Equal({5.0, 2.0}, hours(0).Points.Select(Function(p) p.Values(0)).ToArray())
+        Assert.Equal({200.0, 100.0}, hours(1).Points.Select(Function(p) p.Values(0)).ToArray())
         Ctl(f, "TxtBeginSaleday").DateTime = #3/1/1985#
         Ctl(f, "TxtEndSaleday").DateTime = #3/31/1985#
+        Ui.Invoke(f, "BtnGenSaleday_Click", Nothing, EventArgs.Empty)
+        Assert.Empty(hours(0).Points)
+        Assert.Empty(hours(1).Points)
         NothingFound(f)
     End Sub
 
