@@ -382,6 +382,11 @@ Partial Public Class RepstockTests
         Assert.Equal(130D, CDec(rows(0)("Sumcost")))
         Assert.Equal(3D, CDec(rows(1)("Quan")))
         Assert.Equal(9D, CDec(rows(1)("Sumcost")))
+        ' The same month of the year typed in the Gregorian calendar.
+        Ctl(f, "TxtYear").Text = "2001"
+        r = Print(f, "RadioButton2")
+        Assert.NotNull(r)
+        Assert.Equal({"RS-I1", "RS-I2"}, Keys(r, "Stcodemain", "Stcode"))
         NothingFound(f, "TxtStcodebegin", "TxtStcodeend")
         ' The yearly statistics (BtnGenSaleyear): the charts of the items of highest cost and profit sold in the year.
         Db.Exec("Delete From Salehead Where Docno Like 'RS-%'")
