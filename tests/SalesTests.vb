@@ -111,6 +111,48 @@ Public Class SalesTests
         Assert.Equal(CDec(Db.Scalar("Select Totalall From Salehead Where Docno='T-IV1'")), CDec(Db.Scalar("Select Sum(Cashmoney) From Cashdetail Where Refdoc='T-IV1'")))
     End Sub
 
+    ' Member T-AR1 holds 50 points (a point is worth 1). A points line raised from 30 to 80 is
+    ' refused and takes nothing off; set back to 30, it takes 30 off the sale. With the balance
+    ' then down to 20, the dialog's refresh refuses the line again and the sale has no discount.
+    <Fact>
+    Public Sub Points_above_the_member_balance_leave_the_sale_without_their_discount()
+        Db.Exec("Delete From Armember Where Arcode Like 'T-%'")
+        Db.Exec("Insert Into Armember (Arcode, Memberscore) Values ('T-AR1', 50)")
+        Db.Exec("Update Arcode Set Armember = 'Y' Where Arcode = 'T-AR1'")
+        M.myPointmoney = 1
+        M.myPointchg = 1
+        Dim refused As Decimal = -1
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_salereduce" Then Return False
+                      Dim rg = Ctl(w, "GridView")
+                      If rg.RowCount = 0 Then
+                          Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+                          rg.FocusedRowHandle = 0
+                          rg.SetFocusedRowCellValue(rg.Columns("Reducetype"), Ctl(w, "RpReducetype").Items(2))
+                          rg.SetFocusedRowCellValue(rg.Columns("Reducerate"), 30D)
+                          rg.SetFocusedRowCellValue(rg.Columns("Reducerate"), 80D)
+                          refused = CDec(Ctl(w, "TxtTotalreducemoney").Value)
+                          rg.SetFocusedRowCellValue(rg.Columns("Reducerate"), 30D)
+                      Else
+                          Ui.Invoke(w, "BtnRefreshCalc_Click", Nothing, EventArgs.Empty)
+                      End If
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = "T-IV18"
+        Ctl(f, "TxtArcode").Text = "T-AR1"
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 2, 20)
+        Ui.Invoke(f, "BtnCalcreduce_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(0D, refused)
+        Assert.Equal(30D, CDec(Ctl(f, "TxtTotalreducemoney").Value))
+        Db.Exec("Update Armember Set Memberscore = 20 Where Arcode = 'T-AR1'")
+        Ui.Invoke(f, "BtnCalcreduce_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(0D, CDec(Ctl(f, "TxtTotalreducemoney").Value))
+        Assert.Equal(2, Ui.Messages.Count)
+        Db.Exec("Delete From Armember Where Arcode Like 'T-%'")
+    End Sub
+
     <Fact>
     Public Sub Sale_line_edited_after_moving_the_last_line_down_is_recalculated()
         Ui.Answer()
