@@ -387,6 +387,13 @@ Partial Public Class RepstockTests
         r = Print(f, "RadioButton2")
         Assert.NotNull(r)
         Assert.Equal({"RS-I1", "RS-I2"}, Keys(r, "Stcodemain", "Stcode"))
+        Dim g = Open(Of SolveBex.Frm_repstcodeanalysis_stocktotal)()
+        CType(Ctl(g, "RadioButton2"), RadioButton).Checked = True
+        For Each box In {"TxtStcodebegin", "TxtStcodeend", "TxtYear"}
+            Ctl(g, box).Text = Ctl(f, box).Text
+        Next
+        Ctl(g, "ComboMonth").SelectedIndex = 0
+        Assert.Equal({"RS-I1", "RS-I2"}, Keys(Print(g, "RadioButton2"), "Stcodemain", "Stcode"))
         NothingFound(f, "TxtStcodebegin", "TxtStcodeend")
         ' The yearly statistics (BtnGenSaleyear): the charts of the items of highest cost and profit sold in the year.
         Db.Exec("Delete From Salehead Where Docno Like 'RS-%'")

@@ -291,13 +291,14 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
 
                     mIncost = 0 : mQuan = 0 : mSumCost = 0
                     ' A blank year gives mYear 0. A year above 2500 has 543 subtracted, so 2567
-                    ' becomes 2024. A non-blank year of 2500 or less leaves mYear at the value it
-                    ' already holds, which is 0 until a larger year is seen. Non-numeric text
+                    ' becomes 2024. A year of 2500 or less is taken as it is. Non-numeric text
                     ' makes the comparison throw and lands in Catch.
                     If Trim(TxtYear.Text) = "" Then
                         mYear = 0
                     ElseIf TxtYear.Text > 2500 Then
                         mYear = CInt(TxtYear.Text) - 543
+                    Else
+                        mYear = CInt(TxtYear.Text)
                     End If
 
                     myPath = "Select  Sum(Instock) As Insumstock,Sum(Insumcost) As Insumcost From Stcard Where Stcode = '" & SqlText(Convert.ToString(myDs1.Tables("Stcodemain").Rows(CntrRow).Item("Stcode"))) & "' "
@@ -459,11 +460,13 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
 
                     mOutcost = 0 : mQuan = 0 : mSumCost = 0
                     ' The year rule is the same as for the stock-in report: blank gives 0, above
-                    ' 2500 has 543 subtracted, and anything else leaves mYear unchanged.
+                    ' 2500 has 543 subtracted, and a lower year is taken as it is.
                     If Trim(TxtYear.Text) = "" Then
                         mYear = 0
                     ElseIf TxtYear.Text > 2500 Then
                         mYear = CInt(TxtYear.Text) - 543
+                    Else
+                        mYear = CInt(TxtYear.Text)
                     End If
 
                     myPath = "Select  Sum(Outstock) As Outsumstock,Sum(Outsumcost) As Outsumcost From Stcard Where Stcode = '" & SqlText(Convert.ToString(myDs1.Tables("Stcodemain").Rows(CntrRow).Item("Stcode"))) & "' "
@@ -624,6 +627,8 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                         mYear = 0
                     ElseIf TxtYear.Text > 2500 Then
                         mYear = CInt(TxtYear.Text) - 543
+                    Else
+                        mYear = CInt(TxtYear.Text)
                     End If
 
                     ' Check Transaction
