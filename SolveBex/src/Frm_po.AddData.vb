@@ -111,13 +111,15 @@ Partial Public Class Frm_po
                 End If
             End If
             'เพิ่มใบสั่งซื้อ
-            mSql = "Select * From  Pohead Where Docno='" & QuoteText(TxtDocno.Text) & "'"
+            mSql = "Select * From  Pohead Where Docno=@Docno"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
                 .Connection = myConn
                 .Transaction = myTr
+                .Parameters.AddWithValue("@Docno", TxtDocno.Text)
                 mySqldr = .ExecuteReader
+                .Parameters.Clear()
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
                     MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -132,18 +134,18 @@ Partial Public Class Frm_po
             mSql = "Insert Into  Pohead (Docno,Refdoc,Days,Times,Apcode,Aptitle,Apname,Apaddr1,Apaddr2,Apemail,"
             mSql = mSql & " Aptel,Apfax,Buytype,Sendday,Taxtype,Taxrate,Totalamount,Totalreducepercent,Totalreducemoney,"
             mSql = mSql & " Refdeposit,Totaldeposit,Totalall,Totaltrade,Totaltax,Totalremain,Comments,Usercode,Aptaxid,Apbranchcode,BranchNo,Totalnovat)"
-            mSql = mSql & " Values( '" & QuoteText(TxtDocno.Text) & "', "
-            mSql = mSql & "'" & QuoteText(TxtRefdoc.Text) & "', "
+            mSql = mSql & " Values( @Docno, "
+            mSql = mSql & "@Refdoc, "
             mSql = mSql & "'" & CheckDate(TxtDays.DateTime) & "', "
-            mSql = mSql & "'" & QuoteText(TxtTimes.Text) & "', "
-            mSql = mSql & "'" & QuoteText(TxtApcode.Text) & "', "
-            mSql = mSql & "'" & QuoteText(TxtAptitle.Text) & "', "
-            mSql = mSql & "'" & QuoteText(TxtApname.Text) & "', "
-            mSql = mSql & "'" & QuoteText(TxtApaddr1.Text) & "', "
-            mSql = mSql & "'" & QuoteText(TxtApaddr2.Text) & "', "
-            mSql = mSql & "'" & QuoteText(TxtApemail.Text) & "', "
-            mSql = mSql & "'" & QuoteText(TxtAptel.Text) & "', "
-            mSql = mSql & "'" & QuoteText(TxtApfax.Text) & "', "
+            mSql = mSql & "@Times, "
+            mSql = mSql & "@Apcode, "
+            mSql = mSql & "@Aptitle, "
+            mSql = mSql & "@Apname, "
+            mSql = mSql & "@Apaddr1, "
+            mSql = mSql & "@Apaddr2, "
+            mSql = mSql & "@Apemail, "
+            mSql = mSql & "@Aptel, "
+            mSql = mSql & "@Apfax, "
             If ComboBuytype.SelectedIndex = 0 Then
                 mSql = mSql & "'1',"
             ElseIf ComboBuytype.SelectedIndex = 1 Then
@@ -167,16 +169,16 @@ Partial Public Class Frm_po
             mSql = mSql & "" & TxtTotalamount.Value & ", "
             mSql = mSql & "" & TxtTotalreducepercent.Value & ", "
             mSql = mSql & "" & TxtTotalreducemoney.Value & ", "
-            mSql = mSql & "'" & QuoteText(TxtRefdeposit.Text) & "', "
+            mSql = mSql & "@Refdeposit, "
             mSql = mSql & "" & TxtTotaldeposit.Value & ", "
             mSql = mSql & "" & TxtTotalall.Value & ", "
             mSql = mSql & "" & TxtTotaltrade.Value & ", "
             mSql = mSql & "" & TxtTotaltax.Value & ", "
             mSql = mSql & "" & TxtTotalremain.Value & ", "
-            mSql = mSql & "'" & QuoteText(TxtComments.Text) & "', "
+            mSql = mSql & "@Comments, "
             mSql = mSql & "'" & myUserCode & "',"
-            mSql = mSql & "'" & QuoteText(TxtAptaxid.Text) & "',"
-            mSql = mSql & "'" & QuoteText(Trim(TxtApbranchcode.Text)) & "',"
+            mSql = mSql & "@Aptaxid,"
+            mSql = mSql & "@Apbranchcode,"
             mSql = mSql & "'" & myBranchNo & "',"
             mSql = mSql & "" & TxtTotalnovat.Value & ") "
             With myCmd
@@ -184,7 +186,24 @@ Partial Public Class Frm_po
                 .CommandText = mSql
                 .Connection = myConn
                 .Transaction = myTr
+                ' The typed texts go as parameters, added in the order of their markers (OleDb binds by position).
+                .Parameters.AddWithValue("@Docno", TxtDocno.Text)
+                .Parameters.AddWithValue("@Refdoc", TxtRefdoc.Text)
+                .Parameters.AddWithValue("@Times", TxtTimes.Text)
+                .Parameters.AddWithValue("@Apcode", TxtApcode.Text)
+                .Parameters.AddWithValue("@Aptitle", TxtAptitle.Text)
+                .Parameters.AddWithValue("@Apname", TxtApname.Text)
+                .Parameters.AddWithValue("@Apaddr1", TxtApaddr1.Text)
+                .Parameters.AddWithValue("@Apaddr2", TxtApaddr2.Text)
+                .Parameters.AddWithValue("@Apemail", TxtApemail.Text)
+                .Parameters.AddWithValue("@Aptel", TxtAptel.Text)
+                .Parameters.AddWithValue("@Apfax", TxtApfax.Text)
+                .Parameters.AddWithValue("@Refdeposit", TxtRefdeposit.Text)
+                .Parameters.AddWithValue("@Comments", TxtComments.Text)
+                .Parameters.AddWithValue("@Aptaxid", TxtAptaxid.Text)
+                .Parameters.AddWithValue("@Apbranchcode", Trim(TxtApbranchcode.Text))
                 .ExecuteNonQuery()
+                .Parameters.Clear()
             End With
 
             'บันทึกส่วนรายการ
@@ -193,15 +212,15 @@ Partial Public Class Frm_po
                 If Trim(GridView.GetFocusedRowCellValue("Stcode")).Length > 0 Then
                     mSql = "Insert Into Podetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,Locationcode,Cuttype,Costtype,Stminus,SNtype,"
                     mSql = mSql & "Quan,Stquan,Cost,Sumcost,Reduceitempercent,Reduceitemmoney,Amount,Buyacc,Vatcalc)"
-                    mSql = mSql & " Values ('" & QuoteText(TxtDocno.Text) & "',"
+                    mSql = mSql & " Values (@Docno,"
                     mSql = mSql & "" & J + 1 & ","
-                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
-                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stdes")) & "',"
-                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stgroupcode")) & "',"
+                    mSql = mSql & "@Stcode,"
+                    mSql = mSql & "@Stdes,"
+                    mSql = mSql & "@Stgroupcode,"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stitem") & "',"
-                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Usecount")) & "',"
+                    mSql = mSql & "@Usecount,"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stcut") & "',"
-                    mSql = mSql & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationcode")) & "',"
+                    mSql = mSql & "@Locationcode,"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Costtype") & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stminus") & "',"
@@ -221,7 +240,14 @@ Partial Public Class Frm_po
                         .CommandText = mSql
                         .Connection = myConn
                         .Transaction = myTr
+                        .Parameters.AddWithValue("@Docno", TxtDocno.Text)
+                        .Parameters.AddWithValue("@Stcode", "" & GridView.GetFocusedRowCellValue("Stcode"))
+                        .Parameters.AddWithValue("@Stdes", "" & GridView.GetFocusedRowCellValue("Stdes"))
+                        .Parameters.AddWithValue("@Stgroupcode", "" & GridView.GetFocusedRowCellValue("Stgroupcode"))
+                        .Parameters.AddWithValue("@Usecount", "" & GridView.GetFocusedRowCellValue("Usecount"))
+                        .Parameters.AddWithValue("@Locationcode", "" & GridView.GetFocusedRowCellValue("Locationcode"))
                         .ExecuteNonQuery()
+                        .Parameters.Clear()
                     End With
 
                 End If
