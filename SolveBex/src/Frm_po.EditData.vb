@@ -71,13 +71,15 @@ Partial Public Class Frm_po
 
             'Part 1 Save data to pohead
             'Check Exit Docno in pohead
-            mySQL = "Select * From  Pohead Where Docno='" & QuoteText(TxtDocno.Text) & "'"
+            mySQL = "Select * From  Pohead Where Docno=@Docno"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySQL
                 .Connection = myConn
                 .Transaction = myTr
+                .Parameters.AddWithValue("@Docno", TxtDocno.Text)
                 mySqldr = .ExecuteReader
+                .Parameters.Clear()
             End With
             mySqldr.Read()
             If mySqldr.HasRows = False Then
@@ -89,17 +91,17 @@ Partial Public Class Frm_po
             mySqldr.Close()
 
             mySQL = "Update Pohead Set "
-            mySQL = mySQL & "Refdoc='" & QuoteText(TxtRefdoc.Text) & "', "
+            mySQL = mySQL & "Refdoc=@Refdoc, "
             mySQL = mySQL & "Days='" & CheckDate(CDate(TxtDays.Text)) & "', "
-            mySQL = mySQL & "Times='" & QuoteText(TxtTimes.Text) & "', "
-            mySQL = mySQL & "Apcode='" & QuoteText(TxtApcode.Text) & "', "
-            mySQL = mySQL & "Aptitle='" & QuoteText(TxtAptitle.Text) & "', "
-            mySQL = mySQL & "Apname='" & QuoteText(TxtApname.Text) & "', "
-            mySQL = mySQL & "Apaddr1='" & QuoteText(TxtApaddr1.Text) & "', "
-            mySQL = mySQL & "Apaddr2='" & QuoteText(TxtApaddr2.Text) & "', "
-            mySQL = mySQL & "Apemail='" & QuoteText(TxtApemail.Text) & "', "
-            mySQL = mySQL & "Aptel='" & QuoteText(TxtAptel.Text) & "', "
-            mySQL = mySQL & "Apfax='" & QuoteText(TxtApfax.Text) & "', "
+            mySQL = mySQL & "Times=@Times, "
+            mySQL = mySQL & "Apcode=@Apcode, "
+            mySQL = mySQL & "Aptitle=@Aptitle, "
+            mySQL = mySQL & "Apname=@Apname, "
+            mySQL = mySQL & "Apaddr1=@Apaddr1, "
+            mySQL = mySQL & "Apaddr2=@Apaddr2, "
+            mySQL = mySQL & "Apemail=@Apemail, "
+            mySQL = mySQL & "Aptel=@Aptel, "
+            mySQL = mySQL & "Apfax=@Apfax, "
 
             If ComboBuytype.SelectedIndex = 0 Then
                 mySQL = mySQL & "Buytype='1', "
@@ -124,38 +126,57 @@ Partial Public Class Frm_po
             mySQL = mySQL & "Totalamount=" & TxtTotalamount.Value & ", "
             mySQL = mySQL & "Totalreducepercent=" & TxtTotalreducepercent.Value & ","
             mySQL = mySQL & "Totalreducemoney=" & TxtTotalreducemoney.Value & ", "
-            mySQL = mySQL & "Refdeposit='" & QuoteText(TxtRefdeposit.Text) & "', "
+            mySQL = mySQL & "Refdeposit=@Refdeposit, "
             mySQL = mySQL & "Totaldeposit=" & TxtTotaldeposit.Value & ", "
             mySQL = mySQL & "Totalall=" & TxtTotalall.Value & ","
             mySQL = mySQL & "Totaltrade=" & TxtTotaltrade.Value & ","
             mySQL = mySQL & "Totaltax=" & TxtTotaltax.Value & ","
             mySQL = mySQL & "Totalremain=" & TxtTotalremain.Value & ", "
             mySQL = mySQL & "Totalnovat=" & TxtTotalnovat.Value & ","
-            mySQL = mySQL & "Comments='" & QuoteText(TxtComments.Text) & "', "
+            mySQL = mySQL & "Comments=@Comments, "
             mySQL = mySQL & "Usercode='" & myUserCode & "',"
-            mySQL = mySQL & "Aptaxid='" & QuoteText(TxtAptaxid.Text) & "',"
-            mySQL = mySQL & "Apbranchcode='" & QuoteText(Trim(TxtApbranchcode.Text)) & "' "
-            mySQL = mySQL & "Where Docno='" & QuoteText(TxtDocno.Text) & "' "
+            mySQL = mySQL & "Aptaxid=@Aptaxid,"
+            mySQL = mySQL & "Apbranchcode=@Apbranchcode "
+            mySQL = mySQL & "Where Docno=@Docno "
 
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySQL
                 .Connection = myConn
                 .Transaction = myTr
+                ' The typed texts go as parameters, added in the order of their markers (OleDb binds by position).
+                .Parameters.AddWithValue("@Refdoc", TxtRefdoc.Text)
+                .Parameters.AddWithValue("@Times", TxtTimes.Text)
+                .Parameters.AddWithValue("@Apcode", TxtApcode.Text)
+                .Parameters.AddWithValue("@Aptitle", TxtAptitle.Text)
+                .Parameters.AddWithValue("@Apname", TxtApname.Text)
+                .Parameters.AddWithValue("@Apaddr1", TxtApaddr1.Text)
+                .Parameters.AddWithValue("@Apaddr2", TxtApaddr2.Text)
+                .Parameters.AddWithValue("@Apemail", TxtApemail.Text)
+                .Parameters.AddWithValue("@Aptel", TxtAptel.Text)
+                .Parameters.AddWithValue("@Apfax", TxtApfax.Text)
+                .Parameters.AddWithValue("@Refdeposit", TxtRefdeposit.Text)
+                .Parameters.AddWithValue("@Comments", TxtComments.Text)
+                .Parameters.AddWithValue("@Aptaxid", TxtAptaxid.Text)
+                .Parameters.AddWithValue("@Apbranchcode", Trim(TxtApbranchcode.Text))
+                .Parameters.AddWithValue("@Docno", TxtDocno.Text)
                 .ExecuteNonQuery()
+                .Parameters.Clear()
             End With
             'End Save
 
             'Save Detail
             'Part 1 Del record in podetail
             mySQL = "Delete From Podetail "
-            mySQL = mySQL & "Where Docno='" & QuoteText(TxtDocno.Text) & "' "
+            mySQL = mySQL & "Where Docno=@Docno "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySQL
                 .Connection = myConn
                 .Transaction = myTr
+                .Parameters.AddWithValue("@Docno", TxtDocno.Text)
                 .ExecuteNonQuery()
+                .Parameters.Clear()
             End With
 
             GridView.MoveFirst()
@@ -164,15 +185,15 @@ Partial Public Class Frm_po
                 If Trim(GridView.GetFocusedRowCellValue("Stcode")).Length > 0 Then
                     mySQL = "Insert Into Podetail(Docno,Item,Stcode,Stdes,Stgroupcode,Stitem,Usecount,Stcut,Locationcode,Cuttype,Costtype,Stminus,SNtype,"
                     mySQL = mySQL & "Quan,Stquan,Cost,Sumcost,Reduceitempercent,Reduceitemmoney,Amount,Buyacc,Vatcalc)"
-                    mySQL = mySQL & " Values ('" & QuoteText(TxtDocno.Text) & "',"
+                    mySQL = mySQL & " Values (@Docno,"
                     mySQL = mySQL & "" & myGridrow + 1 & ","
-                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stcode")) & "'" & ","
-                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stdes")) & "'" & ","
-                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Stgroupcode")) & "'" & ","
+                    mySQL = mySQL & "@Stcode,"
+                    mySQL = mySQL & "@Stdes,"
+                    mySQL = mySQL & "@Stgroupcode,"
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Stitem") & "'" & ","
-                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Usecount")) & "'" & ","
+                    mySQL = mySQL & "@Usecount,"
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Stcut") & "'" & ","
-                    mySQL = mySQL & "" & "'" & QuoteText(GridView.GetFocusedRowCellValue("Locationcode")) & "'" & ","
+                    mySQL = mySQL & "@Locationcode,"
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "'" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Costtype") & "'" & ","
                     mySQL = mySQL & "" & "'" & GridView.GetFocusedRowCellValue("Stminus") & "'" & ","
@@ -191,7 +212,14 @@ Partial Public Class Frm_po
                         .CommandText = mySQL
                         .Connection = myConn
                         .Transaction = myTr
+                        .Parameters.AddWithValue("@Docno", TxtDocno.Text)
+                        .Parameters.AddWithValue("@Stcode", "" & GridView.GetFocusedRowCellValue("Stcode"))
+                        .Parameters.AddWithValue("@Stdes", "" & GridView.GetFocusedRowCellValue("Stdes"))
+                        .Parameters.AddWithValue("@Stgroupcode", "" & GridView.GetFocusedRowCellValue("Stgroupcode"))
+                        .Parameters.AddWithValue("@Usecount", "" & GridView.GetFocusedRowCellValue("Usecount"))
+                        .Parameters.AddWithValue("@Locationcode", "" & GridView.GetFocusedRowCellValue("Locationcode"))
                         .ExecuteNonQuery()
+                        .Parameters.Clear()
                     End With
                 End If
                 GridView.MoveNext()
