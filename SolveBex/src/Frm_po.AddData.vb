@@ -165,22 +165,22 @@ Partial Public Class Frm_po
             ElseIf ComboTaxtype.SelectedIndex = 3 Then
                 mSql = mSql & "'4',"
             End If
-            mSql = mSql & "" & TxtTaxrate.Value & ", "
-            mSql = mSql & "" & TxtTotalamount.Value & ", "
-            mSql = mSql & "" & TxtTotalreducepercent.Value & ", "
-            mSql = mSql & "" & TxtTotalreducemoney.Value & ", "
+            mSql = mSql & "" & SqlNumber(TxtTaxrate.Value) & ", "
+            mSql = mSql & "" & SqlNumber(TxtTotalamount.Value) & ", "
+            mSql = mSql & "" & SqlNumber(TxtTotalreducepercent.Value) & ", "
+            mSql = mSql & "" & SqlNumber(TxtTotalreducemoney.Value) & ", "
             mSql = mSql & "@Refdeposit, "
-            mSql = mSql & "" & TxtTotaldeposit.Value & ", "
-            mSql = mSql & "" & TxtTotalall.Value & ", "
-            mSql = mSql & "" & TxtTotaltrade.Value & ", "
-            mSql = mSql & "" & TxtTotaltax.Value & ", "
-            mSql = mSql & "" & TxtTotalremain.Value & ", "
+            mSql = mSql & "" & SqlNumber(TxtTotaldeposit.Value) & ", "
+            mSql = mSql & "" & SqlNumber(TxtTotalall.Value) & ", "
+            mSql = mSql & "" & SqlNumber(TxtTotaltrade.Value) & ", "
+            mSql = mSql & "" & SqlNumber(TxtTotaltax.Value) & ", "
+            mSql = mSql & "" & SqlNumber(TxtTotalremain.Value) & ", "
             mSql = mSql & "@Comments, "
             mSql = mSql & "'" & myUserCode & "',"
             mSql = mSql & "@Aptaxid,"
             mSql = mSql & "@Apbranchcode,"
             mSql = mSql & "'" & myBranchNo & "',"
-            mSql = mSql & "" & TxtTotalnovat.Value & ") "
+            mSql = mSql & "" & SqlNumber(TxtTotalnovat.Value) & ") "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSql
@@ -219,7 +219,7 @@ Partial Public Class Frm_po
                     mSql = mSql & "@Stgroupcode,"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stitem") & "',"
                     mSql = mSql & "@Usecount,"
-                    mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Stcut") & "',"
+                    mSql = mSql & "'" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & "',"
                     mSql = mSql & "@Locationcode,"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "',"
                     mSql = mSql & "'" & GridView.GetFocusedRowCellValue("Costtype") & "',"
@@ -284,9 +284,10 @@ Partial Public Class Frm_po
     End Sub
 
     Private Function SqlNumber(ByVal value As Object) As String
-        ' An empty numeric cell is saved as 0, the column's default.
+        ' An empty numeric cell is saved as 0, the column's default; a number is written with a
+        ' decimal point, whatever the regional settings.
         If ("" & value).Length = 0 Then Return "0"
-        Return "" & value
+        Return Convert.ToString(value, Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Private Function QuoteText(ByVal value As Object) As String
