@@ -109,6 +109,55 @@ Public Class PurchasingTests
         Assert.Equal("Tom's", CStr(Db.Scalar("Select Comments From Pohead Where Docno='T-PO21'")))
     End Sub
 
+    ' A supplier name, address, comment or line description with an apostrophe or a backslash went
+    ' into the order's SQL as text: a backslash was lost or, at the end, broke the save.
+    <Fact>
+    Public Sub Purchase_order_keeps_typed_apostrophes_and_backslashes_when_added_and_edited()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_po)()
+        Dim g = Ctl(f, "GridView")
+        Dim saved = Function() CStr(Db.Scalar("Select Concat_Ws('|', h.Apname, h.Apaddr1, h.Comments, d.Stdes) From Pohead h Join Podetail d On d.Docno=h.Docno Where h.Docno='T-PO22'"))
+        Ctl(f, "TxtDocno").Text = "T-PO22"
+        Ctl(f, "TxtApcode").Text = "T-AP1"
+        Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "TxtApname").Text = "O'Brien Supply"
+        Ctl(f, "TxtApaddr1").Text = "12\3 Moo 4"
+        Ctl(f, "TxtComments").Text = "Tom's copy in P:\orders\"
+        AddLine(f, "BtnAdditem_Click", "T-ST1", 5, 10)
+        g.SetFocusedRowCellValue(g.Columns("Stdes"), "Tom's bolt 3\8")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("O'Brien Supply|12\3 Moo 4|Tom's copy in P:\orders\|Tom's bolt 3\8", saved())
+        Ui.Invoke(f, "ShowPo", "T-PO22")
+        Ctl(f, "TxtApname").Text = "O'Neil Supply"
+        Ctl(f, "TxtApaddr1").Text = "14\5 Moo 6"
+        Ctl(f, "TxtComments").Text = "Tom's copy in Q:\orders\"
+        g.FocusedRowHandle = 0
+        g.SetFocusedRowCellValue(g.Columns("Stdes"), "Tom's bolt 5\8")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("O'Neil Supply|14\5 Moo 6|Tom's copy in Q:\orders\|Tom's bolt 5\8", saved())
+    End Sub
+
+    ' Under regional settings with a decimal comma, an order whose amounts have a fraction broke its
+    ' insert and its update.
+    <Fact>
+    Public Sub Purchase_order_with_a_fraction_is_added_and_edited_under_a_decimal_comma()
+        Ui.Answer()
+        Dim sumcost = Function() CDec(Db.Scalar("Select Sumcost From Podetail Where Docno='T-PO23'"))
+        UnderDecimalComma(Sub()
+                              Dim f = Open(Of SolveBex.Frm_po)()
+                              Ctl(f, "TxtDocno").Text = "T-PO23"
+                              Ctl(f, "TxtApcode").Text = "T-AP1"
+                              Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+                              AddLine(f, "BtnAdditem_Click", "T-ST1", 5, 10.5D)
+                              Ui.Invoke(f, "SaveData")
+                              Assert.Equal(52.5D, sumcost())
+                              Ui.Invoke(f, "ShowPo", "T-PO23")
+                              FirstLineQuan(f, 3)
+                              Ui.Invoke(f, "SaveData")
+                          End Sub)
+        Assert.Equal(31.5D, sumcost())
+    End Sub
+
     <Fact>
     Public Sub Receipt_from_an_order_moves_stock_and_the_supplier_balance()
         Ui.Answer()
@@ -309,6 +358,33 @@ Public Class PurchasingTests
         MakeHoldtax("T-WT1", "8")
         Assert.Equal("T-AP1", Db.Scalar("Select Apcode From Holdtax Where Docno='T-WT1'"))
         Assert.Equal(3D, CDec(Db.Scalar("Select Total1 From Holdtax Where Docno='T-WT1'")))
+    End Sub
+
+    ' Under regional settings with a decimal comma, an amount with a fraction broke the SET list of
+    ' the certificate's update.
+    <Fact>
+    Public Sub Withholding_tax_certificate_is_edited_under_a_decimal_comma()
+        Ui.Answer()
+        MakeHoldtax("T-WT2", "18")
+        UnderDecimalComma(Sub()
+                              Dim f = Open(Of SolveBex.Frm_holdtax)()
+                              Ui.Invoke(f, "ShowTax", "T-WT2")
+                              Ctl(f, "TxtMoney1").Value = 150.5D
+                              Ui.Invoke(f, "TxtRate1_Leave", Nothing, EventArgs.Empty)
+                              Ui.Invoke(f, "SaveData")
+                          End Sub)
+        Assert.Equal(150.5D, CDec(Db.Scalar("Select Money1 From Holdtax Where Docno='T-WT2'")))
+    End Sub
+
+    ' Runs action under regional settings that write numbers with a decimal comma.
+    Private Shared Sub UnderDecimalComma(action As Action)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            action()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
