@@ -339,13 +339,13 @@ Public Class PurchasingTests
         Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
     End Sub
 
-    Private Sub MakeHoldtax(docno As String, n As String)
+    Private Sub MakeHoldtax(docno As String, n As String, Optional money As Decimal = 100D)
         MakeReceipt(n)
         Dim f = Open(Of SolveBex.Frm_holdtax)()
         Ctl(f, "TxtDocno").Text = docno
         Ctl(f, "TxtRefdoc").Text = "T-RR" & n
         Ui.Invoke(f, "ShowAp", "T-RR" & n)
-        Ctl(f, "TxtMoney1").Value = 100D
+        Ctl(f, "TxtMoney1").Value = money
         Ctl(f, "TxtRate1").Value = 3D
         Ui.Invoke(f, "TxtRate1_Leave", Nothing, EventArgs.Empty)
         Ui.Invoke(f, "SaveData")
@@ -360,10 +360,10 @@ Public Class PurchasingTests
         Assert.Equal(3D, CDec(Db.Scalar("Select Total1 From Holdtax Where Docno='T-WT1'")))
     End Sub
 
-    ' Under regional settings with a decimal comma, an amount with a fraction broke the SET list of
-    ' the certificate's update.
+    ' Under regional settings with a decimal comma, an amount with a fraction broke the Values list
+    ' of a new certificate and the SET list of the certificate's update.
     <Fact>
-    Public Sub Withholding_tax_certificate_is_edited_under_a_decimal_comma()
+    Public Sub Withholding_tax_certificate_is_added_and_edited_under_a_decimal_comma()
         Ui.Answer()
         MakeHoldtax("T-WT2", "18")
         UnderDecimalComma(Sub()
@@ -372,8 +372,10 @@ Public Class PurchasingTests
                               Ctl(f, "TxtMoney1").Value = 150.5D
                               Ui.Invoke(f, "TxtRate1_Leave", Nothing, EventArgs.Empty)
                               Ui.Invoke(f, "SaveData")
+                              MakeHoldtax("T-WT3", "19", 120.5D)
                           End Sub)
         Assert.Equal(150.5D, CDec(Db.Scalar("Select Money1 From Holdtax Where Docno='T-WT2'")))
+        Assert.Equal(120.5D, CDec(Db.Scalar("Select Money1 From Holdtax Where Docno='T-WT3'")))
     End Sub
 
     ' Runs action under regional settings that write numbers with a decimal comma.
