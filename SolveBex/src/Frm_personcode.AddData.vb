@@ -363,14 +363,15 @@ Partial Public Class Frm_personcode
                                 mySQL = mySQL + AddParameter(myCmd, TxtPositions.Text) + ","
                                 mySQL = mySQL + AddParameter(myCmd, TxtPersonaddr1.Text) + ","
                                 mySQL = mySQL + AddParameter(myCmd, TxtPersonaddr2.Text) + ","
-                                ' Tel and fax get a single space. Prguser and Passwords get fixed
-                                ' literal values, not parameters.
+                                ' Tel and fax get a single space and Prguser a fixed literal. Passwords
+                                ' gets an encoded random value, so the user logs in only once a
+                                ' password is set in the user window.
                                 mySQL = mySQL + "' ',"
                                 mySQL = mySQL + "' ',"
                                 mySQL = mySQL + AddParameter(myCmd, TxtPersonmail.Text) + ","
                                 mySQL = mySQL + AddParameter(myCmd, TxtPersonwebsite.Text) + ","
                                 mySQL = mySQL + "'Y',"
-                                mySQL = mySQL + "'1111',"
+                                mySQL = mySQL + AddParameter(myCmd, ShowEncode(Guid.NewGuid().ToString("N"), myKey)) + ","
                                 mySQL = mySQL + AddParameter(myCmd, myBranchNo) + ")"
 
                                 With myCmd
