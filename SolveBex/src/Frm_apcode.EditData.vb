@@ -46,7 +46,8 @@ Partial Public Class Frm_apcode
             End With
 
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
-            mStr = "Select * From  Apcode Where Apcode='" & QuoteText(TxtApcode.Text) & "'"
+            mStr = "Select * From  Apcode Where Apcode=" & ParamMark("Apcode")
+            AddText("Apcode", TxtApcode.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mStr
@@ -71,20 +72,21 @@ Partial Public Class Frm_apcode
                 myUploadfile = System.IO.File.ReadAllBytes(mPathfile)
             End If
 
+            myCmd.Parameters.Clear()
             mStr = "Update Apcode Set "
-            mStr = mStr & "Aptitle='" & QuoteText(TxtAptitle.Text) & "', "
-            mStr = mStr & "Apname='" & QuoteText(TxtApname.Text) & "', "
-            mStr = mStr & "Apcallname='" & QuoteText(TxtApcallname.Text) & "', "
-            mStr = mStr & "Apgroupcode='" & GetApgroupcode() & "', "
-            mStr = mStr & "Apaddr1='" & QuoteText(TxtApaddr1.Text) & "', "
-            mStr = mStr & "Apaddr2='" & QuoteText(TxtApaddr2.Text) & "', "
+            mStr = mStr & "Aptitle=" & ParamMark("Aptitle") & ", "
+            mStr = mStr & "Apname=" & ParamMark("Apname") & ", "
+            mStr = mStr & "Apcallname=" & ParamMark("Apcallname") & ", "
+            mStr = mStr & "Apgroupcode=" & ParamMark("Apgroupcode") & ", "
+            mStr = mStr & "Apaddr1=" & ParamMark("Apaddr1") & ", "
+            mStr = mStr & "Apaddr2=" & ParamMark("Apaddr2") & ", "
 
-            mStr = mStr & "Apdocaddr1='" & QuoteText(TxtApdocaddr1.Text) & "', "
-            mStr = mStr & "Apdocaddr2='" & QuoteText(TxtApdocaddr2.Text) & "', "
+            mStr = mStr & "Apdocaddr1=" & ParamMark("Apdocaddr1") & ", "
+            mStr = mStr & "Apdocaddr2=" & ParamMark("Apdocaddr2") & ", "
 
-            mStr = mStr & "Apemail='" & QuoteText(TxtApemail.Text) & "', "
-            mStr = mStr & "Apwebsite='" & QuoteText(TxtApwebsite.Text) & "', "
-            mStr = mStr & "Apbirthday='" & QuoteText(TxtApbirthday.Text) & "', "
+            mStr = mStr & "Apemail=" & ParamMark("Apemail") & ", "
+            mStr = mStr & "Apwebsite=" & ParamMark("Apwebsite") & ", "
+            mStr = mStr & "Apbirthday=" & ParamMark("Apbirthday") & ", "
             '--------------------------Apsex,Aplevel------------------------------
             If ComboApsex.SelectedIndex = 0 Then           'N
                 mStr = mStr & "Apsex='N', "
@@ -111,14 +113,32 @@ Partial Public Class Frm_apcode
             mStr = mStr & "Apcreditmoney=" & Convert.ToString(TxtApcreditmoney.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
             mStr = mStr & "Apcreditday=" & Convert.ToString(TxtApcreditday.Value, System.Globalization.CultureInfo.InvariantCulture) & ", "
 
-            mStr = mStr & "Apcomments='" & QuoteText(TxtApcomments.Text) & "',"
+            mStr = mStr & "Apcomments=" & ParamMark("Apcomments") & ","
 
-            mStr = mStr & "Latitude='" & QuoteText(TxtLatitude.Text) & "', "
-            mStr = mStr & "Longitude='" & QuoteText(TxtLongitude.Text) & "',"
-            mStr = mStr & "Aptaxid='" & QuoteText(TxtAptaxid.Text) & "',"
-            mStr = mStr & "Apbranchcode='" & QuoteText(Trim(TxtApbranchcode.Text)) & "',"
-            mStr = mStr & "Acccode='" & QuoteText(Trim(TxtAcccode.Text)) & "' "
-            mStr = mStr & "Where Apcode='" & QuoteText(TxtApcode.Text) & "' "
+            mStr = mStr & "Latitude=" & ParamMark("Latitude") & ", "
+            mStr = mStr & "Longitude=" & ParamMark("Longitude") & ","
+            mStr = mStr & "Aptaxid=" & ParamMark("Aptaxid") & ","
+            mStr = mStr & "Apbranchcode=" & ParamMark("Apbranchcode") & ","
+            mStr = mStr & "Acccode=" & ParamMark("Acccode") & " "
+            mStr = mStr & "Where Apcode=" & ParamMark("Apcode") & " "
+            AddText("Aptitle", TxtAptitle.Text)
+            AddText("Apname", TxtApname.Text)
+            AddText("Apcallname", TxtApcallname.Text)
+            AddText("Apgroupcode", GetApgroupcode())
+            AddText("Apaddr1", TxtApaddr1.Text)
+            AddText("Apaddr2", TxtApaddr2.Text)
+            AddText("Apdocaddr1", TxtApdocaddr1.Text)
+            AddText("Apdocaddr2", TxtApdocaddr2.Text)
+            AddText("Apemail", TxtApemail.Text)
+            AddText("Apwebsite", TxtApwebsite.Text)
+            AddText("Apbirthday", TxtApbirthday.Text)
+            AddText("Apcomments", TxtApcomments.Text)
+            AddText("Latitude", TxtLatitude.Text)
+            AddText("Longitude", TxtLongitude.Text)
+            AddText("Aptaxid", TxtAptaxid.Text)
+            AddText("Apbranchcode", Trim(TxtApbranchcode.Text))
+            AddText("Acccode", Trim(TxtAcccode.Text))
+            AddText("Apcode", TxtApcode.Text)
 
             With myCmd
                 .CommandType = CommandType.Text
@@ -129,6 +149,7 @@ Partial Public Class Frm_apcode
             End With
 
             '----------------------------------------------------------------------------
+            myCmd.Parameters.Clear()
             Select Case myDatabasetype
                 Case 0   'Access
                     mStr = "Update Apcode Set "
@@ -198,8 +219,10 @@ Partial Public Class Frm_apcode
             End Select
 
             '------------------------------ Delete Apphone
+            myCmd.Parameters.Clear()
+            AddText("Apcode", TxtApcode.Text)
             mStr = "Delete From Apphone "
-            mStr = mStr & "Where Apcode='" & QuoteText(TxtApcode.Text) & "'"
+            mStr = mStr & "Where Apcode=" & ParamMark("Apcode")
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mStr
@@ -212,10 +235,15 @@ Partial Public Class Frm_apcode
             For K As Integer = 0 To GridView.RowCount - 1
                 If Trim(GridView.GetFocusedRowCellValue("Apphoneno")).Length > 0 Then
                     mStr = "Insert Into Apphone(Apcode,Apphonetype,Apphoneno,Apphoneext)"
-                    mStr = mStr & " Values ('" & QuoteText(TxtApcode.Text) & "',"
-                    mStr = mStr & "'" & Mid(GridView.GetFocusedRowCellValue("Apphonetype"), 1, 1) & "',"
-                    mStr = mStr & "'" & QuoteText(GridView.GetFocusedRowCellValue("Apphoneno")) & "',"
-                    mStr = mStr & "'" & QuoteText(GridView.GetFocusedRowCellValue("Apphoneext")) & "')"
+                    mStr = mStr & " Values (" & ParamMark("Apcode") & ","
+                    mStr = mStr & ParamMark("Apphonetype") & ","
+                    mStr = mStr & ParamMark("Apphoneno") & ","
+                    mStr = mStr & ParamMark("Apphoneext") & ")"
+                    myCmd.Parameters.Clear()
+                    AddText("Apcode", TxtApcode.Text)
+                    AddText("Apphonetype", Mid(GridView.GetFocusedRowCellValue("Apphonetype"), 1, 1))
+                    AddText("Apphoneno", GridView.GetFocusedRowCellValue("Apphoneno"))
+                    AddText("Apphoneext", GridView.GetFocusedRowCellValue("Apphoneext"))
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -231,8 +259,10 @@ Partial Public Class Frm_apcode
             GridView.MoveFirst()
 
             '------------------------------ Delete Apcontact
+            myCmd.Parameters.Clear()
+            AddText("Apcode", TxtApcode.Text)
             mStr = "Delete From Apcontact "
-            mStr = mStr & "Where Apcode='" & QuoteText(TxtApcode.Text) & "'"
+            mStr = mStr & "Where Apcode=" & ParamMark("Apcode")
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mStr
@@ -246,13 +276,21 @@ Partial Public Class Frm_apcode
                 If Trim(GridViewContact.GetFocusedRowCellValue("Apcontactname")).Length > 0 Then
                     mStr = "Insert Into Apcontact(Apcode,Apcontacttitle,Apcontactname,Apcontactposition,Apcontacttel,"
                     mStr = mStr & "Apcontactmail,Apcontactbirthday)"
-                    mStr = mStr & "Values ('" & QuoteText(TxtApcode.Text) & "',"
-                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontacttitle")) & "',"
-                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontactname")) & "',"
-                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontactposition")) & "',"
-                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontacttel")) & "',"
-                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontactmail")) & "',"
-                    mStr = mStr & "'" & QuoteText(GridViewContact.GetFocusedRowCellValue("Apcontactbirthday")) & "')"
+                    mStr = mStr & "Values (" & ParamMark("Apcode") & ","
+                    mStr = mStr & ParamMark("Apcontacttitle") & ","
+                    mStr = mStr & ParamMark("Apcontactname") & ","
+                    mStr = mStr & ParamMark("Apcontactposition") & ","
+                    mStr = mStr & ParamMark("Apcontacttel") & ","
+                    mStr = mStr & ParamMark("Apcontactmail") & ","
+                    mStr = mStr & ParamMark("Apcontactbirthday") & ")"
+                    myCmd.Parameters.Clear()
+                    AddText("Apcode", TxtApcode.Text)
+                    AddText("Apcontacttitle", GridViewContact.GetFocusedRowCellValue("Apcontacttitle"))
+                    AddText("Apcontactname", GridViewContact.GetFocusedRowCellValue("Apcontactname"))
+                    AddText("Apcontactposition", GridViewContact.GetFocusedRowCellValue("Apcontactposition"))
+                    AddText("Apcontacttel", GridViewContact.GetFocusedRowCellValue("Apcontacttel"))
+                    AddText("Apcontactmail", GridViewContact.GetFocusedRowCellValue("Apcontactmail"))
+                    AddText("Apcontactbirthday", GridViewContact.GetFocusedRowCellValue("Apcontactbirthday"))
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -269,8 +307,10 @@ Partial Public Class Frm_apcode
 
 
             '------------------------------ Delete Apdoclink
+            myCmd.Parameters.Clear()
+            AddText("Apcode", TxtApcode.Text)
             mStr = "Delete From Apdoclink "
-            mStr = mStr & "Where Apcode='" & QuoteText(TxtApcode.Text) & "'"
+            mStr = mStr & "Where Apcode=" & ParamMark("Apcode")
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mStr
@@ -283,17 +323,15 @@ Partial Public Class Frm_apcode
             For K As Integer = 0 To GridViewApdoclink.RowCount - 1
                 If GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkpath").ToString.Length > 0 Then
                     mStr = "Insert Into Apdoclink(Apcode,Apdoclinkitem,Apdoclinkday,Apdoclinkdes,Apdoclinkpath)"
-                    mStr = mStr & " Values ('" & QuoteText(TxtApcode.Text) & "',"
+                    mStr = mStr & " Values (" & ParamMark("Apcode") & ","
                     mStr = mStr & "'" & K + 1 & "',"
                     mStr = mStr & "'" & CheckDate(GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkday")) & "',"
-                    mStr = mStr & "'" & QuoteText(GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkdes")) & "',"
-                    '-- MySQL needs the backslashes doubled
-                    If myDatabasetype = 2 Then
-                        Dim s As String = Replace(CType(GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkpath"), String), "\", "\\")
-                        mStr = mStr & "'" & s & "')"
-                    Else
-                        mStr = mStr & "'" & GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkpath") & "')"
-                    End If
+                    mStr = mStr & ParamMark("Apdoclinkdes") & ","
+                    mStr = mStr & ParamMark("Apdoclinkpath") & ")"
+                    myCmd.Parameters.Clear()
+                    AddText("Apcode", TxtApcode.Text)
+                    AddText("Apdoclinkdes", GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkdes"))
+                    AddText("Apdoclinkpath", GridViewApdoclink.GetFocusedRowCellValue("Apdoclinkpath"))
 
 
                     With myCmd
