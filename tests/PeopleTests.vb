@@ -24,6 +24,7 @@ Public Class PeopleTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Ui.CloseForms()
         M.myUserCode = "001"
+        M.mySameuser = "N"
     End Sub
 
     ' A contact and a document link, typed into the rows that the form's own buttons add.
@@ -164,6 +165,27 @@ Public Class PeopleTests
         Assert.Equal("New name", Db.Scalar("Select Apname From Apcode Where Apcode='T-AP3'"))
     End Sub
 
+    ' An apostrophe, or a backslash of a Windows path, in the text of an edit is saved as typed.
+    <Fact>
+    Public Sub Supplier_text_with_an_apostrophe_or_a_backslash_is_edited_as_typed()
+        Db.Exec("Insert Into Apcode (Apcode, Apname) Values ('T-AP6', 'Old name')")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_apcode)()
+        Ui.Invoke(f, "ShowApcode", "T-AP6")
+        Ctl(f, "TxtApname").Text = "O'Brien & Sons"
+        Ctl(f, "TxtApcomments").Text = "Invoices in C:\Suppliers\"
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Ctl(f, "GridView").SetRowCellValue(0, "Apphonetype", Ctl(f, "RpApphonetype").Items(0))
+        Ctl(f, "GridView").SetRowCellValue(0, "Apphoneno", "02-555-0100 (O'Brien)")
+        AddContactAndLink(f, "Ap")
+        Ctl(f, "GridViewApdoclink").SetRowCellValue(0, "Apdoclinkpath", "C:\Docs\O'Brien contract.pdf")
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("O'Brien & Sons", Db.Scalar("Select Apname From Apcode Where Apcode='T-AP6'"))
+        Assert.Equal("Invoices in C:\Suppliers\", Db.Scalar("Select Apcomments From Apcode Where Apcode='T-AP6'"))
+        Assert.Equal("02-555-0100 (O'Brien)", Db.Scalar("Select Apphoneno From Apphone Where Apcode='T-AP6' And Apphonetype='1'"))
+        Assert.Equal("C:\Docs\O'Brien contract.pdf", Db.Scalar("Select Apdoclinkpath From Apdoclink Where Apcode='T-AP6'"))
+    End Sub
+
     <Fact>
     Public Sub Supplier_is_deleted()
         Db.Exec("Insert Into Apcode (Apcode, Apname) Values ('T-AP4', 'Gone')")
@@ -210,6 +232,30 @@ Public Class PeopleTests
         Ui.Invoke(login, "Chkpass")
         Assert.Equal("T-U1", M.myUserCode)
         Assert.Equal("T-U1 - Tester", M.myFormParameterStrA)
+    End Sub
+
+    ' With the same-user setting on, each person added gets a login user of its own code; no two
+    ' of them share a known password, and the user window sets the one the person logs in with.
+    <Fact>
+    Public Sub Persons_added_as_users_share_no_password_until_one_is_set()
+        M.mySameuser = "Y"
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_personcode)()
+        For Each code In {"T-P7", "T-P8"}
+            Ctl(f, "TxtPersoncode").Text = code
+            Ctl(f, "TxtPersonname").Text = "Person " & code
+            Ui.Invoke(f, "SaveData")
+        Next
+        Dim stored = {"T-P7", "T-P8"}.Select(Function(c) CStr(Db.Scalar("Select Passwords From Usercode Where Usercode=@p0", c))).ToArray()
+        Assert.NotEqual(stored(0), stored(1))
+        Assert.DoesNotContain("", stored.Select(Function(p) M.ShowDecode(p, M.myKey).Trim()))
+        f.Close()
+
+        Dim users = Open(Of SolveBex.Frm_usercode)()
+        Ui.Invoke(users, "ShowUsercode", "T-P7")
+        Ctl(users, "TxtPasswords").Text = "pw7"
+        Ui.Invoke(users, "SaveData")
+        Assert.Equal(M.ShowEncode("pw7", M.myKey), Db.Scalar("Select Passwords From Usercode Where Usercode='T-P7'"))
     End Sub
 
     <Fact>
