@@ -289,9 +289,4 @@ Partial Public Class Frm_po
         If ("" & value).Length = 0 Then Return "0"
         Return Convert.ToString(value, Globalization.CultureInfo.InvariantCulture)
     End Function
-
-    Private Function QuoteText(ByVal value As Object) As String
-        ' A quote in the text is doubled so that it stays inside the SQL literal.
-        Return Replace("" & value, "'", "''")
-    End Function
 End Class
