@@ -200,9 +200,6 @@ Partial Public Class Frm_barcodereadtrans
                         End If
                     End If
                 Next
-                ' A scale scan always ends with a line of its own, whatever the loop above
-                ' matched.
-                If mDigitalChk = True Then mFound = 0
                 If mFound = 0 Then
                     myRow = myDsBarcode.Tables("View_stcode").NewRow
                     ' Item numbers continue from the visible grid row count.
