@@ -81,8 +81,8 @@ Partial Public Class Frm_open
     End Sub
     '------------------------------------------------------------------------------
     Private Sub TxtDocno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
-        ' Leaving the box with any text reloads that document. If no header matches, the grid and
-        ' the serial and lot sets keep what was last loaded.
+        ' Leaving the box with any text reloads that document. If no header matches, a loaded
+        ' document's lines, serials and lots are cleared and the form returns to Add mode.
         If TxtDocno.Text.Length > 0 Then
             ShowOpen(TxtDocno.Text)
         End If
@@ -173,9 +173,9 @@ Partial Public Class Frm_open
                         myModule.myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mySql, myModule.myConn)
                 End Select
                 myModule.myAdapter.SelectCommand.Parameters.AddWithValue("@Docno", SeekDoc)
-                ' The serial and lot sets are replaced only when a header is found. Otherwise they
-                ' keep the previous document's rows. SortItem expects the tables named "mySN" and
-                ' "Openlotno" to exist here.
+                ' The serial and lot sets are replaced here when a header is found, and blanked
+                ' below when a loaded document gives way to a new number. SortItem expects the
+                ' tables named "mySN" and "Openlotno" to exist here.
                 myModule.myDsOpenSN = New DataSet
                 myModule.myAdapter.Fill(myModule.myDsOpenSN, "mySN")
                 '-----OPEN LOT
@@ -194,6 +194,14 @@ Partial Public Class Frm_open
                 myModule.myAdapter.SelectCommand.Parameters.AddWithValue("@Docno", SeekDoc)
                 myModule.myDsOpenLot = New DataSet
                 myModule.myAdapter.Fill(myModule.myDsOpenLot, "Openlotno")
+            ElseIf myModule.ChkMode(Me.Text) = "E" Then
+                ' A typed number with no header is a new document: as on Clear, Add mode and
+                ' blank lines, serials and lots, but the number and header fields stay.
+                myModule.mySqldr.Close()
+                myModule.myConn.Close()
+                Me.Text = myModule.SetMode(mFormtext, "Add")
+                Call SetTemp()
+                Call SetTempSN()
             End If
             '------
             myModule.mySqldr.Close()
