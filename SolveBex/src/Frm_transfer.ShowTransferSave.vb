@@ -76,6 +76,13 @@ Partial Public Class Frm_transfer
                 myAdapter.Fill(mData, "Transferdetail")
                 GridControl.DataSource = mData.Tables("Transferdetail")
 
+            ElseIf ChkMode(Me.Text) = "E" Then
+                ' A typed number with no header is a new transfer: as on Clear, Add mode and
+                ' blank lines, but the number and header fields stay.
+                mySqldr.Close()
+                myConn.Close()
+                Me.Text = SetMode(mFormtext, "Add")
+                SetTemp()
             End If
             mySqldr.Close()
             myConn.Close()
