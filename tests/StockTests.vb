@@ -25,6 +25,7 @@ Public Class StockTests
         M.myStdayprocess = New Date(2025, 12, 31)
         M.myFormParameterStrA = ""
         M.myFormParameterStrB = ""
+        M.myDigitalscale = ""
         For Each t In {"Openhead", "Opendetail", "Openlotno", "OpenSN", "Transferhead", "Transferdetail"}
             Db.Exec("Delete From " & t & " Where Docno Like 'OP%' Or Docno Like 'TR%' Or Docno Like 'T-%'")
         Next
@@ -147,6 +148,23 @@ Public Class StockTests
         Assert.Equal("edited", Db.Scalar("Select Comments From Openhead Where Docno=@p0", docno))
         Assert.Equal(4D, CDec(Db.Scalar("Select Quan From Opendetail Where Docno=@p0 And Stcode='T-N'", docno)))
         Assert.Equal(4D, CDec(Db.Scalar("Select Sum(Outstock) From Stcard Where Refdoc=@p0 And Stcode='T-N'", docno)))
+    End Sub
+
+    ' A loaded document, then a number with no header typed and left: a new document under that
+    ' number, in Add mode with no lines, serials or lots of the loaded one.
+    <Fact>
+    Public Sub Issue_document_number_with_no_header_starts_a_new_document()
+        NewIssue().Close()
+        Dim docno = CStr(Db.Scalar("Select Docno From Openhead Where Opencode='T-OC'"))
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_open)()
+        Ui.Invoke(f, "ShowOpen", docno)
+        Ctl(f, "TxtDocno").Text = "T-NONE"
+        Ui.Invoke(f, "TxtDocno_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal("A", M.ChkMode(f.Text))
+        Assert.Equal("", Ctl(f, "GridView").GetRowCellValue(0, "Stcode"))
+        Assert.Equal(0, M.myDsOpenSN.Tables("mySN").Rows.Count + M.myDsOpenLot.Tables("Openlotno").Rows.Count)
+        Assert.Empty(Ui.Messages)
     End Sub
 
     <Fact>
@@ -448,6 +466,19 @@ Public Class StockTests
         Assert.Equal(3L, Db.Scalar("Select Count(*) From Stcard Where Stcode='T-S' And SNstatus='Y' And Locationcode='T-L1'"))
     End Sub
 
+    <Fact>
+    Public Sub Transfer_number_with_no_header_starts_a_new_transfer()
+        NewTransfer().Close()
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_transfer)()
+        Ui.Invoke(f, "ShowTransfer", "T-TR1")
+        Ctl(f, "TxtDocno").Text = "T-NONE"
+        Ui.Invoke(f, "TxtDocno_Leave", Nothing, EventArgs.Empty)
+        Assert.Equal("A", M.ChkMode(f.Text))
+        Assert.Equal(0, CInt(Ctl(f, "GridView").RowCount))
+        Assert.Empty(Ui.Messages)
+    End Sub
+
     ' A transfer T-TR2 of one item (mPick) from T-L1 to T-L2, saved through the form.
     Private Function NewTransferOf(stcode As String) As SolveBex.Frm_transfer
         Ui.Answer(AddressOf TransferPicker)
@@ -578,6 +609,22 @@ Public Class StockTests
         Ui.Invoke(f, "AddBarcode")
         Assert.Equal(CStr(Ui.Member(f, "mWarningMsg1")) & " (T-L1)", Ui.LastMessage)
         Assert.Equal(0, M.myDsBarcode.Tables("View_stcode").Rows.Count)
+    End Sub
+
+    ' T-N's barcode is its code; a scan of it, then a scale barcode of T-N ("20", code, price):
+    ' the scale scan adds its 1 to the line once, 2 in all.
+    <Fact>
+    Public Sub Scanned_transfer_counts_a_scale_barcode_once()
+        Db.Exec("Update Stcodecount Set Barcodeitem='T-N' Where Stcode='T-N'")
+        M.myDigitalscale = "20" : M.myDigitalstcode = 3 : M.myDigitalprice = 5
+        Ui.Answer()
+        Dim f = ScanWindow()
+        For Each code In {"T-N", "20T-N00150123"}
+            Ctl(f, "TxtBarcode").Text = code
+            Ui.Invoke(f, "AddBarcode")
+        Next
+        Assert.Equal(2D, CDec(M.myDsBarcode.Tables("View_stcode").Compute("Sum(Quan)", "")))
+        Assert.Empty(Ui.Messages)
     End Sub
 
     ' Scanned: a plain line, then LOT1 of T-F as a new lot, then LOT1 again as another new lot:
