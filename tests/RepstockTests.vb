@@ -339,6 +339,23 @@ Partial Public Class RepstockTests
         Next
     End Sub
 
+    ' RS-I3 has no unit rows: the report in units writes its stock out as the bare quantity.
+    <Fact>
+    Public Sub Stock_of_an_item_without_units_is_reported_in_units()
+        AddItems()
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stcount, Costtype) Values ('RS-I3', 'Item three', 'pc', '2')")
+        Db.Exec("Insert Into Stcard (Days, Stcode, Refdoc, Instock, Insumcost) Values ('2001-01-05', 'RS-I3', 'RS-D1', 5, 50)")
+        Db.Exec("Insert Into Stocktotal (Stcode, Totalquan, Cost, Sumcost) Values ('RS-I3', 5, 10, 50)")
+        AnswerReports()
+        For Each f As Form In {Open(Of SolveBex.Frm_repstcode)(), Open(Of SolveBex.Frm_repstcode_stocktotal)()}
+            CType(Ctl(f, "RadioButton9"), RadioButton).Checked = True
+            SetRange(f, #1/31/2001#, #1/31/2001#, "RS-I3", "RS-I3")
+            Dim r = Print(f, "RadioButton9")
+            Assert.Empty(Ui.Messages)
+            Assert.Matches("^5(\.0+)?$", CStr(r.DataSources.Tables("Stcodemain").Rows(0)("Stremaintext")))
+        Next
+    End Sub
+
     <Fact>
     Public Sub Stock_totals_above_the_order_point_are_reported()
         AddItems()

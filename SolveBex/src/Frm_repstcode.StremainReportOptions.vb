@@ -118,9 +118,9 @@ Partial Public Class Frm_repstcode
 
             Next
         Else
-            ' At least one Stcodecount row must exist for the item, because with none, Rows(0)
-            ' throws. For example, -5 with a single unit gives "-5 piece".
-            ReqStr = ChkStquan1 & " " & dtShowdata.Rows(0).Item("Usecount")
+            ' For example, -5 with a single unit gives "-5 piece"; an item with no Stcodecount
+            ' row gives the quantity alone, "-5".
+            ReqStr = ChkStquan1 & If(dtShowdata.Rows.Count = 0, "", " " & dtShowdata.Rows(0).Item("Usecount"))
         End If
 
         ' If no text was built, the method returns "".

@@ -49,8 +49,8 @@ Partial Public Class Frm_repstcode_stocktotal
                 myAdapter.SelectCommand.Parameters.AddWithValue("@Stcode", ChkStcode)
         End Select
         DsShow = New DataSet
-        ' If the code has no unit rows, the table is empty and the single-unit branch fails when
-        ' it reads Rows(0).
+        ' If the code has no unit rows, the table is empty and the quantity is given without a
+        ' unit name.
         myAdapter.Fill(DsShow, "Stcodecount")
         tableShow = DsShow.Tables("Stcodecount")
         Dim RowCount As Integer
@@ -119,8 +119,9 @@ Partial Public Class Frm_repstcode_stocktotal
                 End If
             Next
         Else
-            ' Only the single-unit path can return a zero count, such as "0 piece".
-            StRemain = StCal & " " & tableShow.Rows(0)("Usecount")
+            ' Only the single-unit path can return a zero count, such as "0 piece", or with no
+            ' unit rows just "0".
+            StRemain = StCal & If(tableShow.Rows.Count = 0, "", " " & tableShow.Rows(0)("Usecount"))
         End If
         ' An empty result, where every unit came to zero, is returned as "" with no sign.
         If StRemain.Length > 0 Then
