@@ -483,6 +483,29 @@ Partial Public Class RepstockTests
         NothingFound(f, "TxtStcodebegin", "TxtStcodeend")
     End Sub
 
+    ' RS-I2 counts in kg, for which it has no unit row and so no price: it is priced at 0, as the
+    ' stock total variant prices it, and the other items are still reported.
+    <Fact>
+    Public Sub Items_without_a_price_in_their_unit_are_priced_at_zero()
+        AddItems()
+        Db.Exec("Update Stcodemain Set Stcount = 'kg' Where Stcode = 'RS-I2'")
+        Db.Exec("Insert Into Stcard (Days, Stcode, Refdoc, Instock, Insumcost) Values ('2001-01-05', 'RS-I1', 'RS-D1', 4, 40), ('2001-01-05', 'RS-I2', 'RS-D1', 2, 6)")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_repstcodeanalysis)()
+        CType(Ctl(f, "RadioButton1"), RadioButton).Checked = True
+        Ctl(f, "TxtStcodebegin").Text = "RS-I1"
+        Ctl(f, "TxtStcodeend").Text = "RS-I2"
+        Ctl(f, "ComboPricetype").SelectedIndex = 0
+        Dim r = Print(f, "RadioButton1")
+        Assert.NotNull(r)
+        Assert.Empty(Ui.Messages)
+        Dim rows = r.DataSources.Tables("Stcodemain").Rows.Cast(Of DataRow)().ToArray()
+        Assert.Equal({"RS-I1", "RS-I2"}, Keys(r, "Stcodemain", "Stcode"))
+        Assert.Equal(28D, CDec(rows(0)("Total")))
+        Assert.Equal(0D, CDec(rows(1)("Total")))
+        Assert.Equal(-6D, CDec(rows(1)("Profit")))
+    End Sub
+
     ' A user whose permission row denies opening a report: the form closes as it opens.
     <Fact>
     Public Sub A_report_form_closes_for_a_user_who_may_not_open_it()

@@ -233,7 +233,8 @@ Partial Public Class Frm_repstcodeanalysis
 
                     mSql = "Select * from Stcodecount "
                     ' Prices come from the Stcodecount row whose Usecount equals the item's
-                    ' Stcount. ComboPricetype index 0 to 4 picks PriceA to PriceE.
+                    ' Stcount. ComboPricetype index 0 to 4 picks PriceA to PriceE. With no such
+                    ' row, or a null price, the price is 0.
                     mSql = mSql & "Where Stcode = '" & SqlText(mydataset.Tables("Stcodemain").Rows(i).Item("Stcode")) & "' And Usecount = '" & SqlText(mydataset.Tables("Stcodemain").Rows(i).Item("Stcount")) & "' "
 
                     With myCmd
@@ -258,6 +259,7 @@ Partial Public Class Frm_repstcodeanalysis
                         End If
                     End If
                     mySqldr.close()
+                    If IsDBNull(newRow("Price")) = True Then newRow("Price") = 0
 
                     ' Example: Quan 15, Cost 93.33 and Price 120 give Sumcost 1399.95, Total 1800
                     ' and Profit 400.05. With Costtype 3, Profit equals Total.
