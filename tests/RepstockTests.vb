@@ -506,6 +506,28 @@ Partial Public Class RepstockTests
         Assert.Equal(-6D, CDec(rows(1)("Profit")))
     End Sub
 
+    ' RS-I2 costed FIFO (Costtype 4), 2 in for 6 and 1 out for 3 in January: the price, receipt and
+    ' issue analyses cost it at its average 3, as the stock total variant does, and are not aborted.
+    <Fact>
+    Public Sub Items_costed_FIFO_are_analysed_at_their_average_cost()
+        AddItems()
+        Db.Exec("Update Stcodemain Set Costtype = '4' Where Stcode = 'RS-I2'")
+        Db.Exec("Insert Into Stcard (Days, Stcode, Refdoc, Instock, Outstock, Insumcost, Outsumcost) Values ('2001-01-05', 'RS-I2', 'RS-D1', 2, 0, 6, 0), ('2001-01-06', 'RS-I2', 'RS-D2', 0, 1, 0, 3)")
+        AnswerReports()
+        Dim f = Open(Of SolveBex.Frm_repstcodeanalysis)()
+        For Each choice In {"RadioButton1", "RadioButton2", "RadioButton3"}
+            CType(Ctl(f, choice), RadioButton).Checked = True
+            Ctl(f, "TxtStcodebegin").Text = "RS-I2"
+            Ctl(f, "TxtStcodeend").Text = "RS-I2"
+            Ctl(f, "ComboPricetype").SelectedIndex = 0
+            Ctl(f, "ComboMonth").SelectedIndex = 0
+            Ctl(f, "TxtYear").Text = "2001"
+            Dim r = Print(f, choice)
+            Assert.Empty(Ui.Messages)
+            Assert.Equal(3D, CDec(r.DataSources.Tables("Stcodemain").Rows(0)("Cost")))
+        Next
+    End Sub
+
     ' A user whose permission row denies opening a report: the form closes as it opens.
     <Fact>
     Public Sub A_report_form_closes_for_a_user_who_may_not_open_it()

@@ -221,11 +221,12 @@ Partial Public Class Frm_repstcodeanalysis
                     ' Quan is all-time receipts plus the opening balance, minus all-time issues.
                     ' Items with zero or negative Quan are still listed in this report.
                     newRow("Quan") = mInstock - mOutstock
-                    ' Costtype 1 uses the standard cost, 2 uses the computed average, and 3 values
-                    ' the stock at zero. The same mapping is used in reports 2, 3 and 7.
+                    ' Costtype 1 uses the standard cost, 2 and 4 (FIFO) use the computed average,
+                    ' and 3 values the stock at zero. The same mapping is used in reports 2 and 3;
+                    ' report 7 leaves the cost of Costtype 4 empty.
                     If mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 1 Then
                         newRow("Cost") = mydataset.Tables("Stcodemain").Rows(i).Item("Stdcost")
-                    ElseIf mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 2 Then
+                    ElseIf mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 2 Or mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 4 Then
                         newRow("Cost") = mAvgcost
                     ElseIf mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 3 Then
                         newRow("Cost") = 0
@@ -410,7 +411,7 @@ Partial Public Class Frm_repstcodeanalysis
                     newRow("Quan") = mInstock
                     If mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 1 Then
                         newRow("Cost") = mydataset.Tables("Stcodemain").Rows(i).Item("Stdcost")
-                    ElseIf mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 2 Then
+                    ElseIf mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 2 Or mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 4 Then
                         newRow("Cost") = mAvgcost
                     ElseIf mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 3 Then
                         newRow("Cost") = 0
@@ -544,7 +545,7 @@ Partial Public Class Frm_repstcodeanalysis
                     newRow("Quan") = mOutstock
                     If mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 1 Then
                         newRow("Cost") = mydataset.Tables("Stcodemain").Rows(i).Item("Stdcost")
-                    ElseIf mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 2 Then
+                    ElseIf mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 2 Or mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 4 Then
                         newRow("Cost") = mAvgcost
                     ElseIf mydataset.Tables("Stcodemain").Rows(i).Item("Costtype") = 3 Then
                         newRow("Cost") = 0
