@@ -528,6 +528,34 @@ Partial Public Class RepstockTests
         Next
     End Sub
 
+    ' In branch mode the daily cost of an item takes this location's opening balance (RS-L1: 2 for
+    ' 20, with 4 for 40 received there), not another location's (RS-L0: 10 for 1000).
+    <Fact>
+    Public Sub Daily_cost_in_branch_mode_takes_this_locations_opening_balance()
+        AddItems()
+        Db.Exec("Insert Into Stcoderemain (Stcode, Locationcode, Stremain, Stremaincost, Stremainsumcost) Values ('RS-I1', 'RS-L0', 10, 100, 1000), ('RS-I1', 'RS-L1', 2, 10, 20)")
+        Db.Exec("Insert Into Stcard (Days, Stcode, Locationcode, Refdoc, Instock, Insumcost) Values ('2001-01-05', 'RS-I1', 'RS-L1', 'RS-D1', 4, 40), ('2001-01-05', 'RS-I1', 'RS-L0', 'RS-D2', 1, 100)")
+        M.myWorkBranch = "Y"
+        Dim keep = M.myLocationcode
+        M.myLocationcode = "RS-L1"
+        Try
+            AnswerReports()
+            For Each f As Form In {Open(Of SolveBex.Frm_repstcodeanalysis)(), Open(Of SolveBex.Frm_repstcodeanalysis_stocktotal)()}
+                CType(Ctl(f, "RadioButton7"), RadioButton).Checked = True
+                Ctl(f, "TxtStcodebegin").Text = "RS-I1"
+                Ctl(f, "TxtDatebegin").DateTime = #1/5/2001#
+                Ctl(f, "TxtDateend").DateTime = #1/5/2001#
+                Dim r = Print(f, "RadioButton7")
+                Assert.NotNull(r)
+                Assert.Empty(Ui.Messages)
+                Assert.Equal(10D, CDec(r.DataSources.Tables("Stcodemain").Rows(0)("Cost")))
+            Next
+        Finally
+            M.myWorkBranch = "N"
+            M.myLocationcode = keep
+        End Try
+    End Sub
+
     ' A user whose permission row denies opening a report: the form closes as it opens.
     <Fact>
     Public Sub A_report_form_closes_for_a_user_who_may_not_open_it()

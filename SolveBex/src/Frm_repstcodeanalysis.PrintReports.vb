@@ -1093,9 +1093,10 @@ Partial Public Class Frm_repstcodeanalysis
                         mStinstock = mStinstock + mydatasettemp2.Tables("Stcard").Rows(j).Item("Instock")
                         mStinsumcost = mStinsumcost + mydatasettemp2.Tables("Stcard").Rows(j).Item("Insumcost")
                     Next
-                    ' Only the first row returned is read, and it is added once to each day's
-                    ' totals.
-                    mSql = "Select  Stremain,Stremaincost,Stremainsumcost From Stcoderemain Where Stcode = '" & SqlText(mydataset.Tables("Stcodemain").Rows(0).Item("Stcode")) & "' "
+                    ' The opening balances are summed, over this location only when myWorkBranch
+                    ' is "Y", and added once to each day's totals.
+                    mSql = "Select  Sum(Stremain) As Stremain,Sum(Stremaincost) As Stremaincost,Sum(Stremainsumcost) As Stremainsumcost From Stcoderemain Where Stcode = '" & SqlText(mydataset.Tables("Stcodemain").Rows(0).Item("Stcode")) & "' "
+                    If myWorkBranch = "Y" Then mSql = mSql & " And Locationcode = '" & myLocationcode & "' "
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mSql

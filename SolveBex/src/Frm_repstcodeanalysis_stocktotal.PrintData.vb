@@ -1113,8 +1113,10 @@ Partial Public Class Frm_repstcodeanalysis_stocktotal
                         mIncostsum = mIncostsum + myDsStcard.Tables("Stcard").Rows(CntrRow2).Item("Insumcost")
                     Next
 
-                    ' Check Stcoderemain 
-                    myPath = "Select  Stremain,Stremaincost,Stremainsumcost From Stcoderemain Where Stcode = '" & SqlText(Convert.ToString(myDs1.Tables("Stcodemain").Rows(0).Item("Stcode"))) & "' "
+                    ' Check Stcoderemain: the opening balances, summed over this location only
+                    ' when myWorkBranch is "Y".
+                    myPath = "Select  Sum(Stremain) As Stremain,Sum(Stremaincost) As Stremaincost,Sum(Stremainsumcost) As Stremainsumcost From Stcoderemain Where Stcode = '" & SqlText(Convert.ToString(myDs1.Tables("Stcodemain").Rows(0).Item("Stcode"))) & "' "
+                    If myWorkBranch = "Y" Then myPath = myPath & " And Locationcode = '" & myLocationcode & "' "
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = myPath
