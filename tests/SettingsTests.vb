@@ -282,6 +282,26 @@ Public Class SettingsTests
         End Try
     End Sub
 
+    ' An item row with a cost (a number) and no barcode column: the apostrophes are still taken
+    ' out of the text fields after them.
+    <Fact>
+    Public Sub Apostrophes_are_taken_out_of_every_text_field_of_an_imported_row()
+        Ui.Answer()
+        Dim im = Open(Of SolveBex.Frm_importdata)()
+        Ctl(im, "ChbSt").Checked = True
+        Dim rows = CType(CType(Ctl(im, "GridControlStcodemain"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+        Dim r = rows.NewRow()
+        r("Stcode") = "T-Q1"
+        r("Stdes") = "Bob's tea"
+        r("Stdcost") = 5
+        r("Stcount") = "pc's"
+        rows.Rows.Add(r)
+        Ui.Invoke(im, "CheckReplacetoGridView")
+        Assert.Equal("Bobs tea", CStr(r("Stdes")))
+        Assert.Equal("pcs", CStr(r("Stcount")))
+        Assert.Equal(5D, CDec(r("Stdcost")))
+    End Sub
+
     <Fact>
     Public Sub Language_is_switched()
         Ui.Answer(Function(w)

@@ -35,34 +35,34 @@ Partial Public Class Frm_importdata
         If ChbAp.Checked = True Then
             GridViewApcode.MoveFirst()
             For IApcode As Integer = 0 To GridViewApcode.RowCount - 1
-                ' Cells come back as Object, so Replace is bound at run time. A cell that is
-                ' Nothing, DBNull or not a string throws. The Catch then skips every later field
-                ' of this row, while earlier fields keep their cleaned values.
+                ' Cells come back as Object. ReplaceQuote cleans only text and gives any other
+                ' cell (Nothing, DBNull or a number) back as it is, so later fields of the row
+                ' are still cleaned.
                 Try
                     ' Reads come from the focused row, but writes go to row IApcode. The two are
                     ' the same row only because MoveFirst ran before the loop and MoveNext runs
                     ' once per pass. Moving focus anywhere else inside the loop would copy one
                     ' row's text into another.
-                    GridViewApcode.SetRowCellValue(IApcode, "Apcode", GridViewApcode.GetFocusedRowCellValue("Apcode").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Aptitle", GridViewApcode.GetFocusedRowCellValue("Aptitle").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apname", GridViewApcode.GetFocusedRowCellValue("Apname").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apcallname", GridViewApcode.GetFocusedRowCellValue("Apcallname").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apgroupcode", GridViewApcode.GetFocusedRowCellValue("Apgroupcode").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apaddr1", GridViewApcode.GetFocusedRowCellValue("Apaddr1").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apaddr2", GridViewApcode.GetFocusedRowCellValue("Apaddr2").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apdocaddr1", GridViewApcode.GetFocusedRowCellValue("Apdocaddr1").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apdocaddr2", GridViewApcode.GetFocusedRowCellValue("Apdocaddr2").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apemail", GridViewApcode.GetFocusedRowCellValue("Apemail").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apwebsite", GridViewApcode.GetFocusedRowCellValue("Apwebsite").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apsex", GridViewApcode.GetFocusedRowCellValue("Apsex").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Aplevel", GridViewApcode.GetFocusedRowCellValue("Aplevel").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apcreditmoney", GridViewApcode.GetFocusedRowCellValue("Apcreditmoney").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apcreditday", GridViewApcode.GetFocusedRowCellValue("Apcreditday").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apcomments", GridViewApcode.GetFocusedRowCellValue("Apcomments").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Latitude", GridViewApcode.GetFocusedRowCellValue("Latitude").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Longitude", GridViewApcode.GetFocusedRowCellValue("Longitude").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Aptaxid", GridViewApcode.GetFocusedRowCellValue("Aptaxid").Replace("'", ""))
-                    GridViewApcode.SetRowCellValue(IApcode, "Apbranchcode", GridViewApcode.GetFocusedRowCellValue("Apbranchcode").Replace("'", ""))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apcode", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apcode")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Aptitle", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Aptitle")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apname", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apname")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apcallname", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apcallname")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apgroupcode", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apgroupcode")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apaddr1", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apaddr1")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apaddr2", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apaddr2")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apdocaddr1", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apdocaddr1")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apdocaddr2", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apdocaddr2")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apemail", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apemail")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apwebsite", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apwebsite")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apsex", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apsex")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Aplevel", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Aplevel")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apcreditmoney", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apcreditmoney")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apcreditday", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apcreditday")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apcomments", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apcomments")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Latitude", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Latitude")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Longitude", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Longitude")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Aptaxid", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Aptaxid")))
+                    GridViewApcode.SetRowCellValue(IApcode, "Apbranchcode", ReplaceQuote(GridViewApcode.GetFocusedRowCellValue("Apbranchcode")))
                 Catch ex As Exception
                 End Try
                 GridViewApcode.MoveNext()
@@ -79,12 +79,12 @@ Partial Public Class Frm_importdata
                 Try
                     ' Apcode is cleaned here the same way as in GridViewApcode, so both grids end
                     ' with the same text for a code that held apostrophes.
-                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcode", GridViewApcontact.GetFocusedRowCellValue("Apcode").Replace("'", ""))
-                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontacttitle", GridViewApcontact.GetFocusedRowCellValue("Apcontacttitle").Replace("'", ""))
-                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontactname", GridViewApcontact.GetFocusedRowCellValue("Apcontactname").Replace("'", ""))
-                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontactposition", GridViewApcontact.GetFocusedRowCellValue("Apcontactposition").Replace("'", ""))
-                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontacttel", GridViewApcontact.GetFocusedRowCellValue("Apcontacttel").Replace("'", ""))
-                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontactmail", GridViewApcontact.GetFocusedRowCellValue("Apcontactmail").Replace("'", ""))
+                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcode", ReplaceQuote(GridViewApcontact.GetFocusedRowCellValue("Apcode")))
+                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontacttitle", ReplaceQuote(GridViewApcontact.GetFocusedRowCellValue("Apcontacttitle")))
+                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontactname", ReplaceQuote(GridViewApcontact.GetFocusedRowCellValue("Apcontactname")))
+                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontactposition", ReplaceQuote(GridViewApcontact.GetFocusedRowCellValue("Apcontactposition")))
+                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontacttel", ReplaceQuote(GridViewApcontact.GetFocusedRowCellValue("Apcontacttel")))
+                    GridViewApcontact.SetRowCellValue(IApcontactcode, "Apcontactmail", ReplaceQuote(GridViewApcontact.GetFocusedRowCellValue("Apcontactmail")))
                 Catch ex As Exception
                 End Try
                 GridViewApcontact.MoveNext()
@@ -129,28 +129,27 @@ Partial Public Class Frm_importdata
             For IArcode As Integer = 0 To GridViewArcode.RowCount - 1
                 Try
                     ' Only the columns named below are cleaned, and any other column keeps its
-                    ' apostrophes. A listed name that the grid cannot read throws and skips the
-                    ' rest of the row.
-                    GridViewArcode.SetRowCellValue(IArcode, "Arcode", GridViewArcode.GetFocusedRowCellValue("Arcode").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Artitle", GridViewArcode.GetFocusedRowCellValue("Artitle").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Arname", GridViewArcode.GetFocusedRowCellValue("Arname").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Arcallname", GridViewArcode.GetFocusedRowCellValue("Arcallname").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Argroupcode", GridViewArcode.GetFocusedRowCellValue("Argroupcode").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Araddr1", GridViewArcode.GetFocusedRowCellValue("Araddr1").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Araddr2", GridViewArcode.GetFocusedRowCellValue("Araddr2").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Ardocaddr1", GridViewArcode.GetFocusedRowCellValue("Ardocaddr1").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Ardocaddr2", GridViewArcode.GetFocusedRowCellValue("Ardocaddr2").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Aremail", GridViewArcode.GetFocusedRowCellValue("Aremail").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Arwebsite", GridViewArcode.GetFocusedRowCellValue("Arwebsite").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Arsex", GridViewArcode.GetFocusedRowCellValue("Arsex").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Arlevel", GridViewArcode.GetFocusedRowCellValue("Arlevel").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Arpricetype", GridViewArcode.GetFocusedRowCellValue("Arpricetype").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Armember", GridViewArcode.GetFocusedRowCellValue("Armember").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Arcomments", GridViewArcode.GetFocusedRowCellValue("Arcomments").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Latitude", GridViewArcode.GetFocusedRowCellValue("Latitude").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Longitude", GridViewArcode.GetFocusedRowCellValue("Longitude").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Artaxid", GridViewArcode.GetFocusedRowCellValue("Artaxid").Replace("'", ""))
-                    GridViewArcode.SetRowCellValue(IArcode, "Arbranchcode", GridViewArcode.GetFocusedRowCellValue("Arbranchcode").Replace("'", ""))
+                    ' apostrophes. A listed name that the grid does not have is left alone.
+                    GridViewArcode.SetRowCellValue(IArcode, "Arcode", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Arcode")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Artitle", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Artitle")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Arname", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Arname")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Arcallname", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Arcallname")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Argroupcode", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Argroupcode")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Araddr1", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Araddr1")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Araddr2", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Araddr2")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Ardocaddr1", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Ardocaddr1")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Ardocaddr2", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Ardocaddr2")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Aremail", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Aremail")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Arwebsite", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Arwebsite")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Arsex", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Arsex")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Arlevel", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Arlevel")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Arpricetype", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Arpricetype")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Armember", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Armember")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Arcomments", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Arcomments")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Latitude", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Latitude")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Longitude", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Longitude")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Artaxid", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Artaxid")))
+                    GridViewArcode.SetRowCellValue(IArcode, "Arbranchcode", ReplaceQuote(GridViewArcode.GetFocusedRowCellValue("Arbranchcode")))
                 Catch ex As Exception
                 End Try
                 GridViewArcode.MoveNext()
@@ -163,12 +162,12 @@ Partial Public Class Frm_importdata
                 Try
                     ' Arcode gets the same cleaning as in GridViewArcode, so contact rows keep the
                     ' same code text as the customer rows.
-                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcode", GridViewArcontact.GetFocusedRowCellValue("Arcode").Replace("'", ""))
-                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontacttitle", GridViewArcontact.GetFocusedRowCellValue("Arcontacttitle").Replace("'", ""))
-                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontactname", GridViewArcontact.GetFocusedRowCellValue("Arcontactname").Replace("'", ""))
-                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontactposition", GridViewArcontact.GetFocusedRowCellValue("Arcontactposition").Replace("'", ""))
-                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontacttel", GridViewArcontact.GetFocusedRowCellValue("Arcontacttel").Replace("'", ""))
-                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontactmail", GridViewArcontact.GetFocusedRowCellValue("Arcontactmail").Replace("'", ""))
+                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcode", ReplaceQuote(GridViewArcontact.GetFocusedRowCellValue("Arcode")))
+                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontacttitle", ReplaceQuote(GridViewArcontact.GetFocusedRowCellValue("Arcontacttitle")))
+                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontactname", ReplaceQuote(GridViewArcontact.GetFocusedRowCellValue("Arcontactname")))
+                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontactposition", ReplaceQuote(GridViewArcontact.GetFocusedRowCellValue("Arcontactposition")))
+                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontacttel", ReplaceQuote(GridViewArcontact.GetFocusedRowCellValue("Arcontacttel")))
+                    GridViewArcontact.SetRowCellValue(IArcontactcode, "Arcontactmail", ReplaceQuote(GridViewArcontact.GetFocusedRowCellValue("Arcontactmail")))
                 Catch ex As Exception
                 End Try
                 GridViewArcontact.MoveNext()
@@ -194,12 +193,12 @@ Partial Public Class Frm_importdata
                 Try
                     ' Arcode is cleaned the same way as in the customer and contact grids, so
                     ' member rows keep the same code text.
-                    GridViewArmember.SetRowCellValue(IArmemberCode, "Arcode", GridViewArmember.GetFocusedRowCellValue("Arcode").Replace("'", ""))
-                    GridViewArmember.SetRowCellValue(IArmemberCode, "Keepscore", GridViewArmember.GetFocusedRowCellValue("Keepscore").Replace("'", ""))
-                    GridViewArmember.SetRowCellValue(IArmemberCode, "Promotioncode", GridViewArmember.GetFocusedRowCellValue("Promotioncode").Replace("'", ""))
-                    GridViewArmember.SetRowCellValue(IArmemberCode, "Promotiondes", GridViewArmember.GetFocusedRowCellValue("Promotiondes").Replace("'", ""))
-                    GridViewArmember.SetRowCellValue(IArmemberCode, "Membercondition1", GridViewArmember.GetFocusedRowCellValue("Membercondition1").Replace("'", ""))
-                    GridViewArmember.SetRowCellValue(IArmemberCode, "Membercondition2", GridViewArmember.GetFocusedRowCellValue("Membercondition2").Replace("'", ""))
+                    GridViewArmember.SetRowCellValue(IArmemberCode, "Arcode", ReplaceQuote(GridViewArmember.GetFocusedRowCellValue("Arcode")))
+                    GridViewArmember.SetRowCellValue(IArmemberCode, "Keepscore", ReplaceQuote(GridViewArmember.GetFocusedRowCellValue("Keepscore")))
+                    GridViewArmember.SetRowCellValue(IArmemberCode, "Promotioncode", ReplaceQuote(GridViewArmember.GetFocusedRowCellValue("Promotioncode")))
+                    GridViewArmember.SetRowCellValue(IArmemberCode, "Promotiondes", ReplaceQuote(GridViewArmember.GetFocusedRowCellValue("Promotiondes")))
+                    GridViewArmember.SetRowCellValue(IArmemberCode, "Membercondition1", ReplaceQuote(GridViewArmember.GetFocusedRowCellValue("Membercondition1")))
+                    GridViewArmember.SetRowCellValue(IArmemberCode, "Membercondition2", ReplaceQuote(GridViewArmember.GetFocusedRowCellValue("Membercondition2")))
                 Catch ex As Exception
                 End Try
                 GridViewArmember.MoveNext()
@@ -223,26 +222,26 @@ Partial Public Class Frm_importdata
 
         If ChbSt.Checked = True Then
             GridViewStcodemain.MoveFirst()
-            ' The same per-row rule as the suppliers applies: fields after a failing one keep
-            ' their apostrophes, and the row still advances the bar.
+            ' The same per-row rule as the suppliers applies: cells that hold no text are left
+            ' as they are, and each row advances the bar.
             For IStcodemain As Integer = 0 To GridViewStcodemain.RowCount - 1
                 Try
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stcode", GridViewStcodemain.GetFocusedRowCellValue("Stcode").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Barcodeitem", GridViewStcodemain.GetFocusedRowCellValue("Barcodeitem").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stdes", GridViewStcodemain.GetFocusedRowCellValue("Stdes").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stgroupcode", GridViewStcodemain.GetFocusedRowCellValue("Stgroupcode").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Cuttype", GridViewStcodemain.GetFocusedRowCellValue("Cuttype").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stdcost", GridViewStcodemain.GetFocusedRowCellValue("Stdcost").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stcount", GridViewStcodemain.GetFocusedRowCellValue("Stcount").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Locationmain", GridViewStcodemain.GetFocusedRowCellValue("Locationmain").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Brandcode", GridViewStcodemain.GetFocusedRowCellValue("Brandcode").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Colorcode", GridViewStcodemain.GetFocusedRowCellValue("Colorcode").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Classcode", GridViewStcodemain.GetFocusedRowCellValue("Classcode").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stmodel", GridViewStcodemain.GetFocusedRowCellValue("Stmodel").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stsize", GridViewStcodemain.GetFocusedRowCellValue("Stsize").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "SNtype", GridViewStcodemain.GetFocusedRowCellValue("SNtype").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stminus", GridViewStcodemain.GetFocusedRowCellValue("Stminus").Replace("'", ""))
-                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stcomments", GridViewStcodemain.GetFocusedRowCellValue("Stcomments").Replace("'", ""))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stcode", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Stcode")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Barcodeitem", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Barcodeitem")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stdes", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Stdes")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stgroupcode", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Stgroupcode")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Cuttype", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Cuttype")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stdcost", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Stdcost")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stcount", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Stcount")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Locationmain", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Locationmain")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Brandcode", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Brandcode")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Colorcode", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Colorcode")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Classcode", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Classcode")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stmodel", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Stmodel")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stsize", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Stsize")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "SNtype", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("SNtype")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stminus", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Stminus")))
+                    GridViewStcodemain.SetRowCellValue(IStcodemain, "Stcomments", ReplaceQuote(GridViewStcodemain.GetFocusedRowCellValue("Stcomments")))
                 Catch ex As Exception
                 End Try
                 GridViewStcodemain.MoveNext()
@@ -282,5 +281,11 @@ Partial Public Class Frm_importdata
         ' Leaves the bar full whatever the counts were. With no box ticked, Value and Maximum are
         ' both 0.
         ProgressBar.Value = ProgressBar.Maximum
+    End Function
+
+    ' A text cell without its apostrophes; any other cell (Nothing, DBNull, a number or a date) as it is.
+    Private Function ReplaceQuote(ByVal mValue As Object) As Object
+        If TypeOf mValue Is String Then Return CStr(mValue).Replace("'", "")
+        Return mValue
     End Function
 End Class
