@@ -707,6 +707,49 @@ Public Class PurchasingTests
         Assert.Equal(3D, CDec(Db.Scalar("Select Sum(Instock) From Stcard Where Refdoc='T-RR20' And Stcode='T-LT1'")))
     End Sub
 
+    ' Lots T-LOT50 and T-LOT51 of T-LT1 (30 days' shelf life) scanned on a receipt of 25 January
+    ' under a month-first date format, then T-LOT50 again (refused, its row removed), then OK: each
+    ' lot expires 30 days after the receipt, and the scans and the OK's lot checks leave no
+    ' connection open.
+    <Fact>
+    Public Sub Scanned_lots_expire_from_the_receipt_date_and_leave_no_connection_open()
+        Db.Exec("Update Stcodemain Set Expdate=30 Where Stcode='T-LT1'")
+        Dim conns = Function() CLng(Db.Scalar("Select Count(*) From information_schema.processlist Where User='bex' And Db=@p0", Db.Name))
+        Dim before, after As Long
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_recvlotnumber" Then Return False
+                      before = conns()
+                      For Each lotno In {"T-LOT50", "T-LOT51", "T-LOT50"}
+                          Ctl(w, "TxtBarcode").Text = lotno
+                          Ui.Invoke(w, "AddLotno")
+                      Next
+                      Ui.Invoke(w, "BtnRemoveItem_Click", Nothing, EventArgs.Empty)
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      after = conns()
+                      If w.Visible Then w.Close() ' refused: the asserts tell
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_recv)()
+        Ctl(f, "TxtDocno").Text = "T-RR50"
+        Ctl(f, "TxtApcode").Text = "T-AP1"
+        Ui.Invoke(f, "TxtApcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(f, "ComboBuytype").SelectedIndex = 1
+        Ctl(f, "TxtDays").DateTime = New Date(2026, 1, 25)
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        g.FocusedRowHandle = g.RowCount - 1
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            g.SetFocusedRowCellValue(g.Columns("Stcode"), "T-LT1")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("T-LOT50 24/02/2026|T-LOT51 24/02/2026", Db.Scalar("Select Group_Concat(Concat(Lotno, ' ', Expdate) Order By Lotno Separator '|') From Recvlotno Where Docno='T-RR50'"))
+        Assert.True(after <= before, $"{before} connections before the scans, {after} after")
+    End Sub
+
     ' Answers the serial windows (adds serials prefix1..2), the new-lot windows (one lot of 3 at 10)
     ' and the note lot windows (first lot of the receipt: 1 at 10 less 2), then OK; the credit note's
     ' serial window (all the receipt's serials ticked) keeps the first and unticks the second.

@@ -736,9 +736,8 @@ Public Class Frm_recvlotnumber
                     ' Expiry is TxtDays plus the item's Expdate days, written as dd/MM/yyyy with
                     ' zero padding, so day 5 and month 3 become "05/03/...". TxtDays is left as
                     ' it is, so each lot adds the days to the same starting date.
-                    Dim mMY As String = TxtDays.DateTime.ToString("dd\/MM\/yyyy").Split("/")(2)
-                    Dim dtx As Date = CDate(TxtDays.DateTime.Day & "/" & TxtDays.DateTime.Month & "/" & mMY)
-                    Dim mD As Date = CDate(dtx.ToString("dd/MM/yyyy"))
+                    Dim mMY As String
+                    Dim mD As Date = TxtDays.DateTime.Date
                     mD = DateAdd(DateInterval.Day, mExpdate, mD)
                     mStr = Trim(mD.Day)
                     mMM = Trim(mD.Month)
