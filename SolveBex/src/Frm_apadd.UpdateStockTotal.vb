@@ -69,8 +69,8 @@ Partial Public Class Frm_apadd
         myDs = New DataSet()
         myAdapter.Fill(myDs, "Apadddetail")
 
-        ' This query sits outside the Try, so a failure here reaches the caller, unlike failures
-        ' in the loop.
+        ' This query sits outside the Try, so a failure here reaches the caller, as failures in
+        ' the loop do.
         If myDs.Tables("Apadddetail").Rows.Count = 0 Then Exit Sub
 
         mTrancost = 0
@@ -130,7 +130,7 @@ Partial Public Class Frm_apadd
                     If mySqldr.HasRows = True Then
                         If Not IsDBNull(mySqldr.Item("Stcode")) Then
                             ' A null Totalquan or Sumcost can't be assigned to a Decimal, so it
-                            ' throws, and the Catch below reports it.
+                            ' throws, and the Catch below passes it to the caller.
                             mTotalqua = mySqldr.Item("Totalquan")
                             mSumCost = mySqldr.Item("Sumcost")
                             mStocktotalExist = True
