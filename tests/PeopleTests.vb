@@ -79,15 +79,18 @@ Public Class PeopleTests
     Public Sub Customer_is_edited()
         Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR3', 'Old name'), ('T-AR6', 'Somchai')")
         Db.Exec("Insert Into Arphone (Arcode, Arphonetype, Arphoneno) Values ('T-AR6', 'M', '0899999999')")
+        Db.Exec("Insert Into Ardoclink (Arcode, Ardoclinkitem, Ardoclinkday, Ardoclinkpath) Values ('T-AR6', 1, '2026-01-01', '/tmp/contract.pdf')")
         Ui.Answer()
         Dim f = Open(Of SolveBex.Frm_arcode)()
-        ' T-AR3 has no phones: the phones of the customer shown before it are not shown or saved with it.
+        ' T-AR3 has no phones or document links: those of the customer shown before it are not
+        ' shown or saved with it.
         Ui.Invoke(f, "ShowArcode", "T-AR6")
         Ui.Invoke(f, "ShowArcode", "T-AR3")
         Ctl(f, "TxtArname").Text = "New name"
         Ui.Invoke(f, "SaveData")
         Assert.Equal("New name", Db.Scalar("Select Arname From Arcode Where Arcode='T-AR3'"))
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Arphone Where Arcode='T-AR3'"))
+        Assert.Equal(0L, Db.Scalar("Select Count(*) From Ardoclink Where Arcode='T-AR3'"))
     End Sub
 
     <Fact>
