@@ -93,6 +93,20 @@ Public Class PeopleTests
         Assert.Equal(0L, Db.Scalar("Select Count(*) From Ardoclink Where Arcode='T-AR3'"))
     End Sub
 
+    ' A document link stored without a date stays, still without one, when its customer is edited.
+    <Fact>
+    Public Sub Customer_with_an_undated_document_link_is_edited()
+        Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR7', 'Old name')")
+        Db.Exec("Insert Into Ardoclink (Arcode, Ardoclinkitem, Ardoclinkpath) Values ('T-AR7', 1, '/tmp/contract.pdf')")
+        Ui.Answer()
+        Dim f = Open(Of SolveBex.Frm_arcode)()
+        Ui.Invoke(f, "ShowArcode", "T-AR7")
+        Ctl(f, "TxtArname").Text = "New name"
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("New name", Db.Scalar("Select Arname From Arcode Where Arcode='T-AR7'"))
+        Assert.Equal(DBNull.Value, Db.Scalar("Select Ardoclinkday From Ardoclink Where Arcode='T-AR7' And Ardoclinkpath='/tmp/contract.pdf'"))
+    End Sub
+
     <Fact>
     Public Sub Customer_is_deleted()
         Db.Exec("Insert Into Arcode (Arcode, Arname) Values ('T-AR4', 'Gone')")

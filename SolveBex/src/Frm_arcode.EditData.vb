@@ -357,14 +357,15 @@ Partial Public Class Frm_arcode
                     mSQL = "Insert Into Ardoclink(Arcode,Ardoclinkitem,Ardoclinkday,Ardoclinkdes,Ardoclinkpath)"
                     mSQL += " Values (" & ParamName("Arcode") & ","
                     mSQL += ParamName("Ardoclinkitem") & ","
-                    mSQL += ParamName("Ardoclinkday") & ","
+                    ' A link without a date keeps its date NULL: the date column takes no empty text.
+                    mSQL += If(IsDBNull(GridViewArdoclink.GetFocusedRowCellValue("Ardoclinkday")), "Null", ParamName("Ardoclinkday")) & ","
                     mSQL &= ParamName("Ardoclinkdes") & ","
                     mSQL &= ParamName("Ardoclinkpath") & ")"
                     AddTextParam("Arcode", TxtArcode.Text)
                     ' The item number is the grid position plus one, counted over all rows. With
                     ' paths only in rows 1 and 3, the stored items are 1 and 3, not 1 and 2.
                     AddTextParam("Ardoclinkitem", i + 1)
-                    AddTextParam("Ardoclinkday", CheckDate(CDate(GridViewArdoclink.GetFocusedRowCellValue("Ardoclinkday"))))
+                    If Not IsDBNull(GridViewArdoclink.GetFocusedRowCellValue("Ardoclinkday")) Then AddTextParam("Ardoclinkday", CheckDate(GridViewArdoclink.GetFocusedRowCellValue("Ardoclinkday")))
                     AddTextParam("Ardoclinkdes", GridViewArdoclink.GetFocusedRowCellValue("Ardoclinkdes"))
                     AddTextParam("Ardoclinkpath", GridViewArdoclink.GetFocusedRowCellValue("Ardoclinkpath"))
 
