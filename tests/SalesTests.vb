@@ -153,6 +153,27 @@ Public Class SalesTests
         Db.Exec("Delete From Armember Where Arcode Like 'T-%'")
     End Sub
 
+    ' A reference typed on a 10 % discount line keeps the line's discount.
+    <Fact>
+    Public Sub Reference_typed_on_a_discount_line_keeps_its_discount()
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_salereduce" Then Return False
+                      Ui.Invoke(w, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+                      Dim rg = Ctl(w, "GridView")
+                      rg.FocusedRowHandle = 0
+                      rg.SetFocusedRowCellValue(rg.Columns("Reducerate"), 10D)
+                      rg.SetFocusedRowCellValue(rg.Columns("Refreduce"), "Coupon 7")
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_sale)()
+        Ctl(f, "TxtDocno").Text = "T-IV25"
+        AddLine(f, "BtnAddItem_Click", "T-ST1", 2, 20)
+        Ui.Invoke(f, "BtnCalcreduce_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(4D, CDec(Ctl(f, "TxtTotalreducemoney").Value))
+        Assert.Equal(36D, CDec(M.myDsreduce.Tables("Salereduce").Rows(0)("Remainmoney")))
+    End Sub
+
     <Fact>
     Public Sub Sale_line_edited_after_moving_the_last_line_down_is_recalculated()
         Ui.Answer()

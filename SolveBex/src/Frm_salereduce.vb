@@ -362,12 +362,15 @@ Public Class Frm_salereduce
                         reduceValue = Math.Round((e.Value * myPointmoney) / myPointchg, 0)
                     End If
                 End If
-                ' Types 2 and 4 take the typed amount as the discount. Any other column or type
-                ' leaves reduceValue at 0, so the line's discount is cleared.
+                ' Types 2 and 4 take the typed amount as the discount; a typed amount on another
+                ' type leaves reduceValue at 0, so the line's discount is cleared. An edit of any
+                ' other column keeps the line's discount and works out its remainder again.
                 If e.Column.Name = "Reducemoney" Then
                     If Mid(GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Reducetype")), 1, 1) = "2" Or Mid(GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Reducetype")), 1, 1) = "4" Then
                         reduceValue = e.Value
                     End If
+                ElseIf e.Column.Name <> "Reducerate" Then
+                    reduceValue = GridView.GetRowCellValue(GridView.FocusedRowHandle, GridView.Columns("Reducemoney"))
                 End If
                 GridView.SetFocusedRowCellValue(GridView.Columns("Reducemoney"), reduceValue)
                 GridView.SetFocusedRowCellValue(GridView.Columns("Remainmoney"), amountValue - reduceValue)
