@@ -880,6 +880,38 @@ Public Class SalesTests
         Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
     End Sub
 
+    ' A credit note loaded from a sale of three from a lot takes the sale's lot with it: saved as
+    ' loaded, the three go back to the lot.
+    <Fact>
+    Public Sub Credit_note_takes_the_lots_of_its_sale()
+        Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values ('T-LOT', 'T-LOT', '', 'Y', '1', 10, 'pc', 'T-L1', 'F', 'Y', 'Y')")
+        Db.Exec("Insert Into Stcodecount (Stcode, Stitem, Usecount, Stcut, PriceA, Barcodeitem) Values ('T-LOT', 1, 'pc', 1, 20, 'T-LOT')")
+        Db.Exec("Insert Into Stcard (Days, Times, Srcdoc, Refdoc, Stcode, Locationcode, Instock, Incost, Insumcost, Inseries, Lotremain, SNstatus, Stcarditem) Values ('2026-01-01', '08:00:00', 'Frm_recv', 'T-RR1', 'T-LOT', 'T-L1', 10, 5, 50, 'LOT-1', 10, 'Y', 9001)")
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_salelotnumber" Then Return False
+                      Ctl(w, "GridView").SetRowCellValue(0, "Lotquan", 3)
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim s = Open(Of SolveBex.Frm_sale)()
+        Ctl(s, "TxtDocno").Text = "T-IV24"
+        Ctl(s, "TxtTaxdoc").Text = "T-IV24"
+        Ctl(s, "TxtArcode").Text = "T-AR1"
+        Ui.Invoke(s, "TxtArcode_Leave", Nothing, EventArgs.Empty)
+        Ctl(s, "ComboSaletype").SelectedIndex = 1
+        Ui.Invoke(s, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Ctl(s, "GridView").SetFocusedRowCellValue(Ctl(s, "GridView").Columns("Stcode"), "T-LOT")
+        Ui.Invoke(s, "SaveData")
+        s.Close()
+        Dim f = Open(Of SolveBex.Frm_arreduce)()
+        Ctl(f, "TxtDocno").Text = "T-CN10"
+        Ctl(f, "TxtSaledoc").Text = "T-IV24"
+        Ui.Invoke(f, "TxtRefdoc_Leave", Nothing, EventArgs.Empty)
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal(3D, CDec(Db.Scalar("Select Lotquan From Arreducelotno Where Docno='T-CN10' And Lotno='LOT-1'")))
+        Assert.Equal(10D, CDec(Db.Scalar("Select Lotremain From Stcard Where Refdoc='T-RR1' And Inseries='LOT-1'")))
+    End Sub
+
     <Fact>
     Public Sub Lots_stay_with_their_lines_after_a_row_is_inserted_above_them()
         Db.Exec("Insert Into Stcodemain (Stcode, Stdes, Stgroupcode, Cuttype, Costtype, Stdcost, Stcount, Locationmain, SNtype, Stminus, Vatcalc) Values ('T-LOT', 'T-LOT', '', 'Y', '1', 10, 'pc', 'T-L1', 'F', 'Y', 'Y')")

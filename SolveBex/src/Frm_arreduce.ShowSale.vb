@@ -240,7 +240,8 @@ Partial Public Class Frm_arreduce
                 myDataset = New DataSet
                 myDataset.Clear()
                 myAdapter.Fill(myDataset, "mySN")
-                Criteria = "Select * From Arreducelotno Where Docno='" & SafeDoc & "' "
+                ' The sale's lots, as its serial numbers above; they have the columns of Arreducelotno.
+                Criteria = "Select * From Salelotno Where Docno='" & SafeDoc & "' "
                 Select Case myDatabasetype
                     Case 0
                         myAdapter = New OleDb.OleDbDataAdapter
