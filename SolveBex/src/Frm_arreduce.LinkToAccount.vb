@@ -68,6 +68,10 @@ Partial Public Class Frm_arreduce
                 Dim n1 As Integer
                 ' Instantiate a new command with a query and connection.
                 SqlStr = "Select Max(ID) As mMax From GJtemphead "
+                ' The maximum is read under a lock held until commit, so another terminal's
+                ' posting waits for it.
+                If myDatabasetype = 1 Then SqlStr = SqlStr & "With (Updlock, Holdlock) "
+                If myDatabasetype = 2 Then SqlStr = SqlStr & "For Update "
                 With myCmd
                     .CommandType = CommandType.Text
                     .CommandText = SqlStr

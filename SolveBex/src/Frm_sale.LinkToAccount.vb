@@ -75,8 +75,11 @@ Partial Public Class Frm_sale
             '===================Insert Head table=========================
             mNo = 0
             ' The new entry number is Max(ID) + 1. It is read inside the transaction that then
-            ' inserts it. An empty table, or a NULL maximum, gives entry 1.
+            ' inserts it, under a lock held until commit, so another terminal's posting waits for
+            ' it. An empty table, or a NULL maximum, gives entry 1.
             mStrCmd = "Select Max(ID) As mMax From GJtemphead "
+            If myDatabasetype = 1 Then mStrCmd = mStrCmd & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then mStrCmd = mStrCmd & "For Update "
 
             With myCmd
                 .CommandType = CommandType.Text
