@@ -56,6 +56,8 @@ Partial Public Class Frm_main
 
             ' ''==檢查總帳檔 單號是否有
             strSql = "Select Max(ID) As mMax From GJtemphead "
+            If myDatabasetype = 1 Then strSql = strSql & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then strSql = strSql & "For Update "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql

@@ -68,6 +68,8 @@ Partial Public Class Frm_apadd
             mGlID = 0
             ' Step 2 : Get max gl id from table gjtemphead.
             mQuery = "Select Max(ID) As mMax From GJtemphead "
+            If myDatabasetype = 1 Then mQuery = mQuery & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then mQuery = mQuery & "For Update "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mQuery

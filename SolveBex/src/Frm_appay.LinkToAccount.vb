@@ -73,6 +73,8 @@ Partial Public Class Frm_appay
             ' The new journal ID is read inside the same transaction as the inserts. An empty
             ' table returns NULL here, so the first journal gets ID 1.
             myStr = "Select Max(ID) As mMax From GJtemphead "
+            If myDatabasetype = 1 Then myStr = myStr & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then myStr = myStr & "For Update "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = myStr

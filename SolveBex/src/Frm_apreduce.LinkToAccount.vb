@@ -73,6 +73,8 @@ Partial Public Class Frm_apreduce
             mTmID = 0
 
             mSQL = "Select Max(ID) As mMax From GJtemphead "
+            If myDatabasetype = 1 Then mSQL = mSQL & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then mSQL = mSQL & "For Update "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mSQL

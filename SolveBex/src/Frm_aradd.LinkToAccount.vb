@@ -39,6 +39,8 @@ Partial Public Class Frm_aradd
             Dim mNo As Integer = 0
             'Find head
             sSql = "Select Max(ID) As mMax From GJtemphead "
+            If myDatabasetype = 1 Then sSql = sSql & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then sSql = sSql & "For Update "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = sSql

@@ -49,6 +49,8 @@ Partial Public Class Frm_arpay
 
             Dim mID As Integer = 0
             SqlReadH = "Select Max(ID) As mMax From GJtemphead "
+            If myDatabasetype = 1 Then SqlReadH = SqlReadH & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then SqlReadH = SqlReadH & "For Update "
 
             With myCmd
                 .CommandType = CommandType.Text

@@ -73,6 +73,8 @@ Partial Public Class Frm_recv
             ' empty table makes Max return DBNull, which gives 1.
             mID = 0
             mySqlstr = "Select Max(ID) As mMax From GJtemphead "
+            If myDatabasetype = 1 Then mySqlstr = mySqlstr & "With (Updlock, Holdlock) "
+            If myDatabasetype = 2 Then mySqlstr = mySqlstr & "For Update "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySqlstr
