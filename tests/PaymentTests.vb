@@ -434,6 +434,30 @@ Public Class PaymentTests
         Assert.Equal("", CStr(Db.Scalar("Select Taxdoc From Salehead Where Docno=@p0", Docno)))
     End Sub
 
+    ' A first save that fails after numbering (Cashdetail renamed away) rolls the counter back; the retry (the line deleted
+    ' and paid again) numbers the sale anew and raises the counter, so the next sale gets the next number.
+    <Fact>
+    Public Sub A_payment_retried_after_a_failed_save_raises_the_tax_document_counter()
+        Scan("A001")
+        Dim doc = Docno
+        Dim run = CInt(Db.Scalar("Select Taxslipdocrun From Docno Where BranchNo='00'"))
+        Dim said = Pay(Sub(f)
+                           Db.Exec("Rename Table Cashdetail To Cashdetail_off")
+                           Try
+                               Cash(f, "10")
+                           Finally
+                               Db.Exec("Rename Table Cashdetail_off To Cashdetail")
+                           End Try
+                           CType(Ui.Member(f, "BtnDel"), Button).PerformClick()
+                           Cash(f, "10")
+                           Key(f, Keys.F12)
+                       End Sub)
+        Assert.Single(said)
+        Assert.Equal(run + 1, CInt(Db.Scalar("Select Taxslipdocrun From Docno Where BranchNo='00'")))
+        Assert.Equal(CStr(Db.Scalar("Select Taxslipdocref From Docno Where BranchNo='00'")) & M.RunDigit(run + 1), CStr(Db.Scalar("Select Taxdoc From Salehead Where Docno=@p0", doc)))
+        Assert.Equal(10D, Head(doc, "Recvmoney"))
+    End Sub
+
     <Fact>
     Public Sub Closing_with_too_little_money_is_refused()
         Scan("A001")

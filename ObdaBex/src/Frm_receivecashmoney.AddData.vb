@@ -47,6 +47,7 @@ Partial Public Class Frm_receivecashmoney
         Dim myChk As Boolean
         Dim vRunno As Integer
         Dim vTaxslipno As Integer
+        Dim vTaxdoc As String = LabelTaxdoc.Text
 
         Try
 
@@ -104,9 +105,8 @@ Partial Public Class Frm_receivecashmoney
                         End If
 
                         ' The counter is read and raised inside the open transaction, so a
-                        ' rollback leaves it unchanged. The label keeps the number shown, and
-                        ' because numbering only runs while the label is empty, a retry reuses
-                        ' that number.
+                        ' rollback leaves it unchanged. The rollback also gives the label back
+                        ' its text from before, so a retry numbers and raises the counter again.
                         vRunno = mySqldr.Item("Tempdocrun")
                         vRunno = vRunno + 1
 
@@ -296,6 +296,8 @@ Partial Public Class Frm_receivecashmoney
                 ' Rollback throws if the commit already ran or the transaction never began. The
                 ' error is swallowed so the message above stays the only feedback.
                 myTr.Rollback()
+                ' The counter was not raised, so the number given above is not kept either.
+                LabelTaxdoc.Text = vTaxdoc
             Catch
             End Try
 
