@@ -539,6 +539,41 @@ Public Class PaymentTests
         Assert.Equal("", CStr(Ctl("LabelDocno").Text))
     End Sub
 
+    ' The same in Frm_receiveother, which numbers the sale as it opens: a failed first opening
+    ' leaves no number behind, and opening it again numbers the sale and raises the counter.
+    <Fact>
+    Public Sub A_credit_sale_reopened_after_a_failed_numbering_raises_the_tax_document_counter()
+        Ui.Invoke(Till, "ToolsBtnSaletype_Click", Nothing, EventArgs.Empty)
+        Member()
+        Scan("A001")
+        Dim doc = Docno
+        Dim run = CInt(Db.Scalar("Select Taxslipdocrun From Docno Where BranchNo='00'"))
+        Db.Exec("Rename Table Salehead To Salehead_off")
+        Try
+            ' Closed once its Load, whose message box runs while Mono counts the dialog shown, is over.
+            Ui.Answer(Function(f)
+                          If f.GetType() IsNot GetType(ObdaBex.Frm_receiveother) Then Return False
+                          If New Diagnostics.StackTrace().GetFrames().Any(Function(x) x.GetMethod().Name = "Frm_receiveother_Load") Then Return False
+                          f.Close()
+                          Return True
+                      End Function)
+            Press(Keys.F2)
+            Ui.Answer()
+        Finally
+            Db.Exec("Rename Table Salehead_off To Salehead")
+        End Try
+        Ui.Answer(Function(f)
+                      If f.GetType() IsNot GetType(ObdaBex.Frm_receiveother) Then Return False
+                      Key(f, Keys.F12)
+                      If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                      Return True
+                  End Function)
+        Press(Keys.F2)
+        Ui.Answer()
+        Assert.Equal(run + 1, CInt(Db.Scalar("Select Taxslipdocrun From Docno Where BranchNo='00'")))
+        Assert.Equal(CStr(Db.Scalar("Select Taxslipdocref From Docno Where BranchNo='00'")) & M.RunDigit(run + 1), CStr(Db.Scalar("Select Taxdoc From Salehead Where Docno=@p0", doc)))
+    End Sub
+
     ' Another till closing a credit sale at the same time holds its new Arcard row a moment
     ' before it commits: this close waits for it and numbers its own row after it.
     <Fact>

@@ -32,6 +32,7 @@ Partial Public Class Frm_receiveother
         End Select
         Dim mSql As String = ""
         Dim mTempdocrun, mTaxdocrun As Integer
+        Dim mTaxdoc As String = LabelTaxdoc.Text
         Try
             With myConn
                 If .State = ConnectionState.Open Then .Close()
@@ -167,6 +168,8 @@ Partial Public Class Frm_receiveother
                 ' Rollback errors are ignored so the message already shown is the one the user
                 ' sees.
                 myTr.Rollback()
+                ' The counter was not raised, so the number given above is not kept either.
+                LabelTaxdoc.Text = mTaxdoc
             Catch
 
             End Try
