@@ -434,8 +434,8 @@ Public Class PaymentTests
         Assert.Equal("", CStr(Db.Scalar("Select Taxdoc From Salehead Where Docno=@p0", Docno)))
     End Sub
 
-    ' A first save that fails after numbering (Cashdetail renamed away) rolls the counter back; the retry (the line deleted
-    ' and paid again) numbers the sale anew and raises the counter, so the next sale gets the next number.
+    ' A first save that fails after numbering (Cashdetail renamed away) rolls the counter back; the
+    ' retry (the line deleted and paid again) numbers the sale anew and raises the counter.
     <Fact>
     Public Sub A_payment_retried_after_a_failed_save_raises_the_tax_document_counter()
         Scan("A001")
@@ -655,6 +655,37 @@ Public Class PaymentTests
         Assert.Equal("Somchai Cardholder", name)
         Assert.Equal("9 Card Road Bangkok", address)
         Assert.Equal(New Drawing.Size(100, 120), photo.Size)
+    End Sub
+
+    ' A card photo over 150 KB, whose resize the cashier accepts, is saved as the resized picture.
+    <Fact>
+    Public Sub A_resized_card_photo_is_saved_resized()
+        Db.Exec("Delete From Arcode Where Arcode='AR-PHOTO30'")
+        Dim card = IO.Path.Combine(Application.StartupPath, "SmartCard.txt")
+        Dim photo = IO.Path.Combine(Application.StartupPath, "SmartCard.jpg")
+        IO.File.WriteAllText(card, "3100000000302,Mr.,Big,Photo,,,,01/01/1980,1,,,30 Photo Road,Bangkok")
+        ' Noise, which JPEG can't shrink, in three times the 235 x 192 frame.
+        Using big As New Drawing.Bitmap(705, 576, Drawing.Imaging.PixelFormat.Format24bppRgb)
+            Dim bits = big.LockBits(New Drawing.Rectangle(0, 0, 705, 576), Drawing.Imaging.ImageLockMode.WriteOnly, big.PixelFormat)
+            Dim noise(bits.Stride * 576 - 1) As Byte
+            Call New Random(30).NextBytes(noise)
+            Runtime.InteropServices.Marshal.Copy(noise, 0, bits.Scan0, noise.Length)
+            big.UnlockBits(bits)
+            big.Save(photo, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim said = Dialog("BtnSmartcard_Click", GetType(ObdaBex.Frm_smartcard),
+                          Sub(f)
+                              CType(Ui.Member(f, "BtnSmartCard"), Button).PerformClick()
+                              Ui.WaitFor(Function() Ui.Member(f, "Picture").Image IsNot Nothing)
+                              Ui.Member(f, "TxtArcode").Text = "AR-PHOTO30"
+                              CType(Ui.Member(f, "BtnOK"), Button).PerformClick()
+                          End Sub)
+        IO.File.Delete(card)
+        IO.File.Delete(photo)
+        Assert.Single(said)
+        Using stored = Drawing.Image.FromStream(New IO.MemoryStream(CType(Db.Scalar("Select Arpicture From Arcode Where Arcode='AR-PHOTO30'"), Byte())))
+            Assert.Equal(New Drawing.Size(235, 192), stored.Size)
+        End Using
     End Sub
 
     ' The dialog's R button proposes the next code from Docno.Arcoderun; OK saves the card holder

@@ -610,9 +610,10 @@ Public Class Frm_smartcard
                 End If
             End If
 
-            ' mPicture is only filled when a file path is set. The photo branches below check
-            ' mPathfile the same way before using mPicture.
-            If Trim(mPathfile).Length > 0 Then mPicture = File.ReadAllBytes(mPathfile)
+            ' mPicture is only filled when a file path is set: the bytes kept in mByte when the
+            ' photo was picked or read, resized when the resize was accepted. The photo branches
+            ' below check mPathfile the same way before using mPicture.
+            If Trim(mPathfile).Length > 0 Then mPicture = mByte
 
             myCmd.Parameters.Clear()
             ' The value list must stay in the same order as this column list. The '' literals fill
@@ -881,7 +882,8 @@ Public Class Frm_smartcard
     ''' <summary>
     ''' Scales the image to fit within 235 × 192 while keeping its aspect ratio. For example, 940 ×
     ''' 576 gives scaledX 4 and scaledY 3, so scale is 4 and the result is 235 × 144. Smaller images
-    ''' are redrawn at their own size.
+    ''' are redrawn at their own size. A picture that holds no resolution (read as 0 under Mono)
+    ''' leaves the new bitmap its own, as SetResolution refuses 0.
     ''' </summary>
     Private Sub AutosizeImage(ByVal ImagePath As String, picBox As PictureBox, Optional pSizeMode As PictureBoxSizeMode = PictureBoxSizeMode.CenterImage)
         Dim byteConvert As Byte()
@@ -912,14 +914,14 @@ Public Class Frm_smartcard
                         scale = scaledY
                     End If
                     postImage = New Bitmap(CInt(originalImage.Width / scale), CInt(originalImage.Height / scale))
-                    postImage.SetResolution(originalImage.HorizontalResolution, originalImage.VerticalResolution)
+                    If originalImage.HorizontalResolution > 0 And originalImage.VerticalResolution > 0 Then postImage.SetResolution(originalImage.HorizontalResolution, originalImage.VerticalResolution)
                     g = Graphics.FromImage(postImage)
                     g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
                     g.DrawImage(originalImage, New Rectangle(0, 0, CInt(originalImage.Width / scale), CInt(originalImage.Height / scale)), 0, 0, originalImage.Width, originalImage.Height, GraphicsUnit.Pixel)
                     g.Dispose()
                 Else
                     postImage = New Bitmap(originalImage.Width, originalImage.Height)
-                    postImage.SetResolution(originalImage.HorizontalResolution, originalImage.VerticalResolution)
+                    If originalImage.HorizontalResolution > 0 And originalImage.VerticalResolution > 0 Then postImage.SetResolution(originalImage.HorizontalResolution, originalImage.VerticalResolution)
                     g = Graphics.FromImage(postImage)
                     g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
                     g.DrawImage(originalImage, New Rectangle(0, 0, originalImage.Width, originalImage.Height), 0, 0, originalImage.Width, originalImage.Height, GraphicsUnit.Pixel)
@@ -1021,7 +1023,7 @@ Public Class Frm_smartcard
         Dim mAlert As String
         Dim mPicture() As Byte
         ' The reader's photo is expected as Img<taxid>.jpg in the startup folder. Setting
-        ' mPathfile makes AddData read this file when saving.
+        ' mPathfile makes AddData save the photo's bytes kept in mByte.
         mPathfile = IO.Path.Combine(Application.StartupPath, "Img" & Trim(TxtArtaxid.Text) & ".jpg")
         If mPathfile.Length > 0 Then
             mPicture = File.ReadAllBytes(mPathfile)
