@@ -688,6 +688,30 @@ Public Class PaymentTests
         End Using
     End Sub
 
+    ' A card read that finds a customer locks his code; F4 clears the form for a new customer,
+    ' whose code can be typed or proposed with R again.
+    <Fact>
+    Public Sub F4_after_a_card_of_a_known_customer_frees_the_code_for_a_new_one()
+        Db.Exec("Replace Into Arcode (Arcode, Arname, Artaxid) Values ('AR-CARD40', 'Known Cardholder', '3100000000403')")
+        Dim card = IO.Path.Combine(Application.StartupPath, "SmartCard.txt")
+        IO.File.WriteAllText(card, "3100000000403,Mr.,Known,Cardholder,,,,01/01/1980,1,,,40 Card Road,Bangkok")
+        Dim found = "", enabled = False, shown = False
+        Dim said = Dialog("BtnSmartcard_Click", GetType(ObdaBex.Frm_smartcard),
+                          Sub(f)
+                              CType(Ui.Member(f, "BtnSmartCard"), Button).PerformClick()
+                              Ui.WaitFor(Function() Ui.Member(f, "Picture").Image IsNot Nothing)
+                              found = CStr(Ui.Member(f, "TxtArcode").Text)
+                              Ui.Invoke(f, "Frm_arcode_KeyDown", f, New KeyEventArgs(Keys.F4))
+                              enabled = Ui.Member(f, "TxtArcode").Enabled
+                              shown = Ui.Member(f, "BtnRundoc").Visible
+                          End Sub)
+        IO.File.Delete(card)
+        Assert.Empty(said)
+        Assert.Equal("AR-CARD40", found)
+        Assert.True(enabled)
+        Assert.True(shown)
+    End Sub
+
     ' The dialog's R button proposes the next code from Docno.Arcoderun; OK saves the card holder
     ' under it and the sale takes him.
     <Fact>

@@ -158,6 +158,9 @@ Public Class Frm_smartcard
         TxtArtaxid.Text = ""
         TxtArbranchcode.Text = ""
         TabControl.SelectedTab = TabArcode
+        ' A customer found by the card locked the code; a cleared form takes a new one again.
+        TxtArcode.Enabled = True
+        BtnRundoc.Visible = True
         TxtArcode.Focus()
         mChkLoop = True
     End Sub
