@@ -833,6 +833,35 @@ Public Class PurchasingTests
         f.Close()
     End Sub
 
+    ' Lot T-LOT60 of T-LT1 (30 days' shelf life) scanned on an other receipt of 25 January under a
+    ' month-first date format: it expires 30 days after the receipt.
+    <Fact>
+    Public Sub Other_receipt_scanned_lot_expires_from_the_receipt_date()
+        Db.Exec("Update Stcodemain Set Expdate=30 Where Stcode='T-LT1'")
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_recvotherlotnumber" Then Return False
+                      Ctl(w, "TxtBarcode").Text = "T-LOT60"
+                      Ui.Invoke(w, "AddLotno")
+                      Ui.Invoke(w, "BtnOk_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f As Form = Open(Of SolveBex.Frm_recvother)()
+        Ctl(f, "TxtDocno").Text = "T-RO60"
+        Ctl(f, "TxtDays").DateTime = New Date(2026, 1, 25)
+        Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        g.FocusedRowHandle = g.RowCount - 1
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            g.SetFocusedRowCellValue(g.Columns("Stcode"), "T-LT1")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Ui.Invoke(f, "SaveData")
+        Assert.Equal("24/02/2026", Db.Scalar("Select Expdate From Recvotherlotno Where Docno='T-RO60' And Lotno='T-LOT60'"))
+    End Sub
+
     <Fact>
     Public Sub Lots_and_serials_of_other_receipt_debit_note_and_credit_note()
         ' Other receipt: serials T-SO-1..2 and lot T-LOT30 of 3.

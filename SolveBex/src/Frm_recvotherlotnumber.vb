@@ -835,11 +835,8 @@ Public Class Frm_recvotherlotnumber
             GridView.SetFocusedRowCellValue(Me.GridView.Columns("Lotreducemoney"), 0.0)
             GridView.SetFocusedRowCellValue(Me.GridView.Columns("Lotamountcost"), 0.0)
             If mExpmonth > 0 Then
-                mYeara = TxtDays.DateTime.ToString("dd\/MM\/yyyy").Split("/")(2)
-                ' The date is rebuilt as text and parsed by CDate in the current culture, so this
-                ' works only where the culture reads day/month/year. The year is written by the
-                ' culture's own calendar, so formatting and parsing use the same calendar.
-                mDateloop = CDate(CDate(TxtDays.DateTime.Day & "/" & TxtDays.DateTime.Month & "/" & mYeara).ToString("dd/MM/yyyy"))
+                ' Expiry is the receipt date itself plus the item's Expdate days.
+                mDateloop = TxtDays.DateTime.Date
                 mDateloop = DateAdd(DateInterval.Day, CDbl(mExpmonth), mDateloop)
                 mDay = Trim(mDateloop.Day)
                 mMonth = Trim(mDateloop.Month)
