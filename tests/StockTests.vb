@@ -627,6 +627,29 @@ Public Class StockTests
         Assert.Empty(Ui.Messages)
     End Sub
 
+    ' The scan window of issues (also of sales and receipts), where a scale barcode's line carries
+    ' its price: T-N, then two scale barcodes of T-N, give three lines of 1, the scale ones at their
+    ' own prices.
+    <Fact>
+    Public Sub Scanned_issue_counts_each_scale_barcode_once_at_its_own_price()
+        Db.Exec("Update Stcodecount Set Barcodeitem='T-N' Where Stcode='T-N'")
+        M.myDigitalscale = "20" : M.myDigitalstcode = 3 : M.myDigitalprice = 5
+        Ui.Answer(Function(w)
+                      If w.Name <> "Frm_barcoderead" Then Return False
+                      For Each code In {"T-N", "20T-N00150123", "20T-N00275123"}
+                          Ctl(w, "TxtBarcode").Text = code
+                          Ui.Invoke(w, "AddBarcode")
+                      Next
+                      Ui.Invoke(w, "BtnOK_Click", Nothing, EventArgs.Empty)
+                      Return True
+                  End Function)
+        Dim f = Open(Of SolveBex.Frm_open)()
+        Ui.Invoke(f, "BtnBarcode_Click", Nothing, EventArgs.Empty)
+        Dim g = Ctl(f, "GridView")
+        Dim lines = Enumerable.Range(0, g.RowCount).Select(Function(i) $"{g.GetRowCellValue(i, "Stcode")} {CDec(g.GetRowCellValue(i, "Quan")):0} {CDec(g.GetRowCellValue(i, "Cost")):0.00}")
+        Assert.Equal({"T-N 1 10.00", "T-N 1 1.50", "T-N 1 2.75"}, lines)
+    End Sub
+
     ' Scanned: a plain line, then LOT1 of T-F as a new lot, then LOT1 again as another new lot:
     ' its card entry is on the grid already (second line), so the last scan is refused.
     <Fact>

@@ -356,13 +356,6 @@ Public Class Frm_barcoderead
                             GridView.FocusedRowHandle = i
                             im = im + 1
                         End If
-                    Else
-                        If myDsBarcode.Tables("View_stcode").Rows(i).Item("Stbarcode") = mySqldr.Item("Stcode") And myDsBarcode.Tables("View_stcode").Rows(i).Item("Stitem") = mySqldr.Item("Stitem") Then
-                            myDsBarcode.Tables("View_stcode").Rows(i).Item("Quan") = m1 + TxtQuan.Value
-                            myDsBarcode.Tables("View_stcode").Rows(i).Item("Stquan") = q1 + (mySqldr.Item("Stcut") * TxtQuan.Value)
-                            GridView.FocusedRowHandle = i
-                            im = im + 1
-                        End If
                     End If
                 Next
                 ' Weighed scans always get a new row, so each one keeps its own Productmoney.
