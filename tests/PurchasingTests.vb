@@ -378,17 +378,6 @@ Public Class PurchasingTests
         Assert.Equal(120.5D, CDec(Db.Scalar("Select Money1 From Holdtax Where Docno='T-WT3'")))
     End Sub
 
-    ' Runs action under regional settings that write numbers with a decimal comma.
-    Private Shared Sub UnderDecimalComma(action As Action)
-        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            action()
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-        End Try
-    End Sub
-
     <Fact>
     Public Sub Receipt_on_credit_without_supplier_or_lines_is_refused()
         Ui.Answer()
@@ -738,13 +727,7 @@ Public Class PurchasingTests
         Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
         Dim g = Ctl(f, "GridView")
         g.FocusedRowHandle = g.RowCount - 1
-        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
-        Try
-            g.SetFocusedRowCellValue(g.Columns("Stcode"), "T-LT1")
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-        End Try
+        UnderCulture("en-US", Sub() g.SetFocusedRowCellValue(g.Columns("Stcode"), "T-LT1"))
         Ui.Invoke(f, "SaveData")
         Assert.Equal("T-LOT50 24/02/2026|T-LOT51 24/02/2026", Db.Scalar("Select Group_Concat(Concat(Lotno, ' ', Expdate) Order By Lotno Separator '|') From Recvlotno Where Docno='T-RR50'"))
         Assert.True(after <= before, $"{before} connections before the scans, {after} after")
@@ -851,13 +834,7 @@ Public Class PurchasingTests
         Ui.Invoke(f, "BtnAddItem_Click", Nothing, EventArgs.Empty)
         Dim g = Ctl(f, "GridView")
         g.FocusedRowHandle = g.RowCount - 1
-        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
-        Try
-            g.SetFocusedRowCellValue(g.Columns("Stcode"), "T-LT1")
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-        End Try
+        UnderCulture("en-US", Sub() g.SetFocusedRowCellValue(g.Columns("Stcode"), "T-LT1"))
         Ui.Invoke(f, "SaveData")
         Assert.Equal("24/02/2026", Db.Scalar("Select Expdate From Recvotherlotno Where Docno='T-RO60' And Lotno='T-LOT60'"))
     End Sub

@@ -259,18 +259,14 @@ Public Class StockTests
         Db.Exec("Insert Into Stocklocation (Stcode, Locationcode, Quan) Values ('T-N', 'T-L1', 4)")
         Ui.Answer()
         Ui.NoLanguageFile("Frm_checkstocktotal")
-        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            Dim f = Open(Of SolveBex.Frm_checkstocktotal)()
-            Ctl(f, "TxtMultibegin").Text = "T-N"
-            Ctl(f, "TxtMultiend").Text = "T-N"
-            Ui.Invoke(f, "BtnLoad_Click", Nothing, EventArgs.Empty)
-            Assert.True(Ctl(f, "GridView").RowCount >= 1, String.Join(" | ", Ui.Messages))
-            Ui.Invoke(f, "SaveData")
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-        End Try
+        UnderDecimalComma(Sub()
+                              Dim f = Open(Of SolveBex.Frm_checkstocktotal)()
+                              Ctl(f, "TxtMultibegin").Text = "T-N"
+                              Ctl(f, "TxtMultiend").Text = "T-N"
+                              Ui.Invoke(f, "BtnLoad_Click", Nothing, EventArgs.Empty)
+                              Assert.True(Ctl(f, "GridView").RowCount >= 1, String.Join(" | ", Ui.Messages))
+                              Ui.Invoke(f, "SaveData")
+                          End Sub)
         Assert.Equal(10D, CDec(Db.Scalar("Select Totalquan From Stocktotal Where Stcode='T-N'")))
         Assert.Equal(100D, CDec(Db.Scalar("Select Sumcost From Stocktotal Where Stcode='T-N'")))
         Assert.Equal(10D, CDec(Db.Scalar("Select Quan From Stocklocation Where Stcode='T-N' And Locationcode='T-L1'")))
@@ -510,17 +506,13 @@ Public Class StockTests
         M.myCalcStockTotal = "Y"
         Db.Exec("Insert Into Stocklocation (Stcode, Locationcode, Quan) Values ('T-N', 'T-L1', 10)")
         mQuan = 1.5D
-        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            Dim f = NewTransferOf("T-N")
-            ' Edited as it stands: the location totals are put back and moved again.
-            Ui.Invoke(f, "ShowTransfer", "T-TR2")
-            Ctl(f, "TxtComments").Text = "edited"
-            Ui.Invoke(f, "SaveData")
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-        End Try
+        UnderDecimalComma(Sub()
+                              Dim f = NewTransferOf("T-N")
+                              ' Edited as it stands: the location totals are put back and moved again.
+                              Ui.Invoke(f, "ShowTransfer", "T-TR2")
+                              Ctl(f, "TxtComments").Text = "edited"
+                              Ui.Invoke(f, "SaveData")
+                          End Sub)
         Assert.Equal("edited", Db.Scalar("Select Comments From Transferhead Where Docno='T-TR2'"))
         Assert.Equal(1.5D, CDec(Db.Scalar("Select Quan From Transferdetail Where Docno='T-TR2'")))
         Assert.Equal(8.5D, CDec(Db.Scalar("Select Quan From Stocklocation Where Stcode='T-N' And Locationcode='T-L1'")))
@@ -529,16 +521,12 @@ Public Class StockTests
 
     <Fact>
     Public Sub Transfer_of_a_lot_is_edited_where_a_comma_is_the_decimal_separator()
-        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            Dim f = NewTransferOf("T-F")
-            Ui.Invoke(f, "ShowTransfer", "T-TR2")
-            Ctl(f, "TxtComments").Text = "edited"
-            Ui.Invoke(f, "SaveData")
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = culture
-        End Try
+        UnderDecimalComma(Sub()
+                              Dim f = NewTransferOf("T-F")
+                              Ui.Invoke(f, "ShowTransfer", "T-TR2")
+                              Ctl(f, "TxtComments").Text = "edited"
+                              Ui.Invoke(f, "SaveData")
+                          End Sub)
         Assert.Equal("edited", Db.Scalar("Select Comments From Transferhead Where Docno='T-TR2'"))
         Assert.Equal(4D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='LOT1' And Instock>0")))
         Assert.Equal(2D, CDec(Db.Scalar("Select Lotremain From Stcard Where Stcode='T-F' And Inseries='T-LOTB' And Locationcode='T-L2'")))

@@ -102,6 +102,22 @@ Public Module Ui
         Return True
     End Function
 
+    ' Runs action under the regional settings of culture name (such as "en-US"), then restores them.
+    Public Sub UnderCulture(name As String, action As Action)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+        Try
+            action()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    ' Runs action under regional settings that write numbers with a decimal comma.
+    Public Sub UnderDecimalComma(action As Action)
+        UnderCulture("de-DE", action)
+    End Sub
+
     ' Calls a (private) method of a form, as its own button or key would.
     Public Function Invoke(target As Object, method As String, ParamArray args() As Object) As Object
         Dim t = target.GetType()
